@@ -1,0 +1,287 @@
+using System;
+using System.Linq;
+using System.Drawing;
+using System.Windows.Forms;
+using DevExpress.XtraEditors;
+using DevExpress.XtraEditors.Repository;
+using DevExpress.XtraGrid;
+using DevExpress.XtraGrid.Columns;
+using DevExpress.XtraGrid.Views.Grid;
+using DevExpress.Utils;
+
+namespace CALRIRIA.GRIGLIA.LayOut
+{
+   public static partial class Init
+   {
+      /// <summary>
+      /// Lays out the per-promoter or per-distributor order totals grid. Every shown column is
+      /// read-only, and the visible order is RagSoc, Euro, QtaOrd, QtaRic, QtaDaRic.
+      /// </summary>
+      private static void LayOutOrdini_Distrib(ref GridView GrViewVisualizza)
+      {
+         // Holds one flag per recognised field, set to 1 when the field is found. Only the first
+         // few slots are read, when the visible order is computed below.
+         var I = Enumerable.ToList(Enumerable.Repeat(0, 12));
+
+         for (var C = 0; C < GrViewVisualizza.Columns.Count; C++)
+         {
+            // Field names are trimmed and upper-cased before matching, so "RagSoc", "ragsoc " and
+            // "RAGSOC" all get the same layout.
+            switch (GrViewVisualizza.Columns[C].FieldName.ToString().Trim().ToUpper())
+            {
+               case "RAGSOC":
+                  I[0] = 1;
+                  GrViewVisualizza.Columns[C].Caption = "Promotore/Distrib.";
+                  GrViewVisualizza.Columns[C].Width = 190;
+                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputWordWrap;
+                  GrViewVisualizza.Columns[C].AppearanceCell.FontStyleDelta = FontStyle.Bold;
+                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  break;
+
+               case "EURO":
+                  I[1] = 1;
+                  GrViewVisualizza.Columns[C].Caption = "Euro";
+                  GrViewVisualizza.Columns[C].Width = 90;
+                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputDouble;
+                  GrViewVisualizza.Columns[C].AppearanceCell.FontStyleDelta = FontStyle.Bold;
+                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Blue;
+                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  break;
+
+               case "QTAORD":
+                  I[2] = 1;
+                  GrViewVisualizza.Columns[C].Caption = "Q.ta Ordinate";
+                  GrViewVisualizza.Columns[C].Width = 90;
+                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputInteger;
+                  GrViewVisualizza.Columns[C].AppearanceCell.FontStyleDelta = FontStyle.Bold;
+                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  break;
+
+               case "QTARIC":
+                  I[3] = 1;
+                  GrViewVisualizza.Columns[C].Caption = "Q.ta Ricevute";
+                  GrViewVisualizza.Columns[C].Width = 90;
+                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputInteger;
+                  GrViewVisualizza.Columns[C].AppearanceCell.FontStyleDelta = FontStyle.Bold;
+                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Black;
+                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  break;
+
+               case "QTADARIC":
+                  I[4] = 1;
+                  GrViewVisualizza.Columns[C].Caption = "Q.ta Da Ricevere";
+                  GrViewVisualizza.Columns[C].Width = 100;
+                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputInteger;
+                  GrViewVisualizza.Columns[C].AppearanceCell.FontStyleDelta = FontStyle.Bold;
+                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Red;
+                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  break;
+
+               // Any field not named above is hidden, so the grid shows only the listed columns.
+               default:
+                  GrViewVisualizza.Columns[C].Visible = false;
+                  break;
+            }
+         }
+         GrViewVisualizza.Columns["RagSoc"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 0));
+         // Euro goes right after RagSoc: index 1 if RagSoc was found, 0 if not.
+         GrViewVisualizza.Columns["Euro"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 1));
+         GrViewVisualizza.Columns["QtaOrd"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 2));
+         GrViewVisualizza.Columns["QtaRic"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 3));
+         GrViewVisualizza.Columns["QtaDaRic"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 4));
+      }
+
+      /// <summary>
+      /// Lays out the order-lines grid in the order ISBN, author, title, publisher, amount,
+      /// quantity. It also adds footer summaries for row count, total amount and total quantity.
+      /// </summary>
+      private static void LayOutOrdini_Distrib_Righe(ref GridView GrViewVisualizza)
+      {
+         var I = Enumerable.ToList(Enumerable.Repeat(0, 12));
+
+         for (var C = 0; C < GrViewVisualizza.Columns.Count; C++)
+         {
+            switch (GrViewVisualizza.Columns[C].FieldName.ToString().Trim().ToUpper())
+            {
+               case "CODISBN":
+                  I[0] = 1;
+                  GrViewVisualizza.Columns[C].Caption = "Cod. Isbn";
+                  GrViewVisualizza.Columns[C].Width = 140;
+                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputWordWrap;
+                  GrViewVisualizza.Columns[C].AppearanceCell.FontStyleDelta = FontStyle.Bold;
+                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  break;
+
+               case "AUTORE":
+                  I[1] = 1;
+                  GrViewVisualizza.Columns[C].Caption = "Autore";
+                  GrViewVisualizza.Columns[C].Width = 130;
+                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputWordWrap;
+                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  break;
+
+               case "TITOLO":
+                  I[2] = 1;
+                  GrViewVisualizza.Columns[C].Caption = "Titolo";
+                  GrViewVisualizza.Columns[C].Width = 130;
+                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputWordWrap;
+                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  break;
+
+               case "EDITORE":
+                  I[3] = 1;
+                  GrViewVisualizza.Columns[C].Caption = "Editore";
+                  GrViewVisualizza.Columns[C].Width = 130;
+                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputWordWrap;
+                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  break;
+
+               case "EURO":
+                  I[4] = 1;
+                  GrViewVisualizza.Columns[C].Caption = "Euro";
+                  GrViewVisualizza.Columns[C].Width = 90;
+                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputDouble;
+                  GrViewVisualizza.Columns[C].AppearanceCell.FontStyleDelta = FontStyle.Bold;
+                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Blue;
+                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  break;
+
+               case "QTA":
+                  I[5] = 1;
+                  GrViewVisualizza.Columns[C].Caption = "Q.ta";
+                  GrViewVisualizza.Columns[C].Width = 90;
+                  // Quantity uses the decimal editor here, unlike the integer editor in the totals
+                  // grid.
+                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputDouble;
+                  GrViewVisualizza.Columns[C].AppearanceCell.FontStyleDelta = FontStyle.Bold;
+                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Blue;
+                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  break;
+
+               default:
+                  GrViewVisualizza.Columns[C].Visible = false;
+                  break;
+            }
+         }
+         // Same running-count scheme as the totals grid. A missing field among the first five
+         // moves the later columns one place left.
+         GrViewVisualizza.Columns["CodISBN"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 0));
+         GrViewVisualizza.Columns["AUTORE"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 1));
+         GrViewVisualizza.Columns["Titolo"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 2));
+         GrViewVisualizza.Columns["EDITORE"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 3));
+         GrViewVisualizza.Columns["EURO"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 4));
+         GrViewVisualizza.Columns["Qta"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 5));
+
+         // Row count goes under the ISBN column, and sums go under Euro and Qta. The pattern
+         // "#,#.##" puts in group separators and at most two decimals, so 1234.5 shows as
+         // "1,234.5" with the current culture's separators. A total of zero shows only the label
+         // text, because "#" prints no digit for zero.
+         GridColumnSummaryItem SummaryItemCodISBN = new GridColumnSummaryItem();
+         SummaryItemCodISBN.SummaryType = DevExpress.Data.SummaryItemType.Count;
+         SummaryItemCodISBN.FieldName = "CodISBN";
+         SummaryItemCodISBN.DisplayFormat = "N. Righe : {0:#,#.##}";
+         GridColumnSummaryItem SummaryItemPrezzoConSconto = new GridColumnSummaryItem();
+         SummaryItemPrezzoConSconto.SummaryType = DevExpress.Data.SummaryItemType.Sum;
+         SummaryItemPrezzoConSconto.FieldName = "EURO";
+         SummaryItemPrezzoConSconto.DisplayFormat = "Tot € : {0:#,#.##}";
+         GridColumnSummaryItem SummaryItemQta = new GridColumnSummaryItem();
+         SummaryItemQta.SummaryType = DevExpress.Data.SummaryItemType.Sum;
+         SummaryItemQta.FieldName = "Qta";
+         SummaryItemQta.DisplayFormat = "Tot : {0:#,#.##}";
+
+         // Existing summaries are cleared first, so calling this layout again on the same view
+         // does not stack duplicate footer items.
+         GrViewVisualizza.Columns["CodISBN"].Summary.Clear();
+         GrViewVisualizza.Columns["CodISBN"].Summary.Add(SummaryItemCodISBN);
+         GrViewVisualizza.Columns["EURO"].Summary.Clear();
+         GrViewVisualizza.Columns["EURO"].Summary.Add(SummaryItemPrezzoConSconto);
+         GrViewVisualizza.Columns["Qta"].Summary.Clear();
+         GrViewVisualizza.Columns["Qta"].Summary.Add(SummaryItemQta);
+      }
+
+      /// <summary>
+      /// Lays out the school-site search results. A view with no columns is left untouched, so the
+      /// lookups by name below are skipped.
+      /// </summary>
+      private static void LayOutSediScolasticheRicerca(ref GridView GrViewVisualizza)
+      {
+         if (GrViewVisualizza.Columns.Count == 0) return;
+         var I = Enumerable.ToList(Enumerable.Repeat(0, 12));
+
+         for (var C = 0; C < GrViewVisualizza.Columns.Count; C++)
+         {
+            switch (GrViewVisualizza.Columns[C].FieldName.ToString().Trim().ToUpper())
+            {
+               case "CODSEDE":
+                  I[0] = 1;
+                  GrViewVisualizza.Columns[C].Caption = "Cod. Sede.";
+                  GrViewVisualizza.Columns[C].Width = 100;
+                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputWordWrap;
+                  GrViewVisualizza.Columns[C].AppearanceCell.FontStyleDelta = FontStyle.Bold;
+                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  break;
+
+               case "NOMESEDE":
+                  I[1] = 1;
+                  GrViewVisualizza.Columns[C].Caption = "Scuola";
+                  GrViewVisualizza.Columns[C].Width = 180;
+                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputWordWrap;
+                  GrViewVisualizza.Columns[C].AppearanceCell.FontStyleDelta = FontStyle.Bold;
+                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  break;
+
+               case "CAP":
+                  I[2] = 1;
+                  GrViewVisualizza.Columns[C].Caption = "CAP";
+                  GrViewVisualizza.Columns[C].Width = 70;
+                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputWordWrap;
+                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  break;
+
+               case "COMUNE":
+                  I[3] = 1;
+                  GrViewVisualizza.Columns[C].Caption = "Comune";
+                  GrViewVisualizza.Columns[C].Width = 100;
+                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputWordWrap;
+                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  break;
+
+               case "PROVINCIA":
+                  I[4] = 1;
+                  GrViewVisualizza.Columns[C].Caption = "Prov.";
+                  GrViewVisualizza.Columns[C].Width = 55;
+                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputWordWrap;
+                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  break;
+
+               default:
+                  GrViewVisualizza.Columns[C].Visible = false;
+                  break;
+            }
+         }
+         // Code and school name stay pinned on the left while the other columns scroll
+         // horizontally.
+         GrViewVisualizza.Columns["CodSede"].Fixed = FixedStyle.Left;
+         GrViewVisualizza.Columns["NomeSede"].Fixed = FixedStyle.Left;
+
+         // The running-count scheme gives the order code, name, CAP, town, province, with gaps
+         // closed when a field is absent.
+         GrViewVisualizza.Columns["CodSede"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 0));
+         GrViewVisualizza.Columns["NomeSede"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 1));
+         GrViewVisualizza.Columns["Cap"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 2));
+         GrViewVisualizza.Columns["Comune"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 3));
+         GrViewVisualizza.Columns["Provincia"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 4));
+      }
+   }
+};

@@ -1,0 +1,111 @@
+Imports CALRIRIA.DATABASE.Mapping
+Imports CALRIRIA.DATABASE.Mapping.DATI.CNF
+
+Namespace Query.DATI.CNF
+Public Class TemplateGriglia
+    Public Function GetRecord(ByVal iClasse As CNF_TemplateGriglia, ByRef iErr As String) As DataTable
+        Dim sSQL As String = "SELECT  * " & _
+                             " FROM  CNF_TemplateGriglia" & _
+                             " WHERE  1=1"
+        sSQL += IIf(iClasse.Id > 0, " AND ID=" & iClasse.Id, "")
+        Try
+            Return Query.Application.Dbbind.PopolaDATI(sSQL, iErr)
+
+        Catch ex As Exception
+            iErr = ex.Message.ToString
+            Return Nothing
+        End Try
+    End Function
+
+    Public Function GetParametrico(ByVal iCampi As String, ByVal iWhere As String, ByVal iGroupBy As String, ByVal iOrderBy As String, ByRef err As String) As DataTable
+        Dim sSQL As String = " SELECT " & iCampi & _
+                             " FROM  CNF_TemplateGriglia" & _
+                             " WHERE " & iWhere
+
+        If iGroupBy.Trim.Length > 0 Then
+            sSQL += " Group By " & iGroupBy
+        End If
+
+        If iOrderBy.Trim.Length > 0 Then
+            sSQL += " Order By " & iOrderBy
+        End If
+        Try
+            Return Query.Application.Dbbind.PopolaDATI(sSQL, err)
+
+        Catch ex As Exception
+            err = ex.Message.ToString
+            Return Nothing
+        End Try
+
+    End Function
+    Public Function _UpdateRow(ByVal iClasse As CNF_TemplateGriglia, ByRef iErr As String) As Boolean
+        Dim ic As New System.Globalization.CultureInfo("en-US", True)
+        Dim sSql As String = String.Empty
+
+        sSql = " Update  CNF_TemplateGriglia" & _
+               " Set " & _
+               "     TipoFlusso='" & iClasse.TipoFlusso.ToString.Replace("'", "''") & "'," & _
+               "     SubTipoFlusso='" & iClasse.SubTipoFlusso.ToString.Replace("'", "''") & "'," & _
+               "     ParametriGriglia='" & iClasse.ParametriGriglia.ToString.Replace("'", "''") & "'," & _
+               "     ParametriTextGriglia='" & iClasse.ParametriTextGriglia.ToString.Replace("'", "''") & "'," & _
+               "     versione=" & iClasse.Versione & " " & _
+               " Where 1=1 "
+
+        sSql += IIf(iClasse.Id > 0, " And Id=" & iClasse.Id, " ")
+
+        Try
+            Dim sCn As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
+            Dim oCmd As SqlClient.SqlCommand
+            Dim oCn As New SqlClient.SqlConnection
+            oCn.ConnectionString = sCn
+            Try
+                If oCn.State = ConnectionState.Closed Then oCn.Open()
+            Catch exSql As Exception
+                iErr = "Attenzione !!!" & vbCrLf & " Non risulta esserci connessione con il Server" & vbCrLf & "Impossibile continuare "
+                Return False
+            End Try
+            oCmd = oCn.CreateCommand
+            oCmd.CommandText = sSql
+            oCmd.Connection = oCn
+
+            oCmd.ExecuteNonQuery()
+            If oCn.State <> ConnectionState.Closed Then oCn.Close()
+            Return True
+        Catch ex As Exception
+            iErr = ex.ToString()
+            Return False
+        End Try
+    End Function
+
+    Public Function _CancellaTutte(ByRef iErr As String) As Boolean
+        Dim ic As New System.Globalization.CultureInfo("en-US", True)
+        Dim sSql As String = String.Empty
+
+        sSql = " DELETE FROM   CNF_TemplateGriglia"
+
+        Try
+            Dim sCn As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
+            Dim oCmd As SqlClient.SqlCommand
+            Dim oCn As New SqlClient.SqlConnection
+            oCn.ConnectionString = sCn
+            Try
+                If oCn.State = ConnectionState.Closed Then oCn.Open()
+            Catch exSql As Exception
+                iErr = "Attenzione !!!" & vbCrLf & " Non risulta esserci connessione con il Server" & vbCrLf & "Impossibile continuare "
+                Return False
+            End Try
+            oCmd = oCn.CreateCommand
+            oCmd.CommandText = sSql
+            oCmd.Connection = oCn
+
+            oCmd.ExecuteNonQuery()
+            If oCn.State <> ConnectionState.Closed Then oCn.Close()
+            Return True
+        Catch ex As Exception
+            iErr = ex.ToString()
+            Return False
+        End Try
+    End Function
+
+End Class
+End Namespace

@@ -1,0 +1,19 @@
+Imports CALRIRIA.DATABASE.Mapping.GALTADEX.STAGING
+
+Namespace Query.GALTADEX_OVH
+    Public Class RaggDistrProm
+        Public Function GetRaggDistrProm(ByVal iIdAnnoSociale As Integer, iFlagTest As Boolean, ByRef iErr As String) As DataTable
+            Dim iStrErr As String = ""
+            Dim strSql$ = "SELECT [DATA],[DISPRO],[CODED],[CODICE],[TIPSCU],[ZONA],[REGIONE] " & vbCrLf &
+                "     , [ESPORT], [CONTROLLO], [ControlloLetti]   " & vbCrLf &
+                "  FROM RaggDistrProm "
+            Try
+                Return Application.Dbbind.PopolaOVH(strSql, iIdAnnoSociale, iFlagTest, iStrErr)
+            Catch ex As Exception
+                iStrErr = ex.Message.ToString
+                Return Nothing
+            End Try
+        End Function
+    End Class
+
+End Namespace

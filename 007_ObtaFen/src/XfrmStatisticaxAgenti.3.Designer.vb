@@ -1,0 +1,4 @@
+Partial Class XfrmStatisticaxAgenti
+    Inherits DevExpress.XtraEditors.XtraForm
+
+End Class

@@ -1,0 +1,19 @@
+Namespace Interfacce.Magazzino
+''' <summary>
+''' Explicit values keep the numbers stable even if members are reordered.
+''' </summary>
+Public Enum TipoOperazione
+    ''' <summary>
+    ''' Tipo di operazione di carico
+    ''' </summary>
+    CARICO = 0
+    ''' <summary>
+    ''' Tipo di operazione di scarico
+    ''' </summary>
+    SCARICO = 1
+    ''' <summary>
+    ''' Annula l'operazione di carico o di scarico corrente
+    ''' </summary>
+    ANNULLA = 2
+End Enum
+End Namespace

@@ -1,0 +1,44 @@
+Namespace Interfacce.Messaggio
+''' <summary>
+''' Definisce l'insieme dei tipi 
+''' di Messsaggio che si possono visualizzare
+''' all'utente.
+''' </summary>
+Public Enum Tipo
+    ''' <summary>
+    ''' Visualizza un messaggio con informazioni.
+    ''' </summary>
+    INFORMAZIONE = 0
+
+    ''' <summary>
+    ''' Visualizza un messaggio del tipo domanda: 
+    ''' Vuoi eseguire il comando [TUO_COMANDO]?
+    ''' Con tasto di conferma [SI/OK] e annulla [ANNULLA]
+    ''' </summary>
+    DOMANDA = 1
+
+    ''' <summary>
+    ''' Visualizza un messaggio del tipo domanda: 
+    ''' TESTO Domanda
+    ''' e due perante possibilita 
+    ''' </summary>
+    DOMANDA2
+
+    ''' <summary>
+    ''' Visualizza una finestra di errore
+    ''' </summary>
+    ERRORE
+
+    ''' <summary>
+    ''' Visualizza una finestra dove 
+    ''' notifica che è andato a buon fine il comando eseguito.
+    ''' </summary>
+    OK
+
+    ''' <summary>
+    ''' Segnala un errore che potrebbe essere causa
+    ''' di blocco del programma
+    ''' </summary>
+    ALLARME
+End Enum
+End Namespace

@@ -1,0 +1,40 @@
+Namespace Interfacce.TipoTabelle
+''' <summary>
+''' Specifica la gestione che richiama una GridView.
+''' </summary>
+Public Enum Gestione
+    ''' <summary>
+    ''' 0 is the default of an unset Gestione. Members after it are numbered implicitly, so
+    ''' inserting one shifts every later value; for example, SEDI_SCOLASTICHE is 18.
+    ''' </summary>
+    NESSUNA = 0
+    CODISBN_PROVINCE
+    DOCENTI_SEDISCOLASTICHE
+    MATERIE_MINISTERIALI_RICERCHE
+    DISCIPLINE_AIE
+    DISCIPLINE_ADOZIONALI
+    PLESSI_FIGLI_SEDISCOLASTICHE
+    PROVINCE
+    AGENZIA_PROVINCE
+    AGENZIA_PROVINCE_DISTINCT
+    EDITORI
+    EDITORI_RICERCHE
+    EDITORI_PROVINCE
+    GRUPPO_EDITORI_RICERCHE
+    MAGAZZINO_MOVIMENTI
+    MAGAZZINO_CATEGORIE_ARTICOLI
+    MAPPASCUOLE_DATEPROTOCOLLO
+    REGIONE
+    SEDI_SCOLASTICHE
+    SEDI_SCOLASTICHE_RICERCHE
+    PRESIDENZE_RICERCHE
+    LIBRI
+    SUBAGENTI
+    SUBAGENTI_DUPLICA
+    TIPISCUOLA
+    TIPISCUOLA_AGENZIA
+    REMOTE_AGENZIA_ALNEREL
+    REMOTE_EDITORI_ALNEREL
+    REMOTE_SOCIAGENZIA_ELENCO
+End Enum
+End Namespace

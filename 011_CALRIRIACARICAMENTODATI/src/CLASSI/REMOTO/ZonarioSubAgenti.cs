@@ -1,0 +1,91 @@
+using CALRIRIA.DATABASE.Mapping.DATI.TBL;
+using CALRIRIA.STRUTTURE.InfoDataTable.DATI;
+using System;
+using System.Collections.Generic;
+using System.Data;
+using System.Linq;
+
+using CALRIRIA.DATABASE.Mapping.OVH.GALTADEX.TBL;
+using CALRIRIA.STRUTTURE.XmlConfig;
+
+namespace CALRIRIA.CARICAMENTODATI.CLASSI.REMOTO
+{
+    public class ZonarioSubAgenti
+    {
+        /// <summary>
+        /// Replaces the remote zones for the agency with all local zones, with the same year and
+        /// agency rule as sub-agent sync. It always returns false, even on success, and always
+        /// clears iErrore.
+        /// </summary>
+        public static bool InviaSincronizzaAgenti_ToRemoto(int iidAgenzia, ref string iErrore)
+        {
+            if (XmlConfig.ConnectionString.AnnoSocialeGlobale >= 2023 && (iidAgenzia == 825 || iidAgenzia == 829))
+            {
+
+
+                iErrore = "";
+
+
+                TBL_ZonaAgenti _cZonaAgenti = new TBL_ZonaAgenti();
+                // The local zones are read without an agency filter, so every zone row is sent.
+                DataTable dtZonarioTemp = _cZonaAgenti._GetRecord(_cZonaAgenti, false, "", ref iErrore);
+                TBL_ZONA_AGENTE _cZonaAgentiRemoto = new TBL_ZONA_AGENTE();
+                _cZonaAgentiRemoto.Idagenzia = iidAgenzia;
+                iErrore = "";
+                //
+                //effettuo un salvataggion temporaneo
+                //
+                DataTable dtTempSalvataggio = _cZonaAgentiRemoto._GetRecord(_cZonaAgentiRemoto, XmlConfig.ConnectionString.AnnoSocialeGlobale, false, ref iErrore);
+
+                iErrore = "";
+                // Delete runs before insert; if both the insert and the restore fail, the remote
+                // zones stay empty.
+                _cZonaAgentiRemoto._Cancella_ByIdAgenzia(_cZonaAgentiRemoto, XmlConfig.ConnectionString.AnnoSocialeGlobale, false, ref iErrore);
+
+                DataTable dt = dtZonarioTemp.AsDataView().ToTable();
+                dt.Columns.Add("Idagenzia", typeof(System.Int32));
+                // DataIns is filled locally with the send time, so every row in one send gets
+                // about the same timestamp.
+                dt.Columns.Add("DataIns",typeof(System.DateTime));
+                
+                List<DataRow> lstRows = dt.Select("1=1").ToList();
+
+                if (lstRows.Count > 0)
+                    lstRows.ForEach(r =>
+                    {
+
+                        r["Idagenzia"] = iidAgenzia;
+
+                    });
+
+                if (lstRows.Count > 0)
+                    lstRows.ForEach(r =>
+                    {
+
+                        r["DataIns"] = DateTime.Now;
+
+                    });
+
+                
+
+                iErrore = "";
+                _cZonaAgentiRemoto._InsertMassivo(ref dt, XmlConfig.ConnectionString.AnnoSocialeGlobale, false, ref iErrore);
+
+                if (!string.IsNullOrEmpty(iErrore))
+                {
+                    // The insert error is discarded before the restore, so the caller is never
+                    // told the send failed.
+                    iErrore = "";
+                    _cZonaAgentiRemoto._InsertMassivo(ref dtTempSalvataggio, XmlConfig.ConnectionString.AnnoSocialeGlobale, false, ref iErrore);
+
+                }
+                
+
+            }
+
+            iErrore = "";
+            return false;
+        }
+    }
+
+}

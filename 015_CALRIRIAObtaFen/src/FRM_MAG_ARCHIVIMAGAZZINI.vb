@@ -1,0 +1,6 @@
+''' <summary>
+''' Stock archive form with no controls and no code of its own.
+''' </summary>
+Public Class FRM_MAG_ARCHIVIMAGAZZINI
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class Frm_SubAgente_PannelloProvvigioni
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+End Class

@@ -1,0 +1,65 @@
+Option Compare Text
+Namespace GestoreForm
+Public Class Griglie
+    Public Shared Sub PutGriglia_RWMode(ByRef CtrGriaglia As DataGridView, ByVal FlagLettura As Boolean)
+        CtrGriaglia.ReadOnly = FlagLettura
+
+    End Sub
+
+    Public Shared Sub SettaCampiVisibili(ByRef CtrGriglia As DataGridView, ByVal ListCampi As List(Of Array))
+
+        'leggo fino al ITX per nasconderli tutti quanti
+        For idx As Integer = 0 To CtrGriglia.Columns.Count - 1
+            CtrGriglia.Columns(idx).Visible = False
+        Next
+
+        For idx As Integer = 0 To ListCampi.Count - 1
+            Try
+                If (ListCampi(idx)(2).ToString.Trim = "TRUE") Then
+                    Dim VarNomeCampo As String = ListCampi(idx)(0)
+                    Dim VarIDX As Integer = CtrGriglia.Columns(VarNomeCampo).Index
+                    CtrGriglia.Columns(VarIDX).Visible = True
+                    CtrGriglia.Columns(VarIDX).HeaderText = ListCampi(idx)(1).ToString.ToUpper
+                    CtrGriglia.Columns(VarIDX).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+                End If
+            Catch ex As Exception
+
+            End Try
+
+        Next
+
+        CtrGriglia.Refresh()
+
+    End Sub
+
+    Public Shared Sub SettaCampiVisibili(ByRef CtrGriglia As EvteRio.Windows.iGridLib.iGrid, ByVal ListCampi As List(Of Array))
+
+        'leggo fino al ITX per nasconderli tutti quanti
+        For idx As Integer = 0 To CtrGriglia.Cols.Count - 1
+            CtrGriglia.Cols(idx).Visible = False
+        Next
+
+        For idx As Integer = 0 To ListCampi.Count - 1
+            Try
+                If (ListCampi(idx)(2).ToString.Trim = "TRUE") Then
+                    Dim VarNomeCampo As String = ListCampi(idx)(0)
+                    Dim VarIDX As Integer = CtrGriglia.Cols(VarNomeCampo).Index
+                    CtrGriglia.Cols(VarIDX).Visible = True
+                    CtrGriglia.Cols(VarIDX).Text = ListCampi(idx)(1).ToString.ToUpper
+                    CtrGriglia.Cols(VarIDX).AutoWidth(True)
+
+
+                End If
+
+            Catch ex As Exception
+
+            End Try
+
+        Next
+
+        CtrGriglia.Refresh()
+
+    End Sub
+
+End Class
+End Namespace

@@ -1,0 +1,1109 @@
+using System;
+using System.ComponentModel;
+using System.ComponentModel.Design.Serialization;
+using System.Diagnostics.CodeAnalysis;
+using System.Drawing;
+using System.Drawing.Design;
+using System.Windows.Forms;
+using EvteRio.Windows.iGridLib.iGInternalInfrastructure;
+
+namespace EvteRio.Windows.iGridLib
+{
+    public partial class iGrid : System.Windows.Forms.Control, System.ComponentModel.ISupportInitialize
+    {
+        /// <summary>
+        /// Returns the pixel height needed to show one header, cell or footer cell's contents
+        /// within cellContentWidth. The result is never below zero, and it is the largest of the
+        /// button strip height, the text height and the image height.
+        /// </summary>
+        private int GetUniCellContentsHeight(iGGridSection gridSection, System.Drawing.Graphics g, int rowIndex, int colOrder, System.Drawing.Font font, int cellContentWidth, object cellDataValue, object cellDataAuxValue, int cellDataImageIndex, iGStyleBase cellStyle, iGStyleBase rowStyle, iGStyleBase colStyle)
+        {
+            int num = -1;
+            // A rowIndex of -1 means the caller passes raw data with no real row behind it. The
+            // column index then stays -1, and the contents are built from cellDataValue directly
+            // further down.
+            if (rowIndex != -1)
+            {
+                num = this.fColIdxFromOrd[colOrder];
+            }
+            int num2 = 0;
+            iGCellDrawType uniCellDrawType = this.GetPropFromStyles_DrawType(cellStyle, rowStyle, colStyle);
+            iGCellDrawTypeFlags propFromStyles_DrawTypeFlags = this.GetPropFromStyles_DrawTypeFlags(cellStyle, rowStyle, colStyle);
+            iGCellDrawFlags propFromStyles_DrawFlags = this.GetPropFromStyles_DrawFlags(cellStyle, rowStyle, colStyle);
+            // When foreground custom draw is on, the owner supplies the content height through an
+            // event, and none of the text or image measuring below runs.
+            bool flag = (this.GetPropFromStyles_CustomDrawFlags(cellStyle, rowStyle, colStyle) & iGCustomDrawFlags.Foreground) != iGCustomDrawFlags.None;
+            IiGControlPaint gridSectionControlPaint = this.GetGridSectionControlPaint(gridSection);
+            IiGDropDownControl uniCellDropDownControl = this.GetUniCellDropDownControl(gridSection, rowIndex, num, cellStyle, rowStyle, colStyle, false);
+            int num3 = 0;
+            int num4 = 0;
+            bool flag2 = this.ShouldDrawComboButton(uniCellDrawType, propFromStyles_DrawTypeFlags, uniCellDropDownControl);
+            bool flag3 = (propFromStyles_DrawTypeFlags & iGCellDrawTypeFlags.HasEllipsisButton) != iGCellDrawTypeFlags.None;
+            // Combo and ellipsis buttons set a minimum height of one button plus an indent above
+            // and below. Each button also takes its width plus one indent from the text width.
+            // With a 17-pixel-wide button, an indent of 1 and both buttons shown, num4 is 2 * (17
+            // + 1) = 36.
+            if (flag2 || flag3)
+            {
+                // The bounds passed here are int.MaxValue, so the combo button is measured at its
+                // natural size with nothing clipping it.
+                Size comboSize = this.GetComboSize(2147483647, 2147483647);
+                num3 = comboSize.Height + 2 * iGrid.cComboIndent;
+                if (flag2)
+                {
+                    num4 += comboSize.Width + iGrid.cComboIndent;
+                }
+                if (flag3)
+                {
+                    num4 += comboSize.Width + iGrid.cComboIndent;
+                }
+            }
+            if (flag)
+            {
+                switch (gridSection)
+                {
+                    case iGGridSection.Header:
+                        {
+                            // The event args take num - 1, so handlers receive the column index
+                            // offset by one. When rowIndex is -1 this value is -2.
+                            iGCustomDrawColHdrGetHeightEventArgs iGCustomDrawColHdrGetHeightEventArgs = new iGCustomDrawColHdrGetHeightEventArgs(rowIndex, num - 1, cellContentWidth);
+                            this.OnCustomDrawColHdrGetHeight(iGCustomDrawColHdrGetHeightEventArgs);
+                            num2 = iGCustomDrawColHdrGetHeightEventArgs.Height;
+                            break;
+                        }
+                    case iGGridSection.Cells:
+                        {
+                            iGCustomDrawCellGetHeightEventArgs iGCustomDrawCellGetHeightEventArgs = new iGCustomDrawCellGetHeightEventArgs(rowIndex, num - 1, cellContentWidth);
+                            this.OnCustomDrawCellGetHeight(iGCustomDrawCellGetHeightEventArgs);
+                            num2 = iGCustomDrawCellGetHeightEventArgs.Height;
+                            break;
+                        }
+                    case iGGridSection.Footer:
+                        {
+                            iGCustomDrawFooterCellGetHeightEventArgs iGCustomDrawFooterCellGetHeightEventArgs = new iGCustomDrawFooterCellGetHeightEventArgs(rowIndex, num - 1, cellContentWidth);
+                            this.OnCustomDrawFooterCellGetHeight(iGCustomDrawFooterCellGetHeightEventArgs);
+                            num2 = iGCustomDrawFooterCellGetHeightEventArgs.Height;
+                            break;
+                        }
+                }
+                // A custom-drawn height smaller than the buttons would cut them off, so the button
+                // height acts as a floor.
+                if (num3 > num2)
+                {
+                    num2 = num3;
+                }
+            }
+            else
+            {
+                iGIndent propFromStyles_ContentIndent = this.GetPropFromStyles_ContentIndent(cellStyle, rowStyle, colStyle);
+                bool flag4 = uniCellDrawType == iGCellDrawType.Check;
+                if (flag4)
+                {
+                    // A check box cell is sized from the check glyph and the vertical content
+                    // indents only. Any text or image in the cell is ignored.
+                    num2 = this.GetCheckSize(gridSectionControlPaint, 2147483647, 2147483647, default(iGIndent)) + propFromStyles_ContentIndent.fTop + propFromStyles_ContentIndent.fBottom;
+                }
+                else
+                {
+                    iGrid.iGCellContents iGCellContents;
+                    if (rowIndex == -1)
+                    {
+                        // A null value produces null text rather than an empty string, so a cell
+                        // with no value is measured as having no text.
+                        if (cellDataValue != null)
+                        {
+                            iGCellContents.Text = cellDataValue.ToString();
+                        }
+                        else
+                        {
+                            iGCellContents.Text = null;
+                        }
+                        iGCellContents.DrawText = true;
+                        iGCellContents.ImageIndex = cellDataImageIndex;
+                        iGCellContents.ImageList = this.GetUniCellImageList(gridSection, cellStyle, rowStyle, colStyle, uniCellDrawType, uniCellDropDownControl);
+                        iGCellContents.DrawImage = true;
+                        // For raw data there is no real check state, so Indeterminate is used to
+                        // fill in the structure.
+                        iGCellContents.CheckState = CheckState.Indeterminate;
+                    }
+                    else
+                    {
+                        iGCellContents = this.GetUniCellContentsInternal(gridSection, rowIndex, num, cellDataValue, cellDataAuxValue, cellDataImageIndex, cellStyle, rowStyle, colStyle, uniCellDrawType, propFromStyles_DrawTypeFlags, propFromStyles_DrawFlags, uniCellDropDownControl);
+                    }
+                    // The height starts from the button height, so text or image only count when
+                    // they are taller than the buttons.
+                    num2 = num3;
+                    Size imageSize = (this.IsCellImageReallyDrawn(iGCellContents) ? iGCellContents.ImageList.ImageSize : Size.Empty);
+                    int val = 0;
+                    if (this.IsCellTextReallyDrawn(iGCellContents))
+                    {
+                        ContentAlignment propFromStyles_ImageAlign = this.GetPropFromStyles_ImageAlign(cellStyle, rowStyle, colStyle);
+                        StringFormat uniCellStringFormat = this.GetUniCellStringFormat(gridSection, rowIndex, num, cellStyle, rowStyle, colStyle);
+                        iGIndent cellTextIndent_NoRightToLeft = this.GetCellTextIndent_NoRightToLeft(cellStyle, rowStyle, colStyle, imageSize, propFromStyles_ContentIndent, propFromStyles_ImageAlign);
+                        // The text width is reduced by the left and right text indents and by the
+                        // button strip. The width reaching GetTextHeight can therefore go to zero
+                        // or below when the cell is narrow.
+                        cellContentWidth -= cellTextIndent_NoRightToLeft.fLeft + cellTextIndent_NoRightToLeft.fRight + num4;
+                        val = this.GetTextHeight(iGCellContents.Text, g, font, uniCellStringFormat, cellContentWidth);
+                        val += cellTextIndent_NoRightToLeft.fBottom + cellTextIndent_NoRightToLeft.fTop;
+                    }
+                    // A real row with no measured text still reserves one line of the font, so
+                    // empty cells keep the same height as filled ones. Raw data (rowIndex -1) does
+                    // not get this floor, and can measure as zero.
+                    if (val == 0 && rowIndex != -1)
+                    {
+                        // Adding 0.99 before Floor rounds the fractional font height up unless the
+                        // fraction is 0.01 or less. For example, 15.2 becomes 16, while 15.005
+                        // stays 15.
+                        val = (int)System.Math.Floor((double)font.GetHeight(g) + 0.99) + propFromStyles_ContentIndent.fBottom + propFromStyles_ContentIndent.fTop;
+                    }
+                    if (val > num2)
+                    {
+                        num2 = val;
+                    }
+                    int num5 = 0;
+                    // The image height plus vertical indents is compared separately, so a tall
+                    // image can set the height even when the text is shorter.
+                    if (!imageSize.IsEmpty)
+                    {
+                        num5 = imageSize.Height + propFromStyles_ContentIndent.fTop + propFromStyles_ContentIndent.fBottom;
+                    }
+                    if (num5 > num2)
+                    {
+                        num2 = num5;
+                    }
+                }
+            }
+            return num2;
+        }
+        /// <summary>
+        /// Auto-sizes every header row, going from the last row to the first.
+        /// </summary>
+        internal void AutoHeightHeader(bool adjustScrollBarsIfRedraw)
+        {
+            for (int num = this.fHeaderRowCount - 1; num >= 0; num += -1)
+            {
+                this.AutoHeightHeaderRow(num, adjustScrollBarsIfRedraw);
+            }
+        }
+        /// <summary>
+        /// Sets the height of one header row to fit the tallest header cell that ends in this row.
+        /// When nothing can be measured, the row height falls back to the header font height.
+        /// </summary>
+        internal void AutoHeightHeaderRow(int rowIndex, bool adjustScrollBarsIfRedraw)
+        {
+            this.CheckHeaderRowIndex(rowIndex);
+            // The Graphics object is created here and always disposed in the finally block,
+            // including when measuring throws.
+            Graphics graphics = base.CreateGraphics();
+            try
+            {
+                int num = 0;
+                IiGControlPaint iiGControlPaint;
+                // A custom paint object is used only if it reports header support. Otherwise the
+                // header paint style's painter is used.
+                if (this.fCustomControlPaint != null && (this.fCustomControlPaint.SupportedFunctions & iGControlPaintFunctions.Header) == iGControlPaintFunctions.Header)
+                {
+                    iiGControlPaint = this.fCustomControlPaint;
+                }
+                else
+                {
+                    iiGControlPaint = this.fHeaderControlPaintStyle.ControlPaint;
+                }
+                IiGControlPaint iiGControlPaint2 = iiGControlPaint;
+                iGIndent header_Indent;
+                // The painter's header indent is applied only when the header is drawn in system
+                // style. Otherwise no indent is used.
+                if (this.fHeaderDrawSystem)
+                {
+                    header_Indent = iiGControlPaint2.GetHeaderIndent(false);
+                }
+                else
+                {
+                    header_Indent = new iGIndent(0);
+                }
+                int sortedNotGroupedColCount = this.GetSortedNotGroupedColCount();
+                int headerHGridLinesWidth = this.GetHeaderHGridLinesWidth(rowIndex);
+                int lastVisibleFrozenColOrder = this.GetLastVisibleFrozenColOrder();
+                bool isSeparatingLineVisible = this.IsGridLineVisible(this.fFrozenColsSeparatingLineStyle, iGOrientation.Vertical, false);
+                // The result of this call is not used.
+                this.IsGridLineVisible(this.fVLastColGridLineStyle, iGOrientation.Vertical, false);
+                for (int i = 0; i < this.fColCount; i++)
+                {
+                    int colIndex = this.fColIdxFromOrd[i];
+                    // fHeaderSpanMap is a row-major grid of size header rows by columns, indexed
+                    // by column index rather than column order. Cells sharing a value belong to
+                    // one merged header cell.
+                    int num2 = this.fHeaderSpanMap[rowIndex * this.fColCount + colIndex];
+                    iGColData iGColData = this.fColDatas[colIndex];
+                    // A merged cell is measured only in the bottom row it covers. Cells that
+                    // continue into the next row are skipped, so a cell spanning several rows does
+                    // not push up the height of its upper rows.
+                    if (rowIndex >= this.fHeaderRowCount - 1 || this.fHeaderSpanMap[(rowIndex + 1) * this.fColCount + colIndex] != num2)
+                    {
+                        // The second test skips a cell that also continues into the row above. A
+                        // merged cell spanning more than one row is therefore measured in neither
+                        // row; only cells that start and end in this row count.
+                        if (rowIndex <= 0 || this.fHeaderSpanMap[(rowIndex - 1) * this.fColCount + colIndex] != num2)
+                        {
+                            iGColHdrData iGColHdrData = this.fColHdrs[num2];
+                            int num3 = i;
+                            int num4 = 0;
+                            int num5 = 0;
+                            // Moves i across the columns this merged cell spans, adding the widths
+                            // of visible columns only. The outer loop then resumes after the span,
+                            // so each merged cell is measured once.
+                            while (true)
+                            {
+                                colIndex = this.fColIdxFromOrd[i];
+                                iGColData iGColData2 = this.fColDatas[colIndex];
+                                if (this.IsColVisible(iGColData2.Visible, iGColData2.ShowWhenGrouped, colIndex, true))
+                                {
+                                    num4 += iGColData2.Width;
+                                    num5++;
+                                    if (this.IsFirstVisibleCol(i))
+                                    {
+                                        // The first visible column also holds the group-level
+                                        // indent area, so that extra width goes to whichever span
+                                        // contains it.
+                                        num4 += this.GetGroupLevelsExtraWidth();
+                                    }
+                                }
+                                // i is checked against the last order before fColIdxFromOrd[i + 1]
+                                // is read, so the lookahead stays within bounds.
+                                if (i >= this.fColCount - 1 || this.fHeaderSpanMap[rowIndex * this.fColCount + this.fColIdxFromOrd[i + 1]] != num2)
+                                {
+                                    break;
+                                }
+                                i++;
+                            }
+                            // The width is reduced by the vertical grid lines, the header indent
+                            // and the sort-indicator area, leaving the width the text can wrap
+                            // into.
+                            num4 -= this.GetHeaderVGridLinesWidth(i, isSeparatingLineVisible, lastVisibleFrozenColOrder);
+                            num4 -= header_Indent.fLeft + header_Indent.fRight;
+                            // colIndex now refers to the last column in the span, so the sort
+                            // index and font come from that column. The style arguments still use
+                            // iGColData from the first column.
+                            int index = this.GetColHdrSortIndexForDrawing(rowIndex, colIndex, false, sortedNotGroupedColCount);
+                            Font uniCellFont = this.GetUniCellFont(iGGridSection.Header, rowIndex, colIndex, iGColHdrData.Style, null, iGColData.ColHdrStyle, iGControlState.Normal, false, false, false, false);
+                            num4 -= this.GetSortAreaWidth(graphics, index, iiGControlPaint, uniCellFont, iGColHdrData.Style, iGColData.ColHdrStyle, false, false);
+                            // A span whose columns are all hidden is not measured at all.
+                            if (num5 != 0)
+                            {
+                                // num3 is the column order where the span starts. It is passed as
+                                // colOrder, which GetUniCellContentsHeight maps back to a column
+                                // index.
+                                int num6 = this.GetUniCellContentsHeight(iGGridSection.Header, graphics, rowIndex, num3, uniCellFont, num4, iGColHdrData.Value, null, iGColHdrData.ImageIndex, iGColHdrData.Style, null, iGColData.ColHdrStyle);
+                                num6 += headerHGridLinesWidth;
+                                if (num6 > num)
+                                {
+                                    num = num6;
+                                }
+                            }
+                        }
+                    }
+                }
+                // When every span is hidden or measures zero, the row falls back to the header
+                // font height plus the standard indents and grid line.
+                if (num <= 0)
+                {
+                    num = this.GetHeaderFont().Height + iGStyleBase.cSuperIndent.fTop + iGStyleBase.cSuperIndent.fBottom + headerHGridLinesWidth;
+                }
+                // The header indent is added even when fHeaderDrawSystem is false, in which case
+                // it is zero.
+                num += header_Indent.fTop + header_Indent.fBottom;
+                // Group column widths are reset only when row 0 actually changed height.
+                if (this.SetHeaderRowHeight(rowIndex, num, adjustScrollBarsIfRedraw) && rowIndex == 0)
+                {
+                    this.NullGroupColsWidths();
+                }
+            }
+            finally
+            {
+                graphics.Dispose();
+            }
+        }
+        /// <summary>
+        /// Footer rows are never auto-sized at design time.
+        /// </summary>
+        internal void AutoHeightFooter(bool adjustScrollBarsIfRedraw)
+        {
+            if (!base.DesignMode)
+            {
+                for (int num = 0; num < this.fFooterRowCount; num++)
+                {
+                    this.AutoHeightFooterRow(num, adjustScrollBarsIfRedraw);
+                }
+            }
+        }
+        /// <summary>
+        /// Sets one footer row's height the same way as a header row. Merged footer cells are
+        /// measured only when they start and end in this row.
+        /// </summary>
+        internal void AutoHeightFooterRow(int rowIndex, bool adjustScrollBarsIfRedraw)
+        {
+            this.CheckFooterRowIndex(rowIndex);
+            Graphics graphics = base.CreateGraphics();
+            try
+            {
+                int num = 0;
+                // The results of these calls are not used.
+                this.GetSortedNotGroupedColCount();
+                int footerHGridLinesWidth = this.GetFooterHGridLinesWidth(rowIndex);
+                int lastVisibleFrozenColOrder = this.GetLastVisibleFrozenColOrder();
+                this.IsGridLineVisible(this.fFrozenColsSeparatingLineStyle, iGOrientation.Vertical, false);
+                this.IsGridLineVisible(this.fVLastColGridLineStyle, iGOrientation.Vertical, false);
+                int rowTextEndVisibleColOrder = this.GetRowTextEndVisibleColOrder();
+                for (int i = 0; i < this.fColCount; i++)
+                {
+                    int num2 = this.fColIdxFromOrd[i];
+                    int num3 = this.fFooterSpanMap[rowIndex * this.fColCount + num2];
+                    iGColData iGColData = this.fColDatas[num2];
+                    if (rowIndex >= this.fFooterRowCount - 1 || this.fFooterSpanMap[(rowIndex + 1) * this.fColCount + num2] != num3)
+                    {
+                        if (rowIndex <= 0 || this.fFooterSpanMap[(rowIndex - 1) * this.fColCount + num2] != num3)
+                        {
+                            iGFooterCellData iGFooterCellData = this.fFooterCells[num3];
+                            int num4 = i;
+                            int num5 = 0;
+                            int num6 = 0;
+                            while (true)
+                            {
+                                num2 = this.fColIdxFromOrd[i];
+                                iGColData iGColData2 = this.fColDatas[num2];
+                                if (this.IsColVisible(iGColData2.Visible, iGColData2.ShowWhenGrouped, num2, true))
+                                {
+                                    num5 += iGColData2.Width;
+                                    num6++;
+                                    if (this.IsFirstVisibleCol(i))
+                                    {
+                                        num5 += this.GetGroupLevelsExtraWidth();
+                                    }
+                                }
+                                if (i >= this.fColCount - 1 || this.fFooterSpanMap[rowIndex * this.fColCount + this.fColIdxFromOrd[i + 1]] != num3)
+                                {
+                                    break;
+                                }
+                                i++;
+                            }
+                            // Only one vertical grid line is subtracted, the one at the last
+                            // column of the span. Unlike the header, there is no indent or sort
+                            // area to remove.
+                            num5 -= this.GetVGridLineWidth(i, lastVisibleFrozenColOrder, iGColDisposition.Normal, false, rowTextEndVisibleColOrder);
+                            Font uniCellFont = this.GetUniCellFont(iGGridSection.Footer, rowIndex, num2, iGFooterCellData.Style, null, iGColData.CellStyle, iGControlState.Normal, false, false, false, false);
+                            if (num6 > 0)
+                            {
+                                int num7 = this.GetUniCellContentsHeight(iGGridSection.Footer, graphics, rowIndex, num4, uniCellFont, num5, iGFooterCellData.Value, null, iGFooterCellData.ImageIndex, iGFooterCellData.Style, null, iGColData.CellStyle);
+                                num7 += footerHGridLinesWidth;
+                                if (num7 > num)
+                                {
+                                    num = num7;
+                                }
+                            }
+                        }
+                    }
+                }
+                // When nothing measures above zero, the row falls back to the footer font height
+                // plus the standard indents and the grid line.
+                if (num <= 0)
+                {
+                    num = this.GetFooterFont().Height + iGStyleBase.cSuperIndent.fTop + iGStyleBase.cSuperIndent.fBottom + footerHGridLinesWidth;
+                }
+                this.SetFooterRowHeight(rowIndex, num, adjustScrollBarsIfRedraw);
+            }
+            finally
+            {
+                graphics.Dispose();
+            }
+        }
+        /// <summary>
+        /// Rows are auto-sized inside BeginUpdate/EndUpdate. EndUpdate runs even if one row throws,
+        /// so updates are never left suspended.
+        /// </summary>
+        internal void AutoHeightRows()
+        {
+            this.BeginUpdate();
+            try
+            {
+                for (int num = this.fRowCount - 1; num >= 0; num += -1)
+                {
+                    this.AutoHeightRow(num);
+                }
+            }
+            finally
+            {
+                this.EndUpdate();
+            }
+        }
+        /// <summary>
+        /// Computes and applies a row's content-fitting height and returns it. If the resize
+        /// request is declined, the current height is returned unchanged.
+        /// </summary>
+        internal int AutoHeightRow(int rowIndex)
+        {
+            this.CheckRowIndex(rowIndex);
+            int num;
+            int num2;
+            // num and num2 are the minimum and maximum heights from the request. A negative value
+            // means no limit; the clamp near the end of this method applies each bound only when
+            // it is 0 or more.
+            if (!this.DoRequestRowResize(rowIndex, out num, out num2))
+            {
+                return this.GetRowDataInternal(rowIndex).Height;
+            }
+            int num3 = 0;
+            using (Graphics graphics = base.CreateGraphics())
+            {
+                if ((this.fAutoHeightRowMode & iGAutoHeightRowMode.Cells) == iGAutoHeightRowMode.Cells)
+                {
+                    int num4 = 0;
+                    bool flag = this.IsRowTextDisplayed();
+                    int num5 = 0;
+                    int lastVisibleFrozenRowIndex = this.GetLastVisibleFrozenRowIndex();
+                    int lastVisibleFrozenColOrder = this.GetLastVisibleFrozenColOrder();
+                    iGRowData rowDataInternal = this.GetRowDataInternal(rowIndex);
+                    int groupObjectColCount = this.GetGroupObjectColCount();
+                    int treeButtonAreaWidth = this.GetTreeButtonAreaWidth();
+                    int rowTextEndVisibleColOrder = this.GetRowTextEndVisibleColOrder();
+                    // A group row is sized from column index 0 only, using that cell's full
+                    // bounds. It is never shorter than the tree button plus 6 pixels.
+                    if (this.IsGroupRow(rowDataInternal))
+                    {
+                        int num6 = 0;
+                        iGCellData cellDataInternal = this.GetCellDataInternal(rowIndex, num6);
+                        iGColData iGColData = this.fColDatas[num6];
+                        int num7 = 0;
+                        int cellWidth = this.GetCellBounds(rowIndex, num6, false).Width;
+                        int num8 = cellWidth - this.GetVGridLineWidth(num7, this.GetColDisposition(num7), true);
+                        num3 = this.GetCellContentsHeight(graphics, rowIndex, num7, num8, cellDataInternal.Value, cellDataInternal.AuxValue, cellDataInternal.ImageIndex, cellDataInternal.Style, rowDataInternal.CellStyle, iGColData.CellStyle);
+                        Size treeButtonFullSize = this.GetTreeButtonFullSize();
+                        if (num3 < treeButtonFullSize.Height + 6)
+                        {
+                            num3 = treeButtonFullSize.Height + 6;
+                        }
+                        num3 += this.GetHGridLineWidth(rowIndex, lastVisibleFrozenRowIndex, true, false);
+                    }
+                    else
+                    {
+                        bool flag2 = true;
+                        // Columns are visited in drawing order. The first cell that gets measured
+                        // (flag2) is the one that receives the tree indent.
+                        for (int i = 0; i < this.fColCount; i++)
+                        {
+                            int colOrder = this.DrawColOrderToColOrder(i);
+                            int colIndex = this.fColIdxFromOrd[colOrder];
+                            iGCellData cellDataInternal2 = this.GetCellDataInternal(rowIndex, colIndex);
+                            iGColData iGColData2 = this.fColDatas[colIndex];
+                            iGColDisposition colDisposition = this.GetColDisposition(colOrder, flag);
+                            bool flag3 = this.IsColVisible(iGColData2.Visible, iGColData2.ShowWhenGrouped, colIndex);
+                            // Auxiliary columns are skipped. Row-text cells are measured even when
+                            // their column is hidden.
+                            if (colDisposition != iGColDisposition.Auxiliary)
+                            {
+                                if (colDisposition == iGColDisposition.RowText || flag3)
+                                {
+                                    int num9;
+                                    if (colDisposition == iGColDisposition.RowText)
+                                    {
+                                        // Row text spans the columns above it, so its width is
+                                        // num5, the sum collected from the AboveRowText cells
+                                        // visited before it.
+                                        num9 = num5;
+                                    }
+                                    else
+                                    {
+                                        num9 = this.GetCellWidthFromColWidth(flag2, colIndex, iGColData2.Width, rowIndex, rowDataInternal.Level, groupObjectColCount);
+                                        if (colDisposition == iGColDisposition.AboveRowText)
+                                        {
+                                            num5 += num9;
+                                        }
+                                        bool flag4;
+                                        if (this.IsTreeColSpecified())
+                                        {
+                                            flag4 = this.IsTreeCol(colIndex);
+                                        }
+                                        else
+                                        {
+                                            flag4 = flag2;
+                                        }
+                                        // Bit 1 of TreeButton marks a row that shows a tree
+                                        // button. Its area is taken only from the tree column, or
+                                        // from the first measured cell when no tree column is set.
+                                        if (flag4 && ((int)rowDataInternal.TreeButton & 1) > 0)
+                                        {
+                                            num9 -= treeButtonAreaWidth;
+                                        }
+                                    }
+                                    flag2 = false;
+                                    num9 -= this.GetVGridLineWidth(colOrder, lastVisibleFrozenColOrder, colDisposition, false, rowTextEndVisibleColOrder);
+                                    int num10 = this.GetCellContentsHeight(graphics, rowIndex, colOrder, num9, cellDataInternal2.Value, cellDataInternal2.AuxValue, cellDataInternal2.ImageIndex, cellDataInternal2.Style, rowDataInternal.CellStyle, iGColData2.CellStyle);
+                                    num10 += this.GetHGridLineWidth(rowIndex, lastVisibleFrozenRowIndex, false, colDisposition == iGColDisposition.AboveRowText);
+                                    // The row-text cell sits under the above-row-text cells. Its
+                                    // height adds to the tallest of them (num4), and that sum
+                                    // competes with the normal cells.
+                                    if (colDisposition == iGColDisposition.RowText)
+                                    {
+                                        num4 += num10;
+                                        if (num4 > num3)
+                                        {
+                                            num3 = num4;
+                                        }
+                                        // NormalCellHeight stores the part of the row above the
+                                        // row text. AutoWidthCol later uses it to split the row
+                                        // height between the two areas.
+                                        rowDataInternal.NormalCellHeight = num3 - num10;
+                                        this.SetRowDataNoVisibleHeightTypeSortableChange(rowIndex, rowDataInternal);
+                                        // Measuring stops at the row-text cell. Columns after it
+                                        // in drawing order never affect this row's height.
+                                        break;
+                                    }
+                                    if (colDisposition == iGColDisposition.AboveRowText)
+                                    {
+                                        if (num10 > num4)
+                                        {
+                                            num4 = num10;
+                                        }
+                                    }
+                                    else if (num10 > num3)
+                                    {
+                                        num3 = num10;
+                                    }
+                                }
+                            }
+                        }
+                    }
+                }
+                if ((this.fAutoHeightRowMode & iGAutoHeightRowMode.RowHdr) == iGAutoHeightRowMode.RowHdr)
+                {
+                    // The row header's preferred height can only raise the result, never lower it.
+                    int num11 = this.fRowHeader.GetPreferredHeight(graphics, rowIndex, this.RightToLeft == RightToLeft.Yes);
+                    if (num11 > num3)
+                    {
+                        num3 = num11;
+                    }
+                }
+            }
+            // The maximum is applied before the minimum, so when the two bounds conflict, the
+            // minimum wins.
+            if (num2 >= 0 && num3 > num2)
+            {
+                num3 = num2;
+            }
+            if (num >= 0 && num3 < num)
+            {
+                num3 = num;
+            }
+            this.SetRowHeight(rowIndex, num3);
+            return num3;
+        }
+        /// <summary>
+        /// Fits one column's width to its cells, visible footer cells and headers within rows
+        /// rowIndex to rowIndex + rowCount - 1. Unless allowDecrease is set, the width can only
+        /// grow.
+        /// </summary>
+        internal void AutoWidthCol(int colIndex, bool checkRowParms, int rowIndex, int rowCount, bool allowDecrease)
+        {
+            this.CheckColIndex(colIndex);
+            if (checkRowParms)
+            {
+                this.CheckRowIndexAndCount(rowIndex, rowCount, "rowCount");
+            }
+            bool isRightToLeft = this.RightToLeft == RightToLeft.Yes;
+            int groupObjectColCount = this.GetGroupObjectColCount();
+            int rowTextEndColOrder = this.GetRowTextEndColOrder();
+            int lastVisibleFrozenColOrder = this.GetLastVisibleFrozenColOrder();
+            iGColData colData = this.fColDatas[colIndex];
+            int colOrder = this.GetColOrder(colIndex);
+            iGColDisposition colDisposition = this.GetColDisposition(colOrder);
+            // When columns auto-resize, the auxiliary (group row) column is never auto-sized by
+            // itself.
+            if (colDisposition == iGColDisposition.Auxiliary && this.fAutoResizeCols)
+            {
+                return;
+            }
+            bool isFirstVisibleCol;
+            int colX;
+            if (colDisposition == iGColDisposition.Auxiliary)
+            {
+                colX = 0;
+                isFirstVisibleCol = true;
+            }
+            else
+            {
+                colX = this.ColToX(colOrder, false, out isFirstVisibleCol);
+            }
+            int cellsWidth = 0;
+            int groupRowsWidth = 0;
+            using (Graphics graphics = base.CreateGraphics())
+            {
+                if ((this.fAutoWidthColMode & iGAutoWidthColMode.Cells) != 0)
+                {
+                    int lastVisibleFrozenRowIndex = this.GetLastVisibleFrozenRowIndex();
+                    int treeButtonAreaWidth = this.GetTreeButtonAreaWidth();
+                    iGCellStyle colCellStyle = this.GetColDataInternal(colIndex).CellStyle;
+                    // Hidden rows and collapsed children are skipped. Group rows count only for
+                    // the Auxiliary or RowText column, and normal rows never count for the
+                    // Auxiliary column.
+                    for (int i = rowIndex + rowCount - 1; i >= rowIndex; i--)
+                    {
+                        iGCellData cellData = this.GetCellDataInternal(i, colIndex);
+                        iGRowData rowData = this.GetRowDataInternal(i);
+                        if (!this.IsRowVisibleInternal(rowData.Visible, rowData.VisibleParentExpanded))
+                        {
+                            continue;
+                        }
+                        bool isGroupRow = this.IsGroupRow(rowData);
+                        if (isGroupRow)
+                        {
+                            if (colDisposition != iGColDisposition.Auxiliary && colDisposition != iGColDisposition.RowText)
+                            {
+                                continue;
+                            }
+                        }
+                        else if (colDisposition == iGColDisposition.Auxiliary)
+                        {
+                            continue;
+                        }
+                        int cellHeight;
+                        // The height available to the cell depends on where it sits. Row text gets
+                        // the part below NormalCellHeight, above-row-text cells get
+                        // NormalCellHeight, and other cells get the full row height.
+                        if (colDisposition == iGColDisposition.RowText)
+                        {
+                            cellHeight = rowData.Height - rowData.NormalCellHeight;
+                        }
+                        else if (colDisposition == iGColDisposition.AboveRowText)
+                        {
+                            cellHeight = rowData.NormalCellHeight;
+                        }
+                        else
+                        {
+                            cellHeight = rowData.Height;
+                        }
+                        cellHeight -= this.GetHGridLineWidth(i, lastVisibleFrozenRowIndex, isGroupRow, colDisposition == iGColDisposition.AboveRowText);
+                        Font cellFont = this.GetUniCellFont(iGGridSection.Cells, i, colIndex, cellData.Style, rowData.CellStyle, colCellStyle, iGControlState.Normal, false, false, false, false);
+                        // int.MinValue is passed as an argument whose meaning is not shown here.
+                        int cellWidth = this.GetUniCellContentsWidth(iGGridSection.Cells, graphics, cellFont, cellHeight, int.MinValue, cellData.Value, cellData.AuxValue, cellData.ImageIndex, i, colIndex, cellData.Style, rowData.CellStyle, colCellStyle, true);
+                        bool isTreeCol;
+                        if (this.IsTreeColSpecified())
+                        {
+                            isTreeCol = this.IsTreeCol(colIndex);
+                        }
+                        else
+                        {
+                            isTreeCol = isFirstVisibleCol;
+                        }
+                        if ((isTreeCol || isGroupRow) && ((int)rowData.TreeButton & 1) > 0)
+                        {
+                            cellWidth += treeButtonAreaWidth;
+                        }
+                        // With a column width of 0, GetCellWidthFromColWidth gives the negative of
+                        // the level or group indent. Subtracting it therefore adds the indent to
+                        // the content width.
+                        cellWidth -= this.GetCellWidthFromColWidth(isFirstVisibleCol || isGroupRow, colIndex, 0, i, rowData.Level, groupObjectColCount);
+                        // Group rows are tracked separately, because their width is spread across
+                        // the data columns rather than set on this column alone.
+                        if (isGroupRow)
+                        {
+                            if (cellWidth > groupRowsWidth)
+                            {
+                                groupRowsWidth = cellWidth;
+                            }
+                        }
+                        else if (cellWidth > cellsWidth)
+                        {
+                            cellsWidth = cellWidth;
+                        }
+                    }
+                    if (this.fFooterVisible)
+                    {
+                        for (int j = 0; j < this.fFooterRowCount; j++)
+                        {
+                            iGFooterCellData footerCellData = this.GetFooterCellDataInternal(j, colIndex);
+                            iGFooterRowData footerRowData = this.fFooterRows[j];
+                            if (footerRowData.Visible)
+                            {
+                                int footerSpanOffset = j * this.fColCount;
+                                int footerCellIndex = this.fFooterSpanMap[footerSpanOffset + colIndex];
+                                // A footer cell counts only when it spans this column alone.
+                                // Merged footer cells are left out.
+                                if (colOrder == 0 || footerCellIndex != this.fFooterSpanMap[footerSpanOffset + this.fColIdxFromOrd[colOrder - 1]])
+                                {
+                                    if (colOrder == this.fColCount - 1 || footerCellIndex != this.fFooterSpanMap[footerSpanOffset + this.fColIdxFromOrd[colOrder + 1]])
+                                    {
+                                        int footerCellHeight = footerRowData.Height;
+                                        if (j == 0)
+                                        {
+                                            // The first footer row is preceded by the separating
+                                            // line, and later rows by the horizontal grid line, so
+                                            // the matching line width is taken from the height.
+                                            footerCellHeight -= this.fFooterSeparatingLine.Width;
+                                        }
+                                        else
+                                        {
+                                            footerCellHeight -= this.fHGridLinesStyle.Width;
+                                        }
+                                        Font footerFont = this.GetUniCellFont(iGGridSection.Footer, j, colIndex, footerCellData.Style, null, colCellStyle, iGControlState.Normal, false, false, false, false);
+                                        int footerCellWidth = this.GetUniCellContentsWidth(iGGridSection.Footer, graphics, footerFont, footerCellHeight, int.MinValue, footerCellData.Value, footerCellData.AuxValue, footerCellData.ImageIndex, j, colIndex, footerCellData.Style, null, colCellStyle, true);
+                                        if (footerCellWidth > cellsWidth)
+                                        {
+                                            cellsWidth = footerCellWidth;
+                                        }
+                                    }
+                                }
+                            }
+                        }
+                    }
+                    int rowTextEndVisibleColOrder = this.GetRowTextEndVisibleColOrder();
+                    groupRowsWidth += this.GetVGridLineWidth(colOrder, lastVisibleFrozenColOrder, colDisposition, true, rowTextEndVisibleColOrder);
+                    cellsWidth += this.GetVGridLineWidth(colOrder, lastVisibleFrozenColOrder, colDisposition, false, rowTextEndVisibleColOrder);
+                }
+                if ((this.fAutoWidthColMode & iGAutoWidthColMode.Header) != 0)
+                {
+                    if (colDisposition == iGColDisposition.Normal || colDisposition == iGColDisposition.AboveRowText)
+                    {
+                        if (this.fHeaderVisible)
+                        {
+                            int headerWidth = 0;
+                            int prevColHdrIndex = -1;
+                            IiGControlPaint controlPaint;
+                            if (this.fCustomControlPaint != null && (this.fCustomControlPaint.SupportedFunctions & iGControlPaintFunctions.Header) == iGControlPaintFunctions.Header)
+                            {
+                                controlPaint = this.fCustomControlPaint;
+                            }
+                            else
+                            {
+                                controlPaint = this.fHeaderControlPaintStyle.ControlPaint;
+                            }
+                            iGIndent headerIndent = controlPaint.GetHeaderIndent(false);
+                            int sortedNotGroupedColCount = this.GetSortedNotGroupedColCount();
+                            for (int k = 0; k < this.fHeaderRowCount; k++)
+                            {
+                                if (this.fHeaderRows[k].Visible)
+                                {
+                                    int headerSpanOffset = k * this.fColCount;
+                                    int colHdrIndex = this.fHeaderSpanMap[headerSpanOffset + colIndex];
+                                    // Header rows are scanned top-down, and the scan stops once a
+                                    // row repeats the previous row's header cell. This means a
+                                    // vertically merged header is measured only once.
+                                    if (colHdrIndex == prevColHdrIndex)
+                                    {
+                                        break;
+                                    }
+                                    prevColHdrIndex = colHdrIndex;
+                                    // As with the footer, only header cells that cover this column
+                                    // alone set its width.
+                                    if (colOrder == 0 || colHdrIndex != this.fHeaderSpanMap[headerSpanOffset + this.fColIdxFromOrd[colOrder - 1]])
+                                    {
+                                        if (colOrder == this.fColCount - 1 || colHdrIndex != this.fHeaderSpanMap[headerSpanOffset + this.fColIdxFromOrd[colOrder + 1]])
+                                        {
+                                            iGColHdrData colHdrData = this.fColHdrs[colHdrIndex];
+                                            int colHdrHeight = this.fHeaderRows[k].Height - this.GetHeaderHGridLinesWidth(k);
+                                            if (this.fHeaderDrawSystem)
+                                            {
+                                                colHdrHeight -= headerIndent.fTop + headerIndent.fBottom;
+                                            }
+                                            Font colHdrFont = this.GetUniCellFont(iGGridSection.Header, k, colIndex, colHdrData.Style, null, this.fColDatas[colIndex].ColHdrStyle, iGControlState.Normal, false, false, false, false);
+                                            int colHdrWidth = this.GetUniCellContentsWidth(iGGridSection.Header, graphics, colHdrFont, colHdrHeight, int.MinValue, colHdrData.Value, null, colHdrData.ImageIndex, k, colIndex, colHdrData.Style, null, this.fColDatas[colIndex].ColHdrStyle, true);
+                                            if (isFirstVisibleCol)
+                                            {
+                                                // The first visible column's header content does not
+                                                // need to cover the group-level indent, so that
+                                                // indent is taken back off.
+                                                colHdrWidth -= this.fLevelIndent * groupObjectColCount;
+                                            }
+                                            int sortIndex = this.GetColHdrSortIndexForDrawing(k, colIndex, false, sortedNotGroupedColCount);
+                                            colHdrWidth += this.GetSortAreaWidth(graphics, sortIndex, controlPaint, colHdrFont, colHdrData.Style, this.fColDatas[colIndex].ColHdrStyle, false, false);
+                                            if (colHdrWidth > headerWidth)
+                                            {
+                                                headerWidth = colHdrWidth;
+                                            }
+                                        }
+                                    }
+                                }
+                            }
+                            // Grid lines and indents are added only when some header was measured,
+                            // so a column with no headers is not widened just by them.
+                            if (headerWidth > 0)
+                            {
+                                headerWidth += this.GetHeaderVGridLinesWidth(colOrder, this.IsGridLineVisible(this.fFrozenColsSeparatingLineStyle, iGOrientation.Vertical, false), lastVisibleFrozenColOrder);
+                                if (this.fHeaderDrawSystem)
+                                {
+                                    headerWidth += headerIndent.fLeft + headerIndent.fRight;
+                                }
+                                if (headerWidth > cellsWidth)
+                                {
+                                    cellsWidth = headerWidth;
+                                }
+                            }
+                        }
+                    }
+                }
+            }
+            // Finds the first run of consecutive non-extra columns in order. Scanning stops at the
+            // first extra column after that run.
+            int firstDataColOrder = -1;
+            int dataColCount = 0;
+            for (int n = 0; n < this.fColCount; n++)
+            {
+                if (this.IsExtraCol(n))
+                {
+                    if (firstDataColOrder == -1)
+                    {
+                        continue;
+                    }
+                    break;
+                }
+                if (firstDataColOrder == -1)
+                {
+                    firstDataColOrder = n;
+                }
+                dataColCount++;
+            }
+            if (colDisposition != iGColDisposition.Auxiliary)
+            {
+                int currentWidth;
+                if (colDisposition == iGColDisposition.RowText)
+                {
+                    currentWidth = this.GetSumOfColWidthsAboveRowText();
+                }
+                else
+                {
+                    currentWidth = colData.Width;
+                }
+                int minWidth;
+                int maxWidth;
+                // The new width is kept within the limits GetColsMinMaxWidth reports for this
+                // column at its current position. Row text is judged by the total width of the
+                // columns above it.
+                this.GetColsMinMaxWidth(colOrder, 1, colX, colX + currentWidth, false, out maxWidth, out minWidth);
+                if (cellsWidth > maxWidth)
+                {
+                    cellsWidth = maxWidth;
+                }
+                else if (cellsWidth < minWidth)
+                {
+                    cellsWidth = minWidth;
+                }
+            }
+            if (colDisposition == iGColDisposition.Auxiliary || colDisposition == iGColDisposition.RowText)
+            {
+                int visibleColsWidth = this.fVisibleColsWidthPlusGroupObjectLevelArea - this.GetGroupLevelsExtraWidth();
+                int cellsAreaLeft = this.GetCellsAreaLeft_NoRightToLeft();
+                if (isRightToLeft)
+                {
+                    // In right-to-left layout the cells area's left edge is mirrored across the
+                    // control width.
+                    cellsAreaLeft = this.Width - cellsAreaLeft - visibleColsWidth;
+                }
+                if (firstDataColOrder != -1)
+                {
+                    int minGroupWidth;
+                    int maxGroupWidth;
+                    this.GetColsMinMaxWidth(firstDataColOrder, dataColCount, cellsAreaLeft, cellsAreaLeft + visibleColsWidth, false, out maxGroupWidth, out minGroupWidth);
+                    if (groupRowsWidth > maxGroupWidth)
+                    {
+                        groupRowsWidth = maxGroupWidth;
+                    }
+                    else if (groupRowsWidth < minGroupWidth)
+                    {
+                        groupRowsWidth = minGroupWidth;
+                    }
+                }
+            }
+            bool widthChanged = false;
+            int oldWidth;
+            if (colDisposition == iGColDisposition.RowText || colDisposition == iGColDisposition.Auxiliary)
+            {
+                int[] colWidths;
+                int sizableColCount;
+                if (colDisposition == iGColDisposition.RowText)
+                {
+                    oldWidth = this.GetDataForSetColsWidths(this.fRowTextStartColNear, rowTextEndColOrder - this.fRowTextStartColNear + 1, out sizableColCount, out colWidths);
+                    // Row text has no width of its own. The difference between the desired and the
+                    // current width is spread over the sizable columns that make up the row-text
+                    // span.
+                    if (allowDecrease || cellsWidth >= oldWidth)
+                    {
+                        if (sizableColCount >= 1 && this.SetColsWidths(this.fRowTextStartColNear, colWidths, sizableColCount, cellsWidth - oldWidth) != 0)
+                        {
+                            widthChanged = true;
+                            if (this.fAutoResizeCols)
+                            {
+                                this.DoAutoResizeCols(firstDataColOrder, rowTextEndColOrder - firstDataColOrder + 1, false, false, false);
+                            }
+                        }
+                    }
+                }
+                // Group-row width is applied across the data columns only when columns do not
+                // auto-resize.
+                if (!this.fAutoResizeCols)
+                {
+                    int sizableRowTextColCount;
+                    oldWidth = this.GetDataForSetColsWidths(firstDataColOrder, dataColCount, this.fRowTextStartColNear, rowTextEndColOrder - this.fRowTextStartColNear + 1, out sizableColCount, out sizableRowTextColCount, out colWidths);
+                    if ((allowDecrease || groupRowsWidth >= oldWidth) && (sizableColCount >= 1 && this.SetColsWidths(firstDataColOrder, colWidths, this.fRowTextStartColNear, rowTextEndColOrder - this.fRowTextStartColNear + 1, sizableColCount, sizableRowTextColCount, groupRowsWidth - oldWidth) != 0))
+                    {
+                        widthChanged = true;
+                    }
+                }
+            }
+            else
+            {
+                oldWidth = colData.Width;
+                if (!allowDecrease && cellsWidth < oldWidth)
+                {
+                    // When only growth is allowed, a smaller fitted width leaves the column
+                    // unchanged, and nothing is refreshed.
+                    return;
+                }
+                if (this.SetColWidthInternal(colIndex, cellsWidth))
+                {
+                    widthChanged = true;
+                    if (this.fAutoResizeCols)
+                    {
+                        // After the width changes, auto-resize is run again over the columns up to
+                        // and including this one.
+                        this.DoAutoResizeCols(0, colOrder + 1, false, false, false);
+                    }
+                }
+            }
+            if (widthChanged)
+            {
+                // When any width changed, header and footer heights are recomputed, because
+                // wrapped text may now need a different height.
+                this.NullOldColWidths();
+                this.AutoHeightHeaderOnEvent(iGAutoHeightEvents.OnResizeCol, false);
+                this.AutoHeightFooterOnEvent(iGAutoHeightEvents.OnResizeCol, false);
+                this.RefreshGridAndScrollBarsIfRedraw();
+            }
+        }
+        /// <summary>
+        /// Auto-sizes every sizable non-auxiliary column in drawing order, inside a single update.
+        /// Row-text columns may only grow; other columns may also shrink.
+        /// </summary>
+        internal void AutoWidthCols(bool checkRowParms, int rowIndex, int rowCount)
+        {
+            this.BeginUpdate();
+            try
+            {
+                for (int i = 0; i < this.fColCount; i++)
+                {
+                    int colOrder = this.DrawColOrderToColOrder(i);
+                    int colIndex = this.fColIdxFromOrd[colOrder];
+                    iGColData iGColData = this.fColDatas[colIndex];
+                    iGColDisposition colDisposition = this.GetColDisposition(colOrder);
+                    if (colDisposition != iGColDisposition.Auxiliary && iGColData.AllowSizing)
+                    {
+                        if (colDisposition == iGColDisposition.RowText)
+                        {
+                            this.AutoWidthCol(colIndex, checkRowParms, rowIndex, rowCount, false);
+                        }
+                        else
+                        {
+                            this.AutoWidthCol(colIndex, checkRowParms, rowIndex, rowCount, true);
+                        }
+                    }
+                }
+            }
+            finally
+            {
+                this.EndUpdate();
+            }
+        }
+        /// <summary>
+        /// Raises CustomDrawCellGetWidth if any handler is attached.
+        /// </summary>
+        protected virtual void OnCustomDrawCellGetWidth(iGCustomDrawCellGetWidthEventArgs e)
+        {
+            if (this.CustomDrawCellGetWidth != null)
+            {
+                this.CustomDrawCellGetWidth(this, e);
+            }
+        }
+        protected virtual void OnCustomDrawCellGetHeight(iGCustomDrawCellGetHeightEventArgs e)
+        {
+            if (this.CustomDrawCellGetHeight != null)
+            {
+                this.CustomDrawCellGetHeight(this, e);
+            }
+        }
+        protected virtual void OnCustomDrawColHdrGetWidth(iGCustomDrawColHdrGetWidthEventArgs e)
+        {
+            if (this.CustomDrawColHdrGetWidth != null)
+            {
+                this.CustomDrawColHdrGetWidth(this, e);
+            }
+        }
+        protected virtual void OnCustomDrawColHdrGetHeight(iGCustomDrawColHdrGetHeightEventArgs e)
+        {
+            if (this.CustomDrawColHdrGetHeight != null)
+            {
+                this.CustomDrawColHdrGetHeight(this, e);
+            }
+        }
+        /// <summary>
+        /// The designer saves a setting only when it differs from its default.
+        /// </summary>
+        private bool ShouldSerializeFrozenArea()
+        {
+            return iGSerializeManager.ShouldSerialize(this.FrozenArea);
+        }
+        private bool ShouldSerializeBorderColor()
+        {
+            return this.fBorderColor != iGrid.cDefaultBorderColor;
+        }
+        private bool ShouldSerializeForeColorDisabled()
+        {
+            return this.fForeColorDisabled != iGrid.cDefaultForeColorDisabled;
+        }
+        private bool ShouldSerializeBackColorEvenRows()
+        {
+            return this.fBackColorEvenRows != iGrid.cDefaultBackColorEvenRows;
+        }
+        private bool ShouldSerializeBackColorOddRows()
+        {
+            return this.fBackColorOddRows != iGrid.cDefaultBackColorOddRows;
+        }
+        private bool ShouldSerializeCols()
+        {
+            return this.fColCollection != null && this.fColCollection.Count > 0;
+        }
+        private bool ShouldSerializeBackColor()
+        {
+            return this.BackColor != iGrid.cDefaultBackColor;
+        }
+        private bool ShouldSerializeForeColor()
+        {
+            return this.ForeColor != iGrid.cDefaultForeColor;
+        }
+        private bool ShouldSerializeRows()
+        {
+            return this.fRowCollection != null && this.fRowCollection.Count > 0;
+        }
+        private bool ShouldSerializeDefaultRow()
+        {
+            return iGSerializeManager.ShouldSerialize(this.fDefaultRow);
+        }
+        private bool ShouldSerializeDefaultCol()
+        {
+            return iGSerializeManager.ShouldSerialize(this.DefaultCol);
+        }
+        private bool ShouldSerializeHScrollBar()
+        {
+            return iGSerializeManager.ShouldSerialize(this.HScrollBar);
+        }
+        private bool ShouldSerializeVScrollBar()
+        {
+            return iGSerializeManager.ShouldSerialize(this.VScrollBar);
+        }
+        private bool ShouldSerializeScrollBarSettings()
+        {
+            return iGSerializeManager.ShouldSerialize(this.ScrollBarSettings);
+        }
+        private bool ShouldSerializeCellCtrlBackColor()
+        {
+            return this.CellCtrlBackColor != iGControlPaintStyle.cDefaultBackColor;
+        }
+    }
+}
