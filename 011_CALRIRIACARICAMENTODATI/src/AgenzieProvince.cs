@@ -1,6 +1,7 @@
 using System;
 using System.Data;
 using CALRIRIA.DATABASE;
+using Mapping = CALRIRIA.DATABASE.Mapping;
 using CALRIRIA.STRUTTURE;
 
 

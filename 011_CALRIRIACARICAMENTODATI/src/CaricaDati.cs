@@ -4,7 +4,9 @@ using System.Windows.Forms;
 using System.Linq;
 
 using CALRIRIA.DATABASE;
+using Mapping = CALRIRIA.DATABASE.Mapping;
 using CALRIRIA.STRUTTURE;
+using InfoDataTable = CALRIRIA.STRUTTURE.InfoDataTable;
 //  Carica informazioni  relative a...
 // Tabella Comuni
 namespace CALRIRIA.CARICAMENTODATI

@@ -1,5 +1,5 @@
 using CALRIRIA.DATABASE.Mapping.DATI.TBL;
-using CALRIRIA.STRUTTURE.Utente;
+using static CALRIRIA.STRUTTURE.Utente;
 using System.Data;
 using InfoDataTable = CALRIRIA.STRUTTURE.InfoDataTable;
 

@@ -5,6 +5,7 @@ using CALRIRIA.STRUTTURE;
 using CALRIRIA.STRUTTURE.InfoDataTable;
 
 using CALRIRIA.DATABASE.Mapping.DATI.TBL;
+using InfoDataTable = CALRIRIA.STRUTTURE.InfoDataTable;
 
 namespace CALRIRIA.CARICAMENTODATI
 {

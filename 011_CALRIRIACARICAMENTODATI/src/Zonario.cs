@@ -6,6 +6,7 @@ using CALRIRIA.STRUTTURE.InfoDataTable;
 
 using CALRIRIA.DATABASE.Mapping.DATI.TBL;
 using CALRIRIA.DATABASE.Mapping.CMS.APP;
+using InfoDataTable = CALRIRIA.STRUTTURE.InfoDataTable;
 
 namespace CALRIRIA.CARICAMENTODATI
 {

@@ -4,6 +4,7 @@ using CALRIRIA.DATABASE.Mapping;
 using CALRIRIA.STRUTTURE.InfoDataTable;
 
 using CALRIRIA.DATABASE.Mapping.DATI.CNF;
+using InfoDataTable = CALRIRIA.STRUTTURE.InfoDataTable;
 
 namespace CALRIRIA.CARICAMENTODATI.CNF
 {

@@ -3,11 +3,12 @@ using System.Data;
 using CALRIRIA.DATABASE;
 using CALRIRIA.DATABASE.Mapping;
 using CALRIRIA.STRUTTURE;
-using CALRIRIA.STRUTTURE.Utente;
+using static CALRIRIA.STRUTTURE.Utente;
 using CALRIRIA.STRUTTURE.InfoDataTable;
 
 using CALRIRIA.DATABASE.Mapping.DATI.TBL;
 using CALRIRIA.DATABASE.Mapping.CMS.APP;
+using InfoDataTable = CALRIRIA.STRUTTURE.InfoDataTable;
 
 namespace CALRIRIA.CARICAMENTODATI.SOSTITUZIONE
 {

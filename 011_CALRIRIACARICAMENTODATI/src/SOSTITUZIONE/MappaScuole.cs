@@ -1,10 +1,11 @@
 using CALRIRIA.DATABASE.Mapping.DATI.TBL;
 using CALRIRIA.STRUTTURE.InfoDataTable.DATI;
 using CALRIRIA.STRUTTURE.InfoDataTable.SOSTITUZIONE;
-using CALRIRIA.STRUTTURE.Utente;
-using CALRIRIA.STRUTTURE.XmlConfig;
+using static CALRIRIA.STRUTTURE.Utente;
+using XmlConfig = CALRIRIA.STRUTTURE.XmlConfig;
 using System.Data;
 using System.Linq;
+using InfoDataTable = CALRIRIA.STRUTTURE.InfoDataTable;
 
 namespace CALRIRIA.CARICAMENTODATI.SOSTITUZIONE
 {

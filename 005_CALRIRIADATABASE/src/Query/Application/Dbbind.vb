@@ -9,6 +9,11 @@ Namespace Query.Application
     ''' </summary>
     Public Class Dbbind
 
+        ''' <summary>
+        ''' The remote server (instance and port). The program's setting ServerOVH (appSettings in its
+        ''' .config) points it elsewhere.
+        ''' </summary>
+        Public Shared ServerOVH As String = If(System.Configuration.ConfigurationManager.AppSettings("ServerOVH"), "203.0.113.10\SQL2008,15227")
 
         ''' <summary>
         ''' Returns Nothing on any failure, with Err holding the exception text. On success Err is
@@ -145,14 +150,14 @@ Namespace Query.Application
             If itest Then
                 keyConnectionNameOVH = keyConnectionNameOVH & "_Test"
             End If
-            Dim strConnectionOVH As String = "Data Source=203.0.113.10\SQL2008,15227;Initial Catalog=" & keyConnectionNameOVH & ";Network Library=DBMSSOCN;User Id=sa;Password=<password>;"
+            Dim strConnectionOVH As String = "Data Source=" & ServerOVH & ";Initial Catalog=" & keyConnectionNameOVH & ";User Id=sa;Password=<password>;"
             If iAnnoSociale < Now.Year Then
                 ' When CheckExistDB returns False, the past-year catalog is replaced by
                 ' dbServiziEditoriali. The replacement drops any _Test suffix, so test mode then
                 ' points at the non-test catalog.
                 If CALRIRIA.DATABASE.Mapping.Application.CHECKDB.CheckExistDB(strConnectionOVH, keyConnectionNameOVH, err) = False Then
                     keyConnectionNameOVH = "dbServiziEditoriali"
-                    strConnectionOVH = "Data Source=203.0.113.10\SQL2008,15227;Initial Catalog= " & keyConnectionNameOVH & ";Network Library=DBMSSOCN;User Id=sa;Password=<password>;"
+                    strConnectionOVH = "Data Source=" & ServerOVH & ";Initial Catalog= " & keyConnectionNameOVH & ";User Id=sa;Password=<password>;"
                 End If
             End If
             Return strConnectionOVH
@@ -170,11 +175,11 @@ Namespace Query.Application
             If itest Then
                 keyConnectionNameOVH = keyConnectionNameOVH & "_Test"
             End If
-            Dim strConnectionOVH As String = "Data Source=203.0.113.10\SQL2008,15227;Initial Catalog=" & keyConnectionNameOVH & ";Network Library=DBMSSOCN;User Id=sa;Password=<password>;"
+            Dim strConnectionOVH As String = "Data Source=" & ServerOVH & ";Initial Catalog=" & keyConnectionNameOVH & ";User Id=sa;Password=<password>;"
             If iAnnoSociale < Now.Year Then
                 If CALRIRIA.DATABASE.Mapping.Application.CHECKDB.CheckExistDB(strConnectionOVH, keyConnectionNameOVH, Err) = False Then
                     keyConnectionNameOVH = "dbServiziEditoriali"
-                    strConnectionOVH = "Data Source=203.0.113.10\SQL2008,15227;Initial Catalog=" & keyConnectionNameOVH & ";Network Library=DBMSSOCN;User Id=sa;Password=<password>;"
+                    strConnectionOVH = "Data Source=" & ServerOVH & ";Initial Catalog=" & keyConnectionNameOVH & ";User Id=sa;Password=<password>;"
                 End If
             End If
 
@@ -439,11 +444,11 @@ Namespace Query.Application
             If iAnno < Now.Year Then
                 keyConnectionNameOVH = "GaltadexServer" & iAnno
             End If
-            Dim strConnectionOVH As String = "Data Source=203.0.113.10\SQL2008,15227;Initial Catalog=" & keyConnectionNameOVH & ";Network Library=DBMSSOCN;User Id=sa;Password=<password>;"
+            Dim strConnectionOVH As String = "Data Source=" & ServerOVH & ";Initial Catalog=" & keyConnectionNameOVH & ";User Id=sa;Password=<password>;"
             If iAnno < Now.Year Then
                 If CALRIRIA.DATABASE.Mapping.Application.CHECKDB.CheckExistDB(strConnectionOVH, keyConnectionNameOVH, iErr) = False Then
                     keyConnectionNameOVH = "dbServiziEditoriali"
-                    strConnectionOVH = "Data Source=203.0.113.10\SQL2008,15227;Initial Catalog=" & keyConnectionNameOVH & ";Network Library=DBMSSOCN;User Id=sa;Password=<password>;"
+                    strConnectionOVH = "Data Source=" & ServerOVH & ";Initial Catalog=" & keyConnectionNameOVH & ";User Id=sa;Password=<password>;"
                 End If
             End If
             Try
@@ -491,7 +496,7 @@ Namespace Query.Application
             If itest Then
                 keyConnectionNameOVH = keyConnectionNameOVH & "_Test"
             End If
-            Dim strConnectionOVH As String = "Data Source=203.0.113.10\SQL2008,15227;Initial Catalog=" & keyConnectionNameOVH & ";Network Library=DBMSSOCN;User Id=sa;Password=<password>;"
+            Dim strConnectionOVH As String = "Data Source=" & ServerOVH & ";Initial Catalog=" & keyConnectionNameOVH & ";User Id=sa;Password=<password>;"
 
             Dim _Connessione As SqlConnection = New SqlConnection()
             _Connessione.ConnectionString = strConnectionOVH

@@ -6,7 +6,8 @@ using System.Data;
 using System.Linq;
 
 using CALRIRIA.DATABASE.Mapping.OVH.GALTADEX.TBL;
-using CALRIRIA.STRUTTURE.XmlConfig;
+using XmlConfig = CALRIRIA.STRUTTURE.XmlConfig;
+using InfoDataTable = CALRIRIA.STRUTTURE.InfoDataTable;
 
 namespace CALRIRIA.CARICAMENTODATI.CLASSI.REMOTO
 {

@@ -94,7 +94,7 @@ Namespace Mapping.DATI.MAG
         ''' MAG_ANAGRAFICA_MAGAZZINI.
         ''' </summary>
         Public Function _InsertMassivo(ByRef iDT As DataTable, ByRef Err As String) As Boolean
-            Return Application.Dbbind.InsertMassivo(iDT, "MAG_ANAGRAFICA_MAGAZZINI", Err)
+            Return Query.Application.Dbbind.InsertMassivo(iDT, "MAG_ANAGRAFICA_MAGAZZINI", Err)
         End Function
 
     End Class

@@ -204,7 +204,7 @@ Namespace Mapping.DATI.MAG
         ''' The target table name is fixed, so the rows in iDT always go to MAG_ARTICOLI.
         ''' </summary>
         Public Function _InsertMassivo(ByRef iDT As DataTable, ByRef Err As String) As Boolean
-            Return Application.Dbbind.InsertMassivo(iDT, "MAG_ARTICOLI", Err)
+            Return Query.Application.Dbbind.InsertMassivo(iDT, "MAG_ARTICOLI", Err)
         End Function
 
     End Class
