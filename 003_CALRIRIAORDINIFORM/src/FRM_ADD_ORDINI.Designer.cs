@@ -19,7 +19,7 @@ namespace CALRIRIA.ORDINI.FORM
             this.panel_Top = new System.Windows.Forms.Panel();
             this.uToolBar = new CALRIRIA.TOOLBAR.ToolBar();
             this.lbl_Titolo = new DevExpress.XtraEditors.LabelControl();
-            this.WaitManager = new DevExpress.XtraSplashScreen.SplashScreenManager(this, typeof(WaitFormPrenotazioni), true, true);
+            this.WaitManager = new DevExpress.XtraSplashScreen.SplashScreenManager(this, typeof(CALRIRIA.ORDINI.FORM.Prenotazioni.WaitFormPrenotazioni), true, true);
             this.navigationFrame1 = new DevExpress.XtraBars.Navigation.NavigationFrame();
             this.Page_CheckScelte = new DevExpress.XtraBars.Navigation.NavigationPage();
             this.Page_Salvataggio = new DevExpress.XtraBars.Navigation.NavigationPage();

@@ -1,13 +1,12 @@
 using DevExpress.XtraEditors;
 using DevExpress.XtraSplashScreen;
 using CALRIRIA.DATABASE;
-using CALRIRIA.ORDINI.CLS;
 using CALRIRIA.STRUTTURE;
 using System;
 using System.Data;
 using System.Windows.Forms;
-using static CALRIRIA.COSTANTI.Interfacce.ToolBar;
-using static CALRIRIA.COSTANTI.Interfacce.XtraGrid;
+using ToolBar = CALRIRIA.COSTANTI.Interfacce.ToolBar;
+using CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera;
 
 namespace CALRIRIA.ORDINI.FORM
 {
@@ -34,7 +33,7 @@ namespace CALRIRIA.ORDINI.FORM
         {
             // Permissions are applied on Shown rather than in the constructor, so the toolbar's
             // child controls already exist when they are enabled or hidden.
-            uToolBar.SetPErmessiToolBar(-1, "", Gestione, ref _Errore);
+            uToolBar.SetPErmessiToolBar(-1, "", Gestione.Inserimento, ref _Errore);
             // _InLoading stays true until permissions are applied in Shown, so handlers that check
             // it can ignore events raised while the form is still being set up.
             _InLoading = false;

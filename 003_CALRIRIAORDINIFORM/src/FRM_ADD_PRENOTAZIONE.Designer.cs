@@ -55,7 +55,7 @@ namespace CALRIRIA.ORDINI.FORM
             this.txtISbn = new DevExpress.XtraEditors.TextEdit();
             this.labelControl3 = new DevExpress.XtraEditors.LabelControl();
             this.uTreeView = new CALRIRIA.GRIGLIA.uc.TreeView();
-            this.WaitManager = new DevExpress.XtraSplashScreen.SplashScreenManager(this, typeof(WaitFormPrenotazioni), true, true);
+            this.WaitManager = new DevExpress.XtraSplashScreen.SplashScreenManager(this, typeof(CALRIRIA.ORDINI.FORM.Prenotazioni.WaitFormPrenotazioni), true, true);
             this.panel_Top.SuspendLayout();
             ((System.ComponentModel.ISupportInitialize)(this.separatorControl1)).BeginInit();
             ((System.ComponentModel.ISupportInitialize)(this.NavigationMain)).BeginInit();

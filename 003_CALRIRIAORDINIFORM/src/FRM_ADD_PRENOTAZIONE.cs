@@ -12,6 +12,10 @@ using System.Windows.Forms;
 using System.Collections.Generic;
 using System.Linq;
 using TipoMaschera = CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera;
+using ToolBar = CALRIRIA.COSTANTI.Interfacce.ToolBar;
+using Messaggio = CALRIRIA.COSTANTI.Interfacce.Messaggio;
+using XtraGrid = CALRIRIA.COSTANTI.Interfacce.XtraGrid;
+using TipoOperazioni = CALRIRIA.COSTANTI.Interfacce.TipoOperazioni;
 #endregion
 
 namespace CALRIRIA.ORDINI.FORM
@@ -399,7 +403,7 @@ namespace CALRIRIA.ORDINI.FORM
             _Errore = "";
             if(string.IsNullOrEmpty(uAnagraficaBase.GetCodiceAnagrafica))
             {
-                if (FLAYOUTMESSAGE.Mostra(this, "Attenzione", "Nessuna Anagrafica Selezionata. Avviare la Ricerca dell'anagrafica ?", Messaggio.Tipo.domanda) == DialogResult.OK)
+                if (FLAYOUTMESSAGE.Mostra(this, "Attenzione", "Nessuna Anagrafica Selezionata. Avviare la Ricerca dell'anagrafica ?", Messaggio.Tipo.DOMANDA) == DialogResult.OK)
                 {
                     uAnagraficaBase.LanciaRicerca();
                 }
@@ -591,7 +595,7 @@ namespace CALRIRIA.ORDINI.FORM
                         {
                         if (WaitManager.IsSplashFormVisible) WaitManager.CloseWaitForm();
                         if(!string.IsNullOrEmpty(_Errore))
-                        FLAYOUTMESSAGE.Mostra(this, "Attenzione", _Errore, Messaggio.Tipo.errore);
+                        FLAYOUTMESSAGE.Mostra(this, "Attenzione", _Errore, Messaggio.Tipo.ERRORE);
                         _Errore = "";
                     }
                     break;

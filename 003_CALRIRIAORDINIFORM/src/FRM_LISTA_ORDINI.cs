@@ -9,6 +9,7 @@ using DevExpress.XtraEditors;
 using DevExpress.XtraEditors.DXErrorProvider;
 using DevExpress.XtraEditors.Repository;
 using CALRIRIA.COSTANTI.Interfacce.XtraGrid;
+using TipoMaschera = CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera;
 using CALRIRIA.COSTANTI.Interfacce.Messaggio;
 using CALRIRIA.DATABASE.Mapping.DATI.CNF;
 using CALRIRIA.DATABASE.Mapping.DATI.TBL;
@@ -16,12 +17,11 @@ using CALRIRIA.UTILITY.MESSAGE;
 using DevExpress.XtraGrid.Columns;
 using DevExpress.Utils;
 using CALRIRIA.ORDINI.FORM;
-using CALRIRIA.STRUTTURE.InfoAzienda;
+using static CALRIRIA.STRUTTURE.InfoAzienda;
 using CALRIRIA.ORDINI.FORM.Prenotazioni;
 using CALRIRIA.STAMPE.ORDINI.ARTICOLI;
 using CALRIRIA.STAMPE.ORDINI.FORM;
-using CALRIRIA.STRUTTURE.Alert;
-using CALRIRIA.STRUTTURE.Utente;
+using Utente = CALRIRIA.STRUTTURE.Utente;
 
 namespace CALRIRIA.ORDINI.FORM
 {

@@ -32,7 +32,7 @@ namespace CALRIRIA.ORDINI.FORM
             this.GROUP_Filtri = new DevExpress.XtraLayout.LayoutControlGroup();
             this.layoutControlItem1 = new DevExpress.XtraLayout.LayoutControlItem();
             this.layoutControlItem4 = new DevExpress.XtraLayout.LayoutControlItem();
-            this.WaitManager = new DevExpress.XtraSplashScreen.SplashScreenManager(this, typeof(WaitFormPrenotazioni), true, true);
+            this.WaitManager = new DevExpress.XtraSplashScreen.SplashScreenManager(this, typeof(CALRIRIA.ORDINI.FORM.Prenotazioni.WaitFormPrenotazioni), true, true);
             this.panel_Top.SuspendLayout();
             ((System.ComponentModel.ISupportInitialize)(this.Layput_Body)).BeginInit();
             this.Layput_Body.SuspendLayout();

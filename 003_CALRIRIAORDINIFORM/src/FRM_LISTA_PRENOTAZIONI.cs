@@ -1,4 +1,4 @@
-using CALRIRIA.COSTANTI.Interfacce.Database;
+using TipoMaschera = CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera;
 using CALRIRIA.COSTANTI.Interfacce.XtraGrid;
 using CALRIRIA.DATABASE;
 using CALRIRIA.DATABASE.Mapping.DATI.CNF;
@@ -44,7 +44,7 @@ namespace CALRIRIA.ORDINI.FORM
         private void FRM_LISTA_PRENOTAZIONI_Load(object sender, EventArgs e)
         {
             // Toolbar permissions are set for a management screen before anything else loads.
-            uToolbar.SetPErmessiToolBar(-1, "", TipoMaschera.Gestione, ref iErrore);
+            uToolbar.SetPErmessiToolBar(-1, "", TipoMaschera.Gestione.Gestione_Window, ref iErrore);
 
 
             Screen screen = Screen.FromControl(this);
@@ -78,7 +78,7 @@ namespace CALRIRIA.ORDINI.FORM
 
         private void CaricaDati()
         {
-            this.uGriglia.SetInterfaccia(TipoMaschera.Gestione, "" , false, false, false, this);
+            this.uGriglia.SetInterfaccia(TipoMaschera.Gestione.AsyncGetPrenotazioneTesta, "" , false, false, false, this);
         }
 
 
@@ -117,7 +117,7 @@ namespace CALRIRIA.ORDINI.FORM
                 iErrore = "";
                 uGrigliaRighe.SetTipoSelezione = true;
 
-                uGrigliaRighe.ConnettiGriglieConFiltri(dt, TipoMaschera.Consultazione, iWithErrore);
+                uGrigliaRighe.ConnettiGriglieConFiltri(dt, TipoMaschera.Gestione.SOLO_VISUALIZZAZIONE, iWithErrore);
 
 
                 // The order button appears only when the reservation has booked rows and its state

@@ -341,8 +341,10 @@ namespace DevExpress.Utils.Layout
 {
     public enum StackPanelLayoutDirection { LeftToRight, TopDown, RightToLeft, BottomUp }
     /// <summary>Stacks its children; a FlowLayoutPanel.</summary>
-    public class StackPanel : FlowLayoutPanel
+    public class StackPanel : FlowLayoutPanel, ISupportInitialize
     {
+        void ISupportInitialize.BeginInit() { }
+        void ISupportInitialize.EndInit() { }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
         public new DevExpress.XtraEditors.Controls.BorderStyles BorderStyle { get; set; }
         StackPanelLayoutDirection _dir;
@@ -394,7 +396,6 @@ namespace DevExpress.Data
     public enum ColumnSortOrder { None, Ascending, Descending }
     public enum SummaryItemType { Sum, Min, Max, Count, Average, Custom, None }
     public enum CustomSummaryProcess { Start, Calculate, Finalize }
-    public enum CollectionChangeAction { Add, Remove, Refresh }
 
     public class SelectionChangedEventArgs : EventArgs
     {

@@ -1,6 +1,6 @@
 using System.IO;
 using CALRIRIA.STRUTTURE.CARTELLE;
-using CALRIRIA.STRUTTURE.Utente;
+using static CALRIRIA.STRUTTURE.Utente;
 
 
 namespace CALRIRIA.GRIGLIA

@@ -1,6 +1,7 @@
 using DevExpress.Utils;
 using DevExpress.XtraEditors;
 using CALRIRIA.COSTANTI.Interfacce;
+using Messaggio = CALRIRIA.COSTANTI.Interfacce.Messaggio;
 using System;
 using System.Diagnostics;
 using System.IO;
@@ -236,7 +237,7 @@ namespace FILE
                 if (iMostraMessaggioErrore == true)
                 {
                     iErrore = ($"{folderPath} Directory non esistente!");
-                    DialogResult o = CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(_FormChiamante, "Esportazione Dati", iErrore, Messaggio.Tipo.Errore);
+                    DialogResult o = CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(_FormChiamante, "Esportazione Dati", iErrore, Messaggio.Tipo.ERRORE);
                 }
             }
         }

@@ -11,17 +11,13 @@ using DevExpress.XtraEditors.DXErrorProvider;
 using System.Windows.Forms;
 using DevExpress.XtraEditors.Repository;
 using CALRIRIA.STRUTTURE;
-using CALRIRIA.CARICAMENTODATI.Interfacce;
-using CALRIRIA.CARICAMENTODATI.Contenitori;
 using CALRIRIA.CARICAMENTODATI;
 using DevExpress.XtraGrid.Views.Tile;
 using DevExpress.XtraGrid.Columns;
 using DevExpress.XtraGrid.Views.Layout;
 using System.Data.Common;
 using D = DevExpress.XtraPrinting;
-using DA = CALRIRIA.DATABASE.LibUni.NET;
-using CALRIRIA.DATABASE.LibUni.NET;
-using CALRIRIA.CARICAMENTODATI.Classi;
+using CALRIRIA.CARICAMENTODATI.CLASSI;
 using DevExpress.XtraEditors.Controls;
 using DevExpress.Utils;
 

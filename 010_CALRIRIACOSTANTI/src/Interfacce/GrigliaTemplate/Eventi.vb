@@ -18,5 +18,41 @@ Public Enum Eventi
     SPECIALE1
     SPECIALE2
     SPECIALE3
+    ' Names of the main program (ObtaFen). Its grid raises these for the events above:
+    Nuovo = NUOVARIGA
+    Modifica = MODIFICARIGA
+    Cancella = CANCELLARIGA
+    DoubleClick = DOPPIOCLICK
+    DblClick = DOPPIOCLICK
+    CellDoubleClick = DOPPIOCLICK
+    SelectionChanged = CAMBIASELEZIONERIGA
+    Change = CAMBIASELEZIONERIGA
+    SganciaMappaAdozione = SPECIALE1
+    InviaOnLine = SPECIALE2
+    ' its search control raises Salva when a choice is confirmed and Chiudi when it is left; the
+    ' forms that hold it name the two as follows:
+    Salva = 11
+    CambiaAtto = Salva
+    Enter = Salva
+    OkRicerca = Salva
+    Selected = Salva
+    Selezionato = Salva
+    CONFERMA = Salva
+    Insert = Salva
+    OnSendTextendValue = Salva
+    ParametriRicercaSelezionati = Salva
+    Conferma_Ricerca_Esterna = Salva
+    Chiudi = ESCI
+    [Exit] = ESCI
+    Cancel = ESCI
+    CancelAction = ESCI
+    CHIUSURA = ESCI
+    CloseForm = ESCI
+    ChiudiControllo = ESCI
+    RequestCloseRicerca = ESCI
+    OnCloseGrid = ESCI
+    Cancel_Ricerca_Esterna = ESCI
+    ' and the grid's own: data loaded.
+    Carica = 12
 End Enum
 End Namespace

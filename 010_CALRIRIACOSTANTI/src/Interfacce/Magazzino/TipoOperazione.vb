@@ -15,5 +15,9 @@ Public Enum TipoOperazione
     ''' Annula l'operazione di carico o di scarico corrente
     ''' </summary>
     ANNULLA = 2
+    ''' <summary>
+    ''' Inventory movement (the warehouse movements form of the main program).
+    ''' </summary>
+    Inventario = 3
 End Enum
 End Namespace

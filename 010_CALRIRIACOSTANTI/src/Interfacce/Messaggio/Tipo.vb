@@ -40,5 +40,25 @@ Public Enum Tipo
     ''' di blocco del programma
     ''' </summary>
     ALLARME
+
+    ''' <summary>Domanda con SI, NO e ANNULLA.</summary>
+    Domanda3
+    Avviso
+    Successo
+    Informazioni
+    Attenzione
+    checkBox
+    YESNO
+    ' Names of the main program (ObtaFen) for the kinds above, and its own.
+    INFO = INFORMAZIONE
+    Normale = INFORMAZIONE
+    Messaggio = INFORMAZIONE
+    Question = DOMANDA
+    SUCCESS = OK
+    Warning = ALLARME
+    Attenzione = ALLARME
+    Avvertenza = ALLARME
+    Avviso = ALLARME
+    ConNotifica = 6
 End Enum
 End Namespace

@@ -10,5 +10,6 @@ Public Enum Tipo
     LETTURA = 0
     INSERIMENTO = 1
     MODIFICA = 2
+    ANAGRAFICA
 End Enum
 End Namespace

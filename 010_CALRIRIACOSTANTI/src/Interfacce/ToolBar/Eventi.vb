@@ -9,15 +9,15 @@ Public Enum Eventi
     ''' is 16 here but 8 in GrigliaTemplate.Eventi.
     ''' </summary>
     RICHISTEACONTATORI = 0
-    NUOVO
-    MODIFICA
+    Nuovo
+    Modifica
     ESPORTAEXCEL
-    CANCELLA
-    CHIUDI
+    Cancella
+    chiudi
     MINIMIZZA
     SALVAESCI
     SALVACONTINUA
-    STAMPA
+    Stampa
     PRIMO
     ULTIMO
     PROSSIMO
@@ -32,5 +32,46 @@ Public Enum Eventi
     MOSTRA_SETTAGGI
     VIEW_PANELRIGHT_SHOW
     VIEW_PANELRIGHT_HIDE
+    Add
+    Aggiungi
+    CaricaDati
+    Chiudi_Grid
+    Edit
+    EditDatiContratto
+    EditMultipla
+    Esci
+    Ricarica
+    Ricerca_Avanzata
+    Salva
+    Uscita
+    ccEventoMenuContestuale_InserisciNuovaRiga
+    ccEventoMenuContestuale_ModificaDatiContratto
+    ccEventoMenuContestuale_ModificaRiga
+    ccEventoMenuContestuale_ModificaRigheSelezionate
+    ccEventoMenuContestuale_PrenotaDocente
+    ' Names the main program's (ObtaFen) toolbars raise and its forms handle for the commands above.
+    ADD = NUOVO
+    Aggiungi = NUOVO
+    NuovoInserimento = NUOVO
+    Delete = CANCELLA
+    Excel = ESPORTAEXCEL
+    Close = CHIUDI
+    Esci = CHIUDI
+    exitbut_Click = CHIUDI
+    USCITA_TOOLBAR = CHIUDI
+    Minimize = MINIMIZZA
+    MinimizzaTutto = MINIMIZZA
+    Salva = SALVAESCI
+    savebut_Click = SALVAESCI
+    Stampe = STAMPA
+    PRIMO_RECORD_TOOLBAR = PRIMO
+    RECORD_PRECEDENTE_TOOLBAR = PRECEDENTE
+    RECORD_SUCCESSIVO_TOOLBAR = PROSSIMO
+    ULTIMO_RECORD_TOOLBAR = ULTIMO
+    Prenota_Libri = PRENOTAZIONE_LIBRI
+    ' Commands of its own: reopen (Inapri), show/hide (TOGGLE), show all (Tutti).
+    Inapri = 24
+    TOGGLE
+    Tutti
 End Enum
 End Namespace

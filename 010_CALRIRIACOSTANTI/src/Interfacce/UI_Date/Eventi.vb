@@ -8,5 +8,7 @@ Public Enum Eventi
     ''' This is the only event defined for the date control, with value 0.
     ''' </summary>
     EDIT_VALUECHANGHED = 0
+    ''' <summary>The period chosen changed; the host reads the Get* properties.</summary>
+    GetSelezioneTemporale
 End Enum
 End Namespace

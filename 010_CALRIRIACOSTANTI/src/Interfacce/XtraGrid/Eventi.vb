@@ -18,5 +18,19 @@ Public Enum Eventi
     SETVISIBLESTATUS_SELECTART
     SETVISIBLESTATUS_VALIDATE
     SETVISIBLEGRID
+    CellClick
+    CellDoubleclick
+    RigaSelezionataDifferente
+    ccEventoDoppioClick
+    ccEventoFocusSuRigaGrigliaCambiato
+    ccEventoRichiestaSalva
+    ccEventoSelezioneRigheCambiata
+    CambioSelezioneGriglia
+    Cell_Value_Changed
+    ' Names of the main program (ObtaFen) for the events above.
+    OnCambioRiga = RIGA_SELEZIONATA
+    OnDoubleClick = DOPPIO_CLICK
+    DoppioClickRiga = DOPPIO_CLICK
+    XtraGridDoppioClick = DOPPIO_CLICK
 End Enum
 End Namespace

@@ -14,7 +14,7 @@ using System.Globalization;
 using System.IO;
 using System.Linq;
 using System.Threading;
-using static CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera;
+using CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera;
 
 namespace CALRIRIA.GRIGLIA.CHECK.LayOut
 {

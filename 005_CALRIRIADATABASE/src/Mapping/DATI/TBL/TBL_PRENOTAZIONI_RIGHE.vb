@@ -178,6 +178,41 @@ Namespace Mapping.DATI.TBL
             Return bRis
         End Function
 
+        ''' <summary>The booking whose lines _SetUpdateMasterDetail replaces.</summary>
+        Public Property GetCodPrenotazione As String
+            Get
+                Return CodPrenotazione
+            End Get
+            Set(value As String)
+                CodPrenotazione = value
+            End Set
+        End Property
+
+        ''' <summary>The user recorded as the one who changed the lines.</summary>
+        Public Property GetIDUtenteMod As Int32
+            Get
+                Return IDUtenteMod
+            End Get
+            Set(value As Int32)
+                IDUtenteMod = value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Replaces the lines of booking iClasse.GetCodPrenotazione with the rows of iDtRighe (columns as
+        ''' _GetSchema), stamped with iClasse.GetIDUtenteMod and the current time as the change.
+        ''' </summary>
+        Public Function _SetUpdateMasterDetail(iClasse As TBL_PRENOTAZIONI_RIGHE, iDtRighe As DataTable, ByRef iErr As String, iOrderBy As String) As Boolean
+            For Each r As DataRow In iDtRighe.Rows
+                If r.RowState = DataRowState.Deleted Then Continue For
+                r("CodPrenotazione") = iClasse.GetCodPrenotazione
+                r("IDUtenteMod") = iClasse.GetIDUtenteMod
+                r("DataMod") = Now
+            Next
+            If Not _CancellaByCodicePranotazione(iClasse.GetCodPrenotazione, iErr) Then Return False
+            Return _InsertMassivo(iDtRighe, iErr)
+        End Function
+
     End Class
 
 

@@ -30,5 +30,59 @@ Public Enum Gestione
     SUB_AGENTI_ZONARIO_DAASSEGNARE
     ' Stampe MAMM
     STAMPE_MAMM
+    ASYNC_ALNEREL_COLLETTORI
+    ASYNC_CardFidelity_PreRegistrati
+    ASYNC_CardFidelity_Punti
+    ASYNC_VERIFICA_SALDOCONSORZIO
+    AddRemove
+    AsyncGetAgenziaEsenzioniAlnerel
+    AsyncGetDocenti
+    AsyncGetDocentiNote
+    AsyncGetEditori
+    AsyncGetPrenotazioneTesta
+    AsyncGetRiaperturaVolumi
+    AsyncGetSoci
+    AsyncGetTestaRicercaVolumi
+    AsyncGetTestaria
+    AsyncGetTitoli
+    Gestione_Window
+    Gestione_WindowVertical
+    IAdozioniLibri
+    IAgenzieAlnerel
+    IArchivioEditori
+    IArchivioLibri
+    IArchivioSoci
+    IDocenti
+    IDocenti_Note
+    IOrdini_Distrib
+    IOrdini_Distrib_Righe
+    IPrenotazioni
+    IPrenotazioni_Righe_From_Testa
+    IPrenotazioni_Testa
+    ISediScolastiche_Ricerca
+    IStampeMAMM
+    ISubAgenti
+    ISubAgenti_Zonario
+    ISubAgenti_Zonario_DaAssegnare
+    Inserimento
+    Maschera_WindowChild_Orizzontale
+    NonDefinito
+    SOLO_VISUALIZZAZIONE
+    Scuole
+    Selezione
+    SubAgenti
+    VisualizzaAdozioniClosed
+    asyncAgentiConteggi
+    asyncAgentiPagato
+    asyncAgentiVenditaLibri
+    indefinito
+    nd
+    ' Names of the main program (ObtaFen): the same masks under its names, and its own.
+    ArchivioLibri = ARCHIVIO_LIBRI
+    ANAGRAFICA_DOCENTI = DOCENTI
+    MappaScuola = SUB_AGENTI_ZONARIO
+    DaAssociareScuolaInizioCiclo = SUB_AGENTI_ZONARIO_DAASSEGNARE
+    Stampe = STAMPE_MAMM
+    Ricerca_Generico
 End Enum
 End Namespace

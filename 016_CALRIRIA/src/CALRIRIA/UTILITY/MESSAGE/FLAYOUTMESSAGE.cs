@@ -25,7 +25,7 @@ namespace CALRIRIA.UTILITY.MESSAGE
             Predicate<DialogResult> canClose = canCloseFunc;
             switch (itipo)
             {
-                case COSTANTI.Interfacce.Messaggio.Tipo.Domanda:
+                case COSTANTI.Interfacce.Messaggio.Tipo.DOMANDA:
                     {
                         // Domanda returns OK for SI, not Yes, so callers must test
                         // DialogResult.OK; Domanda3 below returns Yes.
@@ -50,7 +50,7 @@ namespace CALRIRIA.UTILITY.MESSAGE
                         break;
 
                     }
-                case COSTANTI.Interfacce.Messaggio.Tipo.Errore:
+                case COSTANTI.Interfacce.Messaggio.Tipo.ERRORE:
                 case COSTANTI.Interfacce.Messaggio.Tipo.Avviso:
                 case COSTANTI.Interfacce.Messaggio.Tipo.Successo:
                 case COSTANTI.Interfacce.Messaggio.Tipo.Informazioni:
@@ -73,7 +73,7 @@ namespace CALRIRIA.UTILITY.MESSAGE
                         properties.Appearance.ForeColor = Color.Black;
                         break;
                     }
-                case COSTANTI.Interfacce.Messaggio.Tipo.Domanda:
+                case COSTANTI.Interfacce.Messaggio.Tipo.DOMANDA:
                     {
                         properties.Appearance.BorderColor = Color.Blue;
                         properties.Appearance.ForeColor = Color.Black;
@@ -92,7 +92,7 @@ namespace CALRIRIA.UTILITY.MESSAGE
                         break;
 
                     }
-                case COSTANTI.Interfacce.Messaggio.Tipo.Errore:
+                case COSTANTI.Interfacce.Messaggio.Tipo.ERRORE:
                     {
                         properties.Appearance.BorderColor = Color.Red;
                         properties.Appearance.ForeColor = Color.Red;

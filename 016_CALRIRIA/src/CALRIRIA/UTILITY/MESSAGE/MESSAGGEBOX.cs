@@ -28,13 +28,13 @@ namespace CALRIRIA.UTILITY.MESSAGE
                 case COSTANTI.Interfacce.Messaggio.Tipo.Avviso:
                     args.Buttons = new DialogResult[] { DialogResult.OK };
                     break;
-                case COSTANTI.Interfacce.Messaggio.Tipo.Domanda:
+                case COSTANTI.Interfacce.Messaggio.Tipo.DOMANDA:
                     args.Buttons = new DialogResult[] { DialogResult.Yes, DialogResult.No };
                     break;
                 case COSTANTI.Interfacce.Messaggio.Tipo.Informazioni:
                     args.Buttons = new DialogResult[] { DialogResult.OK };
                     break;
-                case COSTANTI.Interfacce.Messaggio.Tipo.Errore:
+                case COSTANTI.Interfacce.Messaggio.Tipo.ERRORE:
                     args.Buttons = new DialogResult[] { DialogResult.OK };
                     break;
             }

@@ -2,7 +2,7 @@ using CALRIRIA.COSTANTI.Interfacce;
 using System;
 using System.Drawing;
 using System.Windows.Forms;
-using static CALRIRIA.COSTANTI.Interfacce.UI_Date;
+using CALRIRIA.COSTANTI.Interfacce.UI_Date;
 
 namespace VALVAFEN.UTILITY.UC
 {

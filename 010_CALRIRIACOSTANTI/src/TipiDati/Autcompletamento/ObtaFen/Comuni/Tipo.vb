@@ -10,5 +10,10 @@ Public Enum Tipo
     ''' </summary>
     CODICE = 0
     DESCRIZIONE = 1
+    ' Names of the main program: the code, the name, and all of the suggestions (any other value
+    ' leaves the text box's suggestions as they are).
+    Id = CODICE
+    Denominazione = DESCRIZIONE
+    Tutti = 2
 End Enum
 End Namespace

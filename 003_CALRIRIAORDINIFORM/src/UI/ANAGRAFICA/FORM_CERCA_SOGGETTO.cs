@@ -1,0 +1,43 @@
+using System;
+using System.Data;
+using System.Drawing;
+using System.Windows.Forms;
+using DevExpress.XtraEditors;
+
+namespace CALRIRIA.UI.ANAGRAFICA.FORM
+{
+    /// <summary>
+    /// Search of a teacher among the loaded teachers (STRUTTURE.InfoDataTable.DATI.Docenti, loaded
+    /// here when empty): the text typed filters the list; OK keeps the tax code of the row picked.
+    /// </summary>
+    public class FORM_CERCA_SOGGETTO : XtraForm
+    {
+        readonly CALRIRIA.GRIGLIA.uc.ucGriglia uGriglia = new CALRIRIA.GRIGLIA.uc.ucGriglia { Dock = DockStyle.Fill };
+        readonly TextEdit txtRicerca = new TextEdit { Dock = DockStyle.Top };
+        public string CodiceFiscaleSelezionato { get; private set; } = "";
+
+        public FORM_CERCA_SOGGETTO(Form iFormChiamante, int iTipoAnagrafica, string iTestoRicerca)
+        {
+            Text = "Ricerca Anagrafica";
+            Size = new Size(900, 600);
+            StartPosition = FormStartPosition.CenterParent;
+            var cmdOk = new SimpleButton { Text = "OK", Dock = DockStyle.Bottom, DialogResult = DialogResult.OK };
+            Controls.Add(uGriglia); Controls.Add(txtRicerca); Controls.Add(cmdOk);
+            txtRicerca.Text = iTestoRicerca ?? "";
+            txtRicerca.EditValueChanged += (s, e) => uGriglia.CurrentGridView.ApplyFindFilter(txtRicerca.Text);
+            cmdOk.Click += (s, e) =>
+            {
+                DataRow r = uGriglia.GetFocusedRows;
+                if (r != null && r.Table.Columns.Contains("CodFis")) CodiceFiscaleSelezionato = r["CodFis"].ToString().Trim();
+            };
+            Load += (s, e) =>
+            {
+                if (CALRIRIA.STRUTTURE.InfoDataTable.DATI.Docenti._DtDocenti == null)
+                    CALRIRIA.CARICAMENTODATI.Docenti.CaricaTuttiiDocenti("");
+                var dt = CALRIRIA.STRUTTURE.InfoDataTable.DATI.Docenti._DtDocenti ?? new DataTable("Docenti");
+                uGriglia.ConnettiGriglieConFiltri(dt, CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.IDocenti, false);
+                if (txtRicerca.Text.Length > 0) uGriglia.CurrentGridView.ApplyFindFilter(txtRicerca.Text);
+            };
+        }
+    }
+}

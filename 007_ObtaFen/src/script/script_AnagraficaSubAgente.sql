@@ -1,0 +1,27 @@
+-- Table AnagraficaSubAgente of dbObtaFen_%Anno%, run by XfrmCreaDb.
+CREATE TABLE [AnagraficaSubAgente] (
+    [Id] int IDENTITY(1,1) NOT NULL PRIMARY KEY,
+    [Cognome] nvarchar(100) NULL,
+    [Nome] nvarchar(100) NULL,
+    [DataNasc] datetime NULL,
+    [Indirizzo] nvarchar(200) NULL,
+    [Cap] varchar(10) NULL,
+    [IdComune] int NULL,
+    [IdProvincia] int NULL,
+    [Telefono] varchar(50) NULL,
+    [Cellulare] varchar(50) NULL,
+    [CodFisc] varchar(20) NULL,
+    [PIva] varchar(20) NULL,
+    [Email] nvarchar(200) NULL,
+    [Annullato] varchar(10) NULL,
+    [TipoSubAgente] int NULL,
+    [Login] nvarchar(100) NULL,
+    [Password] nvarchar(100) NULL,
+    [AttivaScadenzaPwd] int NULL,
+    [DataScadenzaPwd] datetime NULL,
+    [isLoggato] bit NULL,
+    [DataLogin] datetime NULL,
+    [DataLogOut] datetime NULL,
+    [isDeleted] bit NULL,
+    [NumTessera] int NULL
+);

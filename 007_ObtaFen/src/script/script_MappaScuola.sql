@@ -1,0 +1,28 @@
+-- Table MappaScuola of dbObtaFen_%Anno%, run by XfrmCreaDb.
+CREATE TABLE [MappaScuola] (
+    [IdMappaScuola] int NOT NULL PRIMARY KEY,
+    [CodScuola] varchar(20) NULL,
+    [TipoScuola] varchar(10) NULL,
+    [CodSpr] varchar(20) NULL,
+    [CodSpe] varchar(20) NULL,
+    [Sezione] varchar(20) NULL,
+    [Classe] varchar(10) NULL,
+    [Alunni] int NULL,
+    [Suffisso] varchar(20) NULL,
+    [Licei] varchar(20) NULL,
+    [Classico] varchar(20) NULL,
+    [TipoInserimento] varchar(20) NULL,
+    [NumDelibera] varchar(50) NULL,
+    [DataDelibera] varchar(30) NULL,
+    [CausaleSforamento] varchar(20) NULL,
+    [TestoMotivo] nvarchar(max) NULL,
+    [FlagTetto] varchar(10) NULL,
+    [TettoSpesa] float NULL,
+    [Spesa] float NULL,
+    [AlunniNonVedenti] int NULL,
+    [AlunniIpovedenti] int NULL,
+    [AlunniDislessici] int NULL,
+    [Cod_Tet] varchar(20) NULL,
+    [NProt] varchar(50) NULL,
+    [DataProt] varchar(30) NULL
+);

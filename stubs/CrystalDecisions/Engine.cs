@@ -1,0 +1,243 @@
+// Stand-in for Crystal Reports (CrystalDecisions.CrystalReports.Engine; a commercial renderer, not
+// rebuilt), written from the callers in 007 and 015. A report file (.rpt) is a plain text file here:
+// its first non-empty line is the report's heading, and an empty file takes its file name. The
+// layout holds whatever formula fields, subreports and sections the code asks for; the data is
+// what SetDataSource gives. Export, print and viewer all show the same plain text pages
+// (ReportText.cs): heading, formula fields, then the rows of each data source.
+using System;
+using System.Collections;
+using System.Collections.Generic;
+using System.ComponentModel;
+using System.Data;
+using System.IO;
+using CrystalDecisions.Shared;
+
+namespace CrystalDecisions.CrystalReports.Engine
+{
+    public class ReportDocument : Component
+    {
+        private bool loaded;
+        private string heading = "";
+        private object dataSource;
+        private DataDefinition dataDefinition;
+        private Database database;
+        private ReportDefinition reportDefinition;
+        private readonly PrintOptions printOptions = new PrintOptions();
+        private readonly List<KeyValuePair<string, ReportDocument>> subreports = new List<KeyValuePair<string, ReportDocument>>();
+
+        /// <summary>Selection formula; a plain one ({Table.Field} op literal [and ...]) filters the rows.</summary>
+        public string RecordSelectionFormula { get; set; } = "";
+
+        public virtual void Load(string filename)
+        {
+            if (string.IsNullOrEmpty(filename) || !File.Exists(filename))
+                throw new CrystalReportsException("Caricamento del report non riuscito: file non trovato (" + filename + ").");
+            string text;
+            try { text = File.ReadAllText(filename); }
+            catch (Exception ex) { throw new CrystalReportsException("Caricamento del report non riuscito: " + ex.Message, ex); }
+            string name = filename.Substring(Math.Max(filename.LastIndexOf('\\'), filename.LastIndexOf('/')) + 1);
+            LoadText(text, Path.GetFileNameWithoutExtension(name));
+        }
+
+        /// <summary>Takes a report layout (the text of a .rpt file) as the new content of this document.</summary>
+        protected void LoadText(string text, string name)
+        {
+            Close();
+            heading = name;
+            foreach (string line in (text ?? "").Split('\n'))
+                if (line.Trim().Length > 0) { heading = line.Trim(); break; }
+            loaded = true;
+        }
+
+        /// <summary>Throws as a report would that has no layout yet.</summary>
+        protected void EnsureLoaded()
+        {
+            if (!loaded && !LoadDefault()) throw new CrystalReportsException("Il report non è stato caricato.");
+        }
+
+        /// <summary>Loads the layout a report has without Load (ReportClass: its embedded one).</summary>
+        protected virtual bool LoadDefault() => false;
+
+        public DataDefinition DataDefinition { get { EnsureLoaded(); return dataDefinition ?? (dataDefinition = new DataDefinition()); } }
+
+        public Database Database { get { EnsureLoaded(); return database ?? (database = new Database()); } }
+
+        public ReportDefinition ReportDefinition { get { EnsureLoaded(); return reportDefinition ?? (reportDefinition = new ReportDefinition()); } }
+
+        public PrintOptions PrintOptions => printOptions;
+
+        public void SetDataSource(DataSet dataSet) { EnsureLoaded(); dataSource = dataSet; }
+        public void SetDataSource(DataTable dataTable) { EnsureLoaded(); dataSource = dataTable; }
+        public void SetDataSource(DataView dataView) { EnsureLoaded(); dataSource = dataView; }
+
+        /// <summary>The subreport of this name; the same name gives the same subreport.</summary>
+        public ReportDocument OpenSubreport(string subreportName)
+        {
+            EnsureLoaded();
+            foreach (var s in subreports)
+                if (string.Equals(s.Key, subreportName, StringComparison.OrdinalIgnoreCase)) return s.Value;
+            var sub = new ReportDocument();
+            sub.LoadText("", subreportName);
+            subreports.Add(new KeyValuePair<string, ReportDocument>(subreportName, sub));
+            return sub;
+        }
+
+        public void ExportToDisk(ExportFormatType formatType, string fileName)
+        {
+            EnsureLoaded();
+            File.WriteAllBytes(fileName, ReportText.ToPdf(ReportText.Pages(Lines())));
+        }
+
+        /// <summary>Prints the pages startPageN..endPageN (0, 0: all) on PrintOptions.PrinterName.</summary>
+        public void PrintToPrinter(int nCopies, bool collated, int startPageN, int endPageN)
+        {
+            EnsureLoaded();
+            ReportText.Print(this, ReportText.Pages(Lines()), nCopies, collated, startPageN, endPageN);
+        }
+
+        internal string Heading => heading;
+
+        /// <summary>The text lines of the report: heading, formula fields, data rows, then each subreport.</summary>
+        internal List<string> Lines()
+        {
+            if (!loaded) LoadDefault();
+            var lines = new List<string> { heading };
+            if (dataDefinition != null)
+                foreach (var f in dataDefinition.FormulaFields.All)
+                    lines.Add(f.Name + ": " + ReportText.FormulaValue(f.Text));
+            ReportText.AddRows(lines, dataSource, RecordSelectionFormula);
+            foreach (var s in subreports)
+            {
+                lines.Add("");
+                lines.AddRange(s.Value.Lines());
+            }
+            return lines;
+        }
+
+        /// <summary>Unloads the layout and lets go of the data.</summary>
+        public void Close()
+        {
+            loaded = false;
+            dataSource = null;
+            dataDefinition = null;
+            database = null;
+            reportDefinition = null;
+            RecordSelectionFormula = "";
+            foreach (var s in subreports) s.Value.Close();
+            subreports.Clear();
+        }
+
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing) Close();
+            base.Dispose(disposing);
+        }
+    }
+
+    /// <summary>Base of the typed report classes, whose layout is an embedded resource of their assembly.</summary>
+    public class ReportClass : ReportDocument
+    {
+        public virtual string ResourceName { get; set; } = "";
+        public virtual bool NewGenerator { get; set; }
+        public virtual string FullResourceName { get; set; } = "";
+
+        protected override bool LoadDefault()
+        {
+            using (Stream s = GetType().Assembly.GetManifestResourceStream(FullResourceName))
+            {
+                if (s == null)
+                    throw new CrystalReportsException("Caricamento del report non riuscito: risorsa " + FullResourceName + " non trovata.");
+                using (var r = new StreamReader(s))
+                    LoadText(r.ReadToEnd(), Path.GetFileNameWithoutExtension(ResourceName));
+            }
+            return true;
+        }
+    }
+
+    public class DataDefinition
+    {
+        public FormulaFieldDefinitions FormulaFields { get; } = new FormulaFieldDefinitions();
+    }
+
+    public class FormulaFieldDefinitions
+    {
+        private readonly List<FormulaFieldDefinition> fields = new List<FormulaFieldDefinition>();
+
+        /// <summary>The formula field of this name (the blank layout holds every name the code asks for).</summary>
+        public FormulaFieldDefinition this[string fieldName]
+        {
+            get
+            {
+                foreach (var f in fields)
+                    if (string.Equals(f.Name, fieldName, StringComparison.OrdinalIgnoreCase)) return f;
+                var n = new FormulaFieldDefinition(fieldName);
+                fields.Add(n);
+                return n;
+            }
+        }
+
+        internal IEnumerable<FormulaFieldDefinition> All => fields;
+    }
+
+    public class FormulaFieldDefinition
+    {
+        internal FormulaFieldDefinition(string name) { Name = name; }
+        public string Name { get; }
+        /// <summary>Formula text, e.g. 'Rel. 1.0' (a string literal).</summary>
+        public string Text { get; set; } = "";
+    }
+
+    public class Database
+    {
+        public Tables Tables { get; } = new Tables();
+    }
+
+    /// <summary>The database tables a layout reads; a placeholder layout names none.</summary>
+    public class Tables : IEnumerable<Table>
+    {
+        private readonly List<Table> tables = new List<Table>();
+        public IEnumerator<Table> GetEnumerator() => tables.GetEnumerator();
+        IEnumerator IEnumerable.GetEnumerator() => tables.GetEnumerator();
+    }
+
+    public class Table
+    {
+        public string Location { get; set; } = "";
+        public TableLogOnInfo LogOnInfo { get; private set; } = new TableLogOnInfo();
+        public void ApplyLogOnInfo(TableLogOnInfo logOnInfo) { LogOnInfo = logOnInfo; }
+    }
+
+    public class ReportDefinition
+    {
+        public Sections Sections { get; } = new Sections();
+    }
+
+    public class Sections
+    {
+        private readonly List<Section> sections = new List<Section>();
+
+        /// <summary>The section at this position (the blank layout has as many as the code asks for).</summary>
+        public Section this[int index]
+        {
+            get
+            {
+                if (index < 0) throw new ArgumentOutOfRangeException(nameof(index));
+                while (sections.Count <= index) sections.Add(new Section("Section" + (sections.Count + 1)));
+                return sections[index];
+            }
+        }
+    }
+
+    public class Section
+    {
+        internal Section(string name) { Name = name; }
+        public string Name { get; }
+    }
+
+    public class PrintOptions
+    {
+        public string PrinterName { get; set; } = "";
+        public PaperSize PaperSize { get; set; } = PaperSize.DefaultPaperSize;
+        public PaperOrientation PaperOrientation { get; set; } = PaperOrientation.DefaultPaperOrientation;
+    }
+}
