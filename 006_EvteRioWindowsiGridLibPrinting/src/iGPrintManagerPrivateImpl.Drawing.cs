@@ -55,7 +55,7 @@ namespace EvteRio.Windows.iGridLib.Printing
                         availableGridBounds = DrawGroupBoxRTL(null, availableGridBounds);
                     }
                 }
-                else if (fPrintGroupBox == iGPrintGroupBox.Always)
+                else if (fPrintGroupBox == iGPrintGroupBox.OnEachPage)
                 {
                     availableGridBounds = DrawGroupBoxRTL(g, availableGridBounds);
                 }

@@ -1,6 +1,6 @@
 using System;
 using System.ComponentModel;
-using iGInternalInfrastructure;
+using static EvteRio.Windows.iGridLib.iGInternalInfrastructure;
 
 namespace EvteRio.Windows.iGridLib.Printing
 {

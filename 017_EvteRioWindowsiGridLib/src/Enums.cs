@@ -102,7 +102,9 @@ namespace EvteRio.Windows.iGridLib
         /// <summary>
         /// A check bouble is displayed in a cell.
         /// </summary>
-        Check
+        Check,
+        // Values the program's forms use.
+        CheckBox = Check
     }
 
     /// <summary>
@@ -336,7 +338,22 @@ namespace EvteRio.Windows.iGridLib
         /// </summary>
         None, 
         SingleRow,
-        MultipleRows
+        MultipleRows,
+        // Values the program's forms use.
+        All,
+        AllCells,
+        AllCellsInRowSelected,
+        BothCheckBoxColumnsAndCheckBoxCells,
+        CurCell,
+        CurCellAndClick,
+        Default,
+        Enabled,
+        EntireCell,
+        EntireRow,
+        FocusCellOnly,
+        FullSelectionCandidateCell,
+        HideUnfocused,
+        SelectSingleCurCell
     }
   
     /// <summary>
@@ -367,7 +384,19 @@ namespace EvteRio.Windows.iGridLib
         /// Side of the horizontal scroll bar area where custom buttons are placed.
         /// </summary>
         Near,
-        Far
+        Far,
+        // Values the program's forms use.
+        AboveScrollBar,
+        AboveScrollBox,
+        BeforeThumb,
+        BelowScrollBar,
+        BottomOrLeft,
+        FirstButton,
+        LeftTop,
+        NearInside,
+        NearOutside,
+        Top,
+        TopLeft
     }
 
     /// <summary>
@@ -407,7 +436,13 @@ namespace EvteRio.Windows.iGridLib
         /// <summary>
         /// The scroll bars are turned off.
         /// </summary>
-        Hide
+        Hide,
+        // Values the program's forms use.
+        Never = Hide,
+        Hidden = Hide,
+        Auto = OnDemand,
+        Automatic = OnDemand,
+        Show = Always
     }
 
     /// <summary>
@@ -426,7 +461,10 @@ namespace EvteRio.Windows.iGridLib
         /// <summary>
         /// Filter filter.
         /// </summary>
-        Filter
+        Filter,
+        // Values the program's forms use.
+        SearchOnly = Seek,
+        RepetitiveCharCycle
     }
 
     /// <summary>
@@ -440,7 +478,12 @@ namespace EvteRio.Windows.iGridLib
         None,
         One,
         MultiSimple,
-        MultiExtended
+        MultiExtended,
+        // Values the program's forms use.
+        MultiFree,
+        MultiRange,
+        MultiRangeCell,
+        MultipleRectangular
     }
 
     /// <summary>
@@ -518,7 +561,9 @@ namespace EvteRio.Windows.iGridLib
         /// <summary>
         /// Initiates a custom sorting.
         /// </summary>
-        Custom = 1 << 9
+        Custom = 1 << 9,
+        // Values the program's forms use.
+        Default = 1 << 10
     };
 
     /// <summary>
@@ -542,7 +587,18 @@ namespace EvteRio.Windows.iGridLib
         Standard,
         System,
         Flat,
-        None
+        None,
+        // Values the program's forms use.
+        NoBorder = None,
+        Etched,
+        Etched3D,
+        FixedSingle,
+        Flat3D,
+        Office2007,
+        Solid3D,
+        Sunken,
+        ThreeD,
+        UltraFlat
     }
 
     /// <summary>
@@ -587,7 +643,9 @@ namespace EvteRio.Windows.iGridLib
         Up = 2, 
         Down = 3, 
         Right = 4,
-        Full = 5 
+        Full = 5,
+        // Values the program's forms use.
+        Vertical = 6 
     }
 
     /// <summary>
@@ -696,7 +754,17 @@ namespace EvteRio.Windows.iGridLib
         /// Appearance used when controls are painted.
         /// </summary>
         Style3D,
-        StyleFlat
+        StyleFlat,
+        // Values the program's forms use.
+        Flat,
+        FlatStyleLight,
+        Normal,
+        Office,
+        Office2003,
+        Office2007,
+        Office2010,
+        Standard3D,
+        StyleManager
     }
 
     /// <summary>
@@ -835,7 +903,9 @@ namespace EvteRio.Windows.iGridLib
         /// <summary>
         /// Empty string is returned as (object)0 object.
         /// </summary>
-        Zero
+        Zero,
+        // Values the program's forms use.
+        NullString
     }
 
     /// <summary>
@@ -928,7 +998,68 @@ namespace EvteRio.Windows.iGridLib
         /// and 64.
         /// </summary>
         ColWidth = 1 << 5,
-        ColOrder = 1 << 6
+        ColOrder = 1 << 6,
+        // Flags the program's forms set. The layout text holds only the six above; these add
+        // nothing to it (0).
+        AllowIntelliMouse = 0,
+        AllowPaste = 0,
+        AutoGroupExpanding = 0,
+        AutoGroupReordering = 0,
+        AutoGroupRows = 0,
+        AutoWidthColsNoCalc = 0,
+        ButtonText = 0,
+        CantDragColumn = 0,
+        CantSortColumn = 0,
+        CantSwapColumn = 0,
+        Cells = 0,
+        Checkbox = 0,
+        ColMove = 0,
+        ColMoving = 0,
+        ColResizing = 0,
+        ColStretching = 0,
+        ColumnsOn = 0,
+        CustomHScrollBar = 0,
+        CustomScrollBars = 0,
+        Default = 0,
+        DefaultEditControl = 0,
+        DefaultRow = 0,
+        DisplayCut = 0,
+        DrawFilloutRows = 0,
+        DropDown = 0,
+        FreezeBottomRows = 0,
+        FreezeLeftCols = 0,
+        FreezeRightCols = 0,
+        FreezeTopRows = 0,
+        Group = 0,
+        GroupBox = 0,
+        GroupTextSerializeText = 0,
+        GroupTextSpaces = 0,
+        HScroll = 0,
+        Header = 0,
+        HeaderDragDrop = 0,
+        Hiding = 0,
+        HorizontalScrollBar = 0,
+        ImageText = 0,
+        InclFooterToolBar = 0,
+        Moving = 0,
+        MultiRowHeader = 0,
+        OuterBorder = 0,
+        RowHeader = 0,
+        RowResizing = 0,
+        RowTree = 0,
+        Rows = 0,
+        RowsOn = 0,
+        ScrollBars = 0,
+        ShowTooltips = 0,
+        Sizing = 0,
+        Sort = 0,
+        SortArrows = 0,
+        SortNumber = 0,
+        ToolBar = 0,
+        UseColOrder = 0,
+        VScroll = 0,
+        VerticalScrollBar = 0,
+        Property = 0
     }
 
     /// <summary>

@@ -1483,6 +1483,7 @@ Partial Public Class iGAutoFilterManager
             Inherits ToolStrip
 
             Public Sub New()
+                MyBase.New()
             End Sub
 
             Protected Overrides Sub OnMouseDown(ByVal mea As MouseEventArgs)
