@@ -1,12 +1,12 @@
 #!/usr/bin/env bash
-# Runs every built test assembly (tests/*/bin/Debug/*.Tests.dll) with xunit.runner.console under Mono,
+# Runs the test assemblies of the solution's test projects with xunit.runner.console under Mono,
 # under Xvfb when there is no display; ends with one line 'N passed, N failed'.
 set -u
 cd "$(dirname "$0")"
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe 2>/dev/null | head -1)
 export MONO_IOMAP=all
 dlls=()
-for p in */*.Tests.*proj; do
+for p in $(grep -o 'tests\\[^"]*\.Tests\.[cv][sb]proj' ../Calriria.sln | sed 's|^tests\\||; s|\\|/|g'); do
   d=$(dirname "$p"); n=$(basename "${p%.*}")
   [ -f "$d/bin/Debug/$n.dll" ] && dlls+=("$d/bin/Debug/$n.dll")
 done

@@ -20,7 +20,7 @@ Public Class FrmAggiornamento
         ProgressBar1.Value += 2
         ProgressBar1.Value += 2
 
-        Dim UrlServer As String = "http://www.calriria.example/OBTAFEN/"
+        Dim UrlServer As String = My.Settings.UrlAggiornamento
 
         ProgressBar1.Value += 2
         Dim ApplicationPath As String = PublicVar.VarsettingsApplicazione

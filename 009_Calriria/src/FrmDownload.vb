@@ -17,7 +17,7 @@ Public Class FrmDownload
         ChiudiProcesso()
         ProgressBarX1.Value = 5
         ProgressBarX1.Value = 10
-        Dim vvLink As String = "http://www.updates.example/OBTAFEN/"
+        Dim vvLink As String = My.Settings.UrlAggiornamento
         ProgressBarX1.Value = 15
         Dim varClientAggiornamento As String = VarsettingsApplicazione
         Dim UtilityUpdate As Utility

@@ -10,6 +10,10 @@ Public Class Backup
     Private m_sPassword As String = String.Empty
     Public nomeLogicoDabase As String = ""
 
+    ''' <summary>Kind of update; the main program imports its name.</summary>
+    Public Class TipoAggiornamento
+    End Class
+
     '------------------------------------------------------------
     Public ReadOnly Property IsConnect() As Boolean
         Get

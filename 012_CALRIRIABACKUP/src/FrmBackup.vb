@@ -225,12 +225,15 @@ Public Class FrmBackup
     ' When the folder is missing it is created here; an existing folder is used as it is.
     If Not Directory.Exists(sPath) Then
       Directory.CreateDirectory(sPath)
+      ' Access control lists exist on Windows only.
+      If Environment.OSVersion.Platform = PlatformID.Win32NT Then
       Dim _Security As DirectorySecurity = Directory.GetAccessControl(sPath)
       Dim _Account As New System.Security.Principal.SecurityIdentifier(
       System.Security.Principal.WellKnownSidType.WorldSid, Nothing)
       _Security.AddAccessRule(New FileSystemAccessRule(_Account,
       FileSystemRights.FullControl,
       AccessControlType.Allow))
+      End If
     End If
 
     ' The name is appended straight to sPathBackup, so the path must end with a directory

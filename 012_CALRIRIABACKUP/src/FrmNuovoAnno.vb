@@ -171,9 +171,12 @@ Public Class FrmNuovoAnno
         If Not Directory.Exists(sSource) Then
             ' SQL Server writes the file itself, so the folder has to exist before BACKUP runs.
             Directory.CreateDirectory(sSource)
+            ' Access control lists exist on Windows only.
+            If Environment.OSVersion.Platform = PlatformID.Win32NT Then
             Dim di As System.Security.AccessControl.DirectorySecurity = System.IO.Directory.GetAccessControl(sSource)
             Dim sid As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.WorldSid, Nothing)
             di.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(sid, System.Security.AccessControl.FileSystemRights.FullControl, System.Security.AccessControl.AccessControlType.Allow))
+            End If
         End If
 
         '-----------------------------------------------------------

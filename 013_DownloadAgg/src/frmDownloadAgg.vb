@@ -11,7 +11,7 @@ Public Class frmDownloadAgg
     Private Sub frmDownloadAgg_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         'Vedi se nella cartella indicata è presente il file Ini per l'applicazione
-        If Not File.Exists(Application.StartupPath + "\ftpDownload.Ini") Then
+        If Not File.Exists(Application.StartupPath + "\FtpDownload.Ini") Then
             MsgBox("File configurazione download inesistente.Contattare assistenza", MsgBoxStyle.Critical, "Messaggio...")
             End
         End If

@@ -38,6 +38,15 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://www.calriria.example/OBTAFEN/")> _
+        Public ReadOnly Property UrlAggiornamento() As String
+            Get
+                Return CType(Me("UrlAggiornamento"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
