@@ -719,3 +719,25 @@ CREATE TABLE [GALTADEX_Tbl_MaterieSidi] (
     [CodiceMateriaMinisteriale] varchar(20) NULL,
     [SiglaDisc] varchar(20) NULL
 );
+
+-- The download flags of each agency, read and cleared by the WsAdozioni stand-in
+-- (GetSituazioneCNF_Adozioni, SetAggiornaCNF_Adozioni).
+CREATE TABLE [CNF_Adozioni] (
+    [IdAgenzia] int NOT NULL PRIMARY KEY,
+    [AggiornaProvince] bit NOT NULL DEFAULT 0,
+    [AggiornaComuni] bit NOT NULL DEFAULT 0,
+    [AggiornaTipoSprSpe] bit NOT NULL DEFAULT 0,
+    [AggiornaSediScolastiche] bit NOT NULL DEFAULT 0,
+    [AggiornaScuole] bit NOT NULL DEFAULT 0,
+    [AggiornaMappaScuola] bit NOT NULL DEFAULT 0,
+    [AggiornaEditori] bit NOT NULL DEFAULT 0,
+    [AggiornaMaterie] bit NOT NULL DEFAULT 0,
+    [AggiornaDisciplineAie] bit NOT NULL DEFAULT 0,
+    [AggiornaLibri] bit NOT NULL DEFAULT 0,
+    [AggiornaAdozioni] bit NOT NULL DEFAULT 0,
+    [AggiornaProtocollo] bit NOT NULL DEFAULT 0,
+    [AggiornaAgenziaAlnerel] bit NOT NULL DEFAULT 0,
+    [AggiornaAgenzieProvince] bit NOT NULL DEFAULT 0,
+    [AggiornaSocioAlnerel] bit NOT NULL DEFAULT 0,
+    [AggiornaSocioAgenzie] bit NOT NULL DEFAULT 0
+);
