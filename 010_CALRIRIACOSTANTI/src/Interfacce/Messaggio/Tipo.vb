@@ -49,16 +49,14 @@ Public Enum Tipo
     Attenzione
     checkBox
     YESNO
-    ' Names of the main program (ObtaFen) for the kinds above, and its own.
+    ' A kind of the main program (ObtaFen) of its own, and its names for the kinds above.
+    ConNotifica = YESNO + 1
     INFO = INFORMAZIONE
     Normale = INFORMAZIONE
     Messaggio = INFORMAZIONE
     Question = DOMANDA
-    SUCCESS = OK
-    Warning = ALLARME
-    Attenzione = ALLARME
-    Avvertenza = ALLARME
-    Avviso = ALLARME
-    ConNotifica = 6
+    SUCCESS = Successo
+    Warning = Attenzione
+    Avvertenza = Attenzione
 End Enum
 End Namespace

@@ -142,5 +142,6 @@ Public Enum Gestione
     TipoScuolaPerAgenzia
     TITOLI_SCUOLA_PRIMO_LIVELLO
     ISBN
+    Nessuno = NESSUNA
 End Enum
 End Namespace

@@ -50,28 +50,24 @@ Public Enum Eventi
     ccEventoMenuContestuale_ModificaRigheSelezionate
     ccEventoMenuContestuale_PrenotaDocente
     ' Names the main program's (ObtaFen) toolbars raise and its forms handle for the commands above.
-    ADD = NUOVO
-    Aggiungi = NUOVO
-    NuovoInserimento = NUOVO
-    Delete = CANCELLA
+    NuovoInserimento = Add
+    Delete = Cancella
     Excel = ESPORTAEXCEL
-    Close = CHIUDI
-    Esci = CHIUDI
-    exitbut_Click = CHIUDI
-    USCITA_TOOLBAR = CHIUDI
+    Close = chiudi
+    exitbut_Click = Esci
+    savebut_Click = Salva
+    USCITA_TOOLBAR = Uscita
+    Inapri = MINIMIZZA
     Minimize = MINIMIZZA
     MinimizzaTutto = MINIMIZZA
-    Salva = SALVAESCI
-    savebut_Click = SALVAESCI
-    Stampe = STAMPA
+    Stampe = Stampa
     PRIMO_RECORD_TOOLBAR = PRIMO
     RECORD_PRECEDENTE_TOOLBAR = PRECEDENTE
     RECORD_SUCCESSIVO_TOOLBAR = PROSSIMO
     ULTIMO_RECORD_TOOLBAR = ULTIMO
     Prenota_Libri = PRENOTAZIONE_LIBRI
-    ' Commands of its own: reopen (Inapri), show/hide (TOGGLE), show all (Tutti).
-    Inapri = 24
-    TOGGLE
+    ' Commands of its own: show/hide (TOGGLE), show all (Tutti).
+    TOGGLE = ccEventoMenuContestuale_PrenotaDocente + 1
     Tutti
 End Enum
 End Namespace

@@ -27,10 +27,10 @@ Public Enum Eventi
     ccEventoSelezioneRigheCambiata
     CambioSelezioneGriglia
     Cell_Value_Changed
-    ' Names of the main program (ObtaFen) for the events above.
-    OnCambioRiga = RIGA_SELEZIONATA
-    OnDoubleClick = DOPPIO_CLICK
-    DoppioClickRiga = DOPPIO_CLICK
-    XtraGridDoppioClick = DOPPIO_CLICK
+    ' Names of the main program (ObtaFen) for the events the grid raises.
+    OnCambioRiga = ccEventoFocusSuRigaGrigliaCambiato
+    OnDoubleClick = ccEventoDoppioClick
+    DoppioClickRiga = ccEventoDoppioClick
+    XtraGridDoppioClick = ccEventoDoppioClick
 End Enum
 End Namespace

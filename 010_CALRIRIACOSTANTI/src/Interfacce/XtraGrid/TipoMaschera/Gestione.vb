@@ -77,12 +77,12 @@ Public Enum Gestione
     asyncAgentiVenditaLibri
     indefinito
     nd
-    ' Names of the main program (ObtaFen): the same masks under its names, and its own.
-    ArchivioLibri = ARCHIVIO_LIBRI
-    ANAGRAFICA_DOCENTI = DOCENTI
-    MappaScuola = SUB_AGENTI_ZONARIO
-    DaAssociareScuolaInizioCiclo = SUB_AGENTI_ZONARIO_DAASSEGNARE
-    Stampe = STAMPE_MAMM
-    Ricerca_Generico
+    ' Names of the main program (ObtaFen): the grid's masks under its names, and its own.
+    ArchivioLibri = IArchivioLibri
+    ANAGRAFICA_DOCENTI = IDocenti
+    MappaScuola = ISubAgenti_Zonario
+    DaAssociareScuolaInizioCiclo = ISubAgenti_Zonario_DaAssegnare
+    Stampe = IStampeMAMM
+    Ricerca_Generico = nd + 1
 End Enum
 End Namespace
