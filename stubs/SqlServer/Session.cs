@@ -367,8 +367,10 @@ sealed partial class Session : IDisposable
         foreach (var a in _params)
         {
             var v = PgValue(a);
-            // SQL Server accepts a parameter the batch never names; PostgreSQL can't type one, so it goes as text.
-            bool used = System.Text.RegularExpressions.Regex.IsMatch(cmd.CommandText, @"\$" + ++n + @"(?![0-9])");
+            // SQL Server accepts a parameter the batch never names; PostgreSQL can't type one, so it goes as
+            // text. So does a blank string, which T-SQL stores in a number column as 0 (the prelude's casts).
+            bool used = System.Text.RegularExpressions.Regex.IsMatch(cmd.CommandText, @"\$" + ++n + @"(?![0-9])")
+                        && !(v is string sv && sv.Trim().Length == 0);
             cmd.Parameters.Add(v is byte[] ? new NpgsqlParameter { Value = v, NpgsqlDbType = NpgsqlDbType.Bytea }
                                            : new NpgsqlParameter { Value = v, NpgsqlDbType = used ? NpgsqlDbType.Unknown : NpgsqlDbType.Text });
         }

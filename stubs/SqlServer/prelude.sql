@@ -106,6 +106,16 @@ CREATE OR REPLACE FUNCTION tsql.to_int(bigint) RETURNS integer LANGUAGE sql IMMU
 CREATE OR REPLACE FUNCTION tsql.to_int(numeric) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT trunc($1)::integer';
 CREATE OR REPLACE FUNCTION tsql.to_int(double precision) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT trunc($1)::integer';
 CREATE OR REPLACE FUNCTION tsql.to_int(boolean) RETURNS integer LANGUAGE sql IMMUTABLE AS 'SELECT $1::integer';
+CREATE OR REPLACE FUNCTION tsql.to_float(text) RETURNS double precision LANGUAGE sql IMMUTABLE AS 'SELECT tsql.to_num($1)::double precision';
+-- A blank string parameter (sent as text) stored in a number column is 0, as T-SQL converts it.
+DO $$ BEGIN
+  IF NOT EXISTS (SELECT 1 FROM pg_cast WHERE castsource = 'text'::regtype AND casttarget = 'integer'::regtype) THEN
+    CREATE CAST (text AS integer) WITH FUNCTION tsql.to_int(text) AS ASSIGNMENT;
+  END IF;
+  IF NOT EXISTS (SELECT 1 FROM pg_cast WHERE castsource = 'text'::regtype AND casttarget = 'double precision'::regtype) THEN
+    CREATE CAST (text AS double precision) WITH FUNCTION tsql.to_float(text) AS ASSIGNMENT;
+  END IF;
+END $$;
 
 CREATE OR REPLACE FUNCTION tsql.date_format(integer) RETURNS text LANGUAGE sql IMMUTABLE AS $$
   SELECT CASE $1 WHEN 103 THEN 'DD/MM/YYYY' WHEN 3 THEN 'DD/MM/YY' WHEN 104 THEN 'DD.MM.YYYY' WHEN 4 THEN 'DD.MM.YY'
