@@ -4,7 +4,8 @@ Imports System.Data.SqlClient
 ''' One SQL Server connection for the backup dialogs: Connect checks the server and keeps the
 ''' connection data; ExecQuery runs a statement and fills a table of a DataSet. Databases are named
 ''' per year ("Dati_2023"): ExecQuery runs in the database of the year it is given, which is the
-''' connected one for the year of its name.
+''' connected one for the year of its name; where the server has no database for that year, it runs
+''' on master (BACKUP and RESTORE name their database themselves; a table is not found there).
 ''' </summary>
 Public Class SqlManage
 
@@ -56,7 +57,13 @@ Public Class SqlManage
         If m_sDatabase.Contains("_") Then csb.InitialCatalog = m_sDatabase.Split("_"c)(0) & "_" & iAnno.ToString("0000")
         Try
             Using cn As New SqlConnection(csb.ConnectionString)
-                cn.Open()
+                Try
+                    cn.Open()
+                Catch ex As SqlException When ex.Number = 4060
+                    csb.InitialCatalog = "master"
+                    cn.ConnectionString = csb.ConnectionString
+                    cn.Open()
+                End Try
                 Using cmd As New SqlCommand(sSql, cn)
                     ' BACKUP and RESTORE take as long as the database needs.
                     cmd.CommandTimeout = 0

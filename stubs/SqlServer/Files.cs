@@ -152,7 +152,8 @@ sealed partial class Session
     {
         var d = devices.FirstOrDefault()?.PhysicalDevice as StringLiteral
             ?? throw new TsqlError(3201, "Only BACKUP/RESTORE to or from DISK = 'file' is supported.");
-        return d.Value;
+        // A Windows path separates folders with '\' (the program, under Mono's MONO_IOMAP, names them so).
+        return d.Value.Replace('\\', '/');
     }
 
     string DataFile(string db) => Path.Combine(Program.DataDir, db + ".mdf");
