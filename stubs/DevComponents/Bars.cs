@@ -98,6 +98,7 @@ namespace DevComponents.DotNetBar
 
         public RibbonBar()
         {
+            SetStyle(ControlStyles.SupportsTransparentBackColor, true);
             _strip = new ItemStrip(Items) { Dock = DockStyle.Fill };
             Controls.Add(_strip);
             Controls.Add(_title);

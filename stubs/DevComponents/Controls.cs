@@ -380,6 +380,7 @@ namespace DevComponents.DotNetBar.Controls
     /// <summary>A line across the control, horizontal or vertical by its shape.</summary>
     public class Line : Control
     {
+        public Line() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); }
         private int _thickness = 1;
         public int Thickness { get => _thickness; set { _thickness = value; Invalidate(); } }
 

@@ -29,6 +29,7 @@ namespace DevComponents.Instrumentation
 
     public class KnobControl : Control
     {
+        public KnobControl() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); }
         private decimal _value, _min, _max = 100;
 
         public decimal Value { get => _value; set { _value = Math.Max(_min, Math.Min(_max, value)); Invalidate(); } }

@@ -40,6 +40,7 @@ namespace DevExpress.XtraBars
         internal Action Changed;
         public BarItemLink Add(BarItem item) { var l = new BarItemLink(item); base.Add(l); Changed?.Invoke(); return l; }
         public BarItemLink Add(BarItem item, bool beginGroup) { var l = Add(item); l.BeginGroup = beginGroup; return l; }
+        public BarItemLink Add(BarItem item, bool beginGroup, string keyTip, string dropDownKeyTip, bool visible) { var l = Add(item, beginGroup); l.Visible = visible; return l; }
         public void AddRange(BarItem[] items) { foreach (var i in items) Add(i); }
     }
     /// <summary>A command of a bar or ribbon; PerformClick raises ItemClick.</summary>

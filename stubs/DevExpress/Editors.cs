@@ -179,6 +179,7 @@ namespace DevExpress.XtraEditors
     /// <summary>A thin line across the control.</summary>
     public class SeparatorControl : Control, ISupportInitialize
     {
+        public SeparatorControl() { SetStyle(ControlStyles.SupportsTransparentBackColor, true); }
         void ISupportInitialize.BeginInit() { }
         void ISupportInitialize.EndInit() { }
         public Color LineColor { get; set; } = Color.Gray;
@@ -279,7 +280,7 @@ namespace DevExpress.XtraEditors
         {
             base.ApplyProperties();
             if (!(base.Properties is RepositoryItemButtonEdit p)) return;
-            base.ReadOnly = p.ReadOnly || p.TextEditStyle != TextEditStyles.Standard;
+            ((TextBox)this).ReadOnly = p.ReadOnly || p.TextEditStyle != TextEditStyles.Standard;
             foreach (var b in _buttons) { Controls.Remove(b); b.Dispose(); }
             _buttons.Clear();
             foreach (var eb in p.Buttons.Where(x => x.Visible))

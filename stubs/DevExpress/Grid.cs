@@ -1293,7 +1293,12 @@ namespace DevExpress.XtraGrid.Views.Base
         }
 
         // ---------------- groups and summaries ----------------
-        public int GroupCount => Columns.Count(c => c.GroupIndex >= 0);
+        /// <summary>Set by the designers after SortInfo: its first columns become the groups.</summary>
+        public int GroupCount
+        {
+            get => Columns.Count(c => c.GroupIndex >= 0);
+            set { for (int i = 0; i < value && i < SortInfo.Count; i++) SortInfo[i].Column.GroupIndex = i; }
+        }
         public void ExpandAllGroups() { }
         public void CollapseAllGroups() { }
         internal object ComputeSummary(GridSummaryItem item)

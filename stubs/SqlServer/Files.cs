@@ -255,7 +255,7 @@ sealed partial class Session
         if (db.Equals(Database, StringComparison.OrdinalIgnoreCase)) throw new TsqlError(3703, $"Cannot detach the database '{db}' because it is currently in use.");
         DumpTo(db, DataFile(db));
         Sql($"DROP SCHEMA IF EXISTS {Translator.Q(db)} CASCADE");
-        Sql("DELETE FROM tsql.databases WHERE name = $1::tsql.citext", db);
+        Sql("DELETE FROM tsql.databases WHERE name OPERATOR(tsql.=) $1::tsql.citext", db);
         Catalog.Invalidate();
         r.Done(0, 0, 0);
     }

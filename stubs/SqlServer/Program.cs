@@ -63,7 +63,7 @@ static class Program
         foreach (var db in new[] { "master", "tempdb", "model", "msdb" })
         {
             new NpgsqlCommand($"CREATE SCHEMA IF NOT EXISTS {Translator.Q(db)}", pg).ExecuteNonQuery();
-            using var ins = new NpgsqlCommand("INSERT INTO tsql.databases (name) SELECT $1 WHERE NOT EXISTS (SELECT 1 FROM tsql.databases WHERE name = $1::tsql.citext)", pg);
+            using var ins = new NpgsqlCommand("INSERT INTO tsql.databases (name) SELECT $1 WHERE NOT EXISTS (SELECT 1 FROM tsql.databases WHERE name OPERATOR(tsql.=) $1::tsql.citext)", pg);
             ins.Parameters.Add(new NpgsqlParameter { Value = db });
             ins.ExecuteNonQuery();
         }

@@ -68,7 +68,7 @@ sealed partial class Session : IDisposable
         return v is DBNull ? null : v;
     }
 
-    string DatabaseName(string name) => (string)Scalar("SELECT name::text FROM tsql.databases WHERE name = $1::tsql.citext", name);
+    string DatabaseName(string name) => (string)Scalar("SELECT name::text FROM tsql.databases WHERE name OPERATOR(tsql.=) $1::tsql.citext", name);
 
     void SetDatabase(string name)
     {
@@ -283,7 +283,7 @@ sealed partial class Session : IDisposable
             case AlterProcedureStatement ap: SaveProcedure(ap, true); r.Done(0, 0, 0); return;
             case DropProcedureStatement dp:
                 foreach (var o in dp.Objects)
-                    if (Sql("DELETE FROM tsql.procedures WHERE schema_name = current_schema() AND name = $1::tsql.citext", o.BaseIdentifier.Value) == 0 && !dp.IsIfExists)
+                    if (Sql("DELETE FROM tsql.procedures WHERE schema_name = current_schema() AND name OPERATOR(tsql.=) $1::tsql.citext", o.BaseIdentifier.Value) == 0 && !dp.IsIfExists)
                         throw new TsqlError(3701, $"Cannot drop the procedure '{o.BaseIdentifier.Value}', because it does not exist or you do not have permission.", 11);
                 r.Done(0, 0, 0);
                 return;
@@ -522,7 +522,7 @@ sealed partial class Session : IDisposable
         if (db.Equals(Database, StringComparison.OrdinalIgnoreCase))
             throw new TsqlError(3702, $"Cannot drop database \"{db}\" because it is currently in use.");
         Sql($"DROP SCHEMA IF EXISTS {Translator.Q(db)} CASCADE");
-        Sql("DELETE FROM tsql.databases WHERE name = $1::tsql.citext", db);
+        Sql("DELETE FROM tsql.databases WHERE name OPERATOR(tsql.=) $1::tsql.citext", db);
         Catalog.Invalidate();
     }
 
@@ -575,7 +575,7 @@ sealed partial class Session : IDisposable
         var body = _batchText.Substring(p.StatementList.StartOffset, p.StatementList.FragmentLength);
         var names = p.Parameters.Select(x => x.VariableName.Value).ToArray();
         var defaults = p.Parameters.Select(x => x.Value == null ? null : Convert.ToString(Literal(x.Value), System.Globalization.CultureInfo.InvariantCulture)).ToArray();
-        if (!replace && Scalar("SELECT 1 FROM tsql.procedures WHERE schema_name = current_schema() AND name = $1::tsql.citext", name) != null)
+        if (!replace && Scalar("SELECT 1 FROM tsql.procedures WHERE schema_name = current_schema() AND name OPERATOR(tsql.=) $1::tsql.citext", name) != null)
             throw new TsqlError(2714, $"There is already an object named '{name}' in the database.");
         Sql("INSERT INTO tsql.procedures VALUES (current_schema(), $1, $2, $3, $4) ON CONFLICT (schema_name, name) DO UPDATE SET params = excluded.params, defaults = excluded.defaults, body = excluded.body",
             name, names, defaults, body);
@@ -586,7 +586,7 @@ sealed partial class Session : IDisposable
     void RunProcedure(string name, List<Arg> args, Reply r)
     {
         string body = null; string[] names = null, defaults = null;
-        using (var cmd = new NpgsqlCommand("SELECT body, params, defaults FROM tsql.procedures WHERE schema_name = current_schema() AND name = $1::tsql.citext", Pg))
+        using (var cmd = new NpgsqlCommand("SELECT body, params, defaults FROM tsql.procedures WHERE schema_name = current_schema() AND name OPERATOR(tsql.=) $1::tsql.citext", Pg))
         {
             cmd.Parameters.Add(new NpgsqlParameter { Value = name });
             using var rd = cmd.ExecuteReader();

@@ -17,6 +17,8 @@ namespace EvteRio.Windows.iGridLib
         public object AuxValue;
         public int ImageIndex = -1;
         public bool Selected;
+        /// <summary>The span the code sets; the stand-in's painter draws each cell on its own.</summary>
+        public int SpanRows = 1, SpanCols = 1;
         /// <summary>A style shared with other cells (iGCell.Style).</summary>
         public iGCellStyle Style;
         /// <summary>Values set directly on this cell (iGCell.ForeColor and the like); made on first use.</summary>

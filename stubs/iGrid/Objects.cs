@@ -134,9 +134,9 @@ namespace EvteRio.Windows.iGridLib
         public iGCellTypeFlags EffectiveTypeFlags { get { return fGrid.EffectiveTypeFlags(fData); } }
         public Color EffectiveBackColor { get { return fGrid.EffectiveBackColor(fData); } }
 
-        // The stand-in merges no cells: each cell is its own span root.
-        public int SpanRows { get { return 1; } }
-        public int SpanCols { get { return 1; } }
+        // The stand-in keeps the span it is given but merges no cells: each cell is its own span root.
+        public int SpanRows { get { return fData.SpanRows; } set { fData.SpanRows = value; } }
+        public int SpanCols { get { return fData.SpanCols; } set { fData.SpanCols = value; } }
         public iGCell SpanRoot { get { return this; } }
     }
 
