@@ -386,6 +386,7 @@ namespace CALRIRIA.ORDINI.FORM
             switch (sCommand)
             {
                 case Eventi.Cell_Value_Changed:
+                case Eventi.ccEventoFocusSuRigaGrigliaCambiato:
                     SelezionaRiga();
                     break;
                 default:

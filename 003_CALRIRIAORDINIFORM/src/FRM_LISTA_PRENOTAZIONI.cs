@@ -497,6 +497,7 @@ namespace CALRIRIA.ORDINI.FORM
             {
 
                 case Eventi.CambioSelezioneGriglia:
+                case Eventi.ccEventoFocusSuRigaGrigliaCambiato:
                     SelezionaRiga();
                     break;
             }

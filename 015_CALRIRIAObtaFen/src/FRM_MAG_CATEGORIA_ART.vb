@@ -64,7 +64,7 @@ Public Class FRM_MAG_CATEGORIA_ART
     End Sub
 
     '*************************************************************************************** SEZIONE TOOL BAR
-    Private Sub utoolBar_RequestCommand(ByVal sender As Object, ByVal sCommand As ToolBar.Eventi, ByVal e As System.EventArgs) Handles utoolBar.RequestCommand
+    Private Sub utoolBar_RequestCommand(ByVal sender As Object, ByVal sCommand As COSTANTI.Interfacce.ToolBar.Eventi, ByVal e As System.EventArgs) Handles utoolBar.RequestCommand
         Select Case sCommand
             Case CALRIRIA.COSTANTI.Interfacce.ToolBar.Eventi.Esci
                 _Esito = False

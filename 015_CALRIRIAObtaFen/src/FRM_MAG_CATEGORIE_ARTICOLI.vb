@@ -59,7 +59,7 @@ Public Class FRM_MAG_CATEGORIE_ARTICOLI
     End Sub
 
     Private Sub CaricaDatiGriglia()
-        ugriglia.Indice = [Interfacce].TipoTabelle.Gestione.ARCHIVIO_CATEGORIE
+        ugriglia.SetInterfaccia(-1) = [Interfacce].TipoTabelle.Gestione.ARCHIVIO_CATEGORIE
         Threading.Thread.Sleep(150)
 
     End Sub

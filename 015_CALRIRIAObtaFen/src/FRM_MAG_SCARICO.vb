@@ -186,7 +186,7 @@ Public Class FRM_MAG_SCARICO
 
         Dim objLoc As Point = New Point()
         Dim objSize As Size = New Size()
-        URicerca(idt) = iTipoInterfaccia
+        URicerca.SetInterfaccia(idt) = iTipoInterfaccia
         ' Only the subject-search kinds set a position and size; any other kind keeps the Point
         ' and Size built above.
         Select Case iTipoInterfaccia

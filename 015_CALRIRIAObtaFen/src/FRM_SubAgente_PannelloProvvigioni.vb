@@ -114,7 +114,7 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
 
             Case TipoTabelle.Gestione.Filtra_per_SubAgenti
 
-                URicerche._OggettoRicerca(DATI.AgenzieSubAgenti._DtSubAgentiConZonario) = iTipoRicerca
+                URicerche.SetInterfaccia(DATI.AgenzieSubAgenti._DtSubAgentiConZonario) = iTipoRicerca
 
                 P.X = txtCodSubAgenzia.Location.X
                 P.Y = txtCodSubAgenzia.Location.Y
@@ -130,7 +130,7 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
 
 
                 ' The postcode search uses the same table of sub-agents with a zone.
-                URicerche._OggettoRicerca(DATI.AgenzieSubAgenti._DtSubAgentiConZonario) = iTipoRicerca
+                URicerche.SetInterfaccia(DATI.AgenzieSubAgenti._DtSubAgentiConZonario) = iTipoRicerca
 
                 P.X = txtCodSubAgenzia.Location.X
                 P.Y = txtCodSubAgenzia.Location.Y
@@ -147,7 +147,7 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
                 Dim T As New CALRIRIA.DATABASE.Mapping.DATI.TBL.TBL_ADOZIONI
                 Dim Dt As DataTable = T._GetDisciplineAdottate_X_Prov("", "", "", _GenericError)
 
-                URicerche._OggettoRicerca(Dt) = iTipoRicerca
+                URicerche.SetInterfaccia(Dt) = iTipoRicerca
 
                 P.X = txtCodSubAgenzia.Location.X
                 P.Y = txtCodSubAgenzia.Location.Y
@@ -158,7 +158,7 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
 
             Case TipoTabelle.Gestione.Filtra_per_ProvinceFiltratePerAgenzia
 
-                URicerche._OggettoRicerca(DATI.AgenzieProvincia._DtAgenzieProvinceElencoDistint) = iTipoRicerca
+                URicerche.SetInterfaccia(DATI.AgenzieProvincia._DtAgenzieProvinceElencoDistint) = iTipoRicerca
 
                 P.X = txtCodSubAgenzia.Location.X
                 P.Y = txtCodSubAgenzia.Location.Y
@@ -169,7 +169,7 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
 
             Case TipoTabelle.Gestione.Filtra_per_EditoreAgenzie
 
-                URicerche._OggettoRicerca(DATI.Editori._DtElencoEditoriAgenzieProvince) = iTipoRicerca
+                URicerche.SetInterfaccia(DATI.Editori._DtElencoEditoriAgenzieProvince) = iTipoRicerca
 
                 P.X = txtCodSubAgenzia.Location.X
                 P.Y = txtCodSubAgenzia.Location.Y
@@ -186,7 +186,7 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
                     CARICAMENTODATI.TipiScuola.CaricaDatiAgenzia()
                 End If
 
-                URicerche._OggettoRicerca(DATI.TipiScuola._DttTipiScuolaAgenzia) = iTipoRicerca
+                URicerche.SetInterfaccia(DATI.TipiScuola._DttTipiScuolaAgenzia) = iTipoRicerca
 
                 P.X = txtCodSubAgenzia.Location.X
                 P.Y = txtCodSubAgenzia.Location.Y
@@ -202,7 +202,7 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
                     CARICAMENTODATI.Libri.CaricaLibriAgenziaProvincia()
                 End If
 
-                URicerche._OggettoRicerca(DATI.CodIsbn._DtCodIsbnAgenzieProvince) = iTipoRicerca
+                URicerche.SetInterfaccia(DATI.CodIsbn._DtCodIsbnAgenzieProvince) = iTipoRicerca
 
                 P.X = txtCodSubAgenzia.Location.X
                 P.Y = txtCodSubAgenzia.Location.Y

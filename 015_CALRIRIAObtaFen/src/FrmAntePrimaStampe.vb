@@ -372,7 +372,7 @@ Public Class FrmAntePrimaStampe
         If Not ReadWriteUtility.MyFile.ControllaSeEsisteFile(NomeRpt) Then
             '' Chiedo se si desidera far partire il dawnload 
             Dim RispostaMessaggio As DialogResult = MessageBox.Show("Attenzione !!! " + ControlChars.CrLf + "Il File di stampa richiesto non è installato sulla vostra macchina " + ControlChars.CrLf + "si desidera scaricarlo ?", "File di Stampa Mancante", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-            If RispostaMessaggio = Windows.Forms.DialogResult.No Then
+            If RispostaMessaggio = System.Windows.Forms.DialogResult.No Then
                 MessageBox.Show("Si è scelto di non scaricare il file ... L'elaborazione verrà interrotta", "Elaborazione interrotta", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Me.Dispose()
                 Me.Close()
@@ -420,7 +420,7 @@ Public Class FrmAntePrimaStampe
             If Not ReadWriteUtility.MyFile.ControllaSeEsisteFile(NomeSubReport) Then
                 '' Chiedo se si desidera far partire il dawnload 
                 Dim RispostaMessaggio As DialogResult = MessageBox.Show("Attenzione !!! " + ControlChars.CrLf + "Il File di Sub-stampa richiesto non è installato sulla vostra macchina " + ControlChars.CrLf + "si desidera scaricarlo ?", "File di Stampa Mancante", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-                If RispostaMessaggio = Windows.Forms.DialogResult.No Then
+                If RispostaMessaggio = System.Windows.Forms.DialogResult.No Then
                     MessageBox.Show("Si è scelto di non scaricare il file ... L'elaborazione verrà interrotta", "Elaborazione interrotta", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Me.Dispose()
                     Me.Close()
@@ -456,7 +456,7 @@ Public Class FrmAntePrimaStampe
             If Not ReadWriteUtility.MyFile.ControllaSeEsisteFile(NomeSubReportSub) Then
                 '' Chiedo se si desidera far partire il dawnload 
                 Dim RispostaMessaggio As DialogResult = MessageBox.Show("Attenzione !!! " + ControlChars.CrLf + "Il File di Sub-stampa richiesto non è installato sulla vostra macchina " + ControlChars.CrLf + "si desidera scaricarlo ?", "File di Stampa Mancante", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-                If RispostaMessaggio = Windows.Forms.DialogResult.No Then
+                If RispostaMessaggio = System.Windows.Forms.DialogResult.No Then
                     MessageBox.Show("Si è scelto di non scaricare il file ... L'elaborazione verrà interrotta", "Elaborazione interrotta", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Me.Dispose()
                     Me.Close()
@@ -631,7 +631,7 @@ Public Class FrmAntePrimaStampe
             If _NomeStampante Is Nothing OrElse (_NomeStampante.Length = 0 AndAlso Not _FlagPDF) Then
                 Dim PrintDialog1 As New PrintDialog
                 PrintDialog1.UseEXDialog = True
-                If PrintDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                If PrintDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     _NomeStampante = PrintDialog1.PrinterSettings.PrinterName
                 Else
                     Exit Sub

@@ -21,13 +21,11 @@ Public Class FrmArchivioBase
     Private Sub FrmArchivioBase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Errori._GenericError = ""
 
-        ' Any other type keeps the designer title "Form1"; SediAgenzie shares the Agenzie title.
+        ' Any other type keeps the designer title "Form1".
         Select Case _TipoInterfaccia
-            Case Interfacce.XtraGrid.TipoMaschera.Gestione.Agenzie
+            Case Interfacce.XtraGrid.TipoMaschera.Gestione.IAgenzieAlnerel
                 Me.Text = " Archivio Agenzie Alnerel"
-            Case Interfacce.XtraGrid.TipoMaschera.Gestione.SediAgenzie
-                Me.Text = " Archivio Agenzie Alnerel"
-            Case Interfacce.XtraGrid.TipoMaschera.Gestione.Editori
+            Case Interfacce.XtraGrid.TipoMaschera.Gestione.IArchivioEditori
                 Me.Text = " Archivio Editori"
         End Select
     End Sub

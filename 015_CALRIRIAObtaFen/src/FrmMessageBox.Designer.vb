@@ -89,7 +89,7 @@ Partial Class FrmMessageBox
         '
         'ImgListMSGBOX
         '
-        Me.ImgListMSGBOX.ImageStream = CType(resources.GetObject("ImgListMSGBOX.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.ImgListMSGBOX.Images.AddRange(Global.CALRIRIA.ObtaFen.My.Resources.Resources.ImmaginiVuote(3))
         Me.ImgListMSGBOX.TransparentColor = System.Drawing.Color.Transparent
         Me.ImgListMSGBOX.Images.SetKeyName(0, "Info-64.png")
         Me.ImgListMSGBOX.Images.SetKeyName(1, "Help-64.png")

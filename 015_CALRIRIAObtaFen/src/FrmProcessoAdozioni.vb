@@ -185,7 +185,7 @@ Public Class FrmProcessoAdozioni
                     Application.DoEvents()
                     ' The archive is removed once extracted. The CSV files stay until the reload
                     ' steps below have run.
-                    File.Delete(PathFileTemp & NomeFileZip)
+                    System.IO.File.Delete(PathFileTemp & NomeFileZip)
 
                     ksTotale.Value = 11
                     lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Dati Ricevuti"
@@ -833,7 +833,7 @@ Public Class FrmProcessoAdozioni
 
                     DataFine = Now
 
-                    UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "Operazione terminata", DataInizio & " - " & DataFine, COSTANTI.Interfacce.Messaggio.Tipo.SUCCESS)
+                    CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "Operazione terminata", DataInizio & " - " & DataFine, COSTANTI.Interfacce.Messaggio.Tipo.Successo)
 
                     ' These worker flags are cleared only on the success path. The early exits
                     ' leave them as they were.

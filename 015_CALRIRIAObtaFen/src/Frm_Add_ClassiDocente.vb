@@ -98,7 +98,7 @@ Public Class Frm_Add_ClassiDocente
 
         IGridMappa.Focus()
         If IGridMappa.Rows.Count > 0 Then
-            Application.DoEvents()
+            System.Windows.Forms.Application.DoEvents()
             Dim iColSeleziona As Integer = IGridMappa.Cols().Item("Sel").Index
             'seleziono la prima riga
             IGridMappa.Rows(1).Selected = True

@@ -119,7 +119,7 @@ Partial Public Class Frm_Adozioni_Visualizza
         Select Case iTipoRicerca
 
             Case Gestione.TipiScuola
-                Me.URicerche.Item(DATI.TipiScuola._DttTipiScuola) = iTipoRicerca
+                Me.URicerche.SetInterfaccia(DATI.TipiScuola._DttTipiScuola) = iTipoRicerca
                 iPoint.X = Me.PanelFiltriRicerca.Location.X
                 iPoint.Y = Me.PanelFiltriRicerca.Location.Y
 
@@ -139,7 +139,7 @@ Partial Public Class Frm_Adozioni_Visualizza
                     End If
 
                 End If
-                Me.URicerche.Item(DATI.AgenzieSubAgenti._DtSubAgentiConZonario) = iTipoRicerca
+                Me.URicerche.SetInterfaccia(DATI.AgenzieSubAgenti._DtSubAgentiConZonario) = iTipoRicerca
                 iPoint.X = Me.PanelFiltriRicerca.Location.X
                 iPoint.Y = Me.PanelFiltriRicerca.Location.Y
 

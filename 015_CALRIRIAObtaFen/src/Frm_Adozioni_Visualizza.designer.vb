@@ -606,7 +606,7 @@ Partial Class Frm_Adozioni_Visualizza
         '
         'ImageListGriglia
         '
-        Me.ImageListGriglia.ImageStream = CType(resources.GetObject("ImageListGriglia.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.ImageListGriglia.Images.AddRange(Global.CALRIRIA.ObtaFen.My.Resources.Resources.ImmaginiVuote(6))
         Me.ImageListGriglia.TransparentColor = System.Drawing.Color.Transparent
         Me.ImageListGriglia.Images.SetKeyName(0, "Circled Up 2-16.png")
         Me.ImageListGriglia.Images.SetKeyName(1, "Circled Down 2-16.png")

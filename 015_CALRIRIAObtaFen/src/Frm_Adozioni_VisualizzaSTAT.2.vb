@@ -35,7 +35,7 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT
     Private WithEvents igC_Checked_enable As EvteRio.Windows.iGridLib.iGCellStyleDesign
     Private WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
     Private WithEvents LabelX2 As DevComponents.DotNetBar.LabelX
-    Private WithEvents ù As DevComponents.DotNetBar.PanelEx
+    Private WithEvents PanelEx2 As DevComponents.DotNetBar.PanelEx
     Private WithEvents CK_SU As DevComponents.DotNetBar.Controls.CheckBoxX
     Private WithEvents CK_EE As DevComponents.DotNetBar.Controls.CheckBoxX
     Private WithEvents CK_MM As DevComponents.DotNetBar.Controls.CheckBoxX

@@ -9,7 +9,7 @@ Partial Public Class Frm_Anagrafica_Add
     Private WithEvents LabelX15 As DevComponents.DotNetBar.LabelX
     Private WithEvents ButtonDel_TutteLeClassi As DevComponents.DotNetBar.ButtonX
 
-    Private _Esito As Boolean = False
+    Friend _Esito As Boolean = False
 
     Private _inLoading As Boolean = True
     Private _idComuneSelezionato As Integer = -1
@@ -250,7 +250,7 @@ Partial Public Class Frm_Anagrafica_Add
 
     End Sub
     Private Sub ValidaComboPresidenza()
-        Dim xDrSede As DataRow = UTILITY.CLASSI.DEVEXPRESS.UtilityDEVExpress.GetLookUpDataRow(SLE_Presidenza)
+        Dim xDrSede As DataRow = CALRIRIA.UTILITY.CLASSI.DEVEXPRESS.UtilityDEVExpress.GetLookUpDataRow(SLE_Presidenza)
         _IdxSocio = ""
         InfoDataTable.DATI.SediScolatistiche._DwSediScolastiche.RowFilter = ""
         ' This filters the shared sede view in place, with single quotes doubled for the filter

@@ -467,7 +467,7 @@ Partial Class Frm_Anagrafica_Docenti
         '
         'ImageListGriglia
         '
-        Me.ImageListGriglia.ImageStream = CType(resources.GetObject("ImageListGriglia.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.ImageListGriglia.Images.AddRange(Global.CALRIRIA.ObtaFen.My.Resources.Resources.ImmaginiVuote(4))
         Me.ImageListGriglia.TransparentColor = System.Drawing.Color.Transparent
         Me.ImageListGriglia.Images.SetKeyName(0, "Circled Up 2-16.png")
         Me.ImageListGriglia.Images.SetKeyName(1, "Circled Down 2-16.png")

@@ -74,7 +74,7 @@ Public Class Frm_Anagrafica_Docenti
         Dim indexrow() As Integer = uGrigliaDocenti.GetSelectedRows
 
         If indexrow.Length = 0 Then
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "E' Necessario Selezionare almeno un Docente", COSTANTI.Interfacce.Messaggio.Tipo.OK)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "E' Necessario Selezionare almeno un Docente", COSTANTI.Interfacce.Messaggio.Tipo.Successo)
             Exit Sub
         End If
 
@@ -92,7 +92,7 @@ Public Class Frm_Anagrafica_Docenti
         Dim indexrow() = uGrigliaDocenti.GetSelectedRows
 
         If indexrow.Length = 0 Then
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "E' Necessario Selezionare almeno un Docente", COSTANTI.Interfacce.Messaggio.Tipo.OK)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "E' Necessario Selezionare almeno un Docente", COSTANTI.Interfacce.Messaggio.Tipo.Successo)
             Exit Sub
         End If
 
@@ -100,7 +100,7 @@ Public Class Frm_Anagrafica_Docenti
         CaricaMappaDocente(iCodiceDocente)
 
         If indexrow.Length > 1 Then
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "E' possibile selezionare una riga per volta per l'operazione di modifica ", COSTANTI.Interfacce.Messaggio.Tipo.OK)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "E' possibile selezionare una riga per volta per l'operazione di modifica ", COSTANTI.Interfacce.Messaggio.Tipo.Successo)
             Exit Sub
         End If
 
@@ -161,7 +161,7 @@ Public Class Frm_Anagrafica_Docenti
         Dim cDocenteOrario As New DATABASE.Mapping.DATI.TBL.TBL_DOCENTEORARIO
 
         Dim cDocente As New DATABASE.Mapping.DATI.TBL.TBL_DOCENTE
-        Dim SedeScolastica As New DATABASE.Mapping.DATI.TBL.TBL_SediScolastiche(iCodSede, CALRIRIA.STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale, CALRIRIA.DATABASE.Errori._GenericError)
+        Dim SedeScolastica As New DATABASE.Mapping.DATI.TBL.TBL_SediScolastiche(iCodSede, CALRIRIA.STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale, Errori._GenericError)
         Dim ISAlnerel As Boolean = SedeScolastica.xAlnerel
         Dim Clientecode As String = SedeScolastica.xSocio
 
@@ -219,7 +219,7 @@ Public Class Frm_Anagrafica_Docenti
         Dim indexrow = uGrigliaDocenti.GetSelectedRows
 
         If indexrow.Length = 0 Then
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "E' Necessario Selezionare almeno un Docente Da CAncellare", COSTANTI.Interfacce.Messaggio.Tipo.OK)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "E' Necessario Selezionare almeno un Docente Da CAncellare", COSTANTI.Interfacce.Messaggio.Tipo.Successo)
             Exit Sub
         End If
 
@@ -260,7 +260,7 @@ Public Class Frm_Anagrafica_Docenti
         Dim indexrow() = uGrigliaDocenti.GetSelectedRows
 
         If indexrow.Length = 0 Then
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "E' Necessario Selezionare almeno un Docente Da CAncellare", COSTANTI.Interfacce.Messaggio.Tipo.OK)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "E' Necessario Selezionare almeno un Docente Da CAncellare", COSTANTI.Interfacce.Messaggio.Tipo.Successo)
             Return False
         End If
 
@@ -283,7 +283,7 @@ Public Class Frm_Anagrafica_Docenti
         Dim cDocente As New DATABASE.Mapping.DATI.TBL.TBL_DOCENTE
         Dim EliminatoDocentemappa As Boolean = False
         Dim EliminatodaStruttureLocali As Boolean = False
-        Dim SedeScolastica As New DATABASE.Mapping.DATI.TBL.TBL_SediScolastiche(CodSede, CALRIRIA.STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale, CALRIRIA.DATABASE.Errori._GenericError)
+        Dim SedeScolastica As New DATABASE.Mapping.DATI.TBL.TBL_SediScolastiche(CodSede, CALRIRIA.STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale, Errori._GenericError)
         Dim ISAlnerel As Boolean = SedeScolastica.xAlnerel
         Dim Clientecode As String = SedeScolastica.xSocio
 

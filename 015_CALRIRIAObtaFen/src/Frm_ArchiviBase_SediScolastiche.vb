@@ -63,7 +63,7 @@ Public Class Frm_ArchiviBase_SediScolastiche
     Private Sub CaricaDatiGriglia()
         Dim IdGriglia As Integer = 1
         Dim iErrore As String = ""
-        CALRIRIA.CARICAMENTODATI.SediScolatistiche.CaricaSediScolastiche(iErrore)
+        CALRIRIA.CARICAMENTODATI.SediScolatiche.CaricaSediScolastiche(iErrore)
         ' A load error is shown but the grid is still filled from whatever the shared table holds.
         If iErrore.Trim.Length > 0 Then MessageBox.Show(iErrore)
         Dim idtSedi As DataTable = CALRIRIA.STRUTTURE.InfoDataTable.DATI.SediScolatistiche._DtSediScolastiche
@@ -112,7 +112,7 @@ Public Class Frm_ArchiviBase_SediScolastiche
     Private Sub BindPlessi(ByVal iCodiceSede As String, ByVal indiceGriglia As Integer)
         '//1 Carica la lista dei Plessi associata allo istituto.
         Me.UGrigliaPlessi.SetIdentificatoreRiferimento = iCodiceSede
-        Me.UGrigliaPlessi.Item(indiceGriglia) = TipoTabelle.Gestione.Plessi
+        Me.UGrigliaPlessi.SetInterfaccia(indiceGriglia) = TipoTabelle.Gestione.Plessi
     End Sub
     ''' <summary>
     ''' The offline banner counts every teacher with isOVHUpdated=0 and xAlnerel=1 across all
@@ -120,7 +120,7 @@ Public Class Frm_ArchiviBase_SediScolastiche
     ''' </summary>
     Private Sub BindDocenti(ByVal iCodiceScuola As String, ByVal iindiceGriglia As Integer)
         Me.uGrigliaDocenti.SetIdentificatoreRiferimento = iCodiceScuola
-        Me.uGrigliaDocenti.Item(iindiceGriglia) = TipoTabelle.Gestione.Docenti
+        Me.uGrigliaDocenti.SetInterfaccia(iindiceGriglia) = TipoTabelle.Gestione.Docenti
         Dim iDocente As New DATABASE.Mapping.DATI.TBL.TBL_DOCENTE
         Errori._GenericError = ""
         Dim dt As DataTable = iDocente._GetParametrico(" Count(*) ", " isOVHUpdated=0 and xAlnerel=1", "", "", Errori._GenericError)
@@ -133,11 +133,11 @@ Public Class Frm_ArchiviBase_SediScolastiche
             Label_ALARM.Text = "CI SONO " & dt.Rows(0).Item(0) & " DOCENTI INSERITI OFF LINE<br/>" & "CLICCA SUL BANNER PER AVVIARE L'ARCHIVIAZIONE SUL SERVER REMOTO"
         End If
         ' DoEvents lets the banner repaint before the caller closes the wait form.
-        Application.DoEvents()
+        System.Windows.Forms.Application.DoEvents()
     End Sub
     Private Sub PreBindElencoLibri(ByVal iCodiceScuola As String)
         Errori._GenericError = ""
-        Dim iDtLibri As DataTable = CALRIRIA.DATABASE.Mapping.DATI.InfoAdozioni._cAdozioni._GetElencoLibriAdozioniByCodScuola(iCodiceScuola, False, "", Errori._GenericError)
+        Dim iDtLibri As DataTable = InfoAdozioni._cAdozioni._GetElencoLibriAdozioniByCodScuola(iCodiceScuola, False, "", Errori._GenericError)
         iDwAdozioniLibri = iDtLibri.AsDataView
     End Sub
     Private Sub AggiungiColonna_GrigliaMappa(ByRef idt As DataTable)
@@ -1008,7 +1008,7 @@ Public Class Frm_ArchiviBase_SediScolastiche
     ''' </summary>
     Private Sub Label_ALARM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label_ALARM.Click
         Try
-            If My.Computer.Network.Ping(CALRIRIA.STRUTTURE.OVHServer.IndirizzoPing) = False Then
+            If My.Computer.Network.Ping(OVHServer.IndirizzoPing) = False Then
                 CalririaMessageBox.ShowAllarme("Attenzione", "Operazione Non possibile ... <b>ASSENZA DI CONNESSIONE</b>")
                 Exit Sub
             End If
@@ -1041,26 +1041,26 @@ Public Class Frm_ArchiviBase_SediScolastiche
         SelezionaRiga(0)
         Me.uGrigliaDocenti.VaiPrimaRiga()
     End Sub
-    Private Sub uToolBar_RequestCommand(sender As Object, sCommand As ToolBar.Eventi, e As EventArgs) Handles uToolBar.RequestCommand
+    Private Sub uToolBar_RequestCommand(sender As Object, sCommand As COSTANTI.Interfacce.ToolBar.Eventi, e As EventArgs) Handles uToolBar.RequestCommand
         Select Case sCommand
-            Case ToolBar.Eventi.Tutti
-            Case ToolBar.Eventi.Esci
+            Case COSTANTI.Interfacce.ToolBar.Eventi.Tutti
+            Case COSTANTI.Interfacce.ToolBar.Eventi.Esci
                 ' Dispose follows Close so the form's components are released at once.
                 Me.Close()
                 Me.Dispose()
-            Case ToolBar.Eventi.MinimizzaTutto
+            Case COSTANTI.Interfacce.ToolBar.Eventi.MinimizzaTutto
 
                 Me.WindowState = FormWindowState.Minimized
-            Case ToolBar.Eventi.Nuovo
-            Case ToolBar.Eventi.Modifica
+            Case COSTANTI.Interfacce.ToolBar.Eventi.Nuovo
+            Case COSTANTI.Interfacce.ToolBar.Eventi.Modifica
                 If ucgriglia.GetRigaSelezionata Is Nothing Then
                     CalririaMessageBox.ShowInformazione("Attenzione", "Selezionare riga da modificare")
                     Exit Sub
                 End If
                 Dim iCodSede As String = ucgriglia.GetRigaSelezionata.Cells("codsede").Value.ToString
                 ModificaRiga(iCodSede)
-            Case ToolBar.Eventi.Cancella
-            Case ToolBar.Eventi.Stampe
+            Case COSTANTI.Interfacce.ToolBar.Eventi.Cancella
+            Case COSTANTI.Interfacce.ToolBar.Eventi.Stampe
                 ' The print menu item carries a DataRowView in Tag with tipoStampa, Azione and
                 ' NomeReport. Only the "STAMPA" action is handled.
                 Dim tag As DataRowView = sender.tag
@@ -1135,7 +1135,7 @@ Public Class Frm_ArchiviBase_SediScolastiche
             Labelinfo.BackgroundStyle.BorderTopColor = Color.Red
         End If
         ' DoEvents lets the new colours paint before the blocking reload.
-        Application.DoEvents()
+        System.Windows.Forms.Application.DoEvents()
         CaricaDatiGriglia()
 
     End Sub

@@ -27,7 +27,7 @@ Partial Public Class Frm_MAG_CARICO
     Private _InLoading As Boolean = True
     Private _IdTestata As Integer = -1
     Private _cMovimenti As MAG_MOVIMENTI_MAG = New MAG_MOVIMENTI_MAG()
-    Private _Esito As Boolean = False
+    Friend _Esito As Boolean = False
 #End Region
 
 #Region "Costruttore"
@@ -39,8 +39,8 @@ Partial Public Class Frm_MAG_CARICO
         _TipoOperazione = itipoOperazione
         ' Each movement table gets its own GetSchemaSQL call. Rows of _DtMovimentoCARICO are
         ' addressed by grid row index in RicalcolaRiga.
-        _DtMovimentoCARICO = _cMovimenti.GetSchemaSQL(STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale, ErroriDb.Errori._GenericError)
-        _DtMovimentoSCARICO = _cMovimenti.GetSchemaSQL(STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale, ErroriDb.Errori._GenericError)
+        _DtMovimentoCARICO = _cMovimenti.GetSchemaSQL(STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale, Errori._GenericError)
+        _DtMovimentoSCARICO = _cMovimenti.GetSchemaSQL(STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale, Errori._GenericError)
     End Sub
 
 #End Region
@@ -69,12 +69,12 @@ Partial Public Class Frm_MAG_CARICO
         If STRUTTURE.InfoDataTable.DATI.Magazzino.Articoli._DtElencoArticoli Is Nothing Then
             ' The shared error string is cleared before each load so a message from an earlier
             ' call does not carry over.
-            ErroriDb.Errori._GenericError = ""
-            CARICAMENTODATI.MAG.ARTICOLI.CaricaDati(ErroriDb.Errori._GenericError)
+            Errori._GenericError = ""
+            CARICAMENTODATI.MAG.ARTICOLI.CaricaDati(Errori._GenericError)
         End If
 
-        ErroriDb.Errori._GenericError = ""
-        CARICAMENTODATI.CNF.DecodificaTabelleMagazzino.CaaricaDati(ErroriDb.Errori._GenericError)
+        Errori._GenericError = ""
+        CARICAMENTODATI.CNF.DecodificaTabelleMagazzino.CaaricaDati(Errori._GenericError)
 
         caricaComboTipoDoc()
 
@@ -99,7 +99,7 @@ Partial Public Class Frm_MAG_CARICO
         Dim MydtDocumenti As DataTable
 
         If STRUTTURE.InfoDataTable.DATI.TipoDocumenti._DtElencoDocumenti Is Nothing Then
-            CARICAMENTODATI.MAG.TIPO_DOCUMENTI.CaaricaDati(ErroriDb.Errori._GenericError)
+            CARICAMENTODATI.MAG.TIPO_DOCUMENTI.CaaricaDati(Errori._GenericError)
         End If
         ' _DwElencoDocumenti is a shared view. Its filter is reset before applying a new one and
         ' is left set to 'ACQUISTO' afterwards.
@@ -127,7 +127,7 @@ Partial Public Class Frm_MAG_CARICO
 
     Private Sub CaricaComboMagazzini()
         If STRUTTURE.InfoDataTable.DATI.Anagrafica_Magazzino._DtElencoMagazzini Is Nothing Then
-            CARICAMENTODATI.MAG.ANAGRAFICA_MAGAZZINI.CaaricaDati(ErroriDb.Errori._GenericError)
+            CARICAMENTODATI.MAG.ANAGRAFICA_MAGAZZINI.CaaricaDati(Errori._GenericError)
         End If
 
         CaricaComboMagazzinoCarico()
@@ -204,7 +204,7 @@ Partial Public Class Frm_MAG_CARICO
         Dim ipointsize As Size = New Size
 
 
-        URicerca(idt) = iTipoInterfaccia
+        URicerca.SetInterfaccia(idt) = iTipoInterfaccia
 
         ' Only the three registry types set a position and size. For any other type, ipoint and
         ' ipointsize keep their zero defaults.
@@ -299,7 +299,7 @@ Partial Public Class Frm_MAG_CARICO
             ' number is just a preview.
             If iCheckScrivi = True Then
                 Dim clDiz As CALRIRIA.DATABASE.Mapping.DATI.DIZ.DIZ_TIPODOCUMENTO = New CALRIRIA.DATABASE.Mapping.DATI.DIZ.DIZ_TIPODOCUMENTO
-                clDiz._UpdateNumerazione(ipGroupNumerazione, ErroriDb.Errori._GenericError)
+                clDiz._UpdateNumerazione(ipGroupNumerazione, Errori._GenericError)
             End If
         End If
 

@@ -24,12 +24,12 @@ Partial Public Class Frm_MAG_CARICO
         ' when exactly one article has this barcode. With zero or several matches nothing is
         ' added, yet the method still returns True, so the caller clears the input fields.
         DATI.Magazzino.Articoli._DwElencoArticoli.RowFilter = "CodiceBarra='" & txtIsbn.Text & "'"
-        CNF.DecodificaTabelleMagazzino.Decodica._DwDecodicaTabelle.RowFilter = ""
-        CNF.DecodificaTabelleMagazzino.Decodica._DwDecodicaTabelle.RowFilter = "Codice='" & _TipoTabellaSoggetto & "'"
+        InfoDataTable.CNF.DecodificaTabelleMagazzino.Decodica._DwDecodicaTabelle.RowFilter = ""
+        InfoDataTable.CNF.DecodificaTabelleMagazzino.Decodica._DwDecodicaTabelle.RowFilter = "Codice='" & _TipoTabellaSoggetto & "'"
         TXTCODCATEGORIA.Text = "LIBRI"
         ' Index 0 needs the decode table to hold a row whose Codice equals _TipoTabellaSoggetto;
         ' with no match this line throws.
-        Dim SDecodiffica As String = CNF.DecodificaTabelleMagazzino.Decodica._DwDecodicaTabelle(0)("Descrizione").ToString
+        Dim SDecodiffica As String = InfoDataTable.CNF.DecodificaTabelleMagazzino.Decodica._DwDecodicaTabelle(0)("Descrizione").ToString
 
         Dim bInsert As Boolean = False
         Dim iRigaGrid As Integer = -1

@@ -50,7 +50,7 @@ Public Class Frm_MAG_MOVIMENTI
     End Sub
 
     Private Sub CaricaDatiGriglia()
-        ugriglia(-1) = CALRIRIA.COSTANTI.Interfacce.TipoTabelle.Gestione.MAG_MOVIMENTI
+        ugriglia.SetInterfaccia(-1) = CALRIRIA.COSTANTI.Interfacce.TipoTabelle.Gestione.MAG_MOVIMENTI
         System.Threading.Thread.Sleep(150)
     End Sub
 

@@ -1429,7 +1429,7 @@ Partial Class Frm_Modifica_SediScolastiche
         Me.UctoolBarClassica1.Font = New System.Drawing.Font("Tahoma", 9.0!)
         Me.UctoolBarClassica1.Location = New System.Drawing.Point(379, 126)
         Me.UctoolBarClassica1.Name = "UctoolBarClassica1"
-        Me.UctoolBarClassica1.SetInterfaccia = CALRIRIA.COSTANTI.Interfacce.TipoTabelle.Gestione
+        Me.UctoolBarClassica1.SetInterfaccia = CALRIRIA.COSTANTI.Interfacce.TipoTabelle.Gestione.NESSUNA
         Me.UctoolBarClassica1.Size = New System.Drawing.Size(8, 8)
         Me.UctoolBarClassica1.TabIndex = 0
         '

@@ -273,13 +273,13 @@ Public Class Frm_Modifica_SediScolastiche
 
     End Function
 
-    Private Sub utoolBar_RequestCommand(ByVal sender As Object, ByVal sCommand As ToolBar.Eventi, ByVal e As System.EventArgs) Handles utoolBar.RequestCommand
+    Private Sub utoolBar_RequestCommand(ByVal sender As Object, ByVal sCommand As COSTANTI.Interfacce.ToolBar.Eventi, ByVal e As System.EventArgs) Handles utoolBar.RequestCommand
         Select Case sCommand
-            Case ToolBar.Eventi.Esci
+            Case COSTANTI.Interfacce.ToolBar.Eventi.Esci
                 ' Leaving without saving reports no change to the caller.
                 Me._Esito = False
                 Me.Close()
-            Case ToolBar.Eventi.Salva
+            Case COSTANTI.Interfacce.ToolBar.Eventi.Salva
                 ' Saving runs only for a record opened by code. With an empty code the Save
                 ' command does nothing.
                 Select Case _CodSede.Trim.Length

@@ -693,9 +693,7 @@ Public Class Frm_S_tampeStatistiche_MAMM
         Dim Agente As Integer = _IdSubAgenteSelezionato
         Errori._GenericError = ""
         Dim tbl As TBL_Scuole
-        tbl = New TBL_Scuole With {
- .strConnectionString = STRUTTURE.XmlConfig.ConnectionString.StringaConn
-}
+        tbl = New TBL_Scuole
         Me.WaitManager.SetWaitFormDescription(Descrizione & vbCrLf & " Caricamento Riepilogo")
 
         Dim CASE_SENSITIVE As String = ""
@@ -881,9 +879,7 @@ Public Class Frm_S_tampeStatistiche_MAMM
         Dim Agente As Integer = _IdSubAgenteSelezionato
         Errori._GenericError = ""
         Dim tbl As TBL_Scuole
-        tbl = New TBL_Scuole With {
- .strConnectionString = STRUTTURE.XmlConfig.ConnectionString.StringaConn
-}
+        tbl = New TBL_Scuole
         Me.WaitManager.SetWaitFormDescription(Descrizione & vbCr & " Recupero Dati")
         Dim _DT As DataTable = tbl._GetStampaMAMM(WherecodScuolaSelezionati, WhereSiglaProvinceSelezionate, whereIdProvinceSelezionate, Agente, InfoAzienda._DatiAziendali.RagSoc, CStr(STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale & "/" & CInt(STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale + 1)).ToString, InfoUtente.Version, Errori._GenericError)
         Dim _DW As DataView = _DT.AsDataView
@@ -1003,7 +999,7 @@ Public Class Frm_S_tampeStatistiche_MAMM
         ' The shared adoption table is loaded only once, while it is still Nothing.
         If STRUTTURE.InfoDataTable.DATI.Adozioni._DtAdozioniLibriStampe Is Nothing Then CARICAMENTODATI.Adozioni.CaricaAdozioniStampeLibri(InfoAzienda._DatiAziendali, Errori._GenericError)
         Dim viRes As DataTable
-        With STRUTTURE.InfoDataTable.DATI.Adozioni
+        With New STRUTTURE.InfoDataTable.DATI.Adozioni
             Dim _dwStampa As DataView = ._DtAdozioniLibriStampe.AsDataView
             _dwStampa.RowFilter = ""
             ' The row filter and the first sort are fixed here. The sort on the next line replaces
@@ -1140,15 +1136,15 @@ Public Class Frm_S_tampeStatistiche_MAMM
         If _inLoading = True Then Exit Sub
         ApplicaCheckComuni()
     End Sub
-    Private Sub URicerche_RequestCommand(sender As Object, sCommand As Eventi, ByVal e As System.EventArgs) Handles URicerche.RequestCommand
+    Private Sub URicerche_RequestCommand(sender As Object, sCommand As GrigliaTemplate.Eventi, ByVal e As System.EventArgs) Handles URicerche.RequestCommand
         Select Case sCommand
-            Case Eventi.Cancel_Ricerca_Esterna
+            Case GrigliaTemplate.Eventi.Cancel_Ricerca_Esterna
                 URicerche.Visible = False
                 Select Case URicerche.GetInterfaccia
                     Case TipoTabelle.Gestione.Cliente, TipoTabelle.Gestione.Agente
                         _inLoading = False
                 End Select
-            Case Eventi.Conferma_Ricerca_Esterna
+            Case GrigliaTemplate.Eventi.Conferma_Ricerca_Esterna
                 Select Case URicerche.GetInterfaccia
                     Case TipoTabelle.Gestione.Cliente, TipoTabelle.Gestione.Agente
                         _inLoading = True

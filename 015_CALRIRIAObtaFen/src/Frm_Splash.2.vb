@@ -78,7 +78,7 @@ Partial Public Class Frm_Splash
         label_MessaggioAttesa_Pg1.Text += vbCrLf + "Caricamento Settaggi ..."
         System.Windows.Forms.Application.DoEvents()
 
-        InizializzaStringaConnessione(True)
+        StringaConnessione.InizializzaStringaConnessione(True)
 
         label_MessaggioAttesa_Pg1.Text += vbCrLf + "Caricamento Settaggi ...Letta Stringa"
         System.Windows.Forms.Application.DoEvents()
@@ -211,7 +211,7 @@ Partial Public Class Frm_Splash
     Private Function ControlloLicenza() As Boolean
 
         'connessione scritta in win.ini
-        DATABASE.Query.Application.Connessione.Test(ConnectionToDB, False, True, _GenericError)
+        DATABASE.PublicVariabili.Connessione.Test(ConnectionToDB, False, True, _GenericError)
 
         _GenericError = ""
 
@@ -223,14 +223,14 @@ Partial Public Class Frm_Splash
         If Not tbl Is Nothing AndAlso tbl.Rows.Count > 0 Then
             If tbl.Rows(0).Item("idAgenzia") = 1590 Then
                 Dim AnnoSociale As String = tbl.Rows(0).Item("AnnoSociale")
-                UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "<b><color='blue'>Scheda di Registrazione</b></color>", "Non risulta nessuna Licenza Attiva per l'anno <b>" & AnnoSociale & "</b>",
-                                              Messaggio.Tipo.Normale)
+                CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "<b><color='blue'>Scheda di Registrazione</b></color>", "Non risulta nessuna Licenza Attiva per l'anno <b>" & AnnoSociale & "</b>",
+                                              Messaggio.Tipo.Informazioni)
 
                 Dim frm As New Frm_registrazione("", "", False)
                 frm.ShowDialog(Me)
 
                 Try
-                    GestoreForm.Forms.Finestra.ChiudiFormNonMDI("FrmSplash")
+                    GestoreForm.Forms.Finestra.ChiudiFormNonMDI("Frm_Splash")
                 Catch ex As Exception
                 End Try
 

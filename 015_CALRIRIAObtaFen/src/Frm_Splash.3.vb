@@ -50,7 +50,7 @@ Partial Public Class Frm_Splash
 
         ReadWriteUtility.StringaConnessione.InizializzaStringaConnessione(True)
         Errori._GenericError = ""
-        DATABASE.Query.Application.Connessione.Test(ConnectionToDB, False, True, Errori._GenericError)
+        DATABASE.PublicVariabili.Connessione.Test(ConnectionToDB, False, True, Errori._GenericError)
 
         Dim DB As String = ""
         If Not fVerificaCampi Then
@@ -71,12 +71,17 @@ Partial Public Class Frm_Splash
             MessageBox.Show("Attenzione  verrà effettuato un Backup degli archivi. L'operazione potrebbe impiegare diversi minuti", "Backup", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             System.IO.Directory.CreateDirectory(countDir)
-            Dim dSecurity00 As DirectorySecurity = System.IO.Directory.GetAccessControl(countDir)
-            Dim everyone As SecurityIdentifier = New SecurityIdentifier(WellKnownSidType.WorldSid, Nothing)
-            Dim authUsers As SecurityIdentifier = New SecurityIdentifier(WellKnownSidType.AuthenticatedUserSid, Nothing)
+            ' Folder rights are Windows's: elsewhere reading them is not supported and the folder
+            ' keeps the rights it has.
+            Try
+                Dim dSecurity00 As DirectorySecurity = System.IO.Directory.GetAccessControl(countDir)
+                Dim everyone As SecurityIdentifier = New SecurityIdentifier(WellKnownSidType.WorldSid, Nothing)
+                Dim authUsers As SecurityIdentifier = New SecurityIdentifier(WellKnownSidType.AuthenticatedUserSid, Nothing)
 
-            dSecurity00.AddAccessRule(New FileSystemAccessRule(everyone, FileSystemRights.FullControl, AccessControlType.Allow))
-            dSecurity00.AddAccessRule(New FileSystemAccessRule(authUsers, FileSystemRights.FullControl, AccessControlType.Allow))
+                dSecurity00.AddAccessRule(New FileSystemAccessRule(everyone, FileSystemRights.FullControl, AccessControlType.Allow))
+                dSecurity00.AddAccessRule(New FileSystemAccessRule(authUsers, FileSystemRights.FullControl, AccessControlType.Allow))
+            Catch ex As PlatformNotSupportedException
+            End Try
 
             Dim fbkpObject As New BACKUP.Backup
             Dim fSourceConn As String = ServerInformation.NomeServer & "\" & ServerInformation.NomeInstanza
@@ -178,7 +183,7 @@ Partial Public Class Frm_Splash
                     Dim AnnoPrec As Integer = Convert.ToInt32(CStr(Text_AnnoSociale.Text)) - 1
                     XmlConfig.ConnectionString.AnnoSocialeGlobale = AnnoPrec
                     ReadWriteUtility.StringaConnessione.InizializzaStringaConnessione(True)
-                    DATABASE.Query.Application.Connessione.Test(ConnectionToDB, False, True, Errori._GenericError)
+                    DATABASE.PublicVariabili.Connessione.Test(ConnectionToDB, False, True, Errori._GenericError)
 
                     ScaricaScript()
                     CercaFileSQL(True)
@@ -200,7 +205,7 @@ Partial Public Class Frm_Splash
                         ConnectionToDB.StringaDati = FullSource
                         XmlConfig.ConnectionString.AnnoSocialeGlobale = Convert.ToInt32(CStr(Text_AnnoSociale.Text))
                         ReadWriteUtility.StringaConnessione.InizializzaStringaConnessione(True)
-                        DATABASE.Query.Application.Connessione.Test(ConnectionToDB, False, True, Errori._GenericError)
+                        DATABASE.PublicVariabili.Connessione.Test(ConnectionToDB, False, True, Errori._GenericError)
                         ScaricaScript()
                         CercaFileSQL(True)
 
@@ -274,7 +279,7 @@ Partial Public Class Frm_Splash
                 Fmsg.ShowDialog(Me)
                 Dim File As New ReadWriteUtility.MyFile
                 Try
-                    Thread.Sleep(500)
+                    System.Threading.Thread.Sleep(500)
                     File.ApriFile(CalririaFTP.Aggiornamento)
                 Catch ex As Exception
 
@@ -398,11 +403,11 @@ Partial Public Class Frm_Splash
             InfoAzienda._DatiAziendali.CodiceKey = ""
 
             InfoAzienda._DatiAziendali._inserisciriga(InfoAzienda._DatiAziendali, Errori._GenericError)
-            Messaggi.FLAYOUTMESSAGE.Mostra(Me, "Scheda di Registrazione", "Non risulta nessuna Licenza Attiva per l'anno " & Text_AnnoSociale.Text, Messaggio.Tipo.Informazione)
+            Messaggi.FLAYOUTMESSAGE.Mostra(Me, "Scheda di Registrazione", "Non risulta nessuna Licenza Attiva per l'anno " & Text_AnnoSociale.Text, Messaggio.Tipo.Informazioni)
             Dim fmr As New Frm_registrazione("", "", False)
             fmr.ShowDialog(Me)
             Try
-                GestoreForm.Forms.Finestra.ChiudiFormNonMDI("FrmSplash")
+                GestoreForm.Forms.Finestra.ChiudiFormNonMDI("Frm_Splash")
             Catch ex As Exception
 
             End Try
@@ -474,7 +479,7 @@ Partial Public Class Frm_Splash
                             MessageBox.Show("Attenzione." & vbCrLf & "Necessario aggiornare lo schema del Database." & vbCrLf & "Al Termine dell'Operazione il software verrà rilanciato in automatico.", "Attenzione!", MessageBoxButtons.OK, MessageBoxIcon.Information)
                             Dim File As New ReadWriteUtility.MyFile
                             Try
-                                Thread.Sleep(500)
+                                System.Threading.Thread.Sleep(500)
                                 File.ApriFile(CalririaFTP.Aggiornamento)
                             Catch ex As Exception
 
@@ -567,7 +572,7 @@ Partial Public Class Frm_Splash
             Dim fmr As New Frm_registrazione("", "", False)
             fmr.ShowDialog(Me)
             Try
-                GestoreForm.Forms.Finestra.ChiudiFormNonMDI("FrmSplash")
+                GestoreForm.Forms.Finestra.ChiudiFormNonMDI("Frm_Splash")
             Catch ex As Exception
 
             End Try
@@ -626,7 +631,7 @@ Partial Public Class Frm_Splash
                     Dim fmr As New Frm_registrazione("", "", False)
                     fmr.ShowDialog(Me)
                     Try
-                        GestoreForm.Forms.Finestra.ChiudiFormNonMDI("FrmSplash")
+                        GestoreForm.Forms.Finestra.ChiudiFormNonMDI("Frm_Splash")
                     Catch ex As Exception
 
                     End Try
@@ -692,7 +697,7 @@ Partial Public Class Frm_Splash
                     Dim fslezionehost As New Frm_registrazione(ccodice, notehost, PresenteConNodo)
                     fslezionehost.ShowDialog(Me)
                     Try
-                        GestoreForm.Forms.Finestra.ChiudiFormNonMDI("FrmSplash")
+                        GestoreForm.Forms.Finestra.ChiudiFormNonMDI("Frm_Splash")
                     Catch ex As Exception
 
                     End Try
@@ -721,7 +726,7 @@ Partial Public Class Frm_Splash
                     Dim fslezionehost As New Frm_registrazione(ccodice, notehost, False)
                     fslezionehost.ShowDialog(Me)
                     Try
-                        GestoreForm.Forms.Finestra.ChiudiFormNonMDI("FrmSplash")
+                        GestoreForm.Forms.Finestra.ChiudiFormNonMDI("Frm_Splash")
                     Catch ex As Exception
 
                     End Try
@@ -749,7 +754,7 @@ Partial Public Class Frm_Splash
                         Dim fmr As New Frm_registrazione("", "", True)
                         fmr.ShowDialog(Me)
                         Try
-                            GestoreForm.Forms.Finestra.ChiudiFormNonMDI("FrmSplash")
+                            GestoreForm.Forms.Finestra.ChiudiFormNonMDI("Frm_Splash")
                         Catch ex As Exception
 
                         End Try

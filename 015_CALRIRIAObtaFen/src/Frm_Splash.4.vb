@@ -71,7 +71,7 @@ Partial Public Class Frm_Splash
         Progress_InviaDati.Position += 1
         Application.DoEvents()
 
-        Dim _DttAnagrafica As DataTable = _AnagraficaLocal._GetRecord(_AnagraficaLocal, , , _GenericError)
+        Dim _DttAnagrafica As DataTable = _AnagraficaLocal._GetRecord(_AnagraficaLocal, "", False, _GenericError)
 
         If _DttAnagrafica Is Nothing OrElse _DttAnagrafica.Rows.Count = 0 Then
             LabelInfoCambiaPassword.Text = "  ..."
@@ -92,7 +92,7 @@ Partial Public Class Frm_Splash
         _Anagrafica.Login = txt_login.Text
 
         _GenericError = ""
-        _Anagrafica._Cancella_ByIdAgenziaELogin(_Anagrafica, , , _GenericError)
+        _Anagrafica._Cancella_ByIdAgenziaELogin(_Anagrafica, XmlConfig.ConnectionString.AnnoSocialeGlobale, InfoUtente.FlagConnessioneRemotaTest, _GenericError)
 
         Dim _DttAnagraficaSave As DataTable = New DataView(_DttAnagrafica).ToTable
 
@@ -134,7 +134,7 @@ Partial Public Class Frm_Splash
         Application.DoEvents()
 
         _GenericError = ""
-        _Anagrafica._InsertMassivo(_DttAnagraficaSave, , , _GenericError)
+        _Anagrafica._InsertMassivo(_DttAnagraficaSave, XmlConfig.ConnectionString.AnnoSocialeGlobale, InfoUtente.FlagConnessioneRemotaTest, _GenericError)
 
         ' Controllo Se l'inserimento è andato bene
         LabelInfoCambiaPassword.Text = " Preparazione invio dati (Aggancio Server)..."
@@ -154,7 +154,7 @@ Partial Public Class Frm_Splash
         Else
             _GenericError = ""
             Dim _Hostname As String = System.Net.Dns.GetHostName()
-            InvioMail("CAMBIOPWD", txt_EmailRecupero_Cambia.Text, "", _Hostname)
+            InvioMail("CAMBIOPWD", txt_EmailRecupero_Cambia.Text, "", _Hostname, "")
 
             LabelInfoCambiaPassword.Text = " "
             LabelInfoCambiaPassword.Visible = False
@@ -169,7 +169,8 @@ Partial Public Class Frm_Splash
 
     Private Sub ScaricaScript()
 
-        Dim pstrUrl As String = "http://updates.example/OBTAFEN/"
+        ' Setting UrlScript: the update server's folder of database scripts.
+        Dim pstrUrl As String = If(System.Configuration.ConfigurationManager.AppSettings("UrlScript"), "http://updates.example/OBTAFEN/")
         Dim pstrPathLocale As String = System.Windows.Forms.Application.StartupPath.ToString.Trim & "\"
         Dim pstrFileName As String = "file.Dat"
 
@@ -288,7 +289,7 @@ Partial Public Class Frm_Splash
         _GenericError = ""
 
         InfoAgenzia._cZonaAgenti.IdSubAgente = CALRIRIA.STRUTTURE.Utente.UtenteConnesso.IdLogin
-        InfoDataTable.DATI.AgenzieSubAgenti._DtZonaAgenti_AnnoCorrente = InfoAgenzia._cZonaAgenti._GetRecord(InfoAgenzia._cZonaAgenti, , , _GenericError)
+        InfoDataTable.DATI.AgenzieSubAgenti._DtZonaAgenti_AnnoCorrente = InfoAgenzia._cZonaAgenti._GetRecord(InfoAgenzia._cZonaAgenti, False, "", _GenericError)
 
     End Sub
     Private Sub InizializzaAgenzieProvince()
@@ -407,7 +408,7 @@ Partial Public Class Frm_Splash
 
         Progress_Login.Position += 1
         Application.DoEvents()
-        Dtt = Classe._GetRecord(CALRIRIA.STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale, , _GenericError)
+        Dtt = Classe._GetRecord(CALRIRIA.STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale, InfoUtente.FlagConnessioneRemotaTest, _GenericError)
 
         _GenericError = ""
         Progress_Login.Position += 1

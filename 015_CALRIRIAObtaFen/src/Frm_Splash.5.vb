@@ -92,7 +92,7 @@ Partial Public Class Frm_Splash
         Dim SMTPConfig As New STRUTTURE.Mail.SMTPConfig
         With SMTPConfig
             .IndirizzoSDI = ToMail
-            .SmtpHost = "smtp.posta.example"
+            .SmtpHost = If(System.Configuration.ConfigurationManager.AppSettings("SmtpHost"), "smtp.posta.example")
             .SmtpMittentePredefinito = "assistenza@posta.example"
             .SmtpPassword = "<SMTP_PASSWORD>"
             .SmtpPort = 25
@@ -194,7 +194,7 @@ Partial Public Class Frm_Splash
 
         Try
             'CHIUDE FINESTRA PRECEDENTE
-            CALRIRIA.ObtaFen.GestoreForm.Forms.Finestra.ChiudiFormNonMDI("FrmSplash")
+            CALRIRIA.ObtaFen.GestoreForm.Forms.Finestra.ChiudiFormNonMDI("Frm_Splash")
             'CHIUDE FINESTRA PRECEDENTE
         Catch ex As Exception
 
@@ -363,7 +363,7 @@ Partial Public Class Frm_Splash
             Case Keys.Enter
                 _GenericError = ""
                 If InviaDatiCambioLogin(_GenericError) Then
-                    FLAYOUTMESSAGE.Mostra(Me, "INVIO DATI", "Invio Dati Effettuato Con successo", Messaggio.Tipo.Informazione)
+                    FLAYOUTMESSAGE.Mostra(Me, "INVIO DATI", "Invio Dati Effettuato Con successo", Messaggio.Tipo.Informazioni)
                     Me.label_TitoloLogin.Visible = True
                     Me.GrNomeUtente.Visible = True
                     Me.grPassword.Visible = True
@@ -383,7 +383,7 @@ Partial Public Class Frm_Splash
 
         _GenericError = ""
         If InviaDatiCambioLogin(_GenericError) Then
-            FLAYOUTMESSAGE.Mostra(Me, "INVIO DATI", "Invio Dati Effettuato Con successo", Messaggio.Tipo.Informazione)
+            FLAYOUTMESSAGE.Mostra(Me, "INVIO DATI", "Invio Dati Effettuato Con successo", Messaggio.Tipo.Informazioni)
             Me.label_TitoloLogin.Visible = True
             Me.GrNomeUtente.Visible = True
             Me.grPassword.Visible = True
@@ -415,21 +415,21 @@ Partial Public Class Frm_Splash
 
         If String.IsNullOrEmpty(Text_EmailRecuperaPassword.Text) Then
 
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Necessario inserire un indirizzo Email", Messaggio.Tipo.Warning)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Necessario inserire un indirizzo Email", Messaggio.Tipo.Avviso)
             Text_EmailRecuperaPassword.Text = ""
             Text_EmailRecuperaPassword.Focus()
             Exit Sub
         End If
         If Text_EmailRecuperaPassword.Text.Contains(".") = False Then
 
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Indirizzo Email non valido", Messaggio.Tipo.Warning)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Indirizzo Email non valido", Messaggio.Tipo.Avviso)
             Text_EmailRecuperaPassword.Text = ""
             Text_EmailRecuperaPassword.Focus()
             Exit Sub
         End If
         If Text_EmailRecuperaPassword.Text.Contains("@") = False Then
 
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Indirizzo Email non valido", Messaggio.Tipo.Warning)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Indirizzo Email non valido", Messaggio.Tipo.Avviso)
             Text_EmailRecuperaPassword.Text = ""
             Text_EmailRecuperaPassword.Focus()
             Exit Sub
@@ -444,7 +444,7 @@ Partial Public Class Frm_Splash
         cLoginRemoto.Idagenzia = InfoAzienda._DatiAziendali.Idagenzia
         Dim Dt As DataTable = cLoginRemoto._GetRecord(cLoginRemoto, XmlConfig.ConnectionString.AnnoSocialeGlobale, False, _GenericError)
         If Dt Is Nothing OrElse Dt.Rows.Count = 0 Then
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Non esiste nessuna utennza registrata all'indirizzo mail fornito", Messaggio.Tipo.Warning)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Non esiste nessuna utennza registrata all'indirizzo mail fornito", Messaggio.Tipo.Avviso)
             Text_EmailRecuperaPassword.Text = ""
             Text_EmailRecuperaPassword.Focus()
             Exit Sub
@@ -452,7 +452,7 @@ Partial Public Class Frm_Splash
         Dim hostIp As String = Dns.GetHostName
 
         InvioMail("RECUPEROPWD", Text_EmailRecuperaPassword.Text, _GenericError, hostIp, Dt.Rows(0).Item("Password"))
-        FLAYOUTMESSAGE.Mostra(Me, "Recupero Password", "Le è stata inviata una mail con la sua Attuale Password. Se l'email non dovesse arrivare in pochi minuti controllare nello Spam o Ripetere l'operazione", Messaggio.Tipo.Informazione)
+        FLAYOUTMESSAGE.Mostra(Me, "Recupero Password", "Le è stata inviata una mail con la sua Attuale Password. Se l'email non dovesse arrivare in pochi minuti controllare nello Spam o Ripetere l'operazione", Messaggio.Tipo.Informazioni)
         Me.label_TitoloLogin.Visible = True
         Me.GrNomeUtente.Visible = True
         Me.grPassword.Visible = True

@@ -686,9 +686,7 @@ Public Class Frm_StampaSubAgente_InizioCiclo
         Dim vDimensioneControllo As New Size
         Select Case iTipoRicerca
             Case COSTANTI.Interfacce.TipoTabelle.Gestione.AGENTI
-                URicerche.SortedColumn = 2
-
-                URicerche.DataSource = InfoDataTable.DATI.AgenzieSubAgenti._DtSubAgentiConZonario
+                URicerche.SetInterfaccia(InfoDataTable.DATI.AgenzieSubAgenti._DtSubAgentiConZonario) = iTipoRicerca
                 vPOsizioneControllo.X = txtCodSubAgenzia.Location.X
                 vPOsizioneControllo.Y = txtCodSubAgenzia.Location.Y
                 vDimensioneControllo.Width = Me.Width - 10

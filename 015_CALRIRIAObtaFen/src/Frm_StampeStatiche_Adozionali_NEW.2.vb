@@ -70,7 +70,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
 
     Private _inLoading As Boolean = True
 
-    Dim ItemEditori = New STRUTTURE.Statistiche.Editori
+    Private ItemEditori As New STRUTTURE.Statistiche.Editori
     Dim _ArrayIndiciEditori As New List(Of CALRIRIA.STRUTTURE.Statistiche.Editori)
 
     Dim _ArrayIndiriMaterie As New List(Of CALRIRIA.STRUTTURE.Statistiche.Materie)

@@ -121,7 +121,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                 ' A negative id means no sub-agent is chosen, so the search gets every school site
                 ' unfiltered.
                 If _IdSubAgenteSelezionato < 0 Then
-                    URicerche(InfoDataTable.DATI.SediScolatistiche._DtSediScolastiche) = iTipoRicerca
+                    URicerche.SetInterfaccia(InfoDataTable.DATI.SediScolatistiche._DtSediScolastiche) = iTipoRicerca
                 Else
                     Dim DwAppoggio As DataView = _DtAppoggio.AsDataView
                     Dim Filtrosediscolastiche As String = ""
@@ -130,7 +130,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                     InfoDataTable.DATI.Zonario._DwZonario.RowFilter = " idSubagente=" & _IdSubAgenteSelezionato
                     If InfoDataTable.DATI.Zonario._DwZonario.Count = 0 Then
                         If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
-                        MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "L'agente " & SLE_SubAgente.Text & " Non ha nessuno zonario associato", CALRIRIA.COSTANTI.Interfacce.Messaggio.Tipo.Ok)
+                        MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "L'agente " & SLE_SubAgente.Text & " Non ha nessuno zonario associato", CALRIRIA.COSTANTI.Interfacce.Messaggio.Tipo.Successo)
                         _inLoading = False
                         Exit Sub
                     End If
@@ -143,7 +143,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                     DwAppoggio.RowFilter = "Codsede in (" & Filtrosediscolastiche & ")"
                     ' ToTable copies only the rows that pass the zone filter, so the search panel
                     ' gets a separate table restricted to the agent's school sites.
-                    URicerche(DwAppoggio.ToTable) = iTipoRicerca
+                    URicerche.SetInterfaccia(DwAppoggio.ToTable) = iTipoRicerca
                 End If
 
                 Loc.X = SLE_SubAgente.Location.X
@@ -159,7 +159,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                 'Carico lo zonario
                 DtAppoggio = CARICAMENTODATI.Scuole.BindPresidenzeGerarchiche(-1, -1, "", XmlConfig.ConnectionString.AnnoSocialeGlobale, False, True)
                 If _IdSubAgenteSelezionato < 0 Then
-                    URicerche(DtAppoggio) = iTipoRicerca
+                    URicerche.SetInterfaccia(DtAppoggio) = iTipoRicerca
                 Else
                     Dim DwAppoggio As DataView = DtAppoggio.AsDataView
                     Dim Filtroscuole As String = ""
@@ -168,7 +168,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                     InfoDataTable.DATI.Zonario._DwZonario.RowFilter = " idSubagente=" & _IdSubAgenteSelezionato
                     If InfoDataTable.DATI.Zonario._DwZonario.Count = 0 Then
                         If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
-                        MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "L'agente " & SLE_SubAgente.Text & " Non ha nessuno zonario associato", CALRIRIA.COSTANTI.Interfacce.Messaggio.Tipo.Ok)
+                        MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "L'agente " & SLE_SubAgente.Text & " Non ha nessuno zonario associato", CALRIRIA.COSTANTI.Interfacce.Messaggio.Tipo.Successo)
                         _inLoading = False
                         Exit Sub
                     End If
@@ -181,7 +181,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                     ' Schools are matched on codscuola, while school sites above are matched on
                     ' Codsede; both are compared against the zone's CODmeccanografico values.
                     DwAppoggio.RowFilter = "codscuola in (" & Filtroscuole & ")"
-                    URicerche(DwAppoggio.ToTable) = iTipoRicerca
+                    URicerche.SetInterfaccia(DwAppoggio.ToTable) = iTipoRicerca
                 End If
                 Loc.X = SLE_SubAgente.Location.X
                 Loc.Y = SLE_SubAgente.Location.Y
@@ -195,7 +195,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                 Dim DT_DateProtocollo As DataTable
                 DT_DateProtocollo = DD._GetListDateProtocolli(DD, False, "", _GenericError)
 
-                URicerche(DT_DateProtocollo) = iTipoRicerca
+                URicerche.SetInterfaccia(DT_DateProtocollo) = iTipoRicerca
                 Loc.X = SLE_SubAgente.Location.X
                 Loc.Y = SLE_SubAgente.Location.Y
                 [dim].Width = Me.Width - 100

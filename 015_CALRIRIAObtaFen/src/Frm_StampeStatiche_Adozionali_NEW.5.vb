@@ -66,7 +66,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         ' subject.
         FlowPanel_EDitori.Controls.Clear()
         Dim LB As New DevExpress.XtraEditors.LabelControl
-        LB.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, Drawing.FontStyle.Bold)
+        LB.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Bold)
         LB.Appearance.ForeColor = System.Drawing.Color.Navy
         LB.Appearance.Options.UseFont = True
         LB.Appearance.Options.UseForeColor = True
@@ -92,7 +92,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         PopolaRisultatiStatisticiMaterie()
         FlowPanel_EDitori.Controls.Clear()
         Dim LB As New DevExpress.XtraEditors.LabelControl
-        LB.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, Drawing.FontStyle.Bold)
+        LB.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Bold)
         LB.Appearance.ForeColor = System.Drawing.Color.Red
         LB.Appearance.Options.UseFont = True
         LB.Appearance.Options.UseForeColor = True
@@ -137,7 +137,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         FlowPanel_EDitori.Controls.Clear()
         If _ArrayIndiriMaterie.Count = 0 Then
             Dim LB As New DevExpress.XtraEditors.LabelControl
-            LB.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, Drawing.FontStyle.Bold)
+            LB.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Bold)
             LB.Appearance.ForeColor = System.Drawing.Color.Red
             LB.Appearance.Options.UseFont = True
             LB.Appearance.Options.UseForeColor = True
@@ -151,7 +151,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         Else
             For er = 0 To _ArrayIndiriMaterie.Count - 1
                 Dim LB As New DevExpress.XtraEditors.LabelControl
-                LB.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, Drawing.FontStyle.Bold)
+                LB.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Bold)
                 LB.Appearance.ForeColor = System.Drawing.Color.Navy
                 LB.Appearance.Options.UseFont = True
                 LB.Appearance.Options.UseForeColor = True

@@ -38,7 +38,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
     Friend WithEvents Panel2 As Panel
     Friend WithEvents URicerche As ucRicerche
 
-    Private ItemEditori As STRUTTURE.Statistiche.Editori
     Private _DtProvinceSwap As DataTable
     Private _DwProvinceSwap As DataView
     Private _DwProvinceCompletoSwap As DataView

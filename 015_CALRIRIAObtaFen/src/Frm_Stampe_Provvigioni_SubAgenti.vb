@@ -66,7 +66,7 @@ Public Class Frm_Stampe_Provvigioni_SubAgenti
     Me.LabelXWait.Text = "Caricamento Dati in Corso"
     ' DoEvents lets the wait label and the bar paint before the synchronous loads below block the
     ' UI thread.
-    Application.DoEvents()
+    System.Windows.Forms.Application.DoEvents()
 
     'Carico la riabbattimento del agente selezionato qualora fosse stato cambiato
     CARICAMENTODATI.SubAgenti.CaricaProvvigioni()
@@ -119,7 +119,7 @@ Public Class Frm_Stampe_Provvigioni_SubAgenti
     Me.ProgressBar_Caricamento.Value = 0
     Me.ProgressBar_Caricamento.Visible = False
     Me.LabelXWait.Visible = False
-    Application.DoEvents()
+    System.Windows.Forms.Application.DoEvents()
     ' This is cleared only after all loads, so TextChanged does not open the search while the form
     ' is filling its fields.
     Me._InLoading = False
@@ -146,7 +146,7 @@ Public Class Frm_Stampe_Provvigioni_SubAgenti
     Me.ProgressBar_Caricamento.Visible = True
     Me.LabelXWait.Visible = True
     Me.LabelXWait.Text = iTextWait
-    Application.DoEvents()
+    System.Windows.Forms.Application.DoEvents()
 
     Select Case iGruppoStampa
       Case "GRUPPO_EDITORE"
@@ -264,14 +264,14 @@ Public Class Frm_Stampe_Provvigioni_SubAgenti
       Me.ProgressBar_Caricamento.Visible = False
       Me.LabelXWait.Visible = False
       Me.LabelXWait.Text = "Caricamento dati in corso..."
-      Application.DoEvents()
+      System.Windows.Forms.Application.DoEvents()
 
       CalririaMessageBox.ShowInformazione("Attenzione", "Nessuna Adozione Rilevata per l'agente <b>" + TxtSubAgenzia.Text + "</b> per la stampa <b>" + iTipoStampa + "</b>")
       Exit Sub
     End If
 
     Me.LabelXWait.Text = "Configurazione Colonne Aggiuntive"
-    Application.DoEvents()
+    System.Windows.Forms.Application.DoEvents()
     ' ToTable gives a separate copy, so the columns and values added below do not change the
     ' shared adoptions table.
     Dim iDtStampa As DataTable = Me._DwAdozioniLibriSwap.ToTable
@@ -520,7 +520,7 @@ Public Class Frm_Stampe_Provvigioni_SubAgenti
     Me.ProgressBar_Caricamento.Visible = False
     Me.LabelXWait.Visible = False
     Me.LabelXWait.Text = "Caricamento dati in corso..."
-    Application.DoEvents()
+    System.Windows.Forms.Application.DoEvents()
   End Sub
 
   ''' <summary>
@@ -590,7 +590,7 @@ Public Class Frm_Stampe_Provvigioni_SubAgenti
     Dim iSizeRicerca As Size = New Size
     Select Case iTipoRicerca
       Case Interfacce.TipoTabelle.Gestione.SubAgenti
-        Me.URicerche.Item(InfoDataTable.DATI.AgenzieSubAgenti._DtSubAgentiConZonario) = iTipoRicerca
+        Me.URicerche.SetInterfaccia(InfoDataTable.DATI.AgenzieSubAgenti._DtSubAgentiConZonario) = iTipoRicerca
         iPointRicerca.X = Me.txtCodSubAgenzia.Location.X
         iPointRicerca.Y = Me.txtCodSubAgenzia.Location.Y
         ' The search panel opens at the code box and covers almost the whole form.
@@ -601,7 +601,7 @@ Public Class Frm_Stampe_Provvigioni_SubAgenti
 
     Me.URicerche.Location = iPointRicerca
     Me.URicerche.Size = iSizeRicerca
-    Application.DoEvents()
+    System.Windows.Forms.Application.DoEvents()
     Me.URicerche.Visible = True
     ' The caret goes to the end so the user's typing continues the prefilled filter.
     Me.URicerche.txtRicerca.SelectionStart = Me.URicerche.txtRicerca.TextLength
@@ -733,7 +733,7 @@ Public Class Frm_Stampe_Provvigioni_SubAgenti
 
             Me.TxtSubAgenzia.ButtonCustom.Enabled = True
             Me.URicerche.Visible = False
-            Application.DoEvents()
+            System.Windows.Forms.Application.DoEvents()
 
 
             Me._InLoading = False

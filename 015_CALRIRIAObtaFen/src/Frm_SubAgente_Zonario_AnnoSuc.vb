@@ -189,7 +189,7 @@ Public Class Frm_SubAgente_Zonario_AnnoSuc
 
         Select Case iTipoRicerca
             Case COSTANTI.Interfacce.TipoTabelle.Gestione.SUBAGENTE
-                URicerche.SetInterfaccia(COSTANTI.Interfacce.TipoTabelle.Gestione.SUBAGENTE) = STRUTTURE.InfoDataTable.DATI.AgenzieSubAgenti._DtSubAgenti
+                URicerche.SetInterfaccia(STRUTTURE.InfoDataTable.DATI.AgenzieSubAgenti._DtSubAgenti) = COSTANTI.Interfacce.TipoTabelle.Gestione.SUBAGENTE
                 ' These are tot_alunni1EE's coordinates inside Panel_TOP, reused on the form, so
                 ' the search panel opens at (4, 62). Its size is the form size minus 10 by 40,
                 ' e.g. 1002 wide for a 1012-wide form.
@@ -245,7 +245,7 @@ Public Class Frm_SubAgente_Zonario_AnnoSuc
 
         ' When the DEBUG parameter is "SI", the elapsed time since entry is shown.
         If _GetMyParameter("DEBUG") = "SI" Then
-            Call CalririaMessageBox.Show(("INIZIO PROCEDURA - _GetMappaScuolaXSubAgenti_AnnoSuccessivo   :" + (Now.TimeOfDay - Aus.TimeOfDay).ToString))
+            Call CalririaMessageBox.ShowInformazione("DEBUG", ("INIZIO PROCEDURA - _GetMappaScuolaXSubAgenti_AnnoSuccessivo   :" + (Now.TimeOfDay - Aus.TimeOfDay).ToString))
             Aus = Now
         End If
 

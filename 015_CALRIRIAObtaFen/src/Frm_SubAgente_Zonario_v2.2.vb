@@ -130,11 +130,11 @@ Partial Public Class Frm_SubAgente_Zonario_v2
                 ' The message and the remote send happen only when this flag is set. It starts
                 ' False, so a form that never sets it sends nothing.
                 If _NeedToSincronizzazione Then
-                    CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "Syncro Agenti", "E' Necessario sincronizzare gli Agenti!")
+                    CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "Syncro Agenti", "E' Necessario sincronizzare gli Agenti!", COSTANTI.Interfacce.Messaggio.Tipo.Avviso)
                     ' Cleared before the call so that any text left here afterwards comes from
                     ' this sync and not from an earlier operation.
                     Errori._GenericError = ""
-                    CALRIRIA.CARICAMENTODATI.CLASSI.REMOTO.ZonarioSubAgenti.InviaSincronizzaAgenti_ToRemoto(CALRIRIA.STRUTTURE.InfoAzienda._DatiAziendali.Idagenzia, Errori._GenericError)
+                    CALRIRIA.CARICAMENTODATI.CLASSI.REMOTO.ZonarioSubAgenti.InviaSincronizzaAgenti_ToRemoto(InfoAzienda._DatiAziendali.Idagenzia, Errori._GenericError)
 
                 End If
 

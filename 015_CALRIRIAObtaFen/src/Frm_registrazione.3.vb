@@ -78,12 +78,12 @@ Partial Public Class Frm_registrazione
         Select Case iTipoRicerca
             Case Global.CALRIRIA.COSTANTI.Interfacce.TipoTabelle.Gestione.AnagraficaEditori
             Case CALRIRIA.COSTANTI.Interfacce.TipoTabelle.Gestione.AnagraficaAgenzie
-                URicerche_AGENZIA.TipoRicerca(DtsociAlnerel) = iTipoRicerca
+                URicerche_AGENZIA.SetInterfaccia(DtsociAlnerel) = iTipoRicerca
                 wp.X = Label_RicercaProvincia.Location.X
                 wp.Y = 0
                 wD.Width = Me.Width - 10
                 wD.Height = Me.Height - 40
-                URicerche_AGENZIA.SetFiltroricerca()
+                URicerche_AGENZIA.SetFiltroricerca("")
         End Select
 
         URicerche_AGENZIA.Location = wp

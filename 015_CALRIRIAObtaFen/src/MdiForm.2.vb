@@ -78,7 +78,7 @@ Partial Public Class MdiForm
         End Try
 
         ' The splash form is closed last, after logout has been attempted.
-        CALRIRIA.ObtaFen.GestoreForm.Forms.Finestra.ChiudiFormNonMDI("FrmSplash")
+        CALRIRIA.ObtaFen.GestoreForm.Forms.Finestra.ChiudiFormNonMDI("Frm_Splash")
     End Sub
 
     ''' <summary>
@@ -145,7 +145,7 @@ Partial Public Class MdiForm
     Private _DocentiAggiorna As Boolean = False
     Private _MaterieMinisterialiAggiorna As Boolean = False
     Private _GriglietemplateAggiorna As Boolean = False
-    Private _StopWorker As Boolean = False
+    Friend _StopWorker As Boolean = False
     Private _StopWorkerAdozioni As Boolean = False
     Private _inLoading As Boolean = True
 

@@ -224,7 +224,7 @@ Partial Public Class MdiForm
         ' "xxxx" becomes the year; a name like "Adoz_xxxx" with 2024 gives "Adoz_2024".
         TDataBase.Text = ModuloConnessioni.ServerInformation.NomeDB.Replace("xxxx", STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale)
         TAnnoSociale.Text = STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale.ToString.Trim
-        TSocio.Text = STRUTTURE.InfoAzienda._DatiAziendali.RagSoc & " - Ag." & InfoAzienda._DatiAziendali.Idagenzia
+        TSocio.Text = InfoAzienda._DatiAziendali.RagSoc & " - Ag." & InfoAzienda._DatiAziendali.Idagenzia
 
     End Sub
 
@@ -305,7 +305,7 @@ Partial Public Class MdiForm
 
     Private Sub LanciaStampaEStatistiche()
 
-        Dim Frm_Visualizza As New Frm_StampeStatiche_Adozionali
+        Dim Frm_Visualizza As New Frm_StampeStatiche_Adozionali_NEW
         Frm_Visualizza.MdiParent = Me
         Frm_Visualizza.WindowState = FormWindowState.Maximized
         Frm_Visualizza.Show()

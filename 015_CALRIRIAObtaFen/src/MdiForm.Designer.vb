@@ -2288,7 +2288,7 @@ Partial Class MdiForm
         '
         'ImgConnessione
         '
-        Me.ImgConnessione.ImageStream = CType(resources.GetObject("ImgConnessione.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.ImgConnessione.Images.AddRange(Global.CALRIRIA.ObtaFen.My.Resources.Resources.ImmaginiVuote(2))
         Me.ImgConnessione.TransparentColor = System.Drawing.Color.Transparent
         Me.ImgConnessione.Images.SetKeyName(0, "connected24.png")
         Me.ImgConnessione.Images.SetKeyName(1, "disconnected.png")
@@ -2431,7 +2431,7 @@ Partial Class MdiForm
         '
         'ImgNotification
         '
-        Me.ImgNotification.ImageStream = CType(resources.GetObject("ImgNotification.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.ImgNotification.Images.AddRange(Global.CALRIRIA.ObtaFen.My.Resources.Resources.ImmaginiVuote(1))
         Me.ImgNotification.TransparentColor = System.Drawing.Color.Transparent
         Me.ImgNotification.Images.SetKeyName(0, "icons8-info-squared-48.png")
         '

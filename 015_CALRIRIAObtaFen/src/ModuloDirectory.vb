@@ -15,5 +15,8 @@ Module ModuloDirectory
     ''' This ends in "Grid_", which is a name prefix rather than a folder.
     ''' </summary>
     Public XMLGridDirectory As String = Application.StartupPath & "\XMLFILE\Grid_"
-    Public PathDirAdozioniWeb As String = "http://203.0.113.10:8021/ExpAdozioni/"
+    ''' <summary>
+    ''' Setting PathDirAdozioniWeb: the web folder the adoption files are downloaded from.
+    ''' </summary>
+    Public PathDirAdozioniWeb As String = If(System.Configuration.ConfigurationManager.AppSettings("PathDirAdozioniWeb"), "http://203.0.113.10:8021/ExpAdozioni/")
 End Module

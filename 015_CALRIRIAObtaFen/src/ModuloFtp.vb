@@ -4,14 +4,20 @@
 Module CalririaFTP
 
 
-    Public ServerFtp As String = "ftp.updates.example"
+    ''' <summary>
+    ''' Setting ServerFtp (appSettings of the program's .config); a port may follow the host.
+    ''' </summary>
+    Public ServerFtp As String = If(System.Configuration.ConfigurationManager.AppSettings("ServerFtp"), "ftp.updates.example")
 
 
     Public UserFtp As String = "<FTP_USER>"
     Public PwdFtp As String = "<FTP_PASSWORD>"
     Public PortFtp As Integer = 21
 
-    Public remoteUrlHttp As String = "http://www.updates.example/OBTAFEN/Ver.xml"
+    ''' <summary>
+    ''' Setting UrlVersione: the version file the splash compares with its own version.
+    ''' </summary>
+    Public remoteUrlHttp As String = If(System.Configuration.ConfigurationManager.AppSettings("UrlVersione"), "http://www.updates.example/OBTAFEN/Ver.xml")
     Public Applicazione As String = "ObtaFen"
     Public Aggiornamento As String = "UpdateObtaFen.EXE"
 
@@ -21,13 +27,16 @@ End Module
 Module OVHServer
 
 
-    Public IndirizzoPing As String = "203.0.113.10"
+    ''' <summary>
+    ''' Setting IndirizzoPingOVH: the host pinged to tell whether the remote server is reachable.
+    ''' </summary>
+    Public IndirizzoPing As String = If(System.Configuration.ConfigurationManager.AppSettings("IndirizzoPingOVH"), "203.0.113.10")
 
     ''' <summary>
     ''' The instance is written as host\instance,port, the SQL Server form for a named instance on a
-    ''' fixed port.
+    ''' fixed port; it is the data library's remote server (setting ServerOVH).
     ''' </summary>
-    Public istanzaOVH As String = "203.0.113.10\SQL2008,15227"
+    Public istanzaOVH As String = CALRIRIA.DATABASE.Query.Application.Dbbind.ServerOVH
 
     Public Connession As Boolean = True
 

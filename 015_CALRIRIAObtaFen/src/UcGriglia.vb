@@ -1094,11 +1094,11 @@ Public Class UcGriglia
 
             BgW_Griglia.ReportProgress(1)
 
-            Thread.Sleep(10)
+            System.Threading.Thread.Sleep(10)
 
             BindBaseDati()
             BgW_Griglia.ReportProgress(2)
-            Thread.Sleep(10)
+            System.Threading.Thread.Sleep(10)
 
             If Dt IsNot Nothing Then
                 Dw = Dt.AsDataView()
@@ -1110,12 +1110,12 @@ Public Class UcGriglia
 
             Else
                 BgW_Griglia.ReportProgress(3)
-                Thread.Sleep(10)
+                System.Threading.Thread.Sleep(10)
                 ' On first load the hashes are still empty, so no filter applies. On a reload, the
                 ' previous search values filter the new view.
                 ApplicaFiltra(False)
                 BgW_Griglia.ReportProgress(4)
-                Thread.Sleep(10)
+                System.Threading.Thread.Sleep(10)
 
                 ' Same keys and uniqueness rule as PopolaHashTable, with one progress report per
                 ' column.
@@ -1147,7 +1147,7 @@ Public Class UcGriglia
         ConnettiGrid()
         LabelXWait.Visible = False
         ProgressBar_Caricamento.Visible = False
-        Thread.Sleep(15)
+        System.Threading.Thread.Sleep(15)
 
         BgW_Griglia.CancelAsync()
         _WorkerEND = True

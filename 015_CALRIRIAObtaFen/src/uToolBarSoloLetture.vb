@@ -18,13 +18,13 @@ Public Class uToolBarSoloLetture
         Try
             ' Any exception from a host handler is caught and dropped here, so later handlers are
             ' skipped and the click ends silently.
-            RaiseEvent RequestCommand(Me, ToolBar.Eventi.PRIMO_RECORD_TOOLBAR, New System.EventArgs())
+            RaiseEvent RequestCommand(Me, COSTANTI.Interfacce.ToolBar.Eventi.PRIMO_RECORD_TOOLBAR, New System.EventArgs())
         Catch ex As Exception
         End Try
     End Sub
     Private Sub CMDPREV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMDPREV.Click
         Try
-            RaiseEvent RequestCommand(Me, ToolBar.Eventi.RECORD_PRECEDENTE_TOOLBAR, New System.EventArgs())
+            RaiseEvent RequestCommand(Me, COSTANTI.Interfacce.ToolBar.Eventi.RECORD_PRECEDENTE_TOOLBAR, New System.EventArgs())
         Catch ex As Exception
         End Try
 
@@ -32,20 +32,20 @@ Public Class uToolBarSoloLetture
 
     Private Sub CMDNEXT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMDNEXT.Click
         Try
-            RaiseEvent RequestCommand(Me, ToolBar.Eventi.RECORD_SUCCESSIVO_TOOLBAR, New System.EventArgs())
+            RaiseEvent RequestCommand(Me, COSTANTI.Interfacce.ToolBar.Eventi.RECORD_SUCCESSIVO_TOOLBAR, New System.EventArgs())
         Catch ex As Exception
         End Try
     End Sub
     Private Sub CMDLAST_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMDLAST.Click
         Try
-            RaiseEvent RequestCommand(Me, ToolBar.Eventi.ULTIMO_RECORD_TOOLBAR, New System.EventArgs())
+            RaiseEvent RequestCommand(Me, COSTANTI.Interfacce.ToolBar.Eventi.ULTIMO_RECORD_TOOLBAR, New System.EventArgs())
         Catch ex As Exception
         End Try
     End Sub
 
     Private Sub Cmdminimize_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Cmdminimize.Click
         Try
-            RaiseEvent RequestCommand(Me, ToolBar.Eventi.TOGGLE, New System.EventArgs())
+            RaiseEvent RequestCommand(Me, COSTANTI.Interfacce.ToolBar.Eventi.TOGGLE, New System.EventArgs())
         Catch ex As Exception
 
         End Try
@@ -54,7 +54,7 @@ Public Class uToolBarSoloLetture
 
     Private Sub CMDeSCI_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CMDeSCI.Click
         Try
-            RaiseEvent RequestCommand(Me, ToolBar.Eventi.USCITA_TOOLBAR, New System.EventArgs())
+            RaiseEvent RequestCommand(Me, COSTANTI.Interfacce.ToolBar.Eventi.USCITA_TOOLBAR, New System.EventArgs())
         Catch ex As Exception
         End Try
     End Sub
@@ -63,5 +63,5 @@ Public Class uToolBarSoloLetture
     ''' sender is always this control and e an empty EventArgs; only sCommand tells the buttons
     ''' apart. With no handler attached, clicks do nothing.
     ''' </summary>
-    Public Event RequestCommand(ByVal sender As Object, ByVal sCommand As ToolBar.Eventi, ByVal e As System.EventArgs)
+    Public Event RequestCommand(ByVal sender As Object, ByVal sCommand As COSTANTI.Interfacce.ToolBar.Eventi, ByVal e As System.EventArgs)
 End Class

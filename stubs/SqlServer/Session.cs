@@ -522,6 +522,7 @@ sealed partial class Session : IDisposable
         if (db.Equals(Database, StringComparison.OrdinalIgnoreCase))
             throw new TsqlError(3702, $"Cannot drop database \"{db}\" because it is currently in use.");
         Sql($"DROP SCHEMA IF EXISTS {Translator.Q(db)} CASCADE");
+        Sql("DELETE FROM tsql.procedures WHERE schema_name = $1", Schema(db));
         Sql("DELETE FROM tsql.databases WHERE name OPERATOR(tsql.=) $1::tsql.citext", db);
         Catalog.Invalidate();
     }

@@ -28,7 +28,7 @@ Public Class Utility
     End Function
 
     Public Function ControllaSeEsisteFile(ByVal FilePath As String) As Boolean
-        If File.Exists(FilePath) Then
+        If System.IO.File.Exists(FilePath) Then
             Return True
         Else
             Return False

@@ -14,7 +14,7 @@ Namespace FogliExcel
             Dim stream As FileStream
             Dim reader As IExcelDataReader = Nothing
             Try
-                stream = File.Open(FileName, FileMode.Open, FileAccess.Read)
+                stream = System.IO.File.Open(FileName, FileMode.Open, FileAccess.Read)
             Catch ex As Exception
                 iErrore = "Il File " & FileName & " risulta essere aperto. chiudere il File e riprovare"
                 Return Nothing
@@ -41,7 +41,7 @@ Namespace FogliExcel
             Dim stream As FileStream
             Dim reader As IExcelDataReader
             Try
-                stream = File.Open(FileName, FileMode.Open, FileAccess.Read)
+                stream = System.IO.File.Open(FileName, FileMode.Open, FileAccess.Read)
             Catch ex As Exception
                 iErrore = "Il File " & FileName & " risulta essere aperto. chiudere il File e riprovare"
                 Return Nothing

@@ -157,7 +157,7 @@ Public Class MyFile
 
     End Function
     Public Shared Function ControllaSeEsisteFile(ByVal FilePath As String) As Boolean
-        If File.Exists(FilePath) Then
+        If System.IO.File.Exists(FilePath) Then
             Return True
         Else
             Return False
@@ -172,7 +172,7 @@ Public Class MyFile
     Public Shared Function WriteFile(ByVal iPath As String, ByVal NomeFile As String, ByVal iTesto As String) As Boolean
         Try
             Dim tempo As String = iPath & NomeFile
-            If File.Exists(tempo) Then
+            If System.IO.File.Exists(tempo) Then
                 DeleteFile(tempo)
             End If
             Dim MyEnter As New System.IO.StreamWriter(tempo, False)

@@ -7,8 +7,8 @@ using DevExpress.XtraEditors;
 namespace CALRIRIA.UI.ANAGRAFICA.FORM
 {
     /// <summary>
-    /// Search of a teacher among the loaded teachers (STRUTTURE.InfoDataTable.DATI.Docenti, loaded
-    /// here when empty): the text typed filters the list; OK keeps the tax code of the row picked.
+    /// Search of a teacher among the customers' records (TBL_DOCENTI_NOTE): the text typed filters
+    /// the list; OK keeps the code of the row picked and shows it in the calling form's box.
     /// </summary>
     public class FORM_CERCA_SOGGETTO : XtraForm
     {
@@ -28,14 +28,14 @@ namespace CALRIRIA.UI.ANAGRAFICA.FORM
             cmdOk.Click += (s, e) =>
             {
                 DataRow r = uGriglia.GetFocusedRows;
-                if (r != null && r.Table.Columns.Contains("CodFis")) CodiceFiscaleSelezionato = r["CodFis"].ToString().Trim();
+                if (r == null || !r.Table.Columns.Contains("Codice")) return;
+                CodiceFiscaleSelezionato = r["Codice"].ToString().Trim();
+                UC.ucBoxAnagraficaBase.MostraIn(iFormChiamante, CodiceFiscaleSelezionato);
             };
             Load += (s, e) =>
             {
-                if (CALRIRIA.STRUTTURE.InfoDataTable.DATI.Docenti._DtDocenti == null)
-                    CALRIRIA.CARICAMENTODATI.Docenti.CaricaTuttiiDocenti("");
-                var dt = CALRIRIA.STRUTTURE.InfoDataTable.DATI.Docenti._DtDocenti ?? new DataTable("Docenti");
-                uGriglia.ConnettiGriglieConFiltri(dt, CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.IDocenti, false);
+                var dt = CALRIRIA.CARICAMENTODATI.DocentiNote.CaricaTuttiiDocentiNote("Denominazione") ?? new DataTable("Docenti");
+                uGriglia.ConnettiGriglieConFiltri(dt, CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.IDocenti_Note, false);
                 if (txtRicerca.Text.Length > 0) uGriglia.CurrentGridView.ApplyFindFilter(txtRicerca.Text);
             };
         }

@@ -7,8 +7,9 @@ using Gestione = CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione;
 namespace CALRIRIA.UI.ANAGRAFICA.FORM
 {
     /// <summary>
-    /// Entry of a new teacher (surname, name, tax code, e-mail) saved with 005's TBL_DOCENTE; the
-    /// teachers are reloaded after a save so the booking form finds the new one.
+    /// Entry of a new teacher (surname, name, tax code, e-mail) saved as a customer's record with
+    /// 005's TBL_DOCENTE_NOTE (TBL_DOCENTI_NOTE, keyed by the tax code); after a save the booking
+    /// form that opened it shows the new teacher.
     /// </summary>
     public class FRM_ADD_ANAGRAFICA : XtraForm
     {
@@ -47,15 +48,13 @@ namespace CALRIRIA.UI.ANAGRAFICA.FORM
                 CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(this, "Anagrafica", _Errore, CALRIRIA.COSTANTI.Interfacce.Messaggio.Tipo.Avviso);
                 return false;
             }
-            var d = new CALRIRIA.DATABASE.Mapping.DATI.TBL.TBL_DOCENTE
+            var d = new CALRIRIA.DATABASE.Mapping.DATI.TBL.TBL_DOCENTE_NOTE
             {
+                Codice = txtCodFis.Text.Trim().ToUpper(),
                 Cognome = txtCognome.Text.Trim(),
                 Nome = txtNome.Text.Trim(),
                 Denominazione = (txtCognome.Text.Trim() + " " + txtNome.Text.Trim()).Trim(),
-                CodFis = txtCodFis.Text.Trim().ToUpper(),
-                Email = txtEmail.Text.Trim(),
-                DAtaIns = DateTime.Now,
-                DataMod = DateTime.Now,
+                Mail = txtEmail.Text.Trim(),
             };
             _Esito = d._inserisci(d, ref _Errore);
             if (!_Esito)
@@ -63,7 +62,7 @@ namespace CALRIRIA.UI.ANAGRAFICA.FORM
                 CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(this, "Anagrafica", _Errore, CALRIRIA.COSTANTI.Interfacce.Messaggio.Tipo.ERRORE);
                 return false;
             }
-            CALRIRIA.CARICAMENTODATI.Docenti.CaricaTuttiiDocenti("");
+            UC.ucBoxAnagraficaBase.MostraIn(Owner, d.Codice);
             return true;
         }
     }

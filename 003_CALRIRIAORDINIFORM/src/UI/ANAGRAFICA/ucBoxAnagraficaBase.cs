@@ -42,8 +42,9 @@ namespace CALRIRIA.UI.ANAGRAFICA.UC
         public string GetCodiceAnagrafica => string.IsNullOrWhiteSpace(txtCodiceFiscale.Text) ? "" : txtCodiceFiscale.Text.Trim();
 
         /// <summary>
-        /// Shows the teacher with the tax code given, with the name found in the loaded teachers
-        /// (STRUTTURE.InfoDataTable.DATI.Docenti); an empty code leaves the box empty.
+        /// Shows the teacher with the tax code given, with the name of the customer's record
+        /// (TBL_DOCENTI_NOTE, whose Codice the bookings list joins to); an empty code leaves the box
+        /// empty.
         /// </summary>
         public void Inizializza(Form iFormChiamante, string iCodiceFiscale, int iTipoAnagrafica, CALRIRIA.COSTANTI.Interfacce.TipoOperazioni.Tipo iTipoOperazione)
         {
@@ -51,10 +52,27 @@ namespace CALRIRIA.UI.ANAGRAFICA.UC
             _TipoAnagrafica = iTipoAnagrafica;
             txtCodiceFiscale.Text = iCodiceFiscale ?? "";
             lblDenominazione.Text = "";
-            var dt = CALRIRIA.STRUTTURE.InfoDataTable.DATI.Docenti._DtDocenti;
-            if (dt == null || string.IsNullOrWhiteSpace(iCodiceFiscale) || !dt.Columns.Contains("CodFis")) return;
-            DataRow r = dt.AsEnumerable().FirstOrDefault(x => string.Equals(x["CodFis"].ToString().Trim(), iCodiceFiscale.Trim(), StringComparison.OrdinalIgnoreCase));
-            if (r != null && dt.Columns.Contains("Denominazione")) lblDenominazione.Text = r["Denominazione"].ToString();
+            if (string.IsNullOrWhiteSpace(iCodiceFiscale)) return;
+            string err = "";
+            var d = new CALRIRIA.DATABASE.Mapping.DATI.TBL.TBL_DOCENTE_NOTE(iCodiceFiscale.Trim(), ref err);
+            lblDenominazione.Text = d.Denominazione ?? "";
+        }
+
+        /// <summary>Shows the teacher picked or added in a dialog in the boxes of the form that opened it.</summary>
+        internal static void MostraIn(Form iFormChiamante, string iCodiceFiscale)
+        {
+            foreach (var box in Scatole(iFormChiamante))
+                box.Inizializza(iFormChiamante, iCodiceFiscale, box._TipoAnagrafica, CALRIRIA.COSTANTI.Interfacce.TipoOperazioni.Tipo.ANAGRAFICA);
+        }
+
+        static System.Collections.Generic.IEnumerable<ucBoxAnagraficaBase> Scatole(Control c)
+        {
+            if (c == null) yield break;
+            foreach (Control figlio in c.Controls)
+            {
+                if (figlio is ucBoxAnagraficaBase box) yield return box;
+                foreach (var b in Scatole(figlio)) yield return b;
+            }
         }
 
         public void SetInvisibleToolbar(bool iVisibile) => panelComandi.Visible = iVisibile;

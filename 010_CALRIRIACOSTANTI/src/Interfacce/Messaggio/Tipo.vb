@@ -48,9 +48,9 @@ Public Enum Tipo
     Informazioni
     Attenzione
     checkBox
-    YESNO
     ' A kind of the main program (ObtaFen) of its own, and its names for the kinds above.
-    ConNotifica = YESNO + 1
+    ConNotifica = checkBox + 1
+    YESNO = DOMANDA
     INFO = INFORMAZIONE
     Normale = INFORMAZIONE
     Messaggio = INFORMAZIONE

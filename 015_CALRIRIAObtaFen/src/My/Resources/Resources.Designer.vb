@@ -45,5 +45,17 @@ Namespace My.Resources
                 resourceCulture = value
             End Set
         End Property
+        
+        '''<summary>
+        '''  Immagini vuote (segnaposto trasparenti 16x16) per le ImageList dei form, che ne usano
+        '''  numero per indice e nome: le immagini originali non sono nel progetto.
+        '''</summary>
+        Friend Function ImmaginiVuote(ByVal numero As Integer) As Global.System.Drawing.Image()
+            Dim immagini(numero - 1) As Global.System.Drawing.Image
+            For i As Integer = 0 To numero - 1
+                immagini(i) = New Global.System.Drawing.Bitmap(16, 16)
+            Next
+            Return immagini
+        End Function
     End Module
 End Namespace

@@ -200,9 +200,11 @@ Namespace Mapping.DATI.TBL
 
         ''' <summary>
         ''' Replaces the lines of booking iClasse.GetCodPrenotazione with the rows of iDtRighe (columns as
-        ''' _GetSchema), stamped with iClasse.GetIDUtenteMod and the current time as the change.
+        ''' _GetSchema), stamped with iClasse.GetIDUtenteMod and the current time as the change. With no
+        ''' table (an edit that built no lines) the saved lines stay as they are.
         ''' </summary>
         Public Function _SetUpdateMasterDetail(iClasse As TBL_PRENOTAZIONI_RIGHE, iDtRighe As DataTable, ByRef iErr As String, iOrderBy As String) As Boolean
+            If iDtRighe Is Nothing Then Return True
             For Each r As DataRow In iDtRighe.Rows
                 If r.RowState = DataRowState.Deleted Then Continue For
                 r("CodPrenotazione") = iClasse.GetCodPrenotazione

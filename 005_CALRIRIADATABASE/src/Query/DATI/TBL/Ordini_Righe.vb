@@ -45,32 +45,37 @@ Namespace Query.DATI.TBL
         End Function
 
         ''' <summary>
-        ''' Distributors (iDistrProm "D") or promoters ("P") with the booked lines of their publishers:
-        ''' only those not ordered yet, or those ordered on iDataOrdine (dd/MM/yyyy) in state iFkStato.
+        ''' Distributors (iDistrProm "D") or promoters ("P") of the zone iZona (the agency's province;
+        ''' all zones when empty), each with its name from AgenzieAlnerel and the booked lines of the
+        ''' books of its publishers (TBL_RaggDistrProm by CODED): only those not ordered yet, or those
+        ''' ordered on iDataOrdine (dd/MM/yyyy) whose order line is in state iFkStato.
         ''' </summary>
         Public Function GetRecordViewOrdini_DistrProm(ByVal iDistrProm As String, ByVal SoloNonOrdinati As Boolean, ByVal iZona As String, ByVal iDataOrdine As String, ByVal iFkStato As Int32, ByVal iOrderBy As String, ByRef iErr As String) As DataTable
-            Dim sSQL As String = "SELECT D.CODICE, D.DISPRO, D.ZONA, D.REGIONE, COUNT(*) AS Righe, SUM(P.Qta) AS Qta" &
+            Dim sSQL As String = "SELECT D.CODICE, ISNULL(A.RagSoc, '') AS RagSoc, D.DISPRO, COUNT(*) AS Righe, SUM(P.Qta) AS Qta, SUM(P.Qta * P.Prezzo) AS Euro" &
                                  " FROM TBL_PRENOTAZIONE_RIGHE P INNER JOIN Libri L ON L.CodISBN = P.CodISBN" &
-                                 " INNER JOIN TBL_RaggDistrProm D ON D.CODED = L.CODED AND D.DISPRO = @DisPro" &
-                                 " LEFT JOIN TBL_ORDINI_RIGHE O ON O.CodPrenotazione = P.CodPrenotazione AND O.IdRiga = P.IdRiga WHERE 1=1"
+                                 " INNER JOIN (SELECT DISTINCT DISPRO, CODED, CODICE FROM TBL_RaggDistrProm WHERE DISPRO = @DisPro AND (@Zona = '' OR ZONA = @Zona)) D ON D.CODED = L.CODED" &
+                                 " LEFT JOIN AgenzieAlnerel A ON A.Codice = CONVERT(varchar(20), D.CODICE) WHERE 1=1"
             If SoloNonOrdinati Then
                 sSQL &= " AND P.DataOrdine IS NULL"
             ElseIf iDataOrdine.Trim.Length > 0 Then
-                sSQL &= " AND CONVERT(varchar(10), O.DataOrdine, 103) = @DataOrdine AND O.FkStato = @FkStato"
+                sSQL &= " AND EXISTS (SELECT 1 FROM TBL_ORDINI_RIGHE O WHERE O.CodPrenotazione = P.CodPrenotazione AND O.CodISBN = P.CodISBN" &
+                        " AND CONVERT(varchar(10), O.DataOrdine, 103) = @DataOrdine AND O.FkStato = @FkStato)"
             End If
-            sSQL &= " GROUP BY D.CODICE, D.DISPRO, D.ZONA, D.REGIONE ORDER BY " & If(iOrderBy.Trim.Length > 0, iOrderBy, "D.CODICE")
-            Return EseguiComando.Leggi(sSQL, iErr, "@DisPro", iDistrProm, "@DataOrdine", iDataOrdine.Trim, "@FkStato", iFkStato)
+            sSQL &= " GROUP BY D.CODICE, A.RagSoc, D.DISPRO ORDER BY " & If(iOrderBy.Trim.Length > 0, iOrderBy, "RagSoc, D.CODICE")
+            Return EseguiComando.Leggi(sSQL, iErr, "@DisPro", iDistrProm, "@Zona", If(iZona, "").Trim, "@DataOrdine", iDataOrdine.Trim, "@FkStato", iFkStato)
         End Function
 
         ''' <summary>
-        ''' The booked lines whose book's publisher belongs to the distributor or promoter iCodiceDistributore.
+        ''' The booked lines whose book's publisher belongs to the distributor or promoter iCodiceDistributore,
+        ''' with the book's title, author, publisher and price (Euro) and the order each went into.
         ''' </summary>
         Public Function GetRecordViewOrdiniLibri_DaCodiceDistributore(ByVal iCodiceDistributore As String, ByVal iOrderBy As String, ByRef iErr As String) As DataTable
-            Dim sSQL As String = "SELECT P.CodPrenotazione, P.IdRiga, P.CodISBN, L.DEPAR AS Titolo, L.AUTORE, P.Qta, P.Prezzo, P.Fkstato, P.DataPrenotazione, P.DataOrdine, O.CodOrdine" &
-                                 " FROM TBL_PRENOTAZIONE_RIGHE P INNER JOIN Libri L ON L.CodISBN = P.CodISBN" &
-                                 " INNER JOIN TBL_RaggDistrProm D ON D.CODED = L.CODED" &
-                                 " LEFT JOIN TBL_ORDINI_RIGHE O ON O.CodPrenotazione = P.CodPrenotazione AND O.IdRiga = P.IdRiga" &
-                                 " WHERE D.CODICE = @Codice ORDER BY " & If(iOrderBy.Trim.Length > 0, iOrderBy, "P.CodPrenotazione, P.IdRiga")
+            Dim sSQL As String = "SELECT P.CodPrenotazione, P.IdRiga, P.CodISBN, L.DEPAR AS Titolo, L.AUTORE AS Autore, ISNULL(E.EDITORE, '') AS Editore, L.EURO AS Euro," &
+                                 " P.Qta, P.Prezzo, P.Fkstato, P.DataPrenotazione, P.DataOrdine," &
+                                 " (SELECT MAX(O.CodOrdine) FROM TBL_ORDINI_RIGHE O WHERE O.CodPrenotazione = P.CodPrenotazione AND O.CodISBN = P.CodISBN) AS CodOrdine" &
+                                 " FROM TBL_PRENOTAZIONE_RIGHE P INNER JOIN Libri L ON L.CodISBN = P.CodISBN LEFT JOIN Editori E ON E.CODED = L.CODED" &
+                                 " WHERE EXISTS (SELECT 1 FROM TBL_RaggDistrProm D WHERE D.CODED = L.CODED AND D.CODICE = @Codice)" &
+                                 " ORDER BY " & If(iOrderBy.Trim.Length > 0, iOrderBy, "P.CodPrenotazione, P.IdRiga")
             Return EseguiComando.Leggi(sSQL, iErr, "@Codice", CInt(Val(iCodiceDistributore)))
         End Function
 
@@ -83,8 +88,12 @@ Namespace Query.DATI.TBL
                                         "@Note", iClasse.Note, "@IDUtenteIns", iClasse.IDUtenteIns, "@IDUtenteMod", iClasse.IDUtenteMod)
         End Function
 
+        ''' <summary>
+        ''' The final print of a distributor's order: its lines of the book iCodIsbn are marked printed
+        ''' and an ordered line (state 0) moves to state 50, the printed orders the order dates list shows.
+        ''' </summary>
         Public Function _UpdateDataStampa(ByVal iCodIsbn As String, ByVal iidUtente As Int32, ByRef iErr As String) As Boolean
-            Return EseguiComando.Scrivi("UPDATE TBL_ORDINI_RIGHE SET isStampato=1, DataStampa=getdate(), DataMod=getdate(), IDUtenteMod=@IDUtente WHERE CodISBN=@CodISBN", iErr,
+            Return EseguiComando.Scrivi("UPDATE TBL_ORDINI_RIGHE SET isStampato=1, DataStampa=getdate(), FkStato=CASE WHEN FkStato=0 THEN 50 ELSE FkStato END, DataMod=getdate(), IDUtenteMod=@IDUtente WHERE CodISBN=@CodISBN", iErr,
                                         "@IDUtente", iidUtente, "@CodISBN", iCodIsbn)
         End Function
 

@@ -1,0 +1,135 @@
+using System;
+using System.Data;
+using System.Linq;
+using System.Reflection;
+using System.Windows.Forms;
+using CALRIRIA.GRIGLIA.uc;
+using CALRIRIA.ORDINI.FORM;
+using ToolBar = CALRIRIA.TOOLBAR.ToolBar;
+using DevExpress.XtraEditors;
+using Xunit;
+using static CALRIRIAORDINIFORM.Tests.Finestre;
+
+namespace CALRIRIAORDINIFORM.Tests
+{
+    public class PrenotazioniOrdiniTests
+    {
+        /// <summary>
+        /// The job of the bookings and orders menu items, as a user does it: in the bookings list
+        /// (FRM_LISTA_PRENOTAZIONI) a new booking is entered (teacher from the search, a book by its
+        /// ISBN) and saved; the list shows it and its lines; "Ordina" turns it into an order. The
+        /// orders list (FRM_LISTA_ORDINI), on the distributors of the agency's province, shows the
+        /// distributor of the book's publisher with the booked line; its final print (FRM_SEL_TIPO_STAMPA,
+        /// then the order sheet of 008) shows the distributor and the book, and marks the order printed.
+        /// </summary>
+        [Fact]
+        public void UnaPrenotazioneDiventaOrdineElencatoEStampato()
+        {
+            Archivio.Prepara();
+            var finestre = new Finestre()
+                .Quando(nameof(FRM_ADD_PRENOTAZIONE), f =>
+                {
+                    var box = Campo<Control>(f, "uAnagraficaBase");
+                    Clic(Tutti(box).OfType<Button>().Single(b => b.Name == "cmdCerca"));
+                    Clic(Campo<Button>(f, "cmdRicercaXISBN"));
+                    var isbn = Campo<TextEdit>(f, "txtISbn");
+                    isbn.Text = Archivio.Isbn;
+                    typeof(Control).GetMethod("OnKeyDown", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(isbn, new object[] { new KeyEventArgs(Keys.Return) });
+                    Clic(Campo<Button>(f, "cmdAvanti_Conferma_X_Libri"));
+                    Assert.Equal(1, Campo<ucGriglia>(f, "uGrigliaPrenotazioni").GetRowCount);
+                    Clic(Campo<ToolBar>(f, "uToolBar").cmdSave);
+                })
+                .Quando("FORM_CERCA_SOGGETTO", f =>
+                {
+                    var griglia = Tutti(f).OfType<ucGriglia>().Single();
+                    griglia.CurrentGridView.FocusedRowHandle = Enumerable.Range(0, griglia.GetRowCount).Single(i => griglia.GetCellValue(i, "Codice").ToString() == Archivio.Docente);
+                    Clic(Tutti(f).OfType<Button>().Single(b => b.Text == "OK"));
+                })
+                .Quando("FRM_SEL_TIPO_STAMPA", f =>
+                {
+                    Campo<CheckEdit>(f, "CK_SOLO_DISTRI_SELEZIONATO").Checked = true;
+                    Campo<CheckEdit>(f, "CK_STAMPA_DEFINITIVA_SI").Checked = true;
+                    Clic(Campo<Button>(f, "cmd_Stampa"));
+                });
+
+            finestre.Esegui(_ =>
+            {
+                var prenotazioni = new FRM_LISTA_PRENOTAZIONI { WindowState = FormWindowState.Maximized };
+                prenotazioni.Show();
+                Attendi();
+                var griglia = Campo<ucGriglia>(prenotazioni, "uGriglia");
+                Assert.Equal(0, griglia.GetRowCount);
+
+                Clic(Campo<ToolBar>(prenotazioni, "uToolbar").cmdAdd);
+                Assert.Equal(1, griglia.GetRowCount);
+                Assert.Equal("42", griglia.GetCellValue(0, "CodPrenotazione").ToString());
+                Assert.Equal("ROSSI MARIO", griglia.GetCellValue(0, "Cliente").ToString());
+                Assert.Equal(1, Campo<ucGriglia>(prenotazioni, "uGrigliaRighe").GetRowCount);
+
+                var ordina = Campo<Button>(prenotazioni, "cmdOrdina");
+                Assert.True(ordina.Visible);
+                Clic(ordina);
+                Assert.Contains(finestre.Messaggi, m => m.Contains("ROSSI MARIO"));
+                Assert.Equal("Ordinata", griglia.GetCellValue(0, "stato").ToString());
+                prenotazioni.Close();
+
+                var ordini = new FRM_LISTA_ORDINI { WindowState = FormWindowState.Maximized };
+                ordini.Show();
+                Attendi();
+                Campo<CheckEdit>(ordini, "CK_DISTRIBUTORI").Checked = true;
+                Attendi();
+                var distributori = Campo<ucGriglia>(ordini, "uGriglia");
+                Assert.Equal(1, distributori.GetRowCount);
+                Assert.Equal(Archivio.Distributore, distributori.GetCellValue(0, "RagSoc").ToString());
+                var righe = Campo<ucGriglia>(ordini, "uGrigliaRighe");
+                Assert.Equal(1, righe.GetRowCount);
+                Assert.Equal("8", righe.GetCellValue(0, "CodOrdine").ToString());
+
+                Clic(Campo<ToolBar>(ordini, "uToolbar").cmdStampa);
+                ordini.Close();
+            });
+
+            DataTable ordine = Archivio.Leggi("SELECT R.CodOrdine, R.CodPrenotazione, R.CodISBN, R.QtaOrd, R.FkStato, R.isStampato, P.FkStato AS StatoPrenotazione, P.DataOrdine" +
+                                              " FROM TBL_ORDINI_RIGHE R INNER JOIN TBL_PRENOTAZIONE_RIGHE P ON P.CodPrenotazione = R.CodPrenotazione AND P.CodISBN = R.CodISBN");
+            Assert.Single(ordine.Rows);
+            DataRow r = ordine.Rows[0];
+            Assert.Equal(new object[] { "8", "42", Archivio.Isbn, 1, 50, true, 100 }, new[] { r["CodOrdine"], r["CodPrenotazione"], r["CodISBN"], r["QtaOrd"], r["FkStato"], r["isStampato"], r["StatoPrenotazione"] });
+            Assert.NotEqual(DBNull.Value, r["DataOrdine"]);
+            string stampa = Assert.Single(finestre.Anteprime);
+            Assert.Contains(Archivio.Distributore, stampa);
+            Assert.Contains("ORDINE", stampa);
+            Assert.Contains("Aritmetica Uno", stampa);
+            Assert.Contains("Editore Prova", stampa);
+        }
+
+        /// <summary>
+        /// A booking already turned into an order (state 100) is deleted from the bookings list only
+        /// after a second confirmation that names the order, and its order goes with it.
+        /// </summary>
+        [Fact]
+        public void CancellareUnaPrenotazioneOrdinataCancellaAncheLOrdine()
+        {
+            Archivio.Prepara();
+            Archivio.Esegui(Archivio.Dati,
+                "INSERT INTO TBL_PRENOTAZIONI_TESTA (CodPrenotazione, CodFisDocente, FkStato, Note, IDUtenteIns, Datains, DataMod, IDUtenteMod) VALUES ('42', '" + Archivio.Docente + "', 100, '', 1, getdate(), getdate(), 1)",
+                "INSERT INTO TBL_PRENOTAZIONE_RIGHE (CodPrenotazione, IdRiga, CodISBN, Qta, Prezzo, FkStato, DataPrenotazione, DataOrdine) VALUES ('42', 1, '" + Archivio.Isbn + "', 1, 10.5, 100, getdate(), getdate())",
+                "INSERT INTO TBL_ORDINI_TESTA (CodOrdine, FkStato, IDUtenteIns, Datains, DataMod, IDUtenteMod) VALUES ('8', 0, 1, getdate(), getdate(), 1)",
+                "INSERT INTO TBL_ORDINI_RIGHE (CodOrdine, CodPrenotazione, IdRiga, CodISBN, QtaOrd, QtaRic, Prezzo, FkStato, DataOrdine) VALUES ('8', '42', 1, '" + Archivio.Isbn + "', 1, 0, 10.5, 0, getdate())");
+            var finestre = new Finestre();
+            finestre.Esegui(_ =>
+            {
+                var prenotazioni = new FRM_LISTA_PRENOTAZIONI { WindowState = FormWindowState.Maximized };
+                prenotazioni.Show();
+                Attendi();
+                Assert.Equal(1, Campo<ucGriglia>(prenotazioni, "uGriglia").GetRowCount);
+                Clic(Campo<ToolBar>(prenotazioni, "uToolbar").cmdDelete);
+                Assert.Equal(0, Campo<ucGriglia>(prenotazioni, "uGriglia").GetRowCount);
+                prenotazioni.Close();
+            });
+            Assert.Equal(2, finestre.Messaggi.Count);
+            Assert.Contains("ordine Associato", finestre.Messaggi[1]);
+            foreach (string tabella in new[] { "TBL_PRENOTAZIONI_TESTA", "TBL_PRENOTAZIONE_RIGHE", "TBL_ORDINI_TESTA", "TBL_ORDINI_RIGHE" })
+                Assert.Empty(Archivio.Leggi("SELECT * FROM " + tabella).Rows);
+        }
+    }
+}

@@ -1,0 +1,105 @@
+Imports System.Data.SqlClient
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' The splash's login (Frm_Splash.ChiamaAccesso) against the SQL Server stand-in
+''' (scripts/sqlserver-start.sh). The licence database holds, for the year, only the row the
+''' program writes itself after a refused start (agency -1, no licence), so the login runs and the
+''' licence check after it would still refuse.
+''' </summary>
+Public Class AccessoTests
+    Const Server As String = "Data Source=127.0.0.1,1433;User ID=sa;Password=sa;Initial Catalog="
+    Const Utente As String = "prova015"
+
+    <Fact>
+    Public Sub ChiamaAccesso_PasswordSbagliata_ERifiutata()
+        Dim anno As Integer = Now.Year
+        Dim cartella As String = Path.Combine(Path.GetTempPath(), "obtafen-test-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(cartella, "BackupDB"))
+        System.IO.File.WriteAllText(Path.Combine(cartella, "BackupDB", "precedente.bak"), "")
+        Dim rigaLicenza As Boolean = Prepara(anno)
+        Dim esito As Object = Nothing, messaggio As String = Nothing, idLogin As Integer = 0
+        Try
+            Dim programma As Assembly = GetType(CALRIRIA.ObtaFen.Frm_Splash).Assembly
+            Dim bin As String = Path.GetDirectoryName(GetType(AccessoTests).Assembly.Location)
+            Imposta(programma, "ModuloFile", "SettaggiGenerali", Path.Combine(bin, "XmlFile", "Config.Xml"))
+            Imposta(programma, "ModuloDirectory", "BackupDirectory", Path.Combine(cartella, "BackupDB") & Path.DirectorySeparatorChar)
+            Imposta(programma, "ModuloDirectory", "ApplicationDirectory", cartella & Path.DirectorySeparatorChar)
+            ' The agent is known to the remote server, so the login reaches the password check.
+            Dim remoto As New CALRIRIA.DATABASE.Mapping.OVH.GALTADEX.TBL.TBL_ANAGRAFICA_SUBAGENTE With {.Login = Utente}
+            Dim err As String = ""
+            Assert.Equal(1, remoto._GetRecord(remoto, anno, False, err).Rows.Count)
+            CALRIRIA.STRUTTURE.Utente.UtenteConnesso.IdLogin = -1
+            SuThreadSTA(Sub()
+                            Using f As New CALRIRIA.ObtaFen.Frm_Splash
+                                Controllo(f, "Text_AnnoSociale").Text = anno.ToString
+                                Controllo(f, "txt_login").Text = Utente
+                                Controllo(f, "txt_Password").Text = "sbagliata"
+                                esito = GetType(CALRIRIA.ObtaFen.Frm_Splash).GetMethod("ChiamaAccesso", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {True})
+                                messaggio = Controllo(f, "labelErrorAccesso").Text
+                            End Using
+                        End Sub)
+            idLogin = CALRIRIA.STRUTTURE.Utente.UtenteConnesso.IdLogin
+        Finally
+            Esegui("dbServiziEditoriali", "DELETE FROM GALTADEX_Tbl_AnagraficaSubAgente WHERE Login = @login", "@login", Utente)
+            If rigaLicenza Then Esegui("dbObtaFenLicenza", "DELETE FROM AgenziaLicenzataria WHERE AnnoSociale = @anno AND Idagenzia = -1", "@anno", anno)
+            Directory.Delete(cartella, True)
+        End Try
+        Assert.Equal(False, esito)
+        Assert.Equal("Dati inseriti non validi", messaggio)
+        Assert.Equal(-1, idLogin)
+    End Sub
+
+    ''' <summary>
+    ''' The year's data database, the agent on the remote server with his right password, and (when
+    ''' missing) the licence database's row of a refused start. True when that row was added here.
+    ''' </summary>
+    Private Shared Function Prepara(ByVal anno As Integer) As Boolean
+        CALRIRIA.DATABASE.PublicVariabili.Connessione._StringheDiConnessione.StringaLicenze = Server & "dbObtaFenLicenza"
+        Esegui("master", "IF DB_ID(N'dbObtaFen_" & anno & "') IS NULL CREATE DATABASE [dbObtaFen_" & anno & "]")
+        Esegui("dbServiziEditoriali", "DELETE FROM GALTADEX_Tbl_AnagraficaSubAgente WHERE Login = @login", "@login", Utente)
+        Esegui("dbServiziEditoriali", "INSERT INTO GALTADEX_Tbl_AnagraficaSubAgente (Cognome, Nome, Login, Password, Email, TipoSubAgente, isDeleted, id, Idagenzia) VALUES ('Rossi', 'Mario', @login, 'giusta', '', 0, 0, 9015, -1)", "@login", Utente)
+        ' The row is written as the splash writes it when the year has none (ChiamaAccesso).
+        If New CALRIRIA.DATABASE.Mapping.CMS.APP.AgenziaLicenzataria(anno.ToString).AnnoSociale <> "XXXX" Then Return False
+        Dim riga As New CALRIRIA.DATABASE.Mapping.CMS.APP.AgenziaLicenzataria() With {.AnnoSociale = anno.ToString}
+        Dim err As String = ""
+        Assert.True(riga._inserisciriga(riga, err), err)
+        Return True
+    End Function
+
+    Private Shared Function Esegui(ByVal db As String, ByVal sql As String, ParamArray parametri() As Object) As Integer
+        Using c As New SqlConnection(Server & db)
+            c.Open()
+            Dim cmd As New SqlCommand(sql, c)
+            For i As Integer = 0 To parametri.Length - 1 Step 2
+                cmd.Parameters.AddWithValue(CStr(parametri(i)), parametri(i + 1))
+            Next
+            Return cmd.ExecuteNonQuery()
+        End Using
+    End Function
+
+    Private Shared Sub Imposta(ByVal programma As Assembly, ByVal modulo As String, ByVal campo As String, ByVal valore As String)
+        programma.GetType("CALRIRIA.ObtaFen." & modulo).GetField(campo, BindingFlags.Public Or BindingFlags.Static).SetValue(Nothing, valore)
+    End Sub
+
+    Private Shared Function Controllo(ByVal f As Form, ByVal nome As String) As Control
+        Return CType(GetType(CALRIRIA.ObtaFen.Frm_Splash).GetProperty(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Control)
+    End Function
+
+    Private Shared Sub SuThreadSTA(ByVal azione As Action)
+        Dim errore As Exception = Nothing
+        Dim t As New Thread(Sub()
+                                Try
+                                    azione()
+                                Catch ex As Exception
+                                    errore = ex
+                                End Try
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        t.Join()
+        If errore IsNot Nothing Then Throw New Exception("Frm_Splash", errore)
+    End Sub
+End Class
