@@ -10,8 +10,7 @@ Imports System.Threading
 ''' licence check after it would still refuse.
 ''' </summary>
 Public Class AccessoTests
-    Const Server As String = "Data Source=127.0.0.1,1433;User ID=sa;Password=sa;Initial Catalog="
-    Const Utente As String = "prova015"
+        Const Utente As String = "prova015"
 
     <Fact>
     Public Sub ChiamaAccesso_PasswordSbagliata_ERifiutata()
@@ -22,11 +21,10 @@ Public Class AccessoTests
         Dim rigaLicenza As Boolean = Prepara(anno)
         Dim esito As Object = Nothing, messaggio As String = Nothing, idLogin As Integer = 0
         Try
-            Dim programma As Assembly = GetType(CALRIRIA.ObtaFen.Frm_Splash).Assembly
-            Dim bin As String = Path.GetDirectoryName(GetType(AccessoTests).Assembly.Location)
-            Imposta(programma, "ModuloFile", "SettaggiGenerali", Path.Combine(bin, "XmlFile", "Config.Xml"))
-            Imposta(programma, "ModuloDirectory", "BackupDirectory", Path.Combine(cartella, "BackupDB") & Path.DirectorySeparatorChar)
-            Imposta(programma, "ModuloDirectory", "ApplicationDirectory", cartella & Path.DirectorySeparatorChar)
+                        Dim bin As String = Path.GetDirectoryName(GetType(AccessoTests).Assembly.Location)
+            Imposta("ModuloFile", "SettaggiGenerali", Path.Combine(bin, "XmlFile", "Config.Xml"))
+            Imposta("ModuloDirectory", "BackupDirectory", Path.Combine(cartella, "BackupDB") & Path.DirectorySeparatorChar)
+            Imposta("ModuloDirectory", "ApplicationDirectory", cartella & Path.DirectorySeparatorChar)
             ' The agent is known to the remote server, so the login reaches the password check.
             Dim remoto As New CALRIRIA.DATABASE.Mapping.OVH.GALTADEX.TBL.TBL_ANAGRAFICA_SUBAGENTE With {.Login = Utente}
             Dim err As String = ""
@@ -69,37 +67,4 @@ Public Class AccessoTests
         Return True
     End Function
 
-    Private Shared Function Esegui(ByVal db As String, ByVal sql As String, ParamArray parametri() As Object) As Integer
-        Using c As New SqlConnection(Server & db)
-            c.Open()
-            Dim cmd As New SqlCommand(sql, c)
-            For i As Integer = 0 To parametri.Length - 1 Step 2
-                cmd.Parameters.AddWithValue(CStr(parametri(i)), parametri(i + 1))
-            Next
-            Return cmd.ExecuteNonQuery()
-        End Using
-    End Function
-
-    Private Shared Sub Imposta(ByVal programma As Assembly, ByVal modulo As String, ByVal campo As String, ByVal valore As String)
-        programma.GetType("CALRIRIA.ObtaFen." & modulo).GetField(campo, BindingFlags.Public Or BindingFlags.Static).SetValue(Nothing, valore)
-    End Sub
-
-    Private Shared Function Controllo(ByVal f As Form, ByVal nome As String) As Control
-        Return CType(GetType(CALRIRIA.ObtaFen.Frm_Splash).GetProperty(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Control)
-    End Function
-
-    Private Shared Sub SuThreadSTA(ByVal azione As Action)
-        Dim errore As Exception = Nothing
-        Dim t As New Thread(Sub()
-                                Try
-                                    azione()
-                                Catch ex As Exception
-                                    errore = ex
-                                End Try
-                            End Sub)
-        t.SetApartmentState(ApartmentState.STA)
-        t.Start()
-        t.Join()
-        If errore IsNot Nothing Then Throw New Exception("Frm_Splash", errore)
-    End Sub
 End Class

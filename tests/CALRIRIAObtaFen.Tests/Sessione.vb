@@ -1,0 +1,111 @@
+Imports System.Data.SqlClient
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+Imports CALRIRIA.STRUTTURE
+
+''' <summary>
+''' What the 015 job tests share: a fresh data database on the SQL Server stand-in
+''' (scripts/sqlserver-start.sh) made with the program's own schema scripts, and the session the
+''' splash leaves behind a login (the jobs lie behind the licence check, so the tests open their forms
+''' directly). The program's modules are Friend: their fields are set by reflection.
+''' </summary>
+Friend Module Sessione
+    ''' <summary>The stand-in's address; SQLSERVER_STUB_PORT (as for scripts/sqlserver-start.sh) moves it.</summary>
+    Friend ReadOnly Istanza As String = "127.0.0.1," & If(Environment.GetEnvironmentVariable("SQLSERVER_STUB_PORT"), "1433")
+    Friend ReadOnly Server As String = "Data Source=" & Istanza & ";User ID=sa;Password=sa;Initial Catalog="
+    Friend ReadOnly Programma As Assembly = GetType(CALRIRIA.ObtaFen.MdiForm).Assembly
+    Friend ReadOnly Cartella As String = Path.GetDirectoryName(GetType(Sessione).Assembly.Location)
+
+    ''' <summary>
+    ''' A new database iNome (dropped first when it is there) with SQL_SCRIPT1/2 run through 005's
+    ''' EseguiComando, as the splash runs them; then the connection strings, the year, the agency and the
+    ''' administrator logged in, and the program's folders under the test's output folder.
+    ''' </summary>
+    Friend Sub Prepara(ByVal iNome As String, Optional ByVal iAnno As Integer = 0, Optional ByVal iIdAgenzia As Integer = 1, Optional ByVal iProvincia As String = "RM")
+        If iAnno = 0 Then iAnno = Now.Year
+        CALRIRIA.DATABASE.Query.Application.Dbbind.ServerOVH = Istanza
+        Imposta("ModuloFtp", "istanzaOVH", Istanza)
+        Esegui("master", "IF DB_ID(N'" & iNome & "') IS NOT NULL DROP DATABASE [" & iNome & "]")
+        Esegui("master", "CREATE DATABASE [" & iNome & "]")
+
+        Dim conn As New XmlConfig.ConnectionString With {.StringaDati = Server & iNome, .StringaLicenze = Server & "dbObtaFenLicenza"}
+        Dim campo As FieldInfo = Programma.GetType("CALRIRIA.ObtaFen.ModuloConnessioni").GetField("ConnectionToDB")
+        campo.SetValue(Nothing, conn)
+        Dim err As String = ""
+        Assert.True(CALRIRIA.DATABASE.PublicVariabili.Connessione.Test(conn, False, True, err), err)
+        For Each script As String In {"SQL_SCRIPT1.txt", "SQL_SCRIPT2.txt"}
+            Assert.True(New CALRIRIA.DATABASE.Query.Application.EseguiComando().EseguiScript(System.IO.File.ReadAllText(Path.Combine(Cartella, script)), err), err)
+        Next
+
+        XmlConfig.ConnectionString.AnnoSocialeGlobale = iAnno
+        Dim azienda As New CALRIRIA.DATABASE.Mapping.CMS.APP.AgenziaLicenzataria() With {
+            .AnnoSociale = iAnno.ToString, .Idagenzia = iIdAgenzia, .Provincia = iProvincia, .RagSoc = "Agenzia di prova", .GestioneAgenti = 0}
+        Programma.GetType("CALRIRIA.ObtaFen.InfoAzienda").GetField("_DatiAziendali").SetValue(Nothing, azienda)
+        InfoAzienda.Azienda.IdAgenzia = iIdAgenzia
+        InfoAzienda.Azienda.Provincia = iProvincia
+        Utente.UtenteConnesso.IdLogin = 1
+        Utente.UtenteConnesso.Denominazione = azienda.RagSoc
+        Utente.UtenteConnesso.isSubAgente = False
+        Utente.UtenteConnesso.Ruolo = "Amministratore"
+        Utente.UtenteConnesso.NomePc = Environment.MachineName
+        Utente.UtenteConnesso.Moduli = New List(Of CALRIRIA.ENTITA.LIC.MODULI_AGENZIA_LICENZIATARIA)
+
+        For Each d As String In {"XSDDirectory", "XMLDirectory", "ReportDirectory"}
+            Imposta("ModuloDirectory", d, Path.Combine(Cartella, d.Replace("Directory", "").Replace("Report", "REPORT")))
+        Next
+        Imposta("ModuloDirectory", "ApplicationDirectory", Cartella & Path.DirectorySeparatorChar)
+        Imposta("ModuloDirectory", "PathFileTemp", Path.Combine(Cartella, "tmpProj") & Path.DirectorySeparatorChar)
+        Imposta("ModuloDirectory", "BackupDirectory", Path.Combine(Cartella, "BackupDB") & Path.DirectorySeparatorChar)
+    End Sub
+
+    ''' <summary>Runs a statement on database iDb; parameters as name, value pairs.</summary>
+    Friend Function Esegui(ByVal iDb As String, ByVal iSql As String, ByVal ParamArray iParametri() As Object) As Integer
+        Using c As New SqlConnection(Server & iDb)
+            c.Open()
+            Return Comando(c, iSql, iParametri).ExecuteNonQuery()
+        End Using
+    End Function
+
+    Friend Function Leggi(ByVal iDb As String, ByVal iSql As String, ByVal ParamArray iParametri() As Object) As DataTable
+        Using c As New SqlConnection(Server & iDb)
+            Dim dt As New DataTable()
+            Call New SqlDataAdapter(Comando(c, iSql, iParametri)).Fill(dt)
+            Return dt
+        End Using
+    End Function
+
+    Private Function Comando(ByVal c As SqlConnection, ByVal iSql As String, ByVal iParametri() As Object) As SqlCommand
+        Dim cmd As New SqlCommand(iSql, c)
+        For i As Integer = 0 To iParametri.Length - 1 Step 2
+            cmd.Parameters.AddWithValue(CStr(iParametri(i)), iParametri(i + 1))
+        Next
+        Return cmd
+    End Function
+
+    ''' <summary>Sets a field of one of the program's (Friend) modules.</summary>
+    Friend Sub Imposta(ByVal iModulo As String, ByVal iCampo As String, ByVal iValore As Object)
+        Programma.GetType("CALRIRIA.ObtaFen." & iModulo).GetField(iCampo, BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, iValore)
+    End Sub
+
+    ''' <summary>A control of a form by its designer name (VB keeps WithEvents fields behind properties).</summary>
+    Friend Function Controllo(ByVal f As Form, ByVal iNome As String) As Control
+        Return CType(f.GetType().GetProperty(iNome, BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase).GetValue(f), Control)
+    End Function
+
+    ''' <summary>Runs forms code on a thread of its own (single-threaded apartment), rethrowing what it throws.</summary>
+    Friend Sub SuThreadSTA(ByVal iAzione As Action)
+        Dim errore As Exception = Nothing
+        Dim t As New Thread(Sub()
+                                Try
+                                    iAzione()
+                                Catch ex As Exception
+                                    errore = ex
+                                End Try
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        t.Join()
+        If errore IsNot Nothing Then Throw New Exception("forms thread", errore)
+    End Sub
+End Module
