@@ -134,12 +134,15 @@ Module modPrivato
                "Password=" + PasswordDB
     End Function
 
+    ' The remote server (instance and port): the program's setting ServerOVH (appSettings in its .config).
+    Public ServerOVH As String = If(System.Configuration.ConfigurationManager.AppSettings("ServerOVH"), "203.0.113.10\sql2008,14333")
+
     Public Function GetRemoteConnectionString() As String
-        Return "Data Source=203.0.113.10\sql2008,14333;Initial Catalog=dbServiziEditoriali;User ID=sa;Password=REMOTE_PASSWORD_PLACEHOLDER"
+        Return "Data Source=" & ServerOVH & ";Initial Catalog=dbServiziEditoriali;User ID=sa;Password=REMOTE_PASSWORD_PLACEHOLDER"
     End Function
 
     Public Function GetRemoteConnectionStringAP() As String
-        Return "Data Source=203.0.113.10\sql2008,14333;Initial Catalog=GaltadexServer" & AnnoSociale & ";User ID=sa;Password=REMOTE_PASSWORD_PLACEHOLDER"
+        Return "Data Source=" & ServerOVH & ";Initial Catalog=GaltadexServer" & AnnoSociale & ";User ID=sa;Password=REMOTE_PASSWORD_PLACEHOLDER"
     End Function
 
     Public Function GetConnectionStringLicenzaSql() As String
@@ -579,7 +582,7 @@ Module modPrivato
             If InStr("ABCDEF", Parte) <> 0 Then
                 Parte = Parte & Parte
             Else
-                If Len(Parte) = 1 Then Parte = Parte & Chr$(&H47 + Parte)
+                If Len(Parte) = 1 Then Parte = Parte & Chr(&H47 + Parte)
             End If
             Risultato = Risultato & Parte
         Next Indice

@@ -41,7 +41,12 @@ Public NotInheritable Class Win32Wrapper
         ' The order is fixed: name, file system, serial, maximum component length, flags. All five
         ' stay "" when the call fails.
         Dim voceInformazioni() As String = {"", "", "", "", ""}
-        Dim gVIResult As Boolean = GetVolumeInformation(strRootPath, lpVolumeNameBuffer, 256, lpVolumeSerialNumber, lpMaximumComponentLength, lpFileSystemFlags, lpFileSystemNameBuffer, 256)
+        Dim gVIResult As Boolean = False
+        Try
+            gVIResult = GetVolumeInformation(strRootPath, lpVolumeNameBuffer, 256, lpVolumeSerialNumber, lpMaximumComponentLength, lpFileSystemFlags, lpFileSystemNameBuffer, 256)
+        Catch ex As TypeLoadException
+            ' kernel32.dll is a Windows DLL: where it or its entry point is missing the call counts as failed.
+        End Try
 
         If gVIResult Then
             voceInformazioni(0) = lpVolumeNameBuffer.ToString
@@ -63,7 +68,12 @@ Public NotInheritable Class Win32Wrapper
         Dim lpMaximumComponentLength As Integer = 0
         Dim lpFileSystemFlags As Integer = 0
         Dim voceInformazioni() As String = {"", "", "", "", ""}
-        Dim gVIResult As Boolean = GetVolumeInformation(strRootPath, lpVolumeNameBuffer, 256, lpVolumeSerialNumber, lpMaximumComponentLength, lpFileSystemFlags, lpFileSystemNameBuffer, 256)
+        Dim gVIResult As Boolean = False
+        Try
+            gVIResult = GetVolumeInformation(strRootPath, lpVolumeNameBuffer, 256, lpVolumeSerialNumber, lpMaximumComponentLength, lpFileSystemFlags, lpFileSystemNameBuffer, 256)
+        Catch ex As TypeLoadException
+            ' kernel32.dll is a Windows DLL: where it or its entry point is missing the call counts as failed.
+        End Try
 
         If gVIResult Then
             voceInformazioni(0) = lpVolumeNameBuffer.ToString
@@ -82,6 +92,11 @@ Public NotInheritable Class Win32Wrapper
         ' The connection flags land in tmpInt and are discarded, so only the True/False result is
         ' used.
         Dim tmpInt As Int32 = 0
-        Return InternetGetConnectedState(tmpInt, 0)
+        Try
+            Return InternetGetConnectedState(tmpInt, 0)
+        Catch ex As TypeLoadException
+            ' wininet.dll is a Windows DLL: where it or its entry point is missing, an available network stands for it.
+            Return System.Net.NetworkInformation.NetworkInterface.GetIsNetworkAvailable()
+        End Try
     End Function
 End Class

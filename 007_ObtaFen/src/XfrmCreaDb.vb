@@ -475,9 +475,9 @@ Public Class XfrmCreaDb
         Dim fileScript As New List(Of String)
 
         For Each fileName As String In My.Computer.FileSystem.GetFiles(strPercorso)
-            ' Both sides are upper-cased, so the prefix match ignores case. The full path is
-            ' compared, so strPercorso must be written the way GetFiles returns it.
-            If UCase(fileName).StartsWith(UCase(strPercorso & "\" & strInizio)) Then
+            ' Both sides are upper-cased, so the prefix match ignores case. Only the file name is
+            ' compared, so the folder's separators do not matter.
+            If UCase(IO.Path.GetFileName(fileName)).StartsWith(UCase(strInizio)) Then
                 fileScript.Add(fileName)
             End If
         Next

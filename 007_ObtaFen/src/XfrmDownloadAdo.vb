@@ -86,7 +86,7 @@ Public Class XfrmDownloadAdo
         Me.Top = 0
         Me.Left = 0
         'Verifico se è stato creato il file con i siti per il settaggio dello scarica adozioni
-        If File.Exists(Application.StartupPath & "\AdoDownload.ini") = False Then
+        If File.Exists(Application.StartupPath & "\AdoDownload.Ini") = False Then
             MsgBox("Manca file configurazione siti di download.Contattare assistenza", MsgBoxStyle.Critical, "Messaggio...")
             Me.Close()
             Exit Sub

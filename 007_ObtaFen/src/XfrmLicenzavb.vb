@@ -873,7 +873,7 @@ Public Class XfrmLicenzavb
 
             If ConnessioneRemotaAttiva = True And txt_key.Text.Trim = "" Then
                 Try
-                    IndServer = "203.0.113.10\sql2008"
+                    IndServer = ServerOVH.Split(","c)(0)
 
                     Try
                         EseguiComandoSql(cn, "sp_dropserver [" & IndServer & "], 'droplogins'")

@@ -324,7 +324,7 @@ Public Class XfrmPossesso
         End If
 
         ' Agents only see schools that ZonaAgenti lists for their own id.
-        If Utente.TipoUtente = enArea.Agente Then
+        If Utente.TipoUtente = TipoUtente.UtenteGenerico Then
             strWhere += " Scuole.CodScuola In (Select Distinct CodMeccanografico From ZonaAgenti Where IdSubAgente=" & Utente.idUtente & ") And "
         End If
 

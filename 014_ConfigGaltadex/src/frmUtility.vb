@@ -163,8 +163,8 @@ Public Class frmUtility
         Try
             Conn.Open()
 
-            ' The 7 is the length of the prefix 'dbGaltadex'.
-            Cmd.CommandText = "select name from sys.databases where left(lower(name),7) ='dbGaltadex' order by name"
+            ' The 10 is the length of the prefix 'dbgaltadex', compared in lower case.
+            Cmd.CommandText = "select name from sys.databases where left(lower(name),10) ='dbgaltadex' order by name"
             Cmd.Connection = Conn
             Cmd.CommandType = CommandType.Text
             Rd = Cmd.ExecuteReader()

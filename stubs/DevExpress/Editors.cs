@@ -323,7 +323,7 @@ namespace DevExpress.XtraEditors
             get => _editValue;
             set
             {
-                object v = EditorKeys.IsNull(value) ? null : value is DateTime ? value : (object)Convert.ToDateTime(value);
+                object v = EditorKeys.IsNull(value) || value is string t && t.Trim().Length == 0 ? null : value is DateTime ? value : (object)Convert.ToDateTime(value);
                 if (Equals(_editValue, v)) return;
                 _editValue = v;
                 ShowValue();

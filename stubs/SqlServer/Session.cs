@@ -224,6 +224,8 @@ sealed partial class Session : IDisposable
             case CreateIndexStatement ci: Sql(tr.CreateIndex(ci)); r.Done(0, 0, 0); return;
             case TruncateTableStatement t: Sql($"TRUNCATE TABLE {tr.Name(t.TableName)} RESTART IDENTITY"); r.Done(0, 0, 0); return;
             case DropTableStatement dt: Sql(tr.Tr(dt) + " CASCADE"); Catalog.Invalidate(); r.Done(0, 0, 0); return;
+            // SQL Server drops a view that another view reads (the reader fails until it is made again).
+            case DropViewStatement dv: Sql(tr.Tr(dv) + " CASCADE"); Catalog.Invalidate(); r.Done(0, 0, 0); return;
             case CreateViewStatement cv:
                 Sql(tr.Tr(cv));
                 Sql($"COMMENT ON VIEW {tr.Name(cv.SchemaObjectName)} IS {Translator.Lit(cv.SchemaObjectName.BaseIdentifier.Value)}");

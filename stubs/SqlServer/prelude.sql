@@ -36,6 +36,20 @@ DO $$ BEGIN
   END IF;
 END $$;
 
+-- A bit (boolean) also orders against a number, as T-SQL reads it as 0 or 1.
+CREATE OR REPLACE FUNCTION tsql.bool_int_gt(boolean, integer) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT $1::integer > $2';
+CREATE OR REPLACE FUNCTION tsql.bool_int_lt(boolean, integer) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT $1::integer < $2';
+CREATE OR REPLACE FUNCTION tsql.bool_int_ge(boolean, integer) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT $1::integer >= $2';
+CREATE OR REPLACE FUNCTION tsql.bool_int_le(boolean, integer) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT $1::integer <= $2';
+DO $$ BEGIN
+  IF NOT EXISTS (SELECT 1 FROM pg_operator o JOIN pg_namespace n ON n.oid = o.oprnamespace WHERE n.nspname = 'tsql' AND o.oprname = '>' AND o.oprleft = 'boolean'::regtype) THEN
+    CREATE OPERATOR tsql.> (LEFTARG = boolean, RIGHTARG = integer, FUNCTION = tsql.bool_int_gt);
+    CREATE OPERATOR tsql.< (LEFTARG = boolean, RIGHTARG = integer, FUNCTION = tsql.bool_int_lt);
+    CREATE OPERATOR tsql.>= (LEFTARG = boolean, RIGHTARG = integer, FUNCTION = tsql.bool_int_ge);
+    CREATE OPERATOR tsql.<= (LEFTARG = boolean, RIGHTARG = integer, FUNCTION = tsql.bool_int_le);
+  END IF;
+END $$;
+
 -- COUNT and SUM(int) return int as in T-SQL.
 -- SUM(int) returns int as in T-SQL (COUNT is cast to int by the stand-in).
 DROP AGGREGATE IF EXISTS tsql.count(*);
