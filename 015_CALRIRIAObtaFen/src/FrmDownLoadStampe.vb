@@ -39,9 +39,13 @@ Public Class FrmDownLoadStampe
 
         If System.IO.Directory.Exists(Me._DirectoryLocale) = False Then
             System.IO.Directory.CreateDirectory(Me._DirectoryLocale)
-            Dim dSecurit As System.Security.AccessControl.DirectorySecurity = IO.Directory.GetAccessControl(Me._DirectoryLocale)
-            Dim sid As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.WorldSid, Nothing)
-            dSecurit.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(sid, System.Security.AccessControl.FileSystemRights.FullControl, System.Security.AccessControl.AccessControlType.Allow))
+            Try
+                Dim dSecurit As System.Security.AccessControl.DirectorySecurity = IO.Directory.GetAccessControl(Me._DirectoryLocale)
+                Dim sid As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.WorldSid, Nothing)
+                dSecurit.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(sid, System.Security.AccessControl.FileSystemRights.FullControl, System.Security.AccessControl.AccessControlType.Allow))
+            Catch ex As PlatformNotSupportedException
+                ' No Windows ACLs here (Mono): the new folder keeps the rights it was created with.
+            End Try
         End If
 
     End Sub

@@ -423,6 +423,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         iDtStampa.Columns.Add("ProvinciaSelezionata", Type.GetType("System.String"))
         iDtStampa.Columns.Add("VersioneProgramma", Type.GetType("System.String"))
         iDtStampa.Columns.Add("NumAlunni", Type.GetType("System.Int32"))
+        iDtStampa.Columns.Add("DescT", Type.GetType("System.String"))
     End Sub
 
     ''' <summary>

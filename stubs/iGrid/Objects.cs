@@ -112,8 +112,8 @@ namespace EvteRio.Windows.iGridLib
         public int ImageIndex { get { return fData.ImageIndex; } set { fData.ImageIndex = value; fGrid.CellChanged(fData); } }
         public string Text { get { return fGrid.CellText(fData); } }
         public bool Selected { get { return fData.Selected; } set { fGrid.SetCellSelected(fData, value); } }
-        /// <summary>A style shared with other cells.</summary>
-        public iGCellStyle Style { get { return fData.Style; } set { fData.Style = value; fGrid.CellChanged(fData); } }
+        /// <summary>A style shared with other cells; while none is set, the cell's own (the code sets Style.Font on cells it gave no style).</summary>
+        public iGCellStyle Style { get { return fData.Style ?? fData.OwnStyle; } set { fData.Style = value; fGrid.CellChanged(fData); } }
         public Rectangle Bounds { get { return fGrid.CellBounds(fData); } }
 
         // Looks set on the cell alone (they go to its own style, not to a shared one).

@@ -110,7 +110,8 @@ namespace EvteRio.Windows.iGridLib
 
         private void InitializeData()
         {
-            fDefaultCol = new iGColPattern();
+            // The default column has its own cell style, which the code changes in place (DefaultCol.CellStyle.Font).
+            fDefaultCol = new iGColPattern { CellStyle = new iGCellStyle() };
             fDefaultRow = new iGRowPattern { Owner = this };
             fDefaultAutoGroupRow = new iGAutoGroupRowPattern(this);
             fRows = new iGRowCollection(this);
@@ -778,6 +779,9 @@ namespace EvteRio.Windows.iGridLib
         private bool SelectByUser(iGCellData cell, bool toggle, bool extend)
         {
             if (fSelectionMode == iGSelectionMode.None) return false;
+            // A group row becomes current without taking the selection: the callers read the data
+            // cells of the selected row (e.g. a SelectionChanged handler on a grouped list).
+            if (cell.Row.Type == iGRowType.AutoGroupRow) return false;
             int before = SelectionStamp();
             bool rows = fRowMode || fRowSelectionInCellMode != iGRowSelectionInCellModeTypes.None;
             if (!MultiSelect || (!toggle && !extend))

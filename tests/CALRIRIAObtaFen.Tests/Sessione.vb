@@ -25,7 +25,7 @@ Friend Module Sessione
     Friend Sub Prepara(ByVal iNome As String, Optional ByVal iAnno As Integer = 0, Optional ByVal iIdAgenzia As Integer = 1, Optional ByVal iProvincia As String = "RM")
         If iAnno = 0 Then iAnno = Now.Year
         CALRIRIA.DATABASE.Query.Application.Dbbind.ServerOVH = Istanza
-        Imposta("ModuloFtp", "istanzaOVH", Istanza)
+        Imposta("OVHServer", "istanzaOVH", Istanza)
         Esegui("master", "IF DB_ID(N'" & iNome & "') IS NOT NULL DROP DATABASE [" & iNome & "]")
         Esegui("master", "CREATE DATABASE [" & iNome & "]")
 
