@@ -16,10 +16,11 @@ mkdir -p results
 passed=0; failed=0
 for dll in "${dlls[@]}"; do
   n=$(basename "$dll" .dll); rm -f "results/$n.xml"
-  mono "$runner" "$dll" -noshadow -parallel none -xml "results/$n.xml" | tee "results/$n.log"
+  # A hung assembly is stopped (and counts as failed: it writes no result).
+  timeout 1200 mono "$runner" "$dll" -noshadow -parallel none -xml "results/$n.xml" | tee "results/$n.log"
   # A busy machine may refuse a test process its X connection: that assembly runs once more.
   if grep -q "Could not open display" "results/$n.log"; then
-    rm -f "results/$n.xml"; mono "$runner" "$dll" -noshadow -parallel none -xml "results/$n.xml"
+    rm -f "results/$n.xml"; timeout 1200 mono "$runner" "$dll" -noshadow -parallel none -xml "results/$n.xml"
   fi
   if [ -f "results/$n.xml" ]; then
     p=$(grep -o 'passed="[0-9]*"' "results/$n.xml" | head -1 | grep -o '[0-9]*')

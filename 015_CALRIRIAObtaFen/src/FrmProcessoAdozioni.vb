@@ -103,6 +103,7 @@ Public Class FrmProcessoAdozioni
             Catch ex As Exception
                 MdiForm._StopWorker = False
                 Close()
+                Exit Sub
             End Try
 
             ksTotale.Value = 2
@@ -820,7 +821,7 @@ Public Class FrmProcessoAdozioni
 
                     ' This is a non-recursive delete. It succeeds only if Import is empty, that
                     ' is, if it held nothing but this agency's CSV files deleted above.
-                    System.IO.Directory.Delete(PathFileTemp & "import\")
+                    System.IO.Directory.Delete(PathFileTemp & "Import\")
 
                     ksTotale.Value = 99
                     lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Consolidamento dati"

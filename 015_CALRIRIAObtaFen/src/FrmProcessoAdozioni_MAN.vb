@@ -365,7 +365,7 @@ Public Class FrmProcessoAdozioni_MAN
 
         ' Directory.Delete without recursion succeeds only on an empty folder. Any leftover file
         ' that did not match the agency pattern makes it throw.
-        System.IO.Directory.Delete((ModuloDirectory.PathFileTemp & "import\"))
+        System.IO.Directory.Delete((ModuloDirectory.PathFileTemp & "Import\"))
 
         MessageBox.Show("OK")
 

@@ -104,7 +104,8 @@ sealed partial class Session
     void BulkInsertFile(BulkInsertStatement bi, Translator tr, Reply r)
     {
         var table = tr.Name(bi.To);
-        var file = bi.From.Value;
+        // A Windows path separates folders with '\' (the program, under Mono's MONO_IOMAP, names them so).
+        var file = bi.From.Value.Replace('\\', '/');
         string field = "\t", rowTerm = null; int firstRow = 1;
         foreach (var o in bi.Options.OfType<LiteralBulkInsertOption>())
         {
@@ -137,7 +138,8 @@ sealed partial class Session
         for (int li = firstRow - 1; li < lines.Length; li++)
         {
             if (lines[li].Length == 0 && li == lines.Length - 1) break;
-            var f = lines[li].Split(field);
+            // The last column takes the rest of the line (its terminator is the row's), as on SQL Server.
+            var f = lines[li].Split(field, cols.Count);
             rows.Add(keep.Select(i => i < f.Length && f[i].Length > 0 ? (object)f[i] : null).ToArray());
         }
         Copy(table, keep.Select(i => Translator.Q(cols[i].name)).ToList(), rows);

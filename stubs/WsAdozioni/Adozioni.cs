@@ -15,13 +15,17 @@ sealed class AdozioniService
     /// <summary>
     /// One export file: the request flag that asks for it, the key the client looks for in the
     /// file name, the remote table (named as the local table it is loaded into), the field
-    /// terminator the client passes to BULK INSERT, and whether only the agency's rows go.
+    /// terminator the client passes to BULK INSERT, whether only the agency's rows go, and the
+    /// columns when the remote table holds more than the local one (BULK INSERT maps by position).
     /// </summary>
-    record Export(string Flag, string Key, string Table, char Sep = ';', bool PerAgenzia = false);
+    record Export(string Flag, string Key, string Table, char Sep = ';', bool PerAgenzia = false, string Cols = "*");
 
     static readonly Export[] Exports =
     {
-        new("iGenAdozioni", "ADOZIONI", "Adozioni"),
+        // The remote Adozioni also holds Cod_Tet (005's ExpAdozioni reads it); the local one ends at PossessoAgenti.
+        new("iGenAdozioni", "ADOZIONI", "Adozioni", Cols: "IdAdozioni, CodTipoScuola, CodScuola, Classe, Sezione, CodSperimentazione, " +
+            "CodSpecializzazione, Combinazione, CodISBN, CodMateria, CodEditore, NuovaAdozione, Consigliato, DaAcquistare, " +
+            "Disciplina, CodProdotto, AnnoAdo, Tipologia, CodTet, PossessoAgenti"),
         new("iGenAdozioni", "SOSTITUZIONE", "TBL_Report_A_SOSTITUZIONE"),
         new("iGenAdozioni", "TMPSOSTITUZIONE", "tmpSostituzione"),
         new("iGenAgenzieAlnerel", "AGENZIEANARPE", "AgenzieAlnerel"),
@@ -171,7 +175,7 @@ sealed class AdozioniService
         using var cn = Apri(c.Int("iAnno"));
         foreach (var x in Exports.Where(x => c.Flag(x.Flag)))
         {
-            using var cmd = new SqlCommand("SELECT * FROM " + x.Table + (x.PerAgenzia ? " WHERE IdAgenzia = @id" : ""), cn);
+            using var cmd = new SqlCommand("SELECT " + x.Cols + " FROM " + x.Table + (x.PerAgenzia ? " WHERE IdAgenzia = @id" : ""), cn);
             if (x.PerAgenzia) cmd.Parameters.AddWithValue("@id", id);
             SqlDataReader rd;
             try { rd = cmd.ExecuteReader(); }

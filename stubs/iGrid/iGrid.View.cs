@@ -995,7 +995,8 @@ namespace EvteRio.Windows.iGridLib
                     if (SelectionStamp() != before) OnSelectionChanged(EventArgs.Empty);
                     break;
                 case iGActions.ToggleCellSelection:
-                    if (!fCurCell.IsEmpty) { SetRowSelected(fCurCell.Row, !fCurCell.Row.Selected); OnSelectionChanged(EventArgs.Empty); }
+                    // As a Ctrl+click on the current cell: with a single selection it stays selected.
+                    if (!fCurCell.IsEmpty) { SelectByUser(fCurCell.Col != null ? fCurCell.Row.Cells[fCurCell.Col.Index] : fCurCell.Row.Cell(-1), true, false); OnSelectionChanged(EventArgs.Empty); }
                     break;
                 case iGActions.ExpandAll: case iGActions.ExpandAllRows: case iGActions.GroupExpandAll: SetAllExpanded(true); break;
                 case iGActions.CollapseAll: case iGActions.CollapseAllRows: case iGActions.GroupCollapseAll: SetAllExpanded(false); break;
