@@ -51,7 +51,7 @@ section.setAttribute('type', 'System.Configuration.ClientSettingsSection' + syst
 section.setAttribute('requirePermission', 'false')
 app = child(root, 'appSettings')
 for k, v in [('ServerOVH', '$h,${SQLSERVER_STUB_PORT:-1433}'), ('IndirizzoPingOVH', '$h'),
-             ('ServerFtp', '$h:${FTP_PORT:-2121}'), ('SmtpHost', '$h'),
+             ('ServerFtp', '$h:${FTP_PORT:-2121}'), ('SmtpHost', '$h'), ('SmtpPort', '${SMTP_PORT:-2525}'),
              ('UrlVersione', 'http://$h:${UPDATE_PORT:-8090}/OBTAFEN/Ver.xml'),
              ('UrlScript', 'http://$h:${UPDATE_PORT:-8090}/OBTAFEN/'),
              ('PathDirAdozioniWeb', 'http://$h:${ADOZIONI_PORT:-8021}/ExpAdozioni/')]:

@@ -5,5 +5,6 @@ set -euo pipefail
 cd "$(dirname "$0")/.."
 bash scripts/install.sh
 dotnet build Calriria.sln -nologo -v q
-for s in scripts/sqlserver-start.sh; do [ -f "$s" ] && bash "$s"; done
+bash scripts/sqlserver-start.sh
+bash scripts/servers-start.sh
 bash tests/run.sh

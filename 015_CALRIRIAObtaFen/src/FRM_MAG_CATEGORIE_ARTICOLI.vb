@@ -34,8 +34,9 @@ Public Class FRM_MAG_CATEGORIE_ARTICOLI
     Private Sub utoolBar_RequestCommand(sender As Object, sCommand As Interfacce.ToolBar.Eventi, e As EventArgs) Handles utoolBar.RequestCommand
         Select Case sCommand
 
-            Case Interfacce.ToolBar.Eventi.aggiungi
-                ' The dialog reports success through _Esito; the grid is reloaded only then.
+            Case Interfacce.ToolBar.Eventi.aggiungi, Interfacce.ToolBar.Eventi.ADD
+                ' The dialog reports success through _Esito; the grid is reloaded only then. The
+                ' toolbar's add button raises ADD.
                 If InserisciRiga() Then
                     CaricaDatiGriglia()
                 End If

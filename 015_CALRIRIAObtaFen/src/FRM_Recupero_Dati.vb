@@ -136,8 +136,8 @@ Public Class frm_Recupero_Dati
             End If
         Next
         MessageBox.Show("ok")
+        ' Closing ends ShowDialog; disposing the form inside its own Shown breaks ShowDialog under Mono.
         Me.Close()
-        Me.Dispose()
     End Sub
 
 #Region "Letture comuni"

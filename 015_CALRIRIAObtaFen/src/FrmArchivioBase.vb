@@ -27,6 +27,8 @@ Public Class FrmArchivioBase
                 Me.Text = " Archivio Agenzie Alnerel"
             Case Interfacce.XtraGrid.TipoMaschera.Gestione.IArchivioEditori
                 Me.Text = " Archivio Editori"
+            Case Interfacce.XtraGrid.TipoMaschera.Gestione.IArchivioSoci
+                Me.Text = " Archivio Soci"
         End Select
     End Sub
 

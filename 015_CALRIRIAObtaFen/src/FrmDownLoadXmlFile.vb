@@ -37,10 +37,14 @@ Public Class FrmDownLoadXmlFile
                     System.IO.Directory.CreateDirectory(_DirectoryLocale)
                     'Concessione dei diritti utente su internet
                     Dim dir As String = _DirectoryLocale
-                    Dim accessControl As System.Security.AccessControl.DirectorySecurity = System.IO.Directory.GetAccessControl(dir)
-                    Dim everyoneSid As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.WorldSid, Nothing)
-                    accessControl.AddAccessRule( _
-                    New System.Security.AccessControl.FileSystemAccessRule(everyoneSid, System.Security.AccessControl.FileSystemRights.FullControl, System.Security.AccessControl.AccessControlType.Allow))
+                    ' Windows access lists do not exist under Mono: there the folder keeps the rights it has.
+                    Try
+                        Dim accessControl As System.Security.AccessControl.DirectorySecurity = System.IO.Directory.GetAccessControl(dir)
+                        Dim everyoneSid As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.WorldSid, Nothing)
+                        accessControl.AddAccessRule( _
+                        New System.Security.AccessControl.FileSystemAccessRule(everyoneSid, System.Security.AccessControl.FileSystemRights.FullControl, System.Security.AccessControl.AccessControlType.Allow))
+                    Catch ex As PlatformNotSupportedException
+                    End Try
                 End If
 
             End Sub

@@ -1044,7 +1044,7 @@ Public Class Frm_ArchiviBase_SediScolastiche
     Private Sub uToolBar_RequestCommand(sender As Object, sCommand As COSTANTI.Interfacce.ToolBar.Eventi, e As EventArgs) Handles uToolBar.RequestCommand
         Select Case sCommand
             Case COSTANTI.Interfacce.ToolBar.Eventi.Tutti
-            Case COSTANTI.Interfacce.ToolBar.Eventi.Esci
+            Case COSTANTI.Interfacce.ToolBar.Eventi.Esci, COSTANTI.Interfacce.ToolBar.Eventi.chiudi
                 ' Dispose follows Close so the form's components are released at once.
                 Me.Close()
                 Me.Dispose()

@@ -158,12 +158,16 @@ Partial Public Class Frm_Splash
         If Not IO.Directory.Exists(ModuloDirectory.PathFileTemp) Then
             IO.Directory.CreateDirectory(ModuloDirectory.PathFileTemp)
 
-            Dim DirInfo As Security.AccessControl.DirectorySecurity = IO.Directory.GetAccessControl(ModuloDirectory.PathFileTemp)
-            Dim NTAccount As Security.Principal.SecurityIdentifier = New System.Security.Principal.SecurityIdentifier(Security.Principal.WellKnownSidType.WorldSid, Nothing)
+            ' Windows access lists do not exist under Mono: there the folder keeps the rights it has.
+            Try
+                Dim DirInfo As Security.AccessControl.DirectorySecurity = IO.Directory.GetAccessControl(ModuloDirectory.PathFileTemp)
+                Dim NTAccount As Security.Principal.SecurityIdentifier = New System.Security.Principal.SecurityIdentifier(Security.Principal.WellKnownSidType.WorldSid, Nothing)
 
-            DirInfo.AddAccessRule(New Security.AccessControl.FileSystemAccessRule(NTAccount,
-                                                                      Security.AccessControl.FileSystemRights.FullControl,
-                                                                      Security.AccessControl.AccessControlType.Allow))
+                DirInfo.AddAccessRule(New Security.AccessControl.FileSystemAccessRule(NTAccount,
+                                                                          Security.AccessControl.FileSystemRights.FullControl,
+                                                                          Security.AccessControl.AccessControlType.Allow))
+            Catch ex As PlatformNotSupportedException
+            End Try
 
         End If
 

@@ -169,9 +169,9 @@ Partial Public Class Frm_Splash
 
     Private Sub ScaricaScript()
 
-        ' Setting UrlScript: the update server's folder of database scripts.
-        Dim pstrUrl As String = If(System.Configuration.ConfigurationManager.AppSettings("UrlScript"), "http://updates.example/OBTAFEN/")
-        Dim pstrPathLocale As String = System.Windows.Forms.Application.StartupPath.ToString.Trim & "\"
+        Dim pstrUrl As String = CalririaFTP.remoteUrlScript
+        ' The program's folder (ModuloDirectory), where CercaFileSQL looks for the scripts.
+        Dim pstrPathLocale As String = ModuloDirectory.ApplicationDirectory
         Dim pstrFileName As String = "file.Dat"
 
         Dim objReq As System.Net.WebClient = New System.Net.WebClient

@@ -18,6 +18,13 @@ Imports CALRIRIA.UTILITY.MESSAGE
 Partial Public Class Frm_Splash
     Inherits DevExpress.XtraSplashScreen.SplashScreen
 
+    ''' <summary>
+    ''' Settings SmtpHost and SmtpPort (appSettings of the program's .config): the mail server that
+    ''' InvioMail sends through.
+    ''' </summary>
+    Friend Shared SmtpHost As String = If(System.Configuration.ConfigurationManager.AppSettings("SmtpHost"), "smtp.posta.example")
+    Friend Shared SmtpPort As Integer = CInt(If(System.Configuration.ConfigurationManager.AppSettings("SmtpPort"), "25"))
+
 #Region "FUNZIONI PRIVATE"
     ''' <summary>
     ''' Sincroinzza le date delle tabelle dell'agenzia
@@ -92,10 +99,10 @@ Partial Public Class Frm_Splash
         Dim SMTPConfig As New STRUTTURE.Mail.SMTPConfig
         With SMTPConfig
             .IndirizzoSDI = ToMail
-            .SmtpHost = If(System.Configuration.ConfigurationManager.AppSettings("SmtpHost"), "smtp.posta.example")
+            .SmtpHost = SmtpHost
             .SmtpMittentePredefinito = "assistenza@posta.example"
             .SmtpPassword = "<SMTP_PASSWORD>"
-            .SmtpPort = 25
+            .SmtpPort = SmtpPort
             .DisplayName = "Assistenza Galtadex"
             .SmtpTimeOut = 0
             .SmtpUserName = "assistenza@posta.example"

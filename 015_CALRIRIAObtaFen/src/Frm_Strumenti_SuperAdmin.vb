@@ -12,6 +12,11 @@ Public Class Frm_Strumenti_SuperAdmin
         Me.Dispose()
     End Sub
 
+    Private Sub TxtPassword_TextChanged(sender As Object, e As EventArgs) Handles TxtPassword.TextChanged
+        ' OK, disabled in the designer, is enabled once a password has been typed.
+        cmdOK.Enabled = TxtPassword.Text.Length > 0
+    End Sub
+
     Private Sub cmdOK_Click(sender As System.Object, e As System.EventArgs) Handles cmdOK.Click
         ' Option Compare Text makes this comparison case-insensitive.
         If TxtPassword.Text = "NimdA1" Then

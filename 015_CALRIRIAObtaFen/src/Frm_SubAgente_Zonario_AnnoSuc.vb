@@ -311,7 +311,7 @@ Public Class Frm_SubAgente_Zonario_AnnoSuc
 
     Private Sub ConnettiElencoScuoleDaAssociare(ByVal idAgente As Int32, iQueryTipoScuola As String)
         Dim TotSedi As Int32
-        Dim DT As Object
+        Dim DT As DataTable
 
         _GenericError = ""
         DT = _cMappaScuola._GetMappaScuolaXSubAgenti_AnnoSuccessivo(-1, False, iQueryTipoScuola, _DatiAziendali.GestioneAgenti, _GenericError)

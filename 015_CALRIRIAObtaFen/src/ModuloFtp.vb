@@ -18,6 +18,10 @@ Module CalririaFTP
     ''' Setting UrlVersione: the version file the splash compares with its own version.
     ''' </summary>
     Public remoteUrlHttp As String = If(System.Configuration.ConfigurationManager.AppSettings("UrlVersione"), "http://www.updates.example/OBTAFEN/Ver.xml")
+    ''' <summary>
+    ''' Setting UrlScript: the update server's folder of database scripts (file.Dat lists them).
+    ''' </summary>
+    Public remoteUrlScript As String = If(System.Configuration.ConfigurationManager.AppSettings("UrlScript"), "http://updates.example/OBTAFEN/")
     Public Applicazione As String = "ObtaFen"
     Public Aggiornamento As String = "UpdateObtaFen.EXE"
 

@@ -93,19 +93,38 @@ Friend Module Sessione
         Return CType(f.GetType().GetProperty(iNome, BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase).GetValue(f), Control)
     End Function
 
-    ''' <summary>Runs forms code on a thread of its own (single-threaded apartment), rethrowing what it throws.</summary>
+    ''' <summary>
+    ''' Runs forms code on the tests' one forms thread (single-threaded apartment), rethrowing what it
+    ''' throws. One thread for the whole run: Mono's WinForms delivers a BackgroundWorker's completion
+    ''' only to the first thread that showed forms in the process.
+    ''' </summary>
     Friend Sub SuThreadSTA(ByVal iAzione As Action)
         Dim errore As Exception = Nothing
-        Dim t As New Thread(Sub()
-                                Try
-                                    iAzione()
-                                Catch ex As Exception
-                                    errore = ex
-                                End Try
-                            End Sub)
-        t.SetApartmentState(ApartmentState.STA)
-        t.Start()
-        t.Join()
+        Dim fatto As New ManualResetEventSlim()
+        Coda.Add(Sub()
+                     Try
+                         iAzione()
+                     Catch ex As Exception
+                         errore = ex
+                     Finally
+                         fatto.Set()
+                     End Try
+                 End Sub)
+        fatto.Wait()
         If errore IsNot Nothing Then Throw New Exception("forms thread", errore)
     End Sub
+
+    Private ReadOnly Coda As Collections.Concurrent.BlockingCollection(Of Action) = ThreadForms()
+
+    Private Function ThreadForms() As Collections.Concurrent.BlockingCollection(Of Action)
+        Dim q As New Collections.Concurrent.BlockingCollection(Of Action)
+        Dim t As New Thread(Sub()
+                                For Each a As Action In q.GetConsumingEnumerable()
+                                    a()
+                                Next
+                            End Sub) With {.IsBackground = True}
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        Return q
+    End Function
 End Module

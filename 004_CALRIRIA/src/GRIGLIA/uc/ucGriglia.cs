@@ -521,9 +521,11 @@ namespace CALRIRIA.GRIGLIA.uc
             switch (_Interfaccia)
             {
                 case CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.AsyncGetAgenziaEsenzioniAlnerel:
+                case CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.IAgenzieAlnerel:
                     DtListObject = CALRIRIA.CARICAMENTODATI.AgenzieProvince.Carica_TutteAgenzieAlnerel(ref iErrore);
                     break;
                 case CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.AsyncGetEditori:
+                case CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.IArchivioEditori:
                     // The shared publisher table is loaded only when it is null or empty.
                     // Otherwise the cached rows are reused.
                     if (STRUTTURE.InfoDataTable.DATI.Editori._DtElencoEditori == null ||
@@ -532,10 +534,12 @@ namespace CALRIRIA.GRIGLIA.uc
                     DtListObject = STRUTTURE.InfoDataTable.DATI.Editori._DtElencoEditori;
                     break;
                 case CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.AsyncGetSoci:
+                case CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.IArchivioSoci:
                     DtListObject = CALRIRIA.CARICAMENTODATI.Soci.Carica_Tutti_Soci_NonAnnullati(ref iErrore);
                     break;
 
                 case CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.AsyncGetDocenti:
+                case CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.IDocenti:
                     CALRIRIA.CARICAMENTODATI.Docenti.CaricaTuttiiDocenti("");
                     DtListObject = STRUTTURE.InfoDataTable.DATI.Docenti._DtDocenti;
                     break;
@@ -552,6 +556,7 @@ namespace CALRIRIA.GRIGLIA.uc
                 case CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.AsyncGetTestaria:
                     break;
                 case CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.AsyncGetTitoli:
+                case CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.IArchivioLibri:
                     // Titles use the same shared cache rule as publishers.
                     if (STRUTTURE.InfoDataTable.DATI.Libri._DtElencoLibri == null ||
                         STRUTTURE.InfoDataTable.DATI.Libri._DtElencoLibri.Rows.Count == 0)

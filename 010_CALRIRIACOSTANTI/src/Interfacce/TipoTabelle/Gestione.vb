@@ -49,7 +49,6 @@ Public Enum Gestione
     AnagraficaAgenzie
     AnagraficaEditori
     ArchiviBase_SediScolastiche
-    ARCHIVIO_CATEGORIE
     ArchivioLibri
     AZIENDELICENZATARIE
     AZIENDELICENZATARIE_SOCI
@@ -58,7 +57,6 @@ Public Enum Gestione
     ClassiGiusto
     Cliente
     CNF_TabelleBase
-    CodiciISBNPerAgenzia
     COMUNI
     CONSEGNE
     DataProtocollo
@@ -68,21 +66,13 @@ Public Enum Gestione
     Disciplina
     DisciplinaAIE
     Discipline
-    Docenti
     DOCENTI_SCUOLA
     DocumentiEstrattiScolastici
     Editore
     EDITORE_BY_AGENTE
     EditoreRicerca
     EditoreSub_Ricerca
-    EditoriPerAgenzia
     Elenco_Per_CodiceIsbn_X_AgenziaProvincia
-    Filtra_per_DescrizioneZonario
-    Filtra_per_EditoreAgenzie
-    Filtra_per_IsbnAgenzieProvince
-    Filtra_per_ProvinceFiltratePerAgenzia
-    Filtra_per_SubAgenti
-    FiltraDisciplineByEditoreChiuso
     GCP_GIRI
     GCP_SPEDIZIONI_STATO
     GestioneDaMenu
@@ -95,15 +85,12 @@ Public Enum Gestione
     LIBRO
     LISTINO_PREZZI_ADOZIONI_INFANZIA
     LISTINO_PREZZI_FINANZIAMENTI
-    MAG_MOVIMENTI
     MATERIE
     Modifica
     MOVIMENTI_MAGAZZINO
     NON_DEFINITO
-    NONE
     OVH_TAVOLA_COMUNICAZIONI
     PianoContiFinanziario
-    Plessi
     PlessiRicerca
     Protocollo
     Provincia
@@ -111,17 +98,9 @@ Public Enum Gestione
     ProvinciaSub_Ricerca
     QUERY_SelezioneScuola
     QueryListino_ISBN
-    Ricerca_Cap
     Scuole
     SCUOLE_USCITE
     ScuoleDocenti
-    Sec_Provvigioni
-    Sec_Sub_Info
-    Sec_Sub_Pannello_discipline
-    Sec_Sub_Pannello_Editori
-    Sec_Sub_Pannello_Isbn
-    Sec_Sub_Pannello_Province
-    Sec_Sub_Pannello_TipoScuola
     SedeScolastica
     SEDI_CHIUSE_PRIMO_LIVELLO
     SEDI_SCOLASTICHE_SCUOLE
@@ -132,16 +111,42 @@ Public Enum Gestione
     SODOGGETTARTICOLI_LIBRI
     SodoggettArticoli_Presidenza
     SodoggettArticoli_SubAgente
-    SubAgente
     SubAgenteTraslochi_Ricerca
     SubAgentiConZonario
-    SubAgenzie
     Tipo
     TipoScuola
     TipoScuolaAIE
-    TipoScuolaPerAgenzia
     TITOLI_SCUOLA_PRIMO_LIVELLO
     ISBN
     Nessuno = NESSUNA
+    ' The grid's "no interface yet" (UcGriglia sets it when made and loads nothing for 0).
+    NONE = NESSUNA
+    ' The names a school's form gives its grid of teachers and of plessi (the grid's own are above).
+    Docenti = DOCENTI_SCUOLA
+    Plessi = TITOLI_SCUOLA_PRIMO_LIVELLO
+    ' The sub-agents' search (its layout in ucRicerche is SubAgente; forms open it as SubAgenti).
+    SubAgente = SUBAGENTI
+    ' The names the sub-agents' commission panel gives the searches it opens, their confirmations
+    ' and its filter lists (one name for each of the three), and those of the warehouse forms.
+    SubAgenzie = SubAgente
+    Filtra_per_SubAgenti = SubAgente
+    Sec_Provvigioni = SubAgente
+    Sec_Sub_Info = SubAgenteTraslochi_Ricerca
+    Ricerca_Cap = SubAgenteTraslochi_Ricerca
+    FiltraDisciplineByEditoreChiuso = Discipline
+    Sec_Sub_Pannello_discipline = Discipline
+    Sec_Sub_Pannello_Province = PROVINCE
+    Filtra_per_ProvinceFiltratePerAgenzia = PROVINCE
+    EditoriPerAgenzia = EDITORI
+    Filtra_per_EditoreAgenzie = EDITORI
+    Sec_Sub_Pannello_Editori = EDITORI
+    TipoScuolaPerAgenzia = TipoScuola
+    Filtra_per_DescrizioneZonario = TipoScuola
+    Sec_Sub_Pannello_TipoScuola = TipoScuola
+    CodiciISBNPerAgenzia = ISBN
+    Filtra_per_IsbnAgenzieProvince = ISBN
+    Sec_Sub_Pannello_Isbn = ISBN
+    MAG_MOVIMENTI = MOVIMENTI_MAGAZZINO
+    ARCHIVIO_CATEGORIE = CATEGORIE_ARTICOLI_MAGAZZINO
 End Enum
 End Namespace
