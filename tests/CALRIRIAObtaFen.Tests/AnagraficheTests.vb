@@ -220,8 +220,12 @@ Public Class AnagraficheTests
                                        FinestreAnagrafiche.Attendi()
                                        Dim d = DirectCast(Controllo(f, "uGrigliaDocenti"), UcGriglia)
                                        Premi(d, "Tx_NuovaRiga")
-                                       FinestreAnagrafiche.Attendi()
-                                       docenti = Righe(d, "Denominazione")
+                                       ' The teachers' grid reloads in the background: wait for it (20 s at most).
+                                       Dim fine As DateTime = Now.AddSeconds(20)
+                                       Do
+                                           FinestreAnagrafiche.Attendi()
+                                           docenti = Righe(d, "Denominazione")
+                                       Loop Until docenti.Contains("VERDI UGO") OrElse Now > fine
                                        Premi(Controllo(f, "uToolBar"), "CMDeSCI")
                                        chiuso = f.IsDisposed
                                    End Sub)
