@@ -103,6 +103,10 @@ Friend Module Sessione
         Dim fatto As New ManualResetEventSlim()
         Coda.Add(Sub()
                      Try
+                         ' Mono hands BackgroundWorker completions to one forms thread of the process
+                         ' (the first that made forms): it is pointed at this one, whatever ran before.
+                         If Contesto Is Nothing Then Contesto = New Control() : Contesto.CreateControl()
+                         GetType(WindowsFormsSynchronizationContext).GetField("invoke_control", BindingFlags.Static Or BindingFlags.NonPublic)?.SetValue(Nothing, Contesto)
                          iAzione()
                      Catch ex As Exception
                          errore = ex
@@ -115,6 +119,7 @@ Friend Module Sessione
     End Sub
 
     Private ReadOnly Coda As Collections.Concurrent.BlockingCollection(Of Action) = ThreadForms()
+    Private Contesto As Control
 
     Private Function ThreadForms() As Collections.Concurrent.BlockingCollection(Of Action)
         Dim q As New Collections.Concurrent.BlockingCollection(Of Action)

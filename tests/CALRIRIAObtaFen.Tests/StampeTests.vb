@@ -389,23 +389,19 @@ Public Class StampeTests
         End Function
 
         Public Sub Esegui(ByVal corpo As Action)
-            Dim errore As Exception = Nothing
-            Dim t As New Thread(Sub()
-                                    Thread.CurrentThread.CurrentCulture = New CultureInfo("it-IT")
-                                    Thread.CurrentThread.CurrentUICulture = Thread.CurrentThread.CurrentCulture
-                                    Dim timer As Windows.Forms.Timer = Risponditore()
-                                    Try
-                                        corpo()
-                                    Catch ex As Exception
-                                        errore = ex
-                                    Finally
-                                        timer.Dispose()
-                                    End Try
-                                End Sub)
-            t.SetApartmentState(ApartmentState.STA)
-            t.Start()
-            If Not t.Join(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("the forms did not finish")
-            If errore IsNot Nothing Then Throw New Exception(errore.ToString(), errore)
+            SuThreadSTA(Sub()
+                            Dim cultura As CultureInfo = Thread.CurrentThread.CurrentCulture
+                            Thread.CurrentThread.CurrentCulture = New CultureInfo("it-IT")
+                            Thread.CurrentThread.CurrentUICulture = Thread.CurrentThread.CurrentCulture
+                            Dim timer As Windows.Forms.Timer = Risponditore()
+                            Try
+                                corpo()
+                            Finally
+                                timer.Dispose()
+                                Thread.CurrentThread.CurrentCulture = cultura
+                                Thread.CurrentThread.CurrentUICulture = cultura
+                            End Try
+                        End Sub)
         End Sub
 
         ''' <summary>A timer that answers; each answer that opens dialogs gets its own (a tick is not re-entered).</summary>
