@@ -381,10 +381,6 @@ Public Class AdozioniTests
             Next
         End Sub
 
-        Private Shared Function Tutti(ByVal c As Control) As IEnumerable(Of Control)
-            Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Tutti(x)))
-        End Function
-
         Public Sub Dispose() Implements IDisposable.Dispose
             _timer.Dispose()
         End Sub

@@ -436,23 +436,6 @@ Public Class AgentiMagazzinoTests
         End Sub
     End Class
 
-    ''' <summary>Lets the forms handle their pending events (Shown, loads, the answers above).</summary>
-    Private Shared Sub Attendi(Optional ByVal giri As Integer = 20)
-        For i As Integer = 1 To giri
-            Application.DoEvents()
-            Thread.Sleep(20)
-        Next
-    End Sub
-
-    Private Shared Iterator Function Tutti(ByVal c As Control) As IEnumerable(Of Control)
-        For Each x As Control In c.Controls
-            Yield x
-            For Each y In Tutti(x)
-                Yield y
-            Next
-        Next
-    End Function
-
     ''' <summary>The agency the login loaded (the program's InfoAzienda._DatiAziendali).</summary>
     Private Shared Function Agenzia() As CALRIRIA.DATABASE.Mapping.CMS.APP.AgenziaLicenzataria
         Return CType(Programma.GetType("CALRIRIA.ObtaFen.InfoAzienda").GetField("_DatiAziendali").GetValue(Nothing), CALRIRIA.DATABASE.Mapping.CMS.APP.AgenziaLicenzataria)

@@ -30,7 +30,7 @@ Public Class AnagraficheTests
                                                       Tuple.Create(CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.IArchivioSoci, "Cognome")}
                                            Using f As New FrmArchivioBase(t.Item1)
                                                f.Show()
-                                               FinestreAnagrafiche.Attendi()
+                                               Attendi()
                                                Dim g = DirectCast(Controllo(f, "UGriglia"), CALRIRIA.GRIGLIA.uc.ucGriglia)
                                                righe(f.Text.Trim) = String.Join("|", Enumerable.Range(0, g.GetRowCount).Select(Function(i) g.GetCellValue(i, t.Item2)))
                                            End Using
@@ -53,7 +53,7 @@ Public Class AnagraficheTests
         FinestreAnagrafiche.Esegui(Sub()
                                        Using f As New FrmLibri
                                            f.Show()
-                                           FinestreAnagrafiche.Attendi()
+                                           Attendi()
                                            Dim g = DirectCast(Controllo(f, "uGrigliaLibri"), CALRIRIA.GRIGLIA.uc.ucGriglia)
                                            riga = String.Join("|", Enumerable.Range(0, g.GetRowCount).Select(Function(i) g.GetCellValue(i, "DEPAR") & "/" & g.GetCellValue(i, "EDITORE") & "/" & g.GetCellValue(i, "ANNOEDIZIONE")))
                                        End Using
@@ -93,18 +93,18 @@ Public Class AnagraficheTests
         FinestreAnagrafiche.Esegui(Sub()
                                        Using f As New Frm_Anagrafica_Docenti
                                            f.Show()
-                                           FinestreAnagrafiche.Attendi()
+                                           Attendi()
                                            Dim g = DirectCast(Controllo(f, "uGrigliaDocenti"), CALRIRIA.GRIGLIA.uc.ucGriglia)
                                            prima = Elenco(g, "Denominazione", "Presidenza")
                                            Voce(f, "Tadd").RaiseClick()
-                                           FinestreAnagrafiche.Attendi()
+                                           Attendi()
                                            g.CurrentGridView.FocusedRowHandle = Enumerable.Range(0, g.GetRowCount).Single(Function(i) g.GetCellValue(i, "Codice").ToString = "ROSSI ANNAA1")
                                            Voce(f, "TModifica").RaiseClick()
-                                           FinestreAnagrafiche.Attendi()
+                                           Attendi()
                                            dopo = Elenco(g, "Denominazione", "Presidenza")
                                            g.CurrentGridView.FocusedRowHandle = Enumerable.Range(0, g.GetRowCount).Single(Function(i) g.GetCellValue(i, "Codice").ToString = "BIANCHI LUCAA1")
                                            Voce(f, "TCancella").RaiseClick()
-                                           FinestreAnagrafiche.Attendi()
+                                           Attendi()
                                            cancellato = Elenco(g, "Denominazione")
                                        End Using
                                    End Sub)
@@ -163,7 +163,7 @@ Public Class AnagraficheTests
         FinestreAnagrafiche.Esegui(Sub()
                                        Dim f As New Frm_Anagrafica_Add()
                                        f.Show()
-                                       FinestreAnagrafiche.Attendi()
+                                       Attendi()
                                        Controllo(f, "SLE_Presidenza").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Presidenza"), "RMIC00001")
                                        Controllo(f, "txtNome").Text = "Anna"
                                        Controllo(f, "Text_CodiceFiscale").Text = "RSSNNA"
@@ -209,7 +209,7 @@ Public Class AnagraficheTests
         FinestreAnagrafiche.Esegui(Sub()
                                        Dim f As New Frm_ArchiviBase_SediScolastiche
                                        f.Show()
-                                       FinestreAnagrafiche.Attendi()
+                                       Attendi()
                                        Dim g = DirectCast(Controllo(f, "ucgriglia"), UcGriglia)
                                        prima = Righe(g, "CodSede", "Telefono")
                                        Seleziona(g, "CodSede", "RMIC00001")
@@ -217,13 +217,13 @@ Public Class AnagraficheTests
                                        dopo = Righe(g, "CodSede", "Telefono")
                                        Seleziona(g, "CodSede", "RMIC00001")
                                        DirectCast(Controllo(f, "Tab_AltriDAti"), DevComponents.DotNetBar.SuperTabControl).SelectedTabIndex = 1
-                                       FinestreAnagrafiche.Attendi()
+                                       Attendi()
                                        Dim d = DirectCast(Controllo(f, "uGrigliaDocenti"), UcGriglia)
                                        Premi(d, "Tx_NuovaRiga")
                                        ' The teachers' grid reloads in the background: wait for it (20 s at most).
                                        Dim fine As DateTime = Now.AddSeconds(20)
                                        Do
-                                           FinestreAnagrafiche.Attendi()
+                                           Attendi()
                                            docenti = Righe(d, "Denominazione")
                                        Loop Until docenti.Contains("VERDI UGO") OrElse Now > fine
                                        Premi(Controllo(f, "uToolBar"), "CMDeSCI")
@@ -260,7 +260,7 @@ Public Class AnagraficheTests
         For Each r As EvteRio.Windows.iGridLib.iGRow In griglia.Rows
             r.Selected = r.Index > 0 AndAlso String.Equals(CStr(r.Cells(colonna).Value & ""), valore)
         Next
-        FinestreAnagrafiche.Attendi(5)
+        Attendi(5)
     End Sub
 
     ''' <summary>
@@ -279,7 +279,7 @@ Public Class AnagraficheTests
         End While
         Dim f As Form = c.FindForm()
         voce.PerformClick()
-        If f IsNot Nothing AndAlso Not f.IsDisposed AndAlso f.Visible Then FinestreAnagrafiche.Attendi()
+        If f IsNot Nothing AndAlso Not f.IsDisposed AndAlso f.Visible Then Attendi()
     End Sub
     ''' <summary>
     ''' Sub-agents (BI_Anag_SubAgenti, bi_Anagrafica_SubAgente): Frm_Anagrafica_SubAgenti lists the
@@ -312,16 +312,16 @@ Public Class AnagraficheTests
         FinestreAnagrafiche.Esegui(Sub()
                                        Using f As New Frm_Anagrafica_SubAgenti
                                            f.Show()
-                                           FinestreAnagrafiche.Attendi()
+                                           Attendi()
                                            Dim g = DirectCast(Controllo(f, "dgvSubAgenti"), EvteRio.Windows.iGridLib.iGrid)
                                            prima = RigheGriglia(g, "Cognome", "Email")
                                            Voce(f, "Tadd").RaiseClick()
-                                           FinestreAnagrafiche.Attendi()
+                                           Attendi()
                                            For Each r As EvteRio.Windows.iGridLib.iGRow In g.Rows
                                                r.Selected = CStr(r.Cells("Login").Value) = "sneri"
                                            Next
                                            Voce(f, "TModifica").RaiseClick()
-                                           FinestreAnagrafiche.Attendi()
+                                           Attendi()
                                            dopo = RigheGriglia(g, "Cognome", "Email")
                                        End Using
                                    End Sub)
@@ -376,10 +376,10 @@ Public Class AnagraficheTests
             FinestreAnagrafiche.Esegui(Sub()
                                            Dim f As New Frm_registrazione("", "", False)
                                            f.Show()
-                                           FinestreAnagrafiche.Attendi()
+                                           Attendi()
                                            Dim agenzia = Controllo(f, "SLE_Agenzia")
                                            agenzia.GetType().GetProperty("EditValue").SetValue(agenzia, 907)
-                                           FinestreAnagrafiche.Attendi()
+                                           Attendi()
                                            righe = RigheGriglia(DirectCast(Controllo(f, "dgvEditori"), EvteRio.Windows.iGridLib.iGrid), "Editore", "NomeProvincia")
                                            Controllo(f, "txtTel1").Text = "06 999"
                                            Premi(f, "CmdDelTuttaTabella")
@@ -425,7 +425,7 @@ Public Class AnagraficheTests
         FinestreAnagrafiche.Esegui(Sub()
                                        Using f As New Frm_Anagrafica_SubAgenti
                                            f.Show()
-                                           FinestreAnagrafiche.Attendi()
+                                           Attendi()
                                            Voce(f, "Tadd").RaiseClick()
                                        End Using
                                    End Sub)
@@ -460,7 +460,7 @@ Public Class AnagraficheTests
         FinestreAnagrafiche.Esegui(Sub()
                                        Dim f As New Frm_Anagrafica_Add()
                                        f.Show()
-                                       FinestreAnagrafiche.Attendi()
+                                       Attendi()
                                        Controllo(f, "SLE_Presidenza").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Presidenza"), "RMIC00001")
                                        Controllo(f, "Txtcognome").Text = "Rossi"
                                        Controllo(f, "txtNome").Text = "Anna"
@@ -486,14 +486,14 @@ Public Class AnagraficheTests
         Dim visibili As String = ""
         FinestreAnagrafiche.Quando("FrmSettingColonneGrid",
             Sub(f)
-                Dim lista = FinestreAnagrafiche.Tutti(f).OfType(Of CheckedListBox)().Single()
+                Dim lista = Tutti(f).OfType(Of CheckedListBox)().Single()
                 lista.SetItemChecked(lista.Items.IndexOf("EMAIL"), False)
                 DirectCast(Controllo(f, "cmdOk"), Button).PerformClick()
             End Sub)
         FinestreAnagrafiche.Esegui(Sub()
                                        Using f As New Frm_Anagrafica_SubAgenti
                                            f.Show()
-                                           FinestreAnagrafiche.Attendi()
+                                           Attendi()
                                            Premi(f, "Tx_AggiugiEliminaColonne")
                                            Dim g = DirectCast(Controllo(f, "dgvSubAgenti"), EvteRio.Windows.iGridLib.iGrid)
                                            visibili = String.Join("|", g.Cols.Cast(Of EvteRio.Windows.iGridLib.iGCol).Where(Function(c) c.Visible).Select(Function(c) c.Key))
@@ -572,21 +572,4 @@ Friend Class FinestreAnagrafiche
             End If
         Next
     End Sub
-
-    ''' <summary>Lets the forms handle their pending events (Shown, loads, the answers above).</summary>
-    Friend Shared Sub Attendi(Optional ByVal giri As Integer = 20)
-        For i As Integer = 1 To giri
-            Application.DoEvents()
-            Thread.Sleep(20)
-        Next
-    End Sub
-
-    Friend Shared Iterator Function Tutti(ByVal c As Control) As IEnumerable(Of Control)
-        For Each x As Control In c.Controls
-            Yield x
-            For Each y In Tutti(x)
-                Yield y
-            Next
-        Next
-    End Function
 End Class

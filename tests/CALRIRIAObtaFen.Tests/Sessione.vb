@@ -83,6 +83,24 @@ Friend Module Sessione
         Return cmd
     End Function
 
+    ''' <summary>Lets the forms handle their pending events (Shown, loads, answers to dialogs).</summary>
+    Friend Sub Attendi(Optional ByVal giri As Integer = 20)
+        For i As Integer = 1 To giri
+            Application.DoEvents()
+            Thread.Sleep(20)
+        Next
+    End Sub
+
+    ''' <summary>A control's controls, and theirs, depth first.</summary>
+    Friend Iterator Function Tutti(ByVal c As Control) As IEnumerable(Of Control)
+        For Each x As Control In c.Controls
+            Yield x
+            For Each y In Tutti(x)
+                Yield y
+            Next
+        Next
+    End Function
+
     ''' <summary>Sets a field of one of the program's (Friend) modules.</summary>
     Friend Sub Imposta(ByVal iModulo As String, ByVal iCampo As String, ByVal iValore As Object)
         Programma.GetType("CALRIRIA.ObtaFen." & iModulo).GetField(iCampo, BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, iValore)

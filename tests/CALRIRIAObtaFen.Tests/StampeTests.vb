@@ -46,7 +46,7 @@ Public Class StampeTests
         d.Esegui(Sub()
                      Using f As New CALRIRIA.ObtaFen.Frm_StampeStatiche_Adozionali_NEW
                          f.Show()
-                         Dialoghi.Attendi()
+                         Attendi()
                          ' Row 1 of the totals grid: the year's own adoptions, the market's, and their values.
                          Dim g As Object = Controllo(f, "IGridTotali")
                          For c As Integer = 0 To 3
@@ -77,7 +77,7 @@ Public Class StampeTests
         d.Esegui(Sub()
                      Using f As New CALRIRIA.ObtaFen.Frm_StampeStatiche_Adozionali_NEW
                          f.Show()
-                         Dialoghi.Attendi()
+                         Attendi()
                          Dialoghi.Clic(Controllo(f, "cmdEsportaElenco"))
                      End Using
                  End Sub)
@@ -93,7 +93,7 @@ Public Class StampeTests
         d.Esegui(Sub()
                      Using f As New CALRIRIA.ObtaFen.Frm_StampeStatiche_Adozionali_NEW
                          f.Show()
-                         Dialoghi.Attendi()
+                         Attendi()
                          Controllo(f, "txtCodScuola").Text = "RMMM19999Z"
                          Dialoghi.Clic(Controllo(f, "CmStampElenco"))
                      End Using
@@ -109,10 +109,10 @@ Public Class StampeTests
         d.Esegui(Sub()
                      Using f As New CALRIRIA.ObtaFen.Frm_StampeStatiche_Adozionali_NEW
                          f.Show()
-                         Dialoghi.Attendi()
+                         Attendi()
                          CType(Controllo(f, "Ck_AdoEditore"), Object).Checked = False
                          CType(Controllo(f, "Ck_Ado_PerDisciplina"), Object).Checked = True
-                         Dialoghi.Attendi()
+                         Attendi()
                          Dim g As Object = Controllo(f, "dgvMaterie")
                          For r As Integer = 0 To g.Rows.Count - 1
                              materie.Add(CStr(g.Cells(r, "Disciplina").Value) & " " & CStr(g.Cells(r, "Tipo").Value), CInt(g.Cells(r, "Num").Value))
@@ -135,7 +135,7 @@ Public Class StampeTests
         d.Esegui(Sub()
                      Using f As New CALRIRIA.ObtaFen.Frm_S_tampeStatistiche_MAMM
                          f.Show()
-                         Dialoghi.Attendi()
+                         Attendi()
                          ' The school grid selects one school at a time: the user clicks on MEDIA UNO.
                          Dim scuole As Object = Controllo(f, "UGrigliaScuola")
                          For r As Integer = 0 To scuole.GetRowCount - 1
@@ -158,7 +158,7 @@ Public Class StampeTests
         d.Esegui(Sub()
                      Using f As New CALRIRIA.ObtaFen.Frm_S_tampeStatistiche_MAMM
                          f.Show()
-                         Dialoghi.Attendi()
+                         Attendi()
                          ' No town selected: no school is listed.
                          Dialoghi.Clic(Controllo(f, "cmd_DeselezionaTutti"))
                          Dialoghi.Clic(Controllo(f, "CmStampElenco"))
@@ -176,10 +176,10 @@ Public Class StampeTests
         d.Esegui(Sub()
                      Using f As New CALRIRIA.ObtaFen.Frm_S_tampeStatistiche_MAMM
                          f.Show()
-                         Dialoghi.Attendi()
+                         Attendi()
                          CType(Controllo(f, "ck_StampaMAMM"), Object).Checked = False
                          CType(Controllo(f, "Ck_StampaRiepilogo"), Object).Checked = True
-                         Dialoghi.Attendi()
+                         Attendi()
                          Dialoghi.Clic(Controllo(f, "cmd_SelezionaTuttiMaterie"))
                          Dialoghi.Clic(Controllo(f, "CmStampElenco"))
                      End Using
@@ -202,7 +202,7 @@ Public Class StampeTests
         d.Esegui(Sub()
                      Using f As New CALRIRIA.ObtaFen.Frm_Stampe_NonPervenute("MDI")
                          f.Show()
-                         Dialoghi.Attendi()
+                         Attendi()
                          CType(Controllo(f, "ck_SoloNonPervenute"), Object).Checked = True
                          Dialoghi.Clic(Controllo(f, "CmStampElenco"))
                      End Using
@@ -221,7 +221,7 @@ Public Class StampeTests
         d.Esegui(Sub()
                      Using f As New CALRIRIA.ObtaFen.Frm_Stampe_NonPervenute("MDI")
                          f.Show()
-                         Dialoghi.Attendi()
+                         Attendi()
                          CType(Controllo(f, "CK_SELEZIONA_TUTTI_Isubagenti"), Object).Checked = False
                          Dialoghi.Clic(Controllo(f, "CmStampElenco"))
                      End Using
@@ -239,7 +239,7 @@ Public Class StampeTests
         d.Esegui(Sub()
                      Using f As New CALRIRIA.ObtaFen.Frm_Stampe_Fogli_Scuole
                          f.Show()
-                         Dialoghi.Attendi()
+                         Attendi()
                          Dialoghi.Clic(Controllo(f, "CmStampElenco"))
                      End Using
                  End Sub)
@@ -265,7 +265,7 @@ Public Class StampeTests
         d.Esegui(Sub()
                      Using f As New CALRIRIA.ObtaFen.FrmAntePrimaStampe("Stampa_Zonario_Agente", True, "", New DataView(dt), Nothing, False, True, "z.pdf", _cartella)
                          f.Show()
-                         Dialoghi.Attendi()
+                         Attendi()
                      End Using
                  End Sub)
         Assert.Equal({"Operazione Terminata Con successo"}, d.Messaggi.Skip(1))
@@ -282,7 +282,7 @@ Public Class StampeTests
         d.Esegui(Sub()
                      Using f As New CALRIRIA.ObtaFen.FrmAntePrimaStampe("Stampa_Zonario_Agente", True, "", New DataView(New DataTable()), Nothing, False, True, "z.pdf", _cartella)
                          f.Show()
-                         Dialoghi.Attendi()
+                         Attendi()
                      End Using
                  End Sub)
         Assert.Equal(2, d.Messaggi.Count)
@@ -461,28 +461,11 @@ Public Class StampeTests
             Next
         End Sub
 
-        Public Shared Iterator Function Tutti(ByVal c As Control) As IEnumerable(Of Control)
-            For Each x As Control In c.Controls
-                Yield x
-                For Each y As Control In Tutti(x)
-                    Yield y
-                Next
-            Next
-        End Function
-
         ''' <summary>Clicks a button as a user does, then lets its form handle what follows.</summary>
         Public Shared Sub Clic(ByVal b As Control)
             Dim form As Form = b.FindForm()
             CType(b, Object).PerformClick()
             If form IsNot Nothing AndAlso Not form.IsDisposed AndAlso form.Visible Then Attendi()
-        End Sub
-
-        ''' <summary>Lets the forms handle their pending events.</summary>
-        Public Shared Sub Attendi(Optional ByVal giri As Integer = 20)
-            For i As Integer = 1 To giri
-                Application.DoEvents()
-                Thread.Sleep(20)
-            Next
         End Sub
     End Class
 End Class

@@ -603,8 +603,4 @@ Public Class StrumentiTests
                     End Sub)
         Return viste
     End Function
-
-    Private Shared Function Tutti(ByVal c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(Tutti(x)))
-    End Function
 End Class
