@@ -29,10 +29,11 @@ stub=$root/stubs/WsAdozioni/bin/Debug/WsAdozioniStub.dll
 [ -f "$stub" ] || dotnet build "$root/stubs/WsAdozioni/WsAdozioniStub.csproj" -nologo -v q >/dev/null
 
 # The FTP folder: 015 asks for /calriria.net/OBTAFEN/<folder>/<report>.rpt (its own REPORT tree)
-# and /calriria.net/OBTAFEN/Grid_/<folder>/<file>.xml.
+# and /calriria.net/OBTAFEN/Grid_/<folder>/<file>.xml (the grids' column templates, stubs/Ftp/Grid_).
 ftp=$RUN/ftp/calriria.net/OBTAFEN
 mkdir -p "$ftp/Grid_"
 cp -ru "$root/015_CALRIRIAObtaFen/src/REPORT/." "$ftp/"
+cp -ru "$root/stubs/Ftp/Grid_/." "$ftp/Grid_/"
 
 # start NAME PORT COMMAND...: runs COMMAND in the background unless NAME's pid is alive, then
 # waits until PORT accepts connections.

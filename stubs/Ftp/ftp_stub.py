@@ -1,7 +1,8 @@
 # Stand-in for the maker's FTP server (ftp.updates.example, can't be had here): serves a folder
 # read-only on 127.0.0.1 to any user name and password, with Debian's python3-pyftpdlib.
 # Usage: ftp_stub.py PORT ROOT   (015 reads /calriria.net/OBTAFEN/<folder>/<report>.rpt and
-# /calriria.net/OBTAFEN/Grid_/<folder>/<file>.xml under ROOT)
+# /calriria.net/OBTAFEN/Grid_/<folder>/<file>.xml under ROOT; scripts/servers-start.sh puts there the
+# grids' column templates of Grid_/ beside this file, in their plainest form: the columns shown)
 import os
 import sys
 

@@ -64,8 +64,8 @@ Public Class AnagraficheTests
     ''' <summary>
     ''' Teachers (BI_DOCENTI): Frm_Anagrafica_Docenti lists a teacher with his school; "Nuovo" opens
     ''' Frm_Anagrafica_Add, where a teacher with school and chair is entered and saved; "Modifica" on it
-    ''' changes the e-mail; the list shows both; "Cancella" (confirmed) removes the first teacher and
-    ''' his school link.
+    ''' changes the e-mail and adds a second school chosen in the school picker (Frm_Shared_Seleziona_2Campi);
+    ''' the list shows both; "Cancella" (confirmed) removes the first teacher and his school link.
     ''' </summary>
     <Fact>
     Public Sub Docenti_ElencaInserisceModificaCancella()
@@ -75,7 +75,15 @@ Public Class AnagraficheTests
         Esegui(db, "INSERT INTO TBL_DOCENTE (Codice, Cognome, Nome, Denominazione, CodFis, CodiceGruppoMaterie, Materia, ISNote, xAlnerel, IdUtente) VALUES ('BIANCHI LUCAA1', 'BIANCHI', 'LUCA', 'BIANCHI LUCA', 'BNCLCU', 'A1', 'MATEMATICA', 0, 0, 1)")
         Esegui(db, "INSERT INTO TBL_DOCENTEMAPPA (Codice_Docenti, CodSede_Scuole, Istituto, codfis_docenti, isScuolaPrincipale) VALUES ('BIANCHI LUCAA1', 'RMIC00001', 'IC PROVA', 'BNCLCU', 1)")
         ModelloGriglia("GrigliaDocentiistituti", "CodSede_Scuole", "Istituto")
-        Dim prima As String = "", dopo As String = "", cancellato As String = ""
+        Esegui(db, "INSERT INTO SediScolastiche (CodSede, NomeSede, Indirizzo, IdComune, IdProvincia, IdRegione, xSocio) VALUES ('RMIC00002', 'IC DUE', 'VIA SCUOLA 2', 5800, 58, 12, '')")
+        Dim prima As String = "", dopo As String = "", cancellato As String = "", scuole As String = ""
+        FinestreAnagrafiche.Quando("Frm_Shared_Seleziona_2Campi",
+            Sub(f)
+                Dim g = DirectCast(Controllo(f, "UGriglia"), CALRIRIA.GRIGLIA.uc.ucGriglia)
+                scuole = Elenco(g, "CodSede", "NomeSede")
+                g.CurrentGridView.FocusedRowHandle = Enumerable.Range(0, g.GetRowCount).Single(Function(i) g.GetCellValue(i, "CodSede").ToString = "RMIC00002")
+                DirectCast(Controllo(f, "CmdSalva"), Button).PerformClick()
+            End Sub)
         FinestreAnagrafiche.Quando("Frm_Anagrafica_Add",
             Sub(f)
                 If f.Text.StartsWith("I N S") Then
@@ -87,6 +95,7 @@ Public Class AnagraficheTests
                     Controllo(f, "SLE_Cattedra").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Cattedra"), "A1")
                 Else
                     Controllo(f, "Text_Email").Text = "anna@scuola.example"
+                    Premi(f, "CmdAddNuovoIstituto")
                 End If
                 DirectCast(Controllo(f, "CmdSalva"), Button).PerformClick()
             End Sub)
@@ -109,10 +118,12 @@ Public Class AnagraficheTests
                                        End Using
                                    End Sub)
         Assert.Equal("BIANCHI LUCA/IC PROVA", prima)
-        Assert.Equal("BIANCHI LUCA/IC PROVA|ROSSI ANNA/IC PROVA", dopo)
-        Dim r As DataRow = Leggi(db, "SELECT d.Cognome, d.CodFis, d.Materia, d.Email, m.CodSede_Scuole FROM TBL_DOCENTE d JOIN TBL_DOCENTEMAPPA m ON m.Codice_Docenti = d.Codice WHERE d.Codice = 'ROSSI ANNAA1'").Rows(0)
+        Assert.Equal("BIANCHI LUCA/IC PROVA|ROSSI ANNA/IC DUE|ROSSI ANNA/IC PROVA", dopo)
+        Dim r As DataRow = Leggi(db, "SELECT d.Cognome, d.CodFis, d.Materia, d.Email, m.CodSede_Scuole FROM TBL_DOCENTE d JOIN TBL_DOCENTEMAPPA m ON m.Codice_Docenti = d.Codice WHERE d.Codice = 'ROSSI ANNAA1' ORDER BY m.CodSede_Scuole").Rows(0)
         Assert.Equal("ROSSI/RSSNNA/MATEMATICA/ANNA@SCUOLA.EXAMPLE/RMIC00001", String.Join("/", r.ItemArray))
-        Assert.Equal("ROSSI ANNA", cancellato)
+        Assert.Equal("RMIC00001/IC PROVA|RMIC00002/IC DUE", scuole)
+        Assert.Equal({"RMIC00001", "RMIC00002"}, Leggi(db, "SELECT CodSede_Scuole FROM TBL_DOCENTEMAPPA WHERE Codice_Docenti = 'ROSSI ANNAA1' ORDER BY CodSede_Scuole").Rows.Cast(Of DataRow).Select(Function(x) x(0).ToString).ToArray)
+        Assert.Equal("ROSSI ANNA|ROSSI ANNA", cancellato)
         Assert.Equal(0, Leggi(db, "SELECT Codice FROM TBL_DOCENTE WHERE Codice = 'BIANCHI LUCAA1' UNION ALL SELECT Codice_Docenti FROM TBL_DOCENTEMAPPA WHERE Codice_Docenti = 'BIANCHI LUCAA1'").Rows.Count)
         Assert.Equal(1, FinestreAnagrafiche.Messaggi.Count)
         Assert.Contains("Sicuro di voler Cancellare il docente <b>BIANCHI LUCA", FinestreAnagrafiche.Messaggi(0))

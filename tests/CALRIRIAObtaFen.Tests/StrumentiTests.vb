@@ -134,36 +134,33 @@ Public Class StrumentiTests
     ' ----------------------------------------------------------------- grid templates
 
     ''' <summary>
-    ''' A grid's column template missing beside the program (ListaCampi) is fetched over FTP by
-    ''' FrmDownLoadXmlFile from the server's Grid_ folder; FrmSettingColonneGrid then hides a column in it.
+    ''' The teachers' schools grid's column template, missing beside the program (ListaCampi), is fetched
+    ''' over FTP by FrmDownLoadXmlFile from the server's Grid_ folder; FrmSettingColonneGrid then hides a
+    ''' column in it.
     ''' </summary>
     <Fact>
     Public Sub ModelloGriglia_ScaricatoDalFtp_FrmSettingColonneGridNascondeUnaColonna()
         Dim cartella As String = NuovaCartella()
-        Dim remoto As String = Path.Combine(Servizi, "ftp", "calriria.net", "OBTAFEN", "Grid_", "ProvaT13")
-        Directory.CreateDirectory(remoto)
-        Call New XElement("Campi", {"COGNOME", "NOME"}.Select(Function(c) New XElement("Campo", New XElement("Nome", c), New XElement("Colonna", c), New XElement("Mostra", "True")))).Save(Path.Combine(remoto, "ConfigProva.xml"))
         Try
             Imposta("CalririaFTP", "ServerFtp", "127.0.0.1:" & If(Environment.GetEnvironmentVariable("FTP_PORT"), "2121"))
             Imposta("ModuloDirectory", "XMLGridDirectory", cartella & "\XMLFILE\Grid_")
             ' The program's own form of the path (ModuleFileGrid).
-            Dim locale As String = cartella & "\XmlFile\Grid\ProvaT13\ConfigProva.xml"
+            Dim locale As String = cartella & "\XmlFile\Grid\Docenti\ConfigIstitutiDocenti.xml"
             Dim campi As List(Of Array) = Nothing
             Dim viste As List(Of String) = SulleFinestre(Sub()
                                                              campi = XmlFile.Config.ListaCampi.GetListCampi(locale)
                                                              Using f As New FrmSettingColonneGrid With {._CaptionForm = "Colonne", ._XmlFile = locale}
                                                                  f.Show()
                                                                  Dim lista As CheckedListBox = CType(f.Controls.Find("CkListCampi", True)(0), CheckedListBox)
-                                                                 lista.SetItemChecked(lista.Items.IndexOf("NOME"), False)
+                                                                 lista.SetItemChecked(lista.Items.IndexOf("MATERIA"), False)
                                                                  CType(Controllo(f, "cmdOk"), Button).PerformClick()
                                                              End Using
                                                          End Sub)
-            Assert.Equal({"COGNOME COGNOME TRUE", "NOME NOME TRUE"}, campi.Select(Function(c) String.Join(" ", c(0), c(1), c(2))).ToArray)
+            Assert.Equal({"CODSEDE_SCUOLE CODICE TRUE", "ISTITUTO ISTITUTO TRUE", "MATERIA MATERIA TRUE"}, campi.Select(Function(c) String.Join(" ", c(0), c(1), c(2))).ToArray)
             Assert.Equal({"Aggiorna Campi! Aggiornamento effettuato con successo!"}, viste.Select(Function(v) v.Split({" OK"}, StringSplitOptions.None)(0)).ToArray)
-            Dim salvato As XDocument = XDocument.Load(Path.Combine(cartella, "XmlFile", "Grid", "ProvaT13", "ConfigProva.xml"))
-            Assert.Equal({"TRUE", "FALSE"}, salvato.Descendants("Mostra").Select(Function(m) m.Value).ToArray)
+            Dim salvato As XDocument = XDocument.Load(Path.Combine(cartella, "XmlFile", "Grid", "Docenti", "ConfigIstitutiDocenti.xml"))
+            Assert.Equal({"TRUE", "TRUE", "FALSE"}, salvato.Descendants("Mostra").Select(Function(m) m.Value).ToArray)
         Finally
-            Directory.Delete(remoto, True)
             Directory.Delete(cartella, True)
         End Try
     End Sub

@@ -359,6 +359,25 @@ namespace CALRIRIA.GRIGLIA.uc
 
 
         /// <summary>
+        /// The form of the call that names a table (TipoTabelle) instead of a mask: the schools
+        /// (Istituti) get the school search mask; a table with no mask here binds nothing.
+        /// </summary>
+        public void SetInterfaccia(
+            CALRIRIA.COSTANTI.Interfacce.TipoTabelle.Gestione iTabella,
+            string iCodiceModulo,
+            bool iFlagMultiSelezione,
+            bool isInitGriglia,
+            bool iRigheCancellabili,
+            Form iFormChiamante)
+        {
+            SetInterfaccia(iTabella == COSTANTI.Interfacce.TipoTabelle.Gestione.Istituti
+                    ? COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.ISediScolastiche_Ricerca
+                    : COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.indefinito,
+                iCodiceModulo, iFlagMultiSelezione, isInitGriglia, iRigheCancellabili, iFormChiamante);
+        }
+
+
+        /// <summary>
         /// Imposta il Filtro sulla prima Colonna Usata
         /// </summary>
         /// <param name="iColumnNameFilter"></param>
@@ -562,6 +581,10 @@ namespace CALRIRIA.GRIGLIA.uc
                         STRUTTURE.InfoDataTable.DATI.Libri._DtElencoLibri.Rows.Count == 0)
                         CALRIRIA.CARICAMENTODATI.Libri.CaricaTuttiIlibri();
                     DtListObject = STRUTTURE.InfoDataTable.DATI.Libri._DtElencoLibri;
+                    break;
+                case CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.ISediScolastiche_Ricerca:
+                    CALRIRIA.CARICAMENTODATI.SediScolatiche.CaricaSediScolastiche(ref iErrore);
+                    DtListObject = STRUTTURE.InfoDataTable.DATI.SediScolatistiche._DtSediScolastiche;
                     break;
             }
             WaitForm.SetWaitFormDescription("Caricamento Interfaccia");

@@ -81,7 +81,8 @@ Public Enum Gestione
     GruppoMaterie
     IsbnX_Presidenza
     Istituti
-    Istituto
+    ' The school picker's name for it (the teachers' form opens the picker with Istituti).
+    Istituto = Istituti
     LIBRO
     LISTINO_PREZZI_ADOZIONI_INFANZIA
     LISTINO_PREZZI_FINANZIAMENTI
