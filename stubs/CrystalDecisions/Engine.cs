@@ -1,15 +1,25 @@
 // Stand-in for Crystal Reports (CrystalDecisions.CrystalReports.Engine; a commercial renderer, not
 // rebuilt), written from the callers in 007 and 015. A report file (.rpt) is a plain text file here:
-// its first non-empty line is the report's heading, and an empty file takes its file name. The
-// layout holds whatever formula fields, subreports and sections the code asks for; the data is
-// what SetDataSource gives. Export, print and viewer all show the same plain text pages
-// (ReportText.cs): heading, formula fields, then the rows of each data source.
+// its first non-empty line is the report's heading (an empty file takes its file name), and each
+// later line of the form
+//     Table: <name>       a table or view of the database the table is logged on to
+//     XmlTable: <name>    the <name> elements of an XML data file (ADO.NET XML)
+// names one data source of the layout, in Database.Tables (Location = <name> until the code
+// changes it). Other lines are ignored. The layout holds whatever formula fields, subreports and
+// sections the code asks for. The data is what SetDataSource gives; without it, each table's rows
+// are read when the report's text is made: a Table through SqlClient with the ConnectionInfo that
+// ApplyLogOnInfo gave (SELECT * FROM its Location), an XmlTable from the file the ConnectionInfo's
+// DatabaseName names; a table with no server (no logon info applied) or a failed read throws a
+// CrystalReportsException, as a report that cannot log on. Export, print and viewer all show the
+// same plain text pages (ReportText.cs): heading, formula fields, then the rows of each source.
 using System;
 using System.Collections;
 using System.Collections.Generic;
 using System.ComponentModel;
 using System.Data;
+using System.Data.SqlClient;
 using System.IO;
+using System.Linq;
 using CrystalDecisions.Shared;
 
 namespace CrystalDecisions.CrystalReports.Engine
@@ -44,8 +54,20 @@ namespace CrystalDecisions.CrystalReports.Engine
         {
             Close();
             heading = name;
-            foreach (string line in (text ?? "").Split('\n'))
-                if (line.Trim().Length > 0) { heading = line.Trim(); break; }
+            database = new Database();
+            bool first = true;
+            foreach (string raw in (text ?? "").Split('\n'))
+            {
+                string line = raw.Trim();
+                if (line.Length == 0) continue;
+                if (first) { heading = line; first = false; continue; }
+                int colon = line.IndexOf(':');
+                if (colon < 0 || line.Substring(colon + 1).Trim().Length == 0) continue;
+                string kind = line.Substring(0, colon).Trim();
+                bool xml = kind.Equals("XmlTable", StringComparison.OrdinalIgnoreCase);
+                if (xml || kind.Equals("Table", StringComparison.OrdinalIgnoreCase))
+                    database.Tables.Add(new Table(line.Substring(colon + 1).Trim(), xml));
+            }
             loaded = true;
         }
 
@@ -105,13 +127,22 @@ namespace CrystalDecisions.CrystalReports.Engine
             if (dataDefinition != null)
                 foreach (var f in dataDefinition.FormulaFields.All)
                     lines.Add(f.Name + ": " + ReportText.FormulaValue(f.Text));
-            ReportText.AddRows(lines, dataSource, RecordSelectionFormula);
+            ReportText.AddRows(lines, dataSource ?? TableRows(), RecordSelectionFormula);
             foreach (var s in subreports)
             {
                 lines.Add("");
                 lines.AddRange(s.Value.Lines());
             }
             return lines;
+        }
+
+        /// <summary>The rows of the layout's tables (null when it names none).</summary>
+        private DataSet TableRows()
+        {
+            if (database == null || !database.Tables.Any()) return null;
+            var set = new DataSet();
+            foreach (Table t in database.Tables) set.Tables.Add(t.ReadRows());
+            return set;
         }
 
         /// <summary>Unloads the layout and lets go of the data.</summary>
@@ -192,19 +223,59 @@ namespace CrystalDecisions.CrystalReports.Engine
         public Tables Tables { get; } = new Tables();
     }
 
-    /// <summary>The database tables a layout reads; a placeholder layout names none.</summary>
+    /// <summary>The data sources the layout names (its Table: and XmlTable: lines).</summary>
     public class Tables : IEnumerable<Table>
     {
         private readonly List<Table> tables = new List<Table>();
+        internal void Add(Table table) => tables.Add(table);
         public IEnumerator<Table> GetEnumerator() => tables.GetEnumerator();
         IEnumerator IEnumerable.GetEnumerator() => tables.GetEnumerator();
     }
 
     public class Table
     {
-        public string Location { get; set; } = "";
+        private readonly string name;
+        private readonly bool xml;
+
+        internal Table(string name, bool xml) { this.name = name; this.xml = xml; Location = name; }
+
+        /// <summary>Where the rows are: [database.schema.]table or view (an XmlTable reads the file its ConnectionInfo names).</summary>
+        public string Location { get; set; }
         public TableLogOnInfo LogOnInfo { get; private set; } = new TableLogOnInfo();
         public void ApplyLogOnInfo(TableLogOnInfo logOnInfo) { LogOnInfo = logOnInfo; }
+
+        /// <summary>The rows of this source, read now with the applied logon info.</summary>
+        internal DataTable ReadRows()
+        {
+            ConnectionInfo c = LogOnInfo?.ConnectionInfo ?? new ConnectionInfo();
+            try
+            {
+                if (xml)
+                {
+                    if (string.IsNullOrEmpty(c.DatabaseName) || !File.Exists(c.DatabaseName))
+                        throw new CrystalReportsException("Accesso ai dati non riuscito: file XML non trovato per la tabella " + name + " (" + c.DatabaseName + ").");
+                    var file = new DataSet();
+                    file.ReadXml(c.DatabaseName);
+                    DataTable found = file.Tables.Contains(name) ? file.Tables[name] : null;
+                    return found == null ? new DataTable(name) : found.Copy();
+                }
+                if (string.IsNullOrEmpty(c.ServerName))
+                    throw new CrystalReportsException("Accesso al database non riuscito: nessuna connessione per la tabella " + name + ".");
+                var cs = new SqlConnectionStringBuilder { DataSource = c.ServerName, InitialCatalog = c.DatabaseName ?? "" };
+                if (string.IsNullOrEmpty(c.UserID)) cs.IntegratedSecurity = true;
+                else { cs.UserID = c.UserID; cs.Password = c.Password ?? ""; }
+                string from = string.Join(".", Location.Split('.').Select(p => "[" + p.Replace("]", "]]") + "]"));
+                var rows = new DataTable(name);
+                using (var cn = new SqlConnection(cs.ConnectionString))
+                using (var da = new SqlDataAdapter("SELECT * FROM " + from, cn))
+                    da.Fill(rows);
+                return rows;
+            }
+            catch (Exception ex) when (!(ex is CrystalReportsException))
+            {
+                throw new CrystalReportsException("Accesso al database non riuscito (tabella " + name + "): " + ex.Message, ex);
+            }
+        }
     }
 
     public class ReportDefinition

@@ -9,7 +9,7 @@ Public Class AdozioniTests
     <Fact>
     Public Sub Adozioni_CercaEStampa_ShowsTheSchoolsAdoptions()
         Dim scuole As List(Of String) = Nothing
-        Dim report As Object = Nothing
+        Dim testo As String = Nothing
         Dim r = Apri(Function() Maschere.XfrmAdozioni,
                        Sub(f)
                            f.txtCodiceScuola.Text = Scuola
@@ -18,11 +18,11 @@ Public Class AdozioniTests
                            f.grdScuole.FocusedRowHandle = 0
                            Chiama(f, "gridScuole_Click")
                            f.btnStampaScuola.PerformClick()
-                       End Sub, report)
+                       End Sub, testo)
         Assert.Contains(Scuola, scuole)
         Assert.Contains("frmSceltaStampante", r.Finestre)
         Assert.Contains("frmPreview", r.Finestre)
-        Assert.IsAssignableFrom(Of CrystalDecisions.CrystalReports.Engine.ReportDocument)(report)
+        Assert.Contains("Aritmetica Uno", testo)
     End Sub
 
     ''' <summary>

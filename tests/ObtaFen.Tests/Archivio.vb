@@ -137,17 +137,13 @@ Friend Module Archivio
         End Using
     End Function
 
-    ''' <summary>The rows of a view or table that a print job made for its report (named X_idUtente by the code).</summary>
-    Public Function RigheVista(ByVal nome As String) As Integer
-        Return CInt(Valore(GetConnectionString, "SELECT COUNT(*) FROM [" & nome & "_" & Utente.idUtente & "]"))
-    End Function
-
     ''' <summary>
     ''' Opens a job's form (the program's default instance, as frmInizio opens it), runs its action and
-    ''' records the dialogs it shows; frmPreview (the report viewer) hands back the report it shows.
+    ''' records the dialogs it shows; frmPreview (the report viewer) hands back the text it shows
+    ''' (heading, formula fields and the rows of the report's tables).
     ''' </summary>
-    Public Function Apri(Of T As Form)(ByVal crea As Func(Of T), ByVal azione As Action(Of T), Optional ByRef report As Object = Nothing) As FormRunner
-        Dim mostrato As Object = Nothing
+    Public Function Apri(Of T As Form)(ByVal crea As Func(Of T), ByVal azione As Action(Of T), Optional ByRef anteprima As String = Nothing) As FormRunner
+        Dim mostrato As String = Nothing
         Dim r = FormRunner.Esegui(Sub(x)
                                       Dim f = crea()
                                       f.Show()
@@ -156,9 +152,9 @@ Friend Module Archivio
                                       f.Close()
                                   End Sub,
                                   Sub(modale)
-                                      If TypeOf modale Is frmPreview Then mostrato = CType(modale, frmPreview).rptViewer.ReportSource
+                                      If TypeOf modale Is frmPreview Then mostrato = CType(modale, frmPreview).rptViewer.Controls.OfType(Of TextBox)().Single().Text
                                   End Sub)
-        report = mostrato
+        anteprima = mostrato
         Return r
     End Function
 

@@ -7,36 +7,41 @@ Public Class AzioniSubAgentiTests
         Prepara()
     End Sub
 
-    ''' <summary>XfrmImpZonaAP: the previous year's zones of the checked sub-agent replace this year's.</summary>
+    ''' <summary>XfrmImpZonaAP: the previous year's zones of the checked sub-agent replace this year's; a school gone this year is printed in the log.</summary>
     <Fact>
     Public Sub ImpZonaAP_Importa_CopiesLastYearsZone()
         Esegui(GetConnectionStringAP,
                "UPDATE AnagraficaSubAgente SET Cognome = 'Gialli', Nome = 'Ugo' WHERE Id = 1",
-               "INSERT INTO ZonaAgenti (CodMeccanografico, IdSubAgente, CodEditore) VALUES ('TOEE000003', 1, 100)")
+               "INSERT INTO ZonaAgenti (CodMeccanografico, IdSubAgente, CodEditore) VALUES ('TOEE000003', 1, 100)",
+               "INSERT INTO ZonaAgenti (CodMeccanografico, IdSubAgente, CodEditore) VALUES ('TOEE000099', 1, 100)")
         Dim agenti As New List(Of String)
-        Dim report As Object = Nothing
+        Dim log As String = Nothing
         Dim r = Apri(Function() Maschere.XfrmImpZonaAP,
                        Sub(f)
                            f.btnCarica.PerformClick()
                            agenti.AddRange(f.chkListAgenti.Items.Cast(Of Object).Select(Function(o) o.ToString))
                            f.chkListAgenti.SetItemChecked(0, True)
                            f.btnImporta.PerformClick()
-                       End Sub, report)
+                       End Sub, log)
         Assert.Single(agenti)
         Assert.Contains("Gialli", agenti(0))
         Assert.Equal(1, CInt(Valore(GetConnectionString, "SELECT COUNT(*) FROM ZonaAgenti WHERE IdSubAgente=1 AND CodMeccanografico='TOEE000003'")))
+        Assert.Contains("TOEE000099", log)
     End Sub
 
-    ''' <summary>XfrmAssociazioneAgenteScuola: the sub-agent's schools are listed when he is chosen.</summary>
+    ''' <summary>XfrmAssociazioneAgenteScuola: the sub-agent's schools are listed when he is chosen, and his zone printed.</summary>
     <Fact>
     Public Sub AssociazioneAgenteScuola_ListsTheAgentsSchools()
         Dim scuole As List(Of String) = Nothing
+        Dim zona As String = Nothing
         Dim r = Apri(Function() Maschere.XfrmAssociazioneAgenteScuola,
                        Sub(f)
                            f.cmbAgenti.SelectedValue = 2
                            scuole = Colonna(Righe(f.gridScuoleAgente), "CodScuola")
-                       End Sub)
+                           f.btnStampa.PerformClick()
+                       End Sub, zona)
         Assert.Contains(Scuola, scuole)
+        Assert.Contains(Scuola, zona)
     End Sub
 
     ''' <summary>

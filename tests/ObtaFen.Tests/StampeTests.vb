@@ -1,4 +1,4 @@
-''' <summary>Sub-agent prints and the Stampe ribbon: each job makes its report's view from the archive and shows the report.</summary>
+''' <summary>Sub-agent prints and the Stampe ribbon: each job makes its report's view from the archive and the preview shows its rows.</summary>
 Public Class StampeTests
     Public Sub New()
         Cultura()
@@ -7,87 +7,95 @@ Public Class StampeTests
 
     <Fact>
     Public Sub ScuoleNonAssegnate_Stampa_ListsTheUnassignedSchool()
-        Dim r = Apri(Function() Maschere.XfrmScuolenonAssegnate, Sub(f) f.btnStampa.PerformClick())
-        Assert.Contains("frmPreview", r.Finestre)
-        Assert.Equal(1, CInt(Valore(GetConnectionString, "SELECT COUNT(*) FROM [qryListaSuole_1] WHERE CodScuola='TOEE000002'")))
-        Assert.Equal(0, CInt(Valore(GetConnectionString, "SELECT COUNT(*) FROM [qryListaSuole_1] WHERE CodScuola='" & Scuola & "'")))
+        Dim testo As String = Nothing
+        Dim r = Apri(Function() Maschere.XfrmScuolenonAssegnate, Sub(f) f.btnStampa.PerformClick(), testo)
+        Assert.True(r.Finestre.Contains("frmPreview"), String.Join(" | ", r.Messaggi))
+        Assert.Contains("Primaria Due", testo)
+        Assert.DoesNotContain(Scuola, testo)
     End Sub
 
     <Fact>
     Public Sub IniziCiclo_Stampa_CountsTheAgentsClasses()
+        Dim testo As String = Nothing
         Dim r = Apri(Function() Maschere.XfrmIniziCiclo,
                      Sub(f)
                          f.chkElementare1.Checked = True
                          f.btnStampa.PerformClick()
-                     End Sub)
-        Assert.Contains("frmPreview", r.Finestre)
-        Assert.True(RigheVista("qryConteggioClassi") > 0, String.Join(" | ", r.Messaggi))
+                     End Sub, testo)
+        Assert.True(r.Finestre.Contains("frmPreview"), String.Join(" | ", r.Messaggi))
+        Assert.Contains(Scuola, testo)
     End Sub
 
     <Fact>
     Public Sub StatisticaxAgenti_Stampa_ListsTheAgentsAdoptions()
+        Dim testo As String = Nothing
         Dim r = Apri(Function() Maschere.XfrmStatisticaxAgenti,
                        Sub(f)
                            f.cmbAgenti.SelectedValue = 2
                            f.btnStampa.PerformClick()
-                       End Sub)
-        Assert.Contains("frmPreview", r.Finestre)
-        Assert.True(RigheVista("qryStatisticaAdozioni") > 0, String.Join(" | ", r.Messaggi))
+                       End Sub, testo)
+        Assert.True(r.Finestre.Contains("frmPreview"), String.Join(" | ", r.Messaggi))
+        Assert.Contains("Rossi Mario", testo)
     End Sub
 
     <Fact>
     Public Sub ListaAnagrafiche_Stampa_ListsThePublishers()
+        Dim testo As String = Nothing
         Dim r = Apri(Function() Maschere.XfrmListaAnagrafiche,
                        Sub(f)
                            f.rdTipoStampa1.Checked = True
                            f.btnStampa.PerformClick()
-                       End Sub)
-        Assert.Contains("frmPreview", r.Finestre)
-        Assert.Equal(1, CInt(Valore(GetConnectionString, "SELECT COUNT(*) FROM [qryEditori_1] WHERE Editore='Editore Prova'")))
+                       End Sub, testo)
+        Assert.True(r.Finestre.Contains("frmPreview"), String.Join(" | ", r.Messaggi))
+        Assert.Contains("Editore Prova", testo)
     End Sub
 
     <Fact>
     Public Sub ListaScuolePervenute_Stampa_ListsTheSchools()
+        Dim testo As String = Nothing
         Dim r = Apri(Function() Maschere.XfrmListaScuolePervenute,
                        Sub(f)
                            f.rdSceltaStampa.EditValue = 1
                            f.btnStampa.PerformClick()
-                       End Sub)
-        Assert.Contains("frmPreview", r.Finestre)
-        Assert.True(RigheVista("qryScuoleProtocollate") >= 2, String.Join(" | ", r.Messaggi))
+                       End Sub, testo)
+        Assert.True(r.Finestre.Contains("frmPreview"), String.Join(" | ", r.Messaggi))
+        Assert.Contains("Primaria Due", testo)
     End Sub
 
     <Fact>
     Public Sub Statistiche_Stampa_CountsTheAdoptions()
+        Dim testo As String = Nothing
         Dim r = Apri(Function() Maschere.XfrmStatistiche,
                      Sub(f)
                          Chiama(f, "lstProvincie_Click")
                          f.btnEditoriAdd.PerformClick()
                          f.btnStampa.PerformClick()
-                     End Sub)
-        Assert.Contains("frmPreview", r.Finestre)
-        Assert.True(RigheVista("qryStatisticaAdozioni") > 0, String.Join(" | ", r.Messaggi))
+                     End Sub, testo)
+        Assert.True(r.Finestre.Contains("frmPreview"), String.Join(" | ", r.Messaggi))
+        Assert.Contains("Antologia Prima", testo)
     End Sub
 
     <Fact>
     Public Sub Cambi_Stampa_ListsTheChanges()
+        Dim testo As String = Nothing
         Dim r = Apri(Function() Maschere.XfrmCambi,
                      Sub(f)
                          f.txtCodScuola.Text = "TOMM000001"
                          f.btnStampa.PerformClick()
-                     End Sub)
-        Assert.Contains("frmPreview", r.Finestre)
-        Assert.True(RigheVista("qryMamm") > 0, String.Join(" | ", r.Messaggi))
+                     End Sub, testo)
+        Assert.True(r.Finestre.Contains("frmPreview"), String.Join(" | ", r.Messaggi))
+        Assert.Contains("Media Prova", testo)
     End Sub
 
     <Fact>
     Public Sub CambiSuperiori_Stampa_FillsTheFirstAdoptionTable()
+        Dim testo As String = Nothing
         Dim r = Apri(Function() Maschere.XfrmCambiSuperiori,
                        Sub(f)
                            f.chkElementari.Checked = True
                            f.btnStampa.PerformClick()
-                       End Sub)
-        Assert.Contains("frmPreview", r.Finestre)
-        Assert.True(RigheVista("tmpMammSuperiori") > 0, String.Join(" | ", r.Messaggi))
+                       End Sub, testo)
+        Assert.True(r.Finestre.Contains("frmPreview"), String.Join(" | ", r.Messaggi))
+        Assert.Contains("Aritmetica Uno", testo)
     End Sub
 End Class
