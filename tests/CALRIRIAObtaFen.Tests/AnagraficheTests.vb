@@ -63,8 +63,9 @@ Public Class AnagraficheTests
 
     ''' <summary>
     ''' Teachers (BI_DOCENTI): Frm_Anagrafica_Docenti lists a teacher with his school; "Nuovo" opens
-    ''' Frm_Anagrafica_Add, where a teacher with school and chair is entered and saved; "Modifica" on it
-    ''' changes the e-mail and adds a second school chosen in the school picker (Frm_Shared_Seleziona_2Campi);
+    ''' Frm_Anagrafica_Add, where a teacher with school (its code's search: the school picker,
+    ''' Frm_Shared_Seleziona_2Campi) and chair is entered and saved; "Modifica" on it changes the e-mail
+    ''' and adds a second school chosen in the picker;
     ''' the list shows both; "Cancella" (confirmed) removes the first teacher and his school link.
     ''' </summary>
     <Fact>
@@ -77,17 +78,19 @@ Public Class AnagraficheTests
         ModelloGriglia("GrigliaDocentiistituti", "CodSede_Scuole", "Istituto")
         Esegui(db, "INSERT INTO SediScolastiche (CodSede, NomeSede, Indirizzo, IdComune, IdProvincia, IdRegione, xSocio) VALUES ('RMIC00002', 'IC DUE', 'VIA SCUOLA 2', 5800, 58, 12, '')")
         Dim prima As String = "", dopo As String = "", cancellato As String = "", scuole As String = ""
+        Dim scelte As New Queue(Of String)({"RMIC00001", "RMIC00002"})
         FinestreAnagrafiche.Quando("Frm_Shared_Seleziona_2Campi",
             Sub(f)
                 Dim g = DirectCast(Controllo(f, "UGriglia"), CALRIRIA.GRIGLIA.uc.ucGriglia)
                 scuole = Elenco(g, "CodSede", "NomeSede")
-                g.CurrentGridView.FocusedRowHandle = Enumerable.Range(0, g.GetRowCount).Single(Function(i) g.GetCellValue(i, "CodSede").ToString = "RMIC00002")
+                Dim codice As String = scelte.Dequeue()
+                g.CurrentGridView.FocusedRowHandle = Enumerable.Range(0, g.GetRowCount).Single(Function(i) g.GetCellValue(i, "CodSede").ToString = codice)
                 DirectCast(Controllo(f, "CmdSalva"), Button).PerformClick()
             End Sub)
         FinestreAnagrafiche.Quando("Frm_Anagrafica_Add",
             Sub(f)
                 If f.Text.StartsWith("I N S") Then
-                    Controllo(f, "SLE_Presidenza").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Presidenza"), "RMIC00001")
+                    Controllo(f, "txtCodMeccanografico").Controls.OfType(Of Button)().Last().PerformClick()
                     Controllo(f, "Txtcognome").Text = "Rossi"
                     Controllo(f, "txtNome").Text = "Anna"
                     Controllo(f, "Text_Denominazione").Text = "ROSSI ANNA"

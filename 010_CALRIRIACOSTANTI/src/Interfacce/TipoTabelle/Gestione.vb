@@ -62,7 +62,6 @@ Public Enum Gestione
     DataProtocollo
     DATE_PROTOCOLLI
     DESTINATARIO
-    DiagnosiCertificazioni
     Disciplina
     DisciplinaAIE
     Discipline
@@ -81,8 +80,10 @@ Public Enum Gestione
     GruppoMaterie
     IsbnX_Presidenza
     Istituti
-    ' The school picker's name for it (the teachers' form opens the picker with Istituti).
+    ' The school picker's name for it (the teachers' form opens the picker with Istituti, and its
+    ' school code's search button with DiagnosiCertificazioni).
     Istituto = Istituti
+    DiagnosiCertificazioni = Istituti
     LIBRO
     LISTINO_PREZZI_ADOZIONI_INFANZIA
     LISTINO_PREZZI_FINANZIAMENTI
