@@ -181,8 +181,7 @@ sealed partial class Session : IDisposable
                     Run(tr.Tr(s), r, null, 0xC1, Pg);
                     var table = tr.Name(s.Into);
                     Sql($"COMMENT ON TABLE {table} IS {Translator.Lit(s.Into.BaseIdentifier.Value)}");
-                    foreach (var n in ExpectedNames(s) ?? new List<string>())
-                        if (n.Length > 0) Sql($"COMMENT ON COLUMN {table}.{Translator.Q(n)} IS {Translator.Lit(n + "|")}");
+                    NameColumns(table, s);
                     Catalog.Invalidate();
                     return;
                 }
@@ -229,10 +228,12 @@ sealed partial class Session : IDisposable
             case CreateViewStatement cv:
                 Sql(tr.Tr(cv));
                 Sql($"COMMENT ON VIEW {tr.Name(cv.SchemaObjectName)} IS {Translator.Lit(cv.SchemaObjectName.BaseIdentifier.Value)}");
+                NameColumns(tr.Name(cv.SchemaObjectName), cv.SelectStatement);
                 Catalog.Invalidate(); r.Done(0, 0, 0);
                 return;
             case AlterViewStatement av:
                 Sql("CREATE OR REPLACE VIEW " + tr.Name(av.SchemaObjectName) + " AS " + tr.Tr(av.SelectStatement));
+                NameColumns(tr.Name(av.SchemaObjectName), av.SelectStatement);
                 Catalog.Invalidate(); r.Done(0, 0, 0);
                 return;
             case UseStatement us: Use(us.DatabaseName.Value, r); r.Done(0, 0, 0); return;
@@ -335,6 +336,13 @@ sealed partial class Session : IDisposable
 
     /// <summary>Output column names as the query spells them (T-SQL keeps the case; PostgreSQL folds it),
     /// or null when the select list has a '*'.</summary>
+    /// <summary>Keeps the T-SQL names of a made table's or view's columns (PostgreSQL folds them to lower case).</summary>
+    void NameColumns(string table, SelectStatement s)
+    {
+        foreach (var n in ExpectedNames(s) ?? new List<string>())
+            if (n.Length > 0) Sql($"COMMENT ON COLUMN {table}.{Translator.Q(n)} IS {Translator.Lit(n + "|")}");
+    }
+
     static List<string> ExpectedNames(SelectStatement s)
     {
         var qe = s.QueryExpression;
