@@ -8,64 +8,54 @@ Public Class AnagraficheTests
     <Fact>
     Public Sub Agenzie_Filtra_ListsTheAgency()
         Dim tabella As DataTable = Nothing
-        FormRunner.Esegui(Sub(x)
-                              Dim f = Maschere.XfrmAgenzie
-                              f.Show()
-                              f.btnFiltra.PerformClick()
-                              tabella = Righe(f.gridVista)
-                              f.Close()
-                          End Sub)
+        Apri(Function() Maschere.XfrmAgenzie,
+                 Sub(f)
+                     f.btnFiltra.PerformClick()
+                     tabella = Righe(f.gridVista)
+                 End Sub)
         Assert.Contains("Agenzia Prova Srl", Colonna(tabella, "RagSoc"))
     End Sub
 
     <Fact>
     Public Sub Soci_Filtra_ListsTheMember()
         Dim tabella As DataTable = Nothing
-        FormRunner.Esegui(Sub(x)
-                              Dim f = Maschere.XfrmSoci
-                              f.Show()
-                              f.btnFiltra.PerformClick()
-                              tabella = Righe(f.gridVista)
-                              f.Close()
-                          End Sub)
+        Apri(Function() Maschere.XfrmSoci,
+                 Sub(f)
+                     f.btnFiltra.PerformClick()
+                     tabella = Righe(f.gridVista)
+                 End Sub)
         Assert.Contains("Verdi", Colonna(tabella, "Cognome"))
     End Sub
 
     <Fact>
     Public Sub Editori_Load_ListsThePublisher()
         Dim tabella As DataTable = Nothing
-        FormRunner.Esegui(Sub(x)
-                              Dim f = Maschere.XfrmEditori
-                              f.Show()
-                              tabella = Righe(f.gridVista)
-                              f.Close()
-                          End Sub)
+        Apri(Function() Maschere.XfrmEditori,
+                 Sub(f)
+                     tabella = Righe(f.gridVista)
+                 End Sub)
         Assert.Contains("Editore Prova", Colonna(tabella, "Editore"))
     End Sub
 
     <Fact>
     Public Sub SediScolastiche_Filtra_ListsTheAgencysSeats()
         Dim tabella As DataTable = Nothing
-        FormRunner.Esegui(Sub(x)
-                              Dim f = Maschere.XfrmSediScolastiche
-                              f.Show()
-                              f.btnFiltra.PerformClick()
-                              tabella = Righe(f.gridVista)
-                              f.Close()
-                          End Sub)
+        Apri(Function() Maschere.XfrmSediScolastiche,
+                 Sub(f)
+                     f.btnFiltra.PerformClick()
+                     tabella = Righe(f.gridVista)
+                 End Sub)
         Assert.Contains("Circolo Didattico Prova", Colonna(tabella, "NomeSede"))
     End Sub
 
     <Fact>
     Public Sub Scuole_Filtra_CountsTheFirstClassAdoptions()
         Dim tabella As DataTable = Nothing
-        FormRunner.Esegui(Sub(x)
-                              Dim f = Maschere.XfrmScuole
-                              f.Show()
-                              f.btnFiltra.PerformClick()
-                              tabella = Righe(f.gridVista)
-                              f.Close()
-                          End Sub)
+        Apri(Function() Maschere.XfrmScuole,
+                 Sub(f)
+                     f.btnFiltra.PerformClick()
+                     tabella = Righe(f.gridVista)
+                 End Sub)
         Dim riga = tabella.Rows.Cast(Of DataRow).Single(Function(r) r("CodScuola").ToString = Scuola)
         Assert.Equal(1, CInt(riga("TotAdo")))
     End Sub
@@ -73,13 +63,11 @@ Public Class AnagraficheTests
     <Fact>
     Public Sub Libri_Filtra_CountsTheBooksAdoptions()
         Dim tabella As DataTable = Nothing
-        Dim r = FormRunner.Esegui(Sub(x)
-                              Dim f = Maschere.XfrmLibri
-                              f.Show()
-                              f.btnFiltra.PerformClick()
-                              tabella = Righe(f.gridVista)
-                              f.Close()
-                          End Sub)
+        Dim r = Apri(Function() Maschere.XfrmLibri,
+                 Sub(f)
+                     f.btnFiltra.PerformClick()
+                     tabella = Righe(f.gridVista)
+                 End Sub)
         Assert.True(tabella IsNot Nothing, String.Join(" | ", r.Messaggi))
         Dim riga = tabella.Rows.Cast(Of DataRow).First(Function(d) d("CodISBN").ToString = Isbn)
         Assert.Equal("Aritmetica Uno", riga("Titolo").ToString)
@@ -88,17 +76,15 @@ Public Class AnagraficheTests
 
     <Fact>
     Public Sub SubAgenti_Salva_AddsTheSubAgent()
-        FormRunner.Esegui(Sub(x)
-                              Dim f = Maschere.XfrmSubAgenti
-                              f.Show()
-                              f.btnNuovo.PerformClick()
-                              f.txtCognome.Text = "Neri"
-                              f.txtNome.Text = "Anna"
-                              f.txtNomeUser.Text = "neri"
-                              f.txtPwdAccesso.Text = "n1"
-                              f.btnSalva.PerformClick()
-                              f.Close()
-                          End Sub)
+        Apri(Function() Maschere.XfrmSubAgenti,
+                 Sub(f)
+                     f.btnNuovo.PerformClick()
+                     f.txtCognome.Text = "Neri"
+                     f.txtNome.Text = "Anna"
+                     f.txtNomeUser.Text = "neri"
+                     f.txtPwdAccesso.Text = "n1"
+                     f.btnSalva.PerformClick()
+                 End Sub)
         Assert.Equal("neri", CStr(Valore(GetConnectionString, "SELECT Login FROM AnagraficaSubAgente WHERE Cognome='Neri' AND Nome='Anna'")))
     End Sub
 
