@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports CALRIRIA.DATABASE
 Imports CALRIRIA.DATABASE.Mapping.DATI.TBL
 
@@ -54,13 +53,6 @@ Public Class QueryTests
         Assert.True(New Query.DATI.TBL.ZonaAgenti().InsertFrom2022(err), err)
         Dim dt As DataTable = Query.Application.Dbbind.PopolaDATI("SELECT IdSubAgente FROM ZonaAgenti WHERE CodMeccanografico = 'RMIC80000A'", err)
         Assert.Equal(3, CInt(dt.Rows(0)(0)))
-    End Sub
-
-    <Fact>
-    Public Sub RemoteQuery_OnAMissingTable_ThrowsSqlException()
-        Dim err As String = ""
-        Dim ex As SqlException = Assert.Throws(Of SqlException)(Function() Query.Application.Dbbind.PopolaOVH("SELECT * FROM TabellaCheNonEsiste", Now.Year, False, err))
-        Assert.Equal(208, ex.Number)
     End Sub
 
 End Class

@@ -14,14 +14,38 @@ Public Class AccessoTests
 
     <Fact>
     Public Sub ChiamaAccesso_PasswordSbagliata_ERifiutata()
+        Dim r = Accedi("sbagliata")
+        Assert.Equal(False, r.Esito)
+        Assert.Equal("Dati inseriti non validi", r.Messaggio)
+        Assert.Equal(-1, r.IdLogin)
+        Assert.False(r.Registrazione)
+    End Sub
+
+    ''' <summary>
+    ''' The right password and no licence for the year: the start ends at the registration form
+    ''' (Frm_registrazione); the test stops it there, before the program ends.
+    ''' </summary>
+    <Fact>
+    Public Sub ChiamaAccesso_SenzaLicenza_FinisceAllaRegistrazione()
+        Dim r = Accedi("giusta")
+        Assert.True(r.Registrazione)
+        Assert.Equal(9015, r.IdLogin)
+    End Sub
+
+    Private Class FermataAllaRegistrazione
+        Inherits Exception
+    End Class
+
+    ''' <summary>The splash's login with the agent's password; the registration form, when it opens, stops it.</summary>
+    Private Function Accedi(ByVal iPassword As String) As (Esito As Object, Messaggio As String, IdLogin As Integer, Registrazione As Boolean)
         Dim anno As Integer = Now.Year
         Dim cartella As String = Path.Combine(Path.GetTempPath(), "obtafen-test-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(cartella, "BackupDB"))
         System.IO.File.WriteAllText(Path.Combine(cartella, "BackupDB", "precedente.bak"), "")
         Dim rigaLicenza As Boolean = Prepara(anno)
-        Dim esito As Object = Nothing, messaggio As String = Nothing, idLogin As Integer = 0
+        Dim esito As Object = Nothing, messaggio As String = Nothing, registrazione As Boolean = False
         Try
-                        Dim bin As String = Path.GetDirectoryName(GetType(AccessoTests).Assembly.Location)
+            Dim bin As String = Path.GetDirectoryName(GetType(AccessoTests).Assembly.Location)
             Imposta("ModuloFile", "SettaggiGenerali", Path.Combine(bin, "XmlFile", "Config.Xml"))
             Imposta("ModuloDirectory", "BackupDirectory", Path.Combine(cartella, "BackupDB") & Path.DirectorySeparatorChar)
             Imposta("ModuloDirectory", "ApplicationDirectory", cartella & Path.DirectorySeparatorChar)
@@ -31,24 +55,32 @@ Public Class AccessoTests
             Assert.Equal(1, remoto._GetRecord(remoto, anno, False, err).Rows.Count)
             CALRIRIA.STRUTTURE.Utente.UtenteConnesso.IdLogin = -1
             SuThreadSTA(Sub()
-                            Using f As New CALRIRIA.ObtaFen.Frm_Splash
+                            Using f As New CALRIRIA.ObtaFen.Frm_Splash, t As New System.Windows.Forms.Timer With {.Interval = 100}
+                                AddHandler t.Tick, Sub()
+                                                       If Application.OpenForms.OfType(Of CALRIRIA.ObtaFen.Frm_registrazione)().Any(Function(x) x.Visible) Then
+                                                           registrazione = True
+                                                           Throw New FermataAllaRegistrazione()
+                                                       End If
+                                                   End Sub
+                                t.Start()
                                 Controllo(f, "Text_AnnoSociale").Text = anno.ToString
                                 Controllo(f, "txt_login").Text = Utente
-                                Controllo(f, "txt_Password").Text = "sbagliata"
-                                esito = GetType(CALRIRIA.ObtaFen.Frm_Splash).GetMethod("ChiamaAccesso", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {True})
+                                Controllo(f, "txt_Password").Text = iPassword
+                                Try
+                                    esito = GetType(CALRIRIA.ObtaFen.Frm_Splash).GetMethod("ChiamaAccesso", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {True})
+                                Catch ex As TargetInvocationException When TypeOf ex.InnerException Is FermataAllaRegistrazione
+                                    Application.OpenForms.OfType(Of CALRIRIA.ObtaFen.Frm_registrazione)().ToList().ForEach(Sub(x) x.Dispose())
+                                End Try
                                 messaggio = Controllo(f, "labelErrorAccesso").Text
                             End Using
                         End Sub)
-            idLogin = CALRIRIA.STRUTTURE.Utente.UtenteConnesso.IdLogin
+            Return (esito, messaggio, CALRIRIA.STRUTTURE.Utente.UtenteConnesso.IdLogin, registrazione)
         Finally
             Esegui("dbServiziEditoriali", "DELETE FROM GALTADEX_Tbl_AnagraficaSubAgente WHERE Login = @login", "@login", Utente)
             If rigaLicenza Then Esegui("dbObtaFenLicenza", "DELETE FROM AgenziaLicenzataria WHERE AnnoSociale = @anno AND Idagenzia = -1", "@anno", anno)
             Directory.Delete(cartella, True)
         End Try
-        Assert.Equal(False, esito)
-        Assert.Equal("Dati inseriti non validi", messaggio)
-        Assert.Equal(-1, idLogin)
-    End Sub
+    End Function
 
     ''' <summary>
     ''' The year's data database, the agent on the remote server with his right password, and (when

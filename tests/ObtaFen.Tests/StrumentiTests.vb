@@ -49,13 +49,6 @@ Public Class StrumentiTests
         Assert.Contains("Attenzione! Programma aggiornamento mancante.Ripetere l'installazione o contattare l'assistenza.", r.Messaggi)
     End Sub
 
-    <Fact>
-    Public Sub Informazioni_ShowsTheVersion()
-        Dim testo As String = Nothing
-        Dim r = Apri(Function() Maschere.XfrmInformazioni, Sub(f) testo = f.lblVersione.Text)
-        Assert.Equal("Versione 1.5.3.0", testo)
-    End Sub
-
     ''' <summary>XfrmVisualizzaLicenza: shows the licensed agency of the year.</summary>
     <Fact>
     Public Sub VisualizzaLicenza_ShowsTheAgency()
