@@ -385,10 +385,6 @@ Public Class frmInizio
         ShowNewForm(xfrmImpZonaAP)
     End Sub
 
-    Private Sub btnImportAnnoPrecedente_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnImportAnnoPrecedente.ItemClick
-        ShowNewForm(xfrmImportaMdb)
-    End Sub
-
     Private Sub btnAgenzie_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnAgenzie.ItemClick
         ShowNewForm(xfrmAgenzie)
     End Sub
