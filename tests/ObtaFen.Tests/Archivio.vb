@@ -70,14 +70,15 @@ Friend Module Archivio
         Utente = New strUtente With {.idUtente = 1, .NomeOperatore = "Agenzia Prova", .TipoUtente = TipoUtente.Amministratore}
         Agenzia = New strLicenzatario With {.IdAgenzia = 7, .Ragionesociale = "Agenzia Prova Srl", .Piva = "01234567890", .Codice = 7}
         Directory.CreateDirectory(Cartella)
+        ' The program folder's Report, Import and Temp ship with its build (here the test output).
         PercorsoReport = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Report") & "\"
-        For Each d As String In {"Import", "Export", "Pdf", "Temp", "Layout", "Backup"}
+        PercorsoImport = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Import") & "\"
+        PercorsoTmp = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Temp") & "\"
+        For Each d As String In {"Export", "Pdf", "Layout", "Backup"}
             Directory.CreateDirectory(Path.Combine(Cartella, d))
         Next
-        PercorsoImport = Path.Combine(Cartella, "Import") & "\"
         PercorsoExport = Path.Combine(Cartella, "Export") & "\"
         PercorsoPdf = Path.Combine(Cartella, "Pdf") & "\"
-        PercorsoTmp = Path.Combine(Cartella, "Temp") & "\"
         PercorsoLayout = Path.Combine(Cartella, "Layout") & "\"
         PercorsoBackup = Path.Combine(Cartella, "Backup") & "\"
     End Sub
