@@ -9,13 +9,11 @@ set -euo pipefail
 if [ -n "${1:-}" ]; then mkdir -p "$1"; served=$(cd "$1" && pwd); fi
 cd "$(dirname "$0")/.."
 bash scripts/install.sh
-dotnet build 013_DownloadAgg/src/DownloadAgg.vbproj -nologo -v q
 port=${PORT:-8013}
 run=${RUN_DIR:-${TMPDIR:-/tmp}/calriria-013}
 files=${served:-$run-files}
 mkdir -p "$run/Temp" "$files"
-cp -rn 013_DownloadAgg/src/bin/Debug/. "$run"/
-printf '127.0.0.1:%s\r\n' "$port" > "$run/FtpDownload.Ini"
+bash scripts/downloadagg-copy.sh "$run" "$port"
 python3 -m http.server "$port" --bind 127.0.0.1 --directory "$files" >"$run/http.log" 2>&1 &
 srv=$!
 trap 'kill $srv 2>/dev/null' EXIT; trap 'exit 130' INT TERM
