@@ -6,5 +6,5 @@ set -euo pipefail
 mkdir -p "$1"; dir=$(cd "$1" && pwd)
 cd "$(dirname "$0")/.."
 dotnet build 013_DownloadAgg/src/DownloadAgg.vbproj -nologo -v q
-cp -rn 013_DownloadAgg/src/bin/Debug/. "$dir"/
+cp -ru 013_DownloadAgg/src/bin/Debug/. "$dir"/
 printf '127.0.0.1:%s\r\n' "$2" > "$dir/FtpDownload.Ini"

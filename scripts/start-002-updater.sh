@@ -14,7 +14,7 @@ run=${RUN_DIR:-${TMPDIR:-/tmp}/calriria-002}
 updates=${served:-$run-updates}
 mkdir -p "$run" "$updates"
 [ -f "$updates/file.Dat" ] || : > "$updates/file.Dat"
-cp -rn 002_Calriria/src/bin/Debug/. "$run"/
+cp -ru 002_Calriria/src/bin/Debug/. "$run"/
 sed -i "s|<value>[^<]*</value>|<value>http://127.0.0.1:$port/</value>|" "$run/Calriria.exe.config"
 python3 -m http.server "$port" --bind 127.0.0.1 --directory "$updates" >"$run/http.log" 2>&1 &
 srv=$!

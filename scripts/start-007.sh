@@ -18,7 +18,7 @@ port=${PORT:-8007}
 run=${RUN_DIR:-${TMPDIR:-/tmp}/calriria-007}
 files=${served:-$run-files}
 mkdir -p "$run" "$files"
-cp -rn 007_ObtaFen/src/bin/Debug/. "$run"/
+cp -ru 007_ObtaFen/src/bin/Debug/. "$run"/
 bash scripts/downloadagg-copy.sh "$run" "$port"
 sed -i "s|^Servizi=[^\r]*|Servizi=127.0.0.1:$port|" "$run/AdoDownload.Ini"
 python3 - "$run/ObtaFen.exe.config" "127.0.0.1,${SQLSERVER_STUB_PORT:-1433}" <<'PY'

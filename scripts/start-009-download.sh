@@ -14,7 +14,7 @@ run=${RUN_DIR:-${TMPDIR:-/tmp}/calriria-009}
 updates=${served:-$run-updates}
 mkdir -p "$run" "$updates"
 [ -f "$updates/file.Dat" ] || : > "$updates/file.Dat"
-cp -rn 009_Calriria/src/bin/Debug/. "$run"/
+cp -ru 009_Calriria/src/bin/Debug/. "$run"/
 sed -i "s|<value>[^<]*</value>|<value>http://127.0.0.1:$port/</value>|" "$run/CalririaDownload.exe.config"
 python3 -m http.server "$port" --bind 127.0.0.1 --directory "$updates" >"$run/http.log" 2>&1 &
 srv=$!
