@@ -334,15 +334,15 @@ sealed partial class Session : IDisposable
         _ => throw new TsqlError(102, "Only literal procedure arguments are supported.")
     };
 
-    /// <summary>Output column names as the query spells them (T-SQL keeps the case; PostgreSQL folds it),
-    /// or null when the select list has a '*'.</summary>
     /// <summary>Keeps the T-SQL names of a made table's or view's columns (PostgreSQL folds them to lower case).</summary>
     void NameColumns(string table, SelectStatement s)
     {
         foreach (var n in ExpectedNames(s) ?? new List<string>())
-            if (n.Length > 0) Sql($"COMMENT ON COLUMN {table}.{Translator.Q(n)} IS {Translator.Lit(n + "|")}");
+            if (!string.IsNullOrEmpty(n)) Sql($"COMMENT ON COLUMN {table}.{Translator.Q(n)} IS {Translator.Lit(n + "|")}");
     }
 
+    /// <summary>Output column names as the query spells them (T-SQL keeps the case; PostgreSQL folds it),
+    /// a null for each '*' of the select list; null when the list can't be read.</summary>
     static List<string> ExpectedNames(SelectStatement s)
     {
         var qe = s.QueryExpression;
@@ -356,6 +356,7 @@ sealed partial class Session : IDisposable
         var names = new List<string>();
         foreach (var el in q.SelectElements)
         {
+            if (el is SelectStarExpression) { names.Add(null); continue; }
             if (el is not SelectScalarExpression e) return null;
             names.Add(e.ColumnName?.Value ?? (e.Expression is ColumnReferenceExpression { ColumnType: ColumnType.Regular } c ? c.MultiPartIdentifier.Identifiers.Last().Value : ""));
         }
@@ -431,7 +432,7 @@ sealed partial class Session : IDisposable
     List<Column> Columns(IReadOnlyList<Npgsql.Schema.NpgsqlDbColumn> schema, List<object[]> rows, List<string> names)
     {
         var meta = Catalog.Columns(Pg, schema.Select(c => c.TableOID).Where(o => o != 0).Distinct());
-        if (names != null && names.Count != schema.Count) names = null;
+        names = Align(names, schema.Count);
         var cols = new List<Column>();
         for (int i = 0; i < schema.Count; i++)
         {
@@ -467,6 +468,22 @@ sealed partial class Session : IDisposable
             cols.Add(c);
         }
         return cols;
+    }
+
+    /// <summary>The expected names laid on the result's columns: the names before the first '*' and after
+    /// the last one keep their places (an alias beside 'T.*' names its column, as in SQL Server); the
+    /// columns a '*' brings stay null (their catalogue names).</summary>
+    static List<string> Align(List<string> names, int count)
+    {
+        if (names == null) return null;
+        int first = names.IndexOf(null);
+        if (first < 0) return names.Count == count ? names : null;
+        int after = names.Count - names.LastIndexOf(null) - 1;
+        if (first + after > count) return null;
+        var res = new List<string>(new string[count]);
+        for (int i = 0; i < first; i++) res[i] = names[i];
+        for (int i = 0; i < after; i++) res[count - after + i] = names[names.Count - after + i];
+        return res;
     }
 
     static void ToText(List<object[]> rows, int i)

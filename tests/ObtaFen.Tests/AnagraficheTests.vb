@@ -6,14 +6,20 @@ Public Class AnagraficheTests
     End Sub
 
     <Fact>
-    Public Sub Agenzie_Filtra_ListsTheAgency()
+    Public Sub Agenzie_FiltraEClicSullaRiga_ShowsTheAgencyWithItsSection()
         Dim tabella As DataTable = Nothing
+        Dim ragSoc As String = Nothing, sezione As String = Nothing
         Apri(Function() Maschere.XfrmAgenzie,
                  Sub(f)
                      f.btnFiltra.PerformClick()
                      tabella = Righe(f.gridVista)
+                     Chiama(f, "grdVista_RowClick", f.grdVista, New DevExpress.XtraGrid.Views.Grid.RowClickEventArgs(0, MouseButtons.Left, 1, Point.Empty))
+                     ragSoc = f.txtRagSoc.Text
+                     sezione = f.txtSezione.Text
                  End Sub)
         Assert.Contains("Agenzia Prova Srl", Colonna(tabella, "RagSoc"))
+        Assert.Equal("Agenzia Prova Srl", ragSoc)
+        Assert.Equal("Sezione di Torino", sezione)
     End Sub
 
     <Fact>
