@@ -13,12 +13,13 @@ port=${SQLSERVER_STUB_PORT:-1433}
 dir=${SQLSERVER_STUB_DIR:-/tmp/sqlserver-stub}
 listening() { (exec 3<>"/dev/tcp/$host/$port") 2>/dev/null; }
 # The remote server's databases (and the licence database, without licence rows) belong to the
-# stand-in: each stubs/SqlServer/schema/<database>.sql is created once per cluster.
+# stand-in: each stubs/SqlServer/schema/<database>.sql is created at the first start, and made again
+# (its rows dropped) when the script is newer than its last seeding.
 seed() {
   for f in "$root"/stubs/SqlServer/schema/*.sql; do
     db=$(basename "$f" .sql)
-    [ -f "$dir/seeded-$db" ] && continue
-    printf 'CREATE DATABASE [%s]\n' "$db" >"$dir/create-$db.sql"
+    [ "$dir/seeded-$db" -nt "$f" ] && continue
+    printf 'DROP DATABASE IF EXISTS [%s]\nCREATE DATABASE [%s]\n' "$db" "$db" >"$dir/create-$db.sql"
     dotnet "$dir/bin/SqlServerStub.dll" exec "$dir/create-$db.sql" >>"$dir/seed.log" 2>&1
     dotnet "$dir/bin/SqlServerStub.dll" exec -d "$db" "$f" >>"$dir/seed.log" 2>&1 || { tail -20 "$dir/seed.log" >&2; exit 1; }
     touch "$dir/seeded-$db"

@@ -66,7 +66,8 @@ Public Class AdozioniTests
 
     ''' <summary>
     ''' The analysis per agency: the school's classes from the local map, and the remote statistics
-    ''' of the agency's publishers (its AgenzieProvince) beside those of every publisher.
+    ''' of the agency's publishers (its AgenzieProvince) beside those of every publisher, for all
+    ''' adoptions and then for each type: not owned, start of cycle, new adoption.
     ''' </summary>
     <Fact>
     Public Sub Statistiche_SeparanoGliEditoriDellAgenziaDalTotale()
@@ -84,10 +85,12 @@ Public Class AdozioniTests
         Try
             For Each ed As Integer In {9201, 9202}
                 Esegui(r, "INSERT INTO Editori (CODED, SIGLA, EDITORE, RAGGEDI) VALUES (@e, 'ZZ', 'Editore di prova', 0)", "@e", ed)
-                Esegui(r, "INSERT INTO GALTADEX_CNF_STATISTICHE_ADOZIONALI (CodIsbn, idprovincia, coded, codscuola, euro, Alunni, idagenzia, scuolesu, scuoleMM, ScuoleEE, AliquotaIva) " &
-                       "VALUES ('978880000020', 9102, @e, @s, @p, 20, 0, 0, 0, 1, '4')", "@e", ed, "@s", Scuola2, "@p", If(ed = 9201, 10.0, 5.0))
+                ' The agency's adoption is not owned and starts a cycle; the other one is new.
+                Esegui(r, "INSERT INTO GALTADEX_CNF_STATISTICHE_ADOZIONALI (CodIsbn, idprovincia, coded, codscuola, euro, Alunni, idagenzia, scuolesu, scuoleMM, ScuoleEE, AliquotaIva, DaAcquistare, inizioCiclo, NuovaAdozione) " &
+                       "VALUES ('978880000020', 9102, @e, @s, @p, 20, 0, 0, 0, 1, '4', @d, @c, @n)", "@e", ed, "@s", Scuola2, "@p", If(ed = 9201, 10.0, 5.0),
+                       "@d", If(ed = 9201, "S", "N"), "@c", ed = 9201, "@n", If(ed = 9201, "N", "S"))
             Next
-            Dim scuole As String() = Nothing, mappa As Object() = Nothing, totali As Object() = Nothing
+            Dim scuole As String() = Nothing, mappa As Object() = Nothing, totali As New List(Of Object())
             SuThreadSTA(Sub()
                             Thread.CurrentThread.CurrentCulture = Italiano
                             Using New Risponditore(New List(Of String))
@@ -99,14 +102,20 @@ Public Class AdozioniTests
                                     Dim m = Griglia(f, "IGridMappaScuola")
                                     mappa = {m.Rows(0).Cells("C1").Value, m.Rows(0).Cells("A1").Value}
                                     Dim t = Griglia(f, "IGridTotali")
-                                    totali = Enumerable.Range(0, 4).Select(Function(c) t.Cells(1, c).Value).ToArray
+                                    For Each tipo As String In {"CK_TA_TUTTI", "CK_TA_NONINPOSSESSO", "CK_TA_INIZIOCICLO", "CK_TA_NUOVAADOZIONE"}
+                                        CType(Controllo(f, tipo), DevComponents.DotNetBar.Controls.CheckBoxX).Checked = True
+                                        totali.Add(Enumerable.Range(0, 4).Select(Function(c) t.Cells(1, c).Value).ToArray)
+                                    Next
                                 End Using
                             End Using
                         End Sub)
             Assert.Equal({Sede}, scuole)
             Assert.Equal(New Object() {2, 38}, mappa)
             ' Adoptions and value (pupils x price) of the agency's publisher, then of all of them.
-            Assert.Equal(New Object() {1.0, 2.0, 200.0, 300.0}, totali)
+            Assert.Equal(New Object() {1.0, 2.0, 200.0, 300.0}, totali(0))
+            Assert.Equal(New Object() {1.0, 1.0, 200.0, 200.0}, totali(1))
+            Assert.Equal(New Object() {1.0, 1.0, 200.0, 200.0}, totali(2))
+            Assert.Equal(New Object() {0.0, 1.0, 0.0, 100.0}, totali(3))
         Finally
             Esegui(r, "DELETE FROM GALTADEX_CNF_STATISTICHE_ADOZIONALI WHERE codscuola = @s", "@s", Scuola2)
             Esegui(r, "DELETE FROM Editori WHERE CODED IN (9201, 9202)")

@@ -533,7 +533,13 @@ CREATE TABLE [GALTADEX_CNF_STATISTICHE_ADOZIONALI] (
     [scuolesu] bit NULL,
     [scuoleMM] bit NULL,
     [ScuoleEE] bit NULL,
-    [AliquotaIva] varchar(10) NULL
+    [AliquotaIva] varchar(10) NULL,
+    [DaAcquistare] varchar(10) NULL,
+    [inizioCiclo] bit NULL,
+    [NuovaAdozione] varchar(10) NULL,
+    [Privata] bit NULL,
+    [Consigliato] varchar(10) NULL,
+    [Disciplina] nvarchar(200) NULL
 );
 
 CREATE TABLE [GALTADEX_CNF_TEMPLATEGRIGLIA] (
