@@ -191,11 +191,11 @@ Public Class StrumentiTests
     ''' <summary>
     ''' Sincronizza Archivi (Brn_Scarica_Archivi) asks the remote server for subjects, schools and
     ''' teachers (GALTADEX_CNF_AGGIORNAAGENZIE); the remote check (WorkerCheckremoto) then copies the
-    ''' agency's mandates, its provinces' schools and the ministerial subjects into the local database
-    ''' and clears the requests.
+    ''' agency's mandates, its provinces' schools with their teachers and the ministerial subjects into
+    ''' the local database and clears the requests.
     ''' </summary>
     <Fact>
-    Public Sub ScaricaArchivi_IlControlloRemotoCopiaMandatiScuoleEMaterie()
+    Public Sub ScaricaArchivi_IlControlloRemotoCopiaMandatiScuoleDocentiEMaterie()
         Const Db As String = "dbObtaFen_t13_archivi", Agenzia As Integer = 1304
         Prepara(Db, Anno, Agenzia, "ZT")
         Esegui(Db, "INSERT INTO Province (IDProvincia, Provincia, NomeProvincia) VALUES (9134, 'ZT', 'Provincia di prova')")
@@ -205,6 +205,8 @@ Public Class StrumentiTests
         Esegui(r, "INSERT INTO AgenzieProvince (IdAgenzia, IdProvincia, ScuoleSU, ScuoleMM, ScuoleEE, CodEd) VALUES (@a, 9134, 0, 0, 1, 9134)", "@a", Agenzia)
         Esegui(r, "INSERT INTO SediScolastiche (CodSede, NomeSede, Indirizzo, IdProvincia, xAlnerel) VALUES ('ZT13401X', 'IC REMOTO', 'VIA REMOTA 1', 9134, 'S')")
         Esegui(r, "INSERT INTO MaterieMinisteriali (COD, DESCRI) VALUES ('T13', 'MATERIA DI PROVA')")
+        Esegui(r, "INSERT INTO GALTADEX_TBL_DOCENTE (Codice, Nome, Cognome, CodFis, xanarpe) VALUES ('ZT134D', 'ANNA', 'REMOTI', 'RMTNNA80A41Z134X', 1)")
+        Esegui(r, "INSERT INTO GALTADEX_TBL_DOCENTEMAPPA (Codice_Docenti, CodSede_Scuole, Istituto, codfis_docenti) VALUES ('ZT134D', 'ZT13401X', 'IC REMOTO', 'RMTNNA80A41Z134X')")
         Try
             Dim richieste As Object() = Nothing
             Dim viste As List(Of String) = SulleFinestre(Sub()
@@ -223,8 +225,7 @@ Public Class StrumentiTests
             Assert.Equal({"1304 9134"}, Righe(Db, "SELECT IdAgenzia, IdProvincia FROM AgenzieProvince"))
             Assert.Equal({"ZT13401X IC REMOTO"}, Righe(Db, "SELECT CodSede, NomeSede FROM SediScolastiche"))
             Assert.Contains("T13 MATERIA DI PROVA", Righe(Db, "SELECT COD, DESCRI FROM TBL_MaterieMinisteriali"))
-            ' No teacher arrives: the program's query for them (Docente.GetRecordImportbyIdProv_IN) filters
-            ' on a column its subquery does not select, and the server refuses it.
+            Assert.Equal({"ZT134D REMOTI True"}, Righe(Db, "SELECT Codice, Cognome, xAlnerel FROM TBL_DOCENTE WHERE Codice = 'ZT134D'"))
             Assert.Equal({"False False False False"}, Righe(r, "SELECT AggiornaMandati, AggiornaSediScolastiche, AggiornaDocenti, AggiornaMaterieMinisteriali FROM GALTADEX_CNF_AGGIORNAAGENZIE WHERE idAgenziaAlnerel = @a", "@a", Agenzia))
         Finally
             TogliArchiviRemoti(Agenzia)
@@ -237,6 +238,7 @@ Public Class StrumentiTests
         Esegui(r, "DELETE FROM AgenzieProvince WHERE IdAgenzia = @a", "@a", iAgenzia)
         Esegui(r, "DELETE FROM SediScolastiche WHERE CodSede = 'ZT13401X'")
         Esegui(r, "DELETE FROM MaterieMinisteriali WHERE COD = 'T13'")
+        TogliDocenteRemoto("ZT134D")
     End Sub
 
     ''' <summary>

@@ -49,7 +49,7 @@ SELECT DISTINCT  [Codice],[Titolo],[Nome],[Cognome],[Denominazione],[Sesso],[Dat
          else 0 
         end xAlnerel,
         GALTADEX_TBL_DOCENTE.IdUtente,GALTADEX_TBL_DOCENTE.Utente,
-        GALTADEX_TBL_DOCENTE.DataIns,GALTADEX_TBL_DOCENTE.DataMod  
+        GALTADEX_TBL_DOCENTE.DataIns,GALTADEX_TBL_DOCENTE.DataMod,GALTADEX_TBL_DOCENTE.xanarpe  
    FROM GALTADEX_TBL_DOCENTE INNER JOIN GALTADEX_Tbl_DocenteMappa 
      ON GALTADEX_TBL_DOCENTE.CodFis=GALTADEX_Tbl_DocenteMappa.codfis_docenti
                           LEFT JOIN SediScolastiche 
