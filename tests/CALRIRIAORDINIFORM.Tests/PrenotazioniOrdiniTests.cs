@@ -19,7 +19,8 @@ namespace CALRIRIAORDINIFORM.Tests
         /// (FRM_LISTA_PRENOTAZIONI) a new booking is entered (teacher from the search, a book by its
         /// ISBN) and saved; the list shows it and its lines; "Ordina" turns it into an order. The
         /// orders list (FRM_LISTA_ORDINI), on the distributors of the agency's province, shows the
-        /// distributor of the book's publisher with the booked line; its final print (FRM_SEL_TIPO_STAMPA,
+        /// distributor of the book's publisher with the booked line (not a book it handles only in
+        /// another province); its final print (FRM_SEL_TIPO_STAMPA,
         /// then the order sheet of 008) shows the distributor and the book, and marks the order printed.
         /// </summary>
         [Fact]
@@ -72,6 +73,12 @@ namespace CALRIRIAORDINIFORM.Tests
                 Assert.Contains(finestre.Messaggi, m => m.Contains("ROSSI MARIO"));
                 Assert.Equal("Ordinata", griglia.GetCellValue(0, "stato").ToString());
                 prenotazioni.Close();
+                // A booked book whose publisher the distributor handles only in another province:
+                // it stays out of this province's order sheet.
+                Archivio.Esegui(Archivio.Dati,
+                    "INSERT INTO Libri (CDPAR, AUTORE, DEPAR, CODED, EURO, CodISBN) VALUES (2, 'Verdi', 'Storia Due', 200, 9, '9788800000002')",
+                    "INSERT INTO TBL_RaggDistrProm (DISPRO, CODED, CODICE, TIPSCU, ZONA) VALUES ('D', 200, 501, 'EE', 'MI')",
+                    "INSERT INTO TBL_PRENOTAZIONE_RIGHE (CodPrenotazione, IdRiga, CodISBN, Qta, Prezzo, FkStato, DataPrenotazione) VALUES ('42', 2, '9788800000002', 1, 9, 0, getdate())");
 
                 var ordini = new FRM_LISTA_ORDINI { WindowState = FormWindowState.Maximized };
                 ordini.Show();

@@ -66,17 +66,19 @@ Namespace Query.DATI.TBL
         End Function
 
         ''' <summary>
-        ''' The booked lines whose book's publisher belongs to the distributor or promoter iCodiceDistributore,
-        ''' with the book's title, author, publisher and price (Euro) and the order each went into.
+        ''' The booked lines whose book's publisher belongs to the distributor or promoter iCodiceDistributore
+        ''' in the agency's zone (InfoAzienda.Azienda.Provincia, the zone the orders list passes to
+        ''' GetRecordViewOrdini_DistrProm; all zones when empty), with the book's title, author, publisher
+        ''' and price (Euro) and the order each went into.
         ''' </summary>
         Public Function GetRecordViewOrdiniLibri_DaCodiceDistributore(ByVal iCodiceDistributore As String, ByVal iOrderBy As String, ByRef iErr As String) As DataTable
             Dim sSQL As String = "SELECT P.CodPrenotazione, P.IdRiga, P.CodISBN, L.DEPAR AS Titolo, L.AUTORE AS Autore, ISNULL(E.EDITORE, '') AS Editore, L.EURO AS Euro," &
                                  " P.Qta, P.Prezzo, P.Fkstato, P.DataPrenotazione, P.DataOrdine," &
                                  " (SELECT MAX(O.CodOrdine) FROM TBL_ORDINI_RIGHE O WHERE O.CodPrenotazione = P.CodPrenotazione AND O.CodISBN = P.CodISBN) AS CodOrdine" &
                                  " FROM TBL_PRENOTAZIONE_RIGHE P INNER JOIN Libri L ON L.CodISBN = P.CodISBN LEFT JOIN Editori E ON E.CODED = L.CODED" &
-                                 " WHERE EXISTS (SELECT 1 FROM TBL_RaggDistrProm D WHERE D.CODED = L.CODED AND D.CODICE = @Codice)" &
+                                 " WHERE EXISTS (SELECT 1 FROM TBL_RaggDistrProm D WHERE D.CODED = L.CODED AND D.CODICE = @Codice AND (@Zona = '' OR D.ZONA = @Zona))" &
                                  " ORDER BY " & If(iOrderBy.Trim.Length > 0, iOrderBy, "P.CodPrenotazione, P.IdRiga")
-            Return EseguiComando.Leggi(sSQL, iErr, "@Codice", CInt(Val(iCodiceDistributore)))
+            Return EseguiComando.Leggi(sSQL, iErr, "@Codice", CInt(Val(iCodiceDistributore)), "@Zona", If(CALRIRIA.STRUTTURE.InfoAzienda.Azienda.Provincia, "").Trim)
         End Function
 
         Public Function _Insert(ByVal iClasse As Mapping.DATI.TBL.TBL_ORDINI_RIGHE, ByRef iErr As String) As Boolean
