@@ -303,7 +303,7 @@ Public Class Frm_SubAgente_Zonario_AnnoSuc
 
         ' Counts distinct codsede values, e.g. 5 rows spread over 2 codsede gives 2. This fills
         ' the "Tot. Scuole" footer, while "Tot. Plessi" counts rows.
-        TotSedi = CInt(System.Data.DataTableExtensions.AsDataView(_DtZonarioAgente_Cl1).ToTable(True, New String() {"codsede"}).Rows.Count)
+        TotSedi = CInt(_DtZonarioAgente_Cl1.AsDataView.ToTable(True, New String() {"codsede"}).Rows.Count)
 
         LayOutZonario(TotSedi)
 

@@ -143,7 +143,7 @@ Public Class AgentiMagazzinoTests
         Esegui(Db, "INSERT INTO ZonaAgenti_AnnoNuovo (CodMeccanografico, IdSubAgente, CodEditore) VALUES ('RMEE000022', @id, 0)", "@id", IdAgente)
         DatiDopoAccesso()
         Dim d As New Dialoghi()
-        Dim zona As String() = Nothing
+        Dim zona As String() = Nothing, totali As String() = Nothing
         d.Esegui(Sub()
                      Using m As New CALRIRIA.ObtaFen.MdiForm()
                          Campo(Of DevComponents.DotNetBar.ButtonItem)(m, "BI_SUBAGENTE_PopolaAnnosuccessivo").RaiseClick()
@@ -154,6 +154,7 @@ Public Class AgentiMagazzinoTests
                          ScegliSubAgente(f, "Rossi")
                          Dim zonario = Campo(Of EvteRio.Windows.iGridLib.iGrid)(f, "IGrid_zonario")
                          zona = Enumerable.Range(0, zonario.Rows.Count).Select(Function(i) zonario.Cells(i, "codice").Value.ToString).ToArray
+                         totali = {Campo(Of Control)(f, "tot_Classi1EE").Text, Campo(Of Control)(f, "tot_alunni1EE").Text, CStr(zonario.Footer.Cells(1, 0).Value)}
                      End Using
                  End Sub)
         ' The question (it wipes next year's assignments) confirmed, then the end of the copy.
@@ -162,6 +163,8 @@ Public Class AgentiMagazzinoTests
         Assert.Contains("Operazione Terminata con successo", d.Messaggi(1))
         Assert.Equal({"RMEE000011"}, Leggi(Db, "SELECT CodMeccanografico FROM ZonaAgenti_AnnoNuovo WHERE IdSubAgente = @id", "@id", IdAgente).AsEnumerable.Select(Function(r) r(0).ToString).ToArray)
         Assert.Equal({"RMEE000011"}, zona)
+        ' Its totals: the school's two first classes, their 38 pupils, one school.
+        Assert.Equal({"2", "38", "1"}, totali)
     End Sub
 
     ''' <summary>
