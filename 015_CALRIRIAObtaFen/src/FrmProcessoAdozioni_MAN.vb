@@ -184,7 +184,7 @@ Public Class FrmProcessoAdozioni_MAN
                 CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "Libri", "|", _GenericError)
             End If
 
-            If lstFile(k).Trim.ToUpper.Contains("MAPPASCUOLA") Then
+            If lstFile(k).Trim.ToUpper.Contains("_MAPPASCUOLA_") Then
                 _GenericError = ""
                 If TruncateTblMappaScuola = False Then
                     CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("MappaScuola", _GenericError)

@@ -244,6 +244,32 @@ Public Class AdozioniTests
         Assert.Contains("Scuola di prova (" & Scuola & ")", messaggi(1))
     End Sub
 
+    ''' <summary>
+    ''' The manual import ("imp. Man", FrmProcessoAdozioni_MAN) of the agency's files in the Import
+    ''' folder: the class map goes into MappaScuola, the replacement map beside it does not.
+    ''' </summary>
+    <Fact>
+    Public Sub ImportazioneManuale_CaricaSoloLaMappaDelleClassi()
+        Const Db As String = "dbObtaFen_t10man"
+        Prepara(Db, Anno, Agenzia, "ZZ")
+        Dim import As String = Path.Combine(Cartella, "tmpProj", "Import")
+        Directory.CreateDirectory(import)
+        IO.File.WriteAllText(Path.Combine(import, Agenzia & "_MAPPASCUOLA_1.csv"), "1;" & Scuola & ";EE;X;Y;A;1;20" & New String(";"c, 16) & vbCrLf)
+        IO.File.WriteAllText(Path.Combine(import, Agenzia & "_MAPPASCUOLASOSTITUZIONE_1.csv"), "EE;" & Scuola & ";1;A;X;Y;100;;25;;;;;;INSERITE" & vbCrLf)
+        Dim messaggi As New List(Of String)
+        SuThreadSTA(Sub()
+                        Thread.CurrentThread.CurrentCulture = Italiano
+                        Using New Risponditore(messaggi)
+                            Dim f As New FrmProcessoAdozioni_MAN
+                            f.Show()
+                            CType(Controllo(f, "Button1"), Button).PerformClick()
+                            ChiudiPrincipale()
+                        End Using
+                    End Sub)
+        Assert.Equal(1, messaggi.Count)
+        Assert.Equal({Scuola & " 1 A 20"}, Leggi(Db, "SELECT CodScuola, Classe, Sezione, Alunni FROM MappaScuola").AsEnumerable.Select(Function(r) String.Join(" ", r.ItemArray)).ToArray)
+    End Sub
+
     ' ----------------------------------------------------------------- helpers
 
     ''' <summary>The service's address as the program reads it: its own setting and PathDirAdozioniWeb.</summary>
