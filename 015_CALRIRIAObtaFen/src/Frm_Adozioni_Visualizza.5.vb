@@ -97,6 +97,7 @@ Partial Public Class Frm_Adozioni_Visualizza
             If inomeStampante.Trim.Length = 0 Then
 
                 If CalririaMessageBox.ShowDomanda("Scuola Stampata", " Attenzione La scuola <b>" & iNomeScuola & "</b> Risulta Già Essere Stampata.<br/>Si Desidera Avviare La Ristampa ?") = DialogResult.No Then
+                    If WaitManager.IsSplashFormVisible = True Then WaitManager.CloseWaitForm()
                     Exit Sub
                 End If
             End If
