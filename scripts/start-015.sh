@@ -72,4 +72,6 @@ EOF
 
 cd "$out"
 export MONO_IOMAP=all
+# The program reads and writes Italian dates and numbers ("20/05/2026"): it runs in it-IT, as 007 does.
+export LANG=it_IT.UTF-8
 if [ -n "${DISPLAY:-}" ]; then exec mono CALRIRIA.ObtaFen.exe "$@"; else exec xvfb-run -a mono CALRIRIA.ObtaFen.exe "$@"; fi
