@@ -292,7 +292,7 @@ Public Class AgentiMagazzinoTests
 
     Const Articolo As String = "9788800001299"
 
-    ''' <summary>One warehouse, an article, the document types, the decoding of the subjects' tables, a publishers' group, the grids' layouts.</summary>
+    ''' <summary>One warehouse, an article, the document types, the decoding of the subjects' tables, a publishers' group.</summary>
     Private Shared Sub Magazzino(ByVal iDb As String)
         Esegui(iDb, "INSERT INTO MAG_ANAGRAFICA_MAGAZZINI (Descrizione, FKTIPO, TIPO) VALUES ('Magazzino centrale', 0, 'SEDE')")
         Esegui(iDb, "INSERT INTO MAG_ARTICOLI (CodiceBarra, Descrizione, CodiceCategoria, Imponibile_Vendita, Prezzo_Vendita, Giacenza) VALUES (@cb, 'Quaderno a righe', 'LIBRI', 2, 2.44, 0)", "@cb", Articolo)
@@ -300,10 +300,6 @@ Public Class AgentiMagazzinoTests
                "('DDTA', 'DDT di acquisto', 'ACQUISTO', 'ACQ', 0), ('DDTPS', 'DDT prestito sub agente', 'ACQUISTO', 'PRS', 0), ('DDTPC', 'DDT di consegna', 'VENDITA', 'VEN', 0)")
         Esegui(iDb, "INSERT INTO CNF_DECODIFICA_TAB_MAGAZZINO (Codice, Descrizione) VALUES ('GruppiEditoriali', 'Gruppo editoriale'), ('AnagraficaSubAgente', 'Sub agente')")
         Esegui(iDb, "INSERT INTO GruppiEditoriali (CODRED, RAGGEDIT) VALUES (1201, 'Gruppo Prova')")
-        ' The default layouts of the warehouse grids, which the splash takes from the licence service (its stand-in refuses).
-        For Each id In {CALRIRIA.COSTANTI.DATABASE.MAPPING.TemplateGriglia.IdTabella.MOVIMENTI_MAGAZZINO, CALRIRIA.COSTANTI.DATABASE.MAPPING.TemplateGriglia.IdTabella.CATEGORIE_ARTICOLI_MAGAZZINO}
-            Esegui(iDb, "INSERT INTO CNF_TemplateGriglia (id, TipoFlusso, SubTipoFlusso, ParametriGriglia, ParametriTextGriglia, Versione) VALUES (@id, @tipo, '', '', '', 1)", "@id", CInt(id), "@tipo", id.ToString)
-        Next
     End Sub
 
     ''' <summary>

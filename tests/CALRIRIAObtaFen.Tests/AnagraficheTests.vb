@@ -194,7 +194,8 @@ Public Class AnagraficheTests
     ''' School sites (BI_ARCBASE_SEDISCOLATICHE): Frm_ArchiviBase_SediScolastiche lists the schools of
     ''' the agency's province; "Modifica" on one opens Frm_Modifica_SediScolastiche, whose save reaches
     ''' the database and the list; in the teachers' tab of the school "Nuovo" enters a teacher there
-    ''' (Frm_Anagrafica_Add); "Esci" closes the form.
+    ''' (Frm_Anagrafica_Add); "Esci" closes the form. Its grids (UcGriglia) open on the layouts the
+    ''' program's scripts put in a new database.
     ''' </summary>
     <Fact>
     Public Sub SediScolastiche_ElencaModificaEAggiungeDocente()
@@ -204,7 +205,6 @@ Public Class AnagraficheTests
         Esegui(db, "INSERT INTO SediScolastiche (CodSede, NomeSede, Indirizzo, IdComune, IdProvincia, IdRegione, xSocio) VALUES ('RMEE00002', 'CD SENZA DOCENTI', 'VIA DUE', 5800, 58, 12, '')")
         Esegui(db, "INSERT INTO TBL_DOCENTE (Codice, Cognome, Nome, Denominazione, CodFis, CodiceGruppoMaterie, Materia, ISNote, xAlnerel, IdUtente) VALUES ('BIANCHI LUCAA1', 'BIANCHI', 'LUCA', 'BIANCHI LUCA', 'BNCLCU', 'A1', 'MATEMATICA', 0, 0, 1)")
         Esegui(db, "INSERT INTO TBL_DOCENTEMAPPA (Codice_Docenti, CodSede_Scuole, Istituto, codfis_docenti, isScuolaPrincipale) VALUES ('BIANCHI LUCAA1', 'RMIC00001', 'IC PROVA', 'BNCLCU', 1)")
-        ModelliGriglie(db, CALRIRIA.COSTANTI.DATABASE.MAPPING.TemplateGriglia.IdTabella.SEDI_SCOLASTICHE, CALRIRIA.COSTANTI.DATABASE.MAPPING.TemplateGriglia.IdTabella.DOCENTI_SCUOLA, CALRIRIA.COSTANTI.DATABASE.MAPPING.TemplateGriglia.IdTabella.TITOLI_SCUOLA_PRIMO_LIVELLO)
         Dim prima As String = "", dopo As String = "", docenti As String = "", chiuso As Boolean
         FinestreAnagrafiche.Quando("Frm_Modifica_SediScolastiche",
             Sub(f)
@@ -249,16 +249,6 @@ Public Class AnagraficheTests
         Assert.True(chiuso)
         Assert.Equal("06 123456", Leggi(db, "SELECT Telefono FROM SediScolastiche WHERE CodSede = 'RMIC00001'").Rows(0)(0))
         Assert.Empty(FinestreAnagrafiche.Messaggi)
-    End Sub
-
-    ''' <summary>
-    ''' The layouts of the program's own grids (UcGriglia), which the splash takes from the licence
-    ''' service (its stand-in refuses): default ones, as the administrator's copy before any change.
-    ''' </summary>
-    Private Shared Sub ModelliGriglie(ByVal db As String, ByVal ParamArray id() As CALRIRIA.COSTANTI.DATABASE.MAPPING.TemplateGriglia.IdTabella)
-        For Each i In id
-            Esegui(db, "INSERT INTO CNF_TemplateGriglia (id, TipoFlusso, SubTipoFlusso, ParametriGriglia, ParametriTextGriglia, Versione) VALUES (@id, @tipo, '', '', '', 1)", "@id", CInt(i), "@tipo", i.ToString)
-        Next
     End Sub
 
     ''' <summary>The data rows of one of the program's grids (UcGriglia; row 0 is its search row), sorted.</summary>

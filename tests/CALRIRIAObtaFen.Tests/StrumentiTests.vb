@@ -166,24 +166,24 @@ Public Class StrumentiTests
     End Sub
 
     ''' <summary>
-    ''' The administrator's grid templates the login copies (SincronizzaTemplateGrigliaAmministratore):
-    ''' a template the agency lacks is added, one with another version is replaced, one alike is left.
+    ''' The administrator's grid templates the login copies (SincronizzaTemplateGrigliaAmministratore)
+    ''' over the default ones the program's scripts put in a new database: a template the agency lacks
+    ''' is added, one with another version is replaced, one alike is left.
     ''' </summary>
     <Fact>
     Public Sub TemplateGriglie_AggiuntoIlNuovo_AggiornatoQuelloDiAltraVersione()
         Const Db As String = "dbObtaFen_t13_griglie"
         Prepara(Db, Anno, 1303)
-        Esegui(Db, "INSERT INTO CNF_TemplateGriglia (id, TipoFlusso, SubTipoFlusso, ParametriGriglia, ParametriTextGriglia, Versione) VALUES (1, 'DOCENTI', 'ELENCO', 'vecchi', 'vecchi', 1), (2, 'SCUOLE', 'ELENCO', 'uguali', 'uguali', 3)")
         ' The rows as the web service gives them (GetGrigliaByIdETipoSoftware).
         Dim remoto As New DataTable
         For Each c As String In {"IdTemplateGriglia", "TipoFlusso", "SUBTIPOFLUSSO", "ParametriGriglia", "ParametriTextGriglia", "Versione"}
             remoto.Columns.Add(c)
         Next
-        remoto.Rows.Add("1", "DOCENTI", "ELENCO", "nuovi", "nuovi", "2")
-        remoto.Rows.Add("2", "SCUOLE", "ELENCO", "remoti", "remoti", "3")
-        remoto.Rows.Add("3", "LIBRI", "ELENCO", "aggiunti", "aggiunti", "1")
+        remoto.Rows.Add("1", "SEDI_SCOLASTICHE", "", "nuovi", "nuovi", "2")
+        remoto.Rows.Add("2", "OVH_TAVOLA_COMUNICAZIONI", "", "remoti", "remoti", "1")
+        remoto.Rows.Add("12", "LIBRI", "ELENCO", "aggiunti", "aggiunti", "1")
         SulleFinestre(Sub() Privato(New Frm_Splash, "SincronizzaTemplateGrigliaAmministratore", remoto))
-        Assert.Equal({"1 nuovi 2", "2 uguali 3", "3 aggiunti 1"}, Righe(Db, "SELECT id, ParametriGriglia, Versione FROM CNF_TemplateGriglia ORDER BY id"))
+        Assert.Equal({"1 nuovi 2", "2  1", "12 aggiunti 1"}, Righe(Db, "SELECT id, ParametriGriglia, Versione FROM CNF_TemplateGriglia WHERE id IN (1, 2, 12) ORDER BY id"))
     End Sub
 
     ' ----------------------------------------------------------------- remote archives and dashboard
