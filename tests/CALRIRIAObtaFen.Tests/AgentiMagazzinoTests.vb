@@ -143,7 +143,7 @@ Public Class AgentiMagazzinoTests
         Esegui(Db, "INSERT INTO ZonaAgenti_AnnoNuovo (CodMeccanografico, IdSubAgente, CodEditore) VALUES ('RMEE000022', @id, 0)", "@id", IdAgente)
         DatiDopoAccesso()
         Dim d As New Dialoghi()
-        Dim zona As String() = Nothing
+        Dim zona As String() = Nothing, totali As String() = Nothing
         d.Esegui(Sub()
                      Using m As New CALRIRIA.ObtaFen.MdiForm()
                          Campo(Of DevComponents.DotNetBar.ButtonItem)(m, "BI_SUBAGENTE_PopolaAnnosuccessivo").RaiseClick()
@@ -154,6 +154,7 @@ Public Class AgentiMagazzinoTests
                          ScegliSubAgente(f, "Rossi")
                          Dim zonario = Campo(Of EvteRio.Windows.iGridLib.iGrid)(f, "IGrid_zonario")
                          zona = Enumerable.Range(0, zonario.Rows.Count).Select(Function(i) zonario.Cells(i, "codice").Value.ToString).ToArray
+                         totali = {Campo(Of Control)(f, "tot_Classi1EE").Text, Campo(Of Control)(f, "tot_alunni1EE").Text, CStr(zonario.Footer.Cells(1, 0).Value)}
                      End Using
                  End Sub)
         ' The question (it wipes next year's assignments) confirmed, then the end of the copy.
@@ -162,6 +163,8 @@ Public Class AgentiMagazzinoTests
         Assert.Contains("Operazione Terminata con successo", d.Messaggi(1))
         Assert.Equal({"RMEE000011"}, Leggi(Db, "SELECT CodMeccanografico FROM ZonaAgenti_AnnoNuovo WHERE IdSubAgente = @id", "@id", IdAgente).AsEnumerable.Select(Function(r) r(0).ToString).ToArray)
         Assert.Equal({"RMEE000011"}, zona)
+        ' Its totals: the school's two first classes, their 38 pupils, one school.
+        Assert.Equal({"2", "38", "1"}, totali)
     End Sub
 
     ''' <summary>
@@ -289,7 +292,7 @@ Public Class AgentiMagazzinoTests
 
     Const Articolo As String = "9788800001299"
 
-    ''' <summary>One warehouse, an article, the document types, the decoding of the subjects' tables, a publishers' group, the grids' layouts.</summary>
+    ''' <summary>One warehouse, an article, the document types, the decoding of the subjects' tables, a publishers' group.</summary>
     Private Shared Sub Magazzino(ByVal iDb As String)
         Esegui(iDb, "INSERT INTO MAG_ANAGRAFICA_MAGAZZINI (Descrizione, FKTIPO, TIPO) VALUES ('Magazzino centrale', 0, 'SEDE')")
         Esegui(iDb, "INSERT INTO MAG_ARTICOLI (CodiceBarra, Descrizione, CodiceCategoria, Imponibile_Vendita, Prezzo_Vendita, Giacenza) VALUES (@cb, 'Quaderno a righe', 'LIBRI', 2, 2.44, 0)", "@cb", Articolo)
@@ -297,10 +300,6 @@ Public Class AgentiMagazzinoTests
                "('DDTA', 'DDT di acquisto', 'ACQUISTO', 'ACQ', 0), ('DDTPS', 'DDT prestito sub agente', 'ACQUISTO', 'PRS', 0), ('DDTPC', 'DDT di consegna', 'VENDITA', 'VEN', 0)")
         Esegui(iDb, "INSERT INTO CNF_DECODIFICA_TAB_MAGAZZINO (Codice, Descrizione) VALUES ('GruppiEditoriali', 'Gruppo editoriale'), ('AnagraficaSubAgente', 'Sub agente')")
         Esegui(iDb, "INSERT INTO GruppiEditoriali (CODRED, RAGGEDIT) VALUES (1201, 'Gruppo Prova')")
-        ' The default layouts of the warehouse grids, which the splash takes from the licence service (its stand-in refuses).
-        For Each id In {CALRIRIA.COSTANTI.DATABASE.MAPPING.TemplateGriglia.IdTabella.MOVIMENTI_MAGAZZINO, CALRIRIA.COSTANTI.DATABASE.MAPPING.TemplateGriglia.IdTabella.CATEGORIE_ARTICOLI_MAGAZZINO}
-            Esegui(iDb, "INSERT INTO CNF_TemplateGriglia (id, TipoFlusso, SubTipoFlusso, ParametriGriglia, ParametriTextGriglia, Versione) VALUES (@id, @tipo, '', '', '', 1)", "@id", CInt(id), "@tipo", id.ToString)
-        Next
     End Sub
 
     ''' <summary>
