@@ -31,7 +31,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                     End If
                 End If
 
-                URicerche.SetRicerche(InfoDataTable.DATI.AgenzieSubAgenti._DtSubAgentiConZonario) = iTipoRicerca
+                URicerche.SetInterfaccia(InfoDataTable.DATI.AgenzieSubAgenti._DtSubAgentiConZonario) = iTipoRicerca
 
 
                 ipRicerca.X = SLE_SubAgente.Location.X
@@ -58,7 +58,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
                 ' A negative id means no sub-agent is selected and every site is offered.
                 If _IdSubAgenteSelezionato < 0 Then
-                    URicerche.SetRicerche(InfoDataTable.DATI.SediScolatistiche._DtSediScolastiche) = iTipoRicerca
+                    URicerche.SetInterfaccia(InfoDataTable.DATI.SediScolatistiche._DtSediScolastiche) = iTipoRicerca
                 Else
 
                     Dim DwSedi As DataView = DtSedi.AsDataView
@@ -73,7 +73,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                         ' Leaving early: any open wait form is closed and _inLoading is reset,
                         ' because the search panel is not shown.
                         If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
-                        UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "L'agente " & SLE_SubAgente.Text & " Non ha nessuno zonario associato", Messaggio.Tipo.AVVISO)
+                        CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "L'agente " & SLE_SubAgente.Text & " Non ha nessuno zonario associato", Messaggio.Tipo.AVVISO)
                         _inLoading = False
                         Exit Sub
                     End If
@@ -90,7 +90,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                     DwSedi.RowFilter = ""
                     DwSedi.RowFilter = "Codsede in (" & filtro & ")"
 
-                    URicerche.SetRicerche(DwSedi.ToTable) = iTipoRicerca
+                    URicerche.SetInterfaccia(DwSedi.ToTable) = iTipoRicerca
                 End If
 
                 ipRicerca.X = SLE_SubAgente.Location.X
@@ -108,7 +108,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                 Dim DtScuole As DataTable = CARICAMENTODATI.Scuole.BindPresidenzeGerarchiche(-1, -1, "", XmlConfig.ConnectionString.AnnoSocialeGlobale, False, True)
 
                 If _IdSubAgenteSelezionato < 0 Then
-                    URicerche.SetRicerche(DtScuole) = iTipoRicerca
+                    URicerche.SetInterfaccia(DtScuole) = iTipoRicerca
                 Else
 
                     Dim DwSedi As DataView = DtScuole.AsDataView
@@ -121,7 +121,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
                     If InfoDataTable.DATI.Zonario._DwZonario.Count = 0 Then
                         If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
-                        UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "L'agente " & SLE_SubAgente.Text & " Non ha nessuno zonario associato", Messaggio.Tipo.AVVISO)
+                        CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "L'agente " & SLE_SubAgente.Text & " Non ha nessuno zonario associato", Messaggio.Tipo.AVVISO)
                         _inLoading = False
                         Exit Sub
                     End If
@@ -136,7 +136,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                     DwSedi.RowFilter = "codscuola in (" & filtro & ")"
 
 
-                    URicerche.SetRicerche(DwSedi.ToTable) = iTipoRicerca
+                    URicerche.SetInterfaccia(DwSedi.ToTable) = iTipoRicerca
                 End If
 
                 ipRicerca.X = SLE_SubAgente.Location.X
@@ -155,7 +155,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                 _GenericError = ""
                 Dim DtProtocolli As DataTable = iProtocollo._GetListDateProtocolli(iProtocollo, False, "", _GenericError)
 
-                URicerche.SetRicerche(DtProtocolli) = iTipoRicerca
+                URicerche.SetInterfaccia(DtProtocolli) = iTipoRicerca
 
                 ipRicerca.X = SLE_SubAgente.Location.X
                 ipRicerca.Y = SLE_SubAgente.Location.Y
@@ -240,7 +240,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
         _DwProvinceSwap = _DtProvinceSwap.DefaultView
 
-        Province.GetAutcompletamento(_DtProvinceSwap, TextRicercaProvince)
+        Autcompletamemto.Province.GetAutcompletamento(_DtProvinceSwap, TextRicercaProvince)
 
         ' This view keeps every row of the complete table; GetWhereidProvincia filters it by
         ' province id and ApplicaCheckProvincia reads CodEd from it.

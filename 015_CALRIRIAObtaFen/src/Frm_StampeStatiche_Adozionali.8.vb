@@ -52,7 +52,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                 If WaitManager.IsSplashFormVisible Then
                     WaitManager.CloseWaitForm()
                 End If
-                UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "ATTENZIONE", "L'agente <b>" & SLE_SubAgente.Text & "</b> Non ha nessuno zonario associato", COSTANTI.Interfacce.Messaggio.Tipo.warning)
+                CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "ATTENZIONE", "L'agente <b>" & SLE_SubAgente.Text & "</b> Non ha nessuno zonario associato", COSTANTI.Interfacce.Messaggio.Tipo.warning)
                 _inLoading = False
                 Exit Sub
             End If
@@ -417,6 +417,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
         iDtStampa.Columns.Add("ProvinciaSelezionata", Type.GetType("System.String"))
         iDtStampa.Columns.Add("VersioneProgramma", Type.GetType("System.String"))
         iDtStampa.Columns.Add("NumAlunni", Type.GetType("System.Int32"))
+        iDtStampa.Columns.Add("Ordine", Type.GetType("System.String"))
     End Sub
 
     ''' <summary>

@@ -72,7 +72,8 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
     Public WhereIdProvinceSelezionate As String = ""
     Public WhereSiglaProvinceSelezionate As String = ""
-    Dim _IdProvinceSelezionate As List(Of Integer) = Nothing
+    Dim _IdProvinceSelezionate As Integer() = Nothing
+    Dim ARRAYNOMIPROVINCE() As String
 
     Dim _instrDataProt As String = ""
     Dim cTrendOVH As New DATABASE.Mapping.OVH.ServiziEditoriali.Adozioni
@@ -240,7 +241,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
         If InfoDataTable.DATI.Zonario._DwZonario.Count = 0 Then
             If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
 
-            UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me,
+            CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me,
                             "ATTENZIONE",
                             "L'agente <b>" & SLE_SubAgente.Text & "</b> Non ha nessuno zonario associato",
                             COSTANTI.Interfacce.Messaggio.Tipo.INFO

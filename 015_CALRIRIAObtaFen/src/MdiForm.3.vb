@@ -305,7 +305,7 @@ Partial Public Class MdiForm
 
     Private Sub LanciaStampaEStatistiche()
 
-        Dim Frm_Visualizza As New Frm_StampeStatiche_Adozionali_NEW
+        Dim Frm_Visualizza As New Frm_StampeStatiche_Adozionali
         Frm_Visualizza.MdiParent = Me
         Frm_Visualizza.WindowState = FormWindowState.Maximized
         Frm_Visualizza.Show()

@@ -158,16 +158,16 @@ Partial Public Class MdiForm
             ' after the mandate reload, and ProvinceString feeds the school and teacher queries
             ' that follow.
             If ForzaMandati = True Then
-                If GestoreForm.Forms.Finestra.VerificaFormAperto("Frm_StampeStatiche_Adozionali_NEW", False, True) Then
+                If GestoreForm.Forms.Finestra.VerificaFormAperto("Frm_StampeStatiche_Adozionali", False, True) Then
                     'chiedo all'utente se posso chiudere la maschera
                     MBX = New FrmMessageBox("Attenzione", "E' necessario aggiornare i mandati per Provincia, per poterlo fare è necessario chiudere la Maschera <br/>Si intende Chiudere La maschera ?", "QUESTION_BOX_YESNO")
                     ' Answering No ends the pass and pushes the next check to 999000 ms, about
                     ' 16.6 minutes. The same applies to the other close-form questions below.
-                    If MBX.ShowDialog(Frm_StampeStatiche_Adozionali_NEW) = System.Windows.Forms.DialogResult.No Then
+                    If MBX.ShowDialog(Frm_StampeStatiche_Adozionali) = System.Windows.Forms.DialogResult.No Then
                         TimercontrolliRemoti.Interval = 999000
                         Exit Sub
                     Else
-                        GestoreForm.Forms.Finestra.ChiudiForm(Me, "Frm_StampeStatiche_Adozionali_NEW")
+                        GestoreForm.Forms.Finestra.ChiudiForm(Me, "Frm_StampeStatiche_Adozionali")
 
                     End If
 

@@ -37,14 +37,17 @@ Public Class StampeTests
 
     ' ---- statistiche adozionali ------------------------------------------------------------------
 
-    <Fact>
-    Public Sub StatisticheAdozionali_TotaliPerAnnoEStampaPerEditore()
+    ''' <summary>The form and the older one, which MdiForm's LanciaStampaEStatistiche opens.</summary>
+    <Theory>
+    <InlineData(GetType(CALRIRIA.ObtaFen.Frm_StampeStatiche_Adozionali_NEW))>
+    <InlineData(GetType(CALRIRIA.ObtaFen.Frm_StampeStatiche_Adozionali))>
+    Public Sub StatisticheAdozionali_TotaliPerAnnoEStampaPerEditore(ByVal iForm As Type)
         Dim d As New Dialoghi()
         Dim pdf As String = Path.Combine(_cartella, "editori.pdf")
         d.Salva.Enqueue(pdf)
         Dim totali As New List(Of Object)
         d.Esegui(Sub()
-                     Using f As New CALRIRIA.ObtaFen.Frm_StampeStatiche_Adozionali_NEW
+                     Using f As Form = CType(Activator.CreateInstance(iForm), Form)
                          f.Show()
                          Attendi()
                          ' Row 1 of the totals grid: the year's own adoptions, the market's, and their values.
@@ -430,7 +433,9 @@ Public Class StampeTests
                         b.PerformClick()
                     Case "FlyoutDialog"
                         Messaggi.Add(Regex.Replace(String.Join(" ", Tutti(f).OfType(Of Label)().Select(Function(l) l.Text)), "<[^>]*>", ""))
-                        Tutti(f).OfType(Of Button)().First(Function(b) b.DialogResult = DialogResult.OK OrElse b.DialogResult = DialogResult.Yes).PerformClick()
+                        ' A kind the message has no button for (Messaggio.Tipo.OK, INFORMAZIONE, ...) is closed as confirmed.
+                        Dim si = Tutti(f).OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = DialogResult.OK OrElse b.DialogResult = DialogResult.Yes)
+                        If si IsNot Nothing Then si.PerformClick() Else f.DialogResult = DialogResult.OK
                     Case "DialogForm"
                         Dim dialogo As Object = f.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
                         If TypeOf dialogo Is FolderBrowserDialog Then
