@@ -834,7 +834,7 @@ Public Class FrmProcessoAdozioni
 
                     DataFine = Now
 
-                    CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "Operazione terminata", DataInizio & " - " & DataFine, COSTANTI.Interfacce.Messaggio.Tipo.Successo)
+                    CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "Operazione terminata", DataInizio & " - " & DataFine, COSTANTI.Interfacce.Messaggio.Tipo.SUCCESS)
 
                     ' These worker flags are cleared only on the success path. The early exits
                     ' leave them as they were.

@@ -74,7 +74,7 @@ Public Class Frm_Anagrafica_Docenti
         Dim indexrow() As Integer = uGrigliaDocenti.GetSelectedRows
 
         If indexrow.Length = 0 Then
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "E' Necessario Selezionare almeno un Docente", COSTANTI.Interfacce.Messaggio.Tipo.Successo)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "E' Necessario Selezionare almeno un Docente", COSTANTI.Interfacce.Messaggio.Tipo.OK)
             Exit Sub
         End If
 
@@ -92,7 +92,7 @@ Public Class Frm_Anagrafica_Docenti
         Dim indexrow() = uGrigliaDocenti.GetSelectedRows
 
         If indexrow.Length = 0 Then
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "E' Necessario Selezionare almeno un Docente", COSTANTI.Interfacce.Messaggio.Tipo.Successo)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "E' Necessario Selezionare almeno un Docente", COSTANTI.Interfacce.Messaggio.Tipo.OK)
             Exit Sub
         End If
 
@@ -100,7 +100,7 @@ Public Class Frm_Anagrafica_Docenti
         CaricaMappaDocente(iCodiceDocente)
 
         If indexrow.Length > 1 Then
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "E' possibile selezionare una riga per volta per l'operazione di modifica ", COSTANTI.Interfacce.Messaggio.Tipo.Successo)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "E' possibile selezionare una riga per volta per l'operazione di modifica ", COSTANTI.Interfacce.Messaggio.Tipo.OK)
             Exit Sub
         End If
 
@@ -219,7 +219,7 @@ Public Class Frm_Anagrafica_Docenti
         Dim indexrow = uGrigliaDocenti.GetSelectedRows
 
         If indexrow.Length = 0 Then
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "E' Necessario Selezionare almeno un Docente Da CAncellare", COSTANTI.Interfacce.Messaggio.Tipo.Successo)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "E' Necessario Selezionare almeno un Docente Da CAncellare", COSTANTI.Interfacce.Messaggio.Tipo.OK)
             Exit Sub
         End If
 
@@ -260,7 +260,7 @@ Public Class Frm_Anagrafica_Docenti
         Dim indexrow() = uGrigliaDocenti.GetSelectedRows
 
         If indexrow.Length = 0 Then
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "E' Necessario Selezionare almeno un Docente Da CAncellare", COSTANTI.Interfacce.Messaggio.Tipo.Successo)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "E' Necessario Selezionare almeno un Docente Da CAncellare", COSTANTI.Interfacce.Messaggio.Tipo.OK)
             Return False
         End If
 

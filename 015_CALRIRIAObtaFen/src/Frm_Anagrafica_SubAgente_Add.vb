@@ -518,7 +518,7 @@ Public Class Frm_Anagrafica_SubAgente_Add
         End If
 
         If Txt_cognome.Text.Trim.ToUpper = "AMMINISTRATORE" Then
-            CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "Attenzione", " Non è possibile inserire come Cognome la parola Chiave <b>AMMINISTRATORE</b>", COSTANTI.Interfacce.Messaggio.Tipo.Informazioni)
+            CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "Attenzione", " Non è possibile inserire come Cognome la parola Chiave <b>AMMINISTRATORE</b>", COSTANTI.Interfacce.Messaggio.Tipo.Informazione)
             Txt_cognome.Text = ""
             txt_User.Text = ""
             Txt_cognome.Focus()
@@ -531,7 +531,7 @@ Public Class Frm_Anagrafica_SubAgente_Add
 
         If Me.txt_User.Text.Trim.ToUpper = "ADMIN" Then
 
-            CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "Attenzione", " Non è possibile inserire come Nome Utente  la parola Chiave ADMIN", COSTANTI.Interfacce.Messaggio.Tipo.Informazioni)
+            CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "Attenzione", " Non è possibile inserire come Nome Utente  la parola Chiave ADMIN", COSTANTI.Interfacce.Messaggio.Tipo.Informazione)
 
         End If
     End Sub

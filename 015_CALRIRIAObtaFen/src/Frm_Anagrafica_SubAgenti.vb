@@ -112,7 +112,7 @@ Public Class Frm_Anagrafica_SubAgenti
         ' The administrator is recognised here only by surname. Option Compare Text already makes
         ' the comparison case-insensitive.
         If CognomeSelezionato.Trim.ToUpper = "AMMINISTRATORE" Then
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "L'utente Amministratore non è <b>MODIFICABILE</b>", Interfacce.Messaggio.Tipo.Avviso)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "L'utente Amministratore non è <b>MODIFICABILE</b>", Interfacce.Messaggio.Tipo.Warning)
             Exit Sub
         End If
 
@@ -190,7 +190,7 @@ Public Class Frm_Anagrafica_SubAgenti
 
         CognomeSelezionato = dgvSubAgenti.SelectedRows(0).Cells("Cognome").Value.ToString
         If CognomeSelezionato.Trim.ToUpper = "AMMINISTRATORE" Then
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "L'utente Amministratore non è <b>CANCELLABILE</b>", Interfacce.Messaggio.Tipo.Avviso)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "L'utente Amministratore non è <b>CANCELLABILE</b>", Interfacce.Messaggio.Tipo.Warning)
             Exit Sub
         End If
 
@@ -244,7 +244,7 @@ Public Class Frm_Anagrafica_SubAgenti
         CognomeSelezionato = dgvSubAgenti.SelectedRows(0).Cells("Cognome").Value.ToString
 
         If CognomeSelezionato.Trim.ToUpper = "AMMINISTRATORE" Then
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "L'utente Amministratore non è <b>STORICIZZABILE</b>", Interfacce.Messaggio.Tipo.Avviso)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "L'utente Amministratore non è <b>STORICIZZABILE</b>", Interfacce.Messaggio.Tipo.Warning)
             Exit Sub
         End If
 

@@ -228,7 +228,7 @@ Partial Public Class Frm_Splash
             If tbl.Rows(0).Item("idAgenzia") = 1590 Then
                 Dim AnnoSociale As String = tbl.Rows(0).Item("AnnoSociale")
                 CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "<b><color='blue'>Scheda di Registrazione</b></color>", "Non risulta nessuna Licenza Attiva per l'anno <b>" & AnnoSociale & "</b>",
-                                              Messaggio.Tipo.Informazioni)
+                                              Messaggio.Tipo.Normale)
 
                 Dim frm As New Frm_registrazione("", "", False)
                 frm.ShowDialog(Me)

@@ -403,7 +403,7 @@ Partial Public Class Frm_Splash
             InfoAzienda._DatiAziendali.CodiceKey = ""
 
             InfoAzienda._DatiAziendali._inserisciriga(InfoAzienda._DatiAziendali, Errori._GenericError)
-            Messaggi.FLAYOUTMESSAGE.Mostra(Me, "Scheda di Registrazione", "Non risulta nessuna Licenza Attiva per l'anno " & Text_AnnoSociale.Text, Messaggio.Tipo.Informazioni)
+            Messaggi.FLAYOUTMESSAGE.Mostra(Me, "Scheda di Registrazione", "Non risulta nessuna Licenza Attiva per l'anno " & Text_AnnoSociale.Text, Messaggio.Tipo.Informazione)
             Dim fmr As New Frm_registrazione("", "", False)
             fmr.ShowDialog(Me)
             Try

@@ -370,7 +370,7 @@ Partial Public Class Frm_Splash
             Case Keys.Enter
                 _GenericError = ""
                 If InviaDatiCambioLogin(_GenericError) Then
-                    FLAYOUTMESSAGE.Mostra(Me, "INVIO DATI", "Invio Dati Effettuato Con successo", Messaggio.Tipo.Informazioni)
+                    FLAYOUTMESSAGE.Mostra(Me, "INVIO DATI", "Invio Dati Effettuato Con successo", Messaggio.Tipo.Informazione)
                     Me.label_TitoloLogin.Visible = True
                     Me.GrNomeUtente.Visible = True
                     Me.grPassword.Visible = True
@@ -390,7 +390,7 @@ Partial Public Class Frm_Splash
 
         _GenericError = ""
         If InviaDatiCambioLogin(_GenericError) Then
-            FLAYOUTMESSAGE.Mostra(Me, "INVIO DATI", "Invio Dati Effettuato Con successo", Messaggio.Tipo.Informazioni)
+            FLAYOUTMESSAGE.Mostra(Me, "INVIO DATI", "Invio Dati Effettuato Con successo", Messaggio.Tipo.Informazione)
             Me.label_TitoloLogin.Visible = True
             Me.GrNomeUtente.Visible = True
             Me.grPassword.Visible = True
@@ -422,21 +422,21 @@ Partial Public Class Frm_Splash
 
         If String.IsNullOrEmpty(Text_EmailRecuperaPassword.Text) Then
 
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Necessario inserire un indirizzo Email", Messaggio.Tipo.Avviso)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Necessario inserire un indirizzo Email", Messaggio.Tipo.Warning)
             Text_EmailRecuperaPassword.Text = ""
             Text_EmailRecuperaPassword.Focus()
             Exit Sub
         End If
         If Text_EmailRecuperaPassword.Text.Contains(".") = False Then
 
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Indirizzo Email non valido", Messaggio.Tipo.Avviso)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Indirizzo Email non valido", Messaggio.Tipo.Warning)
             Text_EmailRecuperaPassword.Text = ""
             Text_EmailRecuperaPassword.Focus()
             Exit Sub
         End If
         If Text_EmailRecuperaPassword.Text.Contains("@") = False Then
 
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Indirizzo Email non valido", Messaggio.Tipo.Avviso)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Indirizzo Email non valido", Messaggio.Tipo.Warning)
             Text_EmailRecuperaPassword.Text = ""
             Text_EmailRecuperaPassword.Focus()
             Exit Sub
@@ -451,7 +451,7 @@ Partial Public Class Frm_Splash
         cLoginRemoto.Idagenzia = InfoAzienda._DatiAziendali.Idagenzia
         Dim Dt As DataTable = cLoginRemoto._GetRecord(cLoginRemoto, XmlConfig.ConnectionString.AnnoSocialeGlobale, False, _GenericError)
         If Dt Is Nothing OrElse Dt.Rows.Count = 0 Then
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Non esiste nessuna utennza registrata all'indirizzo mail fornito", Messaggio.Tipo.Avviso)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Non esiste nessuna utennza registrata all'indirizzo mail fornito", Messaggio.Tipo.Warning)
             Text_EmailRecuperaPassword.Text = ""
             Text_EmailRecuperaPassword.Focus()
             Exit Sub
@@ -459,7 +459,7 @@ Partial Public Class Frm_Splash
         Dim hostIp As String = Dns.GetHostName
 
         InvioMail("RECUPEROPWD", Text_EmailRecuperaPassword.Text, _GenericError, hostIp, Dt.Rows(0).Item("Password"))
-        FLAYOUTMESSAGE.Mostra(Me, "Recupero Password", "Le è stata inviata una mail con la sua Attuale Password. Se l'email non dovesse arrivare in pochi minuti controllare nello Spam o Ripetere l'operazione", Messaggio.Tipo.Informazioni)
+        FLAYOUTMESSAGE.Mostra(Me, "Recupero Password", "Le è stata inviata una mail con la sua Attuale Password. Se l'email non dovesse arrivare in pochi minuti controllare nello Spam o Ripetere l'operazione", Messaggio.Tipo.Informazione)
         Me.label_TitoloLogin.Visible = True
         Me.GrNomeUtente.Visible = True
         Me.grPassword.Visible = True

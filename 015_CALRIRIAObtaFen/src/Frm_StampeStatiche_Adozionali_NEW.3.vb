@@ -130,7 +130,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                     InfoDataTable.DATI.Zonario._DwZonario.RowFilter = " idSubagente=" & _IdSubAgenteSelezionato
                     If InfoDataTable.DATI.Zonario._DwZonario.Count = 0 Then
                         If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
-                        MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "L'agente " & SLE_SubAgente.Text & " Non ha nessuno zonario associato", CALRIRIA.COSTANTI.Interfacce.Messaggio.Tipo.Successo)
+                        MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "L'agente " & SLE_SubAgente.Text & " Non ha nessuno zonario associato", CALRIRIA.COSTANTI.Interfacce.Messaggio.Tipo.Ok)
                         _inLoading = False
                         Exit Sub
                     End If
@@ -168,7 +168,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                     InfoDataTable.DATI.Zonario._DwZonario.RowFilter = " idSubagente=" & _IdSubAgenteSelezionato
                     If InfoDataTable.DATI.Zonario._DwZonario.Count = 0 Then
                         If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
-                        MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "L'agente " & SLE_SubAgente.Text & " Non ha nessuno zonario associato", CALRIRIA.COSTANTI.Interfacce.Messaggio.Tipo.Successo)
+                        MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "L'agente " & SLE_SubAgente.Text & " Non ha nessuno zonario associato", CALRIRIA.COSTANTI.Interfacce.Messaggio.Tipo.Ok)
                         _inLoading = False
                         Exit Sub
                     End If

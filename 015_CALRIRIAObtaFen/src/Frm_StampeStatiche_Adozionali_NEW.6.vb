@@ -217,7 +217,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                             WaitManager.CloseWaitForm()
                         End If
 
-                        CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "L'agente <b>" & Me.SLE_SubAgente.Text & "</b> Non ha nessuno zonario associato", Interfacce.Messaggio.Tipo.Informazioni)
+                        CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "L'agente <b>" & Me.SLE_SubAgente.Text & "</b> Non ha nessuno zonario associato", Interfacce.Messaggio.Tipo.Info)
                         _inLoading = False
                         Exit Sub
                     End If

@@ -141,7 +141,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                 If WaitManager.IsSplashFormVisible = True Then
                     WaitManager.CloseWaitForm()
                 End If
-                MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "L'agente <b>" & SLE_SubAgente.Text & "</b> Non ha nessuno zonario associato", Costanti.Interfacce.Messaggio.Tipo.Informazioni)
+                MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "L'agente <b>" & SLE_SubAgente.Text & "</b> Non ha nessuno zonario associato", Costanti.Interfacce.Messaggio.Tipo.informazione)
                 Me._inLoading = False
                 Return Nothing
             End If

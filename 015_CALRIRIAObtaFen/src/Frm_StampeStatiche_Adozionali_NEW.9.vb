@@ -53,7 +53,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
             If InfoDataTable.DATI.Zonario._DwZonario.Count = 0 Then
                 If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
 
-                MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "ATTENZIONE", "L'agente <b>" & SLE_SubAgente.Text & "</b> Non ha nessuno zonario associato", Interfacce.Messaggio.Tipo.Avviso)
+                MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "ATTENZIONE", "L'agente <b>" & SLE_SubAgente.Text & "</b> Non ha nessuno zonario associato", Interfacce.Messaggio.Tipo.Avvertenza)
                 _inLoading = False
                 Exit Sub
             End If

@@ -965,7 +965,7 @@ Public Class Frm_Stampe_Fogli_Scuole
             Next
         End If
         If (WaitManager.IsSplashFormVisible) Then WaitManager.CloseWaitForm()
-        CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "Operazione Terminata", CALRIRIA.COSTANTI.Interfacce.Messaggio.Tipo.Successo)
+        CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "Operazione Terminata", CALRIRIA.COSTANTI.Interfacce.Messaggio.Tipo.ConNotifica)
     End Sub
     Private Sub cmdEsci_Click(sender As Object, e As EventArgs) Handles cmdEsci.Click
         If (WaitManager.IsSplashFormVisible) Then WaitManager.CloseWaitForm()

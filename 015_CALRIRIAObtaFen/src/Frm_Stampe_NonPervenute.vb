@@ -220,7 +220,7 @@ Public Class Frm_Stampe_NonPervenute
                 ' preview is not shown.
                 If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
 
-                FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Codice Errato." & "<br>" & "Attenzione il Sub Agente <b>" & SLE_SubAgente.Text.Trim.ToUpper & "</b> non ha uno zona assegnata!", Messaggio.Tipo.Informazioni)
+                FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Codice Errato." & "<br>" & "Attenzione il Sub Agente <b>" & SLE_SubAgente.Text.Trim.ToUpper & "</b> non ha uno zona assegnata!", Messaggio.Tipo.Messaggio)
                 Return
 
             End If
@@ -435,7 +435,7 @@ Public Class Frm_Stampe_NonPervenute
         If Not CK_SELEZIONA_TUTTI_Isubagenti.Checked Then
             If _IdSubAgenteSelezionato < 0 Then
                 If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
-                FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Non si è selezionato nessun Sub Agente!", Messaggio.Tipo.Informazioni)
+                FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Non si è selezionato nessun Sub Agente!", Messaggio.Tipo.Messaggio)
                 Return
             End If
 

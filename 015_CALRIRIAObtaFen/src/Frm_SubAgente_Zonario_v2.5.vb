@@ -173,7 +173,7 @@ Partial Public Class Frm_SubAgente_Zonario_v2
         ' A value below zero means no sub-agent. SLE_SubAgente_EditValueChanged sets -1 whenever
         ' it cannot read a row.
         If _IdSubAgenteSelezionato < 0 Then
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Non si è selezionato nessun Sub Agente.<br>Selezionare un Agente e poi procedere con l'associazione", COSTANTI.Interfacce.Messaggio.Tipo.Informazioni)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Non si è selezionato nessun Sub Agente.<br>Selezionare un Agente e poi procedere con l'associazione", COSTANTI.Interfacce.Messaggio.Tipo.Informazione)
             SLE_SubAgente.Focus()
             cmdAssocia.Enabled = False
             Exit Sub
@@ -307,7 +307,7 @@ Partial Public Class Frm_SubAgente_Zonario_v2
             Exit Sub
         End If
         If _IdSubAgenteSelezionato < 0 Then
-            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Non si è selezionato nessun Sub Agente.<br>Selezionare un Agente e poi procedere con l'associazione", COSTANTI.Interfacce.Messaggio.Tipo.Informazioni)
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Non si è selezionato nessun Sub Agente.<br>Selezionare un Agente e poi procedere con l'associazione", COSTANTI.Interfacce.Messaggio.Tipo.Informazione)
             SLE_SubAgente.Focus()
             cmdAssocia.Enabled = False
             Exit Sub
