@@ -21,14 +21,14 @@ Public Class FrmArchivioBase
     Private Sub FrmArchivioBase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Errori._GenericError = ""
 
-        ' Any other type keeps the designer title "Form1".
+        ' Any other type keeps the designer title "Form1"; SediAgenzie shares the Agenzie title.
         Select Case _TipoInterfaccia
-            Case Interfacce.XtraGrid.TipoMaschera.Gestione.IAgenzieAlnerel
+            Case Interfacce.XtraGrid.TipoMaschera.Gestione.Agenzie
                 Me.Text = " Archivio Agenzie Alnerel"
-            Case Interfacce.XtraGrid.TipoMaschera.Gestione.IArchivioEditori
+            Case Interfacce.XtraGrid.TipoMaschera.Gestione.SediAgenzie
+                Me.Text = " Archivio Agenzie Alnerel"
+            Case Interfacce.XtraGrid.TipoMaschera.Gestione.Editori
                 Me.Text = " Archivio Editori"
-            Case Interfacce.XtraGrid.TipoMaschera.Gestione.IArchivioSoci
-                Me.Text = " Archivio Soci"
         End Select
     End Sub
 

@@ -40,13 +40,13 @@ Partial Public Class MdiForm
         _StopWorker = False
     End Sub
     Private Sub BI_AGENZIE_Click(sender As Object, e As EventArgs) Handles BI_AGENZIE.Click
-        Dim frmAG As New FrmArchivioBase(CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.IAgenzieAlnerel)
+        Dim frmAG As New FrmArchivioBase(CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.Agenzie)
         frmAG.MdiParent = Me
         frmAG.WindowState = FormWindowState.Maximized
         frmAG.Show()
     End Sub
     Private Sub BI_EDITORI_Click(sender As Object, e As EventArgs) Handles BI_EDITORI.Click
-        Dim frmAG As New FrmArchivioBase(CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.IArchivioEditori)
+        Dim frmAG As New FrmArchivioBase(CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.Editori)
         frmAG.MdiParent = Me
         frmAG.WindowState = FormWindowState.Maximized
         frmAG.Show()
@@ -155,7 +155,7 @@ Partial Public Class MdiForm
     End Sub
 
     Private Sub BI_SOCI_Click(sender As Object, e As EventArgs) Handles BI_SOCI.Click
-        Dim frmAG As New FrmArchivioBase(CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.IArchivioSoci)
+        Dim frmAG As New FrmArchivioBase(CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.Soci)
         frmAG.MdiParent = Me
         frmAG.WindowState = FormWindowState.Maximized
         frmAG.Show()
@@ -275,7 +275,7 @@ Partial Public Class MdiForm
             f = New Frm_registrazione(InfoAzienda._DatiAziendali.CodiceComunicato, "", False)
             f.ShowDialog(Me)
         Else
-            CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "<b><color='red'>Attenzione</b></color>", "Non è consentito aprire la SCHEDA AZIENDALI per gli anni storicizzati", CALRIRIA.COSTANTI.Interfacce.Messaggio.Tipo.Avviso)
+            CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "<b><color='red'>Attenzione</b></color>", "Non è consentito aprire la SCHEDA AZIENDALI per gli anni storicizzati", CALRIRIA.COSTANTI.Interfacce.Messaggio.Tipo.attenzione)
 
             Exit Sub
         End If
@@ -384,7 +384,7 @@ Partial Public Class MdiForm
         TimercontrolliRemoti.Enabled = True
 
         _StopWorker = False
-        CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "OPERAZIONE INVIATA CON SUCCESSO...ATTENDERE QUALCHE ISTANTE", CALRIRIA.COSTANTI.Interfacce.Messaggio.Tipo.Informazioni)
+        CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "OPERAZIONE INVIATA CON SUCCESSO...ATTENDERE QUALCHE ISTANTE", CALRIRIA.COSTANTI.Interfacce.Messaggio.Tipo.informazione)
 
     End Sub
     Private Sub ButtonItem3_Click(sender As Object, e As EventArgs) Handles Brn_Settaggi_RecuperaDati.Click

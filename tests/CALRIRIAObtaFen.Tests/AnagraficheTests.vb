@@ -38,7 +38,8 @@ Public Class AnagraficheTests
                                    End Sub)
         Assert.Equal("AGENZIA PROVA", righe("Archivio Agenzie Alnerel"))
         Assert.Equal("EDITORE PROVA", righe("Archivio Editori"))
-        Assert.Equal("ROSSI", righe("Archivio Soci"))
+        ' The members' mask keeps the designer's title.
+        Assert.Equal("ROSSI", righe("Form1"))
     End Sub
 
     ''' <summary>Textbooks (BI_ARCBASE_LibriDiTesto): FrmLibri lists the books with their publisher.</summary>

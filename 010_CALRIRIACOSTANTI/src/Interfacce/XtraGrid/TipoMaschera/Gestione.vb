@@ -78,11 +78,15 @@ Public Enum Gestione
     indefinito
     nd
     ' Names of the main program (ObtaFen): the grid's masks under its names, and its own.
+    Agenzie = IAgenzieAlnerel
+    Editori = IArchivioEditori
+    Soci = IArchivioSoci
     ArchivioLibri = IArchivioLibri
     ANAGRAFICA_DOCENTI = IDocenti
     MappaScuola = ISubAgenti_Zonario
     DaAssociareScuolaInizioCiclo = ISubAgenti_Zonario_DaAssegnare
     Stampe = IStampeMAMM
     Ricerca_Generico = nd + 1
+    SediAgenzie = Ricerca_Generico + 1
 End Enum
 End Namespace
