@@ -330,6 +330,13 @@ namespace DevExpress.XtraBars.Docking2010.Customization
                 if (properties != null && properties.ButtonSize.Width > 0) b.Size = properties.ButtonSize;
                 bar.Controls.Add(b);
             }
+            // A message without buttons is acknowledged by a click on it, Enter or Esc.
+            if (action.Commands.Count == 0)
+            {
+                text.Click += (s, e) => DialogResult = DialogResult.OK;
+                KeyPreview = true;
+                KeyDown += (s, e) => { if (e.KeyCode == Keys.Enter || e.KeyCode == Keys.Escape) DialogResult = DialogResult.OK; };
+            }
         }
         public FlyoutDialog(Form owner, string caption, Control content, MessageBoxButtons buttons, MessageBoxDefaultButton defaultButton) : this()
         {
