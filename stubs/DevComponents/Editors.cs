@@ -36,8 +36,37 @@ namespace DevComponents.Editors
         public override string ToString() => Text;
     }
 
+    /// <summary>
+    /// The number inputs' common part. What the user types is the value as soon as it is read or the
+    /// control is left. Mono marks typed text as a user edit only when its last reformat changed the
+    /// text (else the next keystroke just clears its flag), so a typed value was lost until Enter.
+    /// </summary>
+    public abstract class NumericInputBase : NumericUpDown
+    {
+        private bool _formatting;
+
+        protected override void UpdateEditText()
+        {
+            _formatting = true;
+            try { base.UpdateEditText(); }
+            finally { _formatting = false; }
+        }
+
+        protected override void OnTextChanged(EventArgs e)
+        {
+            if (!_formatting) UserEdit = true;
+            base.OnTextChanged(e);
+        }
+
+        protected override void OnLeave(EventArgs e)
+        {
+            if (UserEdit) ValidateEditText();
+            base.OnLeave(e);
+        }
+    }
+
     /// <summary>Whole number input.</summary>
-    public class IntegerInput : NumericUpDown
+    public class IntegerInput : NumericInputBase
     {
         public IntegerInput() { Minimum = int.MinValue; Maximum = int.MaxValue; DecimalPlaces = 0; }
         public ElementStyle BackgroundStyle { get; } = new ElementStyle();
@@ -48,7 +77,7 @@ namespace DevComponents.Editors
     }
 
     /// <summary>Decimal number input (two decimals shown).</summary>
-    public class DoubleInput : NumericUpDown
+    public class DoubleInput : NumericInputBase
     {
         public DoubleInput() { Minimum = -1000000000000m; Maximum = 1000000000000m; DecimalPlaces = 2; }
         public ElementStyle BackgroundStyle { get; } = new ElementStyle();
@@ -91,7 +120,7 @@ namespace DevComponents.Editors.DateTimeAdv
     public class DateTimeInput : DateTimePicker, ISupportInitialize
     {
         private DateTime _value = DateTime.MinValue;
-        private bool _setting;
+        private bool _setting, _raised;
 
         public DateTimeInput() { ShowEmpty(); }
 
@@ -116,6 +145,7 @@ namespace DevComponents.Editors.DateTimeAdv
         protected override void OnValueChanged(EventArgs e)
         {
             if (!_setting) { _value = base.Value; Format = DateTimePickerFormat.Short; }
+            _raised = true;
             base.OnValueChanged(e);
         }
 
@@ -124,6 +154,35 @@ namespace DevComponents.Editors.DateTimeAdv
         {
             if (Format == DateTimePickerFormat.Custom && !_setting) { _value = base.Value; Format = DateTimePickerFormat.Short; }
             base.OnCloseUp(e);
+        }
+
+        // The drop-down button and its keys open the stand-ins' calendar (StandIns.DropDownCalendar).
+        protected override void OnMouseDown(MouseEventArgs e)
+        {
+            if (e.Button == MouseButtons.Left && StandIns.DropDownCalendar.OnButton(this, e.Location)) { Focus(); DropDown(); return; }
+            base.OnMouseDown(e);
+        }
+
+        protected override void OnKeyDown(KeyEventArgs e)
+        {
+            if (StandIns.DropDownCalendar.IsDropKey(e)) { e.Handled = true; DropDown(); return; }
+            base.OnKeyDown(e);
+        }
+
+        private void DropDown()
+        {
+            DateTime? shown = _value >= MinDate && _value <= MaxDate ? _value : (DateTime?)null;
+            StandIns.DropDownCalendar.Show(this, shown, MonthCalendar.FirstDayOfWeek, MonthCalendar.TodayButtonVisible, MonthCalendar.ClearButtonVisible, Pick);
+        }
+
+        /// <summary>A day picked in the calendar (null: Clear) becomes the value and raises ValueChanged.</summary>
+        private void Pick(DateTime? day)
+        {
+            var value = day.HasValue ? day.Value.Date + _value.TimeOfDay : DateTime.MinValue;
+            if (value == _value) return;
+            _raised = false;
+            Value = value;
+            if (!_raised) base.OnValueChanged(EventArgs.Empty);
         }
 
         public ElementStyle BackgroundStyle { get; } = new ElementStyle();

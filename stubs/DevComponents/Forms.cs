@@ -8,6 +8,16 @@ namespace DevComponents.DotNetBar
     public class OfficeForm : Form
     {
         public bool EnableGlass { get; set; }
+
+        /// <summary>
+        /// On Windows hiding a modal form ends its ShowDialog (with Cancel); Mono ends the loop but leaves the
+        /// owner disabled. So a modal form that hides itself closes its dialog with Cancel, which Mono ends cleanly.
+        /// </summary>
+        protected override void SetVisibleCore(bool value)
+        {
+            if (!value && Modal && Visible && DialogResult == DialogResult.None) { DialogResult = DialogResult.Cancel; return; }
+            base.SetVisibleCore(value);
+        }
     }
 
     /// <summary>The main window of a ribbon program; the designer makes it an MDI container and adds its RibbonControl.</summary>

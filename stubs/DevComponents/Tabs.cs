@@ -57,7 +57,21 @@ namespace DevComponents.DotNetBar
             {
                 var c = AttachedControlOf(Tabs[i]);
                 if (c != null) { c.Visible = i == _selectedIndex; if (i == _selectedIndex) c.BringToFront(); }
+                // The selected tab's header stands out, as on the real strip.
+                if (i < _strip.Controls.Count && _strip.Controls[i] is Button b)
+                {
+                    b.BackColor = i == _selectedIndex ? SystemColors.Window : SystemColors.Control;
+                    b.Font = new Font(b.Font, i == _selectedIndex ? FontStyle.Bold : FontStyle.Regular);
+                }
             }
+        }
+
+        // The designer sizes the control while its layout is suspended and resumes it without a layout,
+        // which leaves Mono's docked strip as narrow as the control was when made: lay out once it is made.
+        protected override void OnCreateControl()
+        {
+            base.OnCreateControl();
+            PerformLayout();
         }
 
         public bool SelectNextTab()

@@ -7,6 +7,7 @@ using System.Collections.Generic;
 using System.ComponentModel;
 using System.Data;
 using System.Drawing;
+using System.Globalization;
 using System.Linq;
 using System.Windows.Forms;
 using DevExpress.Utils;
@@ -49,8 +50,23 @@ namespace DevExpress.XtraEditors
         internal static bool IsNull(object v) => v == null || v == DBNull.Value;
     }
 
+    /// <summary>
+    /// A form. Mono activates an MDI child while it makes its handle, before Load; Windows raises
+    /// Activated after Load, so an activation that comes first is raised once Load has run.
+    /// </summary>
     public class XtraForm : Form, ISupportInitialize
     {
+        bool _loaded, _activatedBeforeLoad;
+        protected override void OnLoad(EventArgs e)
+        {
+            base.OnLoad(e);
+            _loaded = true;
+            if (_activatedBeforeLoad) { _activatedBeforeLoad = false; base.OnActivated(EventArgs.Empty); }
+        }
+        protected override void OnActivated(EventArgs e)
+        {
+            if (_loaded) base.OnActivated(e); else _activatedBeforeLoad = true;
+        }
         void ISupportInitialize.BeginInit() { }
         void ISupportInitialize.EndInit() { }
         public AppearanceObject Appearance { get; } = new AppearanceObject();
@@ -361,10 +377,24 @@ namespace DevExpress.XtraEditors
         }
         protected override void OnKeyDown(KeyEventArgs e)
         {
+            if (!_properties.ReadOnly && StandIns.DropDownCalendar.IsDropKey(e)) { e.Handled = true; DropDown(); return; }
             if (!_properties.ReadOnly && (e.KeyCode == Keys.Delete || e.KeyCode == Keys.Back)) { EditValue = null; e.Handled = true; }
             base.OnKeyDown(e);
             if (!e.Handled) EditorKeys.MoveNext(this, e, EnterMoveNextControl);
         }
+        // The drop-down button and its keys open the stand-ins' calendar (StandIns.DropDownCalendar).
+        protected override void OnMouseDown(MouseEventArgs e)
+        {
+            if (e.Button == MouseButtons.Left && StandIns.DropDownCalendar.OnButton(this, e.Location))
+            {
+                if (!_properties.ReadOnly) { Focus(); DropDown(); }
+                return;
+            }
+            base.OnMouseDown(e);
+        }
+        void DropDown() =>
+            StandIns.DropDownCalendar.Show(this, _editValue as DateTime?, CultureInfo.CurrentCulture.DateTimeFormat.FirstDayOfWeek, _properties.ShowToday, _properties.ShowClear,
+                d => EditValue = d.HasValue ? (object)(d.Value.Date + DateTime.TimeOfDay) : null);
     }
 
     public class CheckEdit : CheckBox, ISupportInitialize

@@ -166,7 +166,7 @@ Public Class AgentiMagazzinoTests
 
     ''' <summary>
     ''' The commission panel: the sub-agent is chosen in Frm_SubAgente_PannelloProvvigioni, his
-    ''' primary school rate and the tax relief are set; "print" saves his parameters and opens
+    ''' primary school rate is typed (the box then left) and the tax relief set; "print" saves his parameters and opens
     ''' Frm_Stampe_Provvigioni_SubAgenti, whose print values his zone's adoption (20 pupils of the
     ''' school's class times the 18.50 book) with his parameters.
     ''' </summary>
@@ -184,7 +184,10 @@ Public Class AgentiMagazzinoTests
                          f.Show()
                          Attendi()
                          ScegliSubAgente(f, "Rossi")
-                         Campo(Of DevComponents.Editors.DoubleInput)(f, "dProvEE").Value = 10
+                         Dim aliquota = Campo(Of DevComponents.Editors.DoubleInput)(f, "dProvEE")
+                         aliquota.Focus()
+                         aliquota.Text = "10"
+                         Campo(Of CheckBox)(f, "ck_defiscalizzazione").Focus()
                          Campo(Of CheckBox)(f, "ck_defiscalizzazione").Checked = True
                          Campo(Of Button)(f, "CmdStampElenco").PerformClick()
                      End Using

@@ -64,9 +64,10 @@ Public Class AnagraficheTests
     ''' <summary>
     ''' Teachers (BI_DOCENTI): Frm_Anagrafica_Docenti lists a teacher with his school; "Nuovo" opens
     ''' Frm_Anagrafica_Add, where a teacher with school (its code's search: the school picker,
-    ''' Frm_Shared_Seleziona_2Campi) and chair is entered and saved; "Modifica" on it changes the e-mail
+    ''' Frm_Shared_Seleziona_2Campi) and chair (on the tab its header's click shows) is entered and saved; "Modifica" on it changes the e-mail
     ''' and adds a second school chosen in the picker;
-    ''' the list shows both; "Cancella" (confirmed) removes the first teacher and his school link.
+    ''' the list shows both; "Cancella" (confirmed) removes the first teacher and his school link; a click
+    ''' on the 'Istituti' header shows the schools' tab.
     ''' </summary>
     <Fact>
     Public Sub Docenti_ElencaInserisceModificaCancella()
@@ -78,6 +79,7 @@ Public Class AnagraficheTests
         ModelloGriglia("GrigliaDocentiistituti", "CodSede_Scuole", "Istituto")
         Esegui(db, "INSERT INTO SediScolastiche (CodSede, NomeSede, Indirizzo, IdComune, IdProvincia, IdRegione, xSocio) VALUES ('RMIC00002', 'IC DUE', 'VIA SCUOLA 2', 5800, 58, 12, '')")
         Dim prima As String = "", dopo As String = "", cancellato As String = "", scuole As String = ""
+        Dim scheda As Integer
         Dim scelte As New Queue(Of String)({"RMIC00001", "RMIC00002"})
         FinestreAnagrafiche.Quando("Frm_Shared_Seleziona_2Campi",
             Sub(f)
@@ -95,6 +97,7 @@ Public Class AnagraficheTests
                     Controllo(f, "txtNome").Text = "Anna"
                     Controllo(f, "Text_Denominazione").Text = "ROSSI ANNA"
                     Controllo(f, "Text_CodiceFiscale").Text = "RSSNNA"
+                    Intestazione(f, "Cattedra")
                     Controllo(f, "SLE_Cattedra").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Cattedra"), "A1")
                 Else
                     Controllo(f, "Text_Email").Text = "anna@scuola.example"
@@ -118,6 +121,8 @@ Public Class AnagraficheTests
                                            Voce(f, "TCancella").RaiseClick()
                                            Attendi()
                                            cancellato = Elenco(g, "Denominazione")
+                                           Intestazione(f, "Istituti")
+                                           scheda = DirectCast(Controllo(f, "TAB_Control"), DevComponents.DotNetBar.SuperTabControl).SelectedTabIndex
                                        End Using
                                    End Sub)
         Assert.Equal("BIANCHI LUCA/IC PROVA", prima)
@@ -127,6 +132,7 @@ Public Class AnagraficheTests
         Assert.Equal("RMIC00001/IC PROVA|RMIC00002/IC DUE", scuole)
         Assert.Equal({"RMIC00001", "RMIC00002"}, Leggi(db, "SELECT CodSede_Scuole FROM TBL_DOCENTEMAPPA WHERE Codice_Docenti = 'ROSSI ANNAA1' ORDER BY CodSede_Scuole").Rows.Cast(Of DataRow).Select(Function(x) x(0).ToString).ToArray)
         Assert.Equal("ROSSI ANNA|ROSSI ANNA", cancellato)
+        Assert.Equal(1, scheda)
         Assert.Equal(0, Leggi(db, "SELECT Codice FROM TBL_DOCENTE WHERE Codice = 'BIANCHI LUCAA1' UNION ALL SELECT Codice_Docenti FROM TBL_DOCENTEMAPPA WHERE Codice_Docenti = 'BIANCHI LUCAA1'").Rows.Count)
         Assert.Equal(1, FinestreAnagrafiche.Messaggi.Count)
         Assert.Contains("Sicuro di voler Cancellare il docente <b>BIANCHI LUCA", FinestreAnagrafiche.Messaggi(0))
@@ -162,6 +168,23 @@ Public Class AnagraficheTests
     Private Shared Function Elenco(ByVal g As CALRIRIA.GRIGLIA.uc.ucGriglia, ByVal ParamArray colonne() As String) As String
         Return String.Join("|", Enumerable.Range(0, g.GetRowCount).Select(Function(i) String.Join("/", colonne.Select(Function(c) g.GetCellValue(i, c)))).OrderBy(Function(x) x))
     End Function
+
+    ''' <summary>
+    ''' A click on a tab's header where the form shows it: the control under that point (a header of the
+    ''' tab strip, when the strip is laid out and drawn) is clicked.
+    ''' </summary>
+    Private Shared Sub Intestazione(ByVal f As Form, ByVal scheda As String)
+        Dim testo = Tutti(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = scheda)
+        Dim punto = testo.PointToScreen(New Drawing.Point(testo.Width \ 2, testo.Height \ 2))
+        Dim sotto As Control = f
+        Dim figlio As Control = f.GetChildAtPoint(f.PointToClient(punto), GetChildAtPointSkip.Invisible)
+        While figlio IsNot Nothing
+            sotto = figlio
+            figlio = sotto.GetChildAtPoint(sotto.PointToClient(punto), GetChildAtPointSkip.Invisible)
+        End While
+        DirectCast(sotto, Button).PerformClick()
+        Attendi()
+    End Sub
 
     ''' <summary>A toolbar item (DotNetBar ButtonItem) of a form by its designer name.</summary>
     Private Shared Function Voce(ByVal f As Form, ByVal nome As String) As DevComponents.DotNetBar.ButtonItem
@@ -421,14 +444,22 @@ Public Class AnagraficheTests
             Esegui(remoto, "DELETE FROM Sezioni WHERE IdSezAlnerel = 9907")
         End Try
     End Sub
-    ''' <summary>Frm_Anagrafica_SubAgente_Add: without a surname the sub-agent is refused (the alarm names it) and nothing is saved.</summary>
+    ''' <summary>
+    ''' Frm_Anagrafica_SubAgente_Add: without a surname the sub-agent is refused (the alarm names it) and
+    ''' nothing is saved. The register's column template is not there yet: it opens fetching it over FTP
+    ''' (FrmDownLoadXmlFile, which hides itself) and then still answers.
+    ''' </summary>
     <Fact>
     Public Sub SubAgenti_SenzaCognome_Rifiutato()
         Const db As String = "dbObtaFen_t09_subagenti2"
         Prepara(db, Anno, 908)
         PreparaScuolaEMaterie(db)
-        ModelloGriglia("GrigliaSubAgenti2", "Cognome")
-        Dim aperto As Boolean
+        Dim modello As String = Cartella & "\XmlFile\Grid\SubAgenti\ConfigSubAgenti3.xml"
+        System.IO.File.Delete(modello)
+        Imposta("ModuleFileGrid", "GrigliaSubAgenti2", modello)
+        Imposta("ModuloDirectory", "XMLGridDirectory", Cartella & "\XMLFILE\Grid_")
+        Imposta("CalririaFTP", "ServerFtp", "127.0.0.1:" & If(Environment.GetEnvironmentVariable("FTP_PORT"), "2121"))
+        Dim aperto As Boolean, attivo As Boolean
         FinestreAnagrafiche.Quando("Frm_Anagrafica_SubAgente_Add",
             Sub(f)
                 Controllo(f, "txt_Nome").Text = "Sara"
@@ -440,9 +471,12 @@ Public Class AnagraficheTests
                                        Using f As New Frm_Anagrafica_SubAgenti
                                            f.Show()
                                            Attendi()
+                                           attivo = f.Enabled
                                            Voce(f, "Tadd").RaiseClick()
                                        End Using
                                    End Sub)
+        Assert.True(System.IO.File.Exists(modello))
+        Assert.True(attivo)
         Assert.True(aperto)
         Assert.Equal({"<font color='DARKRED'><p>Cognome Obbligatorio</p></font>"}, FinestreAnagrafiche.Messaggi)
         Assert.Equal(0, Leggi(db, "SELECT Id FROM AnagraficaSubAgente").Rows.Count)

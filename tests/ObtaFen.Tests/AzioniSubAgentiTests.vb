@@ -133,17 +133,21 @@ Public Class AzioniSubAgentiTests
         Assert.Equal("S", CStr(Valore(GetConnectionString, "SELECT PossessoAgenti FROM Adozioni WHERE IdAdozioni=1")))
     End Sub
 
-    ''' <summary>XfrmStampaProvvigioni: the commission panel saves the sub-agent's parameters.</summary>
+    ''' <summary>XfrmStampaProvvigioni, opened as frmInizio's ribbon opens it (an MDI child): the commission panel saves the sub-agent's parameters.</summary>
     <Fact>
     Public Sub StampaProvvigioni_SavesTheAgentsParameters()
         Try
-            Dim r = Apri(Function() Maschere.XfrmStampaProvvigioni,
-                         Sub(f)
-                             f.cmbAgente.SelectedValue = 2
-                             f.cmbEditore1.SelectedIndex = 1
-                             f.numProvvigioneEE.Value = 7
-                             f.btnStampa.PerformClick()
-                         End Sub)
+            FormRunner.Esegui(Sub(x)
+                                  Using m As New frmInizio
+                                      m.Show()
+                                      Chiama(m, "btnPannelloProv_ItemClick")
+                                      Dim f = Maschere.XfrmStampaProvvigioni
+                                      f.cmbAgente.SelectedValue = 2
+                                      f.cmbEditore1.SelectedIndex = 1
+                                      f.numProvvigioneEE.Value = 7
+                                      f.btnStampa.PerformClick()
+                                  End Using
+                              End Sub)
             Assert.Equal(7D, CDec(Valore(GetConnectionString, "SELECT MAX(ProvvigioneEE) FROM Parametri_Provvigioni WHERE IdAgente=2")))
         Finally
             ' The statistics print of the sub-agent reads these parameters: they go with the test.
