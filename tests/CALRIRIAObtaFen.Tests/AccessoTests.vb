@@ -23,7 +23,7 @@ Public Class AccessoTests
 
     ''' <summary>
     ''' The right password and no licence for the year: the start ends at the registration form
-    ''' (Frm_registrazione); the test stops it there, before the program ends.
+    ''' (Frm_registrazione); the test stops the login after it, before the program's End.
     ''' </summary>
     <Fact>
     Public Sub ChiamaAccesso_SenzaLicenza_FinisceAllaRegistrazione()
@@ -36,7 +36,7 @@ Public Class AccessoTests
         Inherits Exception
     End Class
 
-    ''' <summary>The splash's login with the agent's password; the registration form, when it opens, stops it.</summary>
+    ''' <summary>The splash's login with the agent's password; when the registration form opens, the login stops after it.</summary>
     Private Function Accedi(ByVal iPassword As String) As (Esito As Object, Messaggio As String, IdLogin As Integer, Registrazione As Boolean)
         Dim anno As Integer = Now.Year
         Dim cartella As String = Path.Combine(Path.GetTempPath(), "obtafen-test-" & Guid.NewGuid().ToString("N"))
@@ -56,12 +56,19 @@ Public Class AccessoTests
             CALRIRIA.STRUTTURE.Utente.UtenteConnesso.IdLogin = -1
             SuThreadSTA(Sub()
                             Using f As New CALRIRIA.ObtaFen.Frm_Splash, t As New System.Windows.Forms.Timer With {.Interval = 100}
+                                ' The registration form is closed as a user would; the splash then stays
+                                ' open, and its own disposal right after, before the program's End, stops the login.
                                 AddHandler t.Tick, Sub()
-                                                       If Application.OpenForms.OfType(Of CALRIRIA.ObtaFen.Frm_registrazione)().Any(Function(x) x.Visible) Then
+                                                       For Each x In Application.OpenForms.OfType(Of CALRIRIA.ObtaFen.Frm_registrazione)().Where(Function(r) r.Visible).ToList()
                                                            registrazione = True
-                                                           Throw New FermataAllaRegistrazione()
-                                                       End If
+                                                           x.Close()
+                                                       Next
                                                    End Sub
+                                Dim fermato As Boolean = False
+                                AddHandler f.FormClosing, Sub(s, e) e.Cancel = registrazione AndAlso Not fermato
+                                AddHandler f.Disposed, Sub()
+                                                           If registrazione AndAlso Not fermato Then fermato = True : Throw New FermataAllaRegistrazione()
+                                                       End Sub
                                 t.Start()
                                 Controllo(f, "Text_AnnoSociale").Text = anno.ToString
                                 Controllo(f, "txt_login").Text = Utente
@@ -69,7 +76,6 @@ Public Class AccessoTests
                                 Try
                                     esito = GetType(CALRIRIA.ObtaFen.Frm_Splash).GetMethod("ChiamaAccesso", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {True})
                                 Catch ex As TargetInvocationException When TypeOf ex.InnerException Is FermataAllaRegistrazione
-                                    Application.OpenForms.OfType(Of CALRIRIA.ObtaFen.Frm_registrazione)().ToList().ForEach(Sub(x) x.Dispose())
                                 End Try
                                 messaggio = Controllo(f, "labelErrorAccesso").Text
                             End Using
