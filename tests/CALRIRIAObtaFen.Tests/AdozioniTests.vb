@@ -357,16 +357,6 @@ Public Class AdozioniTests
         forms.GetType().GetProperty("MdiForm").SetValue(forms, Nothing)
     End Sub
 
-    ''' <summary>Lets the forms work (timers, Shown) until the condition holds; fails after 60 s.</summary>
-    Private Shared Sub Attendi(ByVal iCondizione As Func(Of Boolean))
-        Dim fine As DateTime = Now.AddSeconds(60)
-        Do Until iCondizione()
-            If Now > fine Then Throw New TimeoutException("the forms did not get there")
-            Application.DoEvents()
-            Thread.Sleep(20)
-        Loop
-    End Sub
-
     Private Shared Function Griglia(ByVal f As Form, ByVal iNome As String) As EvteRio.Windows.iGridLib.iGrid
         Return CType(Controllo(f, iNome), EvteRio.Windows.iGridLib.iGrid)
     End Function

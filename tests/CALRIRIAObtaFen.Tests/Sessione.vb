@@ -91,6 +91,17 @@ Friend Module Sessione
         Next
     End Sub
 
+    ''' <summary>Lets the forms work (timers, workers, Shown) until the condition holds, then a little more; fails after 60 s.</summary>
+    Friend Sub Attendi(ByVal iCondizione As Func(Of Boolean))
+        Dim fine As DateTime = Now.AddSeconds(60)
+        Do Until iCondizione()
+            If Now > fine Then Throw New TimeoutException("the forms did not get there")
+            Application.DoEvents()
+            Thread.Sleep(20)
+        Loop
+        Attendi(10)
+    End Sub
+
     ''' <summary>A control's controls, and theirs, depth first.</summary>
     Friend Iterator Function Tutti(ByVal c As Control) As IEnumerable(Of Control)
         For Each x As Control In c.Controls

@@ -513,20 +513,6 @@ Public Class StrumentiTests
         Return Leggi(iDb, iSql, iParametri).Rows.Cast(Of DataRow).Select(Function(x) String.Join(" ", x.ItemArray.Select(Function(v) CStr(v).Trim))).ToArray
     End Function
 
-    ''' <summary>Lets the forms work (timers, workers, Shown) until the condition holds; fails after 60 s.</summary>
-    Private Shared Sub Attendi(ByVal iCondizione As Func(Of Boolean))
-        Dim fine As DateTime = Now.AddSeconds(60)
-        Do Until iCondizione()
-            If Now > fine Then Throw New TimeoutException("the forms did not get there")
-            Application.DoEvents()
-            Thread.Sleep(20)
-        Loop
-        For i As Integer = 1 To 10
-            Application.DoEvents()
-            Thread.Sleep(10)
-        Next
-    End Sub
-
     ''' <summary>
     ''' The program's connection settings (XmlFile\Config.Xml, as an installation has them) naming the
     ''' SQL Server stand-in and the year's database iCatalogo (xxxx is the year), in iCartella.
