@@ -28,7 +28,11 @@ sealed class AdozioniService
             "Disciplina, CodProdotto, AnnoAdo, Tipologia, CodTet, PossessoAgenti"),
         new("iGenAdozioni", "SOSTITUZIONE", "TBL_Report_A_SOSTITUZIONE"),
         new("iGenAdozioni", "TMPSOSTITUZIONE", "tmpSostituzione"),
-        new("iGenAgenzieAlnerel", "AGENZIEANARPE", "AgenzieAlnerel"),
+        // The remote AgenzieAlnerel also holds EmailPec and CodiceSDI; the local one ends at FlagDistretti.
+        new("iGenAgenzieAlnerel", "AGENZIEANARPE", "AgenzieAlnerel", Cols: "IdAgenziaAlnerel, IdSezione, Data, DisPro, Codice, CodAgg, " +
+            "CodCli, RagSoc, Indirizzo, Cap, IdComune, IdProvincia, IdRegione, Piva, Telefono, Telefono2, Fax, Email, Sito, Note, " +
+            "Flag_dg, FlagSta, Adoz, ggAper, OraAper, Memo1, MemoPro, Esport, Controllo, ContEsport, TipoExportScuola, " +
+            "ContEsportTrend, FlagDistretti"),
         new("iGenagenzieProvince", "AGENZIEPROVINCE", "AgenzieProvince", PerAgenzia: true),
         new("iGenCombinazioni", "COMBINAZIONI", "CombinazioniTipoSprSpe"),
         new("iGenProvince", "PROVINCE", "Province"),

@@ -28,6 +28,10 @@ Public Class AdozioniTests
         Try
             TogliDatiRemoti()
             Semina("dbServiziEditoriali", True)
+            ' Two agencies (the remote table has two more columns, EmailPec and CodiceSDI).
+            For Each id As Integer In {9101, 9102}
+                Esegui("dbServiziEditoriali", "INSERT INTO AgenzieAlnerel (IdAgenziaAlnerel, RagSoc, FlagDistretti, EmailPec, CodiceSDI) VALUES (@a, 'Agenzia di prova', 1, 'pec@prova.example', 'SDI1')", "@a", id)
+            Next
             Dim messaggi As New List(Of String)
             Dim scuole As New List(Of String), classi As New List(Of String), libri As New List(Of String)
             SuThreadSTA(Sub()
@@ -56,6 +60,7 @@ Public Class AdozioniTests
             ' Both classes' adoptions, their last columns in place (the remote table has one more, Cod_Tet).
             Dim locali As DataTable = Leggi("dbObtaFen_t10sync", "SELECT CodTet, PossessoAgenti FROM Adozioni WHERE CodScuola = @s", "@s", Scuola)
             Assert.Equal({"C1 N", "C1 N"}, locali.Rows.Cast(Of DataRow).Select(Function(x) x(0).ToString & " " & x(1).ToString).ToArray)
+            Assert.Equal({"9101 1", "9102 1"}, Leggi("dbObtaFen_t10sync", "SELECT IdAgenziaAlnerel, FlagDistretti FROM AgenzieAlnerel WHERE IdAgenziaAlnerel IN (9101, 9102) ORDER BY 1").AsEnumerable.Select(Function(x) x(0).ToString & " " & x(1).ToString).ToArray)
             Assert.Equal({Scuola}, scuole.ToArray)
             Assert.Equal({"1", "2"}, classi.OrderBy(Function(c) c).ToArray)
             Assert.Equal({Isbn}, libri.ToArray)
@@ -328,6 +333,7 @@ Public Class AdozioniTests
         Esegui(r, "DELETE FROM Materie WHERE COD = 91")
         Esegui(r, "DELETE FROM Protocollo WHERE CodScuola = @s", "@s", Scuola)
         Esegui(r, "DELETE FROM AgenzieProvince WHERE IdAgenzia = @a", "@a", Agenzia)
+        Esegui(r, "DELETE FROM AgenzieAlnerel WHERE IdAgenziaAlnerel IN (9101, 9102)")
     End Sub
 
     ''' <summary>
