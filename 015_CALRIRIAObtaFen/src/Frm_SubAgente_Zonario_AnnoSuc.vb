@@ -281,7 +281,7 @@ Public Class Frm_SubAgente_Zonario_AnnoSuc
             Try : TotClasiEE = CInt(_DtZonarioAgente_Cl1.Compute("Sum (Nclassi1)", " Tiposcuola='EE'")) : Catch ex As Exception : End Try
             Try : TotInsEE = CInt(_DtZonarioAgente_Cl1.Compute("Sum (NAlunni)", " Tiposcuola='EE'")) : Catch ex As Exception : End Try
             Try : TotClasiEE_cl3 = CInt(_DtZonarioAgente_Cl3.Compute("Sum (Nclassi3)", " Tiposcuola='EE'")) : Catch ex As Exception : End Try
-            Try : TotInsEE_cl3 = CInt(_DtZonarioAgente_Cl3.Compute("Sum (NAlunn3)", " Tiposcuola='EE'")) : Catch ex As Exception : End Try
+            Try : TotInsEE_cl3 = CInt(_DtZonarioAgente_Cl3.Compute("Sum (NAlunni)", " Tiposcuola='EE'")) : Catch ex As Exception : End Try
             Try : TotClasiMM = CInt(_DtZonarioAgente_Cl1.Compute("Sum (Nclassi1)", " Tiposcuola='MM'")) : Catch ex As Exception : End Try
             Try : TotInsMM = CInt(_DtZonarioAgente_Cl1.Compute("Sum (NAlunni)", " Tiposcuola='MM'")) : Catch ex As Exception : End Try
             Try : TotClasiSU = CInt(_DtZonarioAgente_Cl1.Compute("Sum (Nclassi1)", "not TipoScuola in ('EE','MM')")) : Catch ex As Exception : End Try
@@ -479,7 +479,7 @@ Public Class Frm_SubAgente_Zonario_AnnoSuc
             End Try
             Try
                 TotaleClassiEE_3 = CInt(_DtZonarioAgente_Cl3.Compute("Sum (Nclassi3)", " Tiposcuola='EE'"))
-                TotaleAlunniEE_3 = CInt(_DtZonarioAgente_Cl3.Compute("Sum (NAlunn3)", " Tiposcuola='EE'"))
+                TotaleAlunniEE_3 = CInt(_DtZonarioAgente_Cl3.Compute("Sum (NAlunni)", " Tiposcuola='EE'"))
             Catch ex As Exception
             End Try
             Try
@@ -632,7 +632,7 @@ Public Class Frm_SubAgente_Zonario_AnnoSuc
                 Try : TotaleClassiEE_1 = CInt(DtSubAgenti(ContSubAgenzie - 1).Compute("Sum (Nclassi1)", " Tiposcuola='EE'")) : Catch ex As Exception : End Try
                 Try : TotaleAlunniEE_1 = CInt(DtSubAgenti(ContSubAgenzie - 1).Compute("Sum (NAlunni)", " Tiposcuola='EE'")) : Catch ex As Exception : End Try
                 Try : TotaleClassiEE_3 = CInt(DtSubAgenti_cl3(ContSubAgenzie - 1).Compute("Sum (Nclassi3)", " Tiposcuola='EE'")) : Catch ex As Exception : End Try
-                Try : TotaleAlunniEE_3 = CInt(DtSubAgenti_cl3(ContSubAgenzie - 1).Compute("Sum (NAlunn3)", " Tiposcuola='EE'")) : Catch ex As Exception : End Try
+                Try : TotaleAlunniEE_3 = CInt(DtSubAgenti_cl3(ContSubAgenzie - 1).Compute("Sum (NAlunni)", " Tiposcuola='EE'")) : Catch ex As Exception : End Try
                 Try : TotaleClassiMM_1 = CInt(DtSubAgenti(ContSubAgenzie - 1).Compute("Sum (Nclassi1)", " Tiposcuola='MM'")) : Catch ex As Exception : End Try
                 Try : TotaleAlunniMM_1 = CInt(DtSubAgenti(ContSubAgenzie - 1).Compute("Sum (NAlunni)", " Tiposcuola='MM'")) : Catch ex As Exception : End Try
                 Try : TotaleClassiSU_1 = CInt(DtSubAgenti(ContSubAgenzie - 1).Compute("Sum (Nclassi1)", "not TipoScuola in ('EE','MM')")) : Catch ex As Exception : End Try

@@ -369,7 +369,7 @@ Partial Public Class Frm_SubAgente_Zonario_v2
                     End Try
                     Try
                         TotaleClassiEE_3 = CInt(dtCL3(iSubA - 1).Compute("Sum (Nclassi3)", " Tiposcuola='EE'"))
-                        TotaleAlunniEE_3 = CInt(dtCL3(iSubA - 1).Compute("Sum (NAlunn3)", " Tiposcuola='EE'"))
+                        TotaleAlunniEE_3 = CInt(dtCL3(iSubA - 1).Compute("Sum (NAlunni)", " Tiposcuola='EE'"))
                     Catch ex1 As Exception
 
                     End Try

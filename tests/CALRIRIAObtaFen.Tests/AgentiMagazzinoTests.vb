@@ -11,7 +11,7 @@ Public Class AgentiMagazzinoTests
     Const Anno As Integer = 2034
     Const IdAgente As Integer = 1201
 
-    ''' <summary>Province, town, two primary schools (and their seats) with their first classes, one sub-agent.</summary>
+    ''' <summary>Province, town, two primary schools (and their seats) with their first classes and a third one, one sub-agent.</summary>
     Private Shared Sub Archivio(ByVal iDb As String)
         Sessione.Prepara(iDb, Anno, 1201, "RM")
         Esegui(iDb, "INSERT INTO Regioni (IDRegione, Regione) VALUES (12, 'Lazio')")
@@ -23,7 +23,7 @@ Public Class AgentiMagazzinoTests
         Esegui(iDb, "INSERT INTO SediScolastiche (CodSede, NomeSede, IdComune, IdProvincia, TipoScuola, ScuolaStatale) VALUES " &
                "('RMEE000011', 'Garibaldi', 5801, 58, 'EE', 1), ('RMEE000022', 'Mazzini', 5801, 58, 'EE', 1)")
         Esegui(iDb, "INSERT INTO MappaScuola (CodScuola, TipoScuola, Sezione, Classe, Alunni) VALUES " &
-               "('RMEE000011', 'EE', 'A', '1', 20), ('RMEE000011', 'EE', 'B', '1', 18), ('RMEE000022', 'EE', 'A', '1', 25)")
+               "('RMEE000011', 'EE', 'A', '1', 20), ('RMEE000011', 'EE', 'B', '1', 18), ('RMEE000022', 'EE', 'A', '1', 25), ('RMEE000011', 'EE', 'A', '3', 14)")
         Esegui(iDb, "INSERT INTO AnagraficaSubAgente (Id, Cognome, Nome, isDeleted) VALUES (@id, 'Rossi', 'Mario', 0)", "@id", IdAgente)
     End Sub
 
@@ -51,8 +51,8 @@ Public Class AgentiMagazzinoTests
     ''' <summary>
     ''' The zones of this year: in Frm_SubAgente_Zonario_v2 the sub-agent is chosen, a school is
     ''' picked among those to assign and added; his zone grid shows it, ZonaAgenti holds it, his zone's
-    ''' print lists it and the start-of-cycle print (Frm_StampaSubAgente_InizioCiclo) counts its classes
-    ''' and pupils.
+    ''' print lists it, the start-of-cycle print (Frm_StampaSubAgente_InizioCiclo) counts its classes
+    ''' and pupils and the print of all sub-agents its third-year pupils.
     ''' </summary>
     <Fact>
     Public Sub UnaScuolaAssegnataEntraNelloZonarioENellaStampaInizioCiclo()
@@ -81,6 +81,7 @@ Public Class AgentiMagazzinoTests
                          zona = Enumerable.Range(0, zonario.GetRowCount).Select(Function(i) zonario.GetCellValue(i, "codice").ToString).ToArray
                          Campo(Of Button)(f, "CmStampElenco_Agente").PerformClick()
                          Campo(Of Button)(f, "cmdStampaInizioCiclo").PerformClick()
+                         Campo(Of Button)(f, "CmStampElenco_Tutti").PerformClick()
                      End Using
                  End Sub)
         Assert.Empty(d.Messaggi)
@@ -88,9 +89,10 @@ Public Class AgentiMagazzinoTests
         Assert.Equal({"RMEE000011"}, zona)
         Assert.Equal(1, Leggi(Db, "SELECT * FROM ZonaAgenti WHERE IdSubAgente = @id AND CodMeccanografico = 'RMEE000011'", "@id", IdAgente).Rows.Count)
         ' His zone's print lists the school; the start-of-cycle print counts its two first classes and their 38 pupils.
-        Assert.Equal(2, d.Anteprime.Count)
+        Assert.Equal(3, d.Anteprime.Count)
         Assert.Equal({"Rossi Mario", "Scuola Garibaldi"}, {Valore(d.Anteprime(0), "Agente"), Valore(d.Anteprime(0), "NomeScuola")})
         Assert.Equal({"Rossi Mario", "Elementari Classi 1", "2", "38"}, {"Agente", "EtichettaTotale", "TotaleClassi", "TotaleAlunni"}.Select(Function(c) Valore(d.Anteprime(1), c)).ToArray)
+        Assert.Equal({"Rossi Mario", "14"}, {Valore(d.Anteprime(2), "Agente"), Valore(d.Anteprime(2), "TotaleAlunniEE_3")})
     End Sub
 
     ''' <summary>
@@ -133,7 +135,7 @@ Public Class AgentiMagazzinoTests
     ''' <summary>
     ''' Next year's zones: the main window's command (BI_SUBAGENTE_PopolaAnnosuccessivo), confirmed,
     ''' replaces ZonaAgenti_AnnoNuovo with this year's zones, and Frm_SubAgente_Zonario_AnnoSuc shows
-    ''' the sub-agent's school among next year's zone.
+    ''' the sub-agent's school among next year's zone, with its totals, also in his print and in that of all.
     ''' </summary>
     <Fact>
     Public Sub LoZonarioDellAnnoSuccessivoSiRiempieDaQuelloDiQuestAnno()
@@ -154,7 +156,9 @@ Public Class AgentiMagazzinoTests
                          ScegliSubAgente(f, "Rossi")
                          Dim zonario = Campo(Of EvteRio.Windows.iGridLib.iGrid)(f, "IGrid_zonario")
                          zona = Enumerable.Range(0, zonario.Rows.Count).Select(Function(i) zonario.Cells(i, "codice").Value.ToString).ToArray
-                         totali = {Campo(Of Control)(f, "tot_Classi1EE").Text, Campo(Of Control)(f, "tot_alunni1EE").Text, CStr(zonario.Footer.Cells(1, 0).Value)}
+                         totali = {Campo(Of Control)(f, "tot_Classi1EE").Text, Campo(Of Control)(f, "tot_alunni1EE").Text, CStr(zonario.Footer.Cells(1, 0).Value), Campo(Of Control)(f, "tot_alunni3EE").Text}
+                         Campo(Of Button)(f, "CmStampElenco_Agente").PerformClick()
+                         Campo(Of Button)(f, "CmStampElenco_Tutti").PerformClick()
                      End Using
                  End Sub)
         ' The question (it wipes next year's assignments) confirmed, then the end of the copy.
@@ -163,8 +167,9 @@ Public Class AgentiMagazzinoTests
         Assert.Contains("Operazione Terminata con successo", d.Messaggi(1))
         Assert.Equal({"RMEE000011"}, Leggi(Db, "SELECT CodMeccanografico FROM ZonaAgenti_AnnoNuovo WHERE IdSubAgente = @id", "@id", IdAgente).AsEnumerable.Select(Function(r) r(0).ToString).ToArray)
         Assert.Equal({"RMEE000011"}, zona)
-        ' Its totals: the school's two first classes, their 38 pupils, one school.
-        Assert.Equal({"2", "38", "1"}, totali)
+        ' Its totals: the school's two first classes, their 38 pupils, one school, 14 third-year pupils.
+        Assert.Equal({"2", "38", "1", "14"}, totali)
+        Assert.Equal({"14", "14"}, d.Anteprime.Select(Function(a) Valore(a, "TotaleAlunniEE_3")).ToArray)
     End Sub
 
     ''' <summary>
