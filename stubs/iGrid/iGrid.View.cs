@@ -851,7 +851,7 @@ namespace EvteRio.Windows.iGridLib
                 if (row != null && row.Type != iGRowType.Normal) SetExpanded(row, !row.Expanded);
                 return;
             }
-            if (cell.Row.Type == iGRowType.Normal && EffectiveType(cell) == iGCellType.Text && EffectiveDropDown(cell) == null) StartEdit(cell, '\0');
+            if (fCurCell.Row == cell.Row && fCurCell.Col == cell.Col && EffectiveType(cell) == iGCellType.Text && EffectiveDropDown(cell) == null) StartEdit(cell, '\0');
         }
 
         protected override void OnMouseWheel(MouseEventArgs e)
