@@ -217,7 +217,8 @@ Public Class AnagraficheTests
     ''' <summary>
     ''' School sites (BI_ARCBASE_SEDISCOLATICHE): Frm_ArchiviBase_SediScolastiche lists the schools of
     ''' the agency's province; "Modifica" on one opens Frm_Modifica_SediScolastiche, whose save reaches
-    ''' the database and the list; in the teachers' tab of the school "Nuovo" enters a teacher there
+    ''' the database and the list, as does a double-click on another one, after which a click selects a
+    ''' row (with no search); in the teachers' tab of the school "Nuovo" enters a teacher there
     ''' (Frm_Anagrafica_Add); "Esci" closes the form. Its grids (UcGriglia) open on the layouts the
     ''' program's scripts put in a new database.
     ''' </summary>
@@ -229,7 +230,9 @@ Public Class AnagraficheTests
         Esegui(db, "INSERT INTO SediScolastiche (CodSede, NomeSede, Indirizzo, IdComune, IdProvincia, IdRegione, xSocio) VALUES ('RMEE00002', 'CD SENZA DOCENTI', 'VIA DUE', 5800, 58, 12, '')")
         Esegui(db, "INSERT INTO TBL_DOCENTE (Codice, Cognome, Nome, Denominazione, CodFis, CodiceGruppoMaterie, Materia, ISNote, xAlnerel, IdUtente) VALUES ('BIANCHI LUCAA1', 'BIANCHI', 'LUCA', 'BIANCHI LUCA', 'BNCLCU', 'A1', 'MATEMATICA', 0, 0, 1)")
         Esegui(db, "INSERT INTO TBL_DOCENTEMAPPA (Codice_Docenti, CodSede_Scuole, Istituto, codfis_docenti, isScuolaPrincipale) VALUES ('BIANCHI LUCAA1', 'RMIC00001', 'IC PROVA', 'BNCLCU', 1)")
-        Dim prima As String = "", dopo As String = "", docenti As String = "", chiuso As Boolean
+        Esegui(db, "INSERT INTO SediScolastiche (CodSede, NomeSede, Indirizzo, IdComune, IdProvincia, IdRegione, xSocio) VALUES ('RMIC00003', 'IC TRE', 'VIA TRE', 5800, 58, 12, '')")
+        Esegui(db, "INSERT INTO TBL_DOCENTEMAPPA (Codice_Docenti, CodSede_Scuole, Istituto, codfis_docenti, isScuolaPrincipale) VALUES ('BIANCHI LUCAA1', 'RMIC00003', 'IC TRE', 'BNCLCU', 0)")
+        Dim prima As String = "", dopo As String = "", doppio As String = "", selezionata As String = "", docenti As String = "", chiuso As Boolean
         FinestreAnagrafiche.Quando("Frm_Modifica_SediScolastiche",
             Sub(f)
                 Controllo(f, "txtTelefono1").Text = "06 123456"
@@ -253,7 +256,10 @@ Public Class AnagraficheTests
                                        Seleziona(g, "CodSede", "RMIC00001")
                                        Premi(Controllo(f, "uToolBar"), "cmdMod")
                                        dopo = Righe(g, "CodSede", "Telefono")
+                                       Seleziona(g, "CodSede", "RMIC00003", True)
                                        Seleziona(g, "CodSede", "RMIC00001")
+                                       doppio = Righe(g, "CodSede", "Telefono")
+                                       selezionata = g.GetRigaSelezionata.Cells("CodSede").Value.ToString
                                        DirectCast(Controllo(f, "Tab_AltriDAti"), DevComponents.DotNetBar.SuperTabControl).SelectedTabIndex = 1
                                        Attendi()
                                        Dim d = DirectCast(Controllo(f, "uGrigliaDocenti"), UcGriglia)
@@ -267,8 +273,10 @@ Public Class AnagraficheTests
                                        Premi(Controllo(f, "uToolBar"), "CMDeSCI")
                                        chiuso = f.IsDisposed
                                    End Sub)
-        Assert.Equal("RMIC00001/", prima)
-        Assert.Equal("RMIC00001/06 123456", dopo)
+        Assert.Equal("RMIC00001/|RMIC00003/", prima)
+        Assert.Equal("RMIC00001/06 123456|RMIC00003/", dopo)
+        Assert.Equal("RMIC00001/06 123456|RMIC00003/06 123456", doppio)
+        Assert.Equal("RMIC00001", selezionata)
         Assert.Equal("BIANCHI LUCA|VERDI UGO", docenti)
         Assert.True(chiuso)
         Assert.Equal("06 123456", Leggi(db, "SELECT Telefono FROM SediScolastiche WHERE CodSede = 'RMIC00001'").Rows(0)(0))
@@ -282,11 +290,16 @@ Public Class AnagraficheTests
         Return String.Join("|", dw.Cast(Of DataRowView)().Select(Function(r) String.Join("/", colonne.Select(Function(c) r(c).ToString))).OrderBy(Function(x) x))
     End Function
 
-    ''' <summary>Selects the row of a UcGriglia whose column holds the value, as a click on it does.</summary>
-    Private Shared Sub Seleziona(ByVal g As UcGriglia, ByVal colonna As String, ByVal valore As String)
+    ''' <summary>
+    ''' Clicks (or double-clicks) the row of a UcGriglia whose column holds the value: the grid gets the
+    ''' mouse's messages at the middle of that cell.
+    ''' </summary>
+    Private Shared Sub Seleziona(ByVal g As UcGriglia, ByVal colonna As String, ByVal valore As String, Optional ByVal doppio As Boolean = False)
         Dim griglia = DirectCast(g.GetType().GetProperty("DgvOggetto", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(g), EvteRio.Windows.iGridLib.iGrid)
-        For Each r As EvteRio.Windows.iGridLib.iGRow In griglia.Rows
-            r.Selected = r.Index > 0 AndAlso String.Equals(CStr(r.Cells(colonna).Value & ""), valore)
+        Dim b = griglia.Rows.Cast(Of EvteRio.Windows.iGridLib.iGRow)().First(Function(r) r.Index > 0 AndAlso String.Equals(CStr(r.Cells(colonna).Value & ""), valore)).Cells(colonna).Bounds
+        Dim punto As New IntPtr((b.Top + b.Height \ 2) << 16 Or (b.Left + b.Width \ 2))
+        For Each m In If(doppio, {&H201, &H202, &H203, &H202}, {&H201, &H202})
+            GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(griglia, {Message.Create(griglia.Handle, m, New IntPtr(If(m = &H202, 0, 1)), punto)})
         Next
         Attendi(5)
     End Sub
