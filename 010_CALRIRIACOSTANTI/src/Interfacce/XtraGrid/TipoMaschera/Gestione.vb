@@ -69,7 +69,7 @@ Public Enum Gestione
     NonDefinito
     SOLO_VISUALIZZAZIONE
     Scuole
-    Selezione
+    Selezione = Scuole
     SubAgenti
     VisualizzaAdozioniClosed
     asyncAgentiConteggi
