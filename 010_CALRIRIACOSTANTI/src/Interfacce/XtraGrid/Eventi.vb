@@ -20,7 +20,7 @@ Public Enum Eventi
     SETVISIBLEGRID
     CellClick
     CellDoubleclick
-    RigaSelezionataDifferente
+    RigaSelezionataDifferente = CellClick
     ccEventoDoppioClick
     ccEventoFocusSuRigaGrigliaCambiato
     ccEventoRichiestaSalva
