@@ -517,8 +517,8 @@ namespace DevExpress.XtraEditors
 
     /// <summary>
     /// A drop-down list on Properties.DataSource; EditValue is the ValueMember of the row picked and
-    /// Text its DisplayMember. The row for a value is found in the data source itself, so the value
-    /// holds also before the control is shown.
+    /// Text its DisplayMember (an assignment to Text is not in effect). The row for a value is found in
+    /// the data source itself, so the value holds also before the control is shown.
     /// </summary>
     public class LookUpEditBase : ComboBox, ISupportInitialize
     {
@@ -593,14 +593,7 @@ namespace DevExpress.XtraEditors
                 if (CustomDisplayText != null) { var e = new CustomDisplayTextEventArgs(_editValue, t); CustomDisplayText(this, e); t = e.DisplayText; }
                 return t ?? "";
             }
-            set
-            {
-                if (string.IsNullOrEmpty(value)) { EditValue = null; return; }
-                var rows = _properties.Rows;
-                if (rows == null) return;
-                foreach (var r in rows)
-                    if (Convert.ToString(RepositoryItemLookUpEditBase.Field(r, _properties.DisplayMember)) == value) { EditValue = RepositoryItemLookUpEditBase.Field(r, _properties.ValueMember); return; }
-            }
+            set { }
         }
         /// <summary>The data-source row of EditValue (a DataRowView for tables), or null.</summary>
         public object GetSelectedDataRow() => EditorKeys.IsNull(_editValue) ? null : _properties.GetRowByKeyValue(_editValue);

@@ -191,27 +191,31 @@ Public Class AnagraficheTests
     Private Shared Function Voce(ByVal f As Form, ByVal nome As String) As DevComponents.DotNetBar.ButtonItem
         Return DirectCast(f.GetType().GetProperty(nome, BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.IgnoreCase).GetValue(f), DevComponents.DotNetBar.ButtonItem)
     End Function
-    ''' <summary>Frm_Anagrafica_Add: without a surname the teacher is refused (the alarm names it) and nothing is saved.</summary>
+    ''' <summary>
+    ''' Frm_Anagrafica_Docenti (no teacher yet): "Nuovo" and Salva on the empty form (the fiscal code
+    ''' question answered Yes): the alarm lists the missing fields, the form stays open, nothing is saved.
+    ''' </summary>
     <Fact>
-    Public Sub Docenti_SenzaCognome_Rifiutato()
+    Public Sub Docenti_NuovoVuoto_Rifiutato()
         Const db As String = "dbObtaFen_t09_docenti2"
         Prepara(db, Anno, 904)
         PreparaScuolaEMaterie(db)
         Dim aperto As Boolean
+        FinestreAnagrafiche.Quando("Frm_Anagrafica_Add",
+            Sub(f)
+                DirectCast(Controllo(f, "CmdSalva"), Button).PerformClick()
+                aperto = Not f.IsDisposed AndAlso f.Visible
+            End Sub)
         FinestreAnagrafiche.Esegui(Sub()
-                                       Dim f As New Frm_Anagrafica_Add()
-                                       f.Show()
-                                       Attendi()
-                                       Controllo(f, "SLE_Presidenza").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Presidenza"), "RMIC00001")
-                                       Controllo(f, "txtNome").Text = "Anna"
-                                       Controllo(f, "Text_CodiceFiscale").Text = "RSSNNA"
-                                       Controllo(f, "SLE_Cattedra").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Cattedra"), "A1")
-                                       DirectCast(Controllo(f, "CmdSalva"), Button).PerformClick()
-                                       aperto = Not f.IsDisposed AndAlso f.Visible
-                                       f.Dispose()
+                                       Using f As New Frm_Anagrafica_Docenti
+                                           f.Show()
+                                           Attendi()
+                                           Voce(f, "Tadd").RaiseClick()
+                                           Attendi()
+                                       End Using
                                    End Sub)
         Assert.True(aperto)
-        Assert.Contains(FinestreAnagrafiche.Messaggi, Function(m) m.Contains("<b>Cognome</b> Campo obbligatorio"))
+        Assert.Contains(FinestreAnagrafiche.Messaggi, Function(m) m.Contains("<p> <b>Cattedra</b> Campo obbligatorio</p><p> <b>Cognome</b> Campo obbligatorio</p><p> <b>Nome</b> Campo obbligatorio</p>"))
         Assert.Equal(0, Leggi(db, "SELECT Codice FROM TBL_DOCENTE").Rows.Count)
     End Sub
     ''' <summary>
