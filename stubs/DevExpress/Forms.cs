@@ -70,7 +70,8 @@ namespace DevExpress.XtraSplashScreen
 
     /// <summary>
     /// Shows one splash or wait form (the type given) without blocking and closes it. The form is
-    /// created on the calling thread and shown modeless, so the caller's work goes on.
+    /// created on the calling thread and shown modeless, so the caller's work goes on. A manager made
+    /// for a parent is a component of it: disposed with it, it closes its form.
     /// </summary>
     public class SplashScreenManager : Component
     {
@@ -80,7 +81,11 @@ namespace DevExpress.XtraSplashScreen
 
         public SplashScreenManager() { }
         public SplashScreenManager(IContainer container) { container?.Add(this); }
-        public SplashScreenManager(ContainerControl parent, Type splashFormType, bool useFadeIn, bool useFadeOut) { _parent = parent; _formType = splashFormType; }
+        public SplashScreenManager(ContainerControl parent, Type splashFormType, bool useFadeIn, bool useFadeOut)
+        {
+            _parent = parent; _formType = splashFormType;
+            if (parent != null) parent.Disposed += (s, e) => Dispose();
+        }
         public SplashScreenManager(ContainerControl parent, Type splashFormType, bool useFadeIn, bool useFadeOut, Type typeOfParent) : this(parent, splashFormType, useFadeIn, useFadeOut) { }
         public SplashScreenManager(Form parentForm, Type splashFormType, bool useFadeIn, bool useFadeOut, bool allowGlowEffect) : this((ContainerControl)parentForm, splashFormType, useFadeIn, useFadeOut) { }
 
