@@ -82,8 +82,8 @@ namespace DevComponents.DotNetBar
     }
 
     /// <summary>
-    /// DotNetBar's text markup: &lt;b&gt;, &lt;i&gt;, &lt;u&gt;, &lt;font color=".."&gt; and &lt;br/&gt;
-    /// (a new line); other tags are left out of the text.
+    /// DotNetBar's text markup: &lt;b&gt;, &lt;i&gt;, &lt;u&gt;, &lt;font color=".."&gt;, &lt;br/&gt;
+    /// (a new line) and &lt;p&gt; (a paragraph, on lines of its own); other tags are left out of the text.
     /// </summary>
     internal static class TextMarkup
     {
@@ -101,7 +101,7 @@ namespace DevComponents.DotNetBar
             var style = FontStyle.Regular;
             var colors = new Stack<Color>();
             colors.Push(fore);
-            int at = 0;
+            int at = 0, paragraphEnd = -1;
             foreach (Match m in Tag.Matches(text))
             {
                 if (m.Index > at) runs.Add(new Run { Text = WebUtility.HtmlDecode(text.Substring(at, m.Index - at)), Style = style, Color = colors.Peek() });
@@ -110,6 +110,7 @@ namespace DevComponents.DotNetBar
                 switch (m.Groups[2].Value.ToLowerInvariant())
                 {
                     case "br": runs.Add(new Run()); break;
+                    case "p": if (LineHasText(runs)) { runs.Add(new Run()); paragraphEnd = runs.Count; } break;
                     case "b": style = closing ? style & ~FontStyle.Bold : style | FontStyle.Bold; break;
                     case "i": style = closing ? style & ~FontStyle.Italic : style | FontStyle.Italic; break;
                     case "u": style = closing ? style & ~FontStyle.Underline : style | FontStyle.Underline; break;
@@ -120,7 +121,16 @@ namespace DevComponents.DotNetBar
                 }
             }
             if (at < text.Length) runs.Add(new Run { Text = WebUtility.HtmlDecode(text.Substring(at)), Style = style, Color = colors.Peek() });
+            if (paragraphEnd == runs.Count) runs.RemoveAt(runs.Count - 1);
             return runs;
+        }
+
+        /// <summary>Whether the last line of the runs holds more than blanks.</summary>
+        private static bool LineHasText(List<Run> runs)
+        {
+            for (int i = runs.Count - 1; i >= 0 && runs[i].Text != null; i--)
+                if (runs[i].Text.Trim().Length > 0) return true;
+            return false;
         }
 
         private static Color ColorOf(Match m, Color otherwise)
@@ -199,14 +209,16 @@ namespace DevComponents.DotNetBar
         }
     }
 
-    /// <summary>A panel with a title bar whose button (or a click on the title) collapses and expands it.</summary>
+    /// <summary>
+    /// A panel with a title bar whose button (or a click on the title) collapses and expands it; it opens
+    /// to the width or height of ExpandedBounds: the designer's, then the bounds it had when last collapsed.
+    /// </summary>
     public class ExpandablePanel : Panel
     {
         private readonly Panel _title = new Panel { Dock = DockStyle.Top, Height = 26 };
         private readonly Label _titleLabel = new Label { Dock = DockStyle.Fill, TextAlign = ContentAlignment.MiddleLeft };
         private readonly Button _button = new Button { Dock = DockStyle.Right, Width = 26, Text = "-", FlatStyle = FlatStyle.Flat };
-        private bool _expanded = true;
-        private Size _expandedSize;
+        private bool _expanded = true, _hideControls;
         private eTitleButtonAlignment _buttonAlignment;
 
         public event EventHandler<ExpandedChangeEventArgs> ExpandedChanged;
@@ -224,7 +236,7 @@ namespace DevComponents.DotNetBar
         public string TitleText { get => _titleLabel.Text; set => _titleLabel.Text = value; }
         public int TitleHeight { get => _title.Height; set => _title.Height = value; }
         public eCollapseDirection CollapseDirection { get; set; }
-        public bool HideControlsWhenCollapsed { get; set; }
+        public bool HideControlsWhenCollapsed { get => _hideControls; set { _hideControls = value; if (!_expanded) ShowControls(); } }
         public Rectangle ExpandedBounds { get; set; }
         public eTitleButtonAlignment ExpandButtonAlignment
         {
@@ -252,23 +264,32 @@ namespace DevComponents.DotNetBar
             if (e.Control != _title) _title.SendToBack();
         }
 
+        private void ShowControls()
+        {
+            if (_hideControls)
+                foreach (Control c in Controls) if (c != _title) c.Visible = _expanded;
+        }
+
         private void SetExpanded(bool value, eEventSource source)
         {
             if (value == _expanded) return;
             _expanded = value;
             bool sideways = CollapseDirection == eCollapseDirection.LeftToRight || CollapseDirection == eCollapseDirection.RightToLeft;
+            var r = Bounds;
             if (!value)
             {
-                _expandedSize = Size;
-                if (sideways) Width = _title.Height; else Height = _title.Height;
+                ExpandedBounds = r;
+                if (sideways) r.Width = _title.Height; else r.Height = _title.Height;
             }
-            else if (_expandedSize != Size.Empty)
+            else if (!ExpandedBounds.IsEmpty)
             {
-                if (sideways) Width = _expandedSize.Width; else Height = _expandedSize.Height;
+                if (sideways) r.Width = ExpandedBounds.Width; else r.Height = ExpandedBounds.Height;
             }
+            // Right to left the panel opens leftwards: its right edge stays.
+            if (CollapseDirection == eCollapseDirection.RightToLeft) r.X = Right - r.Width;
+            Bounds = r;
             _button.Text = value ? "-" : "+";
-            if (HideControlsWhenCollapsed)
-                foreach (Control c in Controls) if (c != _title) c.Visible = value;
+            ShowControls();
             ExpandedChanged?.Invoke(this, new ExpandedChangeEventArgs(source, value));
         }
     }
@@ -396,6 +417,13 @@ namespace DevComponents.DotNetBar.Controls
                 if (value == null) CheckState = CheckState.Indeterminate;
                 else Checked = value is bool b ? b : string.Equals(value.ToString(), "Y", StringComparison.OrdinalIgnoreCase);
             }
+        }
+
+        /// <summary>The control is filled with BackgroundStyle's colour, where the designer sets one.</summary>
+        protected override void OnPaint(PaintEventArgs e)
+        {
+            if (!BackgroundStyle.BackColor.IsEmpty) BackColor = BackgroundStyle.BackColor;
+            base.OnPaint(e);
         }
 
         protected override void OnClick(EventArgs e)
