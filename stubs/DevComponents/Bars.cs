@@ -117,6 +117,13 @@ namespace DevComponents.DotNetBar
         public eDotNetBarStyle Style { get; set; }
         public ElementStyle TitleStyle { get; } = new ElementStyle();
         public ElementStyle TitleStyleMouseOver { get; } = new ElementStyle();
+
+        /// <summary>A control put in the bar (a nested bar) lies over the bar's own items.</summary>
+        protected override void OnControlAdded(ControlEventArgs e)
+        {
+            base.OnControlAdded(e);
+            if (e.Control != _strip && e.Control != _title) e.Control.BringToFront();
+        }
     }
 
     /// <summary>

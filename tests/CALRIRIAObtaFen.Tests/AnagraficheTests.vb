@@ -98,7 +98,7 @@ Public Class AnagraficheTests
                     Controllo(f, "txtNome").Text = "Anna"
                     Controllo(f, "Text_Denominazione").Text = "ROSSI ANNA"
                     Controllo(f, "Text_CodiceFiscale").Text = "RSSNNA"
-                    Intestazione(f, "Cattedra")
+                    Clicca(f, "Cattedra")
                     Controllo(f, "SLE_Cattedra").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Cattedra"), "A1")
                 Else
                     Controllo(f, "Text_Email").Text = "anna@scuola.example"
@@ -122,7 +122,7 @@ Public Class AnagraficheTests
                                            Voce(f, "TCancella").RaiseClick()
                                            Attendi()
                                            cancellato = Elenco(g, "Denominazione")
-                                           Intestazione(f, "Istituti")
+                                           Clicca(f, "Istituti")
                                            scheda = DirectCast(Controllo(f, "TAB_Control"), DevComponents.DotNetBar.SuperTabControl).SelectedTabIndex
                                        End Using
                                    End Sub)
@@ -169,23 +169,6 @@ Public Class AnagraficheTests
     Private Shared Function Elenco(ByVal g As CALRIRIA.GRIGLIA.uc.ucGriglia, ByVal ParamArray colonne() As String) As String
         Return String.Join("|", Enumerable.Range(0, g.GetRowCount).Select(Function(i) String.Join("/", colonne.Select(Function(c) g.GetCellValue(i, c)))).OrderBy(Function(x) x))
     End Function
-
-    ''' <summary>
-    ''' A click on a tab's header where the form shows it: the control under that point (a header of the
-    ''' tab strip, when the strip is laid out and drawn) is clicked.
-    ''' </summary>
-    Private Shared Sub Intestazione(ByVal f As Form, ByVal scheda As String)
-        Dim testo = Tutti(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = scheda)
-        Dim punto = testo.PointToScreen(New Drawing.Point(testo.Width \ 2, testo.Height \ 2))
-        Dim sotto As Control = f
-        Dim figlio As Control = f.GetChildAtPoint(f.PointToClient(punto), GetChildAtPointSkip.Invisible)
-        While figlio IsNot Nothing
-            sotto = figlio
-            figlio = sotto.GetChildAtPoint(sotto.PointToClient(punto), GetChildAtPointSkip.Invisible)
-        End While
-        DirectCast(sotto, Button).PerformClick()
-        Attendi()
-    End Sub
 
     ''' <summary>A toolbar item (DotNetBar ButtonItem) of a form by its designer name.</summary>
     Private Shared Function Voce(ByVal f As Form, ByVal nome As String) As DevComponents.DotNetBar.ButtonItem

@@ -112,6 +112,23 @@ Friend Module Sessione
         Next
     End Function
 
+    ''' <summary>
+    ''' A click where the form draws the button showing the text (a tab's header, a ribbon item): the
+    ''' control under the button's middle, the button itself when nothing covers it, is clicked.
+    ''' </summary>
+    Friend Sub Clicca(ByVal f As Form, ByVal iTesto As String)
+        Dim b = Tutti(f).OfType(Of Button)().First(Function(x) x.Visible AndAlso x.Text.Replace("&", "") = iTesto)
+        Dim punto = b.PointToScreen(New Drawing.Point(b.Width \ 2, b.Height \ 2))
+        Dim sotto As Control = f
+        Dim figlio As Control = f.GetChildAtPoint(f.PointToClient(punto), GetChildAtPointSkip.Invisible)
+        While figlio IsNot Nothing
+            sotto = figlio
+            figlio = sotto.GetChildAtPoint(sotto.PointToClient(punto), GetChildAtPointSkip.Invisible)
+        End While
+        DirectCast(sotto, Button).PerformClick()
+        Attendi()
+    End Sub
+
     ''' <summary>Sets a field of one of the program's (Friend) modules.</summary>
     Friend Sub Imposta(ByVal iModulo As String, ByVal iCampo As String, ByVal iValore As Object)
         Programma.GetType("CALRIRIA.ObtaFen." & iModulo).GetField(iCampo, BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, iValore)

@@ -437,8 +437,10 @@ Public Class StrumentiTests
     End Sub
 
     ''' <summary>
-    ''' Log in again (TUtente): the user is logged out and the login opens again, past the update
-    ''' check; closed without logging in, nobody is logged in.
+    ''' The main window shown: after its login (closed here) the ribbon follows the agency's modules,
+    ''' P, P.1 and P.2 showing the orders tab, whose items, clicked where they are drawn, open the
+    ''' bookings' and the orders' lists. Log in again (TUtente): the user is logged out and the login
+    ''' opens again, past the update check; closed without logging in, nobody is logged in.
     ''' </summary>
     <Fact>
     Public Sub NuovoAccesso_RiapreIlLogin()
@@ -460,14 +462,24 @@ Public Class StrumentiTests
                                    f.Close()
                                    Return True
                                End Function}}
-            Dim utente As Integer = 0
+            CALRIRIA.STRUTTURE.Utente.UtenteConnesso.Moduli = {"P", "P.1", "P.2"}.Select(Function(c) New CALRIRIA.ENTITA.LIC.MODULI_AGENZIA_LICENZIATARIA With {.CodiceModulo = c, .Attivazione = True}).ToList
+            Dim utente As Integer = 0, liste As String() = Nothing
             SulleFinestre(Sub()
                               Using f As New MdiForm
+                                  f.Show()
+                                  Attendi(Function() CType(Campo(f, "Tab_Ordini"), DevComponents.DotNetBar.RibbonTabItem).Visible)
+                                  For Each voce As String In {"Ordini e Prenotazioni", "Lista Prenotazioni", "Lista Ordini"}
+                                      Clicca(f, voce)
+                                  Next
+                                  liste = f.MdiChildren.Select(Function(x) x.GetType().Name).ToArray
+                                  ' As at the first start again: the login then opens no adoptions view (it needs the login's data).
+                                  System.IO.File.Delete(Path.Combine(cartella, "newinstall2023.srv"))
                                   CALRIRIA.STRUTTURE.Utente.UtenteConnesso.IdLogin = 1
                                   CType(Campo(f, "TUtente"), DevComponents.DotNetBar.LabelItem).RaiseClick()
                                   utente = CALRIRIA.STRUTTURE.Utente.UtenteConnesso.IdLogin
                               End Using
                           End Sub, iAzioni:=azioni)
+            Assert.Equal({"FRM_LISTA_PRENOTAZIONI", "FRM_LISTA_ORDINI"}, liste)
             Assert.Equal("Page_Accesso", pagina)
             Assert.Equal(-1, utente)
         Finally
