@@ -1,5 +1,6 @@
 // Stand-in for DevComponents DotNetBar Layout (commercial, not served): a layout control that places
-// its items' controls side by side, sized in percent of its width/height or in pixels.
+// its items' controls side by side, sized in percent of its width/height or in pixels, starting a new
+// line where the next item doesn't fit.
 using System.Collections.ObjectModel;
 using System.Drawing;
 using System.Windows.Forms;
@@ -41,14 +42,16 @@ namespace DevComponents.DotNetBar.Layout
         {
             base.OnLayout(levent);
             var area = DisplayRectangle;
-            int x = area.Left;
+            int x = area.Left, y = area.Top, lineHeight = 0;
             foreach (var item in RootGroup.Items)
             {
                 int w = item.WidthType == eLayoutSizeType.Percent ? area.Width * item.Width / 100 : item.Width;
                 int h = item.HeightType == eLayoutSizeType.Percent ? area.Height * item.Height / 100 : item.Height;
                 w = System.Math.Max(w, item.MinSize.Width); h = System.Math.Max(h, item.MinSize.Height);
-                if (item is LayoutControlItem ci && ci.Control != null) ci.Control.Bounds = new Rectangle(x, area.Top, w, h);
-                x += w;
+                // An item that doesn't fit beside the ones before it starts a new line.
+                if (x > area.Left && x + w > area.Right) { x = area.Left; y += lineHeight; lineHeight = 0; }
+                if (item is LayoutControlItem ci && ci.Control != null) ci.Control.Bounds = new Rectangle(x, y, w, h);
+                x += w; lineHeight = System.Math.Max(lineHeight, h);
             }
         }
     }
