@@ -9,7 +9,6 @@ using System.Data;
 using System.Drawing;
 using System.Globalization;
 using System.Linq;
-using System.Text.RegularExpressions;
 using System.Windows.Forms;
 using DevExpress.Utils;
 using DevExpress.XtraEditors.Controls;
@@ -119,12 +118,11 @@ namespace DevExpress.XtraEditors
 
     /// <summary>
     /// A label. In the default auto-size mode it sizes itself to its text. With AllowHtmlString the
-    /// text's tags apply, they are not shown: &lt;b&gt; bold, &lt;br&gt; and &lt;p&gt; a new line; other
-    /// tags are left out.
+    /// text's tags apply, they are not shown (the stand-ins' StandIns.TextMarkup: &lt;b&gt; bold,
+    /// &lt;br&gt; and &lt;p&gt; a new line, ...).
     /// </summary>
     public class LabelControl : Label, ISupportInitialize
     {
-        static readonly Regex Tag = new Regex(@"<\s*(/?)\s*(\w*)[^>]*>");
         public LabelControl() { AutoSize = true; }
         void ISupportInitialize.BeginInit() { }
         void ISupportInitialize.EndInit() { }
@@ -150,72 +148,17 @@ namespace DevExpress.XtraEditors
             get => _autoSizeMode;
             set { _autoSizeMode = value; AutoSize = value != LabelAutoSizeMode.None && value != LabelAutoSizeMode.Vertical; }
         }
-        bool Markup => _html && !string.IsNullOrEmpty(Text) && Tag.IsMatch(Text);
-        public override Size GetPreferredSize(Size proposedSize) => Markup ? Lay(null, 0) + Padding.Size : base.GetPreferredSize(proposedSize);
+        bool Markup => _html && StandIns.TextMarkup.Has(Text);
+        public override Size GetPreferredSize(Size proposedSize) =>
+            Markup ? StandIns.TextMarkup.Draw(null, Text, Font, ForeColor, Rectangle.Empty, false, StringAlignment.Near, StringAlignment.Near) + Padding.Size : base.GetPreferredSize(proposedSize);
         protected override void OnPaint(PaintEventArgs e)
         {
-            if (Markup) Lay(e.Graphics, AutoSize ? 0 : ClientSize.Width - Padding.Horizontal); else base.OnPaint(e);
-        }
-
-        /// <summary>
-        /// Lays the text out word by word, wrapping at width (when above 0 and the appearance wraps), and
-        /// draws it where g is given, aligned as the appearance says; returns the size it takes.
-        /// </summary>
-        Size Lay(Graphics g, int width)
-        {
-            const TextFormatFlags flags = TextFormatFlags.NoPadding | TextFormatFlags.NoPrefix | TextFormatFlags.SingleLine;
-            var lines = new List<List<(string Text, Font Font, int Width)>> { new List<(string, Font, int)>() };
-            bool wrap = width > 0 && Appearance.TextOptions.WordWrap == WordWrap.Wrap, bold = false;
-            int x = 0, at = 0;
-            void Break()
-            {
-                var l = lines[lines.Count - 1];
-                while (l.Count > 0 && l[l.Count - 1].Text == "") l.RemoveAt(l.Count - 1);
-                lines.Add(new List<(string, Font, int)>()); x = 0;
-            }
-            using (var boldFont = new Font(Font, Font.Style | FontStyle.Bold))
-            {
-                int blank = TextRenderer.MeasureText("x x", Font, Size.Empty, flags).Width - TextRenderer.MeasureText("xx", Font, Size.Empty, flags).Width;
-                void Words(string s)
-                {
-                    foreach (Match w in Regex.Matches(System.Net.WebUtility.HtmlDecode(s), @"\S+|\s+"))
-                    {
-                        bool space = char.IsWhiteSpace(w.Value[0]);
-                        if (space && x == 0) continue;
-                        var f = bold ? boldFont : Font;
-                        int wd = space ? blank : TextRenderer.MeasureText(w.Value, f, Size.Empty, flags).Width;
-                        if (wrap && !space && x > 0 && x + wd > width) Break();
-                        lines[lines.Count - 1].Add((space ? "" : w.Value, f, wd));
-                        x += wd;
-                    }
-                }
-                foreach (Match m in Tag.Matches(Text))
-                {
-                    Words(Text.Substring(at, m.Index - at));
-                    at = m.Index + m.Length;
-                    switch (m.Groups[2].Value.ToLowerInvariant())
-                    {
-                        case "b": bold = m.Groups[1].Value != "/"; break;
-                        case "br": Break(); break;
-                        case "p": if (x > 0) Break(); break;
-                    }
-                }
-                Words(Text.Substring(at));
-                Break();
-                lines.RemoveAt(lines.Count - 1);
-                var size = new Size(lines.Max(l => l.Sum(w => w.Width)), lines.Count * Font.Height);
-                if (g == null) return size;
-                var o = Appearance.TextOptions;
-                var r = new Rectangle(Padding.Left, Padding.Top, ClientSize.Width - Padding.Horizontal, ClientSize.Height - Padding.Vertical);
-                int y = r.Top + (o.VAlignment == VertAlignment.Center ? (r.Height - size.Height) / 2 : o.VAlignment == VertAlignment.Bottom ? r.Height - size.Height : 0);
-                foreach (var l in lines)
-                {
-                    int lw = l.Sum(w => w.Width), left = r.Left + (o.HAlignment == HorzAlignment.Center ? (r.Width - lw) / 2 : o.HAlignment == HorzAlignment.Far ? r.Width - lw : 0);
-                    foreach (var w in l) { TextRenderer.DrawText(g, w.Text, w.Font, new Point(left, y), Enabled ? ForeColor : SystemColors.GrayText, flags); left += w.Width; }
-                    y += Font.Height;
-                }
-                return size;
-            }
+            if (!Markup) { base.OnPaint(e); return; }
+            var o = Appearance.TextOptions;
+            var r = new Rectangle(Padding.Left, Padding.Top, ClientSize.Width - Padding.Horizontal, ClientSize.Height - Padding.Vertical);
+            StandIns.TextMarkup.Draw(e.Graphics, Text, Font, Enabled ? ForeColor : SystemColors.GrayText, r, !AutoSize && o.WordWrap == WordWrap.Wrap,
+                o.HAlignment == HorzAlignment.Center ? StringAlignment.Center : o.HAlignment == HorzAlignment.Far ? StringAlignment.Far : StringAlignment.Near,
+                o.VAlignment == VertAlignment.Center ? StringAlignment.Center : o.VAlignment == VertAlignment.Bottom ? StringAlignment.Far : StringAlignment.Near);
         }
     }
 
