@@ -73,7 +73,8 @@ namespace CALRIRIA.ORDINI.FORM
 
         #region   Show 
         /// <summary>
-        /// In edit mode the saved lines are loaded for display. In insert mode both line tables are
+        /// In edit mode the saved lines are loaded for display, and into the lines to save, which the
+        /// save puts in place of the saved ones. In insert mode both line tables are
         /// created empty from the schema, and the display table gets an extra Titolo column.
         /// </summary>
         private void FRM_ADD_PRENOTAZIONE_Shown(object sender, EventArgs e)
@@ -93,6 +94,7 @@ namespace CALRIRIA.ORDINI.FORM
                 cPrenotazioniTesta = new TBL_PRENOTAZIONI_TESTA(_CodicePrenotazione,ref _Errore);
                 cPrenotazioniRighe.CodPrenotazione = _CodicePrenotazione;
                 iDtRighePrenotazioniShow = cPrenotazioniRighe._GetRecordViewPrenotazioni(cPrenotazioniRighe, " idRiga", ref _Errore);
+                iDtRighePrenotazioniIns = cPrenotazioniRighe._GetRecord(cPrenotazioniRighe, " idRiga", ref _Errore);
                 uGrigliaPrenotazioni.ConnettiGriglieConFiltri(iDtRighePrenotazioniShow,
                    TipoMaschera.Gestione.SOLO_VISUALIZZAZIONE, false);
                 if (WaitManager.IsSplashFormVisible) WaitManager.CloseWaitForm();
@@ -289,8 +291,8 @@ namespace CALRIRIA.ORDINI.FORM
                 DataRow dr = iDtRighePrenotazioniIns.NewRow();
                 DataRow dr1 = iDtRighePrenotazioniShow.NewRow();
                 dr["CodPrenotazione"] = _CodicePrenotazione;
-                // IdRiga is the row's position within this selection, starting at 1.
-                dr["IdRiga"] = i+1;
+                // IdRiga follows the current number of rows in the Ins table.
+                dr["IdRiga"] = iDtRighePrenotazioniIns.Rows.Count + 1;
                 dr["CodISBN"] = uGrigliAdozioni.GetCellValue(righeSelezionate[i], "ISBN");
                 dr["Qta"] = 1;
                 dr["Prezzo"] = uGrigliAdozioni.GetCellValue(righeSelezionate[i], "EURO");
@@ -308,7 +310,7 @@ namespace CALRIRIA.ORDINI.FORM
               
                 // The displayed copy has no booking code; only the Ins row carries it.
                 dr1["CodPrenotazione"] = "";
-                dr1["IdRiga"] = i+1;
+                dr1["IdRiga"] = dr["IdRiga"];
                 dr1["CodISBN"] = uGrigliAdozioni.GetCellValue(righeSelezionate[i], "ISBN");
                 dr1["Titolo"] = uGrigliAdozioni.GetCellValue(righeSelezionate[i], "TITOLO");
                 dr1["Qta"] = 1;
@@ -431,6 +433,10 @@ namespace CALRIRIA.ORDINI.FORM
                 // code has been read.
                 cPrenotazioniTesta.CodPrenotazione = (Convert.ToInt32(cProgressivi.UltimoProgressivo) + 1).ToString();
                 cProgressivi._AumentaProgressivo("PRENOTAZIONI", ref _Errore);
+                if (!string.IsNullOrEmpty(_Errore))
+                {
+                    return false;
+                }
 
                 cPrenotazioniTesta.FkStato = 0;
                 cPrenotazioniTesta.IDUtenteIns = CALRIRIA.STRUTTURE.Utente.UtenteConnesso.IdLogin;
@@ -438,6 +444,10 @@ namespace CALRIRIA.ORDINI.FORM
                 cPrenotazioniTesta.Datains = DateTime.Now;
                 cPrenotazioniTesta.DataMod = DateTime.Now;
                 cPrenotazioniTesta._insert(cPrenotazioniTesta, ref _Errore);
+                if (!string.IsNullOrEmpty(_Errore))
+                {
+                    return false;
+                }
                 if (DescrizioneTipoOperazione.Trim().ToUpper() == "INSERIMENTO")
                 {
                     (iDtRighePrenotazioniIns.Select("1=1").ToList()).ForEach(r => r["CodPrenotazione"] = cPrenotazioniTesta.CodPrenotazione);
@@ -681,14 +691,15 @@ namespace CALRIRIA.ORDINI.FORM
         }
 
         /// <summary>
-        /// Only in insert mode, this clears every line from the displayed grid. In edit mode it
-        /// does nothing.
+        /// Only in insert mode, this clears every line from the displayed grid and from the lines to
+        /// save. In edit mode it does nothing.
         /// </summary>
         private void cmdRemoveRowGrid_Click(object sender, EventArgs e)
         {
             if(string.IsNullOrEmpty(_CodicePrenotazione))
             {
                 uGrigliaPrenotazioni.DtListObject.Rows.Clear();
+                iDtRighePrenotazioniIns.Rows.Clear();
                 uGrigliaPrenotazioni.Refresh();
             }
         }

@@ -43,6 +43,8 @@ namespace CALRIRIAORDINIFORM.Tests
                 {
                     var box = Campo<Control>(f, "uAnagraficaBase");
                     Clic(Tutti(box).OfType<Button>().Single(b => b.Name == "cmdCerca"));
+                    // The book by its ISBN first: the adopted book then takes the next line number.
+                    AggiungiPerIsbn(f);
                     Clic(Campo<Button>(f, "cmdCercaxAdozioni"));
                     var scuole = Campo<DevExpress.XtraTreeList.TreeList>(Campo<Control>(f, "uTreeView"), "TreeList");
                     Assert.Equal(2, scuole.AllNodesCount);
@@ -52,11 +54,6 @@ namespace CALRIRIAORDINIFORM.Tests
                     Assert.Equal(adottati, Enumerable.Range(0, adozioni.GetRowCount).Select(i => adozioni.GetCellValue(i, "ISBN").ToString()));
                     adozioni.CurrentGridView.FocusedRowHandle = 1;
                     Clic(Campo<Button>(f, "cmdAvanti_Conferma_X_Adozioni"));
-                    Clic(Campo<Button>(f, "cmdRicercaXISBN"));
-                    var isbn = Campo<TextEdit>(f, "txtISbn");
-                    isbn.Text = Archivio.Isbn;
-                    typeof(Control).GetMethod("OnKeyDown", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(isbn, new object[] { new KeyEventArgs(Keys.Return) });
-                    Clic(Campo<Button>(f, "cmdAvanti_Conferma_X_Libri"));
                     Assert.Equal(2, Campo<ucGriglia>(f, "uGrigliaPrenotazioni").GetRowCount);
                     Clic(Campo<ToolBar>(f, "uToolBar").cmdSave);
                 })
@@ -130,6 +127,42 @@ namespace CALRIRIAORDINIFORM.Tests
             Assert.Contains("Aritmetica Uno", stampa);
             Assert.Contains("Scienze Due", stampa);
             Assert.Contains("Editore Prova", stampa);
+        }
+
+        /// <summary>
+        /// A booking opened with "Modifica" takes a book by its ISBN and, saved, keeps the line it had.
+        /// </summary>
+        [Fact]
+        public void UnaPrenotazioneModificataTieneLeSueRighe()
+        {
+            Archivio.Prepara();
+            Archivio.Esegui(Archivio.Dati,
+                "INSERT INTO TBL_PRENOTAZIONI_TESTA (CodPrenotazione, CodFisDocente, FkStato, Note, IDUtenteIns, Datains, DataMod, IDUtenteMod) VALUES ('42', '" + Archivio.Docente + "', 0, '', 1, getdate(), getdate(), 1)",
+                "INSERT INTO TBL_PRENOTAZIONE_RIGHE (CodPrenotazione, IdRiga, CodISBN, Qta, Prezzo, FkStato, DataPrenotazione) VALUES ('42', 1, '9788800000002', 1, 9, 0, getdate())");
+            var finestre = new Finestre().Quando(nameof(FRM_ADD_PRENOTAZIONE), f =>
+            {
+                AggiungiPerIsbn(f);
+                Clic(Campo<ToolBar>(f, "uToolBar").cmdSave);
+            });
+            finestre.Esegui(_ =>
+            {
+                var prenotazioni = new FRM_LISTA_PRENOTAZIONI { WindowState = FormWindowState.Maximized };
+                prenotazioni.Show();
+                Attendi();
+                Clic(Campo<ToolBar>(prenotazioni, "uToolbar").cmdEdit);
+                prenotazioni.Close();
+            });
+            Assert.Equal(new[] { "9788800000002", Archivio.Isbn }, Archivio.Leggi("SELECT CodISBN FROM TBL_PRENOTAZIONE_RIGHE ORDER BY IdRiga").Rows.Cast<DataRow>().Select(r => r[0].ToString()));
+        }
+
+        /// <summary>In FRM_ADD_PRENOTAZIONE, the book Archivio.Isbn added by its ISBN.</summary>
+        static void AggiungiPerIsbn(Form f)
+        {
+            Clic(Campo<Button>(f, "cmdRicercaXISBN"));
+            var isbn = Campo<TextEdit>(f, "txtISbn");
+            isbn.Text = Archivio.Isbn;
+            typeof(Control).GetMethod("OnKeyDown", BindingFlags.Instance | BindingFlags.NonPublic).Invoke(isbn, new object[] { new KeyEventArgs(Keys.Return) });
+            Clic(Campo<Button>(f, "cmdAvanti_Conferma_X_Libri"));
         }
 
         /// <summary>
