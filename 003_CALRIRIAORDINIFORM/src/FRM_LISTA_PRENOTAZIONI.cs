@@ -190,6 +190,7 @@ namespace CALRIRIA.ORDINI.FORM
                 // then moves to 42. Keep this order so the code and the counter stay in step.
                 cOrdiniTesta.CodOrdine = (Convert.ToInt32(cProgressivi.UltimoProgressivo) + 1).ToString();
                 cProgressivi._AumentaProgressivo("ORDINI", ref iErrore);
+                if (MostraErrore("Ordine", "Progressivi Errore : ")) return false;
 
                 cOrdiniTesta.FkStato = 0;
 
@@ -215,6 +216,7 @@ namespace CALRIRIA.ORDINI.FORM
                 // built below can be written in one bulk insert.
                 DataTable dtordini = null;
                 cOrdiniRighe._GetSchema(ref dtordini, ref iErrore);
+                if (MostraErrore("Ordine", "Ordini Schema Errore : ")) return false;
 
 
 
@@ -285,6 +287,7 @@ namespace CALRIRIA.ORDINI.FORM
 
                 iErrore = "";
                  cPrenotazioniTesta._update(cPrenotazioniTesta, ref iErrore);
+                if (MostraErrore("Ordine", "Prenotazione Update Errore : ")) return false;
 
 
 
@@ -308,6 +311,7 @@ namespace CALRIRIA.ORDINI.FORM
                     iErrore = "";
 
                     cPrenotazioniRighe._UpdateStato(cPrenotazioniRighe, ref iErrore);
+                    if (MostraErrore("Ordine", "Prenotazione Righe Update Errore : ")) return false;
                 }
             }
 
@@ -318,6 +322,14 @@ namespace CALRIRIA.ORDINI.FORM
 
 
 
+
+        private bool MostraErrore(string iTitolo, string iTesto)
+        {
+            if (string.IsNullOrEmpty(iErrore)) return false;
+            if (this.WaitManager.IsSplashFormVisible) this.WaitManager.CloseWaitForm();
+            FLAYOUTMESSAGE.Mostra(this, iTitolo, iTesto + iErrore, Messaggio.Tipo.OK);
+            return true;
+        }
 
         private bool NuovaPrenotazione()
         {
@@ -419,10 +431,13 @@ namespace CALRIRIA.ORDINI.FORM
             // The reservation rows are removed first, then the header, then any order created from
             // this reservation. All three calls share iErrore.
             ePRI._CancellaByCodicePranotazione(_CODPRE, ref iErrore);
+            if (MostraErrore("Cancellazione", "Cancellazione Righe Errore : ")) return false;
             ePTE._CancellaByCodicePrenotazione(_CODPRE, ref iErrore);
+            if (MostraErrore("Cancellazione", "Cancellazione Prenotazione Errore : ")) return false;
 
 
             eOTE._CancellaOrdineDaPrenotazione(_CODPRE, ref iErrore);
+            if (MostraErrore("Cancellazione", "Cancellazione Ordine Errore : ")) return false;
 
 
 
