@@ -11,8 +11,7 @@ namespace CALRIRIA.GRIGLIA.LayOut
     {
         /// <summary>
         /// Lays out the adopted-textbooks grid: each known field gets an Italian caption, a width,
-        /// navy text and a read-only editor, and every other field is hidden. The lookups after the
-        /// loop expect every listed field name to be present in the view.
+        /// navy text and a read-only editor, and every other field is hidden.
         /// </summary>
         private static void LayOutAdozioniLibri(GridView GrViewVisualizza)
         {
@@ -135,26 +134,26 @@ namespace CALRIRIA.GRIGLIA.LayOut
             // A column's position is the count of known columns found in the slots before its own.
             // With all slots present, ISBN gets 0+1+1 = 2. If MATERIA were missing, ISBN would get
             // 1, so the visible columns stay packed with no gaps.
-            GrViewVisualizza.Columns["ANNOADO"].VisibleIndex = _list.Take<int>(0).Sum();
+            if (GrViewVisualizza.Columns["ANNOADO"] != null) GrViewVisualizza.Columns["ANNOADO"].VisibleIndex = _list.Take<int>(0).Sum();
             // Pinning the first two columns keeps year and subject in view while the rest scroll
             // sideways.
-            GrViewVisualizza.Columns["ANNOADO"].Fixed = FixedStyle.Left;
+            if (GrViewVisualizza.Columns["ANNOADO"] != null) GrViewVisualizza.Columns["ANNOADO"].Fixed = FixedStyle.Left;
 
-            GrViewVisualizza.Columns["MATERIA"].VisibleIndex = _list.Take<int>(1).Sum();
-            GrViewVisualizza.Columns["MATERIA"].Fixed = FixedStyle.Left;
+            if (GrViewVisualizza.Columns["MATERIA"] != null) GrViewVisualizza.Columns["MATERIA"].VisibleIndex = _list.Take<int>(1).Sum();
+            if (GrViewVisualizza.Columns["MATERIA"] != null) GrViewVisualizza.Columns["MATERIA"].Fixed = FixedStyle.Left;
 
-            GrViewVisualizza.Columns["ISBN"].VisibleIndex = _list.Take<int>(2).Sum();
-            GrViewVisualizza.Columns["AUTORE"].VisibleIndex = _list.Take<int>(3).Sum();
-            GrViewVisualizza.Columns["TITOLO"].VisibleIndex = _list.Take<int>(4).Sum();
-            GrViewVisualizza.Columns["EDITORE"].VisibleIndex = _list.Take<int>(5).Sum();
+            if (GrViewVisualizza.Columns["ISBN"] != null) GrViewVisualizza.Columns["ISBN"].VisibleIndex = _list.Take<int>(2).Sum();
+            if (GrViewVisualizza.Columns["AUTORE"] != null) GrViewVisualizza.Columns["AUTORE"].VisibleIndex = _list.Take<int>(3).Sum();
+            if (GrViewVisualizza.Columns["TITOLO"] != null) GrViewVisualizza.Columns["TITOLO"].VisibleIndex = _list.Take<int>(4).Sum();
+            if (GrViewVisualizza.Columns["EDITORE"] != null) GrViewVisualizza.Columns["EDITORE"].VisibleIndex = _list.Take<int>(5).Sum();
 
-            GrViewVisualizza.Columns["EURO"].VisibleIndex = _list.Take<int>(6).Sum();
+            if (GrViewVisualizza.Columns["EURO"] != null) GrViewVisualizza.Columns["EURO"].VisibleIndex = _list.Take<int>(6).Sum();
 
             // The CONSIGLIATO and ACQUISTARE fields both set slot 7. Each position below therefore
             // counts that slot once, whichever of the two fields supplied it.
-            GrViewVisualizza.Columns["CONSIGLIATO"].VisibleIndex = _list.Take<int>(7).Sum();
-            GrViewVisualizza.Columns["ACQUISTARE"].VisibleIndex = _list.Take<int>(8).Sum();
-            GrViewVisualizza.Columns["NUOVA"].VisibleIndex = _list.Take<int>(9).Sum();
+            if (GrViewVisualizza.Columns["CONSIGLIATO"] != null) GrViewVisualizza.Columns["CONSIGLIATO"].VisibleIndex = _list.Take<int>(7).Sum();
+            if (GrViewVisualizza.Columns["ACQUISTARE"] != null) GrViewVisualizza.Columns["ACQUISTARE"].VisibleIndex = _list.Take<int>(8).Sum();
+            if (GrViewVisualizza.Columns["NUOVA"] != null) GrViewVisualizza.Columns["NUOVA"].VisibleIndex = _list.Take<int>(9).Sum();
         }
 
         /// <summary>
@@ -242,18 +241,18 @@ namespace CALRIRIA.GRIGLIA.LayOut
 
             // Card number goes first because no slots come before it. Take(0) sums nothing, so its
             // position is 0.
-            GrViewVisualizza.Columns["NumTessera"].Fixed = FixedStyle.Left;
-            GrViewVisualizza.Columns["NumTessera"].VisibleIndex = _list.Take<int>(0).Sum();
+            if (GrViewVisualizza.Columns["NumTessera"] != null) GrViewVisualizza.Columns["NumTessera"].Fixed = FixedStyle.Left;
+            if (GrViewVisualizza.Columns["NumTessera"] != null) GrViewVisualizza.Columns["NumTessera"].VisibleIndex = _list.Take<int>(0).Sum();
 
             // Surname lands at 1 when the card number is present and at 0 when it is not. Each
             // later column likewise counts only the known columns actually found ahead of it.
-            GrViewVisualizza.Columns["Cognome"].VisibleIndex = _list.Take<int>(1).Sum();
-            GrViewVisualizza.Columns["Nome"].VisibleIndex = _list.Take<int>(2).Sum();
+            if (GrViewVisualizza.Columns["Cognome"] != null) GrViewVisualizza.Columns["Cognome"].VisibleIndex = _list.Take<int>(1).Sum();
+            if (GrViewVisualizza.Columns["Nome"] != null) GrViewVisualizza.Columns["Nome"].VisibleIndex = _list.Take<int>(2).Sum();
 
-            GrViewVisualizza.Columns["Telefono"].VisibleIndex = _list.Take<int>(3).Sum();
+            if (GrViewVisualizza.Columns["Telefono"] != null) GrViewVisualizza.Columns["Telefono"].VisibleIndex = _list.Take<int>(3).Sum();
 
-            GrViewVisualizza.Columns["Cellulare"].VisibleIndex = _list.Take<int>(4).Sum();
-            GrViewVisualizza.Columns["Email"].VisibleIndex = _list.Take<int>(5).Sum();
+            if (GrViewVisualizza.Columns["Cellulare"] != null) GrViewVisualizza.Columns["Cellulare"].VisibleIndex = _list.Take<int>(4).Sum();
+            if (GrViewVisualizza.Columns["Email"] != null) GrViewVisualizza.Columns["Email"].VisibleIndex = _list.Take<int>(5).Sum();
         }
 
         /// <summary>
@@ -329,18 +328,18 @@ namespace CALRIRIA.GRIGLIA.LayOut
                 }
             }
 
-            GrViewVisualizza.Columns["EDITORE"].Fixed = FixedStyle.Left;
+            if (GrViewVisualizza.Columns["EDITORE"] != null) GrViewVisualizza.Columns["EDITORE"].Fixed = FixedStyle.Left;
             // The publisher name sums nothing before it, so its position is always 0.
-            GrViewVisualizza.Columns["EDITORE"].VisibleIndex = _list.Take<int>(0).Sum();
+            if (GrViewVisualizza.Columns["EDITORE"] != null) GrViewVisualizza.Columns["EDITORE"].VisibleIndex = _list.Take<int>(0).Sum();
 
             // Each position is the number of known columns found in the earlier slots. With all
             // five present, the order runs 0 to 4. If CAP were missing, COMUNE would take index 2
             // and TEL index 3.
-            GrViewVisualizza.Columns["INDI"].VisibleIndex = _list.Take<int>(1).Sum();
-            GrViewVisualizza.Columns["CAP"].VisibleIndex = _list.Take<int>(2).Sum();
-            GrViewVisualizza.Columns["COMUNE"].VisibleIndex = _list.Take<int>(3).Sum();
+            if (GrViewVisualizza.Columns["INDI"] != null) GrViewVisualizza.Columns["INDI"].VisibleIndex = _list.Take<int>(1).Sum();
+            if (GrViewVisualizza.Columns["CAP"] != null) GrViewVisualizza.Columns["CAP"].VisibleIndex = _list.Take<int>(2).Sum();
+            if (GrViewVisualizza.Columns["COMUNE"] != null) GrViewVisualizza.Columns["COMUNE"].VisibleIndex = _list.Take<int>(3).Sum();
 
-            GrViewVisualizza.Columns["TEL"].VisibleIndex = _list.Take<int>(4).Sum();
+            if (GrViewVisualizza.Columns["TEL"] != null) GrViewVisualizza.Columns["TEL"].VisibleIndex = _list.Take<int>(4).Sum();
         }
     }
 }
