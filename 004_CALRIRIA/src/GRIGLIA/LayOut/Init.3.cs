@@ -78,16 +78,16 @@ namespace CALRIRIA.GRIGLIA.LayOut
             }
 
             // ** LOCK COLONNA
-            GrViewVisualizza.Columns["RagSoc"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
+            if (GrViewVisualizza.Columns["RagSoc"] != null) GrViewVisualizza.Columns["RagSoc"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
 
             // ** GESTISCE SHIFT COL
-            GrViewVisualizza.Columns["RagSoc"].VisibleIndex = ListIsViewCol.Take(0).Sum();
+            if (GrViewVisualizza.Columns["RagSoc"] != null) GrViewVisualizza.Columns["RagSoc"].VisibleIndex = ListIsViewCol.Take(0).Sum();
             // Each VisibleIndex is the number of known fields found before it. If no name column
             // is present, Indirizzo gets 0 instead of 1, so the shown columns close ranks with no
             // gap.
-            GrViewVisualizza.Columns["Indirizzo"].VisibleIndex    = ListIsViewCol.Take(1).Sum();
-            GrViewVisualizza.Columns["Email"].VisibleIndex   = ListIsViewCol.Take(2).Sum();
-            GrViewVisualizza.Columns["Telefono"].VisibleIndex = ListIsViewCol.Take(3).Sum();
+            if (GrViewVisualizza.Columns["Indirizzo"] != null) GrViewVisualizza.Columns["Indirizzo"].VisibleIndex    = ListIsViewCol.Take(1).Sum();
+            if (GrViewVisualizza.Columns["Email"] != null) GrViewVisualizza.Columns["Email"].VisibleIndex   = ListIsViewCol.Take(2).Sum();
+            if (GrViewVisualizza.Columns["Telefono"] != null) GrViewVisualizza.Columns["Telefono"].VisibleIndex = ListIsViewCol.Take(3).Sum();
 
         }
 
@@ -203,29 +203,29 @@ namespace CALRIRIA.GRIGLIA.LayOut
             }
 
             // ** LOCK COLONNA
-            GrViewVisualizza.Columns["CodFis"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
+            if (GrViewVisualizza.Columns["CodFis"] != null) GrViewVisualizza.Columns["CodFis"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
             // Both key columns are pinned, so the teacher name and tax code stay in view while the
             // user scrolls right.
-            GrViewVisualizza.Columns["Denominazione"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
+            if (GrViewVisualizza.Columns["Denominazione"] != null) GrViewVisualizza.Columns["Denominazione"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
 
             // ** GESTISCE SHIFT COL
-            GrViewVisualizza.Columns["Denominazione"].VisibleIndex = ListIsViewCol.Take(0).Sum();
+            if (GrViewVisualizza.Columns["Denominazione"] != null) GrViewVisualizza.Columns["Denominazione"].VisibleIndex = ListIsViewCol.Take(0).Sum();
             // Denominazione takes Take(0), which is always 0, and CodFis takes slot 0. So the name
             // comes first and the tax code second, even though the tax code fills slot 0.
-            GrViewVisualizza.Columns["CodFis"].VisibleIndex        = ListIsViewCol.Take(1).Sum();
+            if (GrViewVisualizza.Columns["CodFis"] != null) GrViewVisualizza.Columns["CodFis"].VisibleIndex        = ListIsViewCol.Take(1).Sum();
             // Example: with CodFis and Denominazione both present, Materia gets 1+1 = 2. Without
             // CodFis, Denominazione is still 0 and Materia gets 1.
-            GrViewVisualizza.Columns["Materia"].VisibleIndex       = ListIsViewCol.Take(2).Sum();
-            GrViewVisualizza.Columns["Presidenza"].VisibleIndex    = ListIsViewCol.Take(3).Sum();
-            GrViewVisualizza.Columns["Comune"].VisibleIndex        = ListIsViewCol.Take(4).Sum();
-            GrViewVisualizza.Columns["Prov"].VisibleIndex          = ListIsViewCol.Take(5).Sum();
+            if (GrViewVisualizza.Columns["Materia"] != null) GrViewVisualizza.Columns["Materia"].VisibleIndex       = ListIsViewCol.Take(2).Sum();
+            if (GrViewVisualizza.Columns["Presidenza"] != null) GrViewVisualizza.Columns["Presidenza"].VisibleIndex    = ListIsViewCol.Take(3).Sum();
+            if (GrViewVisualizza.Columns["Comune"] != null) GrViewVisualizza.Columns["Comune"].VisibleIndex        = ListIsViewCol.Take(4).Sum();
+            if (GrViewVisualizza.Columns["Prov"] != null) GrViewVisualizza.Columns["Prov"].VisibleIndex          = ListIsViewCol.Take(5).Sum();
             // Each index counts only the fields found before it. If Comune is absent, Prov and
             // GiornoLibero each move one place left and leave no gap.
-            GrViewVisualizza.Columns["GiornoLibero"].VisibleIndex  = ListIsViewCol.Take(6).Sum();
-            GrViewVisualizza.Columns["ISNote"].VisibleIndex        = ListIsViewCol.Take(7).Sum();
+            if (GrViewVisualizza.Columns["GiornoLibero"] != null) GrViewVisualizza.Columns["GiornoLibero"].VisibleIndex  = ListIsViewCol.Take(6).Sum();
+            if (GrViewVisualizza.Columns["ISNote"] != null) GrViewVisualizza.Columns["ISNote"].VisibleIndex        = ListIsViewCol.Take(7).Sum();
             // Utente sums slots 0 to 7, so it lands right after whichever of the eight earlier
             // fields are present.
-            GrViewVisualizza.Columns["Utente"].VisibleIndex        = ListIsViewCol.Take(8).Sum();
+            if (GrViewVisualizza.Columns["Utente"] != null) GrViewVisualizza.Columns["Utente"].VisibleIndex        = ListIsViewCol.Take(8).Sum();
 
         }
 
@@ -295,17 +295,17 @@ namespace CALRIRIA.GRIGLIA.LayOut
             }
 
             // ** LOCK COLONNA
-            GrViewVisualizza.Columns["Codice"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
+            if (GrViewVisualizza.Columns["Codice"] != null) GrViewVisualizza.Columns["Codice"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
 
             // ** GESTISCE SHIFT COL
-            GrViewVisualizza.Columns["Codice"].VisibleIndex        = ListIsViewCol.Take(0).Sum();
+            if (GrViewVisualizza.Columns["Codice"] != null) GrViewVisualizza.Columns["Codice"].VisibleIndex        = ListIsViewCol.Take(0).Sum();
             // Take(1) is 1 when Codice was found, so Denominazione follows it. Without Codice, it
             // moves to position 0.
-            GrViewVisualizza.Columns["Denominazione"].VisibleIndex = ListIsViewCol.Take(1).Sum();
+            if (GrViewVisualizza.Columns["Denominazione"] != null) GrViewVisualizza.Columns["Denominazione"].VisibleIndex = ListIsViewCol.Take(1).Sum();
             // Example: with Codice and Denominazione both present, Tel gets index 2.
-            GrViewVisualizza.Columns["Tel"].VisibleIndex           = ListIsViewCol.Take(2).Sum();
+            if (GrViewVisualizza.Columns["Tel"] != null) GrViewVisualizza.Columns["Tel"].VisibleIndex           = ListIsViewCol.Take(2).Sum();
             // Mail lands after however many of the first three fields were found, from 0 to 3.
-            GrViewVisualizza.Columns["Mail"].VisibleIndex          = ListIsViewCol.Take(3).Sum();
+            if (GrViewVisualizza.Columns["Mail"] != null) GrViewVisualizza.Columns["Mail"].VisibleIndex          = ListIsViewCol.Take(3).Sum();
 
         }
 
