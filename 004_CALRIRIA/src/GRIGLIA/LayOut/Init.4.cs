@@ -15,9 +15,9 @@ namespace CALRIRIA.GRIGLIA.LayOut
         static void LayOutSubAgenti(ref DevExpress.XtraGrid.Views.Grid.GridView GrViewVisualizza)
         {
 
-            // Every slot stays 0 in this method, so each Layout.Take(n).Sum() below gives 0. For
-            // example, Take(6).Sum() is 0 + 0 + 0 + 0 + 0 + 0 = 0.
-            List<int> Layout = Enumerable.Repeat(0, 12).ToList();
+            // Every slot is 1 in this method, so each Layout.Take(n).Sum() below gives n. For
+            // example, Take(6).Sum() is 1 + 1 + 1 + 1 + 1 + 1 = 6.
+            List<int> Layout = Enumerable.Repeat(1, 12).ToList();
 
             for (int i = 0; i <= GrViewVisualizza.Columns.Count - 1; i++)
             {
@@ -105,24 +105,24 @@ namespace CALRIRIA.GRIGLIA.LayOut
             }
             // These lookups use fixed names. Columns fixed to the left stay in view while the grid
             // scrolls horizontally.
-            GrViewVisualizza.Columns["CodiceArticolo"].VisibleIndex = Layout.Take(0).Sum();
-            GrViewVisualizza.Columns["CodiceArticolo"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
-            GrViewVisualizza.Columns["DescrizioneArticolo"].VisibleIndex = Layout.Take(1).Sum();
-            GrViewVisualizza.Columns["DescrizioneArticolo"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
-            GrViewVisualizza.Columns["ConsorzioDA"].VisibleIndex = Layout.Take(2).Sum();
-            GrViewVisualizza.Columns["ConsorzioDA"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
-            GrViewVisualizza.Columns["QtaDA"].VisibleIndex = Layout.Take(3).Sum();
-            GrViewVisualizza.Columns["QtaDA"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
-            GrViewVisualizza.Columns["ConsorzioA"].VisibleIndex = Layout.Take(4).Sum();
-            GrViewVisualizza.Columns["ConsorzioA"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
-            GrViewVisualizza.Columns["QtaA"].VisibleIndex = Layout.Take(5).Sum();
-            GrViewVisualizza.Columns["QtaA"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
-            GrViewVisualizza.Columns["Qtaimputata"].VisibleIndex = Layout.Take(6).Sum();
-            GrViewVisualizza.Columns["imponibileUnitVend"].VisibleIndex = Layout.Take(7).Sum();
-            GrViewVisualizza.Columns["ImponibileTotVend"].VisibleIndex = Layout.Take(8).Sum();
-            GrViewVisualizza.Columns["imponibileUnitAcq"].VisibleIndex = Layout.Take(9).Sum();
-            GrViewVisualizza.Columns["ImponibileTotAcq"].VisibleIndex = Layout.Take(10).Sum();
-            GrViewVisualizza.Columns["ImponibileTotGuad"].VisibleIndex = Layout.Take(11).Sum();
+            if (GrViewVisualizza.Columns["CodiceArticolo"] != null) GrViewVisualizza.Columns["CodiceArticolo"].VisibleIndex = Layout.Take(0).Sum();
+            if (GrViewVisualizza.Columns["CodiceArticolo"] != null) GrViewVisualizza.Columns["CodiceArticolo"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
+            if (GrViewVisualizza.Columns["DescrizioneArticolo"] != null) GrViewVisualizza.Columns["DescrizioneArticolo"].VisibleIndex = Layout.Take(1).Sum();
+            if (GrViewVisualizza.Columns["DescrizioneArticolo"] != null) GrViewVisualizza.Columns["DescrizioneArticolo"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
+            if (GrViewVisualizza.Columns["ConsorzioDA"] != null) GrViewVisualizza.Columns["ConsorzioDA"].VisibleIndex = Layout.Take(2).Sum();
+            if (GrViewVisualizza.Columns["ConsorzioDA"] != null) GrViewVisualizza.Columns["ConsorzioDA"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
+            if (GrViewVisualizza.Columns["QtaDA"] != null) GrViewVisualizza.Columns["QtaDA"].VisibleIndex = Layout.Take(3).Sum();
+            if (GrViewVisualizza.Columns["QtaDA"] != null) GrViewVisualizza.Columns["QtaDA"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
+            if (GrViewVisualizza.Columns["ConsorzioA"] != null) GrViewVisualizza.Columns["ConsorzioA"].VisibleIndex = Layout.Take(4).Sum();
+            if (GrViewVisualizza.Columns["ConsorzioA"] != null) GrViewVisualizza.Columns["ConsorzioA"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
+            if (GrViewVisualizza.Columns["QtaA"] != null) GrViewVisualizza.Columns["QtaA"].VisibleIndex = Layout.Take(5).Sum();
+            if (GrViewVisualizza.Columns["QtaA"] != null) GrViewVisualizza.Columns["QtaA"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
+            if (GrViewVisualizza.Columns["Qtaimputata"] != null) GrViewVisualizza.Columns["Qtaimputata"].VisibleIndex = Layout.Take(6).Sum();
+            if (GrViewVisualizza.Columns["imponibileUnitVend"] != null) GrViewVisualizza.Columns["imponibileUnitVend"].VisibleIndex = Layout.Take(7).Sum();
+            if (GrViewVisualizza.Columns["ImponibileTotVend"] != null) GrViewVisualizza.Columns["ImponibileTotVend"].VisibleIndex = Layout.Take(8).Sum();
+            if (GrViewVisualizza.Columns["imponibileUnitAcq"] != null) GrViewVisualizza.Columns["imponibileUnitAcq"].VisibleIndex = Layout.Take(9).Sum();
+            if (GrViewVisualizza.Columns["ImponibileTotAcq"] != null) GrViewVisualizza.Columns["ImponibileTotAcq"].VisibleIndex = Layout.Take(10).Sum();
+            if (GrViewVisualizza.Columns["ImponibileTotGuad"] != null) GrViewVisualizza.Columns["ImponibileTotGuad"].VisibleIndex = Layout.Take(11).Sum();
 
 
 
