@@ -40,7 +40,7 @@ namespace CALRIRIA.GRIGLIA.LayOut
                         SaltoCol[1] = 1;
                         GrViewVisualizza.Columns[Cols].Caption = "Isbn";
                         GrViewVisualizza.Columns[Cols].Width = 100;
-                        GrViewVisualizza.Columns[Cols].ColumnEdit = GetCellinputDateShort;
+                        GrViewVisualizza.Columns[Cols].ColumnEdit = GetCellinputWordWrap;
                         GrViewVisualizza.Columns[Cols].AppearanceCell.FontStyleDelta = FontStyle.Bold;
                         GrViewVisualizza.Columns[Cols].AppearanceCell.ForeColor = Color.Blue;
                         GrViewVisualizza.Columns[Cols].OptionsColumn.AllowEdit = false;
