@@ -85,12 +85,12 @@ namespace CALRIRIA.GRIGLIA.LayOut
                   break;
             }
          }
-         GrViewVisualizza.Columns["RagSoc"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 0));
+         if (GrViewVisualizza.Columns["RagSoc"] != null) GrViewVisualizza.Columns["RagSoc"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 0));
          // Euro goes right after RagSoc: index 1 if RagSoc was found, 0 if not.
-         GrViewVisualizza.Columns["Euro"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 1));
-         GrViewVisualizza.Columns["QtaOrd"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 2));
-         GrViewVisualizza.Columns["QtaRic"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 3));
-         GrViewVisualizza.Columns["QtaDaRic"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 4));
+         if (GrViewVisualizza.Columns["Euro"] != null) GrViewVisualizza.Columns["Euro"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 1));
+         if (GrViewVisualizza.Columns["QtaOrd"] != null) GrViewVisualizza.Columns["QtaOrd"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 2));
+         if (GrViewVisualizza.Columns["QtaRic"] != null) GrViewVisualizza.Columns["QtaRic"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 3));
+         if (GrViewVisualizza.Columns["QtaDaRic"] != null) GrViewVisualizza.Columns["QtaDaRic"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 4));
       }
 
       /// <summary>
@@ -171,12 +171,12 @@ namespace CALRIRIA.GRIGLIA.LayOut
          }
          // Same running-count scheme as the totals grid. A missing field among the first five
          // moves the later columns one place left.
-         GrViewVisualizza.Columns["CodISBN"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 0));
-         GrViewVisualizza.Columns["AUTORE"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 1));
-         GrViewVisualizza.Columns["Titolo"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 2));
-         GrViewVisualizza.Columns["EDITORE"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 3));
-         GrViewVisualizza.Columns["EURO"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 4));
-         GrViewVisualizza.Columns["Qta"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 5));
+         if (GrViewVisualizza.Columns["CodISBN"] != null) GrViewVisualizza.Columns["CodISBN"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 0));
+         if (GrViewVisualizza.Columns["AUTORE"] != null) GrViewVisualizza.Columns["AUTORE"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 1));
+         if (GrViewVisualizza.Columns["Titolo"] != null) GrViewVisualizza.Columns["Titolo"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 2));
+         if (GrViewVisualizza.Columns["EDITORE"] != null) GrViewVisualizza.Columns["EDITORE"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 3));
+         if (GrViewVisualizza.Columns["EURO"] != null) GrViewVisualizza.Columns["EURO"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 4));
+         if (GrViewVisualizza.Columns["Qta"] != null) GrViewVisualizza.Columns["Qta"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 5));
 
          // Row count goes under the ISBN column, and sums go under Euro and Qta. The pattern
          // "#,#.##" puts in group separators and at most two decimals, so 1234.5 shows as
@@ -197,12 +197,12 @@ namespace CALRIRIA.GRIGLIA.LayOut
 
          // Existing summaries are cleared first, so calling this layout again on the same view
          // does not stack duplicate footer items.
-         GrViewVisualizza.Columns["CodISBN"].Summary.Clear();
-         GrViewVisualizza.Columns["CodISBN"].Summary.Add(SummaryItemCodISBN);
-         GrViewVisualizza.Columns["EURO"].Summary.Clear();
-         GrViewVisualizza.Columns["EURO"].Summary.Add(SummaryItemPrezzoConSconto);
-         GrViewVisualizza.Columns["Qta"].Summary.Clear();
-         GrViewVisualizza.Columns["Qta"].Summary.Add(SummaryItemQta);
+         if (GrViewVisualizza.Columns["CodISBN"] != null) GrViewVisualizza.Columns["CodISBN"].Summary.Clear();
+         if (GrViewVisualizza.Columns["CodISBN"] != null) GrViewVisualizza.Columns["CodISBN"].Summary.Add(SummaryItemCodISBN);
+         if (GrViewVisualizza.Columns["EURO"] != null) GrViewVisualizza.Columns["EURO"].Summary.Clear();
+         if (GrViewVisualizza.Columns["EURO"] != null) GrViewVisualizza.Columns["EURO"].Summary.Add(SummaryItemPrezzoConSconto);
+         if (GrViewVisualizza.Columns["Qta"] != null) GrViewVisualizza.Columns["Qta"].Summary.Clear();
+         if (GrViewVisualizza.Columns["Qta"] != null) GrViewVisualizza.Columns["Qta"].Summary.Add(SummaryItemQta);
       }
 
       /// <summary>
@@ -272,16 +272,16 @@ namespace CALRIRIA.GRIGLIA.LayOut
          }
          // Code and school name stay pinned on the left while the other columns scroll
          // horizontally.
-         GrViewVisualizza.Columns["CodSede"].Fixed = FixedStyle.Left;
-         GrViewVisualizza.Columns["NomeSede"].Fixed = FixedStyle.Left;
+         if (GrViewVisualizza.Columns["CodSede"] != null) GrViewVisualizza.Columns["CodSede"].Fixed = FixedStyle.Left;
+         if (GrViewVisualizza.Columns["NomeSede"] != null) GrViewVisualizza.Columns["NomeSede"].Fixed = FixedStyle.Left;
 
          // The running-count scheme gives the order code, name, CAP, town, province, with gaps
          // closed when a field is absent.
-         GrViewVisualizza.Columns["CodSede"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 0));
-         GrViewVisualizza.Columns["NomeSede"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 1));
-         GrViewVisualizza.Columns["Cap"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 2));
-         GrViewVisualizza.Columns["Comune"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 3));
-         GrViewVisualizza.Columns["Provincia"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 4));
+         if (GrViewVisualizza.Columns["CodSede"] != null) GrViewVisualizza.Columns["CodSede"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 0));
+         if (GrViewVisualizza.Columns["NomeSede"] != null) GrViewVisualizza.Columns["NomeSede"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 1));
+         if (GrViewVisualizza.Columns["Cap"] != null) GrViewVisualizza.Columns["Cap"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 2));
+         if (GrViewVisualizza.Columns["Comune"] != null) GrViewVisualizza.Columns["Comune"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 3));
+         if (GrViewVisualizza.Columns["Provincia"] != null) GrViewVisualizza.Columns["Provincia"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 4));
       }
    }
 };
