@@ -99,11 +99,11 @@ namespace CALRIRIA.GRIGLIA.LayOut
             // Take(n).Sum() counts the flags before index n. For example, with NomeScuola,
             // CodScuola and Comune present and CodSede absent, CodScuola gets 0 + 1 = 1 and Comune
             // gets 1 + 0 + 1 = 2. Take(0) always sums to 0, so NomeScuola is always first.
-            GrViewVisualizza.Columns["NomeScuola"].VisibleIndex = Enumerable.Take(iSelCol, 0).Sum(); 
-            GrViewVisualizza.Columns["CodSede"].VisibleIndex = Enumerable.Take(iSelCol, 1).Sum();
-            GrViewVisualizza.Columns["CodScuola"].VisibleIndex = Enumerable.Take(iSelCol, 2).Sum();
-            GrViewVisualizza.Columns["Comune"].VisibleIndex = Enumerable.Take(iSelCol, 3).Sum();
-            GrViewVisualizza.Columns["provScuola"].VisibleIndex = Enumerable.Take(iSelCol, 4).Sum();
+            if (GrViewVisualizza.Columns["NomeScuola"] != null) GrViewVisualizza.Columns["NomeScuola"].VisibleIndex = Enumerable.Take(iSelCol, 0).Sum(); 
+            if (GrViewVisualizza.Columns["CodSede"] != null) GrViewVisualizza.Columns["CodSede"].VisibleIndex = Enumerable.Take(iSelCol, 1).Sum();
+            if (GrViewVisualizza.Columns["CodScuola"] != null) GrViewVisualizza.Columns["CodScuola"].VisibleIndex = Enumerable.Take(iSelCol, 2).Sum();
+            if (GrViewVisualizza.Columns["Comune"] != null) GrViewVisualizza.Columns["Comune"].VisibleIndex = Enumerable.Take(iSelCol, 3).Sum();
+            if (GrViewVisualizza.Columns["provScuola"] != null) GrViewVisualizza.Columns["provScuola"].VisibleIndex = Enumerable.Take(iSelCol, 4).Sum();
             
             // The footer shows the row count under the name column.
             GridColumnSummaryItem syi = new GridColumnSummaryItem();
@@ -112,8 +112,8 @@ namespace CALRIRIA.GRIGLIA.LayOut
             syi.DisplayFormat = "Tot : {0:#,#.##}";
             // Existing summaries are cleared first, so running this layout again on the same view
             // does not stack duplicate totals.
-            GrViewVisualizza.Columns["NomeScuola"].Summary.Clear();
-            GrViewVisualizza.Columns["NomeScuola"].Summary.Add(syi);
+            if (GrViewVisualizza.Columns["NomeScuola"] != null) GrViewVisualizza.Columns["NomeScuola"].Summary.Clear();
+            if (GrViewVisualizza.Columns["NomeScuola"] != null) GrViewVisualizza.Columns["NomeScuola"].Summary.Add(syi);
             // Without ShowFooter the summary item is defined but never drawn.
             GrViewVisualizza.OptionsView.ShowFooter = true;
         }
