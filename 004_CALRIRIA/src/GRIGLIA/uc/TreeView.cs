@@ -108,6 +108,7 @@ namespace CALRIRIA.GRIGLIA.uc
                 // FocusedNode.Id is passed as a row handle; for Scuole the DataRow from it
                 // replaces the record fetched by node, so callers of that interface get a DataRow
                 // and others get the bound record object.
+                if (TreeList.FocusedNode == null) return null;
                 object FocusedRow = TreeList.GetDataRow(TreeList.FocusedNode.Id);
                 object objRigaSelezionata = TreeList.GetDataRecordByNode(TreeList.FocusedNode);
                 switch (_Interfaccia)
@@ -157,10 +158,10 @@ namespace CALRIRIA.GRIGLIA.uc
         #region Gestione Interfaccia come Primo Accesso
         public void SetInterfaccia(CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione iInterfaccia, string iCodiceModulo, bool iFlagMultiSelezione, bool isInitGriglia, bool iRigheCancellabili, Form iFormChiamante)
         {
-            // BeginInvoke queues the find panel to open after the current message is handled, so
-            // it still opens when the tree handle is only ready later. It is shown again directly
+            // BeginInvoke queues the find panel to open after the current message is handled,
+            // once the tree handle exists. It is shown again directly
             // once binding is done.
-            TreeList.BeginInvoke(new Action(TreeList.ShowFindPanel));
+            if (TreeList.IsHandleCreated) TreeList.BeginInvoke(new Action(TreeList.ShowFindPanel));
             if (isInitGriglia)
             {
                 DtListObject = null;
