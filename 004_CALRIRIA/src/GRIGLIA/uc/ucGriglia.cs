@@ -536,6 +536,7 @@ namespace CALRIRIA.GRIGLIA.uc
         {
             DtListObject = null;
             iErrore = "";
+            _gridFromManualDataTable = false;
             string Anno = DateTime.Now.Year.ToString();
             switch (_Interfaccia)
             {
@@ -756,7 +757,7 @@ namespace CALRIRIA.GRIGLIA.uc
                     // SetRigheCancellate.
                     this.RigheCancellate += this.ViewGriglia.SelectedRowsCount;
                     DevExpress.XtraGrid.Views.Grid.GridView v = (sender as DevExpress.XtraGrid.GridControl).MainView as DevExpress.XtraGrid.Views.Grid.GridView;
-                    string iErrore;
+                    iErrore = "";
                     try
                     {
                         // The host gets a save request before the rows leave the table. If no
@@ -764,6 +765,11 @@ namespace CALRIRIA.GRIGLIA.uc
                         RequestCommand.Invoke(this, CALRIRIA.COSTANTI.Interfacce.XtraGrid.Eventi.ccEventoRichiestaSalva, new System.EventArgs());
                     }
                     catch (Exception ex) { iErrore = ex.ToString(); }
+                    if (RequestCommand != null && iErrore.Length > 0)
+                    {
+                        this.RigheCancellate -= selRows.Length;
+                        return;
+                    }
 
                     CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione interfaccia = _Interfaccia;
                     // Pending changes are accepted first, so the deleted rows end up with Deleted
