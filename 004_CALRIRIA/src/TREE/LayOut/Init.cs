@@ -367,9 +367,9 @@ namespace CALRIRIA.TREE.LayOut
 
             // These lookups use the exact field name. The case-insensitive match above does not
             // apply to them.
-            iTreeList.Columns["Sede"].VisibleIndex = iDispositionColumns.Take(0).Sum();
-            iTreeList.Columns["NomeScuola"].VisibleIndex = iDispositionColumns.Take(2).Sum();
-            iTreeList.Columns["ComuneScuola"].VisibleIndex = iDispositionColumns.Take(3).Sum();
+            if (iTreeList.Columns["Sede"] != null) iTreeList.Columns["Sede"].VisibleIndex = iDispositionColumns.Take(0).Sum();
+            if (iTreeList.Columns["NomeScuola"] != null) iTreeList.Columns["NomeScuola"].VisibleIndex = iDispositionColumns.Take(2).Sum();
+            if (iTreeList.Columns["ComuneScuola"] != null) iTreeList.Columns["ComuneScuola"].VisibleIndex = iDispositionColumns.Take(3).Sum();
 
         }
 
