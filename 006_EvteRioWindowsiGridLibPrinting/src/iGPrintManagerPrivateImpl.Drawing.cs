@@ -926,13 +926,14 @@ namespace EvteRio.Windows.iGridLib.Printing
                                     Bitmap bmp = new Bitmap((int)(width * g.DpiX / 100f), (int)(height * g.DpiY / 100f), g);
                                     using (Graphics graph = Graphics.FromImage(bmp))
                                     {
-                                        DrawGridCellContentsRTL(graph, spanRootCell, 0, 0, width, height, 0, 0, adjBkgndWidth, adjBkgndHeight, fIsEven, !fIsEven, false);
+                                        int bmpX = TransformRectRTL(new Rectangle(0, 0, width, height)).X;
+                                        DrawGridCellContentsRTL(graph, spanRootCell, bmpX, 0, width, height, bmpX, 0, adjBkgndWidth, adjBkgndHeight, fIsEven, !fIsEven, false);
                                     }
                                     fMergedCellBitmapDic.Add(spanRootCell, bmp);
 
                                     // Copies only the root cell's own part of the span.
-                                    Rectangle srcRec = new Rectangle(0, 0, (int)(gridCellBkgndWidth * bmp.HorizontalResolution / 100f), (int)(gridCellBkgndHeight * bmp.VerticalResolution / 100f));
-                                    g.DrawImage(bmp, gridCellContentsX, gridCellContentsY, srcRec, GraphicsUnit.Pixel);
+                                    Rectangle srcRec = new Rectangle(fGrid.RightToLeft == RightToLeft.Yes ? bmp.Width - (int)(gridCellBkgndWidth * bmp.HorizontalResolution / 100f) : 0, 0, (int)(gridCellBkgndWidth * bmp.HorizontalResolution / 100f), (int)(gridCellBkgndHeight * bmp.VerticalResolution / 100f));
+                                    g.DrawImage(bmp, TransformRectRTL(new Rectangle(gridCellContentsX, gridCellContentsY, gridCellBkgndWidth, gridCellBkgndHeight)).X, gridCellContentsY, srcRec, GraphicsUnit.Pixel);
                                     break;
                                 }
                             case iGCellKindAsMerged.MergedNonRoot:
@@ -965,8 +966,8 @@ namespace EvteRio.Windows.iGridLib.Printing
                                     Bitmap bmp;
                                     fMergedCellBitmapDic.TryGetValue(spanRootCell, out bmp);
                                     
-                                    Rectangle srcRec = new Rectangle((int)(spanX * bmp.HorizontalResolution / 100f), (int)(spanY * bmp.VerticalResolution / 100f), (int)(gridCellBkgndWidth * bmp.HorizontalResolution / 100f), (int)(gridCellBkgndHeight * bmp.VerticalResolution / 100f));
-                                    g.DrawImage(bmp, gridCellContentsX, gridCellContentsY, srcRec, GraphicsUnit.Pixel);
+                                    Rectangle srcRec = new Rectangle(fGrid.RightToLeft == RightToLeft.Yes ? bmp.Width - (int)((spanX + gridCellBkgndWidth) * bmp.HorizontalResolution / 100f) : (int)(spanX * bmp.HorizontalResolution / 100f), (int)(spanY * bmp.VerticalResolution / 100f), (int)(gridCellBkgndWidth * bmp.HorizontalResolution / 100f), (int)(gridCellBkgndHeight * bmp.VerticalResolution / 100f));
+                                    g.DrawImage(bmp, TransformRectRTL(new Rectangle(gridCellContentsX, gridCellContentsY, gridCellBkgndWidth, gridCellBkgndHeight)).X, gridCellContentsY, srcRec, GraphicsUnit.Pixel);
 
                                     // The bitmap is freed once the last visible cell of the span
                                     // has used it.
@@ -1015,9 +1016,9 @@ namespace EvteRio.Windows.iGridLib.Printing
                             DrawVGridLine(g, vGridLine, gridCellBkgndX + gridCellBkgndWidth - vGridLine.Width, lineY, lineY2);
                         }
 
-                        // With no grouping, the horizontal line starts at the left edge of the
-                        // cells, past the row header, not at the level offset.
-                        int hGridLineX1 = fGrid.GroupObject.Count == 0 ? x3 : gridCellBkgndX;
+                        // With no grouping, the horizontal line starts at this column's left
+                        // edge, not at the level offset.
+                        int hGridLineX1 = fGrid.GroupObject.Count == 0 ? x4 : gridCellBkgndX;
                         int hGridLineX2 = hGridLineX1 + drawColWidth - 1;
                         if (isLastVisibleSpanCol && drawVGridLine && lastVisibleAboveRowTextColOrder == lastVisibleColOrder)
                         {
@@ -1324,7 +1325,7 @@ namespace EvteRio.Windows.iGridLib.Printing
                     levelAreaWidth = colsWidthWithLevelArea;
                 }
 
-                DrawLevelArea(g, row, treeCellBackgroundColWidth, y, levelAreaWidth, hGridLineWidth, nextVisibleRowLevel, firstAboveRowTextColIndex == treeCellIndex, IsColIncludedInRowText(fGrid.Cols[treeCellIndex].Order));
+                DrawLevelArea(g, row, treeCellBackgroundColWidth, y, levelAreaWidth, hGridLineWidth, nextVisibleRowLevel, firstAboveRowTextColIndex == treeCellIndex, treeCellIndex >= 0 && IsColIncludedInRowText(fGrid.Cols[treeCellIndex].Order));
             }
 
             #region RowHeader After Grid Vertical Lines
@@ -1605,7 +1606,7 @@ namespace EvteRio.Windows.iGridLib.Printing
 
                 // The level color comes from the group row's tree cell, so the indent matches the
                 // group row's background.
-                iGCell treeCell = row.Cells[treeColIndex];
+                iGCell treeCell = treeColIndex >= 0 ? row.Cells[treeColIndex] : row.RowTextCell;
                 fLevelAreaColors[row.Level] = treeCell.EffectiveBackColor;
                 fGroupLevelRowTypes[row.Level] = row.Type;
             }
