@@ -111,8 +111,8 @@ namespace EvteRio.Windows.iGridLib.Printing
                 fDocument.EndPrint += new PrintEventHandler(fDocument_EndPrint);
                 fPrintPreviewControl.Document = fDocument;
                 fPrintPreviewControl.InvalidatePreview();
-                (sender as Timer).Dispose();
             }
+            (sender as Timer).Dispose();
         }
 
         /// <summary>
@@ -202,12 +202,12 @@ namespace EvteRio.Windows.iGridLib.Printing
         }
 
         /// <summary>
-        /// The text box must hold an integer when this is called. int.Parse throws on anything
-        /// else.
+        /// Text in the box that is not a valid integer counts as page 1.
         /// </summary>
         private int CurrentPageNo()
         {
-            return int.Parse(fToolStripTextBoxCurrentPage.Text);
+            int pageNo;
+            return int.TryParse(fToolStripTextBoxCurrentPage.Text, out pageNo) ? pageNo : 1;
         }
 
         //---------------- Setting zoom -----------------------
