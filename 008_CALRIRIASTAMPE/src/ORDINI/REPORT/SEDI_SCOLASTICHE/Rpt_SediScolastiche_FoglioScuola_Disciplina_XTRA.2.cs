@@ -1069,6 +1069,7 @@ namespace CALRIRIA.STAMPE.ORDINI.REPORT.SEDI_SCOLASTICHE
                                     new DevExpress.XtraReports.UI.GroupField("CodSede", DevExpress.XtraReports.UI.XRColumnSortOrder.Ascending)});
             this.GroupHeaderArea2.HeightF = 200F;
             this.GroupHeaderArea2.KeepTogether = true;
+            this.GroupHeaderArea2.Level = 2;
             this.GroupHeaderArea2.Name = "GroupHeaderArea2";
             this.GroupHeaderArea2.Padding = new DevExpress.XtraPrinting.PaddingInfo(0, 0, 0, 0, 100F);
             this.GroupHeaderArea2.TextAlignment = DevExpress.XtraPrinting.TextAlignment.TopLeft;
@@ -1110,7 +1111,7 @@ namespace CALRIRIA.STAMPE.ORDINI.REPORT.SEDI_SCOLASTICHE
                                     new DevExpress.XtraReports.UI.GroupField("Codice_Docenti", DevExpress.XtraReports.UI.XRColumnSortOrder.Ascending)});
             this.GroupHeaderArea1.HeightF = 23F;
             this.GroupHeaderArea1.KeepTogether = true;
-            this.GroupHeaderArea1.Level = 2;
+            this.GroupHeaderArea1.Level = 0;
             this.GroupHeaderArea1.Name = "GroupHeaderArea1";
             this.GroupHeaderArea1.Padding = new DevExpress.XtraPrinting.PaddingInfo(0, 0, 0, 0, 100F);
             this.GroupHeaderArea1.TextAlignment = DevExpress.XtraPrinting.TextAlignment.TopLeft;
