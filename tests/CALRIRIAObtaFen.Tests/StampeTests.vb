@@ -254,6 +254,20 @@ Public Class StampeTests
         Assert.Contains(righe, Function(r) r.Contains("VERDI ANNA") AndAlso r.Contains("MATEMATICA"))
     End Sub
 
+    ''' <summary>The Toscana sheet of a school (Frm_Adozioni_Visualizza's button hands it the school's JsonDettaglio).</summary>
+    <Fact>
+    Public Sub FoglioScuolaToscana_OgniTelefonoColSuoNumeroERaccoltoDa()
+        Dim testo As String = ""
+        Dim errore As String = ""
+        Dim d As New Dialoghi()
+        d.Quando("Form", Sub(f) testo = f.Controls(0).Text)
+        d.Esegui(Sub() CALRIRIA.STAMPE.SEDISCOLASTICHE.Stampa._StampaToscana("2033/2034", "{""Vice"":""BIANCHI LUCA"",""Telefono_tipo_2"":""Fax"",""Telefono_numero_2"":""06 222"",""Telefono_tipo_3"":""Segreteria"",""Telefono_numero_3"":""06 333"",""Telefono_numero_4"":""06 444"",""Specializzazioni"":""""}", "", Nothing, errore))
+        Dim righe As String() = testo.Split({Environment.NewLine}, StringSplitOptions.None)
+        ' Each phone type beside its own number; the collector (Raccolto da) is the vice principal.
+        Assert.Contains(righe, Function(r) r.EndsWith("| Fax 06 222 | Segreteria 06 333 |  06 444"))
+        Assert.Contains("BIANCHI LUCA", righe)
+    End Sub
+
     ' ---- anteprima e scaricamento dei report ----------------------------------------------------
 
     <Fact>

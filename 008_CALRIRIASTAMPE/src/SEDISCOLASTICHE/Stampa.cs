@@ -60,9 +60,9 @@ namespace CALRIRIA.STAMPE.SEDISCOLASTICHE
                     ["Telefono_tipo_1"] = source["Telefono_tipo_1"],
                     ["Telefono_numero_1"] = source["Telefono_numero_1"],
                     ["Telefono_tipo_2"] = source["Telefono_tipo_2"],
-                    ["Telefono_numero_2"] = source["Telefono_numero_3"],
+                    ["Telefono_numero_2"] = source["Telefono_numero_2"],
                     ["Telefono_tipo_3"] = source["Telefono_tipo_3"],
-                    ["Telefono_numero_3"] = source["Telefono_numero_4"],
+                    ["Telefono_numero_3"] = source["Telefono_numero_3"],
                     ["Telefono_tipo_4"] = source["Telefono_tipo_4"],
                     ["Telefono_numero_4"] = source["Telefono_numero_4"]
                 };
