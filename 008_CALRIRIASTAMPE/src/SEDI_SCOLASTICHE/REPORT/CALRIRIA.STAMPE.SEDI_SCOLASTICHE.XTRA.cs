@@ -114,7 +114,7 @@ namespace CALRIRIA.STAMPE.SEDI_SCOLASTICHE.REPORT
             h2_3.Text = (string)_jsonReport["Header"]["Codice_ministeriale"];
             h2_4.Text = (string)_jsonReport["Header"]["Istituto_di_riferimento"];
             h3_3.Text = "Partita IVA: " + (string)_jsonReport["Header"]["Partita_IVA"];
-            h4_3.Text = (string)_jsonReport["Header"]["[Raccolto_da"];
+            h4_3.Text = (string)_jsonReport["Header"]["Raccolto_da"];
 
             // === SEZIONE 2: CONTATTI ===
             string mail = (string)_jsonReport["Contatti"]["Email"];
