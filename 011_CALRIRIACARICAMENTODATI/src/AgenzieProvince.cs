@@ -44,7 +44,7 @@ namespace CALRIRIA.CARICAMENTODATI
             // here, and then the new-province branch raises i to 2. Slot 0 therefore keeps default
             // values, with IdProvincia 0 and a null SiglaProvincia. Later loops skip such a slot
             // through their IdProvincia > 0 and null-sigla checks.
-            int i = 1;
+            int i = (STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole == null || STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole.Length == 0) ? 1 : STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole.Length;
             for (int j = 0; j <= STRUTTURE.InfoDataTable.DATI.AgenzieProvincia._DwAgenzieProvinceElenco.Count - 1; j++)
             {
                 bool newProvinciaTrovata = true;
