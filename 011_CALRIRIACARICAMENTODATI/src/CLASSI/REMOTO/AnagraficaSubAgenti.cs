@@ -19,7 +19,7 @@ namespace CALRIRIA.CARICAMENTODATI.CLASSI.REMOTO
         /// <summary>
         /// Copies one local sub-agent, found by login, to the remote table for the given agency,
         /// replacing any remote row with the same agency and login. Returns false if the local user
-        /// is missing or the insert reports an error.
+        /// is missing or the delete or the insert reports an error.
         /// </summary>
         public static bool InviaSingoloAgente_ToRemoto(int idAgenzia, string iLogin,string iPassword,string iEmail,ref string iErrore)
         {
@@ -44,6 +44,8 @@ namespace CALRIRIA.CARICAMENTODATI.CLASSI.REMOTO
                 // The remote row is deleted before the insert, so the same login is never stored
                 // twice; if the insert then fails the remote row stays deleted.
                 _cAnagrafica._Cancella_ByIdAgenziaELogin(_cAnagrafica, XmlConfig.ConnectionString.AnnoSocialeGlobale, false, ref iErrore);
+                if (!string.IsNullOrEmpty(iErrore))
+                    return false;
 
                 // Works on a copy so the local table keeps its columns; the removed ones exist
                 // only locally and the added Idagenzia is needed remotely.
@@ -110,11 +112,15 @@ namespace CALRIRIA.CARICAMENTODATI.CLASSI.REMOTO
                 //effettuo un salvataggion temporaneo
                 //
                 DataTable dtTempSalvataggio = _cAnagrafica._GetRecord(_cAnagrafica, XmlConfig.ConnectionString.AnnoSocialeGlobale, false, ref iErrore);
+                if (!string.IsNullOrEmpty(iErrore))
+                    return false;
                 
                 iErrore = "";
                 // Delete runs before insert, so between the two the remote agency has no
                 // sub-agents.
                 _cAnagrafica._Cancella_ByIdAgenzia(_cAnagrafica, XmlConfig.ConnectionString.AnnoSocialeGlobale, false, ref iErrore);
+                if (!string.IsNullOrEmpty(iErrore))
+                    return false;
                
 
                 DataTable dt = dtSubagenti.AsDataView().ToTable();
