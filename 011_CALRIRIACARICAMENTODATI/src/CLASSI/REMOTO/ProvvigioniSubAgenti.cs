@@ -15,7 +15,8 @@ namespace CALRIRIA.CARICAMENTODATI.CLASSI.REMOTO
     {
         /// <summary>
         /// Replaces the remote commission settings for the agency with the cached local ones; same
-        /// year and agency rule. Returns false when not applicable or when the insert fails.
+        /// year and agency rule. Returns false when not applicable or when a read, the delete or the
+        /// insert fails.
         /// </summary>
         public static bool InviaSincronizzaAgenti_ToRemoto(int iidAgenzia, ref string iErrore)
         {
@@ -35,9 +36,13 @@ namespace CALRIRIA.CARICAMENTODATI.CLASSI.REMOTO
                 //effettuo un salvataggion temporaneo
                 //
                 DataTable dtTempSalvataggio = _cProvvigioni._GetRecord(_cProvvigioni, XmlConfig.ConnectionString.AnnoSocialeGlobale, false, ref iErrore);
+                if (!string.IsNullOrEmpty(iErrore))
+                    return false;
 
                 iErrore = "";
                 _cProvvigioni._Cancella_ByIdAgenzia(_cProvvigioni, XmlConfig.ConnectionString.AnnoSocialeGlobale, false, ref iErrore);
+                if (!string.IsNullOrEmpty(iErrore))
+                    return false;
 
 
                 DataTable dt = dtParametriProvvigioni.AsDataView().ToTable();
