@@ -15,8 +15,8 @@ namespace CALRIRIA.CARICAMENTODATI.CLASSI.REMOTO
     {
         /// <summary>
         /// Replaces the remote zones for the agency with all local zones, with the same year and
-        /// agency rule as sub-agent sync. It always returns false, even on success, and always
-        /// clears iErrore.
+        /// agency rule as sub-agent sync. It always returns false, even on success, and clears
+        /// iErrore unless a read or the delete fails, which stops the send.
         /// </summary>
         public static bool InviaSincronizzaAgenti_ToRemoto(int iidAgenzia, ref string iErrore)
         {
@@ -30,6 +30,8 @@ namespace CALRIRIA.CARICAMENTODATI.CLASSI.REMOTO
                 TBL_ZonaAgenti _cZonaAgenti = new TBL_ZonaAgenti();
                 // The local zones are read without an agency filter, so every zone row is sent.
                 DataTable dtZonarioTemp = _cZonaAgenti._GetRecord(_cZonaAgenti, false, "", ref iErrore);
+                if (!string.IsNullOrEmpty(iErrore) || dtZonarioTemp == null)
+                    return false;
                 TBL_ZONA_AGENTE _cZonaAgentiRemoto = new TBL_ZONA_AGENTE();
                 _cZonaAgentiRemoto.Idagenzia = iidAgenzia;
                 iErrore = "";
@@ -37,11 +39,15 @@ namespace CALRIRIA.CARICAMENTODATI.CLASSI.REMOTO
                 //effettuo un salvataggion temporaneo
                 //
                 DataTable dtTempSalvataggio = _cZonaAgentiRemoto._GetRecord(_cZonaAgentiRemoto, XmlConfig.ConnectionString.AnnoSocialeGlobale, false, ref iErrore);
+                if (!string.IsNullOrEmpty(iErrore))
+                    return false;
 
                 iErrore = "";
                 // Delete runs before insert; if both the insert and the restore fail, the remote
                 // zones stay empty.
                 _cZonaAgentiRemoto._Cancella_ByIdAgenzia(_cZonaAgentiRemoto, XmlConfig.ConnectionString.AnnoSocialeGlobale, false, ref iErrore);
+                if (!string.IsNullOrEmpty(iErrore))
+                    return false;
 
                 DataTable dt = dtZonarioTemp.AsDataView().ToTable();
                 dt.Columns.Add("Idagenzia", typeof(System.Int32));
