@@ -352,23 +352,25 @@ namespace CALRIRIA.CARICAMENTODATI
                         // literal early.
                         strSigla = strSigla.Replace("'", "''");
                         // Each province adds one clause, chosen by which of SU, MM and EE it has.
-                        // All three set, or none set, adds nothing.
+                        // None set adds nothing.
                         if (STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole[i].ScuoleSU == true && STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole[i].ScuoleMM == true && STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole[i].ScuoleEE == true)
-                        { //Ci sono scuole di ogni tipo: non agisco.
+                        { //Ci sono scuole di ogni tipo: includo tutta la provincia.
+                            strSqlFiltroProvinceCodSede = strSqlFiltroProvinceCodSede + " OR (SediScolastiche.IdProvincia=" + STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole[i].IdProvincia + ")";
                         }
-                        // When SU is set, the clause excludes the missing lower types with AND
-                        // NOT. Without MM and EE, the IC prefix is excluded too.
+                        // When SU is set, the clause includes the province and excludes the
+                        // missing lower types with AND NOT. Without MM and EE, the IC prefix is
+                        // excluded too.
                         if (STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole[i].ScuoleSU == true && STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole[i].ScuoleMM == true && STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole[i].ScuoleEE == false)
                         {
-                            strSqlFiltroProvinceCodSede = strSqlFiltroProvinceCodSede + " AND NOT ( CodSede like '" + strSigla + "EE%')";
+                            strSqlFiltroProvinceCodSede = strSqlFiltroProvinceCodSede + " OR (SediScolastiche.IdProvincia=" + STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole[i].IdProvincia + " AND NOT ( CodSede like '" + strSigla + "EE%'))";
                         }
                         if (STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole[i].ScuoleSU == true && STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole[i].ScuoleMM == false && STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole[i].ScuoleEE == true)
                         {
-                            strSqlFiltroProvinceCodSede = strSqlFiltroProvinceCodSede + " AND NOT (CodSede like '" + strSigla + "MM%')";
+                            strSqlFiltroProvinceCodSede = strSqlFiltroProvinceCodSede + " OR (SediScolastiche.IdProvincia=" + STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole[i].IdProvincia + " AND NOT (CodSede like '" + strSigla + "MM%'))";
                         }
                         if (STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole[i].ScuoleSU == true && STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole[i].ScuoleMM == false && STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole[i].ScuoleEE == false)
                         {
-                            strSqlFiltroProvinceCodSede = strSqlFiltroProvinceCodSede + " AND NOT (CodSede like '" + strSigla + "MM%' OR CodSede like '" + strSigla + "EE%' OR CodSede like '" + strSigla + "IC%')";
+                            strSqlFiltroProvinceCodSede = strSqlFiltroProvinceCodSede + " OR (SediScolastiche.IdProvincia=" + STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole[i].IdProvincia + " AND NOT (CodSede like '" + strSigla + "MM%' OR CodSede like '" + strSigla + "EE%' OR CodSede like '" + strSigla + "IC%'))";
                         }
                         // When SU is not set, the clause instead includes the enabled types plus
                         // IC with OR. For a sigla XX with only MM, it adds " OR ( CodSede like
@@ -391,8 +393,8 @@ namespace CALRIRIA.CARICAMENTODATI
                 }
             }
             // A leading OR is stripped and the rest is wrapped as " AND (...)", so the first
-            // inclusion clause attaches with AND. Clauses that begin with AND NOT are appended
-            // unchanged.
+            // inclusion clause attaches with AND. Every clause begins with OR, so all provinces
+            // are grouped inside that one AND.
             if (strSqlFiltroProvinceCodSede.Trim().Length>0)
             {
                 if (strSqlFiltroProvinceCodSede.Trim().StartsWith("OR") == true)

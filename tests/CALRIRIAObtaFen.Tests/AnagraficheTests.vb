@@ -270,6 +270,27 @@ Public Class AnagraficheTests
         Assert.Empty(FinestreAnagrafiche.Messaggi)
     End Sub
 
+    ''' <summary>
+    ''' The agency gains a province (the mandates' reload) whose mandate holds middle schools alone: the
+    ''' school offices' list keeps Rome's (all types) and adds the new province's middle school.
+    ''' </summary>
+    <Fact>
+    Public Sub SediScolastiche_ProvinciaAggiunta_ElencaLeSediDiEntrambe()
+        Const db As String = "dbObtaFen_t09_province"
+        Prepara(db, Anno, 906)
+        PreparaScuolaEMaterie(db)
+        Esegui(db, "INSERT INTO Province (IDProvincia, IDRegione, Provincia, NomeProvincia) VALUES (59, 12, 'LT', 'LATINA')")
+        Esegui(db, "INSERT INTO Comuni (IDComune, IDProvincia, Comune, CAP) VALUES (5900, 59, 'LATINA', '04100')")
+        Esegui(db, "INSERT INTO AgenzieProvince (IdAgenzia, IdProvincia, ScuoleSU, ScuoleMM, ScuoleEE) VALUES (@a, 59, 0, 1, 0)", "@a", 906)
+        For Each c In {"LTMM00001", "LTPS00001"}
+            Esegui(db, "INSERT INTO SediScolastiche (CodSede, NomeSede, IdComune, IdProvincia, IdRegione, xSocio) VALUES (@c, 'SEDE', 5900, 59, 12, '')", "@c", c)
+        Next
+        CALRIRIA.CARICAMENTODATI.AgenzieProvince.CaricaAgenzieProvinceElenco()
+        Dim err As String = ""
+        CALRIRIA.CARICAMENTODATI.SediScolatiche.CaricaSediScolastiche(err)
+        Assert.Equal("LTMM00001|RMIC00001", String.Join("|", CALRIRIA.STRUTTURE.InfoDataTable.DATI.SediScolatistiche._DtSediScolastiche.Rows.Cast(Of DataRow).Select(Function(r) r("CodSede").ToString).OrderBy(Function(x) x)))
+    End Sub
+
     ''' <summary>The data rows of one of the program's grids (UcGriglia; row 0 is its search row), sorted.</summary>
     Private Shared Function Righe(ByVal g As UcGriglia, ByVal ParamArray colonne() As String) As String
         Dim dw As DataView = g.GetDataViewGrid
