@@ -46,6 +46,8 @@ namespace CALRIRIA.CARICAMENTODATI.SOSTITUZIONE
             _GenericError = "";
             TBL_Report_MappaScuola_A_SOSTITUZIONE _MS = new TBL_Report_MappaScuola_A_SOSTITUZIONE();
             InfoDataTable.SOSTITUZIONE.MappaScuola._DtMappaScuola = _MS._GetParametrico(strCampiRipartizione, strCondizione,"", "Sezione,Classe", ref _GenericError);
+            if (!string.IsNullOrEmpty(_GenericError) || InfoDataTable.SOSTITUZIONE.MappaScuola._DtMappaScuola == null)
+                throw new DataException(_GenericError);
             InfoDataTable.SOSTITUZIONE.MappaScuola._DwMappaScuola = InfoDataTable.SOSTITUZIONE.MappaScuola._DtMappaScuola.AsDataView();
 
 
