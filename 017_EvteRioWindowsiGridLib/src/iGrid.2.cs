@@ -64,23 +64,23 @@ namespace EvteRio.Windows.iGridLib
                 {
                     case iGGridSection.Header:
                         {
-                            // The event args take num - 1, so handlers receive the column index
-                            // offset by one. When rowIndex is -1 this value is -2.
-                            iGCustomDrawColHdrGetHeightEventArgs iGCustomDrawColHdrGetHeightEventArgs = new iGCustomDrawColHdrGetHeightEventArgs(rowIndex, num - 1, cellContentWidth);
+                            // The event args take num, so handlers receive the column index.
+                            // When rowIndex is -1 this value is -1.
+                            iGCustomDrawColHdrGetHeightEventArgs iGCustomDrawColHdrGetHeightEventArgs = new iGCustomDrawColHdrGetHeightEventArgs(rowIndex, num, cellContentWidth);
                             this.OnCustomDrawColHdrGetHeight(iGCustomDrawColHdrGetHeightEventArgs);
                             num2 = iGCustomDrawColHdrGetHeightEventArgs.Height;
                             break;
                         }
                     case iGGridSection.Cells:
                         {
-                            iGCustomDrawCellGetHeightEventArgs iGCustomDrawCellGetHeightEventArgs = new iGCustomDrawCellGetHeightEventArgs(rowIndex, num - 1, cellContentWidth);
+                            iGCustomDrawCellGetHeightEventArgs iGCustomDrawCellGetHeightEventArgs = new iGCustomDrawCellGetHeightEventArgs(rowIndex, num, cellContentWidth);
                             this.OnCustomDrawCellGetHeight(iGCustomDrawCellGetHeightEventArgs);
                             num2 = iGCustomDrawCellGetHeightEventArgs.Height;
                             break;
                         }
                     case iGGridSection.Footer:
                         {
-                            iGCustomDrawFooterCellGetHeightEventArgs iGCustomDrawFooterCellGetHeightEventArgs = new iGCustomDrawFooterCellGetHeightEventArgs(rowIndex, num - 1, cellContentWidth);
+                            iGCustomDrawFooterCellGetHeightEventArgs iGCustomDrawFooterCellGetHeightEventArgs = new iGCustomDrawFooterCellGetHeightEventArgs(rowIndex, num, cellContentWidth);
                             this.OnCustomDrawFooterCellGetHeight(iGCustomDrawFooterCellGetHeightEventArgs);
                             num2 = iGCustomDrawFooterCellGetHeightEventArgs.Height;
                             break;
