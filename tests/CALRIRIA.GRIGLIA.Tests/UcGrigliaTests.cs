@@ -65,6 +65,13 @@ namespace CALRIRIA.GRIGLIA.Tests
             Assert.True(_griglia.CurrentGridView.Columns["DEPAR"].Visible);
         }
 
+        [Fact]
+        public void AnEmptyArchiveIsLaidOutOnTheTableTheControlFallsBackTo()
+        {
+            _griglia.ConnettiGriglieConFiltri(_griglia.GetDataTable(Gestione.IArchivioLibri), Gestione.IArchivioLibri, false);
+            Assert.Equal(0, _griglia.GetRowCount);
+        }
+
         public void Dispose()
         {
             _form.Close();

@@ -553,20 +553,18 @@ namespace CALRIRIA.GRIGLIA.LayOut
 
             }
 
-            // Take(list, 0) is empty and sums to 0, so ISBN always goes first. These lookups by
-            // field name assume the data source exposes every one of these fields. If it does not,
-            // the indexer result is dereferenced without a check.
-            GrViewVisualizza.Columns["CodISBN"].VisibleIndex = Enumerable.Take(ListColonneOrder, 0).Sum();
+            // Take(list, 0) is empty and sums to 0, so ISBN always goes first.
+            if (GrViewVisualizza.Columns["CodISBN"] != null) GrViewVisualizza.Columns["CodISBN"].VisibleIndex = Enumerable.Take(ListColonneOrder, 0).Sum();
             // ISBN and title are pinned to the left, so they stay in view while the other columns
             // scroll horizontally.
-            GrViewVisualizza.Columns["CodISBN"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
+            if (GrViewVisualizza.Columns["CodISBN"] != null) GrViewVisualizza.Columns["CodISBN"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
 
-            GrViewVisualizza.Columns["DEPAR"].VisibleIndex = Enumerable.Take(ListColonneOrder, 1).Sum();
-            GrViewVisualizza.Columns["DEPAR"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
+            if (GrViewVisualizza.Columns["DEPAR"] != null) GrViewVisualizza.Columns["DEPAR"].VisibleIndex = Enumerable.Take(ListColonneOrder, 1).Sum();
+            if (GrViewVisualizza.Columns["DEPAR"] != null) GrViewVisualizza.Columns["DEPAR"].Fixed = DevExpress.XtraGrid.Columns.FixedStyle.Left;
 
-            GrViewVisualizza.Columns["AUTORE"].VisibleIndex = Enumerable.Take(ListColonneOrder, 2).Sum();
-            GrViewVisualizza.Columns["EDITORE"].VisibleIndex = Enumerable.Take(ListColonneOrder, 3).Sum();
-            GrViewVisualizza.Columns["euro"].VisibleIndex = Enumerable.Take(ListColonneOrder, 4).Sum();
+            if (GrViewVisualizza.Columns["AUTORE"] != null) GrViewVisualizza.Columns["AUTORE"].VisibleIndex = Enumerable.Take(ListColonneOrder, 2).Sum();
+            if (GrViewVisualizza.Columns["EDITORE"] != null) GrViewVisualizza.Columns["EDITORE"].VisibleIndex = Enumerable.Take(ListColonneOrder, 3).Sum();
+            if (GrViewVisualizza.Columns["euro"] != null) GrViewVisualizza.Columns["euro"].VisibleIndex = Enumerable.Take(ListColonneOrder, 4).Sum();
         }
 
 
