@@ -1,4 +1,0 @@
-Partial Class XfrmStatisticaxAgenti
-    Inherits DevExpress.XtraEditors.XtraForm
-
-End Class
