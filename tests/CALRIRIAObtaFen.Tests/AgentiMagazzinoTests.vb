@@ -3,9 +3,9 @@ Imports System.Threading
 Imports CALRIRIA.GRIGLIA.uc
 
 ''' <summary>
-''' Issue 12 of the main program, behind the licence check (the forms are opened directly, with the
-''' session the splash leaves): sub-agents' zones this year and next, the commission panel and the
-''' warehouse forms (load, unload, movements), against the SQL Server stand-in.
+''' The sub-agents' and warehouse jobs of the main program, behind the licence check (the forms are
+''' opened directly, with the session the splash leaves): sub-agents' zones this year and next, the
+''' commission panel and the warehouse forms (load, unload, movements), against the SQL Server stand-in.
 ''' </summary>
 Public Class AgentiMagazzinoTests
     Const Anno As Integer = 2034
