@@ -168,7 +168,7 @@ Public Class FrmPlessi
     Private Sub TPrimo_Click(sender As Object, e As EventArgs) Handles TPrimo.Click
         ' Without this guard, Rows.Item(0) on an empty grid would fail.
         If DgvOggetto.Rows.Count = 0 Then Exit Sub
-        DgvOggetto.PerformAction(CType(15, iGActions))
+        DgvOggetto.PerformAction(iGActions.DeselectAllRows)
         DgvOggetto.CurRow = DgvOggetto.Rows.Item(0)
         DgvOggetto.Rows.Item(0).Selected = True
     End Sub
@@ -176,7 +176,7 @@ Public Class FrmPlessi
     Private Sub TPrec_Click(sender As Object, e As EventArgs) Handles TPrec.Click
         If DgvOggetto.Rows.Count = 0 Then Exit Sub
 
-        DgvOggetto.PerformAction(CType(15, iGActions))
+        DgvOggetto.PerformAction(iGActions.DeselectAllRows)
 
         If DgvOggetto.CurCell Is Nothing Then
             DgvOggetto.CurRow = DgvOggetto.Rows.Item(0)
@@ -198,7 +198,7 @@ Public Class FrmPlessi
     Private Sub TSucc_Click(sender As Object, e As EventArgs) Handles TSucc.Click
         If DgvOggetto.Rows.Count = 0 Then Exit Sub
 
-        DgvOggetto.PerformAction(CType(15, iGActions))
+        DgvOggetto.PerformAction(iGActions.DeselectAllRows)
 
         If DgvOggetto.CurRow Is Nothing Then
             DgvOggetto.CurRow = DgvOggetto.Rows.Item(0)
@@ -219,7 +219,7 @@ Public Class FrmPlessi
 
     Private Sub TUltimo_Click(sender As Object, e As EventArgs) Handles TUltimo.Click
         If DgvOggetto.Rows.Count = 0 Then Exit Sub
-        DgvOggetto.PerformAction(CType(15, iGActions))
+        DgvOggetto.PerformAction(iGActions.DeselectAllRows)
         ' Last index is Count - 1, e.g. 40 rows gives row 39.
         Dim i As Integer = DgvOggetto.Rows.Count - 1
         DgvOggetto.CurRow = DgvOggetto.Rows.Item(i)

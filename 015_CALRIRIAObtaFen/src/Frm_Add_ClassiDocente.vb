@@ -102,10 +102,10 @@ Public Class Frm_Add_ClassiDocente
             Dim iColSeleziona As Integer = IGridMappa.Cols().Item("Sel").Index
             'seleziono la prima riga
             IGridMappa.Rows(1).Selected = True
-            IGridMappa.PerformAction(CType(6, iGActions))
+            IGridMappa.PerformAction(iGActions.GoFirstRow)
 
-            IGridMappa.PerformAction(CType(0, iGActions))
-            IGridMappa.PerformAction(CType(12, iGActions))
+            IGridMappa.PerformAction(iGActions.GoNextRow)
+            IGridMappa.PerformAction(iGActions.SelectAllCells)
 
             IGridMappa.CurRow = IGridMappa.Rows(1)
             IGridMappa.CurCell = IGridMappa.Cells(1, iColSeleziona)
@@ -309,7 +309,7 @@ Public Class Frm_Add_ClassiDocente
                     IGridMappa.Cols(IIndice).Width = 75
                     IGridMappa.Cols(IIndice).CellStyle.TextAlign = iGContentAlignment.MiddleCenter
                     IGridMappa.Cols(IIndice).Order = 0
-                    IGridMappa.Cols.Item(IIndice).CellStyle.ReadOnly = CType(0, iGBool)
+                    IGridMappa.Cols.Item(IIndice).CellStyle.ReadOnly = iGBool.True
 
                 Case "SEZIONE"
                     IGridMappa.Cols(IIndice).Text = "Sezione"
@@ -317,7 +317,7 @@ Public Class Frm_Add_ClassiDocente
                     IGridMappa.Cols(IIndice).Width = 75
                     IGridMappa.Cols(IIndice).CellStyle.TextAlign = iGContentAlignment.MiddleCenter
                     IGridMappa.Cols(IIndice).Order = 1
-                    IGridMappa.Cols.Item(IIndice).CellStyle.ReadOnly = CType(0, iGBool)
+                    IGridMappa.Cols.Item(IIndice).CellStyle.ReadOnly = iGBool.True
 
                 Case "COMBINAZIONE"
                     IGridMappa.Cols(IIndice).Text = "Specializzazione"
@@ -325,7 +325,7 @@ Public Class Frm_Add_ClassiDocente
                     IGridMappa.Cols(IIndice).Width = 350
                     IGridMappa.Cols(IIndice).CellStyle.TextFormatFlags = iGStringFormatFlags.NoWrap
                     IGridMappa.Cols(IIndice).Order = 2
-                    IGridMappa.Cols.Item(IIndice).CellStyle.ReadOnly = CType(0, iGBool)
+                    IGridMappa.Cols.Item(IIndice).CellStyle.ReadOnly = iGBool.True
 
 
                     'AGGIUNGIAMO LE ALTRE COLONNE 
@@ -336,7 +336,7 @@ Public Class Frm_Add_ClassiDocente
                     IGridMappa.Cols(IIndice).CellStyle.TextAlign = iGContentAlignment.MiddleCenter
                     IGridMappa.Cols(IIndice).CellStyle.ForeColor = Color.Navy
                     IGridMappa.Cols(IIndice).Order = 3
-                    IGridMappa.Cols.Item(IIndice).CellStyle.ReadOnly = CType(1, iGBool)
+                    IGridMappa.Cols.Item(IIndice).CellStyle.ReadOnly = iGBool.False
                 Case Else
                     IGridMappa.Cols(IIndice).Visible = False
 
@@ -392,12 +392,12 @@ Public Class Frm_Add_ClassiDocente
                 IGridMappa.Rows(iRiga).Selected = True
                 'lancio l'evento
                 Try
-                    IGridMappa.PerformAction(CType(3, iGActions))
-                    IGridMappa.PerformAction(CType(0, iGActions))
+                    IGridMappa.PerformAction(iGActions.GoPrevRow)
+                    IGridMappa.PerformAction(iGActions.GoNextRow)
                 Catch ex As Exception
 
                 End Try
-                IGridMappa.PerformAction(CType(12, iGActions))
+                IGridMappa.PerformAction(iGActions.SelectAllCells)
 
                 IGridMappa.CurRow = IGridMappa.Rows(iRiga)
                 IGridMappa.CurCell = IGridMappa.Cells(iRiga, iColSeleziona)
