@@ -174,7 +174,7 @@ Public Class frmUtility
                 Exit Function
             End If
             While Rd.Read()
-                lstBoxDb.Items.Add(DirectCast(Rd("name").ToString(), String))
+                lstBoxDb.Items.Add(Rd("name").ToString())
             End While
             Rd.Close()
             Conn.Close()

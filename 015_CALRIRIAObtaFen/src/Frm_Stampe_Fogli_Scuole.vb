@@ -739,9 +739,9 @@ Public Class Frm_Stampe_Fogli_Scuole
         For i = 0 To DgvOggetto.Rows.Count() - 1
             DgvOggetto.Rows(i).Cells("sel").Value = Not (DgvOggetto.Rows(i).Cells("sel").Value)
             Select Case DgvOggetto.Rows(i).Cells("sel").Value
-                Case CType(True, Boolean)
+                Case True
                     _ArrayCodiciElencoMaterie.Add(DgvOggetto.Rows(i).Cells("COD").Value.ToString, DgvOggetto.Rows(i).Cells("COD").Value.ToString)
-                Case CType(False, Boolean)
+                Case False
                     If (_ArrayCodiciElencoMaterie.Count = 0) Then Exit Sub
                     _ArrayCodiciElencoMaterie.Remove(DgvOggetto.Rows(i).Cells("COD").Value.ToString)
             End Select
@@ -755,7 +755,7 @@ Public Class Frm_Stampe_Fogli_Scuole
         _InLoading = True
         _ArrayCodiciElencoMaterie = New Hashtable
         For i = 0 To DgvOggetto.Rows.Count() - 1
-            DgvOggetto.Rows(i).Cells("sel").Value = CType(True, Boolean)
+            DgvOggetto.Rows(i).Cells("sel").Value = True
             _ArrayCodiciElencoMaterie.Add(DgvOggetto.Rows(i).Cells("COD").Value.ToString, DgvOggetto.Rows(i).Cells("COD").Value.ToString)
         Next
         _InLoading = False
@@ -766,7 +766,7 @@ Public Class Frm_Stampe_Fogli_Scuole
         If (DgvOggetto.Rows.Count() = 0) Then Exit Sub
         _InLoading = True
         For i = 0 To DgvOggetto.Rows.Count() - 1
-            DgvOggetto.Rows(i).Cells("sel").Value = CType(False, Boolean)
+            DgvOggetto.Rows(i).Cells("sel").Value = False
         Next
         _ArrayCodiciElencoMaterie = New Hashtable
         _InLoading = False
@@ -977,9 +977,9 @@ Public Class Frm_Stampe_Fogli_Scuole
         If _InLoading Then Exit Sub
         Dim i As Integer = sender.CurRow.Index
         Select Case DgvOggetto.Rows(i).Cells("SEL").Value
-            Case CType(True, Boolean)
+            Case True
                 _ArrayCodiciElencoMaterie.Add(DgvOggetto.Rows(i).Cells("COD").Value.ToString, DgvOggetto.Rows(i).Cells("COD").Value.ToString)
-            Case CType(False, Boolean)
+            Case False
                 If (_ArrayCodiciElencoMaterie.Count = 0) Then Exit Sub
                 _ArrayCodiciElencoMaterie.Remove(sender.curRow.Cells("COD").Value.ToString)
 

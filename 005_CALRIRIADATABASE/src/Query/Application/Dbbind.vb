@@ -23,7 +23,7 @@ Namespace Query.Application
             Dim _Connessione As SqlConnection = New SqlConnection()
 
             Try
-                Dim _peg_StringheConnessione As String = CType(PublicVariabili.Connessione._StringheDiConnessione.StringaDati, String)
+                Dim _peg_StringheConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
                 _Connessione.ConnectionString = _peg_StringheConnessione
 
                 Try
@@ -69,7 +69,7 @@ Namespace Query.Application
         ''' </summary>
         Public Shared Function PopolaDATI_Storico(ByVal _query As String, ByRef Err As String) As DataTable
 
-            Dim _peg_StringheConnessione As String = CType(PublicVariabili.Connessione._StringheDiConnessione.StringaDati_Storico, String)
+            Dim _peg_StringheConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati_Storico
             Dim _Connessione As SqlConnection = New SqlConnection()
             _Connessione.ConnectionString = _peg_StringheConnessione
 
@@ -184,7 +184,7 @@ Namespace Query.Application
             End If
 
 
-            Dim _peg_StringheConnessione As String = CType(strConnectionOVH, String)
+            Dim _peg_StringheConnessione As String = strConnectionOVH
             Dim _Connessione As SqlConnection = New SqlConnection()
             _Connessione.ConnectionString = _peg_StringheConnessione
 
@@ -255,7 +255,7 @@ Namespace Query.Application
             Dim _Connessione As SqlConnection = New SqlConnection()
 
             Try
-                Dim _peg_StringheConnessione As String = CType(PublicVariabili.Connessione._StringheDiConnessione.StringaDati, String)
+                Dim _peg_StringheConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
                 _Connessione.ConnectionString = _peg_StringheConnessione
 
                 Try
@@ -305,7 +305,7 @@ Namespace Query.Application
         ''' </summary>
         Public Shared Function InsertMassivoByFile(ByVal iNomeFile As String, ByVal iTableName As String, ByVal CarattereTerminatore As String, ByRef Err As String) As Boolean
             Dim _Connessione As SqlConnection = New SqlConnection()
-            Dim _peg_StringheConnessione As String = CType(PublicVariabili.Connessione._StringheDiConnessione.StringaDati, String)
+            Dim _peg_StringheConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
             _Connessione.ConnectionString = _peg_StringheConnessione
 
             Try
@@ -362,7 +362,7 @@ Namespace Query.Application
         Public Shared Function TruncateTable(ByVal inomeTabella As String, ByRef iErr As String) As Boolean
             Dim str As String = " Truncate table  "
             Try
-                Dim _peg_StringheConnessione As String = CType(PublicVariabili.Connessione._StringheDiConnessione.StringaDati, String)
+                Dim _peg_StringheConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
                 Dim _Connessione As SqlConnection = New SqlConnection()
                 _Connessione.ConnectionString = _peg_StringheConnessione
 
@@ -400,7 +400,7 @@ Namespace Query.Application
             Dim str As String = " Drop table  "
             Try
 
-                Dim _peg_StringheConnessione As String = CType(PublicVariabili.Connessione._StringheDiConnessione.StringaDati, String)
+                Dim _peg_StringheConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
                 Dim _Connessione As SqlConnection = New SqlConnection()
                 _Connessione.ConnectionString = _peg_StringheConnessione
 
@@ -452,7 +452,7 @@ Namespace Query.Application
                 End If
             End If
             Try
-                Dim _peg_StringheConnessione As String = CType(strConnectionOVH, String)
+                Dim _peg_StringheConnessione As String = strConnectionOVH
                 Dim _Connessione As SqlConnection = New SqlConnection()
                 _Connessione.ConnectionString = _peg_StringheConnessione
 
