@@ -521,7 +521,7 @@ Public Class Frm_ArchiviBase_SediScolastiche
             If String.IsNullOrEmpty(dtDocentiMadre.Rows(i).Item("CodiceSperim_Mappa").ToString.Trim) Then
                 CodiceSperimentazione = "."
             Else
-                CodiceSperimentazione = dtDocentiMadre.Rows(i).Item("CodiceSperim_Mappa").ToString.ToString.Trim
+                CodiceSperimentazione = dtDocentiMadre.Rows(i).Item("CodiceSperim_Mappa").ToString.Trim
             End If
             If String.IsNullOrEmpty(dtDocentiMadre.Rows(i).Item("CodiceSpecializ_Mappa").ToString.Trim) Then
                 CodiceSpecializazzione = "."
@@ -715,7 +715,7 @@ Public Class Frm_ArchiviBase_SediScolastiche
             If String.IsNullOrEmpty(dtDocentiMadre.Rows(i).Item("CodiceSperim_Mappa").ToString.Trim) Then
                 CodiceSperimentazione = "."
             Else
-                CodiceSperimentazione = dtDocentiMadre.Rows(i).Item("CodiceSperim_Mappa").ToString.ToString.Trim
+                CodiceSperimentazione = dtDocentiMadre.Rows(i).Item("CodiceSperim_Mappa").ToString.Trim
             End If
             If String.IsNullOrEmpty(dtDocentiMadre.Rows(i).Item("CodiceSpecializ_Mappa").ToString.Trim) Then
                 CodiceSpecializazzione = "."
@@ -904,7 +904,7 @@ Public Class Frm_ArchiviBase_SediScolastiche
             If String.IsNullOrEmpty(dtDocentiMadre.Rows(i).Item("CodiceSperim_Mappa").ToString.Trim) Then
                 CodiceSperimentazione = "."
             Else
-                CodiceSperimentazione = dtDocentiMadre.Rows(i).Item("CodiceSperim_Mappa").ToString.ToString.Trim
+                CodiceSperimentazione = dtDocentiMadre.Rows(i).Item("CodiceSperim_Mappa").ToString.Trim
             End If
             If String.IsNullOrEmpty(dtDocentiMadre.Rows(i).Item("CodiceSpecializ_Mappa").ToString.Trim) Then
                 CodiceSpecializazzione = "."

@@ -420,7 +420,7 @@ Public Class Frm_Stampe_Fogli_Scuole
             If String.IsNullOrEmpty(DtFoglioScuola.Rows(J).Item("CodiceSperim_Mappa").ToString.Trim) Then
                 iCodiceSperim = "."
             Else
-                iCodiceSperim = DtFoglioScuola.Rows(J).Item("CodiceSperim_Mappa").ToString.ToString.Trim
+                iCodiceSperim = DtFoglioScuola.Rows(J).Item("CodiceSperim_Mappa").ToString.Trim
             End If
             If String.IsNullOrEmpty(DtFoglioScuola.Rows(J).Item("CodiceSpecializ_Mappa").ToString.Trim) Then
                 iCodiceSpecializ = "."
@@ -635,7 +635,7 @@ Public Class Frm_Stampe_Fogli_Scuole
             If String.IsNullOrEmpty(DtFoglioScuola.Rows(J).Item("CodiceSperim_Mappa").ToString.Trim) Then
                 iCodiceSperim = "."
             Else
-                iCodiceSperim = DtFoglioScuola.Rows(J).Item("CodiceSperim_Mappa").ToString.ToString.Trim
+                iCodiceSperim = DtFoglioScuola.Rows(J).Item("CodiceSperim_Mappa").ToString.Trim
             End If
             If String.IsNullOrEmpty(DtFoglioScuola.Rows(J).Item("CodiceSpecializ_Mappa").ToString.Trim) Then
                 iCodiceSpecializ = "."
