@@ -13,14 +13,13 @@ namespace CALRIRIA.UTILITY.MESSAGE
 
         public static DialogResult Mostra(Form owner, string iCaption, string iTesto, COSTANTI.Interfacce.Messaggio.Tipo itipo)
         {
-            FlyoutAction action1 = new FlyoutAction
+            FlyoutAction action = new FlyoutAction
             {
                 Caption = iCaption,
                 Description = iTesto
             };
 
 
-            FlyoutAction action = action1;
             // Default rule: every result closes the dialog except Cancel.
             Predicate<DialogResult> canClose = canCloseFunc;
             switch (itipo)
