@@ -656,7 +656,7 @@ Public Class Frm_S_tampeStatistiche_MAMM
         If Me.WaitManager.IsSplashFormVisible = False Then Me.WaitManager.ShowWaitForm()
         Me.WaitManager.SetWaitFormDescription(Descrizione)
 
-        Dim WhereSiglaProvinceSelezionate As String = ""
+        Dim WhereSiglaMaterieSelezionate As String = ""
         Dim whereIdProvinceSelezionate As String = ""
         Dim strWHereIdComuni As String = ""
         ' Checks run in order: provinces, then towns, then subjects. Each exit closes the wait
@@ -679,10 +679,9 @@ Public Class Frm_S_tampeStatistiche_MAMM
         End If
 
 
-        ' Despite its name, this variable receives the selected subject codes, quoted and with
-        ' inner quotes doubled.
-        GetWhereSiglaMateria(WhereSiglaProvinceSelezionate)
-        If WhereSiglaProvinceSelezionate.Trim.Length = 0 Then
+        ' The selected subject codes, quoted and with inner quotes doubled.
+        GetWhereSiglaMateria(WhereSiglaMaterieSelezionate)
+        If WhereSiglaMaterieSelezionate.Trim.Length = 0 Then
             If Me.WaitManager.IsSplashFormVisible Then Me.WaitManager.CloseWaitForm()
             _inLoading = False
             MessageBox.Show("Nessuna Materia Selezionata", "attenzione", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -701,7 +700,7 @@ Public Class Frm_S_tampeStatistiche_MAMM
         If ck_StampaMAMM.Checked = True Then CASE_SENSITIVE = " SCUOLE.NomeScuola,descri,ADOZIONI.SEZIONE,ADOZIONI.classe"
 
         Errori._GenericError = ""
-        Dim _DT As DataTable = tbl._GetStampaMAMMRIPILOGO(WhereSiglaProvinceSelezionate, whereIdProvinceSelezionate, strWHereIdComuni, Agente, InfoAzienda._DatiAziendali.RagSoc, CStr(STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale & "/" & CInt(STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale + 1)).ToString, InfoUtente.Version, CASE_SENSITIVE, Errori._GenericError)
+        Dim _DT As DataTable = tbl._GetStampaMAMMRIPILOGO(WhereSiglaMaterieSelezionate, whereIdProvinceSelezionate, strWHereIdComuni, Agente, InfoAzienda._DatiAziendali.RagSoc, CStr(STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale & "/" & CInt(STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale + 1)).ToString, InfoUtente.Version, CASE_SENSITIVE, Errori._GenericError)
         '' AGGIUNGE COLONNA PER IDENTIFICARE I CASE_SENSITIVE
 
         _DT.CaseSensitive = True
