@@ -139,7 +139,7 @@ Public Class XfrmListaScuolePervenute
 
         CreateView(qrySelect, qryNome & "_" & Utente.idUtente, myView)
         If myView = 0 Then
-            MsgBox("Attenzione! Nessun dato trovato per i filtri selezionati", 64, "Messaggio...")
+            MsgBox("Attenzione! Nessun dato trovato per i filtri selezionati", MsgBoxStyle.Information, "Messaggio...")
             Exit Sub
         End If
         rp = PercorsoReport + "\" + NomeReport
@@ -190,7 +190,7 @@ Public Class XfrmListaScuolePervenute
             End If
 
         Catch ex As Exception
-            MsgBox(ex.Message, 16, "Attenzione...")
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Attenzione...")
         End Try
     End Sub
 
@@ -205,7 +205,7 @@ Public Class XfrmListaScuolePervenute
             Case 3
                 Stampa_ScuoleNonPervenute()
             Case Else
-                MsgBox("Attenzione! Nessun tipo stampa selezionata", 64, "Messaggio...")
+                MsgBox("Attenzione! Nessun tipo stampa selezionata", MsgBoxStyle.Information, "Messaggio...")
         End Select
     End Sub
 
