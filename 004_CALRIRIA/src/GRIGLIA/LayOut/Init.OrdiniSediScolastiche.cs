@@ -21,76 +21,76 @@ namespace CALRIRIA.GRIGLIA.LayOut
       {
          // Holds one flag per recognised field, set to 1 when the field is found. Only the first
          // few slots are read, when the visible order is computed below.
-         var I = Enumerable.ToList(Enumerable.Repeat(0, 12));
+         var ListIsViewCol = Enumerable.ToList(Enumerable.Repeat(0, 12));
 
-         for (var C = 0; C < GrViewVisualizza.Columns.Count; C++)
+         for (var i = 0; i < GrViewVisualizza.Columns.Count; i++)
          {
             // Field names are trimmed and upper-cased before matching, so "RagSoc", "ragsoc " and
             // "RAGSOC" all get the same layout.
-            switch (GrViewVisualizza.Columns[C].FieldName.ToString().Trim().ToUpper())
+            switch (GrViewVisualizza.Columns[i].FieldName.ToString().Trim().ToUpper())
             {
                case "RAGSOC":
-                  I[0] = 1;
-                  GrViewVisualizza.Columns[C].Caption = "Promotore/Distrib.";
-                  GrViewVisualizza.Columns[C].Width = 190;
-                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputWordWrap;
-                  GrViewVisualizza.Columns[C].AppearanceCell.FontStyleDelta = FontStyle.Bold;
-                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
-                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  ListIsViewCol[0] = 1;
+                  GrViewVisualizza.Columns[i].Caption = "Promotore/Distrib.";
+                  GrViewVisualizza.Columns[i].Width = 190;
+                  GrViewVisualizza.Columns[i].ColumnEdit = GetCellinputWordWrap;
+                  GrViewVisualizza.Columns[i].AppearanceCell.FontStyleDelta = FontStyle.Bold;
+                  GrViewVisualizza.Columns[i].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[i].OptionsColumn.AllowEdit = false;
                   break;
 
                case "EURO":
-                  I[1] = 1;
-                  GrViewVisualizza.Columns[C].Caption = "Euro";
-                  GrViewVisualizza.Columns[C].Width = 90;
-                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputDouble;
-                  GrViewVisualizza.Columns[C].AppearanceCell.FontStyleDelta = FontStyle.Bold;
-                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Blue;
-                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  ListIsViewCol[1] = 1;
+                  GrViewVisualizza.Columns[i].Caption = "Euro";
+                  GrViewVisualizza.Columns[i].Width = 90;
+                  GrViewVisualizza.Columns[i].ColumnEdit = GetCellinputDouble;
+                  GrViewVisualizza.Columns[i].AppearanceCell.FontStyleDelta = FontStyle.Bold;
+                  GrViewVisualizza.Columns[i].AppearanceCell.ForeColor = Color.Blue;
+                  GrViewVisualizza.Columns[i].OptionsColumn.AllowEdit = false;
                   break;
 
                case "QTAORD":
-                  I[2] = 1;
-                  GrViewVisualizza.Columns[C].Caption = "Q.ta Ordinate";
-                  GrViewVisualizza.Columns[C].Width = 90;
-                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputInteger;
-                  GrViewVisualizza.Columns[C].AppearanceCell.FontStyleDelta = FontStyle.Bold;
-                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
-                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  ListIsViewCol[2] = 1;
+                  GrViewVisualizza.Columns[i].Caption = "Q.ta Ordinate";
+                  GrViewVisualizza.Columns[i].Width = 90;
+                  GrViewVisualizza.Columns[i].ColumnEdit = GetCellinputInteger;
+                  GrViewVisualizza.Columns[i].AppearanceCell.FontStyleDelta = FontStyle.Bold;
+                  GrViewVisualizza.Columns[i].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[i].OptionsColumn.AllowEdit = false;
                   break;
 
                case "QTARIC":
-                  I[3] = 1;
-                  GrViewVisualizza.Columns[C].Caption = "Q.ta Ricevute";
-                  GrViewVisualizza.Columns[C].Width = 90;
-                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputInteger;
-                  GrViewVisualizza.Columns[C].AppearanceCell.FontStyleDelta = FontStyle.Bold;
-                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Black;
-                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  ListIsViewCol[3] = 1;
+                  GrViewVisualizza.Columns[i].Caption = "Q.ta Ricevute";
+                  GrViewVisualizza.Columns[i].Width = 90;
+                  GrViewVisualizza.Columns[i].ColumnEdit = GetCellinputInteger;
+                  GrViewVisualizza.Columns[i].AppearanceCell.FontStyleDelta = FontStyle.Bold;
+                  GrViewVisualizza.Columns[i].AppearanceCell.ForeColor = Color.Black;
+                  GrViewVisualizza.Columns[i].OptionsColumn.AllowEdit = false;
                   break;
 
                case "QTADARIC":
-                  I[4] = 1;
-                  GrViewVisualizza.Columns[C].Caption = "Q.ta Da Ricevere";
-                  GrViewVisualizza.Columns[C].Width = 100;
-                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputInteger;
-                  GrViewVisualizza.Columns[C].AppearanceCell.FontStyleDelta = FontStyle.Bold;
-                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Red;
-                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  ListIsViewCol[4] = 1;
+                  GrViewVisualizza.Columns[i].Caption = "Q.ta Da Ricevere";
+                  GrViewVisualizza.Columns[i].Width = 100;
+                  GrViewVisualizza.Columns[i].ColumnEdit = GetCellinputInteger;
+                  GrViewVisualizza.Columns[i].AppearanceCell.FontStyleDelta = FontStyle.Bold;
+                  GrViewVisualizza.Columns[i].AppearanceCell.ForeColor = Color.Red;
+                  GrViewVisualizza.Columns[i].OptionsColumn.AllowEdit = false;
                   break;
 
                // Any field not named above is hidden, so the grid shows only the listed columns.
                default:
-                  GrViewVisualizza.Columns[C].Visible = false;
+                  GrViewVisualizza.Columns[i].Visible = false;
                   break;
             }
          }
-         if (GrViewVisualizza.Columns["RagSoc"] != null) GrViewVisualizza.Columns["RagSoc"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 0));
+         if (GrViewVisualizza.Columns["RagSoc"] != null) GrViewVisualizza.Columns["RagSoc"].VisibleIndex = Enumerable.Sum(Enumerable.Take(ListIsViewCol, 0));
          // Euro goes right after RagSoc: index 1 if RagSoc was found, 0 if not.
-         if (GrViewVisualizza.Columns["Euro"] != null) GrViewVisualizza.Columns["Euro"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 1));
-         if (GrViewVisualizza.Columns["QtaOrd"] != null) GrViewVisualizza.Columns["QtaOrd"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 2));
-         if (GrViewVisualizza.Columns["QtaRic"] != null) GrViewVisualizza.Columns["QtaRic"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 3));
-         if (GrViewVisualizza.Columns["QtaDaRic"] != null) GrViewVisualizza.Columns["QtaDaRic"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 4));
+         if (GrViewVisualizza.Columns["Euro"] != null) GrViewVisualizza.Columns["Euro"].VisibleIndex = Enumerable.Sum(Enumerable.Take(ListIsViewCol, 1));
+         if (GrViewVisualizza.Columns["QtaOrd"] != null) GrViewVisualizza.Columns["QtaOrd"].VisibleIndex = Enumerable.Sum(Enumerable.Take(ListIsViewCol, 2));
+         if (GrViewVisualizza.Columns["QtaRic"] != null) GrViewVisualizza.Columns["QtaRic"].VisibleIndex = Enumerable.Sum(Enumerable.Take(ListIsViewCol, 3));
+         if (GrViewVisualizza.Columns["QtaDaRic"] != null) GrViewVisualizza.Columns["QtaDaRic"].VisibleIndex = Enumerable.Sum(Enumerable.Take(ListIsViewCol, 4));
       }
 
       /// <summary>
@@ -99,84 +99,84 @@ namespace CALRIRIA.GRIGLIA.LayOut
       /// </summary>
       private static void LayOutOrdini_Distrib_Righe(ref GridView GrViewVisualizza)
       {
-         var I = Enumerable.ToList(Enumerable.Repeat(0, 12));
+         var ListIsViewCol = Enumerable.ToList(Enumerable.Repeat(0, 12));
 
-         for (var C = 0; C < GrViewVisualizza.Columns.Count; C++)
+         for (var i = 0; i < GrViewVisualizza.Columns.Count; i++)
          {
-            switch (GrViewVisualizza.Columns[C].FieldName.ToString().Trim().ToUpper())
+            switch (GrViewVisualizza.Columns[i].FieldName.ToString().Trim().ToUpper())
             {
                case "CODISBN":
-                  I[0] = 1;
-                  GrViewVisualizza.Columns[C].Caption = "Cod. Isbn";
-                  GrViewVisualizza.Columns[C].Width = 140;
-                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputWordWrap;
-                  GrViewVisualizza.Columns[C].AppearanceCell.FontStyleDelta = FontStyle.Bold;
-                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
-                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  ListIsViewCol[0] = 1;
+                  GrViewVisualizza.Columns[i].Caption = "Cod. Isbn";
+                  GrViewVisualizza.Columns[i].Width = 140;
+                  GrViewVisualizza.Columns[i].ColumnEdit = GetCellinputWordWrap;
+                  GrViewVisualizza.Columns[i].AppearanceCell.FontStyleDelta = FontStyle.Bold;
+                  GrViewVisualizza.Columns[i].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[i].OptionsColumn.AllowEdit = false;
                   break;
 
                case "AUTORE":
-                  I[1] = 1;
-                  GrViewVisualizza.Columns[C].Caption = "Autore";
-                  GrViewVisualizza.Columns[C].Width = 130;
-                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputWordWrap;
-                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
-                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  ListIsViewCol[1] = 1;
+                  GrViewVisualizza.Columns[i].Caption = "Autore";
+                  GrViewVisualizza.Columns[i].Width = 130;
+                  GrViewVisualizza.Columns[i].ColumnEdit = GetCellinputWordWrap;
+                  GrViewVisualizza.Columns[i].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[i].OptionsColumn.AllowEdit = false;
                   break;
 
                case "TITOLO":
-                  I[2] = 1;
-                  GrViewVisualizza.Columns[C].Caption = "Titolo";
-                  GrViewVisualizza.Columns[C].Width = 130;
-                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputWordWrap;
-                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
-                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  ListIsViewCol[2] = 1;
+                  GrViewVisualizza.Columns[i].Caption = "Titolo";
+                  GrViewVisualizza.Columns[i].Width = 130;
+                  GrViewVisualizza.Columns[i].ColumnEdit = GetCellinputWordWrap;
+                  GrViewVisualizza.Columns[i].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[i].OptionsColumn.AllowEdit = false;
                   break;
 
                case "EDITORE":
-                  I[3] = 1;
-                  GrViewVisualizza.Columns[C].Caption = "Editore";
-                  GrViewVisualizza.Columns[C].Width = 130;
-                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputWordWrap;
-                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
-                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  ListIsViewCol[3] = 1;
+                  GrViewVisualizza.Columns[i].Caption = "Editore";
+                  GrViewVisualizza.Columns[i].Width = 130;
+                  GrViewVisualizza.Columns[i].ColumnEdit = GetCellinputWordWrap;
+                  GrViewVisualizza.Columns[i].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[i].OptionsColumn.AllowEdit = false;
                   break;
 
                case "EURO":
-                  I[4] = 1;
-                  GrViewVisualizza.Columns[C].Caption = "Euro";
-                  GrViewVisualizza.Columns[C].Width = 90;
-                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputDouble;
-                  GrViewVisualizza.Columns[C].AppearanceCell.FontStyleDelta = FontStyle.Bold;
-                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Blue;
-                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  ListIsViewCol[4] = 1;
+                  GrViewVisualizza.Columns[i].Caption = "Euro";
+                  GrViewVisualizza.Columns[i].Width = 90;
+                  GrViewVisualizza.Columns[i].ColumnEdit = GetCellinputDouble;
+                  GrViewVisualizza.Columns[i].AppearanceCell.FontStyleDelta = FontStyle.Bold;
+                  GrViewVisualizza.Columns[i].AppearanceCell.ForeColor = Color.Blue;
+                  GrViewVisualizza.Columns[i].OptionsColumn.AllowEdit = false;
                   break;
 
                case "QTA":
-                  I[5] = 1;
-                  GrViewVisualizza.Columns[C].Caption = "Q.ta";
-                  GrViewVisualizza.Columns[C].Width = 90;
+                  ListIsViewCol[5] = 1;
+                  GrViewVisualizza.Columns[i].Caption = "Q.ta";
+                  GrViewVisualizza.Columns[i].Width = 90;
                   // Quantity uses the decimal editor here, unlike the integer editor in the totals
                   // grid.
-                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputDouble;
-                  GrViewVisualizza.Columns[C].AppearanceCell.FontStyleDelta = FontStyle.Bold;
-                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Blue;
-                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  GrViewVisualizza.Columns[i].ColumnEdit = GetCellinputDouble;
+                  GrViewVisualizza.Columns[i].AppearanceCell.FontStyleDelta = FontStyle.Bold;
+                  GrViewVisualizza.Columns[i].AppearanceCell.ForeColor = Color.Blue;
+                  GrViewVisualizza.Columns[i].OptionsColumn.AllowEdit = false;
                   break;
 
                default:
-                  GrViewVisualizza.Columns[C].Visible = false;
+                  GrViewVisualizza.Columns[i].Visible = false;
                   break;
             }
          }
          // Same running-count scheme as the totals grid. A missing field among the first five
          // moves the later columns one place left.
-         if (GrViewVisualizza.Columns["CodISBN"] != null) GrViewVisualizza.Columns["CodISBN"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 0));
-         if (GrViewVisualizza.Columns["AUTORE"] != null) GrViewVisualizza.Columns["AUTORE"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 1));
-         if (GrViewVisualizza.Columns["Titolo"] != null) GrViewVisualizza.Columns["Titolo"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 2));
-         if (GrViewVisualizza.Columns["EDITORE"] != null) GrViewVisualizza.Columns["EDITORE"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 3));
-         if (GrViewVisualizza.Columns["EURO"] != null) GrViewVisualizza.Columns["EURO"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 4));
-         if (GrViewVisualizza.Columns["Qta"] != null) GrViewVisualizza.Columns["Qta"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 5));
+         if (GrViewVisualizza.Columns["CodISBN"] != null) GrViewVisualizza.Columns["CodISBN"].VisibleIndex = Enumerable.Sum(Enumerable.Take(ListIsViewCol, 0));
+         if (GrViewVisualizza.Columns["AUTORE"] != null) GrViewVisualizza.Columns["AUTORE"].VisibleIndex = Enumerable.Sum(Enumerable.Take(ListIsViewCol, 1));
+         if (GrViewVisualizza.Columns["Titolo"] != null) GrViewVisualizza.Columns["Titolo"].VisibleIndex = Enumerable.Sum(Enumerable.Take(ListIsViewCol, 2));
+         if (GrViewVisualizza.Columns["EDITORE"] != null) GrViewVisualizza.Columns["EDITORE"].VisibleIndex = Enumerable.Sum(Enumerable.Take(ListIsViewCol, 3));
+         if (GrViewVisualizza.Columns["EURO"] != null) GrViewVisualizza.Columns["EURO"].VisibleIndex = Enumerable.Sum(Enumerable.Take(ListIsViewCol, 4));
+         if (GrViewVisualizza.Columns["Qta"] != null) GrViewVisualizza.Columns["Qta"].VisibleIndex = Enumerable.Sum(Enumerable.Take(ListIsViewCol, 5));
 
          // Row count goes under the ISBN column, and sums go under Euro and Qta. The pattern
          // "#,#.##" puts in group separators and at most two decimals, so 1234.5 shows as
@@ -212,61 +212,61 @@ namespace CALRIRIA.GRIGLIA.LayOut
       private static void LayOutSediScolasticheRicerca(ref GridView GrViewVisualizza)
       {
          if (GrViewVisualizza.Columns.Count == 0) return;
-         var I = Enumerable.ToList(Enumerable.Repeat(0, 12));
+         var ListIsViewCol = Enumerable.ToList(Enumerable.Repeat(0, 12));
 
-         for (var C = 0; C < GrViewVisualizza.Columns.Count; C++)
+         for (var i = 0; i < GrViewVisualizza.Columns.Count; i++)
          {
-            switch (GrViewVisualizza.Columns[C].FieldName.ToString().Trim().ToUpper())
+            switch (GrViewVisualizza.Columns[i].FieldName.ToString().Trim().ToUpper())
             {
                case "CODSEDE":
-                  I[0] = 1;
-                  GrViewVisualizza.Columns[C].Caption = "Cod. Sede.";
-                  GrViewVisualizza.Columns[C].Width = 100;
-                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputWordWrap;
-                  GrViewVisualizza.Columns[C].AppearanceCell.FontStyleDelta = FontStyle.Bold;
-                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
-                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  ListIsViewCol[0] = 1;
+                  GrViewVisualizza.Columns[i].Caption = "Cod. Sede.";
+                  GrViewVisualizza.Columns[i].Width = 100;
+                  GrViewVisualizza.Columns[i].ColumnEdit = GetCellinputWordWrap;
+                  GrViewVisualizza.Columns[i].AppearanceCell.FontStyleDelta = FontStyle.Bold;
+                  GrViewVisualizza.Columns[i].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[i].OptionsColumn.AllowEdit = false;
                   break;
 
                case "NOMESEDE":
-                  I[1] = 1;
-                  GrViewVisualizza.Columns[C].Caption = "Scuola";
-                  GrViewVisualizza.Columns[C].Width = 180;
-                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputWordWrap;
-                  GrViewVisualizza.Columns[C].AppearanceCell.FontStyleDelta = FontStyle.Bold;
-                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
-                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  ListIsViewCol[1] = 1;
+                  GrViewVisualizza.Columns[i].Caption = "Scuola";
+                  GrViewVisualizza.Columns[i].Width = 180;
+                  GrViewVisualizza.Columns[i].ColumnEdit = GetCellinputWordWrap;
+                  GrViewVisualizza.Columns[i].AppearanceCell.FontStyleDelta = FontStyle.Bold;
+                  GrViewVisualizza.Columns[i].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[i].OptionsColumn.AllowEdit = false;
                   break;
 
                case "CAP":
-                  I[2] = 1;
-                  GrViewVisualizza.Columns[C].Caption = "CAP";
-                  GrViewVisualizza.Columns[C].Width = 70;
-                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputWordWrap;
-                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
-                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  ListIsViewCol[2] = 1;
+                  GrViewVisualizza.Columns[i].Caption = "CAP";
+                  GrViewVisualizza.Columns[i].Width = 70;
+                  GrViewVisualizza.Columns[i].ColumnEdit = GetCellinputWordWrap;
+                  GrViewVisualizza.Columns[i].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[i].OptionsColumn.AllowEdit = false;
                   break;
 
                case "COMUNE":
-                  I[3] = 1;
-                  GrViewVisualizza.Columns[C].Caption = "Comune";
-                  GrViewVisualizza.Columns[C].Width = 100;
-                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputWordWrap;
-                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
-                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  ListIsViewCol[3] = 1;
+                  GrViewVisualizza.Columns[i].Caption = "Comune";
+                  GrViewVisualizza.Columns[i].Width = 100;
+                  GrViewVisualizza.Columns[i].ColumnEdit = GetCellinputWordWrap;
+                  GrViewVisualizza.Columns[i].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[i].OptionsColumn.AllowEdit = false;
                   break;
 
                case "PROVINCIA":
-                  I[4] = 1;
-                  GrViewVisualizza.Columns[C].Caption = "Prov.";
-                  GrViewVisualizza.Columns[C].Width = 55;
-                  GrViewVisualizza.Columns[C].ColumnEdit = GetCellinputWordWrap;
-                  GrViewVisualizza.Columns[C].AppearanceCell.ForeColor = Color.Navy;
-                  GrViewVisualizza.Columns[C].OptionsColumn.AllowEdit = false;
+                  ListIsViewCol[4] = 1;
+                  GrViewVisualizza.Columns[i].Caption = "Prov.";
+                  GrViewVisualizza.Columns[i].Width = 55;
+                  GrViewVisualizza.Columns[i].ColumnEdit = GetCellinputWordWrap;
+                  GrViewVisualizza.Columns[i].AppearanceCell.ForeColor = Color.Navy;
+                  GrViewVisualizza.Columns[i].OptionsColumn.AllowEdit = false;
                   break;
 
                default:
-                  GrViewVisualizza.Columns[C].Visible = false;
+                  GrViewVisualizza.Columns[i].Visible = false;
                   break;
             }
          }
@@ -277,11 +277,11 @@ namespace CALRIRIA.GRIGLIA.LayOut
 
          // The running-count scheme gives the order code, name, CAP, town, province, with gaps
          // closed when a field is absent.
-         if (GrViewVisualizza.Columns["CodSede"] != null) GrViewVisualizza.Columns["CodSede"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 0));
-         if (GrViewVisualizza.Columns["NomeSede"] != null) GrViewVisualizza.Columns["NomeSede"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 1));
-         if (GrViewVisualizza.Columns["Cap"] != null) GrViewVisualizza.Columns["Cap"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 2));
-         if (GrViewVisualizza.Columns["Comune"] != null) GrViewVisualizza.Columns["Comune"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 3));
-         if (GrViewVisualizza.Columns["Provincia"] != null) GrViewVisualizza.Columns["Provincia"].VisibleIndex = Enumerable.Sum(Enumerable.Take(I, 4));
+         if (GrViewVisualizza.Columns["CodSede"] != null) GrViewVisualizza.Columns["CodSede"].VisibleIndex = Enumerable.Sum(Enumerable.Take(ListIsViewCol, 0));
+         if (GrViewVisualizza.Columns["NomeSede"] != null) GrViewVisualizza.Columns["NomeSede"].VisibleIndex = Enumerable.Sum(Enumerable.Take(ListIsViewCol, 1));
+         if (GrViewVisualizza.Columns["Cap"] != null) GrViewVisualizza.Columns["Cap"].VisibleIndex = Enumerable.Sum(Enumerable.Take(ListIsViewCol, 2));
+         if (GrViewVisualizza.Columns["Comune"] != null) GrViewVisualizza.Columns["Comune"].VisibleIndex = Enumerable.Sum(Enumerable.Take(ListIsViewCol, 3));
+         if (GrViewVisualizza.Columns["Provincia"] != null) GrViewVisualizza.Columns["Provincia"].VisibleIndex = Enumerable.Sum(Enumerable.Take(ListIsViewCol, 4));
       }
    }
 };
