@@ -345,7 +345,7 @@ namespace CALRIRIA.GRIGLIA.CHECK.LayOut
         /// </summary>
         private static void LayOutSubAgenti(ref GridView GrViewVisualizza)
         {
-            var halfcolonne = Enumerable.Repeat(1, 12).ToList();
+            var Layout = Enumerable.Repeat(1, 12).ToList();
 
             for (int i = 0; i <= GrViewVisualizza.Columns.Count - 1; i++)
             {
@@ -415,52 +415,52 @@ namespace CALRIRIA.GRIGLIA.CHECK.LayOut
 
             if (GrViewVisualizza.Columns["CodiceArticolo"] != null)
             {
-                GrViewVisualizza.Columns["CodiceArticolo"].VisibleIndex = halfcolonne.Take(0).Sum();
+                GrViewVisualizza.Columns["CodiceArticolo"].VisibleIndex = Layout.Take(0).Sum();
                 GrViewVisualizza.Columns["CodiceArticolo"].Fixed = FixedStyle.Left;
             }
 
             if (GrViewVisualizza.Columns["DescrizioneArticolo"] != null)
             {
-                GrViewVisualizza.Columns["DescrizioneArticolo"].VisibleIndex = halfcolonne.Take(1).Sum();
+                GrViewVisualizza.Columns["DescrizioneArticolo"].VisibleIndex = Layout.Take(1).Sum();
                 GrViewVisualizza.Columns["DescrizioneArticolo"].Fixed = FixedStyle.Left;
             }
 
             if (GrViewVisualizza.Columns["ConsorzioDA"] != null)
             {
-                GrViewVisualizza.Columns["ConsorzioDA"].VisibleIndex = halfcolonne.Take(2).Sum();
+                GrViewVisualizza.Columns["ConsorzioDA"].VisibleIndex = Layout.Take(2).Sum();
                 GrViewVisualizza.Columns["ConsorzioDA"].Fixed = FixedStyle.Left;
             }
 
             if (GrViewVisualizza.Columns["QtaDA"] != null)
             {
-                GrViewVisualizza.Columns["QtaDA"].VisibleIndex = halfcolonne.Take(3).Sum();
+                GrViewVisualizza.Columns["QtaDA"].VisibleIndex = Layout.Take(3).Sum();
                 GrViewVisualizza.Columns["QtaDA"].Fixed = FixedStyle.Left;
             }
 
             if (GrViewVisualizza.Columns["ConsorzioA"] != null)
             {
-                GrViewVisualizza.Columns["ConsorzioA"].VisibleIndex = halfcolonne.Take(4).Sum();
+                GrViewVisualizza.Columns["ConsorzioA"].VisibleIndex = Layout.Take(4).Sum();
                 GrViewVisualizza.Columns["ConsorzioA"].Fixed = FixedStyle.Left;
             }
 
             if (GrViewVisualizza.Columns["QtaA"] != null)
             {
-                GrViewVisualizza.Columns["QtaA"].VisibleIndex = halfcolonne.Take(5).Sum();
+                GrViewVisualizza.Columns["QtaA"].VisibleIndex = Layout.Take(5).Sum();
                 GrViewVisualizza.Columns["QtaA"].Fixed = FixedStyle.Left;
             }
 
             if (GrViewVisualizza.Columns["Qtaimputata"] != null)
-                GrViewVisualizza.Columns["Qtaimputata"].VisibleIndex = halfcolonne.Take(6).Sum();
+                GrViewVisualizza.Columns["Qtaimputata"].VisibleIndex = Layout.Take(6).Sum();
             if (GrViewVisualizza.Columns["imponibileUnitVend"] != null)
-                GrViewVisualizza.Columns["imponibileUnitVend"].VisibleIndex = halfcolonne.Take(7).Sum();
+                GrViewVisualizza.Columns["imponibileUnitVend"].VisibleIndex = Layout.Take(7).Sum();
             if (GrViewVisualizza.Columns["ImponibileTotVend"] != null)
-                GrViewVisualizza.Columns["ImponibileTotVend"].VisibleIndex = halfcolonne.Take(8).Sum();
+                GrViewVisualizza.Columns["ImponibileTotVend"].VisibleIndex = Layout.Take(8).Sum();
             if (GrViewVisualizza.Columns["imponibileUnitAcq"] != null)
-                GrViewVisualizza.Columns["imponibileUnitAcq"].VisibleIndex = halfcolonne.Take(9).Sum();
+                GrViewVisualizza.Columns["imponibileUnitAcq"].VisibleIndex = Layout.Take(9).Sum();
             if (GrViewVisualizza.Columns["ImponibileTotAcq"] != null)
-                GrViewVisualizza.Columns["ImponibileTotAcq"].VisibleIndex = halfcolonne.Take(10).Sum();
+                GrViewVisualizza.Columns["ImponibileTotAcq"].VisibleIndex = Layout.Take(10).Sum();
             if (GrViewVisualizza.Columns["ImponibileTotGuad"] != null)
-                GrViewVisualizza.Columns["ImponibileTotGuad"].VisibleIndex = halfcolonne.Take(11).Sum();
+                GrViewVisualizza.Columns["ImponibileTotGuad"].VisibleIndex = Layout.Take(11).Sum();
         }
     }
 }
