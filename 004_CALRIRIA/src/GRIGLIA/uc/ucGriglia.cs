@@ -1254,10 +1254,10 @@ namespace CALRIRIA.GRIGLIA.uc
                     this.ViewGriglia.SaveLayoutToXml(Utility.GetNomeFileLayoutGriglia(this._Interfaccia.ToString()));
                     break;
                 case "Ripristina Configurazione Colonne":
-                    string iDirectory = Utility.GetNomeFileLayoutGriglia(this._Interfaccia.ToString());
+                    string iPath = Utility.GetNomeFileLayoutGriglia(this._Interfaccia.ToString());
                     // Restoring deletes the saved layout file. The layout currently on screen is
                     // not changed here.
-                    System.IO.File.Delete(iDirectory);
+                    System.IO.File.Delete(iPath);
                     break;
 
                 default:
