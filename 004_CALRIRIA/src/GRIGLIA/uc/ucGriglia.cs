@@ -537,7 +537,6 @@ namespace CALRIRIA.GRIGLIA.uc
             DtListObject = null;
             iErrore = "";
             _gridFromManualDataTable = false;
-            string Anno = DateTime.Now.Year.ToString();
             switch (_Interfaccia)
             {
                 case CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.AsyncGetAgenziaEsenzioniAlnerel:
@@ -756,7 +755,6 @@ namespace CALRIRIA.GRIGLIA.uc
                     // This counter adds up across deletions. Callers reset it through
                     // SetRigheCancellate.
                     this.RigheCancellate += this.ViewGriglia.SelectedRowsCount;
-                    DevExpress.XtraGrid.Views.Grid.GridView v = (sender as DevExpress.XtraGrid.GridControl).MainView as DevExpress.XtraGrid.Views.Grid.GridView;
                     iErrore = "";
                     try
                     {
@@ -771,7 +769,6 @@ namespace CALRIRIA.GRIGLIA.uc
                         return;
                     }
 
-                    CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione interfaccia = _Interfaccia;
                     // Pending changes are accepted first, so the deleted rows end up with Deleted
                     // state rather than being discarded as additions.
                     DtListObject.AcceptChanges();
@@ -986,10 +983,7 @@ namespace CALRIRIA.GRIGLIA.uc
         {
             //se non contiene dati esci
             if (e.CellValue == null || string.IsNullOrEmpty(e.CellValue.ToString())) { e.Handled = true; return; }
-            int Riga = e.RowHandle;
-            DevExpress.XtraGrid.Views.Grid.GridView View = sender as DevExpress.XtraGrid.Views.Grid.GridView;
-            CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione Interfaccia = _Interfaccia;
-            switch (Interfaccia)
+            switch (_Interfaccia)
             {
 
                 default:
@@ -1006,8 +1000,7 @@ namespace CALRIRIA.GRIGLIA.uc
             DevExpress.XtraGrid.Views.Grid.GridView View = sender as DevExpress.XtraGrid.Views.Grid.GridView;
             DataRow dr = View.GetDataRow(e.RowHandle);
             if (dr == null) return;
-            CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione Interfaccia = _Interfaccia;
-            switch (Interfaccia)
+            switch (_Interfaccia)
             {
 
                 default:
@@ -1044,8 +1037,7 @@ namespace CALRIRIA.GRIGLIA.uc
                 return;
             DataRow dr = View.GetDataRow(e.RowHandle);
             if (dr == null) return;
-            CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione Interfaccia = _Interfaccia;
-            switch (Interfaccia)
+            switch (_Interfaccia)
             {
 
                 default:
@@ -1117,9 +1109,8 @@ namespace CALRIRIA.GRIGLIA.uc
                 return;
             DataRow dr = View.GetDataRow(View.FocusedRowHandle);
             if (dr == null) return;
-            CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione Interfaccia = _Interfaccia;
 
-            switch (Interfaccia)
+            switch (_Interfaccia)
             {
                 default:
                     break;
@@ -1135,8 +1126,6 @@ namespace CALRIRIA.GRIGLIA.uc
 
         private void ViewGriglia_FilterEditorCreated(object sender, DevExpress.XtraGrid.Views.Base.FilterControlEventArgs e)
         {
-            DevExpress.XtraGrid.Views.Grid.GridView v = sender as DevExpress.XtraGrid.Views.Grid.GridView;
-
             switch (_Interfaccia)
             {
                 case COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.AsyncGetDocenti:
