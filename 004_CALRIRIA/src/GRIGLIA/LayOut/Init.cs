@@ -272,7 +272,6 @@ namespace CALRIRIA.GRIGLIA.LayOut
             _imageComboBool = iGriglia.RepositoryItems.Add("ImageComboBoxEdit") as RepositoryItemImageComboBox;
             _imageComboBoolNegato = iGriglia.RepositoryItems.Add("ImageComboBoxEdit") as RepositoryItemImageComboBox;
             _imageComboInserzione = iGriglia.RepositoryItems.Add("ImageComboBoxEdit") as RepositoryItemImageComboBox;
-            DevExpress.Utils.ImageCollection lListImage = new DevExpress.Utils.ImageCollection();
 
             iViewGriglia.Appearance.Row.BackColor = Color.White;
             iViewGriglia.Appearance.Row.BackColor2 = Color.White;
@@ -289,7 +288,6 @@ namespace CALRIRIA.GRIGLIA.LayOut
 
             _imageComboBool = iGriglia.RepositoryItems.Add("ImageComboBoxEdit") as RepositoryItemImageComboBox;
             _imageComboBoolNegato = iGriglia.RepositoryItems.Add("ImageComboBoxEdit") as RepositoryItemImageComboBox;
-            lListImage = new DevExpress.Utils.ImageCollection();
 
             // All three editors share the status icon collection passed in by the caller. The
             // image indices below refer to positions in that collection.

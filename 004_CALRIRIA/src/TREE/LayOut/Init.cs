@@ -143,7 +143,6 @@ namespace CALRIRIA.TREE.LayOut
 
             RefGridControl = iTreeList;
 
-            DevExpress.Utils.ImageCollection _StatiIMG = new DevExpress.Utils.ImageCollection();
 
 
             //Legesta interfaccia TreeList

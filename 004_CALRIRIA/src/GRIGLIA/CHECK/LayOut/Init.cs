@@ -170,7 +170,6 @@ namespace CALRIRIA.GRIGLIA.CHECK.LayOut
 
             _imageComboBool = iGriglia.RepositoryItems.Add("ImageComboBoxEdit") as RepositoryItemImageComboBox;
             _imageComboBoolNegato = iGriglia.RepositoryItems.Add("ImageComboBoxEdit") as RepositoryItemImageComboBox;
-            ImageCollection imageCollection = new ImageCollection();
             iViewGriglia.Appearance.Row.BackColor = Color.White;
             iViewGriglia.Appearance.Row.BackColor2 = Color.White;
             iViewGriglia.Appearance.Empty.ForeColor = Color.Red;
@@ -182,7 +181,6 @@ namespace CALRIRIA.GRIGLIA.CHECK.LayOut
 
             _imageComboBool = iGriglia.RepositoryItems.Add("ImageComboBoxEdit") as RepositoryItemImageComboBox;
             _imageComboBoolNegato = iGriglia.RepositoryItems.Add("ImageComboBoxEdit") as RepositoryItemImageComboBox;
-            imageCollection = new ImageCollection();
             _imageComboBool.SmallImages = SvgImagesStati;
             _imageComboBoolNegato.SmallImages = SvgImagesStati;
             // The negated combo maps true to image 12 and false to image 6, while the plain combo
