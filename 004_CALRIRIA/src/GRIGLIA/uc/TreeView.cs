@@ -113,7 +113,7 @@ namespace CALRIRIA.GRIGLIA.uc
                 object objRigaSelezionata = TreeList.GetDataRecordByNode(TreeList.FocusedNode);
                 switch (_Interfaccia)
                 {
-                    case CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.Scuole: { objRigaSelezionata = (DataRow)FocusedRow; break; }
+                    case CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.Scuole: { objRigaSelezionata = FocusedRow; break; }
                 }
                 return objRigaSelezionata;
             }
