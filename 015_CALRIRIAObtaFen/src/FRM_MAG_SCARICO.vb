@@ -73,7 +73,7 @@ Public Class FRM_MAG_SCARICO
         End If
 
         Errori._GenericError = ""
-        CARICAMENTODATI.CNF.DecodificaTabelleMagazzino.CaaricaDati(Errori._GenericError)
+        CARICAMENTODATI.CNF.DecodificaTabelleMagazzino.CaricaDati(Errori._GenericError)
 
         caricaComboTipoDoc()
         CaricaComboMagazzini()
@@ -94,7 +94,7 @@ Public Class FRM_MAG_SCARICO
 
     Private Sub caricaComboTipoDoc()
         If InfoDataTable.DATI.TipoDocumenti._DtElencoDocumenti Is Nothing Then
-            CARICAMENTODATI.MAG.TIPO_DOCUMENTI.CaaricaDati(Errori._GenericError)
+            CARICAMENTODATI.MAG.TIPO_DOCUMENTI.CaricaDati(Errori._GenericError)
         End If
         InfoDataTable.DATI.TipoDocumenti._DwElencoDocumenti.RowFilter = ""
         ' The shared view's filter is replaced; ToTable copies the rows, so the "--" placeholder
@@ -113,7 +113,7 @@ Public Class FRM_MAG_SCARICO
 
     Private Sub CaricaComboMagazzini()
         If InfoDataTable.DATI.Anagrafica_Magazzino._DtElencoMagazzini Is Nothing Then
-            CARICAMENTODATI.MAG.ANAGRAFICA_MAGAZZINI.CaaricaDati(Errori._GenericError)
+            CARICAMENTODATI.MAG.ANAGRAFICA_MAGAZZINI.CaricaDati(Errori._GenericError)
         End If
 
         CaricaComboMagazzinoCarico()
@@ -843,7 +843,7 @@ Public Class FRM_MAG_SCARICO
                             MagazzinoNew._inserisci(MagazzinoNew, Errori._GenericError)
 
                             'ricarico la collection in memoria e poi la combo
-                            CARICAMENTODATI.MAG.ANAGRAFICA_MAGAZZINI.CaaricaDati(Errori._GenericError)
+                            CARICAMENTODATI.MAG.ANAGRAFICA_MAGAZZINI.CaricaDati(Errori._GenericError)
                             CaricaComboMagazzinoCarico()
                             dvMAgNAZZINO = InfoDataTable.DATI.Anagrafica_Magazzino._DtElencoMagazzini.AsDataView()
                             dvMAgNAZZINO.RowFilter = "CodiceEsterno='" & TxtCodFornitore.Text & "'"

@@ -74,7 +74,7 @@ Partial Public Class Frm_MAG_CARICO
         End If
 
         Errori._GenericError = ""
-        CARICAMENTODATI.CNF.DecodificaTabelleMagazzino.CaaricaDati(Errori._GenericError)
+        CARICAMENTODATI.CNF.DecodificaTabelleMagazzino.CaricaDati(Errori._GenericError)
 
         caricaComboTipoDoc()
 
@@ -99,7 +99,7 @@ Partial Public Class Frm_MAG_CARICO
         Dim MydtDocumenti As DataTable
 
         If STRUTTURE.InfoDataTable.DATI.TipoDocumenti._DtElencoDocumenti Is Nothing Then
-            CARICAMENTODATI.MAG.TIPO_DOCUMENTI.CaaricaDati(Errori._GenericError)
+            CARICAMENTODATI.MAG.TIPO_DOCUMENTI.CaricaDati(Errori._GenericError)
         End If
         ' _DwElencoDocumenti is a shared view. Its filter is reset before applying a new one and
         ' is left set to 'ACQUISTO' afterwards.
@@ -127,7 +127,7 @@ Partial Public Class Frm_MAG_CARICO
 
     Private Sub CaricaComboMagazzini()
         If STRUTTURE.InfoDataTable.DATI.Anagrafica_Magazzino._DtElencoMagazzini Is Nothing Then
-            CARICAMENTODATI.MAG.ANAGRAFICA_MAGAZZINI.CaaricaDati(Errori._GenericError)
+            CARICAMENTODATI.MAG.ANAGRAFICA_MAGAZZINI.CaricaDati(Errori._GenericError)
         End If
 
         CaricaComboMagazzinoCarico()

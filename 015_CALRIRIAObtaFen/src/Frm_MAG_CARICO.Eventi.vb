@@ -360,7 +360,7 @@ Partial Public Class Frm_MAG_CARICO
                             myDBMag.CodiceEsterno = TxtCodFornitore.Text
                             _GenericError = ""
                             myDBMag._inserisci(myDBMag, _GenericError)
-                            CARICAMENTODATI.MAG.ANAGRAFICA_MAGAZZINI.CaaricaDati(_GenericError)
+                            CARICAMENTODATI.MAG.ANAGRAFICA_MAGAZZINI.CaricaDati(_GenericError)
                             'Carico CobomagazzinoCarico
                             CaricaComboMagazzinoCarico()
                             ' The view is rebuilt over the reloaded list so the new record can be

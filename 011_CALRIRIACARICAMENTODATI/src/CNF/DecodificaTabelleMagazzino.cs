@@ -10,7 +10,7 @@ namespace CALRIRIA.CARICAMENTODATI.CNF
         /// Errors from the read are written into iErrore for the caller; the string is passed
         /// straight through and is not cleared here.
         /// </summary>
-        public static void CaaricaDati(ref string iErrore)
+        public static void CaricaDati(ref string iErrore)
         {
 
             CNF_DECODIFICA_TAB_MAGAZZINO DTable = new CNF_DECODIFICA_TAB_MAGAZZINO();

@@ -11,7 +11,7 @@ namespace CALRIRIA.CARICAMENTODATI.MAG
         /// Loads the warehouse list into the shared table and view; any read error comes back
         /// through iErrore.
         /// </summary>
-        public static void CaaricaDati(ref string iErrore)
+        public static void CaricaDati(ref string iErrore)
         {
 
             CALRIRIA.DATABASE.Mapping.DATI.MAG.MAG_ANAGRAFICA_MAGAZZINI DTable = new MAG_ANAGRAFICA_MAGAZZINI();

@@ -12,7 +12,7 @@ namespace CALRIRIA.CARICAMENTODATI.MAG
         /// Loads document types into the shared table and view, returning any read error through
         /// iErrore.
         /// </summary>
-        public static void CaaricaDati(ref string iErrore)
+        public static void CaricaDati(ref string iErrore)
         {
 
             CALRIRIA.DATABASE.Mapping.DATI.DIZ.DIZ_TIPODOCUMENTO DTable = new DIZ_TIPODOCUMENTO();
