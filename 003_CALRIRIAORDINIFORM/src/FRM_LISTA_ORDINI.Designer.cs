@@ -227,7 +227,7 @@ namespace CALRIRIA.ORDINI.FORM {
             this.ck_Evasi.Properties.CheckBoxOptions.SvgColorUnchecked = System.Drawing.Color.Red;
             this.ck_Evasi.Size = new System.Drawing.Size(95, 26);
             this.ck_Evasi.TabIndex = 165;
-            this.ck_Evasi.CheckedChanged += new System.EventHandler(this.ck_DateOrdini_CheckedChanged);
+            this.ck_Evasi.CheckedChanged += new System.EventHandler(this.ck_Evasi_CheckedChanged);
             // 
             // SLE_date_Ordini
             // 

@@ -469,7 +469,7 @@ namespace CALRIRIA.ORDINI.FORM
         /// This handler belongs to ck_Evasi. Evasi is not added to the status list in
         /// CaricaDateOrdine, so toggling it only reloads the dates with the same filter.
         /// </summary>
-        private void ck_DateOrdini_CheckedChanged(object sender, EventArgs e)
+        private void ck_Evasi_CheckedChanged(object sender, EventArgs e)
         {
             if (ck_Evasi.Checked)
             {
