@@ -103,10 +103,10 @@ namespace CALRIRIA.ORDINI.FORM
                 SLE_date_Ordini.Properties.PopupView.OptionsBehavior.AutoPopulateColumns = false;
                 SLE_date_Ordini.Properties.DataSource = dtDateOrdini;
 
-                GridColumn colDataComunicazione = SLE_date_Ordini.Properties.PopupView.Columns.AddField("DataOrdine");
-                colDataComunicazione.Caption = "Data Ordine";
-                colDataComunicazione.VisibleIndex = 0;
-                colDataComunicazione.Width = 60;
+                GridColumn colDataOrdine = SLE_date_Ordini.Properties.PopupView.Columns.AddField("DataOrdine");
+                colDataOrdine.Caption = "Data Ordine";
+                colDataOrdine.VisibleIndex = 0;
+                colDataOrdine.Width = 60;
                 GridColumn colStato = SLE_date_Ordini.Properties.PopupView.Columns.AddField("Stato");
                 colStato.Caption = "Stato";
                 colStato.VisibleIndex = 1;
