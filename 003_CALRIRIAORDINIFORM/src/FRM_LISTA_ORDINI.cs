@@ -34,7 +34,7 @@ namespace CALRIRIA.ORDINI.FORM
         private TBL_ORDINI_RIGHE cOrdiniRighe = new TBL_ORDINI_RIGHE();
         private CNF_Progressivi cProgressivi = new CNF_Progressivi();
         private string iErrore = "";
-        private bool iWithErrore = false;
+        private bool iMostraWait = false;
         private bool _InLoading = true;
         #endregion
         #region EVENTI MASCHERA
@@ -152,7 +152,7 @@ namespace CALRIRIA.ORDINI.FORM
                 cOrdiniRighe = new TBL_ORDINI_RIGHE();
                 DataTable dtOrdineLibri = cOrdiniRighe._GetRecordViewOrdini_LibriByCodiceDistributore(iCodUtenteSelezionato, "", ref iErrore);
                 uGrigliaRighe.SetTipoSelezione = true;
-                uGrigliaRighe.ConnettiGriglieConFiltri(dtOrdineLibri, TipoMaschera.Gestione.Maschera_WindowChild_Orizzontale, iWithErrore);
+                uGrigliaRighe.ConnettiGriglieConFiltri(dtOrdineLibri, TipoMaschera.Gestione.Maschera_WindowChild_Orizzontale, iMostraWait);
             }
         }
         private bool SalvaOrdine(string iCodPrenotazione)

@@ -35,7 +35,7 @@ namespace CALRIRIA.ORDINI.FORM
         private CNF_Progressivi cProgressivi = new CNF_Progressivi();
 
         private string iErrore = "";
-        private bool iWithErrore = false;
+        private bool iMostraWait = false;
         #endregion
 
         #region " EVENTI FORM "
@@ -117,7 +117,7 @@ namespace CALRIRIA.ORDINI.FORM
                 iErrore = "";
                 uGrigliaRighe.SetTipoSelezione = true;
 
-                uGrigliaRighe.ConnettiGriglieConFiltri(dt, TipoMaschera.Gestione.SOLO_VISUALIZZAZIONE, iWithErrore);
+                uGrigliaRighe.ConnettiGriglieConFiltri(dt, TipoMaschera.Gestione.SOLO_VISUALIZZAZIONE, iMostraWait);
 
 
                 // The order button appears only when the reservation has booked rows and its state
