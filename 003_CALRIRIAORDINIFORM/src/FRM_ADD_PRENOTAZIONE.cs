@@ -496,8 +496,7 @@ namespace CALRIRIA.ORDINI.FORM
         {
             _Errore = "";
             if (!WaitManager.IsSplashFormVisible) WaitManager.ShowWaitForm();
-            DataTable dtCopy = iDtRighePrenotazioniIns;
-            List<DataRow> dr = dtCopy.Select("DataOrdine is null").ToList();
+            List<DataRow> dr = iDtRighePrenotazioniIns.Select("DataOrdine is null").ToList();
             if (dr.Count==0)
             {
                 if (WaitManager.IsSplashFormVisible) WaitManager.CloseWaitForm();
