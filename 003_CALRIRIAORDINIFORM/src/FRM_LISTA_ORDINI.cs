@@ -34,7 +34,7 @@ namespace CALRIRIA.ORDINI.FORM
         private TBL_ORDINI_RIGHE cOrdiniRighe = new TBL_ORDINI_RIGHE();
         private CNF_Progressivi cProgressivi = new CNF_Progressivi();
         private string iErrore = "";
-        private bool iWithErrore = false;
+        private bool iMostraWait = false;
         private bool _InLoading = true;
         #endregion
         #region EVENTI MASCHERA
@@ -103,10 +103,10 @@ namespace CALRIRIA.ORDINI.FORM
                 SLE_date_Ordini.Properties.PopupView.OptionsBehavior.AutoPopulateColumns = false;
                 SLE_date_Ordini.Properties.DataSource = dtDateOrdini;
 
-                GridColumn colDataComunicazione = SLE_date_Ordini.Properties.PopupView.Columns.AddField("DataOrdine");
-                colDataComunicazione.Caption = "Data Ordine";
-                colDataComunicazione.VisibleIndex = 0;
-                colDataComunicazione.Width = 60;
+                GridColumn colDataOrdine = SLE_date_Ordini.Properties.PopupView.Columns.AddField("DataOrdine");
+                colDataOrdine.Caption = "Data Ordine";
+                colDataOrdine.VisibleIndex = 0;
+                colDataOrdine.Width = 60;
                 GridColumn colStato = SLE_date_Ordini.Properties.PopupView.Columns.AddField("Stato");
                 colStato.Caption = "Stato";
                 colStato.VisibleIndex = 1;
@@ -152,7 +152,7 @@ namespace CALRIRIA.ORDINI.FORM
                 cOrdiniRighe = new TBL_ORDINI_RIGHE();
                 DataTable dtOrdineLibri = cOrdiniRighe._GetRecordViewOrdini_LibriByCodiceDistributore(iCodUtenteSelezionato, "", ref iErrore);
                 uGrigliaRighe.SetTipoSelezione = true;
-                uGrigliaRighe.ConnettiGriglieConFiltri(dtOrdineLibri, TipoMaschera.Gestione.Maschera_WindowChild_Orizzontale, iWithErrore);
+                uGrigliaRighe.ConnettiGriglieConFiltri(dtOrdineLibri, TipoMaschera.Gestione.Maschera_WindowChild_Orizzontale, iMostraWait);
             }
         }
         private bool SalvaOrdine(string iCodPrenotazione)
@@ -469,7 +469,7 @@ namespace CALRIRIA.ORDINI.FORM
         /// This handler belongs to ck_Evasi. Evasi is not added to the status list in
         /// CaricaDateOrdine, so toggling it only reloads the dates with the same filter.
         /// </summary>
-        private void ck_DateOrdini_CheckedChanged(object sender, EventArgs e)
+        private void ck_Evasi_CheckedChanged(object sender, EventArgs e)
         {
             if (ck_Evasi.Checked)
             {
