@@ -18,90 +18,89 @@ namespace EvteRio.Windows.iGridLib
         /// </summary>
         private int GetUniCellContentsHeight(iGGridSection gridSection, System.Drawing.Graphics g, int rowIndex, int colOrder, System.Drawing.Font font, int cellContentWidth, object cellDataValue, object cellDataAuxValue, int cellDataImageIndex, iGStyleBase cellStyle, iGStyleBase rowStyle, iGStyleBase colStyle)
         {
-            int num = -1;
+            int colIndex = -1;
             // A rowIndex of -1 means the caller passes raw data with no real row behind it. The
             // column index then stays -1, and the contents are built from cellDataValue directly
             // further down.
             if (rowIndex != -1)
             {
-                num = this.fColIdxFromOrd[colOrder];
+                colIndex = this.fColIdxFromOrd[colOrder];
             }
-            int num2 = 0;
+            int contentsHeight = 0;
             iGCellDrawType uniCellDrawType = this.GetPropFromStyles_DrawType(cellStyle, rowStyle, colStyle);
             iGCellDrawTypeFlags propFromStyles_DrawTypeFlags = this.GetPropFromStyles_DrawTypeFlags(cellStyle, rowStyle, colStyle);
             iGCellDrawFlags propFromStyles_DrawFlags = this.GetPropFromStyles_DrawFlags(cellStyle, rowStyle, colStyle);
             // When foreground custom draw is on, the owner supplies the content height through an
             // event, and none of the text or image measuring below runs.
-            bool flag = (this.GetPropFromStyles_CustomDrawFlags(cellStyle, rowStyle, colStyle) & iGCustomDrawFlags.Foreground) != iGCustomDrawFlags.None;
+            bool isCustomDrawn = (this.GetPropFromStyles_CustomDrawFlags(cellStyle, rowStyle, colStyle) & iGCustomDrawFlags.Foreground) != iGCustomDrawFlags.None;
             IiGControlPaint gridSectionControlPaint = this.GetGridSectionControlPaint(gridSection);
-            IiGDropDownControl uniCellDropDownControl = this.GetUniCellDropDownControl(gridSection, rowIndex, num, cellStyle, rowStyle, colStyle, false);
-            int num3 = 0;
-            int num4 = 0;
-            bool flag2 = this.ShouldDrawComboButton(uniCellDrawType, propFromStyles_DrawTypeFlags, uniCellDropDownControl);
-            bool flag3 = (propFromStyles_DrawTypeFlags & iGCellDrawTypeFlags.HasEllipsisButton) != iGCellDrawTypeFlags.None;
+            IiGDropDownControl uniCellDropDownControl = this.GetUniCellDropDownControl(gridSection, rowIndex, colIndex, cellStyle, rowStyle, colStyle, false);
+            int buttonsHeight = 0;
+            int buttonsWidth = 0;
+            bool hasComboButton = this.ShouldDrawComboButton(uniCellDrawType, propFromStyles_DrawTypeFlags, uniCellDropDownControl);
+            bool hasEllipsisButton = (propFromStyles_DrawTypeFlags & iGCellDrawTypeFlags.HasEllipsisButton) != iGCellDrawTypeFlags.None;
             // Combo and ellipsis buttons set a minimum height of one button plus an indent above
             // and below. Each button also takes its width plus one indent from the text width.
-            // With a 17-pixel-wide button, an indent of 1 and both buttons shown, num4 is 2 * (17
-            // + 1) = 36.
-            if (flag2 || flag3)
+            // With a 17-pixel-wide button, an indent of 1 and both buttons shown, buttonsWidth is
+            // 2 * (17 + 1) = 36.
+            if (hasComboButton || hasEllipsisButton)
             {
                 // The bounds passed here are int.MaxValue, so the combo button is measured at its
                 // natural size with nothing clipping it.
                 Size comboSize = this.GetComboSize(2147483647, 2147483647);
-                num3 = comboSize.Height + 2 * iGrid.cComboIndent;
-                if (flag2)
+                buttonsHeight = comboSize.Height + 2 * iGrid.cComboIndent;
+                if (hasComboButton)
                 {
-                    num4 += comboSize.Width + iGrid.cComboIndent;
+                    buttonsWidth += comboSize.Width + iGrid.cComboIndent;
                 }
-                if (flag3)
+                if (hasEllipsisButton)
                 {
-                    num4 += comboSize.Width + iGrid.cComboIndent;
+                    buttonsWidth += comboSize.Width + iGrid.cComboIndent;
                 }
             }
-            if (flag)
+            if (isCustomDrawn)
             {
                 switch (gridSection)
                 {
                     case iGGridSection.Header:
                         {
-                            // The event args take num, so handlers receive the column index.
-                            // When rowIndex is -1 this value is -1.
-                            iGCustomDrawColHdrGetHeightEventArgs iGCustomDrawColHdrGetHeightEventArgs = new iGCustomDrawColHdrGetHeightEventArgs(rowIndex, num, cellContentWidth);
+                            // Handlers receive the column index, which is -1 when rowIndex is -1.
+                            iGCustomDrawColHdrGetHeightEventArgs iGCustomDrawColHdrGetHeightEventArgs = new iGCustomDrawColHdrGetHeightEventArgs(rowIndex, colIndex, cellContentWidth);
                             this.OnCustomDrawColHdrGetHeight(iGCustomDrawColHdrGetHeightEventArgs);
-                            num2 = iGCustomDrawColHdrGetHeightEventArgs.Height;
+                            contentsHeight = iGCustomDrawColHdrGetHeightEventArgs.Height;
                             break;
                         }
                     case iGGridSection.Cells:
                         {
-                            iGCustomDrawCellGetHeightEventArgs iGCustomDrawCellGetHeightEventArgs = new iGCustomDrawCellGetHeightEventArgs(rowIndex, num, cellContentWidth);
+                            iGCustomDrawCellGetHeightEventArgs iGCustomDrawCellGetHeightEventArgs = new iGCustomDrawCellGetHeightEventArgs(rowIndex, colIndex, cellContentWidth);
                             this.OnCustomDrawCellGetHeight(iGCustomDrawCellGetHeightEventArgs);
-                            num2 = iGCustomDrawCellGetHeightEventArgs.Height;
+                            contentsHeight = iGCustomDrawCellGetHeightEventArgs.Height;
                             break;
                         }
                     case iGGridSection.Footer:
                         {
-                            iGCustomDrawFooterCellGetHeightEventArgs iGCustomDrawFooterCellGetHeightEventArgs = new iGCustomDrawFooterCellGetHeightEventArgs(rowIndex, num, cellContentWidth);
+                            iGCustomDrawFooterCellGetHeightEventArgs iGCustomDrawFooterCellGetHeightEventArgs = new iGCustomDrawFooterCellGetHeightEventArgs(rowIndex, colIndex, cellContentWidth);
                             this.OnCustomDrawFooterCellGetHeight(iGCustomDrawFooterCellGetHeightEventArgs);
-                            num2 = iGCustomDrawFooterCellGetHeightEventArgs.Height;
+                            contentsHeight = iGCustomDrawFooterCellGetHeightEventArgs.Height;
                             break;
                         }
                 }
                 // A custom-drawn height smaller than the buttons would cut them off, so the button
                 // height acts as a floor.
-                if (num3 > num2)
+                if (buttonsHeight > contentsHeight)
                 {
-                    num2 = num3;
+                    contentsHeight = buttonsHeight;
                 }
             }
             else
             {
                 iGIndent propFromStyles_ContentIndent = this.GetPropFromStyles_ContentIndent(cellStyle, rowStyle, colStyle);
-                bool flag4 = uniCellDrawType == iGCellDrawType.Check;
-                if (flag4)
+                bool isCheck = uniCellDrawType == iGCellDrawType.Check;
+                if (isCheck)
                 {
                     // A check box cell is sized from the check glyph and the vertical content
                     // indents only. Any text or image in the cell is ignored.
-                    num2 = this.GetCheckSize(gridSectionControlPaint, 2147483647, 2147483647, default(iGIndent)) + propFromStyles_ContentIndent.fTop + propFromStyles_ContentIndent.fBottom;
+                    contentsHeight = this.GetCheckSize(gridSectionControlPaint, 2147483647, 2147483647, default(iGIndent)) + propFromStyles_ContentIndent.fTop + propFromStyles_ContentIndent.fBottom;
                 }
                 else
                 {
@@ -128,62 +127,62 @@ namespace EvteRio.Windows.iGridLib
                     }
                     else
                     {
-                        iGCellContents = this.GetUniCellContentsInternal(gridSection, rowIndex, num, cellDataValue, cellDataAuxValue, cellDataImageIndex, cellStyle, rowStyle, colStyle, uniCellDrawType, propFromStyles_DrawTypeFlags, propFromStyles_DrawFlags, uniCellDropDownControl);
+                        iGCellContents = this.GetUniCellContentsInternal(gridSection, rowIndex, colIndex, cellDataValue, cellDataAuxValue, cellDataImageIndex, cellStyle, rowStyle, colStyle, uniCellDrawType, propFromStyles_DrawTypeFlags, propFromStyles_DrawFlags, uniCellDropDownControl);
                     }
                     // The height starts from the button height, so text or image only count when
                     // they are taller than the buttons.
-                    num2 = num3;
+                    contentsHeight = buttonsHeight;
                     Size imageSize = (this.IsCellImageReallyDrawn(iGCellContents) ? iGCellContents.ImageList.ImageSize : Size.Empty);
-                    int val = 0;
+                    int textHeight = 0;
                     if (this.IsCellTextReallyDrawn(iGCellContents))
                     {
                         ContentAlignment propFromStyles_ImageAlign = this.GetPropFromStyles_ImageAlign(cellStyle, rowStyle, colStyle);
-                        StringFormat uniCellStringFormat = this.GetUniCellStringFormat(gridSection, rowIndex, num, cellStyle, rowStyle, colStyle);
+                        StringFormat uniCellStringFormat = this.GetUniCellStringFormat(gridSection, rowIndex, colIndex, cellStyle, rowStyle, colStyle);
                         iGIndent cellTextIndent_NoRightToLeft = this.GetCellTextIndent_NoRightToLeft(cellStyle, rowStyle, colStyle, imageSize, propFromStyles_ContentIndent, propFromStyles_ImageAlign);
                         // The text width is reduced by the left and right text indents and by the
                         // button strip. The width reaching GetTextHeight can therefore go to zero
                         // or below when the cell is narrow.
-                        cellContentWidth -= cellTextIndent_NoRightToLeft.fLeft + cellTextIndent_NoRightToLeft.fRight + num4;
-                        val = this.GetTextHeight(iGCellContents.Text, g, font, uniCellStringFormat, cellContentWidth);
-                        val += cellTextIndent_NoRightToLeft.fBottom + cellTextIndent_NoRightToLeft.fTop;
+                        cellContentWidth -= cellTextIndent_NoRightToLeft.fLeft + cellTextIndent_NoRightToLeft.fRight + buttonsWidth;
+                        textHeight = this.GetTextHeight(iGCellContents.Text, g, font, uniCellStringFormat, cellContentWidth);
+                        textHeight += cellTextIndent_NoRightToLeft.fBottom + cellTextIndent_NoRightToLeft.fTop;
                     }
                     // A real row with no measured text still reserves one line of the font, so
                     // empty cells keep the same height as filled ones. Raw data (rowIndex -1) does
                     // not get this floor, and can measure as zero.
-                    if (val == 0 && rowIndex != -1)
+                    if (textHeight == 0 && rowIndex != -1)
                     {
                         // Adding 0.99 before Floor rounds the fractional font height up unless the
                         // fraction is 0.01 or less. For example, 15.2 becomes 16, while 15.005
                         // stays 15.
-                        val = (int)System.Math.Floor((double)font.GetHeight(g) + 0.99) + propFromStyles_ContentIndent.fBottom + propFromStyles_ContentIndent.fTop;
+                        textHeight = (int)System.Math.Floor((double)font.GetHeight(g) + 0.99) + propFromStyles_ContentIndent.fBottom + propFromStyles_ContentIndent.fTop;
                     }
-                    if (val > num2)
+                    if (textHeight > contentsHeight)
                     {
-                        num2 = val;
+                        contentsHeight = textHeight;
                     }
-                    int num5 = 0;
+                    int imageHeight = 0;
                     // The image height plus vertical indents is compared separately, so a tall
                     // image can set the height even when the text is shorter.
                     if (!imageSize.IsEmpty)
                     {
-                        num5 = imageSize.Height + propFromStyles_ContentIndent.fTop + propFromStyles_ContentIndent.fBottom;
+                        imageHeight = imageSize.Height + propFromStyles_ContentIndent.fTop + propFromStyles_ContentIndent.fBottom;
                     }
-                    if (num5 > num2)
+                    if (imageHeight > contentsHeight)
                     {
-                        num2 = num5;
+                        contentsHeight = imageHeight;
                     }
                 }
             }
-            return num2;
+            return contentsHeight;
         }
         /// <summary>
         /// Auto-sizes every header row, going from the last row to the first.
         /// </summary>
         internal void AutoHeightHeader(bool adjustScrollBarsIfRedraw)
         {
-            for (int num = this.fHeaderRowCount - 1; num >= 0; num += -1)
+            for (int rowIndex = this.fHeaderRowCount - 1; rowIndex >= 0; rowIndex += -1)
             {
-                this.AutoHeightHeaderRow(num, adjustScrollBarsIfRedraw);
+                this.AutoHeightHeaderRow(rowIndex, adjustScrollBarsIfRedraw);
             }
         }
         /// <summary>
@@ -198,19 +197,19 @@ namespace EvteRio.Windows.iGridLib
             Graphics graphics = base.CreateGraphics();
             try
             {
-                int num = 0;
-                IiGControlPaint iiGControlPaint;
+                int rowHeight = 0;
+                IiGControlPaint controlPaint;
                 // A custom paint object is used only if it reports header support. Otherwise the
                 // header paint style's painter is used.
                 if (this.fCustomControlPaint != null && (this.fCustomControlPaint.SupportedFunctions & iGControlPaintFunctions.Header) == iGControlPaintFunctions.Header)
                 {
-                    iiGControlPaint = this.fCustomControlPaint;
+                    controlPaint = this.fCustomControlPaint;
                 }
                 else
                 {
-                    iiGControlPaint = this.fHeaderControlPaintStyle.ControlPaint;
+                    controlPaint = this.fHeaderControlPaintStyle.ControlPaint;
                 }
-                IiGControlPaint iiGControlPaint2 = iiGControlPaint;
+                IiGControlPaint iiGControlPaint2 = controlPaint;
                 iGIndent header_Indent;
                 // The painter's header indent is applied only when the header is drawn in system
                 // style. Otherwise no indent is used.
@@ -234,22 +233,22 @@ namespace EvteRio.Windows.iGridLib
                     // fHeaderSpanMap is a row-major grid of size header rows by columns, indexed
                     // by column index rather than column order. Cells sharing a value belong to
                     // one merged header cell.
-                    int num2 = this.fHeaderSpanMap[rowIndex * this.fColCount + colIndex];
+                    int colHdrIndex = this.fHeaderSpanMap[rowIndex * this.fColCount + colIndex];
                     iGColData iGColData = this.fColDatas[colIndex];
                     // A merged cell is measured only in the bottom row it covers. Cells that
                     // continue into the next row are skipped, so a cell spanning several rows does
                     // not push up the height of its upper rows.
-                    if (rowIndex >= this.fHeaderRowCount - 1 || this.fHeaderSpanMap[(rowIndex + 1) * this.fColCount + colIndex] != num2)
+                    if (rowIndex >= this.fHeaderRowCount - 1 || this.fHeaderSpanMap[(rowIndex + 1) * this.fColCount + colIndex] != colHdrIndex)
                     {
                         // The second test skips a cell that also continues into the row above. A
                         // merged cell spanning more than one row is therefore measured in neither
                         // row; only cells that start and end in this row count.
-                        if (rowIndex <= 0 || this.fHeaderSpanMap[(rowIndex - 1) * this.fColCount + colIndex] != num2)
+                        if (rowIndex <= 0 || this.fHeaderSpanMap[(rowIndex - 1) * this.fColCount + colIndex] != colHdrIndex)
                         {
-                            iGColHdrData iGColHdrData = this.fColHdrs[num2];
-                            int num3 = i;
-                            int num4 = 0;
-                            int num5 = 0;
+                            iGColHdrData iGColHdrData = this.fColHdrs[colHdrIndex];
+                            int startColOrder = i;
+                            int spanWidth = 0;
+                            int visibleColCount = 0;
                             // Moves i across the columns this merged cell spans, adding the widths
                             // of visible columns only. The outer loop then resumes after the span,
                             // so each merged cell is measured once.
@@ -259,19 +258,19 @@ namespace EvteRio.Windows.iGridLib
                                 iGColData iGColData2 = this.fColDatas[colIndex];
                                 if (this.IsColVisible(iGColData2.Visible, iGColData2.ShowWhenGrouped, colIndex, true))
                                 {
-                                    num4 += iGColData2.Width;
-                                    num5++;
+                                    spanWidth += iGColData2.Width;
+                                    visibleColCount++;
                                     if (this.IsFirstVisibleCol(i))
                                     {
                                         // The first visible column also holds the group-level
                                         // indent area, so that extra width goes to whichever span
                                         // contains it.
-                                        num4 += this.GetGroupLevelsExtraWidth();
+                                        spanWidth += this.GetGroupLevelsExtraWidth();
                                     }
                                 }
                                 // i is checked against the last order before fColIdxFromOrd[i + 1]
                                 // is read, so the lookahead stays within bounds.
-                                if (i >= this.fColCount - 1 || this.fHeaderSpanMap[rowIndex * this.fColCount + this.fColIdxFromOrd[i + 1]] != num2)
+                                if (i >= this.fColCount - 1 || this.fHeaderSpanMap[rowIndex * this.fColCount + this.fColIdxFromOrd[i + 1]] != colHdrIndex)
                                 {
                                     break;
                                 }
@@ -280,25 +279,24 @@ namespace EvteRio.Windows.iGridLib
                             // The width is reduced by the vertical grid lines, the header indent
                             // and the sort-indicator area, leaving the width the text can wrap
                             // into.
-                            num4 -= this.GetHeaderVGridLinesWidth(i, isSeparatingLineVisible, lastVisibleFrozenColOrder);
-                            num4 -= header_Indent.fLeft + header_Indent.fRight;
+                            spanWidth -= this.GetHeaderVGridLinesWidth(i, isSeparatingLineVisible, lastVisibleFrozenColOrder);
+                            spanWidth -= header_Indent.fLeft + header_Indent.fRight;
                             // colIndex now refers to the last column in the span, so the sort
                             // index and font come from that column. The style arguments still use
                             // iGColData from the first column.
                             int index = this.GetColHdrSortIndexForDrawing(rowIndex, colIndex, false, sortedNotGroupedColCount);
                             Font uniCellFont = this.GetUniCellFont(iGGridSection.Header, rowIndex, colIndex, iGColHdrData.Style, null, iGColData.ColHdrStyle, iGControlState.Normal, false, false, false, false);
-                            num4 -= this.GetSortAreaWidth(graphics, index, iiGControlPaint, uniCellFont, iGColHdrData.Style, iGColData.ColHdrStyle, false, false);
+                            spanWidth -= this.GetSortAreaWidth(graphics, index, controlPaint, uniCellFont, iGColHdrData.Style, iGColData.ColHdrStyle, false, false);
                             // A span whose columns are all hidden is not measured at all.
-                            if (num5 != 0)
+                            if (visibleColCount != 0)
                             {
-                                // num3 is the column order where the span starts. It is passed as
-                                // colOrder, which GetUniCellContentsHeight maps back to a column
-                                // index.
-                                int num6 = this.GetUniCellContentsHeight(iGGridSection.Header, graphics, rowIndex, num3, uniCellFont, num4, iGColHdrData.Value, null, iGColHdrData.ImageIndex, iGColHdrData.Style, null, iGColData.ColHdrStyle);
-                                num6 += headerHGridLinesWidth;
-                                if (num6 > num)
+                                // The span's start column order is passed as colOrder, which
+                                // GetUniCellContentsHeight maps back to a column index.
+                                int cellHeight = this.GetUniCellContentsHeight(iGGridSection.Header, graphics, rowIndex, startColOrder, uniCellFont, spanWidth, iGColHdrData.Value, null, iGColHdrData.ImageIndex, iGColHdrData.Style, null, iGColData.ColHdrStyle);
+                                cellHeight += headerHGridLinesWidth;
+                                if (cellHeight > rowHeight)
                                 {
-                                    num = num6;
+                                    rowHeight = cellHeight;
                                 }
                             }
                         }
@@ -306,15 +304,15 @@ namespace EvteRio.Windows.iGridLib
                 }
                 // When every span is hidden or measures zero, the row falls back to the header
                 // font height plus the standard indents and grid line.
-                if (num <= 0)
+                if (rowHeight <= 0)
                 {
-                    num = this.GetHeaderFont().Height + iGStyleBase.cSuperIndent.fTop + iGStyleBase.cSuperIndent.fBottom + headerHGridLinesWidth;
+                    rowHeight = this.GetHeaderFont().Height + iGStyleBase.cSuperIndent.fTop + iGStyleBase.cSuperIndent.fBottom + headerHGridLinesWidth;
                 }
                 // The header indent is added even when fHeaderDrawSystem is false, in which case
                 // it is zero.
-                num += header_Indent.fTop + header_Indent.fBottom;
+                rowHeight += header_Indent.fTop + header_Indent.fBottom;
                 // Group column widths are reset only when row 0 actually changed height.
-                if (this.SetHeaderRowHeight(rowIndex, num, adjustScrollBarsIfRedraw) && rowIndex == 0)
+                if (this.SetHeaderRowHeight(rowIndex, rowHeight, adjustScrollBarsIfRedraw) && rowIndex == 0)
                 {
                     this.NullGroupColsWidths();
                 }
@@ -331,9 +329,9 @@ namespace EvteRio.Windows.iGridLib
         {
             if (!base.DesignMode)
             {
-                for (int num = 0; num < this.fFooterRowCount; num++)
+                for (int rowIndex = 0; rowIndex < this.fFooterRowCount; rowIndex++)
                 {
-                    this.AutoHeightFooterRow(num, adjustScrollBarsIfRedraw);
+                    this.AutoHeightFooterRow(rowIndex, adjustScrollBarsIfRedraw);
                 }
             }
         }
@@ -347,7 +345,7 @@ namespace EvteRio.Windows.iGridLib
             Graphics graphics = base.CreateGraphics();
             try
             {
-                int num = 0;
+                int rowHeight = 0;
                 // The results of these calls are not used.
                 this.GetSortedNotGroupedColCount();
                 int footerHGridLinesWidth = this.GetFooterHGridLinesWidth(rowIndex);
@@ -357,31 +355,31 @@ namespace EvteRio.Windows.iGridLib
                 int rowTextEndVisibleColOrder = this.GetRowTextEndVisibleColOrder();
                 for (int i = 0; i < this.fColCount; i++)
                 {
-                    int num2 = this.fColIdxFromOrd[i];
-                    int num3 = this.fFooterSpanMap[rowIndex * this.fColCount + num2];
-                    iGColData iGColData = this.fColDatas[num2];
-                    if (rowIndex >= this.fFooterRowCount - 1 || this.fFooterSpanMap[(rowIndex + 1) * this.fColCount + num2] != num3)
+                    int colIndex = this.fColIdxFromOrd[i];
+                    int footerCellIndex = this.fFooterSpanMap[rowIndex * this.fColCount + colIndex];
+                    iGColData iGColData = this.fColDatas[colIndex];
+                    if (rowIndex >= this.fFooterRowCount - 1 || this.fFooterSpanMap[(rowIndex + 1) * this.fColCount + colIndex] != footerCellIndex)
                     {
-                        if (rowIndex <= 0 || this.fFooterSpanMap[(rowIndex - 1) * this.fColCount + num2] != num3)
+                        if (rowIndex <= 0 || this.fFooterSpanMap[(rowIndex - 1) * this.fColCount + colIndex] != footerCellIndex)
                         {
-                            iGFooterCellData iGFooterCellData = this.fFooterCells[num3];
-                            int num4 = i;
-                            int num5 = 0;
-                            int num6 = 0;
+                            iGFooterCellData iGFooterCellData = this.fFooterCells[footerCellIndex];
+                            int startColOrder = i;
+                            int spanWidth = 0;
+                            int visibleColCount = 0;
                             while (true)
                             {
-                                num2 = this.fColIdxFromOrd[i];
-                                iGColData iGColData2 = this.fColDatas[num2];
-                                if (this.IsColVisible(iGColData2.Visible, iGColData2.ShowWhenGrouped, num2, true))
+                                colIndex = this.fColIdxFromOrd[i];
+                                iGColData iGColData2 = this.fColDatas[colIndex];
+                                if (this.IsColVisible(iGColData2.Visible, iGColData2.ShowWhenGrouped, colIndex, true))
                                 {
-                                    num5 += iGColData2.Width;
-                                    num6++;
+                                    spanWidth += iGColData2.Width;
+                                    visibleColCount++;
                                     if (this.IsFirstVisibleCol(i))
                                     {
-                                        num5 += this.GetGroupLevelsExtraWidth();
+                                        spanWidth += this.GetGroupLevelsExtraWidth();
                                     }
                                 }
-                                if (i >= this.fColCount - 1 || this.fFooterSpanMap[rowIndex * this.fColCount + this.fColIdxFromOrd[i + 1]] != num3)
+                                if (i >= this.fColCount - 1 || this.fFooterSpanMap[rowIndex * this.fColCount + this.fColIdxFromOrd[i + 1]] != footerCellIndex)
                                 {
                                     break;
                                 }
@@ -390,15 +388,15 @@ namespace EvteRio.Windows.iGridLib
                             // Only one vertical grid line is subtracted, the one at the last
                             // column of the span. Unlike the header, there is no indent or sort
                             // area to remove.
-                            num5 -= this.GetVGridLineWidth(i, lastVisibleFrozenColOrder, iGColDisposition.Normal, false, rowTextEndVisibleColOrder);
-                            Font uniCellFont = this.GetUniCellFont(iGGridSection.Footer, rowIndex, num2, iGFooterCellData.Style, null, iGColData.CellStyle, iGControlState.Normal, false, false, false, false);
-                            if (num6 > 0)
+                            spanWidth -= this.GetVGridLineWidth(i, lastVisibleFrozenColOrder, iGColDisposition.Normal, false, rowTextEndVisibleColOrder);
+                            Font uniCellFont = this.GetUniCellFont(iGGridSection.Footer, rowIndex, colIndex, iGFooterCellData.Style, null, iGColData.CellStyle, iGControlState.Normal, false, false, false, false);
+                            if (visibleColCount > 0)
                             {
-                                int num7 = this.GetUniCellContentsHeight(iGGridSection.Footer, graphics, rowIndex, num4, uniCellFont, num5, iGFooterCellData.Value, null, iGFooterCellData.ImageIndex, iGFooterCellData.Style, null, iGColData.CellStyle);
-                                num7 += footerHGridLinesWidth;
-                                if (num7 > num)
+                                int cellHeight = this.GetUniCellContentsHeight(iGGridSection.Footer, graphics, rowIndex, startColOrder, uniCellFont, spanWidth, iGFooterCellData.Value, null, iGFooterCellData.ImageIndex, iGFooterCellData.Style, null, iGColData.CellStyle);
+                                cellHeight += footerHGridLinesWidth;
+                                if (cellHeight > rowHeight)
                                 {
-                                    num = num7;
+                                    rowHeight = cellHeight;
                                 }
                             }
                         }
@@ -406,11 +404,11 @@ namespace EvteRio.Windows.iGridLib
                 }
                 // When nothing measures above zero, the row falls back to the footer font height
                 // plus the standard indents and the grid line.
-                if (num <= 0)
+                if (rowHeight <= 0)
                 {
-                    num = this.GetFooterFont().Height + iGStyleBase.cSuperIndent.fTop + iGStyleBase.cSuperIndent.fBottom + footerHGridLinesWidth;
+                    rowHeight = this.GetFooterFont().Height + iGStyleBase.cSuperIndent.fTop + iGStyleBase.cSuperIndent.fBottom + footerHGridLinesWidth;
                 }
-                this.SetFooterRowHeight(rowIndex, num, adjustScrollBarsIfRedraw);
+                this.SetFooterRowHeight(rowIndex, rowHeight, adjustScrollBarsIfRedraw);
             }
             finally
             {
@@ -426,9 +424,9 @@ namespace EvteRio.Windows.iGridLib
             this.BeginUpdate();
             try
             {
-                for (int num = this.fRowCount - 1; num >= 0; num += -1)
+                for (int rowIndex = this.fRowCount - 1; rowIndex >= 0; rowIndex += -1)
                 {
-                    this.AutoHeightRow(num);
+                    this.AutoHeightRow(rowIndex);
                 }
             }
             finally
@@ -443,23 +441,22 @@ namespace EvteRio.Windows.iGridLib
         internal int AutoHeightRow(int rowIndex)
         {
             this.CheckRowIndex(rowIndex);
-            int num;
-            int num2;
-            // num and num2 are the minimum and maximum heights from the request. A negative value
-            // means no limit; the clamp near the end of this method applies each bound only when
-            // it is 0 or more.
-            if (!this.DoRequestRowResize(rowIndex, out num, out num2))
+            int minHeight;
+            int maxHeight;
+            // The request gives the minimum and maximum heights. A negative value means no limit;
+            // the clamp near the end of this method applies each bound only when it is 0 or more.
+            if (!this.DoRequestRowResize(rowIndex, out minHeight, out maxHeight))
             {
                 return this.GetRowDataInternal(rowIndex).Height;
             }
-            int num3 = 0;
+            int rowHeight = 0;
             using (Graphics graphics = base.CreateGraphics())
             {
                 if ((this.fAutoHeightRowMode & iGAutoHeightRowMode.Cells) == iGAutoHeightRowMode.Cells)
                 {
-                    int num4 = 0;
-                    bool flag = this.IsRowTextDisplayed();
-                    int num5 = 0;
+                    int aboveRowTextHeight = 0;
+                    bool isRowTextDisplayed = this.IsRowTextDisplayed();
+                    int aboveRowTextWidth = 0;
                     int lastVisibleFrozenRowIndex = this.GetLastVisibleFrozenRowIndex();
                     int lastVisibleFrozenColOrder = this.GetLastVisibleFrozenColOrder();
                     iGRowData rowDataInternal = this.GetRowDataInternal(rowIndex);
@@ -470,89 +467,89 @@ namespace EvteRio.Windows.iGridLib
                     // bounds. It is never shorter than the tree button plus 6 pixels.
                     if (this.IsGroupRow(rowDataInternal))
                     {
-                        int num6 = 0;
-                        iGCellData cellDataInternal = this.GetCellDataInternal(rowIndex, num6);
-                        iGColData iGColData = this.fColDatas[num6];
-                        int num7 = 0;
-                        int cellWidth = this.GetCellBounds(rowIndex, num6, false).Width;
-                        int num8 = cellWidth - this.GetVGridLineWidth(num7, this.GetColDisposition(num7), true);
-                        num3 = this.GetCellContentsHeight(graphics, rowIndex, num7, num8, cellDataInternal.Value, cellDataInternal.AuxValue, cellDataInternal.ImageIndex, cellDataInternal.Style, rowDataInternal.CellStyle, iGColData.CellStyle);
+                        int colIndex = 0;
+                        iGCellData cellDataInternal = this.GetCellDataInternal(rowIndex, colIndex);
+                        iGColData iGColData = this.fColDatas[colIndex];
+                        int colOrder = 0;
+                        int cellWidth = this.GetCellBounds(rowIndex, colIndex, false).Width;
+                        int contentWidth = cellWidth - this.GetVGridLineWidth(colOrder, this.GetColDisposition(colOrder), true);
+                        rowHeight = this.GetCellContentsHeight(graphics, rowIndex, colOrder, contentWidth, cellDataInternal.Value, cellDataInternal.AuxValue, cellDataInternal.ImageIndex, cellDataInternal.Style, rowDataInternal.CellStyle, iGColData.CellStyle);
                         Size treeButtonFullSize = this.GetTreeButtonFullSize();
-                        if (num3 < treeButtonFullSize.Height + 6)
+                        if (rowHeight < treeButtonFullSize.Height + 6)
                         {
-                            num3 = treeButtonFullSize.Height + 6;
+                            rowHeight = treeButtonFullSize.Height + 6;
                         }
-                        num3 += this.GetHGridLineWidth(rowIndex, lastVisibleFrozenRowIndex, true, false);
+                        rowHeight += this.GetHGridLineWidth(rowIndex, lastVisibleFrozenRowIndex, true, false);
                     }
                     else
                     {
-                        bool flag2 = true;
+                        bool isFirstMeasuredCell = true;
                         // Columns are visited in drawing order. The first cell that gets measured
-                        // (flag2) is the one that receives the tree indent.
+                        // is the one that receives the tree indent.
                         for (int i = 0; i < this.fColCount; i++)
                         {
                             int colOrder = this.DrawColOrderToColOrder(i);
                             int colIndex = this.fColIdxFromOrd[colOrder];
                             iGCellData cellDataInternal2 = this.GetCellDataInternal(rowIndex, colIndex);
                             iGColData iGColData2 = this.fColDatas[colIndex];
-                            iGColDisposition colDisposition = this.GetColDisposition(colOrder, flag);
-                            bool flag3 = this.IsColVisible(iGColData2.Visible, iGColData2.ShowWhenGrouped, colIndex);
+                            iGColDisposition colDisposition = this.GetColDisposition(colOrder, isRowTextDisplayed);
+                            bool isColVisible = this.IsColVisible(iGColData2.Visible, iGColData2.ShowWhenGrouped, colIndex);
                             // Auxiliary columns are skipped. Row-text cells are measured even when
                             // their column is hidden.
                             if (colDisposition != iGColDisposition.Auxiliary)
                             {
-                                if (colDisposition == iGColDisposition.RowText || flag3)
+                                if (colDisposition == iGColDisposition.RowText || isColVisible)
                                 {
-                                    int num9;
+                                    int cellWidth;
                                     if (colDisposition == iGColDisposition.RowText)
                                     {
                                         // Row text spans the columns above it, so its width is
-                                        // num5, the sum collected from the AboveRowText cells
-                                        // visited before it.
-                                        num9 = num5;
+                                        // the sum collected from the AboveRowText cells visited
+                                        // before it.
+                                        cellWidth = aboveRowTextWidth;
                                     }
                                     else
                                     {
-                                        num9 = this.GetCellWidthFromColWidth(flag2, colIndex, iGColData2.Width, rowIndex, rowDataInternal.Level, groupObjectColCount);
+                                        cellWidth = this.GetCellWidthFromColWidth(isFirstMeasuredCell, colIndex, iGColData2.Width, rowIndex, rowDataInternal.Level, groupObjectColCount);
                                         if (colDisposition == iGColDisposition.AboveRowText)
                                         {
-                                            num5 += num9;
+                                            aboveRowTextWidth += cellWidth;
                                         }
-                                        bool flag4;
+                                        bool isTreeCol;
                                         if (this.IsTreeColSpecified())
                                         {
-                                            flag4 = this.IsTreeCol(colIndex);
+                                            isTreeCol = this.IsTreeCol(colIndex);
                                         }
                                         else
                                         {
-                                            flag4 = flag2;
+                                            isTreeCol = isFirstMeasuredCell;
                                         }
                                         // Bit 1 of TreeButton marks a row that shows a tree
                                         // button. Its area is taken only from the tree column, or
                                         // from the first measured cell when no tree column is set.
-                                        if (flag4 && ((int)rowDataInternal.TreeButton & 1) > 0)
+                                        if (isTreeCol && ((int)rowDataInternal.TreeButton & 1) > 0)
                                         {
-                                            num9 -= treeButtonAreaWidth;
+                                            cellWidth -= treeButtonAreaWidth;
                                         }
                                     }
-                                    flag2 = false;
-                                    num9 -= this.GetVGridLineWidth(colOrder, lastVisibleFrozenColOrder, colDisposition, false, rowTextEndVisibleColOrder);
-                                    int num10 = this.GetCellContentsHeight(graphics, rowIndex, colOrder, num9, cellDataInternal2.Value, cellDataInternal2.AuxValue, cellDataInternal2.ImageIndex, cellDataInternal2.Style, rowDataInternal.CellStyle, iGColData2.CellStyle);
-                                    num10 += this.GetHGridLineWidth(rowIndex, lastVisibleFrozenRowIndex, false, colDisposition == iGColDisposition.AboveRowText);
+                                    isFirstMeasuredCell = false;
+                                    cellWidth -= this.GetVGridLineWidth(colOrder, lastVisibleFrozenColOrder, colDisposition, false, rowTextEndVisibleColOrder);
+                                    int cellHeight = this.GetCellContentsHeight(graphics, rowIndex, colOrder, cellWidth, cellDataInternal2.Value, cellDataInternal2.AuxValue, cellDataInternal2.ImageIndex, cellDataInternal2.Style, rowDataInternal.CellStyle, iGColData2.CellStyle);
+                                    cellHeight += this.GetHGridLineWidth(rowIndex, lastVisibleFrozenRowIndex, false, colDisposition == iGColDisposition.AboveRowText);
                                     // The row-text cell sits under the above-row-text cells. Its
-                                    // height adds to the tallest of them (num4), and that sum
-                                    // competes with the normal cells.
+                                    // height adds to the tallest of them, and that sum competes
+                                    // with the normal cells.
                                     if (colDisposition == iGColDisposition.RowText)
                                     {
-                                        num4 += num10;
-                                        if (num4 > num3)
+                                        aboveRowTextHeight += cellHeight;
+                                        if (aboveRowTextHeight > rowHeight)
                                         {
-                                            num3 = num4;
+                                            rowHeight = aboveRowTextHeight;
                                         }
                                         // NormalCellHeight stores the part of the row above the
                                         // row text. AutoWidthCol later uses it to split the row
                                         // height between the two areas.
-                                        rowDataInternal.NormalCellHeight = num3 - num10;
+                                        rowDataInternal.NormalCellHeight = rowHeight - cellHeight;
                                         this.SetRowDataNoVisibleHeightTypeSortableChange(rowIndex, rowDataInternal);
                                         // Measuring stops at the row-text cell. Columns after it
                                         // in drawing order never affect this row's height.
@@ -560,14 +557,14 @@ namespace EvteRio.Windows.iGridLib
                                     }
                                     if (colDisposition == iGColDisposition.AboveRowText)
                                     {
-                                        if (num10 > num4)
+                                        if (cellHeight > aboveRowTextHeight)
                                         {
-                                            num4 = num10;
+                                            aboveRowTextHeight = cellHeight;
                                         }
                                     }
-                                    else if (num10 > num3)
+                                    else if (cellHeight > rowHeight)
                                     {
-                                        num3 = num10;
+                                        rowHeight = cellHeight;
                                     }
                                 }
                             }
@@ -577,25 +574,25 @@ namespace EvteRio.Windows.iGridLib
                 if ((this.fAutoHeightRowMode & iGAutoHeightRowMode.RowHdr) == iGAutoHeightRowMode.RowHdr)
                 {
                     // The row header's preferred height can only raise the result, never lower it.
-                    int num11 = this.fRowHeader.GetPreferredHeight(graphics, rowIndex, this.RightToLeft == RightToLeft.Yes);
-                    if (num11 > num3)
+                    int rowHdrHeight = this.fRowHeader.GetPreferredHeight(graphics, rowIndex, this.RightToLeft == RightToLeft.Yes);
+                    if (rowHdrHeight > rowHeight)
                     {
-                        num3 = num11;
+                        rowHeight = rowHdrHeight;
                     }
                 }
             }
             // The maximum is applied before the minimum, so when the two bounds conflict, the
             // minimum wins.
-            if (num2 >= 0 && num3 > num2)
+            if (maxHeight >= 0 && rowHeight > maxHeight)
             {
-                num3 = num2;
+                rowHeight = maxHeight;
             }
-            if (num >= 0 && num3 < num)
+            if (minHeight >= 0 && rowHeight < minHeight)
             {
-                num3 = num;
+                rowHeight = minHeight;
             }
-            this.SetRowHeight(rowIndex, num3);
-            return num3;
+            this.SetRowHeight(rowIndex, rowHeight);
+            return rowHeight;
         }
         /// <summary>
         /// Fits one column's width to its cells, visible footer cells and headers within rows
