@@ -47,7 +47,7 @@ namespace EvteRio.Windows.iGridLib
             {
                 // The bounds passed here are int.MaxValue, so the combo button is measured at its
                 // natural size with nothing clipping it.
-                Size comboSize = this.GetComboSize(2147483647, 2147483647);
+                Size comboSize = this.GetComboSize(int.MaxValue, int.MaxValue);
                 buttonsHeight = comboSize.Height + 2 * iGrid.cComboIndent;
                 if (hasComboButton)
                 {
@@ -100,7 +100,7 @@ namespace EvteRio.Windows.iGridLib
                 {
                     // A check box cell is sized from the check glyph and the vertical content
                     // indents only. Any text or image in the cell is ignored.
-                    contentsHeight = this.GetCheckSize(gridSectionControlPaint, 2147483647, 2147483647, default(iGIndent)) + propFromStyles_ContentIndent.fTop + propFromStyles_ContentIndent.fBottom;
+                    contentsHeight = this.GetCheckSize(gridSectionControlPaint, int.MaxValue, int.MaxValue, default(iGIndent)) + propFromStyles_ContentIndent.fTop + propFromStyles_ContentIndent.fBottom;
                 }
                 else
                 {
