@@ -95,8 +95,7 @@ namespace EvteRio.Windows.iGridLib
             else
             {
                 iGIndent propFromStyles_ContentIndent = this.GetPropFromStyles_ContentIndent(cellStyle, rowStyle, colStyle);
-                bool isCheck = uniCellDrawType == iGCellDrawType.Check;
-                if (isCheck)
+                if (uniCellDrawType == iGCellDrawType.Check)
                 {
                     // A check box cell is sized from the check glyph and the vertical content
                     // indents only. Any text or image in the cell is ignored.
@@ -154,7 +153,7 @@ namespace EvteRio.Windows.iGridLib
                         // Adding 0.99 before Floor rounds the fractional font height up unless the
                         // fraction is 0.01 or less. For example, 15.2 becomes 16, while 15.005
                         // stays 15.
-                        textHeight = (int)System.Math.Floor((double)font.GetHeight(g) + 0.99) + propFromStyles_ContentIndent.fBottom + propFromStyles_ContentIndent.fTop;
+                        textHeight = (int)System.Math.Floor(font.GetHeight(g) + 0.99) + propFromStyles_ContentIndent.fBottom + propFromStyles_ContentIndent.fTop;
                     }
                     if (textHeight > contentsHeight)
                     {
@@ -209,13 +208,12 @@ namespace EvteRio.Windows.iGridLib
                 {
                     controlPaint = this.fHeaderControlPaintStyle.ControlPaint;
                 }
-                IiGControlPaint iiGControlPaint2 = controlPaint;
                 iGIndent header_Indent;
                 // The painter's header indent is applied only when the header is drawn in system
                 // style. Otherwise no indent is used.
                 if (this.fHeaderDrawSystem)
                 {
-                    header_Indent = iiGControlPaint2.GetHeaderIndent(false);
+                    header_Indent = controlPaint.GetHeaderIndent(false);
                 }
                 else
                 {
