@@ -1604,8 +1604,8 @@ namespace EvteRio.Windows.iGridLib.Printing
                     fGroupLevelRowTypes.Add(iGRowType.Normal);
                 }
 
-                // The level color comes from the group row's tree cell, so the indent matches the
-                // group row's background.
+                // The level color comes from the group row's tree cell (its row text cell when no
+                // column holds the tree), so the indent matches the group row's background.
                 iGCell treeCell = treeColIndex >= 0 ? row.Cells[treeColIndex] : row.RowTextCell;
                 fLevelAreaColors[row.Level] = treeCell.EffectiveBackColor;
                 fGroupLevelRowTypes[row.Level] = row.Type;
