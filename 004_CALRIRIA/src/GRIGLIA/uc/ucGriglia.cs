@@ -755,7 +755,7 @@ namespace CALRIRIA.GRIGLIA.uc
                     // This counter adds up across deletions. Callers reset it through
                     // SetRigheCancellate.
                     this.RigheCancellate += this.ViewGriglia.SelectedRowsCount;
-                    iErrore = "";
+                    string iErrore = "";
                     try
                     {
                         // The host gets a save request before the rows leave the table. If no
