@@ -35,6 +35,7 @@ Public Class Adozioni
         End If
 
         iDT = oADOZ._GetElencoLibriAdozioniStatistche(oADOZ, False, "")
+        iErrore = oADOZ.iErrore
     End Sub
 
     ''' <summary>
