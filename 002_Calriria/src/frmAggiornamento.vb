@@ -80,15 +80,17 @@ Public Class FrmAggiornamento
         VerPath = RemotePath
         cond = False
         Try
-            Dim webClient As New System.Net.WebClient()
-            Dim reader As New System.IO.StreamReader(webClient.OpenRead(VerPath + myfile))
+            Using webClient As New System.Net.WebClient()
+            Using reader As New System.IO.StreamReader(webClient.OpenRead(VerPath + myfile))
             Line = reader.ReadToEnd
             '-------------------------------
             reader.Close()
+            End Using
             If Line <> "" Then
                 myarray = Split(Line, "|")
                 For i As Integer = 0 To myarray.Length - 1
                     If myarray(i).Trim.Length > 0 Then
+                        myarray(i) = myarray(i).Trim
                         If myarray(i).ToUpper.Contains("CALRIRIA") Then
                             lblStato.Text = "Inizio Download del file " + myarray(i).Split(".")(1)
                         Else
@@ -106,6 +108,7 @@ Public Class FrmAggiornamento
                     End If
                 Next
             End If
+            End Using
         Catch ex As Exception
             cond = True
             MessageBox.Show("Errore durante la procedura di autoaggiornamento." + vbCr + ex.Message + vbCrLf + "Contattare Calriria.net per scaricare la versione manualmente ", "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
