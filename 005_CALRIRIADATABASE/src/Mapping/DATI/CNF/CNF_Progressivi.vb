@@ -40,7 +40,7 @@ Public Class CNF_Progressivi
         ' constructor. Only the first returned row is read.
         CodiceProgressivo = dt.Rows(0).Item("CodiceProgressivo")
         UltimoProgressivo = dt.Rows(0).Item("UltimoProgressivo")
-        UltimaData = Nothing
+        If Not IsDBNull(dt.Rows(0).Item("UltimaData")) Then UltimaData = dt.Rows(0).Item("UltimaData")
         CarattereSeparatore = dt.Rows(0).Item("CarattereSeparatore")
         Prefisso = dt.Rows(0).Item("Prefisso")
         PostFisso = dt.Rows(0).Item("PostFisso")
