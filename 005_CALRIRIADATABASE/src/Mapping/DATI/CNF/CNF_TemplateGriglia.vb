@@ -70,7 +70,7 @@ Public Class CNF_TemplateGriglia
         Dim result As Boolean = False
 
         Try
-            DtSchema = New DataTable("CNF_TemplateGriglia_Utenti")
+            DtSchema = New DataTable("CNF_TemplateGriglia")
 
             DtSchema.Columns.Add("id", Type.GetType("System.Int32"))
             DtSchema.Columns.Add("TipoFlusso", Type.GetType("System.String"))
