@@ -50,7 +50,7 @@ Public Class DIZ_TIPODOCUMENTO
         Return q._GetRecord(iClasse, iFlagLike, iOrderBy, iErr)
     End Function
 
-    Public Function _GetTipoRaggruppamento(iClasse As DIZ_TIPODOCUMENTO, iFlagLike As Boolean, iErr As String) As DataTable
+    Public Function _GetTipoRaggruppamento(iClasse As DIZ_TIPODOCUMENTO, iFlagLike As Boolean, ByRef iErr As String) As DataTable
         Dim q As New Query.DATI.DIZ.TIPO_DOCUMENTO
         Return q._GetRaggruppaTipoDocumento(iClasse, iFlagLike, iErr)
 
