@@ -75,16 +75,16 @@ Namespace Mapping.DATI.TBL
             End Try
 
             ' Only the first returned row is read. The number, flag and date fields below are
-            ' converted from text by Visual Basic conversion. A null value becomes empty text and
-            ' raises an exception out of the constructor. The two dates are parsed with the
-            ' current culture.
+            ' converted from text by Visual Basic conversion. A null class or date keeps its
+            ' default; elsewhere a null value becomes empty text and raises an exception out of
+            ' the constructor. The two dates are parsed with the current culture.
             Codice_Docenti = Dt.Rows(0).Item("Codice_Docenti").ToString
             CodScuole_Scuole = Dt.Rows(0).Item("CodScuole_Scuole").ToString
             CodSede_Scuole = Dt.Rows(0).Item("CodSede_Scuole").ToString
             Istituto = Dt.Rows(0).Item("Istituto").ToString
             CodiceGruppoMaterie = Dt.Rows(0).Item("CodiceGruppoMaterie").ToString
             Materia = Dt.Rows(0).Item("Materia").ToString
-            Classe = Dt.Rows(0).Item("Classe").ToString
+            If Not IsDBNull(Dt.Rows(0).Item("Classe")) Then Classe = Dt.Rows(0).Item("Classe").ToString
             Sezione = Dt.Rows(0).Item("Sezione").ToString
             TipoIstituto_Scuole = Dt.Rows(0).Item("TipoIstituto_Scuole").ToString
             CodiceSperim_Mappa = Dt.Rows(0).Item("CodiceSperim_Mappa").ToString
@@ -94,8 +94,8 @@ Namespace Mapping.DATI.TBL
             isScuolaPrincipale = Dt.Rows(0).Item("isScuolaPrincipale").ToString
             IdUtente = Dt.Rows(0).Item("IdUtente").ToString
             Utente = Dt.Rows(0).Item("Utente").ToString
-            DAtaIns = Dt.Rows(0).Item("DAtaIns").ToString
-            DataMod = Dt.Rows(0).Item("DataMod").ToString
+            If Not IsDBNull(Dt.Rows(0).Item("DAtaIns")) Then DAtaIns = Dt.Rows(0).Item("DAtaIns").ToString
+            If Not IsDBNull(Dt.Rows(0).Item("DataMod")) Then DataMod = Dt.Rows(0).Item("DataMod").ToString
             codfis_docenti = Dt.Rows(0).Item("codfis_docenti").ToString
         End Sub
 
