@@ -74,26 +74,26 @@ Namespace Mapping.DATI.TBL
             End Try
 
             ' Reads the first row only. Classe, isScuolaPrincipale, IdUtente and the dates are
-            ' converted from text. A null value becomes empty text and throws out of the
-            ' constructor. Dates are parsed with the current culture.
+            ' converted from text. A null value in those columns leaves the field at its
+            ' default. Dates are parsed with the current culture.
             Codice_Docenti = Dt.Rows(0).Item("Codice_Docenti").ToString
             CodScuole_Scuole = Dt.Rows(0).Item("CodScuole_Scuole").ToString
             CodSede_Scuole = Dt.Rows(0).Item("CodSede_Scuole").ToString
             Istituto = Dt.Rows(0).Item("Istituto").ToString
             CodiceGruppoMaterie = Dt.Rows(0).Item("CodiceGruppoMaterie").ToString
             Materia = Dt.Rows(0).Item("Materia").ToString
-            Classe = Dt.Rows(0).Item("Classe").ToString
+            If Not IsDBNull(Dt.Rows(0).Item("Classe")) Then Classe = Dt.Rows(0).Item("Classe").ToString
             Sezione = Dt.Rows(0).Item("Sezione").ToString
             TipoIstituto_Scuole = Dt.Rows(0).Item("TipoIstituto_Scuole").ToString
             CodiceSperim_Mappa = Dt.Rows(0).Item("CodiceSperim_Mappa").ToString
             CodiceSpecializ_Mappa = Dt.Rows(0).Item("CodiceSpecializ_Mappa").ToString
             Cod_Materie = Dt.Rows(0).Item("Cod_Materie").ToString
             Disciplina = Dt.Rows(0).Item("Disciplina").ToString
-            isScuolaPrincipale = Dt.Rows(0).Item("isScuolaPrincipale").ToString
-            IdUtente = Dt.Rows(0).Item("IdUtente").ToString
+            If Not IsDBNull(Dt.Rows(0).Item("isScuolaPrincipale")) Then isScuolaPrincipale = Dt.Rows(0).Item("isScuolaPrincipale").ToString
+            If Not IsDBNull(Dt.Rows(0).Item("IdUtente")) Then IdUtente = Dt.Rows(0).Item("IdUtente").ToString
             Utente = Dt.Rows(0).Item("Utente").ToString
-            DAtaIns = Dt.Rows(0).Item("DAtaIns").ToString
-            DataMod = Dt.Rows(0).Item("DataMod").ToString
+            If Not IsDBNull(Dt.Rows(0).Item("DAtaIns")) Then DAtaIns = Dt.Rows(0).Item("DAtaIns").ToString
+            If Not IsDBNull(Dt.Rows(0).Item("DataMod")) Then DataMod = Dt.Rows(0).Item("DataMod").ToString
             codfis_docenti = Dt.Rows(0).Item("codfis_docenti").ToString
         End Sub
 
