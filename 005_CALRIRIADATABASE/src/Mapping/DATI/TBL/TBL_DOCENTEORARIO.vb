@@ -93,6 +93,7 @@ Namespace Mapping.DATI.TBL
                 DtSchema.Columns.Add("gio", Type.GetType("System.String"))
                 DtSchema.Columns.Add("ven", Type.GetType("System.String"))
                 DtSchema.Columns.Add("sab", Type.GetType("System.String"))
+                DtSchema.Columns.Add("CodFis", Type.GetType("System.String"))
             Catch ex As Exception
                 Return False
             End Try
