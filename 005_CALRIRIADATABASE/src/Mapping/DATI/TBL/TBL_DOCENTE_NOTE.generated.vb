@@ -71,10 +71,10 @@ Namespace Mapping.DATI.TBL
                 Me.Tel = Dt_F.Rows(0)("TEL").ToString
                 Me.Mail = Dt_F.Rows(0)("Mail").ToString
                 Me.Note = Dt_F.Rows(0)("Note").ToString
-                ' Neither date has a Try. A null DAtaIns or DataMod makes CDate("") throw out of
-                ' the constructor, after the string fields are already loaded.
-                Me.DAtaIns = CDate(Dt_F.Rows(0)("DAtaIns").ToString)
-                Me.DataMod = CDate(Dt_F.Rows(0)("DataMod").ToString)
+                ' Neither date has a Try. A null DAtaIns or DataMod is skipped and leaves the
+                ' field at Nothing.
+                If Not IsDBNull(Dt_F.Rows(0)("DAtaIns")) Then Me.DAtaIns = CDate(Dt_F.Rows(0)("DAtaIns").ToString)
+                If Not IsDBNull(Dt_F.Rows(0)("DataMod")) Then Me.DataMod = CDate(Dt_F.Rows(0)("DataMod").ToString)
 
             End If
 
