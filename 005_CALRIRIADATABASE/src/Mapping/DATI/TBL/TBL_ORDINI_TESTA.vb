@@ -89,7 +89,7 @@ Namespace Mapping.DATI.TBL
             Dim bRis As Boolean = False
             Try
                 DtSchema = New DataTable("TBL_ORDINI_TESTA")
-                DtSchema.Columns.Add("CodPrenotazione", GetType(System.String))
+                DtSchema.Columns.Add("CodOrdine", GetType(System.String))
                 DtSchema.Columns.Add("FkStato", GetType(System.Int32))
                 DtSchema.Columns.Add("Note", GetType(System.String))
                 DtSchema.Columns.Add("IDUtenteIns", GetType(System.Int32))
