@@ -90,10 +90,17 @@ Namespace Mapping.DATI.TBL
                 Me.CodPrenotazione = ""
                 Exit Sub
             End If
-            ' Only the first row is read, and the casts throw on DBNull. IdRiga, CodISBN, Qta,
-            ' Prezzo and the reservation, order, receipt and delivery dates are not copied and
-            ' keep their defaults.
+            ' Only the first row is read, and the casts throw on DBNull. The reservation, order,
+            ' receipt and delivery dates keep their defaults when DBNull.
             Me.CodPrenotazione = CStr(Dt.Rows(0)("CodPrenotazione"))
+            Me.IdRiga = CInt(Dt.Rows(0)("IdRiga"))
+            Me.CodISBN = CStr(Dt.Rows(0)("CodISBN"))
+            Me.Qta = CInt(Dt.Rows(0)("Qta"))
+            Me.Prezzo = CDbl(Dt.Rows(0)("Prezzo"))
+            Me.DataPrenotazione = If(IsDBNull(Dt.Rows(0)("DataPrenotazione")), Nothing, CDate(Dt.Rows(0)("DataPrenotazione")))
+            Me.DataOrdine = If(IsDBNull(Dt.Rows(0)("DataOrdine")), Nothing, CDate(Dt.Rows(0)("DataOrdine")))
+            Me.DataRicevuto = If(IsDBNull(Dt.Rows(0)("DataRicevuto")), Nothing, CDate(Dt.Rows(0)("DataRicevuto")))
+            Me.DataConsegna = If(IsDBNull(Dt.Rows(0)("DataConsegna")), Nothing, CDate(Dt.Rows(0)("DataConsegna")))
             Me.FkStato = CInt(Dt.Rows(0)("FkStato"))
             Me.Note = CStr(Dt.Rows(0)("Note"))
             Me.IDUtenteIns = CInt(Dt.Rows(0)("IDUtenteIns"))
