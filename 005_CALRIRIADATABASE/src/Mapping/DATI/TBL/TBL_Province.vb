@@ -72,7 +72,7 @@ Namespace Mapping.DATI.TBL
             Return dt
         End Function
 
-        Public Function _GetTipoScuolePerProvincaSocio(iElencoProcincie As String, iErr As String) As DataTable
+        Public Function _GetTipoScuolePerProvincaSocio(iElencoProcincie As String, ByRef iErr As String) As DataTable
             Dim obj As New Province()
             Dim dt As DataTable = obj.GetTipoScuolePerProvincaSocio(iElencoProcincie, iErr)
             Return dt
