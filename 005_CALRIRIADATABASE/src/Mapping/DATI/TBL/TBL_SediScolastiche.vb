@@ -159,11 +159,11 @@ Namespace Mapping.DATI.TBL
             Indirizzo = mydt.Rows(0)("Indirizzo").ToString
             Frazione = mydt.Rows(0)("Frazione").ToString
             Cap = mydt.Rows(0)("Cap").ToString
-            ' IdComune, IdProvincia and IdRegione are converted from text to Int32, so a null in
-            ' these columns gives "" and the conversion throws.
-            IdComune = mydt.Rows(0)("IdComune").ToString
-            IdProvincia = mydt.Rows(0)("IdProvincia").ToString
-            IdRegione = mydt.Rows(0)("IdRegione").ToString
+            ' IdComune, IdProvincia and IdRegione are converted from text to Int32, and a null in
+            ' these columns gives "" and leaves the id at its initial value.
+            If Not String.IsNullOrEmpty(mydt.Rows(0)("IdComune").ToString) Then IdComune = mydt.Rows(0)("IdComune").ToString
+            If Not String.IsNullOrEmpty(mydt.Rows(0)("IdProvincia").ToString) Then IdProvincia = mydt.Rows(0)("IdProvincia").ToString
+            If Not String.IsNullOrEmpty(mydt.Rows(0)("IdRegione").ToString) Then IdRegione = mydt.Rows(0)("IdRegione").ToString
             Telefono = mydt.Rows(0)("Telefono").ToString
             Telefono2 = mydt.Rows(0)("Telefono2").ToString
             Fax = mydt.Rows(0)("Fax").ToString
@@ -333,12 +333,12 @@ Namespace Mapping.DATI.TBL
                 DtSchema.Columns.Add("OraMattinofine", Type.GetType("System.String"))
                 DtSchema.Columns.Add("OraMattinoIntInizio", Type.GetType("System.String"))
                 DtSchema.Columns.Add("OraMattinoIntFine", Type.GetType("System.String"))
-                DtSchema.Columns.Add("OraPomeriggioInizio ", Type.GetType("System.String"))
-                DtSchema.Columns.Add("OraPomeriggioFine ", Type.GetType("System.String"))
+                DtSchema.Columns.Add("OraPomeriggioInizio", Type.GetType("System.String"))
+                DtSchema.Columns.Add("OraPomeriggioFine", Type.GetType("System.String"))
                 DtSchema.Columns.Add("OraPomeriggioIntInizio", Type.GetType("System.String"))
                 DtSchema.Columns.Add("OraPomeriggioIntFine", Type.GetType("System.String"))
                 DtSchema.Columns.Add("codForteSistema", Type.GetType("System.String"))
-                DtSchema.Columns.Add("DescTipoIstituto ", Type.GetType("System.String"))
+                DtSchema.Columns.Add("DescTipoIstituto", Type.GetType("System.String"))
                 DtSchema.Columns.Add("DescCaratteristica", Type.GetType("System.String"))
                 DtSchema.Columns.Add("CodIstitutoRif", Type.GetType("System.String"))
                 DtSchema.Columns.Add("CodMecc1112", Type.GetType("System.String"))
