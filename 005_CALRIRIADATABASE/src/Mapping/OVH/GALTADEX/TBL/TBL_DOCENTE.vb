@@ -199,14 +199,14 @@ Public Class TBL_DOCENTE
         Email = Tbl.Rows(0)("Email").ToString
         GiornoLibero = Tbl.Rows(0)("GiornoLibero").ToString
         Note = Tbl.Rows(0)("Note").ToString
-        ' These conversions have no Try. A null gives an empty string, which does not convert to
-        ' Boolean, Integer or Date, so the exception leaves the constructor.
-        ISNote = Tbl.Rows(0)("ISNote").ToString
-        xAlnerel = Tbl.Rows(0)("xAlnerel").ToString
-        IdUtente = Tbl.Rows(0)("IdUtente").ToString
+        ' These conversions have no Try. A null column is skipped, so the field keeps its default,
+        ' since an empty string does not convert to Boolean, Integer or Date.
+        If Not IsDBNull(Tbl.Rows(0)("ISNote")) Then ISNote = Tbl.Rows(0)("ISNote").ToString
+        If Not IsDBNull(Tbl.Rows(0)("xAlnerel")) Then xAlnerel = Tbl.Rows(0)("xAlnerel").ToString
+        If Not IsDBNull(Tbl.Rows(0)("IdUtente")) Then IdUtente = Tbl.Rows(0)("IdUtente").ToString
         Utente = Tbl.Rows(0)("Utente").ToString
-        DAtaIns = Tbl.Rows(0)("DAtaIns").ToString
-        DataMod = Tbl.Rows(0)("DataMod").ToString
+        If Not IsDBNull(Tbl.Rows(0)("DAtaIns")) Then DAtaIns = Tbl.Rows(0)("DAtaIns").ToString
+        If Not IsDBNull(Tbl.Rows(0)("DataMod")) Then DataMod = Tbl.Rows(0)("DataMod").ToString
 
     End Sub
 
