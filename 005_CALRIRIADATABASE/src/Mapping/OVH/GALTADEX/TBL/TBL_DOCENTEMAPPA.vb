@@ -111,22 +111,21 @@ Public Class TBL_DOCENTEMAPPA
         CodiceGruppoMaterie = mDT.Rows(0).Item("CodiceGruppoMaterie").ToString()
         Materia = mDT.Rows(0).Item("Materia").ToString()
         ' Classe, isScuolaPrincipale and IdUtente are converted back from text implicitly, for
-        ' example "3" to 3 and "True" to True. A DBNull here gives "", and converting that throws
-        ' out of the constructor, unlike id above.
-        Classe = mDT.Rows(0).Item("Classe").ToString()
+        ' example "3" to 3 and "True" to True. A DBNull here leaves the field at its default.
+        If Not IsDBNull(mDT.Rows(0).Item("Classe")) Then Classe = mDT.Rows(0).Item("Classe").ToString()
         Sezione = mDT.Rows(0).Item("Sezione").ToString()
         TipoIstituto_Scuole = mDT.Rows(0).Item("TipoIstituto_Scuole").ToString()
         CodiceSperim_Mappa = mDT.Rows(0).Item("CodiceSperim_Mappa").ToString()
         CodiceSpecializ_Mappa = mDT.Rows(0).Item("CodiceSpecializ_Mappa").ToString()
         Cod_Materie = mDT.Rows(0).Item("Cod_Materie").ToString()
         Disciplina = mDT.Rows(0).Item("Disciplina").ToString()
-        isScuolaPrincipale = mDT.Rows(0).Item("isScuolaPrincipale").ToString()
-        IdUtente = mDT.Rows(0).Item("IdUtente").ToString()
+        If Not IsDBNull(mDT.Rows(0).Item("isScuolaPrincipale")) Then isScuolaPrincipale = mDT.Rows(0).Item("isScuolaPrincipale").ToString()
+        If Not IsDBNull(mDT.Rows(0).Item("IdUtente")) Then IdUtente = mDT.Rows(0).Item("IdUtente").ToString()
         Utente = mDT.Rows(0).Item("Utente").ToString()
-        ' Dates go to text and back through the current culture's format. A DBNull date throws in
-        ' the same way.
-        DAtaIns = mDT.Rows(0).Item("DAtaIns").ToString()
-        DataMod = mDT.Rows(0).Item("DataMod").ToString()
+        ' Dates go to text and back through the current culture's format. A DBNull date keeps its
+        ' default in the same way.
+        If Not IsDBNull(mDT.Rows(0).Item("DAtaIns")) Then DAtaIns = mDT.Rows(0).Item("DAtaIns").ToString()
+        If Not IsDBNull(mDT.Rows(0).Item("DataMod")) Then DataMod = mDT.Rows(0).Item("DataMod").ToString()
 
     End Sub
     ''' <summary>
