@@ -146,9 +146,9 @@ Public Class TBL_DOCENTEMAPPACLASSI
 
             DtSchema = New DataTable("GALTADEX_TBL_DOCENTEMAPPACLASSI")
 
+            ' The columns follow the remote table's order, since the bulk copy maps them by position.
             DtSchema.Columns.Add("id", Type.GetType("System.Int32"))
             DtSchema.Columns.Add("Codice_Docenti", Type.GetType("System.String"))
-            DtSchema.Columns.Add("codfis_docenti", Type.GetType("System.String"))
             DtSchema.Columns.Add("Classe", Type.GetType("System.Int32"))
             DtSchema.Columns.Add("Sezione", Type.GetType("System.String"))
             DtSchema.Columns.Add("CodiceSperim_Mappa", Type.GetType("System.String"))
@@ -160,6 +160,8 @@ Public Class TBL_DOCENTEMAPPACLASSI
             DtSchema.Columns.Add("DAtaIns", Type.GetType("System.DateTime"))
             DtSchema.Columns.Add("DataMod", Type.GetType("System.DateTime"))
             DtSchema.Columns.Add("CodSede_Scuole", Type.GetType("System.String"))
+            DtSchema.Columns.Add("codfis_docenti", Type.GetType("System.String"))
+            DtSchema.Columns.Add("TipoIstituto_Scuole", Type.GetType("System.String"))
 
 
         Catch ex As Exception
