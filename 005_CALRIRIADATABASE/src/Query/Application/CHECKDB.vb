@@ -28,6 +28,7 @@ Public Class CHECKDB
             Return ris
         Catch ex As Exception
             PublicVariabili.Connessione._StringheDiConnessione.StringaDati = StrConnessione
+            iErrore = ex.Message
             ' Nothing on exception, distinct from an empty table when nothing matches.
             Return Nothing
         End Try
@@ -202,7 +203,7 @@ Public Class CHECKDB
                                    ByVal NomeTabella As String,
                                    ByRef iErrore As String) As DataTable
 
-        Dim strSQL As String = "select *       from INFORMATION_SCHEMA.columns       where table_name = '" & Replace(NomeTabella.Trim, "'", "''") & "'        and COLUMN_NAME = '" & Replace(NomeColonna, "'", "''") & "'"
+        Dim strSQL As String = "select *       from " & QuotaNomeDb(IDbName) & ".INFORMATION_SCHEMA.columns       where table_name = '" & Replace(NomeTabella.Trim, "'", "''") & "'        and COLUMN_NAME = '" & Replace(NomeColonna, "'", "''") & "'"
 
         Dim StrConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
         Try
@@ -226,7 +227,7 @@ Public Class CHECKDB
 
         ' Only tables in schema dbo whose catalog equals IDbName as given. A bracketed name does
         ' not equal TABLE_CATALOG.
-        Dim strSQL As String = "select *       from INFORMATION_SCHEMA.TABLES        where TABLE_SCHEMA = 'dbo'       And TABLE_CATALOG='" & Replace(IDbName, "'", "''") & "'       and TABLE_NAME = '" & Replace(NomeTabella, "'", "''") & "'"
+        Dim strSQL As String = "select *       from " & QuotaNomeDb(IDbName) & ".INFORMATION_SCHEMA.TABLES        where TABLE_SCHEMA = 'dbo'       And TABLE_CATALOG='" & Replace(IDbName, "'", "''") & "'       and TABLE_NAME = '" & Replace(NomeTabella, "'", "''") & "'"
 
         Dim StrConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
         Try
