@@ -120,8 +120,11 @@ Public Class AgenziaLicenzataria
             Dim SQLCmd As SqlClient.SqlCommand = ConLog.CreateCommand()
             SQLCmd.CommandText = iSql
             SQLCmd.Connection = ConLog
-            SQLCmd.ExecuteNonQuery()
-            If ConLog.State <> ConnectionState.Closed Then ConLog.Close()
+            Try
+                SQLCmd.ExecuteNonQuery()
+            Finally
+                If ConLog.State <> ConnectionState.Closed Then ConLog.Close()
+            End Try
             Return True
         Catch ex As Exception
             ' ex.ToString includes the stack trace, not just the message.
@@ -156,8 +159,11 @@ Public Class AgenziaLicenzataria
             Dim SQLCmd As SqlClient.SqlCommand = ConLog.CreateCommand()
             SQLCmd.CommandText = iSql
             SQLCmd.Connection = ConLog
-            SQLCmd.ExecuteNonQuery()
-            If ConLog.State <> ConnectionState.Closed Then ConLog.Close()
+            Try
+                SQLCmd.ExecuteNonQuery()
+            Finally
+                If ConLog.State <> ConnectionState.Closed Then ConLog.Close()
+            End Try
             Return True
         Catch ex As Exception
             iErr = ex.ToString
@@ -191,8 +197,11 @@ Public Class AgenziaLicenzataria
             Dim SQLCmd As SqlClient.SqlCommand = ConLog.CreateCommand()
             SQLCmd.CommandText = iSql
             SQLCmd.Connection = ConLog
-            SQLCmd.ExecuteNonQuery()
-            If ConLog.State <> ConnectionState.Closed Then ConLog.Close()
+            Try
+                SQLCmd.ExecuteNonQuery()
+            Finally
+                If ConLog.State <> ConnectionState.Closed Then ConLog.Close()
+            End Try
             Return True
         Catch ex As Exception
             iErr = ex.ToString
@@ -264,8 +273,11 @@ Public Class AgenziaLicenzataria
             Dim SQLCmd As SqlClient.SqlCommand = ConLog.CreateCommand()
             SQLCmd.CommandText = iSql
             SQLCmd.Connection = ConLog
-            SQLCmd.ExecuteNonQuery()
-            If ConLog.State <> ConnectionState.Closed Then ConLog.Close()
+            Try
+                SQLCmd.ExecuteNonQuery()
+            Finally
+                If ConLog.State <> ConnectionState.Closed Then ConLog.Close()
+            End Try
             Return True
         Catch ex As Exception
             iErr = ex.ToString
@@ -297,8 +309,11 @@ Public Class AgenziaLicenzataria
             Dim SQLCmd As SqlClient.SqlCommand = ConLog.CreateCommand()
             SQLCmd.CommandText = iSQL
             SQLCmd.Connection = ConLog
-            SQLCmd.ExecuteNonQuery()
-            If ConLog.State <> ConnectionState.Closed Then ConLog.Close()
+            Try
+                SQLCmd.ExecuteNonQuery()
+            Finally
+                If ConLog.State <> ConnectionState.Closed Then ConLog.Close()
+            End Try
             Return True
         Catch ex As Exception
             iErr = ex.ToString
