@@ -46,7 +46,7 @@ Public Class OPZIONI_CONTATORI
 
         Try
             Dim _stringa As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim SQLConnection As New SqlConnection
+            Using SQLConnection As New SqlConnection
             SQLConnection.ConnectionString = _stringa
             Try
                 If SQLConnection.State = ConnectionState.Closed Then
@@ -65,6 +65,7 @@ Public Class OPZIONI_CONTATORI
                 SQLConnection.Close()
             End If
             Return True
+            End Using
         Catch ex As Exception
             iErr = ex.ToString
             Return False
@@ -77,7 +78,7 @@ Public Class OPZIONI_CONTATORI
                  "      ContatoreCFDocenti=ContatoreCFDocenti+1"
         Try
             Dim _stringa As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim SQLConnection As New SqlConnection
+            Using SQLConnection As New SqlConnection
             SQLConnection.ConnectionString = _stringa
             Try
                 If SQLConnection.State = ConnectionState.Closed Then
@@ -96,6 +97,7 @@ Public Class OPZIONI_CONTATORI
                 SQLConnection.Close()
             End If
             Return True
+            End Using
         Catch ex As Exception
             iErr = ex.ToString
             Return False
@@ -106,7 +108,7 @@ Public Class OPZIONI_CONTATORI
         Dim strSQL As String = " INSERT INTO CNF_OpzioniContatori  VALUES (0)"
         Try
             Dim _stringa As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim SQLConnection As New SqlConnection
+            Using SQLConnection As New SqlConnection
             SQLConnection.ConnectionString = _stringa
             Try
                 If SQLConnection.State = ConnectionState.Closed Then
@@ -125,6 +127,7 @@ Public Class OPZIONI_CONTATORI
                 SQLConnection.Close()
             End If
             Return True
+            End Using
         Catch ex As Exception
             iErr = ex.ToString
             Return False
