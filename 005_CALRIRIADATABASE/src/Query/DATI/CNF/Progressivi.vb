@@ -62,8 +62,11 @@ Public Class Progressivi
             oCmd.CommandText = sSql
             oCmd.Connection = oCn
 
-            oCmd.ExecuteNonQuery()
-            If oCn.State <> ConnectionState.Closed Then oCn.Close()
+            Try
+                oCmd.ExecuteNonQuery()
+            Finally
+                If oCn.State <> ConnectionState.Closed Then oCn.Close()
+            End Try
             Return True
         Catch ex As Exception
             iErr = ex.ToString()
@@ -94,8 +97,11 @@ Public Class Progressivi
             oCmd.CommandText = sSql
             oCmd.Connection = oCn
 
-            oCmd.ExecuteNonQuery()
-            If oCn.State <> ConnectionState.Closed Then oCn.Close()
+            Try
+                oCmd.ExecuteNonQuery()
+            Finally
+                If oCn.State <> ConnectionState.Closed Then oCn.Close()
+            End Try
             Return True
         Catch ex As Exception
             iErr = ex.ToString()
