@@ -51,7 +51,7 @@ Public Class TemplateGriglia
                "     versione=" & iClasse.Versione & " " & _
                " Where 1=1 "
 
-        sSql += IIf(iClasse.Id > 0, " And Id=" & iClasse.Id, " ")
+        sSql += " And Id=" & iClasse.Id
 
         Try
             Dim sCn As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
@@ -68,8 +68,11 @@ Public Class TemplateGriglia
             oCmd.CommandText = sSql
             oCmd.Connection = oCn
 
-            oCmd.ExecuteNonQuery()
-            If oCn.State <> ConnectionState.Closed Then oCn.Close()
+            Try
+                oCmd.ExecuteNonQuery()
+            Finally
+                If oCn.State <> ConnectionState.Closed Then oCn.Close()
+            End Try
             Return True
         Catch ex As Exception
             iErr = ex.ToString()
@@ -98,8 +101,11 @@ Public Class TemplateGriglia
             oCmd.CommandText = sSql
             oCmd.Connection = oCn
 
-            oCmd.ExecuteNonQuery()
-            If oCn.State <> ConnectionState.Closed Then oCn.Close()
+            Try
+                oCmd.ExecuteNonQuery()
+            Finally
+                If oCn.State <> ConnectionState.Closed Then oCn.Close()
+            End Try
             Return True
         Catch ex As Exception
             iErr = ex.ToString()
