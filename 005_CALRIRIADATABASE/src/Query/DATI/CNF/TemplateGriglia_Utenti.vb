@@ -59,7 +59,7 @@ Public Class TemplateGriglia_Utenti
                "     versione=" & iClasse.Versione & " " & _
                " Where 1=1 "
 
-        sSql += IIf(iClasse.Id > 0, " And Id=" & iClasse.Id, " ")
+        sSql += IIf(iClasse.Id > 0, " And Id=" & iClasse.Id, " And 1=0 ")
 
         Try
             Dim sCn As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
@@ -76,8 +76,11 @@ Public Class TemplateGriglia_Utenti
             oCmd.CommandText = sSql
             oCmd.Connection = oCn
 
-            oCmd.ExecuteNonQuery()
-            If oCn.State <> ConnectionState.Closed Then oCn.Close()
+            Try
+                oCmd.ExecuteNonQuery()
+            Finally
+                If oCn.State <> ConnectionState.Closed Then oCn.Close()
+            End Try
             Return True
         Catch ex As Exception
             iErr = ex.ToString()
@@ -107,8 +110,11 @@ Public Class TemplateGriglia_Utenti
             oCmd.CommandText = sSql
             oCmd.Connection = oCn
 
-            oCmd.ExecuteNonQuery()
-            If oCn.State <> ConnectionState.Closed Then oCn.Close()
+            Try
+                oCmd.ExecuteNonQuery()
+            Finally
+                If oCn.State <> ConnectionState.Closed Then oCn.Close()
+            End Try
             Return True
         Catch ex As Exception
             iErr = ex.ToString()
@@ -134,8 +140,11 @@ Public Class TemplateGriglia_Utenti
             oCmd.CommandText = sSql
             oCmd.Connection = oCn
 
-            oCmd.ExecuteNonQuery()
-            If oCn.State <> ConnectionState.Closed Then oCn.Close()
+            Try
+                oCmd.ExecuteNonQuery()
+            Finally
+                If oCn.State <> ConnectionState.Closed Then oCn.Close()
+            End Try
             Return True
         Catch ex As Exception
             iErr = ex.ToString()
