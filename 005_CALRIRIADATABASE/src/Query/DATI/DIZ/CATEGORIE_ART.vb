@@ -62,10 +62,13 @@ Public Class CATEGORIE_ART
             Dim myCommand As SqlCommand = myConnection.CreateCommand
             myCommand.CommandText = _Sql
             myCommand.Connection = myConnection
-            myCommand.ExecuteNonQuery()
-            If myConnection.State <> ConnectionState.Closed Then
-                myConnection.Close()
-            End If
+            Try
+                myCommand.ExecuteNonQuery()
+            Finally
+                If myConnection.State <> ConnectionState.Closed Then
+                    myConnection.Close()
+                End If
+            End Try
             Return True
         Catch ex As Exception
             Err = ex.ToString
@@ -96,10 +99,13 @@ Public Class CATEGORIE_ART
 
             myCommand.CommandText = _Sql
             myCommand.Connection = myConnection
-            myCommand.ExecuteNonQuery()
-            If myConnection.State <> ConnectionState.Closed Then
-                myConnection.Close()
-            End If
+            Try
+                myCommand.ExecuteNonQuery()
+            Finally
+                If myConnection.State <> ConnectionState.Closed Then
+                    myConnection.Close()
+                End If
+            End Try
             Return True
         Catch ex As Exception
             Err = ex.ToString
