@@ -44,11 +44,13 @@ Public Class STATI
             sqlCommA.Parameters.AddWithValue("@Colore", If(iColore, ""))
             sqlCommA.Parameters.AddWithValue("@Gruppo", iGruppo.Trim)
             sqlCommA.Connection = SQLConnection
-            sqlCommA.ExecuteNonQuery()
-
-            If SQLConnection.State <> ConnectionState.Closed Then
-                SQLConnection.Close()
-            End If
+            Try
+                sqlCommA.ExecuteNonQuery()
+            Finally
+                If SQLConnection.State <> ConnectionState.Closed Then
+                    SQLConnection.Close()
+                End If
+            End Try
             Return True
         Catch ex As Exception
             Err = ex.ToString
