@@ -96,11 +96,13 @@ Public Class TIPO_DOCUMENTO
             sqlCommA.CommandText = strSQL
             sqlCommA.Parameters.AddWithValue("@GroupNumerazione", IgruppoNumerazine.Trim.ToUpper)
             sqlCommA.Connection = SQLConnection
-            sqlCommA.ExecuteNonQuery()
-
-            If SQLConnection.State <> ConnectionState.Closed Then
-                SQLConnection.Close()
-            End If
+            Try
+                sqlCommA.ExecuteNonQuery()
+            Finally
+                If SQLConnection.State <> ConnectionState.Closed Then
+                    SQLConnection.Close()
+                End If
+            End Try
             Return True
         Catch ex As Exception
             Err = ex.ToString
@@ -140,11 +142,13 @@ Public Class TIPO_DOCUMENTO
             sqlCommA.Parameters.AddWithValue("@GroupNumerazione", If(iClasse.GroupNumerazione, ""))
             sqlCommA.Parameters.AddWithValue("@Codice", sCodice)
             sqlCommA.Connection = SQLConnection
-            sqlCommA.ExecuteNonQuery()
-
-            If SQLConnection.State <> ConnectionState.Closed Then
-                SQLConnection.Close()
-            End If
+            Try
+                sqlCommA.ExecuteNonQuery()
+            Finally
+                If SQLConnection.State <> ConnectionState.Closed Then
+                    SQLConnection.Close()
+                End If
+            End Try
             Return True
         Catch ex As Exception
             Err = ex.ToString
