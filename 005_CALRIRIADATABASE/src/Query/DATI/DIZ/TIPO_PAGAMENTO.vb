@@ -52,8 +52,8 @@ Public Class TIPO_PAGAMENTO
             Dim _CA As Integer = PopolaDATI(_Sql, _Err).Rows(0).Item(0)
             Return _CA
         Catch ex As Exception
-            _Err = ex.Message.ToString
-            Return 0
+            If _Err = "" Then _Err = ex.Message.ToString
+            Throw New Exception(_Err, ex)
         End Try
 
     End Function
@@ -77,13 +77,16 @@ Public Class TIPO_PAGAMENTO
                 Err = "Attenzione !!!" & vbCrLf & " Non risulta esserci connessione con il Server" & vbCrLf & "Impossibile continuare "
                 Return False
             End Try
-            Dim myCommand As SqlCommand = myConnection.CreateCommand
-            myCommand.CommandText = _Sql
-            myCommand.Connection = myConnection
-            myCommand.ExecuteNonQuery()
-            If myConnection.State <> ConnectionState.Closed Then
-                myConnection.Close()
-            End If
+            Try
+                Dim myCommand As SqlCommand = myConnection.CreateCommand
+                myCommand.CommandText = _Sql
+                myCommand.Connection = myConnection
+                myCommand.ExecuteNonQuery()
+            Finally
+                If myConnection.State <> ConnectionState.Closed Then
+                    myConnection.Close()
+                End If
+            End Try
             Return True
         Catch ex As Exception
             Err = ex.ToString
@@ -107,13 +110,16 @@ Public Class TIPO_PAGAMENTO
                 Err = "Attenzione !!!" & vbCrLf & " Non risulta esserci connessione con il Server" & vbCrLf & "Impossibile continuare "
                 Return False
             End Try
-            Dim myCommand As SqlCommand = myConnection.CreateCommand
-            myCommand.CommandText = _Sql
-            myCommand.Connection = myConnection
-            myCommand.ExecuteNonQuery()
-            If myConnection.State <> ConnectionState.Closed Then
-                myConnection.Close()
-            End If
+            Try
+                Dim myCommand As SqlCommand = myConnection.CreateCommand
+                myCommand.CommandText = _Sql
+                myCommand.Connection = myConnection
+                myCommand.ExecuteNonQuery()
+            Finally
+                If myConnection.State <> ConnectionState.Closed Then
+                    myConnection.Close()
+                End If
+            End Try
             Return True
         Catch ex As Exception
             Err = ex.ToString
