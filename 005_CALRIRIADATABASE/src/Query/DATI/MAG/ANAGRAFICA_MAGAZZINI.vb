@@ -33,6 +33,7 @@ Public Class ANAGRAFICA_MAGAZZINI
         Dim _Sql As String = " Update MAG_ANAGRAFICA_MAGAZZINI   " & _
           "   set descrizione             ='" & iClasse.Descrizione.ToUpper.Trim.Replace("'", "''") & "'" & _
           "      ,Indirizzo          ='" & iClasse.Indirizzo.ToUpper.Trim.Replace("'", "''") & "'" & _
+          "      ,Civico             ='" & iClasse.Civico.ToUpper.Trim.Replace("'", "''") & "'" & _
           "      ,Cap                 ='" & iClasse.Cap.ToUpper.Trim.Replace("'", "''") & "'" & _
           "      ,Comune             ='" & iClasse.Comune.ToUpper.Trim.Replace("'", "''") & "'" & _
           "      ,Provincia ='" & iClasse.Provincia.ToUpper.Trim.Replace("'", "''") & "'" & _
@@ -59,7 +60,11 @@ Public Class ANAGRAFICA_MAGAZZINI
             Dim myCommand As SqlCommand = myConnection.CreateCommand
             myCommand.CommandText = _Sql
             myCommand.Connection = myConnection
-            myCommand.ExecuteNonQuery()
+            Try
+                myCommand.ExecuteNonQuery()
+            Finally
+                myConnection.Close()
+            End Try
             If myConnection.State <> ConnectionState.Closed Then
                 myConnection.Close()
             End If
@@ -101,7 +106,11 @@ Public Class ANAGRAFICA_MAGAZZINI
             Dim myCommand As SqlCommand = myConnection.CreateCommand
             myCommand.CommandText = _Sql
             myCommand.Connection = myConnection
-            myCommand.ExecuteNonQuery()
+            Try
+                myCommand.ExecuteNonQuery()
+            Finally
+                myConnection.Close()
+            End Try
             If myConnection.State <> ConnectionState.Closed Then
                 myConnection.Close()
             End If
@@ -133,7 +142,11 @@ Public Class ANAGRAFICA_MAGAZZINI
             Dim myCommand As SqlCommand = myConnection.CreateCommand
             myCommand.CommandText = _Sql
             myCommand.Connection = myConnection
-            myCommand.ExecuteNonQuery()
+            Try
+                myCommand.ExecuteNonQuery()
+            Finally
+                myConnection.Close()
+            End Try
             If myConnection.State <> ConnectionState.Closed Then
                 myConnection.Close()
             End If
