@@ -19,6 +19,9 @@ Public Class ARTICOLI
       & "  FROM [MAG_ARTICOLI] " & vbCrLf _
       & " WHERE 1=1"
         _Sql &= IIf(iClasse.CodiceBarra.Trim.Length > 0, " AND CodiceBarra = '" & iClasse.CodiceBarra.Replace("'", "''") & "'", "")
+        If Not String.IsNullOrEmpty(iOrderBy) AndAlso iOrderBy.Trim.Length > 0 Then
+            _Sql &= " Order By " & iOrderBy
+        End If
         Try
             Return PopolaDATI(_Sql, iErr)
         Catch ex As Exception
