@@ -80,8 +80,11 @@ Public Class Articoli_StoriaPrezzi_Vendita
             Dim sqlComm As SqlCommand = Connessione.CreateCommand()
             sqlComm.CommandText = strsql
             sqlComm.Connection = Connessione
-            sqlComm.ExecuteNonQuery()
-            If Connessione.State <> ConnectionState.Closed Then Connessione.Close()
+            Try
+                sqlComm.ExecuteNonQuery()
+            Finally
+                If Connessione.State <> ConnectionState.Closed Then Connessione.Close()
+            End Try
             ' controll la connessione e chiuderla
             Return True
         Catch ex As Exception
@@ -122,8 +125,11 @@ Public Class Articoli_StoriaPrezzi_Vendita
             Dim sqlComm As SqlCommand = Connessione.CreateCommand()
             sqlComm.CommandText = strsql
             sqlComm.Connection = Connessione
-            sqlComm.ExecuteNonQuery()
-            If Connessione.State <> ConnectionState.Closed Then Connessione.Close()
+            Try
+                sqlComm.ExecuteNonQuery()
+            Finally
+                If Connessione.State <> ConnectionState.Closed Then Connessione.Close()
+            End Try
             ' controll la connessione e chiuderla
             Return True
         Catch ex As Exception
@@ -157,8 +163,11 @@ Public Class Articoli_StoriaPrezzi_Vendita
             Dim sqlComm As SqlCommand = Connessione.CreateCommand()
             sqlComm.CommandText = strsql
             sqlComm.Connection = Connessione
-            sqlComm.ExecuteNonQuery()
-            If Connessione.State <> ConnectionState.Closed Then Connessione.Close()
+            Try
+                sqlComm.ExecuteNonQuery()
+            Finally
+                If Connessione.State <> ConnectionState.Closed Then Connessione.Close()
+            End Try
             ' controll la connessione e chiuderla
             Return True
         Catch ex As Exception
@@ -181,7 +190,7 @@ Public Class Articoli_StoriaPrezzi_Acquisto
                                     & " ,DataIns " _
                                     & " ,IdUtente " _
                                     & " ,Utente " _
-                                    & "    FROM TBL_ARTICOLI_STORIAPREZZI_ACQUISTI " _
+                                    & "    FROM MAG_ARTICOLI_STORIAPREZZI_ACQUISTI " _
                                     & "   WHERE 1=1"
         strSql += IIf(iClasse.id >= 0, " AND id = " & iClasse.id, "")
         strSql += IIf(iClasse.CodiceArticolo.Trim.Length > 0, " AND Upper(Ltrim(Rtrim(CodiceArticolo)))='" & iClasse.CodiceArticolo.Trim.ToUpper.Replace("'", "''") & "'", "")
@@ -200,7 +209,7 @@ Public Class Articoli_StoriaPrezzi_Acquisto
 
     Public Function GetParametrico(ByVal iCampi As String, ByVal iWhere As String, ByVal iGroupBy As String, ByRef err As String) As System.Data.DataTable
 
-        Dim strsql = " SELECT " & iCampi & " FROM  TBL_ARTICOLI_STORIAPREZZI_ACQUISTI WHERE " & iWhere
+        Dim strsql = " SELECT " & iCampi & " FROM  MAG_ARTICOLI_STORIAPREZZI_ACQUISTI WHERE " & iWhere
         If iGroupBy.Trim.Length > 0 Then strsql = strsql & " Group By " & iGroupBy
         Try
             Return Dbbind.PopolaDATI(strsql, err)
@@ -246,8 +255,11 @@ Public Class Articoli_StoriaPrezzi_Acquisto
             Dim sqlComm As SqlCommand = Connessione.CreateCommand()
             sqlComm.CommandText = strsql
             sqlComm.Connection = Connessione
-            sqlComm.ExecuteNonQuery()
-            If Connessione.State <> ConnectionState.Closed Then Connessione.Close()
+            Try
+                sqlComm.ExecuteNonQuery()
+            Finally
+                If Connessione.State <> ConnectionState.Closed Then Connessione.Close()
+            End Try
             ' controll la connessione e chiuderla
             Return True
         Catch ex As Exception
@@ -288,8 +300,11 @@ Public Class Articoli_StoriaPrezzi_Acquisto
             Dim sqlComm As SqlCommand = Connessione.CreateCommand()
             sqlComm.CommandText = strsql
             sqlComm.Connection = Connessione
-            sqlComm.ExecuteNonQuery()
-            If Connessione.State <> ConnectionState.Closed Then Connessione.Close()
+            Try
+                sqlComm.ExecuteNonQuery()
+            Finally
+                If Connessione.State <> ConnectionState.Closed Then Connessione.Close()
+            End Try
             ' controll la connessione e chiuderla
             Return True
         Catch ex As Exception
@@ -323,8 +338,11 @@ Public Class Articoli_StoriaPrezzi_Acquisto
             Dim sqlComm As SqlCommand = Connessione.CreateCommand()
             sqlComm.CommandText = strsql
             sqlComm.Connection = Connessione
-            sqlComm.ExecuteNonQuery()
-            If Connessione.State <> ConnectionState.Closed Then Connessione.Close()
+            Try
+                sqlComm.ExecuteNonQuery()
+            Finally
+                If Connessione.State <> ConnectionState.Closed Then Connessione.Close()
+            End Try
             ' controll la connessione e chiuderla
             Return True
         Catch ex As Exception
