@@ -18,6 +18,7 @@ Public Class MAG_MOVIMENTI_MAG
       & "  FROM [MAG_MOVIMENTI_MAG] " & vbCrLf _
       & " WHERE 1=1"
         _Sql &= IIf(iClasse.id > 0, " AND id = " & iClasse.id, "")
+        If Not String.IsNullOrEmpty(iOrderBy) Then _Sql &= " ORDER BY " & iOrderBy
         Try
             Return PopolaDATI(_Sql, iErr)
         Catch ex As Exception
