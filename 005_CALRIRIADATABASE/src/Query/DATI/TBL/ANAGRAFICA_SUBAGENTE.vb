@@ -247,12 +247,14 @@ Public Class Anagrafica_SubAgente
             End Try
 
 
-            Dim cmd As SqlCommand = sqlConnection1.CreateCommand
-            cmd.CommandText = sSQL
-            cmd.Connection = sqlConnection1
-            cmd.ExecuteNonQuery()
-
-            If sqlConnection1.State <> ConnectionState.Closed Then sqlConnection1.Close()
+            Try
+                Dim cmd As SqlCommand = sqlConnection1.CreateCommand
+                cmd.CommandText = sSQL
+                cmd.Connection = sqlConnection1
+                cmd.ExecuteNonQuery()
+            Finally
+                If sqlConnection1.State <> ConnectionState.Closed Then sqlConnection1.Close()
+            End Try
 
             Return True
 
@@ -292,12 +294,14 @@ Public Class Anagrafica_SubAgente
             End Try
 
 
-            Dim cmd As SqlCommand = sqlConnection1.CreateCommand
-            cmd.CommandText = sSQL
-            cmd.Connection = sqlConnection1
-            cmd.ExecuteNonQuery()
-
-            If sqlConnection1.State <> ConnectionState.Closed Then sqlConnection1.Close()
+            Try
+                Dim cmd As SqlCommand = sqlConnection1.CreateCommand
+                cmd.CommandText = sSQL
+                cmd.Connection = sqlConnection1
+                cmd.ExecuteNonQuery()
+            Finally
+                If sqlConnection1.State <> ConnectionState.Closed Then sqlConnection1.Close()
+            End Try
 
             Return True
 
@@ -369,12 +373,14 @@ Public Class Anagrafica_SubAgente
             End Try
 
 
-            Dim cmd As SqlCommand = sqlConnection1.CreateCommand
-            cmd.CommandText = sSQL
-            cmd.Connection = sqlConnection1
-            cmd.ExecuteNonQuery()
-
-            If sqlConnection1.State <> ConnectionState.Closed Then sqlConnection1.Close()
+            Try
+                Dim cmd As SqlCommand = sqlConnection1.CreateCommand
+                cmd.CommandText = sSQL
+                cmd.Connection = sqlConnection1
+                cmd.ExecuteNonQuery()
+            Finally
+                If sqlConnection1.State <> ConnectionState.Closed Then sqlConnection1.Close()
+            End Try
 
             Return True
 
@@ -410,11 +416,14 @@ Public Class Anagrafica_SubAgente
                 Return False
             End Try
 
-            ObjCmd = ObjCnn.CreateCommand
-            ObjCmd.CommandText = sSql
-            ObjCmd.Connection = ObjCnn
-            ObjCmd.ExecuteNonQuery()
-            If ObjCnn.State = ConnectionState.Open Then ObjCnn.Close()
+            Try
+                ObjCmd = ObjCnn.CreateCommand
+                ObjCmd.CommandText = sSql
+                ObjCmd.Connection = ObjCnn
+                ObjCmd.ExecuteNonQuery()
+            Finally
+                If ObjCnn.State = ConnectionState.Open Then ObjCnn.Close()
+            End Try
             Return True
         Catch ex As Exception
             Err = ex.ToString
@@ -449,11 +458,14 @@ Public Class Anagrafica_SubAgente
                 Return False
             End Try
 
-            ObjCmd = ObjCnn.CreateCommand
-            ObjCmd.CommandText = sSql
-            ObjCmd.Connection = ObjCnn
-            ObjCmd.ExecuteNonQuery()
-            If ObjCnn.State = ConnectionState.Open Then ObjCnn.Close()
+            Try
+                ObjCmd = ObjCnn.CreateCommand
+                ObjCmd.CommandText = sSql
+                ObjCmd.Connection = ObjCnn
+                ObjCmd.ExecuteNonQuery()
+            Finally
+                If ObjCnn.State = ConnectionState.Open Then ObjCnn.Close()
+            End Try
             Return True
         Catch ex As Exception
             Err = ex.ToString
@@ -482,11 +494,14 @@ Public Class Anagrafica_SubAgente
                 Return False
             End Try
 
-            ObjCmd = ObjCnn.CreateCommand
-            ObjCmd.CommandText = sSql
-            ObjCmd.Connection = ObjCnn
-            ObjCmd.ExecuteNonQuery()
-            If ObjCnn.State = ConnectionState.Open Then ObjCnn.Close()
+            Try
+                ObjCmd = ObjCnn.CreateCommand
+                ObjCmd.CommandText = sSql
+                ObjCmd.Connection = ObjCnn
+                ObjCmd.ExecuteNonQuery()
+            Finally
+                If ObjCnn.State = ConnectionState.Open Then ObjCnn.Close()
+            End Try
             Return True
         Catch ex As Exception
             Err = ex.ToString
@@ -523,12 +538,14 @@ Public Class Anagrafica_SubAgente
             End Try
 
 
-            Dim cmd As SqlCommand = sqlConnection1.CreateCommand
-            cmd.CommandText = sSQL
-            cmd.Connection = sqlConnection1
-            cmd.ExecuteNonQuery()
-
-            If sqlConnection1.State <> ConnectionState.Closed Then sqlConnection1.Close()
+            Try
+                Dim cmd As SqlCommand = sqlConnection1.CreateCommand
+                cmd.CommandText = sSQL
+                cmd.Connection = sqlConnection1
+                cmd.ExecuteNonQuery()
+            Finally
+                If sqlConnection1.State <> ConnectionState.Closed Then sqlConnection1.Close()
+            End Try
 
             Return True
 
@@ -568,12 +585,14 @@ Public Class Anagrafica_SubAgente
             End Try
 
 
-            Dim cmd As SqlCommand = sqlConnection1.CreateCommand
-            cmd.CommandText = sSQL
-            cmd.Connection = sqlConnection1
-            cmd.ExecuteNonQuery()
-
-            If sqlConnection1.State <> ConnectionState.Closed Then sqlConnection1.Close()
+            Try
+                Dim cmd As SqlCommand = sqlConnection1.CreateCommand
+                cmd.CommandText = sSQL
+                cmd.Connection = sqlConnection1
+                cmd.ExecuteNonQuery()
+            Finally
+                If sqlConnection1.State <> ConnectionState.Closed Then sqlConnection1.Close()
+            End Try
 
             Return True
 
@@ -613,12 +632,14 @@ Public Class Anagrafica_SubAgente
             End Try
 
 
-            Dim cmd As SqlCommand = sqlConnection1.CreateCommand
-            cmd.CommandText = sSQL
-            cmd.Connection = sqlConnection1
-            cmd.ExecuteNonQuery()
-
-            If sqlConnection1.State <> ConnectionState.Closed Then sqlConnection1.Close()
+            Try
+                Dim cmd As SqlCommand = sqlConnection1.CreateCommand
+                cmd.CommandText = sSQL
+                cmd.Connection = sqlConnection1
+                cmd.ExecuteNonQuery()
+            Finally
+                If sqlConnection1.State <> ConnectionState.Closed Then sqlConnection1.Close()
+            End Try
 
             Return True
 
