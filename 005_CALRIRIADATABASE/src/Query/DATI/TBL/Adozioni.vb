@@ -51,7 +51,7 @@ Namespace Query.DATI.TBL
                   "        INNER JOIN agenzieProvince On scuole.IdProvincia=agenzieProvince.IdProvincia " & vbCrLf & _
                   " WHERE  agenzieProvince.coded=EDITORi.CODED"
 
-            sqlstr += IIf(iClasse.CodScuola.Trim.Length > 0, " AND CODSCUOLA='" & iClasse.CodScuola.Trim.Replace("'", "''") & "'", "")
+            sqlstr += IIf(iClasse.CodScuola.Trim.Length > 0, " AND Adozioni.CODSCUOLA='" & iClasse.CodScuola.Trim.Replace("'", "''") & "'", "")
 
             If iSubQuery.Trim.Length > 0 Then
                 If Not iSubQuery.ToUpper.Trim.Contains("AND") Then
@@ -122,7 +122,7 @@ Namespace Query.DATI.TBL
             sqlstr &= "          LEFT JOIN AnagraficaSubAgente ON AnagraficaSubAgente.Id=zonaAgenti.idsubagente" & vbCrLf & _
                    " WHERE  1=1"
 
-            sqlstr += IIf(iClasse.CodScuola.Trim.Length > 0, " AND CODSCUOLA='" & iClasse.CodScuola.Trim.Replace("'", "''") & "'", "")
+            sqlstr += IIf(iClasse.CodScuola.Trim.Length > 0, " AND Adozioni.CODSCUOLA='" & iClasse.CodScuola.Trim.Replace("'", "''") & "'", "")
 
             If iSubQuery.Trim.Length > 0 Then
                 If Not iSubQuery.ToUpper.Trim.Contains("AND") Then
@@ -321,11 +321,13 @@ Namespace Query.DATI.TBL
                 Dim oCommand As System.Data.SqlClient.SqlCommand = oConnessione.CreateCommand
                 oCommand.CommandText = oSql
                 oCommand.Connection = oConnessione
-                oCommand.ExecuteNonQuery()
-
-                If oConnessione.State <> ConnectionState.Closed Then
-                    oConnessione.Close()
-                End If
+                Try
+                    oCommand.ExecuteNonQuery()
+                Finally
+                    If oConnessione.State <> ConnectionState.Closed Then
+                        oConnessione.Close()
+                    End If
+                End Try
 
                 Return True
 
@@ -397,11 +399,13 @@ Namespace Query.DATI.TBL
                 Dim oCommand As System.Data.SqlClient.SqlCommand = oConnessione.CreateCommand
                 oCommand.CommandText = oSql
                 oCommand.Connection = oConnessione
-                oCommand.ExecuteNonQuery()
-
-                If oConnessione.State <> ConnectionState.Closed Then
-                    oConnessione.Close()
-                End If
+                Try
+                    oCommand.ExecuteNonQuery()
+                Finally
+                    If oConnessione.State <> ConnectionState.Closed Then
+                        oConnessione.Close()
+                    End If
+                End Try
 
                 Return True
 
@@ -438,11 +442,13 @@ Namespace Query.DATI.TBL
                 Dim oCommand As System.Data.SqlClient.SqlCommand = oConnessione.CreateCommand
                 oCommand.CommandText = oSql
                 oCommand.Connection = oConnessione
-                oCommand.ExecuteNonQuery()
-
-                If oConnessione.State <> ConnectionState.Closed Then
-                    oConnessione.Close()
-                End If
+                Try
+                    oCommand.ExecuteNonQuery()
+                Finally
+                    If oConnessione.State <> ConnectionState.Closed Then
+                        oConnessione.Close()
+                    End If
+                End Try
 
                 Return True
 
@@ -478,11 +484,13 @@ Namespace Query.DATI.TBL
                 Dim oCommand As System.Data.SqlClient.SqlCommand = oConnessione.CreateCommand
                 oCommand.CommandText = oSql
                 oCommand.Connection = oConnessione
-                oCommand.ExecuteNonQuery()
-
-                If oConnessione.State <> ConnectionState.Closed Then
-                    oConnessione.Close()
-                End If
+                Try
+                    oCommand.ExecuteNonQuery()
+                Finally
+                    If oConnessione.State <> ConnectionState.Closed Then
+                        oConnessione.Close()
+                    End If
+                End Try
 
                 Return True
 
@@ -516,11 +524,13 @@ Namespace Query.DATI.TBL
                 Dim oCommand As System.Data.SqlClient.SqlCommand = oConnessione.CreateCommand
                 oCommand.CommandText = oSql
                 oCommand.Connection = oConnessione
-                oCommand.ExecuteNonQuery()
-
-                If oConnessione.State <> ConnectionState.Closed Then
-                    oConnessione.Close()
-                End If
+                Try
+                    oCommand.ExecuteNonQuery()
+                Finally
+                    If oConnessione.State <> ConnectionState.Closed Then
+                        oConnessione.Close()
+                    End If
+                End Try
 
                 Return True
 
