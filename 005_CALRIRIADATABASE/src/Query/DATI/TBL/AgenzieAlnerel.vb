@@ -110,9 +110,11 @@ Public Class AgenzieAlnerel
             Dim cmdLocal As SqlCommand = cn.CreateCommand()
             cmdLocal.CommandText = iSQL
             cmdLocal.Connection = cn
-            cmdLocal.ExecuteNonQuery()
-
-            If cn.State <> ConnectionState.Closed Then cn.Close()
+            Try
+                cmdLocal.ExecuteNonQuery()
+            Finally
+                If cn.State <> ConnectionState.Closed Then cn.Close()
+            End Try
             Return True
         Catch ex As Exception
             iErr = ex.ToString()
@@ -176,9 +178,11 @@ Public Class AgenzieAlnerel
             Dim cmdLocal As SqlCommand = cn.CreateCommand()
             cmdLocal.CommandText = iSQL
             cmdLocal.Connection = cn
-            cmdLocal.ExecuteNonQuery()
-
-            If cn.State <> ConnectionState.Closed Then cn.Close()
+            Try
+                cmdLocal.ExecuteNonQuery()
+            Finally
+                If cn.State <> ConnectionState.Closed Then cn.Close()
+            End Try
             Return True
         Catch ex As Exception
             iErr = ex.ToString()
@@ -204,9 +208,11 @@ Public Class AgenzieAlnerel
             Dim cmdLocal As SqlCommand = cn.CreateCommand()
             cmdLocal.CommandText = iSQL
             cmdLocal.Connection = cn
-            cmdLocal.ExecuteNonQuery()
-
-            If cn.State <> ConnectionState.Closed Then cn.Close()
+            Try
+                cmdLocal.ExecuteNonQuery()
+            Finally
+                If cn.State <> ConnectionState.Closed Then cn.Close()
+            End Try
             Return True
         Catch ex As Exception
             iErr = ex.ToString()
