@@ -45,27 +45,27 @@ Public Class AgenzieDistretti
         "      ,Dist007                 ='" & iClasse.Dist007.ToUpper.Trim.Replace("'", "''") & "'" &
         "      ,Dist008                ='" & iClasse.Dist008.ToUpper.Trim.Replace("'", "''") & "'" &
         "      ,Dist009                 ='" & iClasse.Dist009.ToUpper.Trim.Replace("'", "''") & "'" &
-        "      ,Dist0010                ='" & iClasse.Dist010.ToUpper.Trim.Replace("'", "''") & "'" &
-        "      ,Dist0011                 ='" & iClasse.Dist011.ToUpper.Trim.Replace("'", "''") & "'" &
-        "      ,Dist0012                ='" & iClasse.Dist012.ToUpper.Trim.Replace("'", "''") & "'" &
-        "      ,Dist0013                 ='" & iClasse.Dist013.ToUpper.Trim.Replace("'", "''") & "'" &
-        "      ,Dist0014                ='" & iClasse.Dist014.ToUpper.Trim.Replace("'", "''") & "'" &
-        "      ,Dist0015                 ='" & iClasse.Dist015.ToUpper.Trim.Replace("'", "''") & "'" &
-        "      ,Dist0016                ='" & iClasse.Dist016.ToUpper.Trim.Replace("'", "''") & "'" &
-        "      ,Dist0017                 ='" & iClasse.Dist017.ToUpper.Trim.Replace("'", "''") & "'" &
-        "      ,Dist0018                ='" & iClasse.Dist018.ToUpper.Trim.Replace("'", "''") & "'" &
-        "      ,Dist0019                 ='" & iClasse.Dist019.ToUpper.Trim.Replace("'", "''") & "'" &
-        "      ,Dist0020                ='" & iClasse.Dist020.ToUpper.Trim.Replace("'", "''") & "'" &
-        "      ,Dist0021                 ='" & iClasse.Dist021.ToUpper.Trim.Replace("'", "''") & "'" &
-        "      ,Dist0022                ='" & iClasse.Dist022.ToUpper.Trim.Replace("'", "''") & "'" &
-        "      ,Dist0023                ='" & iClasse.Dist023.ToUpper.Trim.Replace("'", "''") & "'" &
-        "      ,Dist0024                ='" & iClasse.Dist024.ToUpper.Trim.Replace("'", "''") & "'" &
-        "      ,Dist0025                ='" & iClasse.Dist025.ToUpper.Trim.Replace("'", "''") & "'" &
-        "      ,Dist0026                ='" & iClasse.Dist026.ToUpper.Trim.Replace("'", "''") & "'" &
-        "      ,Dist0027                ='" & iClasse.Dist027.ToUpper.Trim.Replace("'", "''") & "'" &
-        "      ,Dist0028                ='" & iClasse.Dist028.ToUpper.Trim.Replace("'", "''") & "'" &
-        "      ,Dist0029                ='" & iClasse.Dist029.ToUpper.Trim.Replace("'", "''") & "'" &
-        "      ,Dist0030                ='" & iClasse.Dist030.ToUpper.Trim.Replace("'", "''") & "'" &
+        "      ,Dist010                ='" & iClasse.Dist010.ToUpper.Trim.Replace("'", "''") & "'" &
+        "      ,Dist011                 ='" & iClasse.Dist011.ToUpper.Trim.Replace("'", "''") & "'" &
+        "      ,Dist012                ='" & iClasse.Dist012.ToUpper.Trim.Replace("'", "''") & "'" &
+        "      ,Dist013                 ='" & iClasse.Dist013.ToUpper.Trim.Replace("'", "''") & "'" &
+        "      ,Dist014                ='" & iClasse.Dist014.ToUpper.Trim.Replace("'", "''") & "'" &
+        "      ,Dist015                 ='" & iClasse.Dist015.ToUpper.Trim.Replace("'", "''") & "'" &
+        "      ,Dist016                ='" & iClasse.Dist016.ToUpper.Trim.Replace("'", "''") & "'" &
+        "      ,Dist017                 ='" & iClasse.Dist017.ToUpper.Trim.Replace("'", "''") & "'" &
+        "      ,Dist018                ='" & iClasse.Dist018.ToUpper.Trim.Replace("'", "''") & "'" &
+        "      ,Dist019                 ='" & iClasse.Dist019.ToUpper.Trim.Replace("'", "''") & "'" &
+        "      ,Dist020                ='" & iClasse.Dist020.ToUpper.Trim.Replace("'", "''") & "'" &
+        "      ,Dist021                 ='" & iClasse.Dist021.ToUpper.Trim.Replace("'", "''") & "'" &
+        "      ,Dist022                ='" & iClasse.Dist022.ToUpper.Trim.Replace("'", "''") & "'" &
+        "      ,Dist023                ='" & iClasse.Dist023.ToUpper.Trim.Replace("'", "''") & "'" &
+        "      ,Dist024                ='" & iClasse.Dist024.ToUpper.Trim.Replace("'", "''") & "'" &
+        "      ,Dist025                ='" & iClasse.Dist025.ToUpper.Trim.Replace("'", "''") & "'" &
+        "      ,Dist026                ='" & iClasse.Dist026.ToUpper.Trim.Replace("'", "''") & "'" &
+        "      ,Dist027                ='" & iClasse.Dist027.ToUpper.Trim.Replace("'", "''") & "'" &
+        "      ,Dist028                ='" & iClasse.Dist028.ToUpper.Trim.Replace("'", "''") & "'" &
+        "      ,Dist029                ='" & iClasse.Dist029.ToUpper.Trim.Replace("'", "''") & "'" &
+        "      ,Dist030                ='" & iClasse.Dist030.ToUpper.Trim.Replace("'", "''") & "'" &
         " Where IdAgenzia =" & iClasse.IdAgenzia & " and idProvincia = " & iClasse.IdProvincia
 
         Try
@@ -82,9 +82,11 @@ Public Class AgenzieDistretti
             Dim cmdLocal As SqlCommand = cn.CreateCommand()
             cmdLocal.CommandText = iSQL
             cmdLocal.Connection = cn
-            cmdLocal.ExecuteNonQuery()
-
-            If cn.State <> ConnectionState.Closed Then cn.Close()
+            Try
+                cmdLocal.ExecuteNonQuery()
+            Finally
+                If cn.State <> ConnectionState.Closed Then cn.Close()
+            End Try
             Return True
         Catch ex As Exception
             iErr = ex.ToString()
@@ -147,9 +149,11 @@ Public Class AgenzieDistretti
             Dim cmdLocal As SqlCommand = cn.CreateCommand()
             cmdLocal.CommandText = iSQL
             cmdLocal.Connection = cn
-            cmdLocal.ExecuteNonQuery()
-
-            If cn.State <> ConnectionState.Closed Then cn.Close()
+            Try
+                cmdLocal.ExecuteNonQuery()
+            Finally
+                If cn.State <> ConnectionState.Closed Then cn.Close()
+            End Try
             Return True
         Catch ex As Exception
             iErr = ex.ToString()
@@ -175,9 +179,11 @@ Public Class AgenzieDistretti
             Dim cmdLocal As SqlCommand = cn.CreateCommand()
             cmdLocal.CommandText = iSQL
             cmdLocal.Connection = cn
-            cmdLocal.ExecuteNonQuery()
-
-            If cn.State <> ConnectionState.Closed Then cn.Close()
+            Try
+                cmdLocal.ExecuteNonQuery()
+            Finally
+                If cn.State <> ConnectionState.Closed Then cn.Close()
+            End Try
             Return True
         Catch ex As Exception
             iErr = ex.ToString()
