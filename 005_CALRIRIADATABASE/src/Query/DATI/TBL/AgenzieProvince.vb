@@ -118,23 +118,25 @@ Public Class AgenzieProvince
                 Return False
             End Try
 
-            Dim S As SqlCommand = myConnection.CreateCommand
-            S.CommandText = sStrSql
-            S.Connection = myConnection
-            ' Every value passes through ValoreParametro, so a field left as Nothing is sent as an
-            ' empty string, not as NULL.
-            S.Parameters.AddWithValue("@IdAgenzia", ValoreParametro(iClasse.IdAgenzia))
-            S.Parameters.AddWithValue("@IdProvincia", ValoreParametro(iClasse.IdProvincia))
-            S.Parameters.AddWithValue("@ScuoleSU", ValoreParametro(iClasse.ScuoleSU))
-            S.Parameters.AddWithValue("@ScuoleMM", ValoreParametro(iClasse.ScuoleMM))
-            S.Parameters.AddWithValue("@ScuoleEE", ValoreParametro(iClasse.ScuoleEE))
-            S.Parameters.AddWithValue("@CodEd", ValoreParametro(iClasse.CodEd))
-            S.ExecuteNonQuery()
+            Try
+                Dim S As SqlCommand = myConnection.CreateCommand
+                S.CommandText = sStrSql
+                S.Connection = myConnection
+                ' Every value passes through ValoreParametro, so a field left as Nothing is sent as an
+                ' empty string, not as NULL.
+                S.Parameters.AddWithValue("@IdAgenzia", ValoreParametro(iClasse.IdAgenzia))
+                S.Parameters.AddWithValue("@IdProvincia", ValoreParametro(iClasse.IdProvincia))
+                S.Parameters.AddWithValue("@ScuoleSU", ValoreParametro(iClasse.ScuoleSU))
+                S.Parameters.AddWithValue("@ScuoleMM", ValoreParametro(iClasse.ScuoleMM))
+                S.Parameters.AddWithValue("@ScuoleEE", ValoreParametro(iClasse.ScuoleEE))
+                S.Parameters.AddWithValue("@CodEd", ValoreParametro(iClasse.CodEd))
+                S.ExecuteNonQuery()
 
-
-            If myConnection.State <> ConnectionState.Closed Then
-                myConnection.Close()
-            End If
+            Finally
+                If myConnection.State <> ConnectionState.Closed Then
+                    myConnection.Close()
+                End If
+            End Try
 
             Return True
 
@@ -185,21 +187,23 @@ Public Class AgenzieProvince
                 Return False
             End Try
 
-            Dim S As SqlCommand = myConnection.CreateCommand
-            S.CommandText = sStrSql
-            S.Connection = myConnection
-            S.Parameters.AddWithValue("@IdAgenzia", ValoreParametro(iClasse.IdAgenzia))
-            S.Parameters.AddWithValue("@IdProvincia", ValoreParametro(iClasse.IdProvincia))
-            S.Parameters.AddWithValue("@ScuoleSU", ValoreParametro(iClasse.ScuoleSU))
-            S.Parameters.AddWithValue("@ScuoleMM", ValoreParametro(iClasse.ScuoleMM))
-            S.Parameters.AddWithValue("@ScuoleEE", ValoreParametro(iClasse.ScuoleEE))
-            S.Parameters.AddWithValue("@CodEd", ValoreParametro(iClasse.CodEd))
-            S.ExecuteNonQuery()
+            Try
+                Dim S As SqlCommand = myConnection.CreateCommand
+                S.CommandText = sStrSql
+                S.Connection = myConnection
+                S.Parameters.AddWithValue("@IdAgenzia", ValoreParametro(iClasse.IdAgenzia))
+                S.Parameters.AddWithValue("@IdProvincia", ValoreParametro(iClasse.IdProvincia))
+                S.Parameters.AddWithValue("@ScuoleSU", ValoreParametro(iClasse.ScuoleSU))
+                S.Parameters.AddWithValue("@ScuoleMM", ValoreParametro(iClasse.ScuoleMM))
+                S.Parameters.AddWithValue("@ScuoleEE", ValoreParametro(iClasse.ScuoleEE))
+                S.Parameters.AddWithValue("@CodEd", ValoreParametro(iClasse.CodEd))
+                S.ExecuteNonQuery()
 
-
-            If myConnection.State <> ConnectionState.Closed Then
-                myConnection.Close()
-            End If
+            Finally
+                If myConnection.State <> ConnectionState.Closed Then
+                    myConnection.Close()
+                End If
+            End Try
 
             Return True
 
@@ -245,16 +249,18 @@ Public Class AgenzieProvince
                 Return False
             End Try
 
-            Dim S As SqlCommand = myConnection.CreateCommand
-            S.CommandText = sStrSql
-            S.Connection = myConnection
-            S.Parameters.AddWithValue("@IdAgenzia", ValoreParametro(iClasse.IdAgenzia))
-            S.Parameters.AddWithValue("@IdProvincia", ValoreParametro(iClasse.IdProvincia))
-            S.ExecuteNonQuery()
-
-            If myConnection.State <> ConnectionState.Closed Then
-                myConnection.Close()
-            End If
+            Try
+                Dim S As SqlCommand = myConnection.CreateCommand
+                S.CommandText = sStrSql
+                S.Connection = myConnection
+                S.Parameters.AddWithValue("@IdAgenzia", ValoreParametro(iClasse.IdAgenzia))
+                S.Parameters.AddWithValue("@IdProvincia", ValoreParametro(iClasse.IdProvincia))
+                S.ExecuteNonQuery()
+            Finally
+                If myConnection.State <> ConnectionState.Closed Then
+                    myConnection.Close()
+                End If
+            End Try
 
             Return True
 
@@ -296,14 +302,16 @@ Public Class AgenzieProvince
                 Return False
             End Try
 
-            Dim S As SqlCommand = myConnection.CreateCommand
-            S.CommandText = sStrSql
-            S.Connection = myConnection
-            S.ExecuteNonQuery()
-
-            If myConnection.State <> ConnectionState.Closed Then
-                myConnection.Close()
-            End If
+            Try
+                Dim S As SqlCommand = myConnection.CreateCommand
+                S.CommandText = sStrSql
+                S.Connection = myConnection
+                S.ExecuteNonQuery()
+            Finally
+                If myConnection.State <> ConnectionState.Closed Then
+                    myConnection.Close()
+                End If
+            End Try
 
             Return True
 
