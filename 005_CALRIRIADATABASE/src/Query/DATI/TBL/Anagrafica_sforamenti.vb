@@ -47,7 +47,7 @@ Public Class Anagrafica_sforamenti
         ' example, a'b becomes 'a''b'.
         Dim sStrSql As String = " Update Anagrafica_sforamenti  " & _
             " set CauSfo             ='" & iClasse.CauSfo.Replace("'", "''").Trim & "'" & _
-            "      ,Descrizione          ='" & iClasse.Descrizione.Replace("'", "''").Trim & "' Where IdAgenzia = @CauSfo and idProvincia = @Descrizione "
+            "      ,Descrizione          ='" & iClasse.Descrizione.Replace("'", "''").Trim & "' Where CauSfo = @CauSfo "
 
         Try
 
@@ -75,7 +75,11 @@ Public Class Anagrafica_sforamenti
             S.Connection = myConnection
             S.Parameters.AddWithValue("@CauSfo", If(iClasse.CauSfo, ""))
             S.Parameters.AddWithValue("@Descrizione", If(iClasse.Descrizione, ""))
-            S.ExecuteNonQuery()
+            Try
+                S.ExecuteNonQuery()
+            Finally
+                myConnection.Close()
+            End Try
 
 
             If myConnection.State <> ConnectionState.Closed Then
@@ -133,7 +137,11 @@ Public Class Anagrafica_sforamenti
             Dim S As SqlCommand = myConnection.CreateCommand
             S.CommandText = sStrSql
             S.Connection = myConnection
-            S.ExecuteNonQuery()
+            Try
+                S.ExecuteNonQuery()
+            Finally
+                myConnection.Close()
+            End Try
 
 
             If myConnection.State <> ConnectionState.Closed Then
@@ -192,7 +200,11 @@ Public Class Anagrafica_sforamenti
             ' empty.
             S.Parameters.AddWithValue("@CauSfo", If(iClasse.CauSfo, ""))
             S.Parameters.AddWithValue("@Descrizione", If(iClasse.Descrizione, ""))
-            S.ExecuteNonQuery()
+            Try
+                S.ExecuteNonQuery()
+            Finally
+                myConnection.Close()
+            End Try
 
             If myConnection.State <> ConnectionState.Closed Then
                 myConnection.Close()
