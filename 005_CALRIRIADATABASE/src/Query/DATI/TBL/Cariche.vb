@@ -55,15 +55,18 @@ Public Class Cariche
                 Return False
             End Try
 
-            Dim myComm As SqlCommand = SqlConn.CreateCommand
-            myComm.CommandText = sSQL
-            myComm.Connection = SqlConn
-            myComm.Parameters.AddWithValue("@DesCarica", iClasse.DesCarica.Trim)
-            myComm.Parameters.AddWithValue("@Ordine", iClasse.Ordine)
-            myComm.Parameters.AddWithValue("@IdCarica", iClasse.IdCarica)
-            myComm.ExecuteNonQuery()
-            If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
-            Return True
+            Try
+                Dim myComm As SqlCommand = SqlConn.CreateCommand
+                myComm.CommandText = sSQL
+                myComm.Connection = SqlConn
+                myComm.Parameters.AddWithValue("@DesCarica", iClasse.DesCarica.Trim)
+                myComm.Parameters.AddWithValue("@Ordine", iClasse.Ordine)
+                myComm.Parameters.AddWithValue("@IdCarica", iClasse.IdCarica)
+                myComm.ExecuteNonQuery()
+                Return True
+            Finally
+                If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
+            End Try
         Catch ex As Exception
             iErr = ex.ToString
             Return False
@@ -96,15 +99,18 @@ Public Class Cariche
                 Return False
             End Try
 
-            Dim myComm As SqlCommand = SqlConn.CreateCommand
-            myComm.CommandText = sSQL
-            myComm.Connection = SqlConn
-            myComm.Parameters.AddWithValue("@IdCarica", iClasse.IdCarica)
-            myComm.Parameters.AddWithValue("@DesCarica", iClasse.DesCarica.Trim)
-            myComm.Parameters.AddWithValue("@Ordine", iClasse.Ordine)
-            myComm.ExecuteNonQuery()
-            If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
-            Return True
+            Try
+                Dim myComm As SqlCommand = SqlConn.CreateCommand
+                myComm.CommandText = sSQL
+                myComm.Connection = SqlConn
+                myComm.Parameters.AddWithValue("@IdCarica", iClasse.IdCarica)
+                myComm.Parameters.AddWithValue("@DesCarica", iClasse.DesCarica.Trim)
+                myComm.Parameters.AddWithValue("@Ordine", iClasse.Ordine)
+                myComm.ExecuteNonQuery()
+                Return True
+            Finally
+                If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
+            End Try
         Catch ex As Exception
             iErr = ex.ToString
             Return False
@@ -132,12 +138,15 @@ Public Class Cariche
                 Return False
             End Try
 
-            Dim myComm As SqlCommand = SqlConn.CreateCommand
-            myComm.CommandText = sSQL
-            myComm.Connection = SqlConn
-            myComm.ExecuteNonQuery()
-            If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
-            Return True
+            Try
+                Dim myComm As SqlCommand = SqlConn.CreateCommand
+                myComm.CommandText = sSQL
+                myComm.Connection = SqlConn
+                myComm.ExecuteNonQuery()
+                Return True
+            Finally
+                If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
+            End Try
         Catch ex As Exception
             iErr = ex.ToString
             Return False
