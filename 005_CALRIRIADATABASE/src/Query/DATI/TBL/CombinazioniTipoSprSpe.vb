@@ -58,14 +58,13 @@ Public Class CombinazioniTipoSprSpe
         Dim oCulture As New System.Globalization.CultureInfo("en-US", True)
         Dim sSQL As String = _
                    " Update CombinazioniTipoSprSpe  " & _
-                   " set CodTipoSc             = @CodTipoSc   " & _
-                   "   ,Ordine          = @CodSpr" & _
-                   " Where IdCarica = @IdCarica"
+                   " set Descrizione             = @Descrizione   " & _
+                   " Where CodTipoSc = @CodTipoSc and CodSpe = @CodSpe and CodSpr = @CodSpr"
 
 
+        Dim SqlConn As New SqlConnection()
         Try
             Dim strConn As String = Connessione._StringheDiConnessione.StringaDati
-            Dim SqlConn As New SqlConnection()
             SqlConn.ConnectionString = strConn
             Try
                 If SqlConn.State = ConnectionState.Closed Then SqlConn.Open()
@@ -81,13 +80,16 @@ Public Class CombinazioniTipoSprSpe
             myComm.Connection = SqlConn
             myComm.Parameters.AddWithValue("@CodTipoSc", iClasse.CodTipoSc.Trim)
             myComm.Parameters.AddWithValue("@CodSpr", iClasse.CodSpr.Trim)
-            myComm.Parameters.AddWithValue("@IdCarica", iClasse.CodSpr)
+            myComm.Parameters.AddWithValue("@CodSpe", iClasse.CodSpe.Trim)
+            myComm.Parameters.AddWithValue("@Descrizione", iClasse.Descrizione.Trim)
             myComm.ExecuteNonQuery()
             If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
             Return True
         Catch ex As Exception
             iErr = ex.ToString
             Return False
+        Finally
+            If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
         End Try
     End Function
 
@@ -104,9 +106,9 @@ Public Class CombinazioniTipoSprSpe
                  " VALUES (" & _
                               "@CodTipoSc, @CodSpe, @CodSpr, @Descrizione" & _
                            ")"
+        Dim SqlConn As New SqlConnection()
         Try
             Dim strConn As String = Connessione._StringheDiConnessione.StringaDati
-            Dim SqlConn As New SqlConnection()
             SqlConn.ConnectionString = strConn
             Try
                 If SqlConn.State = ConnectionState.Closed Then SqlConn.Open()
@@ -130,6 +132,8 @@ Public Class CombinazioniTipoSprSpe
         Catch ex As Exception
             iErr = ex.ToString
             Return False
+        Finally
+            If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
         End Try
     End Function
     ''' <summary>
@@ -141,9 +145,9 @@ Public Class CombinazioniTipoSprSpe
         Dim sSQL As String = " Delete From CombinazioniTipoSprSpe " & _
                              " Where CodTipoSc = @CodTipoSc and CodSpe = @CodSpe and CodSpr = @CodSpr "
 
+        Dim SqlConn As New SqlConnection()
         Try
             Dim strConn As String = Connessione._StringheDiConnessione.StringaDati
-            Dim SqlConn As New SqlConnection()
             SqlConn.ConnectionString = strConn
             Try
                 If SqlConn.State = ConnectionState.Closed Then SqlConn.Open()
@@ -166,6 +170,8 @@ Public Class CombinazioniTipoSprSpe
         Catch ex As Exception
             iErr = ex.ToString
             Return False
+        Finally
+            If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
         End Try
     End Function
 
