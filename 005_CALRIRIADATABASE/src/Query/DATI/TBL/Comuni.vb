@@ -54,9 +54,9 @@ Public Class Comuni
                    " Where IDComune = @IDComune"
 
 
+        Dim SqlConn As New SqlConnection()
         Try
             Dim strConn As String = Connessione._StringheDiConnessione.StringaDati
-            Dim SqlConn As New SqlConnection()
             SqlConn.ConnectionString = strConn
             Try
                 If SqlConn.State = ConnectionState.Closed Then SqlConn.Open()
@@ -79,6 +79,7 @@ Public Class Comuni
             If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
             Return True
         Catch ex As Exception
+            If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -97,9 +98,9 @@ Public Class Comuni
                  " VALUES (" & _
                               "@IDComune, @IDProvincia, @Comune, @CodiceComuneDiNascita, @CAP" & _
                            ")"
+        Dim SqlConn As New SqlConnection()
         Try
             Dim strConn As String = Connessione._StringheDiConnessione.StringaDati
-            Dim SqlConn As New SqlConnection()
             SqlConn.ConnectionString = strConn
             Try
                 If SqlConn.State = ConnectionState.Closed Then SqlConn.Open()
@@ -122,6 +123,7 @@ Public Class Comuni
             If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
             Return True
         Catch ex As Exception
+            If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -135,9 +137,9 @@ Public Class Comuni
         Dim sSQL As String = " Delete From Comuni " & _
                              " Where IDComune = " & iClasse.IDComune
 
+        Dim SqlConn As New SqlConnection()
         Try
             Dim strConn As String = Connessione._StringheDiConnessione.StringaDati
-            Dim SqlConn As New SqlConnection()
             SqlConn.ConnectionString = strConn
             Try
                 If SqlConn.State = ConnectionState.Closed Then SqlConn.Open()
@@ -155,6 +157,7 @@ Public Class Comuni
             If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
             Return True
         Catch ex As Exception
+            If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
             iErr = ex.ToString
             Return False
         End Try
