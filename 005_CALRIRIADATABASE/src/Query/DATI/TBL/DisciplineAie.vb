@@ -53,7 +53,7 @@ Public Class DisciplineAie
                            ")"
         Try
             Dim strConn As String = Connessione._StringheDiConnessione.StringaDati
-            Dim SqlConn As New SqlConnection()
+            Using SqlConn As New SqlConnection()
             SqlConn.ConnectionString = strConn
             Try
                 If SqlConn.State = ConnectionState.Closed Then SqlConn.Open()
@@ -71,6 +71,7 @@ Public Class DisciplineAie
             myComm.ExecuteNonQuery()
             If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
             Return True
+            End Using
         Catch ex As Exception
             iErr = ex.ToString
             Return False
@@ -87,7 +88,7 @@ Public Class DisciplineAie
 
         Try
             Dim strConn As String = Connessione._StringheDiConnessione.StringaDati
-            Dim SqlConn As New SqlConnection()
+            Using SqlConn As New SqlConnection()
             SqlConn.ConnectionString = strConn
             Try
                 If SqlConn.State = ConnectionState.Closed Then SqlConn.Open()
@@ -105,6 +106,7 @@ Public Class DisciplineAie
             myComm.ExecuteNonQuery()
             If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
             Return True
+            End Using
         Catch ex As Exception
             iErr = ex.ToString
             Return False
