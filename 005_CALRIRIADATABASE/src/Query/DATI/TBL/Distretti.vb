@@ -63,13 +63,16 @@ Public Class Distretti
             Dim myComm As SqlCommand = SqlConn.CreateCommand
             myComm.CommandText = sSQL
             myComm.Connection = SqlConn
-            myComm.Parameters.AddWithValue("@Denominazione", iClasse.Denominazione.Trim)
-            myComm.Parameters.AddWithValue("@CodDistretto", iClasse.CodDistretto.Trim)
-            myComm.Parameters.AddWithValue("@IDProvincia", iClasse.IDProvincia)
-            myComm.Parameters.AddWithValue("@IDRegione", iClasse.IDRegione)
-            myComm.Parameters.AddWithValue("@CodScuola", iClasse.CodScuola.Trim)
-            myComm.ExecuteNonQuery()
-            If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
+            Try
+                myComm.Parameters.AddWithValue("@Denominazione", iClasse.Denominazione.Trim)
+                myComm.Parameters.AddWithValue("@CodDistretto", iClasse.CodDistretto.Trim)
+                myComm.Parameters.AddWithValue("@IDProvincia", iClasse.IDProvincia)
+                myComm.Parameters.AddWithValue("@IDRegione", iClasse.IDRegione)
+                myComm.Parameters.AddWithValue("@CodScuola", iClasse.CodScuola.Trim)
+                myComm.ExecuteNonQuery()
+            Finally
+                If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
+            End Try
             Return True
         Catch ex As Exception
             iErr = ex.ToString
@@ -106,13 +109,16 @@ Public Class Distretti
             Dim myComm As SqlCommand = SqlConn.CreateCommand
             myComm.CommandText = sSQL
             myComm.Connection = SqlConn
-            myComm.Parameters.AddWithValue("@CodScuola", iClasse.CodScuola.Trim)
-            myComm.Parameters.AddWithValue("@Denominazione", iClasse.Denominazione.Trim)
-            myComm.Parameters.AddWithValue("@CodDistretto", iClasse.CodDistretto.Trim)
-            myComm.Parameters.AddWithValue("@IDProvincia", iClasse.IDProvincia)
-            myComm.Parameters.AddWithValue("@IDRegione", iClasse.IDRegione)
-            myComm.ExecuteNonQuery()
-            If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
+            Try
+                myComm.Parameters.AddWithValue("@CodScuola", iClasse.CodScuola.Trim)
+                myComm.Parameters.AddWithValue("@Denominazione", iClasse.Denominazione.Trim)
+                myComm.Parameters.AddWithValue("@CodDistretto", iClasse.CodDistretto.Trim)
+                myComm.Parameters.AddWithValue("@IDProvincia", iClasse.IDProvincia)
+                myComm.Parameters.AddWithValue("@IDRegione", iClasse.IDRegione)
+                myComm.ExecuteNonQuery()
+            Finally
+                If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
+            End Try
             Return True
         Catch ex As Exception
             iErr = ex.ToString
@@ -144,9 +150,12 @@ Public Class Distretti
             Dim myComm As SqlCommand = SqlConn.CreateCommand
             myComm.CommandText = sSQL
             myComm.Connection = SqlConn
-            myComm.Parameters.AddWithValue("@CodScuola", iClasse.CodScuola.Trim)
-            myComm.ExecuteNonQuery()
-            If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
+            Try
+                myComm.Parameters.AddWithValue("@CodScuola", iClasse.CodScuola.Trim)
+                myComm.ExecuteNonQuery()
+            Finally
+                If SqlConn.State <> ConnectionState.Closed Then SqlConn.Close()
+            End Try
             Return True
         Catch ex As Exception
             iErr = ex.ToString
