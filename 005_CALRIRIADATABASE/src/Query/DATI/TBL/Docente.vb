@@ -140,7 +140,7 @@ where Tbl_DocenteMappa.CodSede_Scuole='" & Replace(iCodiceScuola, "'", "''") & "
         Tbl_DocenteMappaClassi.id ,Tbl_DocenteMappaClassi.Codice_Docenti ,
         isnull(Tbl_DocenteMappaClassi.Classe,0) Classe ,
 "
-            If iFlagTagliaCampoSezione Then
+            If Not iFlagTagliaCampoSezione Then
                 vSQL &= "        isnull(Tbl_DocenteMappaClassi.sezione,'') Sezione ,
 "
             Else
@@ -204,9 +204,6 @@ where Tbl_DocenteMappa.CodSede_Scuole='" & Replace(iCodiceScuola, "'", "''") & "
                 vSQL &= "  LEFT JOIN (SELECT * FROM Tbl_MaterieMinisteriali) Tbl_MaterieMinisteriali  on tbl_docentemappa.CodiceGruppoMaterie=Tbl_MaterieMinisteriali.Cod 
 "
             End If
-            vSQL &= "   INNER JOIN Tbl_DocenteMappaClassi  as TB ON TB.CodSede_Scuole=Tbl_DocenteMappaClassi.CodSede_Scuole
-"
-
             vSQL &= " WHERE 1=1"
             vSQL = vSQL & IIf(iClasse.Codice.Trim.Length > 0, " AND Codice='" & iClasse.Codice.Trim.Replace("'", "''") & "'", "")
             vSQL = vSQL & IIf(iClasse.Denominazione.Trim.Length > 0, " AND Denominazione='" & iClasse.Denominazione.Trim.Replace("'", "''") & "'", "")
@@ -254,7 +251,7 @@ where Tbl_DocenteMappa.CodSede_Scuole='" & Replace(iCodiceScuola, "'", "''") & "
                          "      ,Denominazione       ='" & iClasse.Denominazione.ToUpper.Trim.Replace("'", "''") & "'" &
                          "      ,sesso ='" & iClasse.Sesso.ToUpper.Trim.Replace("'", "''") & "'"
             If iClasse.DataNascita.Year > 1945 Then
-                vSQLInsert &= ",DataNascita='" & iClasse.DataNascita.ToString("dd/MM/yyyy") & "'"
+                vSQLInsert &= ",DataNascita='" & iClasse.DataNascita.ToString("yyyyMMdd") & "'"
             End If
 
             vSQLInsert &= "      ,ComuneNascita  ='" & iClasse.ComuneNascita.ToUpper.Trim.Replace("'", "''") & "'" &
@@ -306,10 +303,13 @@ where Tbl_DocenteMappa.CodSede_Scuole='" & Replace(iCodiceScuola, "'", "''") & "
 
 
                 cmd.Connection = conn
-                cmd.ExecuteNonQuery()
-                If conn.State <> ConnectionState.Closed Then
-                    conn.Close()
-                End If
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    If conn.State <> ConnectionState.Closed Then
+                        conn.Close()
+                    End If
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -336,7 +336,7 @@ where Tbl_DocenteMappa.CodSede_Scuole='" & Replace(iCodiceScuola, "'", "''") & "
              "'" & iClasse.Denominazione.ToUpper.Trim.Replace("'", "''") & "'," & _
              "'" & iClasse.Sesso.ToUpper.Trim.Replace("'", "''") & "',"
                 If iClasse.DataNascita.Year > 1945 Then
-                    vSQLInsert &= "'" & iClasse.DataNascita.ToString("dd/MM/yyyy") & "',"
+                    vSQLInsert &= "'" & iClasse.DataNascita.ToString("yyyyMMdd") & "',"
                 Else
 
                     vSQLInsert &= "NULL,"
@@ -391,10 +391,13 @@ where Tbl_DocenteMappa.CodSede_Scuole='" & Replace(iCodiceScuola, "'", "''") & "
 
 
                     cmd.Connection = conn
-                    cmd.ExecuteNonQuery()
-                    If conn.State <> ConnectionState.Closed Then
-                        conn.Close()
-                    End If
+                    Try
+                        cmd.ExecuteNonQuery()
+                    Finally
+                        If conn.State <> ConnectionState.Closed Then
+                            conn.Close()
+                        End If
+                    End Try
                     Return True
                 Catch ex As Exception
                     iErr = ex.ToString
@@ -424,10 +427,13 @@ where Tbl_DocenteMappa.CodSede_Scuole='" & Replace(iCodiceScuola, "'", "''") & "
 
 
                 cmd.Connection = conn
-                cmd.ExecuteNonQuery()
-                If conn.State <> ConnectionState.Closed Then
-                    conn.Close()
-                End If
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    If conn.State <> ConnectionState.Closed Then
+                        conn.Close()
+                    End If
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -454,10 +460,13 @@ where Tbl_DocenteMappa.CodSede_Scuole='" & Replace(iCodiceScuola, "'", "''") & "
 
 
                 cmd.Connection = conn
-                cmd.ExecuteNonQuery()
-                If conn.State <> ConnectionState.Closed Then
-                    conn.Close()
-                End If
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    If conn.State <> ConnectionState.Closed Then
+                        conn.Close()
+                    End If
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -485,10 +494,13 @@ where Tbl_DocenteMappa.CodSede_Scuole='" & Replace(iCodiceScuola, "'", "''") & "
 
 
                 cmd.Connection = conn
-                cmd.ExecuteNonQuery()
-                If conn.State <> ConnectionState.Closed Then
-                    conn.Close()
-                End If
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    If conn.State <> ConnectionState.Closed Then
+                        conn.Close()
+                    End If
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -515,10 +527,13 @@ where Tbl_DocenteMappa.CodSede_Scuole='" & Replace(iCodiceScuola, "'", "''") & "
 
 
                 cmd.Connection = conn
-                cmd.ExecuteNonQuery()
-                If conn.State <> ConnectionState.Closed Then
-                    conn.Close()
-                End If
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    If conn.State <> ConnectionState.Closed Then
+                        conn.Close()
+                    End If
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -545,10 +560,13 @@ where Tbl_DocenteMappa.CodSede_Scuole='" & Replace(iCodiceScuola, "'", "''") & "
 
 
                 cmd.Connection = conn
-                cmd.ExecuteNonQuery()
-                If conn.State <> ConnectionState.Closed Then
-                    conn.Close()
-                End If
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    If conn.State <> ConnectionState.Closed Then
+                        conn.Close()
+                    End If
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -575,10 +593,13 @@ where Tbl_DocenteMappa.CodSede_Scuole='" & Replace(iCodiceScuola, "'", "''") & "
 
 
                 cmd.Connection = conn
-                cmd.ExecuteNonQuery()
-                If conn.State <> ConnectionState.Closed Then
-                    conn.Close()
-                End If
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    If conn.State <> ConnectionState.Closed Then
+                        conn.Close()
+                    End If
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -605,10 +626,13 @@ where Tbl_DocenteMappa.CodSede_Scuole='" & Replace(iCodiceScuola, "'", "''") & "
 
 
                 cmd.Connection = conn
-                cmd.ExecuteNonQuery()
-                If conn.State <> ConnectionState.Closed Then
-                    conn.Close()
-                End If
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    If conn.State <> ConnectionState.Closed Then
+                        conn.Close()
+                    End If
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -645,14 +669,16 @@ where Tbl_DocenteMappa.CodSede_Scuole='" & Replace(iCodiceScuola, "'", "''") & "
 
 
                 cmd.Connection = conn
-                cmd.ExecuteNonQuery()
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    If conn.State <> ConnectionState.Closed Then
+                        conn.Close()
+                    End If
 
-                If conn.State <> ConnectionState.Closed Then
-                    conn.Close()
-                End If
-
-                vScript = "Drop table " & vNometabellaAgg
-                vAppComando.EseguiScript(vScript, iErr)
+                    vScript = "Drop table " & vNometabellaAgg
+                    vAppComando.EseguiScript(vScript, iErr)
+                End Try
 
                 Return True
             Catch ex As Exception
@@ -684,10 +710,13 @@ where Tbl_DocenteMappa.CodSede_Scuole='" & Replace(iCodiceScuola, "'", "''") & "
 
 
                 cmd.Connection = conn
-                cmd.ExecuteNonQuery()
-                If conn.State <> ConnectionState.Closed Then
-                    conn.Close()
-                End If
+                Try
+                    cmd.ExecuteNonQuery()
+                Finally
+                    If conn.State <> ConnectionState.Closed Then
+                        conn.Close()
+                    End If
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
