@@ -136,8 +136,11 @@ Namespace Query.DATI.TBL
                 Dim SqlCmd As SqlCommand = Sqlconn.CreateCommand
                 SqlCmd.CommandText = SqlUPdate
                 SqlCmd.Connection = Sqlconn
-                SqlCmd.ExecuteNonQuery()
-                If Sqlconn.State <> ConnectionState.Closed Then Sqlconn.Close()
+                Try
+                    SqlCmd.ExecuteNonQuery()
+                Finally
+                    If Sqlconn.State <> ConnectionState.Closed Then Sqlconn.Close()
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -188,8 +191,11 @@ Namespace Query.DATI.TBL
                 Dim SqlCmd As SqlCommand = Sqlconn.CreateCommand
                 SqlCmd.CommandText = SqlInsert
                 SqlCmd.Connection = Sqlconn
-                SqlCmd.ExecuteNonQuery()
-                If Sqlconn.State <> ConnectionState.Closed Then Sqlconn.Close()
+                Try
+                    SqlCmd.ExecuteNonQuery()
+                Finally
+                    If Sqlconn.State <> ConnectionState.Closed Then Sqlconn.Close()
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -219,8 +225,11 @@ Namespace Query.DATI.TBL
                 Dim SqlCmd As SqlCommand = Sqlconn.CreateCommand
                 SqlCmd.CommandText = SqlDelete
                 SqlCmd.Connection = Sqlconn
-                SqlCmd.ExecuteNonQuery()
-                If Sqlconn.State <> ConnectionState.Closed Then Sqlconn.Close()
+                Try
+                    SqlCmd.ExecuteNonQuery()
+                Finally
+                    If Sqlconn.State <> ConnectionState.Closed Then Sqlconn.Close()
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -251,8 +260,11 @@ Namespace Query.DATI.TBL
                 Dim SqlCmd As SqlCommand = Sqlconn.CreateCommand
                 SqlCmd.CommandText = SqlDelete
                 SqlCmd.Connection = Sqlconn
-                SqlCmd.ExecuteNonQuery()
-                If Sqlconn.State <> ConnectionState.Closed Then Sqlconn.Close()
+                Try
+                    SqlCmd.ExecuteNonQuery()
+                Finally
+                    If Sqlconn.State <> ConnectionState.Closed Then Sqlconn.Close()
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -290,8 +302,11 @@ Namespace Query.DATI.TBL
                 Dim SqlCmd As SqlCommand = Sqlconn.CreateCommand
                 SqlCmd.CommandText = SqlDelete
                 SqlCmd.Connection = Sqlconn
-                SqlCmd.ExecuteNonQuery()
-                If Sqlconn.State <> ConnectionState.Closed Then Sqlconn.Close()
+                Try
+                    SqlCmd.ExecuteNonQuery()
+                Finally
+                    If Sqlconn.State <> ConnectionState.Closed Then Sqlconn.Close()
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -324,8 +339,11 @@ Namespace Query.DATI.TBL
                 Dim SqlCmd As SqlCommand = Sqlconn.CreateCommand
                 SqlCmd.CommandText = SqlDelete
                 SqlCmd.Connection = Sqlconn
-                SqlCmd.ExecuteNonQuery()
-                If Sqlconn.State <> ConnectionState.Closed Then Sqlconn.Close()
+                Try
+                    SqlCmd.ExecuteNonQuery()
+                Finally
+                    If Sqlconn.State <> ConnectionState.Closed Then Sqlconn.Close()
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -364,8 +382,11 @@ Namespace Query.DATI.TBL
                 Dim SqlCmd As SqlCommand = Sqlconn.CreateCommand
                 SqlCmd.CommandText = SqlDelete
                 SqlCmd.Connection = Sqlconn
-                SqlCmd.ExecuteNonQuery()
-                If Sqlconn.State <> ConnectionState.Closed Then Sqlconn.Close()
+                Try
+                    SqlCmd.ExecuteNonQuery()
+                Finally
+                    If Sqlconn.State <> ConnectionState.Closed Then Sqlconn.Close()
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -379,8 +400,14 @@ Namespace Query.DATI.TBL
             Dim NomeTabella As String = "SWP_" & Now.ToString("ddMMyyyy") & Now.ToString("HHmmss")
             Dim CreaTb As String = "Create table " & NomeTabella & " (codice Varchar(100))"
             Escomand.EseguiScript(CreaTb, iErr)
+            If Not String.IsNullOrEmpty(iErr) Then Return False
             iErr = ""
             Dbbind.InsertMassivo(Dtinsert, NomeTabella, iErr)
+            If Not String.IsNullOrEmpty(iErr) Then
+                Dim ErrDrop As String = ""
+                Escomand.EseguiScript("Drop table " & NomeTabella, ErrDrop)
+                Return False
+            End If
             Dim SqlDelete As String
 
             SqlDelete = "delete T  from " _
@@ -406,10 +433,13 @@ Namespace Query.DATI.TBL
                 Dim SqlCmd As SqlCommand = Sqlconn.CreateCommand
                 SqlCmd.CommandText = SqlDelete
                 SqlCmd.Connection = Sqlconn
-                SqlCmd.ExecuteNonQuery()
-                If Sqlconn.State <> ConnectionState.Closed Then Sqlconn.Close()
-                CreaTb = "Drop table " & NomeTabella
-                Escomand.EseguiScript(CreaTb, iErr)
+                Try
+                    SqlCmd.ExecuteNonQuery()
+                Finally
+                    If Sqlconn.State <> ConnectionState.Closed Then Sqlconn.Close()
+                    CreaTb = "Drop table " & NomeTabella
+                    Escomand.EseguiScript(CreaTb, iErr)
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
