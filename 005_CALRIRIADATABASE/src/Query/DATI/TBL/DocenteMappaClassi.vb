@@ -73,13 +73,13 @@ Namespace Query.DATI.TBL
             Dim Dt As System.Data.DataTable
 
             Dim Sql As String = " select distinct * from (
-      select  Codice_Docenti, CodSede_scuole from Tbl_DocenteMappaclassi
+     (select  Codice_Docenti, CodSede_scuole from Tbl_DocenteMappaclassi
     except
-    select  Codice_Docenti, CodSede_scuole from Tbl_DocenteMappa
+    select  Codice_Docenti, CodSede_scuole from Tbl_DocenteMappa)
     union 
-    select  Codice_Docenti, CodSede_scuole from Tbl_DocenteMappa
+    (select  Codice_Docenti, CodSede_scuole from Tbl_DocenteMappa
     except 
-     select  Codice_Docenti, CodSede_scuole from Tbl_DocenteMappaclassi
+     select  Codice_Docenti, CodSede_scuole from Tbl_DocenteMappaclassi)
     ) A"
 
             Try
@@ -119,12 +119,14 @@ Namespace Query.DATI.TBL
             Comando.CommandTimeout = 0
             Comando.Connection = Cn
 
-            Dim IAsycnh As IAsyncResult = Comando.BeginExecuteNonQuery()
-            Comando.EndExecuteNonQuery(IAsycnh)
-
-            If Cn.State <> ConnectionState.Closed Then
-                Cn.Close()
-            End If
+            Try
+                Dim IAsycnh As IAsyncResult = Comando.BeginExecuteNonQuery()
+                Comando.EndExecuteNonQuery(IAsycnh)
+            Finally
+                If Cn.State <> ConnectionState.Closed Then
+                    Cn.Close()
+                End If
+            End Try
             Return True
         End Function
 
@@ -168,10 +170,13 @@ Namespace Query.DATI.TBL
                 Comando = Cn.CreateCommand()
                 Comando.CommandText = Sql
                 Comando.Connection = Cn
-                Comando.ExecuteNonQuery()
-                If Cn.State <> ConnectionState.Closed Then
-                    Cn.Close()
-                End If
+                Try
+                    Comando.ExecuteNonQuery()
+                Finally
+                    If Cn.State <> ConnectionState.Closed Then
+                        Cn.Close()
+                    End If
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -223,10 +228,13 @@ Namespace Query.DATI.TBL
                 Comando = Cn.CreateCommand()
                 Comando.CommandText = Sql
                 Comando.Connection = Cn
-                Comando.ExecuteNonQuery()
-                If Cn.State <> ConnectionState.Closed Then
-                    Cn.Close()
-                End If
+                Try
+                    Comando.ExecuteNonQuery()
+                Finally
+                    If Cn.State <> ConnectionState.Closed Then
+                        Cn.Close()
+                    End If
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -260,10 +268,13 @@ Namespace Query.DATI.TBL
                 Comando = Cn.CreateCommand()
                 Comando.CommandText = Sql
                 Comando.Connection = Cn
-                Comando.ExecuteNonQuery()
-                If Cn.State <> ConnectionState.Closed Then
-                    Cn.Close()
-                End If
+                Try
+                    Comando.ExecuteNonQuery()
+                Finally
+                    If Cn.State <> ConnectionState.Closed Then
+                        Cn.Close()
+                    End If
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -298,10 +309,13 @@ Namespace Query.DATI.TBL
                 Comando = Cn.CreateCommand()
                 Comando.CommandText = Sql
                 Comando.Connection = Cn
-                Comando.ExecuteNonQuery()
-                If Cn.State <> ConnectionState.Closed Then
-                    Cn.Close()
-                End If
+                Try
+                    Comando.ExecuteNonQuery()
+                Finally
+                    If Cn.State <> ConnectionState.Closed Then
+                        Cn.Close()
+                    End If
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -336,10 +350,13 @@ Namespace Query.DATI.TBL
                 Comando = Cn.CreateCommand()
                 Comando.CommandText = Sql
                 Comando.Connection = Cn
-                Comando.ExecuteNonQuery()
-                If Cn.State <> ConnectionState.Closed Then
-                    Cn.Close()
-                End If
+                Try
+                    Comando.ExecuteNonQuery()
+                Finally
+                    If Cn.State <> ConnectionState.Closed Then
+                        Cn.Close()
+                    End If
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -373,10 +390,13 @@ Namespace Query.DATI.TBL
                 Comando = Cn.CreateCommand()
                 Comando.CommandText = Sql
                 Comando.Connection = Cn
-                Comando.ExecuteNonQuery()
-                If Cn.State <> ConnectionState.Closed Then
-                    Cn.Close()
-                End If
+                Try
+                    Comando.ExecuteNonQuery()
+                Finally
+                    If Cn.State <> ConnectionState.Closed Then
+                        Cn.Close()
+                    End If
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -429,16 +449,19 @@ Namespace Query.DATI.TBL
                 Comando = Cn.CreateCommand()
                 Comando.CommandText = Sql
                 Comando.Connection = Cn
-                Comando.ExecuteNonQuery()
-                If Cn.State <> ConnectionState.Closed Then
-                    Cn.Close()
-                End If
+                Try
+                    Comando.ExecuteNonQuery()
+                Finally
+                    If Cn.State <> ConnectionState.Closed Then
+                        Cn.Close()
+                    End If
 
 
-                MySql = "Drop table " & Tabella
+                    MySql = "Drop table " & Tabella
 
 
-                prg200.EseguiScript(MySql, iErr)
+                    prg200.EseguiScript(MySql, iErr)
+                End Try
 
                 Return True
             Catch ex As Exception
@@ -481,10 +504,13 @@ Namespace Query.DATI.TBL
                 Comando = Cn.CreateCommand()
                 Comando.CommandText = Sql
                 Comando.Connection = Cn
-                Comando.ExecuteNonQuery()
-                If Cn.State <> ConnectionState.Closed Then
-                    Cn.Close()
-                End If
+                Try
+                    Comando.ExecuteNonQuery()
+                Finally
+                    If Cn.State <> ConnectionState.Closed Then
+                        Cn.Close()
+                    End If
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
