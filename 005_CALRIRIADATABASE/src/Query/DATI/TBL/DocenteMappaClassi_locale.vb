@@ -67,10 +67,12 @@ Namespace Query.DATI.TBL
             mdbcommand.CommandText = "Exec AggiungiCodSedeMappaClassi "
             mdbcommand.CommandTimeout = 0
             mdbcommand.Connection = mDBconnessione
-            Dim AsyncRes As IAsyncResult = mdbcommand.BeginExecuteNonQuery()
-            mdbcommand.EndExecuteNonQuery(AsyncRes)
-
-            If mDBconnessione.State <> ConnectionState.Closed Then mDBconnessione.Close()
+            Try
+                Dim AsyncRes As IAsyncResult = mdbcommand.BeginExecuteNonQuery()
+                mdbcommand.EndExecuteNonQuery(AsyncRes)
+            Finally
+                If mDBconnessione.State <> ConnectionState.Closed Then mDBconnessione.Close()
+            End Try
             Return True
         End Function
 
@@ -108,8 +110,11 @@ Namespace Query.DATI.TBL
                 Dim mdbcommand As SqlCommand = mDBconnessione.CreateCommand
                 mdbcommand.CommandText = wStr
                 mdbcommand.Connection = mDBconnessione
-                mdbcommand.ExecuteNonQuery()
-                If mDBconnessione.State <> ConnectionState.Closed Then mDBconnessione.Close()
+                Try
+                    mdbcommand.ExecuteNonQuery()
+                Finally
+                    If mDBconnessione.State <> ConnectionState.Closed Then mDBconnessione.Close()
+                End Try
                 Return True
 
             Catch ex As Exception
@@ -153,8 +158,11 @@ Namespace Query.DATI.TBL
                 Dim mdbcommand As SqlCommand = mDBconnessione.CreateCommand
                 mdbcommand.CommandText = w_str
                 mdbcommand.Connection = mDBconnessione
-                mdbcommand.ExecuteNonQuery()
-                If mDBconnessione.State <> ConnectionState.Closed Then mDBconnessione.Close()
+                Try
+                    mdbcommand.ExecuteNonQuery()
+                Finally
+                    If mDBconnessione.State <> ConnectionState.Closed Then mDBconnessione.Close()
+                End Try
 
                 Return True
             Catch ex As Exception
@@ -183,8 +191,11 @@ Namespace Query.DATI.TBL
                 Dim mdbcommand As SqlCommand = mDBconnessione.CreateCommand
                 mdbcommand.CommandText = wstr
                 mdbcommand.Connection = mDBconnessione
-                mdbcommand.ExecuteNonQuery()
-                If mDBconnessione.State <> ConnectionState.Closed Then mDBconnessione.Close()
+                Try
+                    mdbcommand.ExecuteNonQuery()
+                Finally
+                    If mDBconnessione.State <> ConnectionState.Closed Then mDBconnessione.Close()
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -211,8 +222,11 @@ Namespace Query.DATI.TBL
                 Dim mdbcommand As SqlCommand = mDBconnessione.CreateCommand
                 mdbcommand.CommandText = wstr
                 mdbcommand.Connection = mDBconnessione
-                mdbcommand.ExecuteNonQuery()
-                If mDBconnessione.State <> ConnectionState.Closed Then mDBconnessione.Close()
+                Try
+                    mdbcommand.ExecuteNonQuery()
+                Finally
+                    If mDBconnessione.State <> ConnectionState.Closed Then mDBconnessione.Close()
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -239,8 +253,11 @@ Namespace Query.DATI.TBL
                 Dim mdbcommand As SqlCommand = mDBconnessione.CreateCommand
                 mdbcommand.CommandText = wstr
                 mdbcommand.Connection = mDBconnessione
-                mdbcommand.ExecuteNonQuery()
-                If mDBconnessione.State <> ConnectionState.Closed Then mDBconnessione.Close()
+                Try
+                    mdbcommand.ExecuteNonQuery()
+                Finally
+                    If mDBconnessione.State <> ConnectionState.Closed Then mDBconnessione.Close()
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
@@ -266,8 +283,11 @@ Namespace Query.DATI.TBL
                 Dim mdbcommand As SqlCommand = mDBconnessione.CreateCommand
                 mdbcommand.CommandText = wstr
                 mdbcommand.Connection = mDBconnessione
-                mdbcommand.ExecuteNonQuery()
-                If mDBconnessione.State <> ConnectionState.Closed Then mDBconnessione.Close()
+                Try
+                    mdbcommand.ExecuteNonQuery()
+                Finally
+                    If mDBconnessione.State <> ConnectionState.Closed Then mDBconnessione.Close()
+                End Try
                 Return True
             Catch ex As Exception
                 iErr = ex.ToString
