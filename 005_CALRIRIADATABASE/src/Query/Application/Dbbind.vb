@@ -280,6 +280,7 @@ Namespace Query.Application
                     _bulkInsert.Close()
                 Catch ex As Exception
                     _bulkInsert.Close()
+                    If _Connessione.State <> ConnectionState.Closed Then _Connessione.Close()
                     Err = ex.Message
                     Return False
                 End Try
@@ -361,9 +362,9 @@ Namespace Query.Application
         ''' </summary>
         Public Shared Function TruncateTable(ByVal inomeTabella As String, ByRef iErr As String) As Boolean
             Dim str As String = " Truncate table  "
+            Dim _Connessione As SqlConnection = New SqlConnection()
             Try
                 Dim _peg_StringheConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-                Dim _Connessione As SqlConnection = New SqlConnection()
                 _Connessione.ConnectionString = _peg_StringheConnessione
 
                 Try
@@ -385,6 +386,7 @@ Namespace Query.Application
                 End If
                 Return True
             Catch ex As Exception
+                If _Connessione.State <> ConnectionState.Closed Then _Connessione.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -398,10 +400,10 @@ Namespace Query.Application
                 Return False
             End If
             Dim str As String = " Drop table  "
+            Dim _Connessione As SqlConnection = New SqlConnection()
             Try
 
                 Dim _peg_StringheConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-                Dim _Connessione As SqlConnection = New SqlConnection()
                 _Connessione.ConnectionString = _peg_StringheConnessione
 
                 Try
@@ -423,6 +425,7 @@ Namespace Query.Application
                 End If
                 Return True
             Catch ex As Exception
+                If _Connessione.State <> ConnectionState.Closed Then _Connessione.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -451,9 +454,9 @@ Namespace Query.Application
                     strConnectionOVH = "Data Source=" & ServerOVH & ";Initial Catalog=" & keyConnectionNameOVH & ";User Id=sa;Password=<password>;"
                 End If
             End If
+            Dim _Connessione As SqlConnection = New SqlConnection()
             Try
                 Dim _peg_StringheConnessione As String = strConnectionOVH
-                Dim _Connessione As SqlConnection = New SqlConnection()
                 _Connessione.ConnectionString = _peg_StringheConnessione
 
                 Try
@@ -475,6 +478,7 @@ Namespace Query.Application
                 End If
                 Return True
             Catch ex As Exception
+                If _Connessione.State <> ConnectionState.Closed Then _Connessione.Close()
                 iErr = ex.ToString
                 Return False
             End Try
