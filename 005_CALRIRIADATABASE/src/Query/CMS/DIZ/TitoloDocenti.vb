@@ -22,10 +22,10 @@ Public Class TitoloDocenti
         Dim sSql As String = " Update DIZ_TITOLIDOCENTI  " & _
                                           " set Descrizione             ='" & iClasse.Descrizione.Replace("'", "''").Trim & "'" & _
                                           " Where id = " & iClasse.Id
+        Dim oCn As New SqlClient.SqlConnection
         Try
             Dim sCn As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
             Dim oCmd As SqlClient.SqlCommand
-            Dim oCn As New SqlClient.SqlConnection
             oCn.ConnectionString = sCn
             Try
                 If oCn.State = ConnectionState.Closed Then oCn.Open()
@@ -41,6 +41,7 @@ Public Class TitoloDocenti
             If oCn.State <> ConnectionState.Closed Then oCn.Close()
             Return True
         Catch ex As Exception
+            If oCn.State <> ConnectionState.Closed Then oCn.Close()
             iErr = ex.ToString()
             Return False
         End Try
@@ -54,10 +55,10 @@ Public Class TitoloDocenti
                                         " Ordine) " & _
                                         " VALUES " & _
                                         "('" & iClasse.Descrizione.Replace("'", "''").Trim & "')')"
+        Dim oCn As New SqlClient.SqlConnection
         Try
             Dim sCn As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
             Dim oCmd As SqlClient.SqlCommand
-            Dim oCn As New SqlClient.SqlConnection
             oCn.ConnectionString = sCn
             Try
                 If oCn.State = ConnectionState.Closed Then oCn.Open()
@@ -74,6 +75,7 @@ Public Class TitoloDocenti
             If oCn.State <> ConnectionState.Closed Then oCn.Close()
             Return True
         Catch ex As Exception
+            If oCn.State <> ConnectionState.Closed Then oCn.Close()
             iErr = ex.ToString()
             Return False
         End Try
@@ -82,10 +84,10 @@ Public Class TitoloDocenti
     Public Function _DeleteRow(ByVal iClasse As DIZ_TITOLIDOCENTI, ByRef iErr As String) As Boolean
         Dim sSql As String = " Delete From DIZ_TITOLIDOCENTI " & _
                              " Where id = " & iClasse.Id
+        Dim oCn As New SqlClient.SqlConnection
         Try
             Dim sCn As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
             Dim oCmd As SqlClient.SqlCommand
-            Dim oCn As New SqlClient.SqlConnection
             oCn.ConnectionString = sCn
             Try
                 If oCn.State = ConnectionState.Closed Then oCn.Open()
@@ -101,6 +103,7 @@ Public Class TitoloDocenti
             If oCn.State <> ConnectionState.Closed Then oCn.Close()
             Return True
         Catch ex As Exception
+            If oCn.State <> ConnectionState.Closed Then oCn.Close()
             iErr = ex.ToString()
             Return False
         End Try
@@ -109,10 +112,10 @@ Public Class TitoloDocenti
     Public Function _DeleteRowById(ByVal iid As Integer, ByRef iErr As String) As Boolean
         Dim sSql As String = " Delete From DIZ_TITOLIDOCENTI " & _
                              " Where id = " & iid
+        Dim oCn As New SqlClient.SqlConnection
         Try
             Dim sCn As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
             Dim oCmd As SqlClient.SqlCommand
-            Dim oCn As New SqlClient.SqlConnection
             oCn.ConnectionString = sCn
             Try
                 If oCn.State = ConnectionState.Closed Then oCn.Open()
@@ -128,6 +131,7 @@ Public Class TitoloDocenti
             If oCn.State <> ConnectionState.Closed Then oCn.Close()
             Return True
         Catch ex As Exception
+            If oCn.State <> ConnectionState.Closed Then oCn.Close()
             iErr = ex.ToString()
             Return False
         End Try
