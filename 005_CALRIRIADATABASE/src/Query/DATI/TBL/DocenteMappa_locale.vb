@@ -120,9 +120,9 @@ Namespace Query.DATI.TBL
                                  & " Where id =" & iClasse.Id
 
 
+            Dim MyConnessione As New SqlClient.SqlConnection
             Try
                 Dim StringaConnessione As String = DATABASE.PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-                Dim MyConnessione As New SqlClient.SqlConnection
                 MyConnessione.ConnectionString = StringaConnessione
                 Try
                     If MyConnessione.State = ConnectionState.Closed Then MyConnessione.Open()
@@ -137,6 +137,7 @@ Namespace Query.DATI.TBL
                 If MyConnessione.State <> ConnectionState.Closed Then MyConnessione.Close()
                 Return True
             Catch ex As Exception
+                If MyConnessione.State <> ConnectionState.Closed Then MyConnessione.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -149,9 +150,9 @@ Namespace Query.DATI.TBL
                                    & "                                [Materia],[Classe],[Sezione],[TipoIstituto_Scuole],[CodiceSperim_Mappa], " _
                                    & "                              [CodiceSpecializ_Mappa],[Cod_Materie],[Disciplina],[isScuolaPrincipale],[IdUtente],[Utente],codfis_docenti) " _
                                    & " VALUES ('" & iClasse.Codice_Docenti.Trim.Replace("'", "''") & "','" & iClasse.CodScuole_Scuole.ToUpper.Trim.Replace("'", "''") & "','" & iClasse.CodSede_Scuole.ToUpper.Trim.Replace("'", "''") & "','" & iClasse.Istituto.ToUpper.Trim.Replace("'", "''") & "','" & iClasse.CodiceGruppoMaterie.ToUpper.Trim.Replace("'", "''") & "','" & iClasse.Materia.ToUpper.Trim.Replace("'", "''") & "'," & iClasse.Classe & ",'" & iClasse.Sezione.ToUpper.Trim.Replace("'", "''") & "','" & iClasse.TipoIstituto_Scuole.ToUpper.Trim.Replace("'", "''") & "','" & iClasse.CodiceSperim_Mappa.ToUpper.Trim.Replace("'", "''") & "','" & iClasse.CodiceSpecializ_Mappa.ToUpper.Trim.Replace("'", "''") & "','" & iClasse.Cod_Materie.ToUpper.Trim.Replace("'", "''") & "','" & iClasse.Disciplina.ToUpper.Trim.Replace("'", "''") & "'," & IIf(iClasse.isScuolaPrincipale = True, 1, 0) & "," & iClasse.IdUtente & ",'" & iClasse.Utente.ToUpper.Trim.Replace("'", "''") & "','" & iClasse.codfis_docenti.ToUpper.Trim.Replace("'", "''") & "')"
+            Dim MyConnessione As New SqlClient.SqlConnection
             Try
                 Dim StringaConnessione As String = DATABASE.PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-                Dim MyConnessione As New SqlClient.SqlConnection
                 MyConnessione.ConnectionString = StringaConnessione
                 Try
                     If MyConnessione.State = ConnectionState.Closed Then MyConnessione.Open()
@@ -166,6 +167,7 @@ Namespace Query.DATI.TBL
                 If MyConnessione.State <> ConnectionState.Closed Then MyConnessione.Close()
                 Return True
             Catch ex As Exception
+                If MyConnessione.State <> ConnectionState.Closed Then MyConnessione.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -176,9 +178,9 @@ Namespace Query.DATI.TBL
             Dim SqlStr As String = " Delete From TBL_DOCENTEMAPPA_LOCALE " _
                                  & " Where ID = " & iClasse.Id
 
+            Dim MyConnessione As New SqlClient.SqlConnection
             Try
                 Dim StringaConnessione As String = DATABASE.PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-                Dim MyConnessione As New SqlClient.SqlConnection
                 MyConnessione.ConnectionString = StringaConnessione
                 Try
                     If MyConnessione.State = ConnectionState.Closed Then MyConnessione.Open()
@@ -193,6 +195,7 @@ Namespace Query.DATI.TBL
                 If MyConnessione.State <> ConnectionState.Closed Then MyConnessione.Close()
                 Return True
             Catch ex As Exception
+                If MyConnessione.State <> ConnectionState.Closed Then MyConnessione.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -204,9 +207,9 @@ Namespace Query.DATI.TBL
             Dim SqlStr As String = " Delete From TBL_DOCENTEMAPPA_LOCALE " _
                                  & " Where ID in ( " & IDIN & ")"
 
+            Dim MyConnessione As New SqlClient.SqlConnection
             Try
                 Dim StringaConnessione As String = DATABASE.PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-                Dim MyConnessione As New SqlClient.SqlConnection
                 MyConnessione.ConnectionString = StringaConnessione
                 Try
                     If MyConnessione.State = ConnectionState.Closed Then MyConnessione.Open()
@@ -221,6 +224,7 @@ Namespace Query.DATI.TBL
                 If MyConnessione.State <> ConnectionState.Closed Then MyConnessione.Close()
                 Return True
             Catch ex As Exception
+                If MyConnessione.State <> ConnectionState.Closed Then MyConnessione.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -239,9 +243,9 @@ Namespace Query.DATI.TBL
                 SqlStr += "   And CodSede_Scuole='" & iCodScuola.Trim.Replace("'", "''") & "'"
             End If
 
+            Dim MyConnessione As New SqlClient.SqlConnection
             Try
                 Dim StringaConnessione As String = DATABASE.PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-                Dim MyConnessione As New SqlClient.SqlConnection
                 MyConnessione.ConnectionString = StringaConnessione
                 Try
                     If MyConnessione.State = ConnectionState.Closed Then MyConnessione.Open()
@@ -256,6 +260,7 @@ Namespace Query.DATI.TBL
                 If MyConnessione.State <> ConnectionState.Closed Then MyConnessione.Close()
                 Return True
             Catch ex As Exception
+                If MyConnessione.State <> ConnectionState.Closed Then MyConnessione.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -267,9 +272,9 @@ Namespace Query.DATI.TBL
             Dim SqlStr As String = " Delete From TBL_DOCENTEMAPPA_LOCALE " _
                                  & " Where Codice_DocentI in (" & iCodiceDocente & ")"
 
+            Dim MyConnessione As New SqlClient.SqlConnection
             Try
                 Dim StringaConnessione As String = DATABASE.PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-                Dim MyConnessione As New SqlClient.SqlConnection
                 MyConnessione.ConnectionString = StringaConnessione
                 Try
                     If MyConnessione.State = ConnectionState.Closed Then MyConnessione.Open()
@@ -284,6 +289,7 @@ Namespace Query.DATI.TBL
                 If MyConnessione.State <> ConnectionState.Closed Then MyConnessione.Close()
                 Return True
             Catch ex As Exception
+                If MyConnessione.State <> ConnectionState.Closed Then MyConnessione.Close()
                 iErr = ex.ToString
                 Return False
             End Try
