@@ -66,10 +66,10 @@ Partial Public Class DocenteOrario
            & ",CodFis   =@CodFis" _
            & " Where id =" & iClasse.Id
 
+        Dim cnMyCon As New SqlConnection
         Try
             Dim stringaDiconnessione As String
             stringaDiconnessione = _StringheDiConnessione.StringaDati
-            Dim cnMyCon As New SqlConnection
             cnMyCon.ConnectionString = stringaDiconnessione
             Try
                 If cnMyCon.State = ConnectionState.Closed Then
@@ -97,6 +97,7 @@ Partial Public Class DocenteOrario
             End If
             Return True
         Catch ex As Exception
+            If cnMyCon.State <> ConnectionState.Closed Then cnMyCon.Close()
             iErr = ex.ToString()
             Return False
         End Try
@@ -118,10 +119,10 @@ Partial Public Class DocenteOrario
            & ",sab   =@sab" _
            & " Where  CodFis =@CodFis"
 
+        Dim cnMyCon As New SqlConnection
         Try
             Dim stringaDiconnessione As String
             stringaDiconnessione = _StringheDiConnessione.StringaDati
-            Dim cnMyCon As New SqlConnection
             cnMyCon.ConnectionString = stringaDiconnessione
             Try
                 If cnMyCon.State = ConnectionState.Closed Then
@@ -149,6 +150,7 @@ Partial Public Class DocenteOrario
             End If
             Return True
         Catch ex As Exception
+            If cnMyCon.State <> ConnectionState.Closed Then cnMyCon.Close()
             iErr = ex.ToString()
             Return False
         End Try
@@ -177,10 +179,10 @@ Partial Public Class DocenteOrario
         & ",@sab" _
          & ",@CodFis)"
 
+        Dim cnMyCon As New SqlConnection
         Try
             Dim stringaDiconnessione As String
             stringaDiconnessione = _StringheDiConnessione.StringaDati
-            Dim cnMyCon As New SqlConnection
             cnMyCon.ConnectionString = stringaDiconnessione
             Try
                 If cnMyCon.State = ConnectionState.Closed Then
@@ -209,6 +211,7 @@ Partial Public Class DocenteOrario
             End If
             Return True
         Catch ex As Exception
+            If cnMyCon.State <> ConnectionState.Closed Then cnMyCon.Close()
             iErr = ex.ToString()
             Return False
         End Try
@@ -224,10 +227,10 @@ Partial Public Class DocenteOrario
 
         Dim sSQl As String = " Delete From Tbl_DocenteOrari " _
                            & " Where ID = " & iClasse.Id
+        Dim cnMyCon As New SqlConnection
         Try
             Dim stringaDiconnessione As String
             stringaDiconnessione = _StringheDiConnessione.StringaDati
-            Dim cnMyCon As New SqlConnection
             cnMyCon.ConnectionString = stringaDiconnessione
             Try
                 If cnMyCon.State = ConnectionState.Closed Then
@@ -248,6 +251,7 @@ Partial Public Class DocenteOrario
             End If
             Return True
         Catch ex As Exception
+            If cnMyCon.State <> ConnectionState.Closed Then cnMyCon.Close()
             iErr = ex.ToString()
             Return False
         End Try
@@ -264,10 +268,10 @@ Partial Public Class DocenteOrario
         Dim sSQl As String = " Delete From Tbl_DocenteOrari " _
                            & " Where ID in ( "
 
+        Dim cnMyCon As New SqlConnection
         Try
             Dim stringaDiconnessione As String
             stringaDiconnessione = _StringheDiConnessione.StringaDati
-            Dim cnMyCon As New SqlConnection
             cnMyCon.ConnectionString = stringaDiconnessione
             Try
                 If cnMyCon.State = ConnectionState.Closed Then
@@ -288,6 +292,7 @@ Partial Public Class DocenteOrario
             End If
             Return True
         Catch ex As Exception
+            If cnMyCon.State <> ConnectionState.Closed Then cnMyCon.Close()
             iErr = ex.ToString()
             Return False
         End Try
@@ -303,10 +308,10 @@ Partial Public Class DocenteOrario
         Dim sSQl As String = " Delete From Tbl_DocenteOrari " _
                            & " Where CodFis in ("
 
+        Dim cnMyCon As New SqlConnection
         Try
             Dim stringaDiconnessione As String
             stringaDiconnessione = _StringheDiConnessione.StringaDati
-            Dim cnMyCon As New SqlConnection
             cnMyCon.ConnectionString = stringaDiconnessione
             Try
                 If cnMyCon.State = ConnectionState.Closed Then
@@ -327,6 +332,7 @@ Partial Public Class DocenteOrario
             End If
             Return True
         Catch ex As Exception
+            If cnMyCon.State <> ConnectionState.Closed Then cnMyCon.Close()
             iErr = ex.ToString()
             Return False
         End Try
@@ -349,10 +355,10 @@ Partial Public Class DocenteOrario
         iErr = ""
         Dbbind.InsertMassivo(Dtinsert, TBLSWP, iErr)
         sSQl = "delete T  from  Tbl_DocenteOrari T  inner join  " & TBLSWP & " S on T.CodFis=S.codice"
+        Dim cnMyCon As New SqlConnection
         Try
             Dim stringaDiconnessione As String
             stringaDiconnessione = _StringheDiConnessione.StringaDati
-            Dim cnMyCon As New SqlConnection
             cnMyCon.ConnectionString = stringaDiconnessione
             Try
                 If cnMyCon.State = ConnectionState.Closed Then
@@ -376,6 +382,7 @@ Partial Public Class DocenteOrario
 
             Return True
         Catch ex As Exception
+            If cnMyCon.State <> ConnectionState.Closed Then cnMyCon.Close()
             iErr = ex.ToString()
             Return False
         End Try
@@ -391,10 +398,10 @@ Partial Public Class DocenteOrario
         Dim sSQl As String = " Delete From Tbl_DocenteOrari " _
                            & " Where CodFis=@CodFis"
 
+        Dim cnMyCon As New SqlConnection
         Try
             Dim stringaDiconnessione As String
             stringaDiconnessione = _StringheDiConnessione.StringaDati
-            Dim cnMyCon As New SqlConnection
             cnMyCon.ConnectionString = stringaDiconnessione
             Try
                 If cnMyCon.State = ConnectionState.Closed Then
@@ -416,6 +423,7 @@ Partial Public Class DocenteOrario
             End If
             Return True
         Catch ex As Exception
+            If cnMyCon.State <> ConnectionState.Closed Then cnMyCon.Close()
             iErr = ex.ToString()
             Return False
         End Try
