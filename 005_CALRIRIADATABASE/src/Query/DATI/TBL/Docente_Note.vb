@@ -56,9 +56,9 @@ Namespace Query.DATI.TBL
 			   "     ,Note  =@Note " & _
 			   "     ,DataMod=getdate()" & _
 			   " Where Codice =@Codice"
+			Dim cnConnection As SqlConnection = New SqlConnection()
 			Try
 				Dim stringaDiConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-				Dim cnConnection As SqlConnection = New SqlConnection()
 				cnConnection.ConnectionString = stringaDiConnessione
 				Try
 					If cnConnection.State = ConnectionState.Closed Then
@@ -84,6 +84,7 @@ Namespace Query.DATI.TBL
 				End If
 				Return True
 			Catch ex As Exception
+				If cnConnection.State <> ConnectionState.Closed Then cnConnection.Close()
 				iErr = ex.ToString
 				Return False
 			End Try
@@ -106,11 +107,11 @@ Namespace Query.DATI.TBL
 		 "@Note" & _
 		 ControlChars.NewLine
 			str_INSERT += ")"
+			Dim cnConnection As SqlConnection = New SqlConnection()
 			Try
 
 
 				Dim stringaDiConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-				Dim cnConnection As SqlConnection = New SqlConnection()
 				cnConnection.ConnectionString = stringaDiConnessione
 				Try
 					If cnConnection.State = ConnectionState.Closed Then
@@ -136,6 +137,7 @@ Namespace Query.DATI.TBL
 				End If
 				Return True
 			Catch ex As Exception
+				If cnConnection.State <> ConnectionState.Closed Then cnConnection.Close()
 				iErr = ex.ToString
 				Return False
 			End Try
@@ -145,9 +147,9 @@ Namespace Query.DATI.TBL
 		Public Function _DeleteRowById(ByVal iClasse As TBL_DOCENTE_NOTE, ByRef iErr As String) As Boolean
 			Dim str_del As String = " Delete From TBL_DOCENTI_NOTE " & _
 		   " Where codice= @Codice"
+			Dim cnConnection As SqlConnection = New SqlConnection()
 			Try
 				Dim stringaDiConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-				Dim cnConnection As SqlConnection = New SqlConnection()
 				cnConnection.ConnectionString = stringaDiConnessione
 				Try
 					If cnConnection.State = ConnectionState.Closed Then
@@ -167,6 +169,7 @@ Namespace Query.DATI.TBL
 				End If
 				Return True
 			Catch ex As Exception
+				If cnConnection.State <> ConnectionState.Closed Then cnConnection.Close()
 				iErr = ex.ToString
 				Return False
 			End Try
