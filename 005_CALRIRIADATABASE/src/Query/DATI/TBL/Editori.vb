@@ -111,9 +111,9 @@ from Editori left join GruppiEditoriali on editori.RAGGEDI=GruppiEditoriali.codr
                       & "     ,EMAIL          =@EMAIL" _
                       & " Where CODED = @CODED "
 
+    Dim cnIST As SqlClient.SqlConnection = New SqlClient.SqlConnection
     Try
       Dim cnString As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-      Dim cnIST As SqlClient.SqlConnection = New SqlClient.SqlConnection
       cnIST.ConnectionString = cnString
       Try
         ' A failure to open yields a fixed no-connection message instead of the exception text.
@@ -152,6 +152,7 @@ from Editori left join GruppiEditoriali on editori.RAGGEDI=GruppiEditoriali.codr
       If cnIST.State <> ConnectionState.Closed Then cnIST.Close()
       Return True
     Catch ex As Exception
+      If cnIST.State <> ConnectionState.Closed Then cnIST.Close()
       iErr = ex.ToString
       Return False
     End Try
@@ -166,9 +167,9 @@ from Editori left join GruppiEditoriali on editori.RAGGEDI=GruppiEditoriali.codr
     Dim _StrSql As String = " INSERT INTO Editori ( CODED, CODAGG, SIGLA, EDITORE, EDITOREAIE, INDI, CAP, COMUNE, PRO, GESTITO, CODEDALT,   DISTRIB, RAGGEDI, TEL, TEL2, FAX, INTERNET, EMAIL )" _
                       & " VALUES (@CODED, @CODAGG, @SIGLA, @EDITORE, @EDITOREAIE, @INDI, @CAP, @COMUNE, @PRO, @GESTITO, @CODEDALT, @DISTRIB, @RAGGEDI, @TEL, @TEL2, @FAX, @INTERNET, @EMAIL)"
 
+    Dim cnIST As SqlClient.SqlConnection = New SqlClient.SqlConnection
     Try
       Dim cnString As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-      Dim cnIST As SqlClient.SqlConnection = New SqlClient.SqlConnection
       cnIST.ConnectionString = cnString
       Try
         If cnIST.State = ConnectionState.Closed Then cnIST.Open()
@@ -203,6 +204,7 @@ from Editori left join GruppiEditoriali on editori.RAGGEDI=GruppiEditoriali.codr
       If cnIST.State <> ConnectionState.Closed Then cnIST.Close()
       Return True
     Catch ex As Exception
+      If cnIST.State <> ConnectionState.Closed Then cnIST.Close()
       iErr = ex.ToString
       Return False
     End Try
@@ -216,9 +218,9 @@ from Editori left join GruppiEditoriali on editori.RAGGEDI=GruppiEditoriali.codr
     Dim _StrSql As String = " Delete From Editori " _
                       & " Where CODED = @CODED"
 
+    Dim cnIST As SqlClient.SqlConnection = New SqlClient.SqlConnection
     Try
       Dim cnString As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-      Dim cnIST As SqlClient.SqlConnection = New SqlClient.SqlConnection
       cnIST.ConnectionString = cnString
       Try
         If cnIST.State = ConnectionState.Closed Then cnIST.Open()
@@ -236,6 +238,7 @@ from Editori left join GruppiEditoriali on editori.RAGGEDI=GruppiEditoriali.codr
       If cnIST.State <> ConnectionState.Closed Then cnIST.Close()
       Return True
     Catch ex As Exception
+      If cnIST.State <> ConnectionState.Closed Then cnIST.Close()
       iErr = ex.ToString
       Return False
     End Try
