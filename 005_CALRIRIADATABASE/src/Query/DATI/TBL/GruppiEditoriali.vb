@@ -38,9 +38,9 @@ Public Class GruppiEditoriali
                       & "     RAGGEDIT          =@RAGGEDIT" _
                       & " Where CODRED = @CODRED and CODAGG = @CODAGG"
 
+    Dim cnIST As SqlClient.SqlConnection = New SqlClient.SqlConnection
     Try
       Dim cnString As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-      Dim cnIST As SqlClient.SqlConnection = New SqlClient.SqlConnection
       cnIST.ConnectionString = cnString
       Try
         If cnIST.State = ConnectionState.Closed Then cnIST.Open()
@@ -60,6 +60,7 @@ Public Class GruppiEditoriali
       If cnIST.State <> ConnectionState.Closed Then cnIST.Close()
       Return True
     Catch ex As Exception
+      If cnIST.State <> ConnectionState.Closed Then cnIST.Close()
       iErr = ex.ToString
       Return False
     End Try
@@ -74,9 +75,9 @@ Public Class GruppiEditoriali
     Dim _StrSql As String = " INSERT INTO GruppiEditoriali ( CODRED, CODAGG, RAGGEDIT )" _
                       & " VALUES (@CODRED, @CODAGG, @RAGGEDIT)"
 
+    Dim cnIST As SqlClient.SqlConnection = New SqlClient.SqlConnection
     Try
       Dim cnString As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-      Dim cnIST As SqlClient.SqlConnection = New SqlClient.SqlConnection
       cnIST.ConnectionString = cnString
       Try
         If cnIST.State = ConnectionState.Closed Then cnIST.Open()
@@ -96,6 +97,7 @@ Public Class GruppiEditoriali
       If cnIST.State <> ConnectionState.Closed Then cnIST.Close()
       Return True
     Catch ex As Exception
+      If cnIST.State <> ConnectionState.Closed Then cnIST.Close()
       iErr = ex.ToString
       Return False
     End Try
@@ -110,9 +112,9 @@ Public Class GruppiEditoriali
     Dim _StrSql As String = " Delete From GruppiEditoriali " _
                       & " Where CODRED = @CODRED"
 
+    Dim cnIST As SqlClient.SqlConnection = New SqlClient.SqlConnection
     Try
       Dim cnString As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-      Dim cnIST As SqlClient.SqlConnection = New SqlClient.SqlConnection
       cnIST.ConnectionString = cnString
       Try
         If cnIST.State = ConnectionState.Closed Then cnIST.Open()
@@ -130,6 +132,7 @@ Public Class GruppiEditoriali
       If cnIST.State <> ConnectionState.Closed Then cnIST.Close()
       Return True
     Catch ex As Exception
+      If cnIST.State <> ConnectionState.Closed Then cnIST.Close()
       iErr = ex.ToString
       Return False
     End Try
