@@ -22,9 +22,9 @@ Public Class MaterieMinisteriali
     End Function
     Public Function _DeleteAll(ByRef iErr As String) As Boolean
         Dim _sqlQuery As String = " Delete From Tbl_MaterieMinisteriali "
+        Dim conn As New SqlClient.SqlConnection
         Try
             Dim stringaConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim conn As New SqlClient.SqlConnection
             conn.ConnectionString = stringaConnessione
             Try
                 If conn.State = ConnectionState.Closed Then conn.Open()
@@ -39,6 +39,7 @@ Public Class MaterieMinisteriali
             If conn.State <> ConnectionState.Closed Then conn.Close()
             Return True
         Catch ex As Exception
+            If conn.State <> ConnectionState.Closed Then conn.Close()
             iErr = ex.ToString
             Return False
         End Try
