@@ -65,10 +65,10 @@ Partial Public Class MaterieSidi
 
         Dim sSQl As String = " Delete From Tbl_MaterieSidi "
 
+        Dim cnMyCon As New SqlConnection
         Try
             Dim stringaDiconnessione As String
             stringaDiconnessione = _StringheDiConnessione.StringaDati
-            Dim cnMyCon As New SqlConnection
             cnMyCon.ConnectionString = stringaDiconnessione
             Try
                 If cnMyCon.State = ConnectionState.Closed Then
@@ -89,6 +89,7 @@ Partial Public Class MaterieSidi
             End If
             Return True
         Catch ex As Exception
+            If cnMyCon.State <> ConnectionState.Closed Then cnMyCon.Close()
             iErr = ex.ToString()
             Return False
         End Try
