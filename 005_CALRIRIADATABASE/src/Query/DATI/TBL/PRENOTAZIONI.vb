@@ -174,9 +174,9 @@ Public Class Prenotazioni_Righe
                   ")"
         ' A failure to open the connection puts a fixed message in iErr. Any later failure puts
         ' the full exception text there, stack trace included.
+        Dim cSQLCn As New SqlClient.SqlConnection
         Try
             Dim cConStringDB As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim cSQLCn As New SqlClient.SqlConnection
             cSQLCn.ConnectionString = cConStringDB
             Try
                 If cSQLCn.State = ConnectionState.Closed Then cSQLCn.Open()
@@ -193,6 +193,7 @@ Public Class Prenotazioni_Righe
             If cSQLCn.State <> ConnectionState.Closed Then cSQLCn.Close()
             Return True
         Catch ex As Exception
+            If cSQLCn.State <> ConnectionState.Closed Then cSQLCn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -233,9 +234,9 @@ Public Class Prenotazioni_Righe
         cQuery += "  where CodPrenotazione='" + Replace(iClasse.CodPrenotazione, "'", "''") + "'" + vbCrLf +
                   "    And IdRiga=" & iClasse.IdRiga
 
+        Dim cSQLCn As New SqlClient.SqlConnection
         Try
             Dim cConStringDB As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim cSQLCn As New SqlClient.SqlConnection
             cSQLCn.ConnectionString = cConStringDB
             Try
                 If cSQLCn.State = ConnectionState.Closed Then cSQLCn.Open()
@@ -252,6 +253,7 @@ Public Class Prenotazioni_Righe
             If cSQLCn.State <> ConnectionState.Closed Then cSQLCn.Close()
             Return True
         Catch ex As Exception
+            If cSQLCn.State <> ConnectionState.Closed Then cSQLCn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -268,9 +270,9 @@ Public Class Prenotazioni_Righe
         ' match the same rows.
         Dim cQuery As String = " delete from  [TBL_PRENOTAZIONE_RIGHE] " + vbCrLf +
                                "    Where CodPrenotazione='" + Replace(iCodicePrenotazione.Trim, "'", "''") + "'"
+        Dim cSQLCn As New SqlClient.SqlConnection
         Try
             Dim cConStringDB As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim cSQLCn As New SqlClient.SqlConnection
             cSQLCn.ConnectionString = cConStringDB
             Try
                 If cSQLCn.State = ConnectionState.Closed Then cSQLCn.Open()
@@ -287,6 +289,7 @@ Public Class Prenotazioni_Righe
             If cSQLCn.State <> ConnectionState.Closed Then cSQLCn.Close()
             Return True
         Catch ex As Exception
+            If cSQLCn.State <> ConnectionState.Closed Then cSQLCn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -407,9 +410,9 @@ Public Class Ordini_Testa
                                ",getdate()" + vbCrLf +
                                "," & iClasse.IDUtenteMod & vbCrLf +
                                ")"
+        Dim cSQLCn As New SqlClient.SqlConnection
         Try
             Dim cConStringDB As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim cSQLCn As New SqlClient.SqlConnection
             cSQLCn.ConnectionString = cConStringDB
             Try
                 If cSQLCn.State = ConnectionState.Closed Then cSQLCn.Open()
@@ -426,6 +429,7 @@ Public Class Ordini_Testa
             If cSQLCn.State <> ConnectionState.Closed Then cSQLCn.Close()
             Return True
         Catch ex As Exception
+            If cSQLCn.State <> ConnectionState.Closed Then cSQLCn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -448,9 +452,9 @@ Public Class Ordini_Testa
                                    "           Where [CodOrdine]='" + Replace(cCodiceOrdine, "'", "''") + "'"
             Dim cQueryRigy As String = "Delete             From [dbo].[TBL_ORDINI_RIGHE] " + vbCrLf +
                                        "           Where [CodOrdine]='" + Replace(cCodiceOrdine, "'", "''") + "'"
+            Dim cSQLCn As New SqlClient.SqlConnection
             Try
                 Dim cConStringDB As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-                Dim cSQLCn As New SqlClient.SqlConnection
                 cSQLCn.ConnectionString = cConStringDB
                 Try
                     If cSQLCn.State = ConnectionState.Closed Then cSQLCn.Open()
@@ -472,6 +476,7 @@ Public Class Ordini_Testa
                 If cSQLCn.State <> ConnectionState.Closed Then cSQLCn.Close()
                 Return True
             Catch ex As Exception
+                If cSQLCn.State <> ConnectionState.Closed Then cSQLCn.Close()
                 iErr = ex.ToString
                 Return False
             End Try
