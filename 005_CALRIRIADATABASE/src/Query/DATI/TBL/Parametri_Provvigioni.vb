@@ -34,9 +34,9 @@ Public Class Parametri_Provvigioni
     End Function
     Public Function _DropTabella(ByRef iErr As String) As Boolean
         Dim _sqlQuery As String = " Drop Table  Parametri_Provvigioni "
+        Dim conn As New SqlClient.SqlConnection
         Try
             Dim stringaConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim conn As New SqlClient.SqlConnection
             conn.ConnectionString = stringaConnessione
             Try
                 If conn.State = ConnectionState.Closed Then conn.Open()
@@ -51,6 +51,7 @@ Public Class Parametri_Provvigioni
             If conn.State <> ConnectionState.Closed Then conn.Close()
             Return True
         Catch ex As Exception
+            If conn.State <> ConnectionState.Closed Then conn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -74,9 +75,9 @@ Public Class Parametri_Provvigioni
             vbTab & "[Note] [varchar](50) NULL " & vbCrLf &
             ") ON [PRIMARY] "
 
+        Dim conn As New SqlClient.SqlConnection
         Try
             Dim stringaConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim conn As New SqlClient.SqlConnection
             conn.ConnectionString = stringaConnessione
             Try
                 If conn.State = ConnectionState.Closed Then conn.Open()
@@ -91,15 +92,16 @@ Public Class Parametri_Provvigioni
             If conn.State <> ConnectionState.Closed Then conn.Close()
             Return True
         Catch ex As Exception
+            If conn.State <> ConnectionState.Closed Then conn.Close()
             iErr = ex.ToString
             Return False
         End Try
     End Function
     Public Function _DeleteRowBy_IdAgenzia(idAgenzia As Int32, ByRef iErr As String) As Boolean
         Dim _sqlQuery As String = " Delete From Parametri_Provvigioni  Where IdAgente =" & idAgenzia
+        Dim conn As New SqlClient.SqlConnection
         Try
             Dim stringaConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim conn As New SqlClient.SqlConnection
             conn.ConnectionString = stringaConnessione
             Try
                 If conn.State = ConnectionState.Closed Then conn.Open()
@@ -114,6 +116,7 @@ Public Class Parametri_Provvigioni
             If conn.State <> ConnectionState.Closed Then conn.Close()
             Return True
         Catch ex As Exception
+            If conn.State <> ConnectionState.Closed Then conn.Close()
             iErr = ex.ToString
             Return False
         End Try
