@@ -63,9 +63,9 @@ Public Class Prenotazioni_Testa
             ",getdate()" & vbCrLf &
             "," & iClasse.IDUtenteMod & vbCrLf &
             ")"
+        Dim conn As New SqlClient.SqlConnection
         Try
             Dim stringaConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim conn As New SqlClient.SqlConnection
             conn.ConnectionString = stringaConnessione
             Try
                 If conn.State = ConnectionState.Closed Then conn.Open()
@@ -80,6 +80,7 @@ Public Class Prenotazioni_Testa
             If conn.State <> ConnectionState.Closed Then conn.Close()
             Return True
         Catch ex As Exception
+            If conn.State <> ConnectionState.Closed Then conn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -91,9 +92,9 @@ Public Class Prenotazioni_Testa
             "            ,[DataMod] =getdate()" & vbCrLf &
             "            ,[IDUtenteMod]=" & iClasse.IDUtenteMod & vbCrLf &
             " Where CodPrenotazione='" & Replace(iClasse.CodPrenotazione, "'", "''") & "'"
+        Dim conn As New SqlClient.SqlConnection
         Try
             Dim stringaConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim conn As New SqlClient.SqlConnection
             conn.ConnectionString = stringaConnessione
             Try
                 If conn.State = ConnectionState.Closed Then conn.Open()
@@ -108,6 +109,7 @@ Public Class Prenotazioni_Testa
             If conn.State <> ConnectionState.Closed Then conn.Close()
             Return True
         Catch ex As Exception
+            If conn.State <> ConnectionState.Closed Then conn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -116,9 +118,9 @@ Public Class Prenotazioni_Testa
         Dim _sqlQuery As String
         _sqlQuery = " Delete From [TBL_PRENOTAZIONI_TESTA] " & vbCrLf &
             " Where CodPrenotazione='" & Replace(iCodicePrenotazione, "'", "''") & "'"
+        Dim conn As New SqlClient.SqlConnection
         Try
             Dim stringaConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim conn As New SqlClient.SqlConnection
             conn.ConnectionString = stringaConnessione
             Try
                 If conn.State = ConnectionState.Closed Then conn.Open()
@@ -133,6 +135,7 @@ Public Class Prenotazioni_Testa
             If conn.State <> ConnectionState.Closed Then conn.Close()
             Return True
         Catch ex As Exception
+            If conn.State <> ConnectionState.Closed Then conn.Close()
             iErr = ex.ToString
             Return False
         End Try
