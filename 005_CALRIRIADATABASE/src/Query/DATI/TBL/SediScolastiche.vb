@@ -160,9 +160,10 @@ Public Class SediScolastiche
 
         sSql = sSql & "  WHERE CODSEDE='" & Replace(iClasse.CodSede, "'", "''") & "'"
 
+        Dim conn As New SqlClient.SqlConnection()
         Try
             Dim Conner As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim conn As New SqlClient.SqlConnection() With {.ConnectionString = Conner}
+            conn.ConnectionString = Conner
 
             Try
                 If conn.State = ConnectionState.Closed Then
@@ -179,6 +180,7 @@ Public Class SediScolastiche
             If Not conn.State = ConnectionState.Closed Then conn.Close()
             Return True
         Catch ex As Exception
+            If conn.State <> ConnectionState.Closed Then conn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -231,9 +233,10 @@ Public Class SediScolastiche
         sSql = sSql & "           ,0 "
 
         sSql = sSql & "           ,1 )"
+        Dim conn As New SqlClient.SqlConnection()
         Try
             Dim Conner As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim conn As New SqlClient.SqlConnection() With {.ConnectionString = Conner}
+            conn.ConnectionString = Conner
 
             Try
                 If conn.State = ConnectionState.Closed Then
@@ -250,6 +253,7 @@ Public Class SediScolastiche
             If Not conn.State = ConnectionState.Closed Then conn.Close()
             Return True
         Catch ex As Exception
+            If conn.State <> ConnectionState.Closed Then conn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -260,9 +264,10 @@ Public Class SediScolastiche
         Dim sSql As String
         sSql = " Delete From SediScolastiche " & _
                " Where CodSede = '" & Replace(iClasse.CodSede, "'", "''") & "'"
+        Dim conn As New SqlClient.SqlConnection()
         Try
             Dim Conner As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim conn As New SqlClient.SqlConnection() With {.ConnectionString = Conner}
+            conn.ConnectionString = Conner
 
             Try
                 If conn.State = ConnectionState.Closed Then
@@ -280,6 +285,7 @@ Public Class SediScolastiche
             If Not conn.State = ConnectionState.Closed Then conn.Close()
             Return True
         Catch ex As Exception
+            If conn.State <> ConnectionState.Closed Then conn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -289,9 +295,10 @@ Public Class SediScolastiche
         sSql = " Delete From SediScolastiche " & _
                " Where idProvincia in (" & Where_idProvincia_IN & ") "
 
+        Dim conn As New SqlClient.SqlConnection()
         Try
             Dim Conner As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim conn As New SqlClient.SqlConnection() With {.ConnectionString = Conner}
+            conn.ConnectionString = Conner
 
             Try
                 If conn.State = ConnectionState.Closed Then
@@ -309,6 +316,7 @@ Public Class SediScolastiche
             If Not conn.State = ConnectionState.Closed Then conn.Close()
             Return True
         Catch ex As Exception
+            If conn.State <> ConnectionState.Closed Then conn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -319,9 +327,10 @@ Public Class SediScolastiche
                " Where idProvincia = " & idProvincia
         sSql = sSql + IIf(idComune > 0, " and idcomune=" & idComune, "")
 
+        Dim conn As New SqlClient.SqlConnection()
         Try
             Dim Conner As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim conn As New SqlClient.SqlConnection() With {.ConnectionString = Conner}
+            conn.ConnectionString = Conner
 
             Try
                 If conn.State = ConnectionState.Closed Then
@@ -339,6 +348,7 @@ Public Class SediScolastiche
             If Not conn.State = ConnectionState.Closed Then conn.Close()
             Return True
         Catch ex As Exception
+            If conn.State <> ConnectionState.Closed Then conn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -359,9 +369,10 @@ Public Class SediScolastiche
         sSql = "delete T  from  SediScolastiche T " & _
                " inner join  " & sNomeTabella & " S on T.codsede=S.codice"
 
+        Dim conn As New SqlClient.SqlConnection()
         Try
             Dim Conner As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim conn As New SqlClient.SqlConnection() With {.ConnectionString = Conner}
+            conn.ConnectionString = Conner
 
             Try
                 If conn.State = ConnectionState.Closed Then
@@ -381,6 +392,7 @@ Public Class SediScolastiche
             Esegui.EseguiScript(sSql, iErr)
             Return True
         Catch ex As Exception
+            If conn.State <> ConnectionState.Closed Then conn.Close()
             iErr = ex.ToString
             Return False
         End Try
