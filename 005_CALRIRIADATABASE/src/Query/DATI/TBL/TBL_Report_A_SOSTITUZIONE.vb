@@ -207,9 +207,10 @@ Namespace Query.DATI.TBL
                 "      ,CodTet  =@CodTet" &
                 "      ,PossessoAgenti  =@PossessoAgenti" &
                 " Where 1=1"
+            Dim cn As New SqlConnection()
             Try
                 Dim StringaConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-                Dim cn As New SqlConnection With {.ConnectionString = StringaConnessione}
+                cn.ConnectionString = StringaConnessione
                 Try
                     If cn.State = ConnectionState.Closed Then cn.Open()
                 Catch
@@ -222,7 +223,9 @@ Namespace Query.DATI.TBL
                 ObjCom.ExecuteNonQuery()
                 If cn.State <> ConnectionState.Closed Then cn.Close()
                 Return True
-            Catch ex As Exception : iErr = ex.ToString : Return False
+            Catch ex As Exception
+                If cn.State <> ConnectionState.Closed Then cn.Close()
+                iErr = ex.ToString : Return False
             End Try
         End Function
         Public Function _InsertNewRow(ByVal iClasse As CALRIRIA.DATABASE.Mapping.DATI.TBL.TBL_Report_A_SOSTITUZIONE, ByRef iErr As String) As Boolean
@@ -249,9 +252,10 @@ Namespace Query.DATI.TBL
                         ",@Tipologia" &
                         ",@CodTet" &
                         ",@PossessoAgenti)"
+            Dim cn As New SqlConnection()
             Try
                 Dim StringaConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-                Dim cn As New SqlConnection With {.ConnectionString = StringaConnessione}
+                cn.ConnectionString = StringaConnessione
                 Try
                     If cn.State = ConnectionState.Closed Then cn.Open()
                 Catch
@@ -264,14 +268,17 @@ Namespace Query.DATI.TBL
                 ObjCom.ExecuteNonQuery()
                 If cn.State <> ConnectionState.Closed Then cn.Close()
                 Return True
-            Catch ex As Exception : iErr = ex.ToString : Return False
+            Catch ex As Exception
+                If cn.State <> ConnectionState.Closed Then cn.Close()
+                iErr = ex.ToString : Return False
             End Try
         End Function
         Public Function _Truncate(ByRef iErr As String) As Boolean
             Dim SQL As String = " Truncate table TBL_Report_A_SOSTITUZIONE "
+            Dim cn As New SqlConnection()
             Try
                 Dim StringaConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-                Dim cn As New SqlConnection With {.ConnectionString = StringaConnessione}
+                cn.ConnectionString = StringaConnessione
                 Try
                     If cn.State = ConnectionState.Closed Then cn.Open()
                 Catch
@@ -283,15 +290,18 @@ Namespace Query.DATI.TBL
                 ObjCom.ExecuteNonQuery()
                 If cn.State <> ConnectionState.Closed Then cn.Close()
                 Return True
-            Catch ex As Exception : iErr = ex.ToString : Return False
+            Catch ex As Exception
+                If cn.State <> ConnectionState.Closed Then cn.Close()
+                iErr = ex.ToString : Return False
             End Try
         End Function
         Public Function _DeleteRowById_IN(ByVal IDIN As String, ByRef iErr As String) As Boolean
             Dim SQL As String = " Delete From TBL_Report_A_SOSTITUZIONE " &
             " Where IdTBL_Report_A_SOSTITUZIONE in ( " & IDIN & ")"
+            Dim cn As New SqlConnection()
             Try
                 Dim StringaConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-                Dim cn As New SqlConnection With {.ConnectionString = StringaConnessione}
+                cn.ConnectionString = StringaConnessione
                 Try
                     If cn.State = ConnectionState.Closed Then cn.Open()
                 Catch
@@ -303,7 +313,9 @@ Namespace Query.DATI.TBL
                 ObjCom.ExecuteNonQuery()
                 If cn.State <> ConnectionState.Closed Then cn.Close()
                 Return True
-            Catch ex As Exception : iErr = ex.ToString : Return False
+            Catch ex As Exception
+                If cn.State <> ConnectionState.Closed Then cn.Close()
+                iErr = ex.ToString : Return False
             End Try
         End Function
         Private Shared Sub AggiungiParametri(ByVal ObjCom As SqlCommand, ByVal iClasse As CALRIRIA.DATABASE.Mapping.DATI.TBL.TBL_Report_A_SOSTITUZIONE)
