@@ -228,9 +228,9 @@ Public Class Libri
                        " Where CodISBN = '" & iClasse.CodISBN.Replace("'", "''").Trim & "'"
 
 
+        Dim Connection As New SqlClient.SqlConnection
         Try
             Dim lStringaDiConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim Connection As New SqlClient.SqlConnection
 
             Connection.ConnectionString = lStringaDiConnessione
 
@@ -252,6 +252,7 @@ Public Class Libri
             Return True
 
         Catch ex As Exception
+            If Connection.State <> ConnectionState.Closed Then Connection.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -353,9 +354,9 @@ Public Class Libri
              "'" & iClasse.CodISBN.Replace("'", "''").Trim & "', " &
              "')"
 
+        Dim Connection As New SqlClient.SqlConnection
         Try
             Dim lStringaDiConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim Connection As New SqlClient.SqlConnection
 
             Connection.ConnectionString = lStringaDiConnessione
 
@@ -377,6 +378,7 @@ Public Class Libri
             Return True
 
         Catch ex As Exception
+            If Connection.State <> ConnectionState.Closed Then Connection.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -389,9 +391,9 @@ Public Class Libri
         lSQLDelete = " Delete From Libri " &
                      " Where CodISBN = '" & Replace(iClasse.CodISBN, "'", "''") & "'"
 
+        Dim Connection As New SqlClient.SqlConnection
         Try
             Dim lStringaDiConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim Connection As New SqlClient.SqlConnection
 
             Connection.ConnectionString = lStringaDiConnessione
 
@@ -413,6 +415,7 @@ Public Class Libri
             Return True
 
         Catch ex As Exception
+            If Connection.State <> ConnectionState.Closed Then Connection.Close()
             iErr = ex.ToString
             Return False
         End Try
