@@ -103,10 +103,10 @@ Public Class ZonaAgenti
 
         Dim iSQL As String = " Delete From ZonaAgenti " & _
             " Where IdSubAgente=" & IdSubAgente
+        Dim iCnDB_ As New SqlClient.SqlConnection
         Try
 
             Dim iStringaConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim iCnDB_ As New SqlClient.SqlConnection
             iCnDB_.ConnectionString = iStringaConnessione
             Try
                 If iCnDB_.State = ConnectionState.Closed Then
@@ -127,6 +127,7 @@ Public Class ZonaAgenti
             End If
             Return True
         Catch ex As Exception
+            If iCnDB_.State <> ConnectionState.Closed Then iCnDB_.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -137,10 +138,10 @@ Public Class ZonaAgenti
         Dim iSQL As String = " Delete From ZonaAgenti " & _
             " Where IdSubAgente=" & IdSubAgente & "" & _
             "   And CodMeccanografico='" & Replace(iCodMeccanografico, "'", "''") & "'"
+        Dim iCnDB_ As New SqlClient.SqlConnection
         Try
 
             Dim iStringaConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim iCnDB_ As New SqlClient.SqlConnection
             iCnDB_.ConnectionString = iStringaConnessione
             Try
                 If iCnDB_.State = ConnectionState.Closed Then
@@ -161,6 +162,7 @@ Public Class ZonaAgenti
             End If
             Return True
         Catch ex As Exception
+            If iCnDB_.State <> ConnectionState.Closed Then iCnDB_.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -227,10 +229,10 @@ Public Class ZonaAgenti
     Public Function _truncate(ByRef iErr As String) As Boolean
         Dim iSQLDeleteAll As String = " truncate  table ZonaAgenti "
 
+        Dim iCnDB_ As New SqlClient.SqlConnection
         Try
 
             Dim iStringaConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim iCnDB_ As New SqlClient.SqlConnection
             iCnDB_.ConnectionString = iStringaConnessione
             Try
                 If iCnDB_.State = ConnectionState.Closed Then
@@ -251,6 +253,7 @@ Public Class ZonaAgenti
             End If
             Return True
         Catch ex As Exception
+            If iCnDB_.State <> ConnectionState.Closed Then iCnDB_.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -262,10 +265,10 @@ Public Class ZonaAgenti
         Dim iSQL As String = "INSERT INTO dbObtaFen_2023.dbo.ZonaAgenti " & vbCrLf & _
             " SELECT * FROM dbObtaFen_2022.dbo.ZonaAgenti"
 
+        Dim iCnDB_ As New SqlClient.SqlConnection
         Try
 
             Dim iStringaConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim iCnDB_ As New SqlClient.SqlConnection
             iCnDB_.ConnectionString = iStringaConnessione
             Try
                 If iCnDB_.State = ConnectionState.Closed Then
@@ -286,6 +289,7 @@ Public Class ZonaAgenti
             End If
             Return True
         Catch ex As Exception
+            If iCnDB_.State <> ConnectionState.Closed Then iCnDB_.Close()
             Err = ex.ToString
             Return False
         End Try
