@@ -48,9 +48,9 @@ Public Class ZonaAgenti_AnnoNuovo
         Dim sStringaSql As String
         sStringaSql = " Delete From ZonaAgenti_AnnoNuovo " &
           " Where IdSubAgente=" & IdSubAgente
+        Dim cn As New System.Data.SqlClient.SqlConnection
         Try
             Dim sDatasource As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim cn As New System.Data.SqlClient.SqlConnection
             cn.ConnectionString = sDatasource
             Try
                 If cn.State = ConnectionState.Closed Then cn.Open()
@@ -65,6 +65,7 @@ Public Class ZonaAgenti_AnnoNuovo
             If cn.State <> ConnectionState.Closed Then cn.Close()
             Return True
         Catch sqlError As Exception
+            If cn.State <> ConnectionState.Closed Then cn.Close()
             iErr = sqlError.ToString
             Return False
         End Try
@@ -73,9 +74,9 @@ Public Class ZonaAgenti_AnnoNuovo
     Function _TruncateAll(ByRef iErr As String) As Boolean
         Dim sStringaSql As String
         sStringaSql = " Truncate Table ZonaAgenti_AnnoNuovo "
+        Dim cn As New System.Data.SqlClient.SqlConnection
         Try
             Dim sDatasource As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim cn As New System.Data.SqlClient.SqlConnection
             cn.ConnectionString = sDatasource
             Try
                 If cn.State = ConnectionState.Closed Then cn.Open()
@@ -90,6 +91,7 @@ Public Class ZonaAgenti_AnnoNuovo
             If cn.State <> ConnectionState.Closed Then cn.Close()
             Return True
         Catch sqlError As Exception
+            If cn.State <> ConnectionState.Closed Then cn.Close()
             iErr = sqlError.ToString
             Return False
         End Try
