@@ -64,10 +64,10 @@ Public Class ZonaAgenti_temp
 
         Dim iSQL As String = " Delete From TBL_ZonaAgenti_temp " & _
             " Where IdSubAgente=" & IdSubAgente
+        Dim iCnDB_ As New SqlClient.SqlConnection
         Try
 
             Dim iStringaConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim iCnDB_ As New SqlClient.SqlConnection
             iCnDB_.ConnectionString = iStringaConnessione
             Try
                 If iCnDB_.State = ConnectionState.Closed Then
@@ -88,6 +88,7 @@ Public Class ZonaAgenti_temp
             End If
             Return True
         Catch ex As Exception
+            If iCnDB_.State <> ConnectionState.Closed Then iCnDB_.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -98,10 +99,10 @@ Public Class ZonaAgenti_temp
         Dim iSQL As String = " Delete From TBL_ZonaAgenti_temp " & _
             " Where IdSubAgente=" & IdSubAgente & "" & _
             "   And CodMeccanografico='" & Replace(iCodMeccanografico, "'", "''") & "'"
+        Dim iCnDB_ As New SqlClient.SqlConnection
         Try
 
             Dim iStringaConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim iCnDB_ As New SqlClient.SqlConnection
             iCnDB_.ConnectionString = iStringaConnessione
             Try
                 If iCnDB_.State = ConnectionState.Closed Then
@@ -122,6 +123,7 @@ Public Class ZonaAgenti_temp
             End If
             Return True
         Catch ex As Exception
+            If iCnDB_.State <> ConnectionState.Closed Then iCnDB_.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -131,10 +133,10 @@ Public Class ZonaAgenti_temp
     Public Function _truncate(ByRef iErr As String) As Boolean
         Dim iSQLDeleteAll As String = " truncate  table TBL_ZonaAgenti_temp "
 
+        Dim iCnDB_ As New SqlClient.SqlConnection
         Try
 
             Dim iStringaConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
-            Dim iCnDB_ As New SqlClient.SqlConnection
             iCnDB_.ConnectionString = iStringaConnessione
             Try
                 If iCnDB_.State = ConnectionState.Closed Then
@@ -155,6 +157,7 @@ Public Class ZonaAgenti_temp
             End If
             Return True
         Catch ex As Exception
+            If iCnDB_.State <> ConnectionState.Closed Then iCnDB_.Close()
             iErr = ex.ToString
             Return False
         End Try
