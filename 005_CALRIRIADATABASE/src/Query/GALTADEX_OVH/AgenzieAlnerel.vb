@@ -99,9 +99,9 @@ Public Class AgenzieAlnerel
         End If
 
         Query &= "  WHERE IdAgenziaAlnerel=" & iClasse.IdAgenziaAlnerel
+        Dim SQLcn As New SqlConnection
         Try
             Dim myStringConnection As String = Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-            Dim SQLcn As New SqlConnection
             SQLcn.ConnectionString = myStringConnection
             Try
                 If SQLcn.State = ConnectionState.Closed Then
@@ -122,6 +122,7 @@ Public Class AgenzieAlnerel
             End If
             Return True
         Catch ex As Exception
+            If SQLcn.State <> ConnectionState.Closed Then SQLcn.Close()
             ' Other failures return the full exception text, including the stack trace, not just
             ' the message as the getters do.
             iErr = ex.ToString
