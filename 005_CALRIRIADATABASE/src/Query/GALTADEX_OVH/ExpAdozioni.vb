@@ -36,9 +36,9 @@ Public Class ExpAdozioni
         Query = " update  ExpAdozioni    " &
                 " Set Esportato=1  " &
                 " Where idClient=" & idAgenzia
+        Dim SQLcn As New SqlConnection
         Try
             Dim myStringConnection As String = Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-            Dim SQLcn As New SqlConnection
             SQLcn.ConnectionString = myStringConnection
             Try
                 If SQLcn.State = ConnectionState.Closed Then
@@ -58,6 +58,7 @@ Public Class ExpAdozioni
             End If
             Return True
         Catch ex As Exception
+            If SQLcn.State <> ConnectionState.Closed Then SQLcn.Close()
             iErr = ex.ToString
             Return False
         End Try
