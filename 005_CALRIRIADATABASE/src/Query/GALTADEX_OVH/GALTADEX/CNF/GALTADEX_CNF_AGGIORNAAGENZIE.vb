@@ -125,9 +125,9 @@ Namespace Query.GALTADEX_OVH.GALTADEX.CNF
         Public Function _UPDATERowByIdAGENZIA_Mandati(ByVal idAgenzia As Integer, ByVal iAnnoSociale As Integer, iFlagTest As Boolean, ByVal IFlagScaricato As Boolean, ByRef iErr As String) As Boolean
             Dim strsql As String = " update  GALTADEX_CNF_AGGIORNAAGENZIE    " &
                                      " Set AggiornaMandati= " & IIf(IFlagScaricato, 0, 1) & "  Where idAgenziaAlnerel=" & idAgenzia
+            Dim ClsSQLConnection As New SqlClient.SqlConnection
             Try
                 Dim strConnessione As String = Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-                Dim ClsSQLConnection As New SqlClient.SqlConnection
                 ClsSQLConnection.ConnectionString = strConnessione
                 Try
                     If ClsSQLConnection.State = ConnectionState.Closed Then
@@ -146,6 +146,7 @@ Namespace Query.GALTADEX_OVH.GALTADEX.CNF
                 End If
                 Return True
             Catch ex As Exception
+                If ClsSQLConnection.State <> ConnectionState.Closed Then ClsSQLConnection.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -153,9 +154,9 @@ Namespace Query.GALTADEX_OVH.GALTADEX.CNF
         Public Function _UPDATERowByIdAGENZIA_Sediscolastiche(ByVal idAgenzia As Integer, ByVal iAnnoSociale As Integer, iFlagTest As Boolean, ByVal IFlagScaricato As Boolean, ByRef iErr As String) As Boolean
             Dim strsql As String = " update  GALTADEX_CNF_AGGIORNAAGENZIE    " &
                                      " Set AggiornaSediScolastiche= " & IIf(IFlagScaricato, 0, 1) & "  Where idAgenziaAlnerel=" & idAgenzia
+            Dim ClsSQLConnection As New SqlClient.SqlConnection
             Try
                 Dim strConnessione As String = Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-                Dim ClsSQLConnection As New SqlClient.SqlConnection
                 ClsSQLConnection.ConnectionString = strConnessione
                 Try
                     If ClsSQLConnection.State = ConnectionState.Closed Then
@@ -174,6 +175,7 @@ Namespace Query.GALTADEX_OVH.GALTADEX.CNF
                 End If
                 Return True
             Catch ex As Exception
+                If ClsSQLConnection.State <> ConnectionState.Closed Then ClsSQLConnection.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -181,9 +183,9 @@ Namespace Query.GALTADEX_OVH.GALTADEX.CNF
         Public Function _UPDATERowByIdAgenzia_Docenti(ByVal idAgenzia As Integer, ByVal iAnnoSociale As Integer, iFlagTest As Boolean, ByVal IFlagScaricato As Boolean, ByRef iErr As String) As Boolean
             Dim strsql As String = " update  GALTADEX_CNF_AGGIORNAAGENZIE    " &
                                      " Set AggiornaDocenti= " & IIf(IFlagScaricato, 0, 1) & "  Where idAgenziaAlnerel=" & idAgenzia
+            Dim ClsSQLConnection As New SqlClient.SqlConnection
             Try
                 Dim strConnessione As String = Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-                Dim ClsSQLConnection As New SqlClient.SqlConnection
                 ClsSQLConnection.ConnectionString = strConnessione
                 Try
                     If ClsSQLConnection.State = ConnectionState.Closed Then
@@ -202,6 +204,7 @@ Namespace Query.GALTADEX_OVH.GALTADEX.CNF
                 End If
                 Return True
             Catch ex As Exception
+                If ClsSQLConnection.State <> ConnectionState.Closed Then ClsSQLConnection.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -209,9 +212,9 @@ Namespace Query.GALTADEX_OVH.GALTADEX.CNF
         Public Function _UPDATERowByIdAgenzia_MaterieMinisteriali(ByVal idAgenzia As Integer, ByVal iAnnoSociale As Integer, iFlagTest As Boolean, ByVal IFlagScaricato As Boolean, ByRef iErr As String) As Boolean
             Dim strsql As String = " update  GALTADEX_CNF_AGGIORNAAGENZIE    " &
                                      " Set aggiornamaterieministeriali= " & IIf(IFlagScaricato, 0, 1) & "  Where idAgenziaAlnerel=" & idAgenzia
+            Dim ClsSQLConnection As New SqlClient.SqlConnection
             Try
                 Dim strConnessione As String = Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-                Dim ClsSQLConnection As New SqlClient.SqlConnection
                 ClsSQLConnection.ConnectionString = strConnessione
                 Try
                     If ClsSQLConnection.State = ConnectionState.Closed Then
@@ -230,6 +233,7 @@ Namespace Query.GALTADEX_OVH.GALTADEX.CNF
                 End If
                 Return True
             Catch ex As Exception
+                If ClsSQLConnection.State <> ConnectionState.Closed Then ClsSQLConnection.Close()
                 iErr = ex.ToString
                 Return False
             End Try
