@@ -79,6 +79,7 @@ Public Class AnagraficaSubAgenti
             If conn.State <> ConnectionState.Closed Then conn.Close()
             Return True
         Catch ex As Exception
+            If conn IsNot Nothing AndAlso conn.State <> ConnectionState.Closed Then conn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -105,6 +106,7 @@ Public Class AnagraficaSubAgenti
             If conn.State <> ConnectionState.Closed Then conn.Close()
             Return True
         Catch ex As Exception
+            If conn IsNot Nothing AndAlso conn.State <> ConnectionState.Closed Then conn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -130,6 +132,7 @@ Public Class AnagraficaSubAgenti
             If conn.State <> ConnectionState.Closed Then conn.Close()
             Return True
         Catch ex As Exception
+            If conn IsNot Nothing AndAlso conn.State <> ConnectionState.Closed Then conn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -189,6 +192,7 @@ Public Class Parametri_Provvigioni
             If conn.State <> ConnectionState.Closed Then conn.Close()
             Return True
         Catch ex As Exception
+            If conn IsNot Nothing AndAlso conn.State <> ConnectionState.Closed Then conn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -214,6 +218,7 @@ Public Class Parametri_Provvigioni
             If conn.State <> ConnectionState.Closed Then conn.Close()
             Return True
         Catch ex As Exception
+            If conn IsNot Nothing AndAlso conn.State <> ConnectionState.Closed Then conn.Close()
             iErr = ex.ToString
             Return False
         End Try
