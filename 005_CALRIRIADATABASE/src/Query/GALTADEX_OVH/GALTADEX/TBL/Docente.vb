@@ -139,9 +139,9 @@ SELECT DISTINCT  [Codice],[Titolo],[Nome],[Cognome],[Denominazione],[Sesso],[Dat
         " Where Codice ='" & iClasse.Codice.Trim.Replace("'", "''") & "'"
 
 
+        Dim myConnessione As New SqlConnection
         Try
             Dim _StrConnessione As String = Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-            Dim myConnessione As New SqlConnection
 
             myConnessione.ConnectionString = _StrConnessione
             Try
@@ -167,6 +167,7 @@ SELECT DISTINCT  [Codice],[Titolo],[Nome],[Cognome],[Denominazione],[Sesso],[Dat
             Return True
 
         Catch ex As Exception
+            If myConnessione.State <> ConnectionState.Closed Then myConnessione.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -197,9 +198,9 @@ SELECT DISTINCT  [Codice],[Titolo],[Nome],[Cognome],[Denominazione],[Sesso],[Dat
         ",'" & iClasse.TipoTelefono2.ToUpper.Trim.Replace("'", "''") & "','" & iClasse.Email.ToUpper.Trim.Replace("'", "''") & "','" & iClasse.GiornoLibero.ToUpper.Trim.Replace("'", "''") & "','" & iClasse.Note.ToUpper.Trim.Replace("'", "''") & "'," & IIf(iClasse.ISNote, 1, 0) & "," & IIf(iClasse.xAlnerel, 1, 0) & "," & iClasse.IdUtente & ",'" & iClasse.Utente.ToUpper.Trim.Replace("'", "''") & "')"
 
 
+        Dim myConnessione As New SqlConnection
         Try
             Dim _StrConnessione As String = Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-            Dim myConnessione As New SqlConnection
 
             myConnessione.ConnectionString = _StrConnessione
             Try
@@ -225,6 +226,7 @@ SELECT DISTINCT  [Codice],[Titolo],[Nome],[Cognome],[Denominazione],[Sesso],[Dat
             Return True
 
         Catch ex As Exception
+            If myConnessione.State <> ConnectionState.Closed Then myConnessione.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -236,9 +238,9 @@ SELECT DISTINCT  [Codice],[Titolo],[Nome],[Cognome],[Denominazione],[Sesso],[Dat
 
         Dim _StrSql As String = $" Delete From GALTADEX_TBL_DOCENTE  Where codice= '{iClasse.Codice.Trim.Replace("'", "''")}'"
 
+        Dim myConnessione As New SqlConnection
         Try
             Dim _StrConnessione As String = Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-            Dim myConnessione As New SqlConnection
 
             myConnessione.ConnectionString = _StrConnessione
             Try
@@ -264,6 +266,7 @@ SELECT DISTINCT  [Codice],[Titolo],[Nome],[Cognome],[Denominazione],[Sesso],[Dat
             Return True
 
         Catch ex As Exception
+            If myConnessione.State <> ConnectionState.Closed Then myConnessione.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -274,9 +277,9 @@ SELECT DISTINCT  [Codice],[Titolo],[Nome],[Cognome],[Denominazione],[Sesso],[Dat
 
         Dim _StrSql As String = $" Delete From GALTADEX_TBL_DOCENTE  Where Codice in ( {IDIN})"
 
+        Dim myConnessione As New SqlConnection
         Try
             Dim _StrConnessione As String = Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-            Dim myConnessione As New SqlConnection
 
             myConnessione.ConnectionString = _StrConnessione
             Try
@@ -302,6 +305,7 @@ SELECT DISTINCT  [Codice],[Titolo],[Nome],[Cognome],[Denominazione],[Sesso],[Dat
             Return True
 
         Catch ex As Exception
+            If myConnessione.State <> ConnectionState.Closed Then myConnessione.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -313,9 +317,9 @@ SELECT DISTINCT  [Codice],[Titolo],[Nome],[Cognome],[Denominazione],[Sesso],[Dat
 
         Dim _StrSql As String = $" Delete From GALTADEX_TBL_DOCENTE  Where codfis ='{iCodiceFiscale.Trim.Replace("'", "''")}'"
 
+        Dim myConnessione As New SqlConnection
         Try
             Dim _StrConnessione As String = Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-            Dim myConnessione As New SqlConnection
 
             myConnessione.ConnectionString = _StrConnessione
             Try
@@ -341,6 +345,7 @@ SELECT DISTINCT  [Codice],[Titolo],[Nome],[Cognome],[Denominazione],[Sesso],[Dat
             Return True
 
         Catch ex As Exception
+            If myConnessione.State <> ConnectionState.Closed Then myConnessione.Close()
             iErr = ex.ToString
             Return False
         End Try
