@@ -165,9 +165,9 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                              & "        ,Utente  ='" & iClasse.Utente.ToUpper.Trim.Replace("'", "''") & "'" _
                              & "        ,DataMod=getdate()" _
                             & " Where id =" & iClasse.Id
+            Dim SQLConnection As New SqlClient.SqlConnection
             Try
                 Dim SQLString As String = Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-                Dim SQLConnection As New SqlClient.SqlConnection
                 SQLConnection.ConnectionString = SQLString
 
                 Try
@@ -190,6 +190,7 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                 Return True
 
             Catch ex As Exception
+                If SQLConnection.State <> ConnectionState.Closed Then SQLConnection.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -219,9 +220,9 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                             & "," & iClasse.IdUtente _
                             & ",'" & iClasse.Utente.ToUpper.Trim.Replace("'", "''") _
                    & "')"
+            Dim SQLConnection As New SqlClient.SqlConnection
             Try
                 Dim SQLString As String = Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-                Dim SQLConnection As New SqlClient.SqlConnection
                 SQLConnection.ConnectionString = SQLString
 
                 Try
@@ -244,6 +245,7 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                 Return True
 
             Catch ex As Exception
+                If SQLConnection.State <> ConnectionState.Closed Then SQLConnection.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -253,9 +255,9 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
         Public Function _DeleteRowByCodiceIn(ByVal iCodiceIn As String, ByVal iAnnoSociale As Integer, ByVal iFlagTest As Boolean, ByRef iErr As String) As Boolean
             Dim strSQL As String = " Delete From GALTADEX_TBL_DOCENTEMAPPA " _
                             + " Where CODICE_DOCENTI in (" & iCodiceIn & ")"
+            Dim SQLConnection As New SqlClient.SqlConnection
             Try
                 Dim SQLString As String = Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-                Dim SQLConnection As New SqlClient.SqlConnection
                 SQLConnection.ConnectionString = SQLString
 
                 Try
@@ -278,6 +280,7 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                 Return True
 
             Catch ex As Exception
+                If SQLConnection.State <> ConnectionState.Closed Then SQLConnection.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -285,9 +288,9 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
         Public Function _DeleteRowById(ByVal iClasse As TBL_DOCENTEMAPPA, ByVal iAnnoSociale As Integer, ByVal iFlagTest As Boolean, ByRef iErr As String) As Boolean
             Dim strSQL As String = " Delete From GALTADEX_TBL_DOCENTEMAPPA " _
                             + " Where ID = " & iClasse.Id
+            Dim SQLConnection As New SqlClient.SqlConnection
             Try
                 Dim SQLString As String = Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-                Dim SQLConnection As New SqlClient.SqlConnection
                 SQLConnection.ConnectionString = SQLString
 
                 Try
@@ -310,6 +313,7 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                 Return True
 
             Catch ex As Exception
+                If SQLConnection.State <> ConnectionState.Closed Then SQLConnection.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -317,9 +321,9 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
         Public Function _DeleteRowById_IN(ByVal IDIN As String, ByVal iAnnoSociale As Integer, ByVal iFlagTest As Boolean, ByRef iErr As String) As Boolean
             Dim strSQL As String = " Delete From GALTADEX_TBL_DOCENTEMAPPA " _
                             + " Where ID in ( " & IDIN & ")"
+            Dim SQLConnection As New SqlClient.SqlConnection
             Try
                 Dim SQLString As String = Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-                Dim SQLConnection As New SqlClient.SqlConnection
                 SQLConnection.ConnectionString = SQLString
 
                 Try
@@ -342,6 +346,7 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                 Return True
 
             Catch ex As Exception
+                If SQLConnection.State <> ConnectionState.Closed Then SQLConnection.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -352,9 +357,9 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
             If iCodScuola.Trim.Length > 0 Then
                 strSQL += "  And CodSede_Scuole='" & iCodScuola.Trim.Replace("'", "''") & "'"
             End If
+            Dim SQLConnection As New SqlClient.SqlConnection
             Try
                 Dim SQLString As String = Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-                Dim SQLConnection As New SqlClient.SqlConnection
                 SQLConnection.ConnectionString = SQLString
 
                 Try
@@ -377,6 +382,7 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                 Return True
 
             Catch ex As Exception
+                If SQLConnection.State <> ConnectionState.Closed Then SQLConnection.Close()
                 iErr = ex.ToString
                 Return False
             End Try
