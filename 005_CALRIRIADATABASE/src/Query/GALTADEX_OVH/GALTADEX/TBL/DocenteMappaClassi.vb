@@ -117,10 +117,10 @@ Public Class DocenteMappaClassi
         "        ,CodSede_Scuole  ='" & iClasse.CodSede_Scuole.ToUpper.Trim.Replace("'", "''") & "'" & _
       " Where id =" & iClasse.Id
 
+        Dim objConn As New System.Data.SqlClient.SqlConnection
         Try
             Dim StrConn As String
             StrConn = Query.Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-            Dim objConn As New System.Data.SqlClient.SqlConnection
             objConn.ConnectionString = StrConn
             Try
                 If objConn.State = ConnectionState.Closed Then objConn.Open()
@@ -139,6 +139,7 @@ Public Class DocenteMappaClassi
             Return True
 
         Catch ex As Exception
+            If objConn.State <> ConnectionState.Closed Then objConn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -159,10 +160,10 @@ Public Class DocenteMappaClassi
                              " VALUES ('" & iClasse.Codice_Docenti.Trim.Replace("'", "''") & "','" & iClasse.codfis_docenti.ToUpper.Trim.Replace("'", "''") & "'," & iClasse.Classe & ",'" & iClasse.Sezione.ToUpper.Trim.Replace("'", "''") & "','" & iClasse.TipoIstituto_Scuole.ToUpper.Trim.Replace("'", "''") & "','" & _
                              iClasse.CodiceSperim_Mappa.ToUpper.Trim.Replace("'", "''") & "','" & iClasse.CodiceSpecializ_Mappa.ToUpper.Trim.Replace("'", "''") & "','" & iClasse.Cod_Materie.ToUpper.Trim.Replace("'", "''") & "','" & iClasse.Disciplina.ToUpper.Trim.Replace("'", "''") & "'," & iClasse.IdUtente & ",'" & iClasse.Utente.ToUpper.Trim.Replace("'", "''") & "','" & iClasse.CodSede_Scuole.ToUpper.Trim.Replace("'", "''") & "')"
 
+        Dim objConn As New System.Data.SqlClient.SqlConnection
         Try
             Dim StrConn As String
             StrConn = Query.Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-            Dim objConn As New System.Data.SqlClient.SqlConnection
             objConn.ConnectionString = StrConn
             Try
                 If objConn.State = ConnectionState.Closed Then objConn.Open()
@@ -181,6 +182,7 @@ Public Class DocenteMappaClassi
             Return True
 
         Catch ex As Exception
+            If objConn.State <> ConnectionState.Closed Then objConn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -195,10 +197,10 @@ Public Class DocenteMappaClassi
         Dim _sql As String = " Delete From GALTADEX_TBL_DOCENTEMAPPACLASSI " & _
                              " Where ID = " & iClasse.Id
 
+        Dim objConn As New System.Data.SqlClient.SqlConnection
         Try
             Dim StrConn As String
             StrConn = Query.Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-            Dim objConn As New System.Data.SqlClient.SqlConnection
             objConn.ConnectionString = StrConn
             Try
                 If objConn.State = ConnectionState.Closed Then objConn.Open()
@@ -217,6 +219,7 @@ Public Class DocenteMappaClassi
             Return True
 
         Catch ex As Exception
+            If objConn.State <> ConnectionState.Closed Then objConn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -232,10 +235,10 @@ Public Class DocenteMappaClassi
         Dim _sql As String = " Delete From GALTADEX_TBL_DOCENTEMAPPACLASSI " & _
                              " Where ID in ( " & IDIN & ")"
 
+        Dim objConn As New System.Data.SqlClient.SqlConnection
         Try
             Dim StrConn As String
             StrConn = Query.Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-            Dim objConn As New System.Data.SqlClient.SqlConnection
             objConn.ConnectionString = StrConn
             Try
                 If objConn.State = ConnectionState.Closed Then objConn.Open()
@@ -254,6 +257,7 @@ Public Class DocenteMappaClassi
             Return True
 
         Catch ex As Exception
+            If objConn.State <> ConnectionState.Closed Then objConn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -270,10 +274,10 @@ Public Class DocenteMappaClassi
         Dim _sql As String = " Delete From GALTADEX_TBL_DOCENTEMAPPACLASSI " & _
                              " Where Codice_Docenti = '" & iCodiceDocenti.Trim.Replace("'", "''") & "'"
 
+        Dim objConn As New System.Data.SqlClient.SqlConnection
         Try
             Dim StrConn As String
             StrConn = Query.Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-            Dim objConn As New System.Data.SqlClient.SqlConnection
             objConn.ConnectionString = StrConn
             Try
                 If objConn.State = ConnectionState.Closed Then objConn.Open()
@@ -292,6 +296,7 @@ Public Class DocenteMappaClassi
             Return True
 
         Catch ex As Exception
+            If objConn.State <> ConnectionState.Closed Then objConn.Close()
             iErr = ex.ToString
             Return False
         End Try
@@ -308,10 +313,10 @@ Public Class DocenteMappaClassi
                              " Where codfis_docenti = '" & iCodiceFiscale.Trim.Replace("'", "''") & "' " & _
                              "  and CodSede_Scuole='" & Replace(iCodScuola, "'", "''") & "'"
 
+        Dim objConn As New System.Data.SqlClient.SqlConnection
         Try
             Dim StrConn As String
             StrConn = Query.Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-            Dim objConn As New System.Data.SqlClient.SqlConnection
             objConn.ConnectionString = StrConn
             Try
                 If objConn.State = ConnectionState.Closed Then objConn.Open()
@@ -330,6 +335,7 @@ Public Class DocenteMappaClassi
             Return True
 
         Catch ex As Exception
+            If objConn.State <> ConnectionState.Closed Then objConn.Close()
             iErr = ex.ToString
             Return False
         End Try
