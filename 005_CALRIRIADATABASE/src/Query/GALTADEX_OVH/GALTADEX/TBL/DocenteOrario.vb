@@ -88,9 +88,9 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                    "        ,CodFis   ='" + iClasse.CodFis.ToUpper.Trim.Replace("'", "''") + "'" & _
                    " Where id =" & iClasse.Id
 
+            Dim aConnessione As New SqlConnection
             Try
                 Dim aStringaConn As String = CALRIRIA.DATABASE.Query.Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-                Dim aConnessione As New SqlConnection
                 aConnessione.ConnectionString = aStringaConn
                 Try
                     If aConnessione.State = ConnectionState.Closed Then
@@ -112,6 +112,7 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                 Return True
 
             Catch ex As Exception
+                If aConnessione.State <> ConnectionState.Closed Then aConnessione.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -131,9 +132,9 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                    "        ,CodFis   ='" + iClasse.CodFis.ToUpper.Trim.Replace("'", "''") + "'" & _
                    " Where  CodFis ='" + iClasse.CodFis.Trim.Replace("'", "''") + "'"
 
+            Dim aConnessione As New SqlConnection
             Try
                 Dim aStringaConn As String = CALRIRIA.DATABASE.Query.Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-                Dim aConnessione As New SqlConnection
                 aConnessione.ConnectionString = aStringaConn
                 Try
                     If aConnessione.State = ConnectionState.Closed Then
@@ -155,6 +156,7 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                 Return True
 
             Catch ex As Exception
+                If aConnessione.State <> ConnectionState.Closed Then aConnessione.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -173,9 +175,9 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                                                                  ",'" + iClasse.CodFis.ToUpper.Trim.Replace("'", "''") + "'" & _
                                                                 ")"
 
+            Dim aConnessione As New SqlConnection
             Try
                 Dim aStringaConn As String = CALRIRIA.DATABASE.Query.Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-                Dim aConnessione As New SqlConnection
                 aConnessione.ConnectionString = aStringaConn
                 Try
                     If aConnessione.State = ConnectionState.Closed Then
@@ -197,6 +199,7 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                 Return True
 
             Catch ex As Exception
+                If aConnessione.State <> ConnectionState.Closed Then aConnessione.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -206,9 +209,9 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
             sSQL = " Delete From GALTADEX_Tbl_DocenteOrari " & _
                    " Where ID = " & iClasse.Id
 
+            Dim aConnessione As New SqlConnection
             Try
                 Dim aStringaConn As String = CALRIRIA.DATABASE.Query.Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-                Dim aConnessione As New SqlConnection
                 aConnessione.ConnectionString = aStringaConn
                 Try
                     If aConnessione.State = ConnectionState.Closed Then
@@ -230,6 +233,7 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                 Return True
 
             Catch ex As Exception
+                If aConnessione.State <> ConnectionState.Closed Then aConnessione.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -239,9 +243,9 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
             sSQL = " Delete From GALTADEX_Tbl_DocenteOrari " & _
                    " Where ID in ( " & IDIN & ")"
 
+            Dim aConnessione As New SqlConnection
             Try
                 Dim aStringaConn As String = CALRIRIA.DATABASE.Query.Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-                Dim aConnessione As New SqlConnection
                 aConnessione.ConnectionString = aStringaConn
                 Try
                     If aConnessione.State = ConnectionState.Closed Then
@@ -263,6 +267,7 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                 Return True
 
             Catch ex As Exception
+                If aConnessione.State <> ConnectionState.Closed Then aConnessione.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -271,9 +276,9 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
             Dim sSQL As String
             sSQL = " Delete From GALTADEX_Tbl_DocenteOrari " & _
                    " Where CodFis='" & iCodFis.Trim.Replace("'", "''") & "'"
+            Dim aConnessione As New SqlConnection
             Try
                 Dim aStringaConn As String = CALRIRIA.DATABASE.Query.Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-                Dim aConnessione As New SqlConnection
                 aConnessione.ConnectionString = aStringaConn
                 Try
                     If aConnessione.State = ConnectionState.Closed Then
@@ -295,6 +300,7 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                 Return True
 
             Catch ex As Exception
+                If aConnessione.State <> ConnectionState.Closed Then aConnessione.Close()
                 iErr = ex.ToString
                 Return False
             End Try
