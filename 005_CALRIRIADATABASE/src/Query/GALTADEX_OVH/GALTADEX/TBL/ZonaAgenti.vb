@@ -67,9 +67,9 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                                                                  ",'" + iClasse.CodFis.ToUpper.Trim.Replace("'", "''") + "'" & _
                                                                 ")"
 
+            Dim aConnessione As New SqlConnection
             Try
                 Dim aStringaConn As String = CALRIRIA.DATABASE.Query.Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-                Dim aConnessione As New SqlConnection
                 aConnessione.ConnectionString = aStringaConn
                 Try
                     If aConnessione.State = ConnectionState.Closed Then
@@ -91,6 +91,7 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                 Return True
 
             Catch ex As Exception
+                If aConnessione.State <> ConnectionState.Closed Then aConnessione.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -102,9 +103,9 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                    "   And IdSubAgente  = " & iClasse.IdSubAgente
 
 
+            Dim aConnessione As New SqlConnection
             Try
                 Dim aStringaConn As String = CALRIRIA.DATABASE.Query.Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-                Dim aConnessione As New SqlConnection
                 aConnessione.ConnectionString = aStringaConn
                 Try
                     If aConnessione.State = ConnectionState.Closed Then
@@ -126,6 +127,7 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                 Return True
 
             Catch ex As Exception
+                If aConnessione.State <> ConnectionState.Closed Then aConnessione.Close()
                 iErr = ex.ToString
                 Return False
             End Try
@@ -134,9 +136,9 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
             Dim sSQL As String
             sSQL = " Delete From GALTADEX_Tbl_ZonaAgenti " & _
                    " Where Idagenzia = " & iClasse.Idagenzia
+            Dim aConnessione As New SqlConnection
             Try
                 Dim aStringaConn As String = CALRIRIA.DATABASE.Query.Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-                Dim aConnessione As New SqlConnection
                 aConnessione.ConnectionString = aStringaConn
                 Try
                     If aConnessione.State = ConnectionState.Closed Then
@@ -158,6 +160,7 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                 Return True
 
             Catch ex As Exception
+                If aConnessione.State <> ConnectionState.Closed Then aConnessione.Close()
                 iErr = ex.ToString
                 Return False
             End Try
