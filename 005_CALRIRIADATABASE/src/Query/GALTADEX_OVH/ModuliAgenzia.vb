@@ -31,9 +31,9 @@ Public Class ModuliAgenzia
         Dim SQL As String = "DELETE   " & _
                             " FROM AgenzieProvince " & _
                             " WHERE IDAGENZIA=" & IdAgenziaAlnerel
+        Dim SQLcn As New SqlConnection
         Try
             Dim myStringConnection As String = Application.Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iflagtest, iErr)
-            Dim SQLcn As New SqlConnection
             SQLcn.ConnectionString = myStringConnection
             Try
                 If SQLcn.State = ConnectionState.Closed Then
@@ -52,6 +52,7 @@ Public Class ModuliAgenzia
             End If
             Return True
         Catch ex As Exception
+            If SQLcn.State <> ConnectionState.Closed Then SQLcn.Close()
             iErr = ex.ToString
             Return False
         End Try
