@@ -130,11 +130,11 @@ Public Class SediScolastiche
             & "            ,xUpdate=getdate()" _
             & "  WHERE CODSEDE='" & Replace(CStr(iClasse.CodSede), "'", "''") & "'"
 
+        Dim mConn As New SqlConnection
         Try
 
             ' The connection string depends on the social year and the test flag.
             Dim mstrConn = Dbbind.GetStringaConnessioneOVH(iAnnoSociale, iFlagTest, iErr)
-            Dim mConn As New SqlConnection
             mConn.ConnectionString = mstrConn
             Try
                 If mConn.State = ConnectionState.Closed Then mConn.Open()
@@ -151,6 +151,7 @@ Public Class SediScolastiche
             If mConn.State <> ConnectionState.Closed Then mConn.Close()
             Return True
         Catch ex As Exception
+            If mConn.State <> ConnectionState.Closed Then mConn.Close()
             ' Later failures store the full exception text with its stack trace, not only the
             ' message as the read methods do.
             iErr = ex.ToString
