@@ -49,7 +49,7 @@ Namespace Query.DATI.TBL
                   "        inner join Province   on scuole.IdProvincia=Province.IDProvincia " & vbCrLf &
                   "        INNER JOIN agenzieProvince On scuole.IdProvincia=agenzieProvince.IdProvincia " & vbCrLf &
                   " WHERE  agenzieProvince.coded=EDITORi.CODED"
-            SQL += IIf(iClasse.CodScuola.Trim.Length > 0, " AND CODSCUOLA='" & iClasse.CodScuola.Trim.Replace("'", "''") & "'", "")
+            SQL += IIf(iClasse.CodScuola.Trim.Length > 0, " AND TBL_Report_A_SOSTITUZIONE.CODSCUOLA='" & iClasse.CodScuola.Trim.Replace("'", "''") & "'", "")
             If iSubQuery.Trim.Length > 0 Then
                 If iSubQuery.ToUpper.Trim.Contains("AND") = False Then iSubQuery = " AND " & iSubQuery
                 SQL = SQL & iSubQuery
@@ -91,7 +91,7 @@ Namespace Query.DATI.TBL
             End If
             SQL = SQL & "          LEFT JOIN AnagraficaSubAgente ON AnagraficaSubAgente.Id=zonaAgenti.idsubagente" & vbCrLf &
                         " WHERE  1=1"
-            SQL += IIf(iClasse.CodScuola.Trim.Length > 0, " AND CODSCUOLA='" & iClasse.CodScuola.Trim.Replace("'", "''") & "'", "")
+            SQL += IIf(iClasse.CodScuola.Trim.Length > 0, " AND TBL_Report_A_SOSTITUZIONE.CODSCUOLA='" & iClasse.CodScuola.Trim.Replace("'", "''") & "'", "")
             If iSubQuery.Trim.Length > 0 Then
                 If iSubQuery.ToUpper.Trim.Contains("AND") = False Then iSubQuery = " AND " & iSubQuery
                 SQL = SQL & iSubQuery
