@@ -1,0 +1,119 @@
+Imports CALRIRIA.DATABASE
+Imports CALRIRIA.DATABASE.Mapping.DATI.TBL
+
+Public Class AgenzieAdozioniTests
+
+    Private Shared Sub Esegui(ByVal iSql As String)
+        Dim err As String = ""
+        Assert.True(New Query.Application.EseguiComando().EseguiScript(iSql, err), err)
+    End Sub
+
+    ''' <summary>Two schools of one province, each with one adopted book.</summary>
+    Private Shared Sub DueScuoleConAdozioni(ByVal iTabella As String)
+        Esegui("INSERT INTO Province (IDProvincia, IDRegione, Provincia, NomeProvincia) VALUES (58, 12, 'RM', 'Roma')")
+        Esegui("INSERT INTO Comuni (IDComune, IDProvincia, Comune, CAP) VALUES (5800, 58, 'Roma', '00100')")
+        Esegui("INSERT INTO TipiScuola (CodTipoSc, DescTipoScuola) VALUES ('MM', 'Media')")
+        Esegui("INSERT INTO Editori (CODED, EDITORE) VALUES (7, 'Editrice')")
+        Esegui("INSERT INTO Libri (CodISBN, CODED, DEPAR, EURO) VALUES ('9788800000001', 7, 'Grammatica', 10)")
+        Esegui("INSERT INTO AgenzieProvince (IdAgenzia, IdProvincia, ScuoleSU, ScuoleMM, ScuoleEE, CodEd) VALUES (1, 58, 0, 1, 0, 7)")
+        For Each cod As String In New String() {"RMMM00001A", "RMMM00002B"}
+            Esegui("INSERT INTO Scuole (CodScuola, NomeScuola, IdComune, IdProvincia, IdRegione) VALUES ('" & cod & "', 'Scuola " & cod & "', 5800, 58, 12)")
+            Esegui("INSERT INTO " & iTabella & " (CodTipoScuola, CodScuola, Classe, Sezione, CodISBN, Disciplina) VALUES ('MM', '" & cod & "', '1', 'A', '9788800000001', 'ITALIANO')")
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub AdoptionsPrintAndStatistics_ForOneSchool_AreRead()
+        Database.Prepara("dbObtaFen_t005adozscuola")
+        DueScuoleConAdozioni("Adozioni")
+        Dim err As String = ""
+        Dim filtro As New TBL_ADOZIONI()
+        filtro.CodScuola = "RMMM00002B"
+
+        Dim stampe As DataTable = filtro._GetElencoLibriAdozioniStampe(filtro, New Mapping.CMS.APP.AgenziaLicenzataria(), "", "", err)
+        Assert.True(stampe IsNot Nothing, err)
+        Assert.Equal(1, stampe.Rows.Count)
+        Assert.Equal("RMMM00002B", stampe.Rows(0)("CodScuola").ToString())
+
+        Dim statistiche As DataTable = filtro._GetElencoLibriAdozioniStatistche(filtro, "", "")
+        Assert.True(statistiche IsNot Nothing, filtro.iErrore)
+        Assert.Equal(1, statistiche.Rows.Count)
+        Assert.Equal("RMMM00002B", statistiche.Rows(0)("CodScuola").ToString())
+    End Sub
+
+    <Fact>
+    Public Sub ReplacementReportPrintAndStatistics_ForOneSchool_AreRead()
+        Database.Prepara("dbObtaFen_t005sostscuola")
+        DueScuoleConAdozioni("TBL_Report_A_SOSTITUZIONE")
+        Dim err As String = ""
+        Dim filtro As New TBL_Report_A_SOSTITUZIONE()
+        filtro.CodScuola = "RMMM00002B"
+
+        Dim stampe As DataTable = filtro._GetElencoLibriAdozioniStampe(filtro, New Mapping.CMS.APP.AgenziaLicenzataria(), "", "", err)
+        Assert.True(stampe IsNot Nothing, err)
+        Assert.Equal(1, stampe.Rows.Count)
+        Assert.Equal("RMMM00002B", stampe.Rows(0)("CodScuola").ToString())
+
+        Dim statistiche As DataTable = filtro._GetElencoLibriAdozioniStatistche(filtro, "", "")
+        Assert.True(statistiche IsNot Nothing, filtro.iErrore)
+        Assert.Equal(1, statistiche.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub AgencyDistricts_Update_StoresDistricts10To30()
+        Database.Prepara("dbObtaFen_t005agzdistretti")
+        Dim err As String = ""
+        Dim d As New TBL_AGENZIE_DISTRETTI()
+        d.IdAgenzia = 1 : d.IdProvincia = 58
+        d.Dist001 = "A01" : d.Dist010 = "A10" : d.Dist030 = "A30"
+        Assert.True(d._inserisci(d, err), err)
+
+        d.Dist001 = "B01" : d.Dist010 = "B10" : d.Dist030 = "B30"
+        Assert.True(d._Modifica(d, err), err)
+
+        Dim dt As DataTable = d._GetRecord(New TBL_AGENZIE_DISTRETTI(), False, err)
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal("B01", dt.Rows(0)("Dist001").ToString())
+        Assert.Equal("B10", dt.Rows(0)("Dist010").ToString())
+        Assert.Equal("B30", dt.Rows(0)("Dist030").ToString())
+    End Sub
+
+    <Fact>
+    Public Sub OverrunCause_Update_ChangesItsDescription()
+        Database.Prepara("dbObtaFen_t005sforamenti")
+        Dim err As String = ""
+        Dim c As New TBL_ANAGRAFICA_SFORAMENTI()
+        c.CauSfo = "S1" : c.Descrizione = "Vecchia"
+        Assert.True(c._inserisci(c, err), err)
+        Dim altra As New TBL_ANAGRAFICA_SFORAMENTI()
+        altra.CauSfo = "S2" : altra.Descrizione = "Altra"
+        Assert.True(altra._inserisci(altra, err), err)
+
+        c.Descrizione = "Nuova"
+        Assert.True(c._Modifica(c, err), err)
+
+        Dim dt As DataTable = c._GetRecord(c, False, err)
+        Assert.Equal("Nuova", dt.Select("CauSfo = 'S1'")(0)("Descrizione").ToString())
+        Assert.Equal("Altra", dt.Select("CauSfo = 'S2'")(0)("Descrizione").ToString())
+    End Sub
+
+    <Fact>
+    Public Sub CourseCombination_Update_ChangesItsDescription()
+        Database.Prepara("dbObtaFen_t005combinazioni")
+        Dim err As String = ""
+        Dim c As New TBL_COMBINAZIONI_TIPO_SPRSPE()
+        c.CodTipoSc = "MM" : c.CodSpr = "SP1" : c.CodSpe = "SE1" : c.Descrizione = "Vecchia"
+        Assert.True(c._inserisci(c, err), err)
+        Dim altra As New TBL_COMBINAZIONI_TIPO_SPRSPE()
+        altra.CodTipoSc = "MM" : altra.CodSpr = "SP1" : altra.CodSpe = "SE2" : altra.Descrizione = "Altra"
+        Assert.True(altra._inserisci(altra, err), err)
+
+        c.Descrizione = "Nuova"
+        Assert.True(c._Modifica(c, err), err)
+
+        Dim dt As DataTable = c._GetRecord(c, False, err)
+        Assert.Equal("Nuova", dt.Select("CodSpe = 'SE1'")(0)("Descrizione").ToString())
+        Assert.Equal("Altra", dt.Select("CodSpe = 'SE2'")(0)("Descrizione").ToString())
+    End Sub
+
+End Class
