@@ -552,7 +552,7 @@ Public Class Province
         End Try
     End Function
     Public Function GetTipoScuolePerProvincaSocio(ByVal ElencoProvincie As String,
-                                                  ByVal ierr As String) As DataTable
+                                                  ByRef ierr As String) As DataTable
         Dim lSQL As String
 
         lSQL = " select scuoleSU,ScuoleMM,ScuoleEE  " _
