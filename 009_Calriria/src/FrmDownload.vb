@@ -82,6 +82,7 @@ Public Class FrmDownload
                     Me.PictureBox2.Refresh()
                     Me.ProgressBarX1.Value = Me.ProgressBarX1.Value + 5
                     If MyString(j).Trim.Length > 0 Then
+                        MyString(j) = MyString(j).Trim
                         Dim sFileLocale As String = PercorsoLocale(PathLocale, MyString(j))
                         If sFileLocale Is Nothing Then Continue For
                         Me.lblStato.Text = "Inizio Download del file " & MyString(j).Split("."c)(1)
@@ -99,6 +100,8 @@ Public Class FrmDownload
                 Next
             End If
         Catch ex As Exception
+            If sr IsNot Nothing Then sr.Close()
+            If web IsNot Nothing Then web.Dispose()
             bCopiato = True
             MessageBox.Show("Errore durante la procedura di autoaggiornamento." & vbCr & ex.Message & vbCrLf & "Contattare www.updates.example per scaricare la versione manualmente ", "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
 

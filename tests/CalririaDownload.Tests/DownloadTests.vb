@@ -37,6 +37,19 @@ Public Class DownloadTests
     End Sub
 
     <Fact>
+    Public Sub AFileDatEndingWithALineBreakStillLandsTheLastFile()
+        Dim files As New Dictionary(Of String, Byte())
+        files("CALRIRIA.ObtaFen.exe") = New Byte() {77, 90, 9, 8, 7}
+        files("Leggimi.txt") = Encoding.ASCII.GetBytes("nuova versione")
+        Try
+            Assert.True(Scarica("CALRIRIA.ObtaFen.exe|Leggimi.txt" & vbCrLf, files))
+            Assert.Equal(files("Leggimi.txt"), File.ReadAllBytes(Path.Combine(_dir, "prog", "Leggimi.txt")))
+        Finally
+            Directory.Delete(_dir, True)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AnEntryLeadingOutOfTheFolderIsSkipped()
         Dim files As New Dictionary(Of String, Byte())
         files("fuori.txt") = Encoding.ASCII.GetBytes("no")
