@@ -174,15 +174,17 @@ Partial Public Class Frm_Splash
         Dim pstrPathLocale As String = ModuloDirectory.ApplicationDirectory
         Dim pstrFileName As String = "file.Dat"
 
-        Dim objReq As System.Net.WebClient = New System.Net.WebClient
+        Using objReq As System.Net.WebClient = New System.Net.WebClient
 
-        Dim objReader As System.IO.StreamReader = New System.IO.StreamReader(objReq.OpenRead(pstrUrl & pstrFileName))
-        Dim strFileList As String = objReader.ReadToEnd
-        objReader.Close()
+        Dim strFileList As String
+        Using objReader As System.IO.StreamReader = New System.IO.StreamReader(objReq.OpenRead(pstrUrl & pstrFileName))
+            strFileList = objReader.ReadToEnd
+        End Using
         If strFileList = "" Then Exit Sub
         Dim strSplitFilePerFile() As String = Split(strFileList, "|", -1, CompareMethod.Text)
 
         For intIndex = 0 To strSplitFilePerFile.Length - 1
+            strSplitFilePerFile(intIndex) = strSplitFilePerFile(intIndex).Trim
             If strSplitFilePerFile(intIndex).Trim.Length > 0 AndAlso strSplitFilePerFile(intIndex).Trim.ToUpper.StartsWith("SQL_SCRIPT") Then
                 If strSplitFilePerFile(intIndex).IndexOfAny(Path.GetInvalidFileNameChars()) >= 0 Then Continue For
                 If strSplitFilePerFile(intIndex).ToUpper.Contains("CALRIRIA") Then
@@ -194,6 +196,7 @@ Partial Public Class Frm_Splash
                 objReq.DownloadFile(pstrUrl & strSplitFilePerFile(intIndex), pstrPathLocale & strSplitFilePerFile(intIndex))
             End If
         Next
+        End Using
 
     End Sub
     Private Sub CercaFileSQL(ByVal iflagCancellaFile As Boolean)
