@@ -1,0 +1,55 @@
+Imports CALRIRIA.DATABASE
+Imports CALRIRIA.DATABASE.Mapping.DATI.CNF
+Imports CALRIRIA.DATABASE.Mapping.DATI.TBL
+
+Public Class LetturaTests
+
+    Private Shared Sub Esegui(ByVal iSql As String)
+        Dim err As String = ""
+        Assert.True(New Query.Application.EseguiComando().EseguiScript(iSql, err), err)
+    End Sub
+
+    <Fact>
+    Public Sub Counter_LoadedByCode_KeepsItsLastDate()
+        Database.Prepara("dbObtaFen_t005lettura_progressivi")
+        Esegui("INSERT INTO CNF_PROGRESSIVI (CodiceProgressivo, UltimoProgressivo, UltimaData, CarattereSeparatore, Prefisso, PostFisso, LunghezzaCodice) VALUES ('ORDINI', 5, '2024-03-15', '/', 'OR', '', 6)")
+        Dim err As String = ""
+        Dim p As New CNF_Progressivi("ORDINI", err)
+        Assert.Equal("", err)
+        Assert.Equal(New Date(2024, 3, 15), p.UltimaData)
+    End Sub
+
+    <Fact>
+    Public Sub ReservationLine_LoadedByCode_HasItsStoredValues()
+        Database.Prepara("dbObtaFen_t005lettura_prenotazioni")
+        Esegui("INSERT INTO TBL_PRENOTAZIONE_RIGHE (CodPrenotazione, IdRiga, CodISBN, Qta, Prezzo, FkStato, DataPrenotazione, DataOrdine, Note, IDUtenteIns, Datains, DataMod, IDUtenteMod) " &
+               "VALUES ('P1', 3, '9788800000001', 2, 12.5, 0, '2024-03-01', '2024-03-04', '', 1, '2024-03-01', '2024-03-04', 1)")
+        Dim err As String = ""
+        Dim r As New TBL_PRENOTAZIONI_RIGHE("P1", err)
+        Assert.Equal("", err)
+        Assert.Equal(3, r.IdRiga)
+        Assert.Equal("9788800000001", r.CodISBN)
+        Assert.Equal(2, r.Qta)
+        Assert.Equal(12.5, r.Prezzo)
+        Assert.Equal(New Date(2024, 3, 1), r.DataPrenotazione)
+        Assert.Equal(New Date(2024, 3, 4), r.DataOrdine)
+        Assert.Equal(Nothing, r.DataConsegna)
+    End Sub
+
+    <Fact>
+    Public Sub OrderHeader_FilledByTheSchemaColumns_IsBulkInserted()
+        Database.Prepara("dbObtaFen_t005lettura_ordini")
+        Dim err As String = ""
+        Dim o As New TBL_ORDINI_TESTA()
+        Dim dt As DataTable = Nothing
+        Assert.True(o._GetSchema(dt, err), err)
+        Dim r As DataRow = dt.NewRow()
+        r("CodOrdine") = "12" : r("FkStato") = 0 : r("Note") = "" : r("IDUtenteIns") = 1
+        r("Datains") = New Date(2024, 3, 1) : r("DataMod") = New Date(2024, 3, 1) : r("IDUtenteMod") = 1
+        dt.Rows.Add(r)
+        Assert.True(o._InsertMassivo(dt, err), err)
+        Dim letto As DataTable = Query.Application.Dbbind.PopolaDATI("SELECT CodOrdine FROM TBL_ORDINI_TESTA", err)
+        Assert.Equal("12", letto.Rows(0)(0).ToString())
+    End Sub
+
+End Class
