@@ -109,7 +109,7 @@ SELECT DISTINCT  [Codice],[Titolo],[Nome],[Cognome],[Denominazione],[Sesso],[Dat
 
         If iClasse.DataNascita.Year > 1945 Then
             _StrSql += _
-            ",DataNascita='" & iClasse.DataNascita.ToString("dd/MM/yyyy") & "'"
+            ",DataNascita='" & iClasse.DataNascita.ToString("yyyyMMdd") & "'"
         End If
 
         _StrSql += _
@@ -186,7 +186,7 @@ SELECT DISTINCT  [Codice],[Titolo],[Nome],[Cognome],[Denominazione],[Sesso],[Dat
         " VALUES ('" & iClasse.Codice.ToUpper.Trim.Replace("'", "''") & "','" & Replace(iClasse.Titolo, "'", "''") & "','" & iClasse.Nome.ToUpper.Trim.Replace("'", "''") & "','" & iClasse.Cognome.ToUpper.Trim.Replace("'", "''") & "','" & iClasse.Denominazione.ToUpper.Trim.Replace("'", "''") & "','" & iClasse.Sesso.ToUpper.Trim.Replace("'", "''") & "',"
 
         If iClasse.DataNascita.Year > 1945 Then
-            _StrSql += "'" & iClasse.DataNascita.ToString("dd/MM/yyyy") & "',"
+            _StrSql += "'" & iClasse.DataNascita.ToString("yyyyMMdd") & "',"
         Else
             _StrSql += "NULL,"
         End If
