@@ -71,7 +71,7 @@ sealed class Connection
         var database = Str(68);
         if (string.IsNullOrEmpty(database)) database = "master";
         _session = new Session();
-        try { _session.Open(database); }
+        try { _session.Open(database, Str(64)); }
         catch (Exception ex) when (ex is TsqlError or NpgsqlException)
         {
             int num = ex is TsqlError t ? t.Number : 4060;

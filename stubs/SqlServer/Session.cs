@@ -26,11 +26,15 @@ sealed partial class Session : IDisposable
     List<Arg> _params = new();
     string _batchText = "";
 
-    public void Open(string database)
+    // The login's language sets the date order as in SQL Server (us_english: mdy); none sent keeps dmy.
+    string _dateOrder = "DMY";
+
+    public void Open(string database, string language = "")
     {
+        if (string.Equals(language, "us_english", StringComparison.OrdinalIgnoreCase) || string.Equals(language, "English", StringComparison.OrdinalIgnoreCase)) _dateOrder = "MDY";
         Pg = new NpgsqlConnection(Program.PgConnectionString);
         Pg.Open();
-        Sql("SET DateStyle = 'ISO, DMY'");
+        Sql($"SET DateStyle = 'ISO, {_dateOrder}'");
         var name = DatabaseName(database) ?? throw new TsqlError(4060, $"Cannot open database \"{database}\" requested by the login. The login failed.", 11);
         SetDatabase(name);
         LoginDatabase = name;
@@ -43,7 +47,7 @@ sealed partial class Session : IDisposable
     {
         if (_inTran) { Sql("ROLLBACK"); _inTran = false; }
         _fmtOnly = _noCount = false; _identityInsert.Clear(); _pendingBulk = null;
-        Sql("SET DateStyle = 'ISO, DMY'");
+        Sql($"SET DateStyle = 'ISO, {_dateOrder}'");
         if (Database != LoginDatabase) { var old = Database; SetDatabase(LoginDatabase); r.EnvChange(1, Database, old); }
     }
 
