@@ -648,8 +648,14 @@ where Tbl_DocenteMappa.CodSede_Scuole='" & Replace(iCodiceScuola, "'", "''") & "
             Dim vNometabellaAgg As String = "SWP_" & Now().ToString("ddMMyyyy") & Now().ToString("HHmmss")
             Dim vScript As String = "Create table " & vNometabellaAgg & " (codice Varchar(100))"
             vAppComando.EseguiScript(vScript, iErr)
+            If Not String.IsNullOrEmpty(iErr) Then Return False
             iErr = ""
             Query.Application.Dbbind.InsertMassivo(Dtinsert, vNometabellaAgg, iErr)
+            If Not String.IsNullOrEmpty(iErr) Then
+                Dim ErrDrop As String = ""
+                vAppComando.EseguiScript("Drop table " & vNometabellaAgg, ErrDrop)
+                Return False
+            End If
             Dim vSQLInsert As String = "delete T  from  tbl_docente T  inner join  " & vNometabellaAgg & " S on T.codice=S.codice"
             Try
                 Dim mycon As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati

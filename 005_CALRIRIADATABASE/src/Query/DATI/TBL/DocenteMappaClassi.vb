@@ -419,9 +419,15 @@ Namespace Query.DATI.TBL
             MySql = "Create table " & Tabella & " (codice Varchar(100))"
 
             prg200.EseguiScript(MySql, iErr)
+            If Not String.IsNullOrEmpty(iErr) Then Return False
             iErr = ""
 
             CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivo(Dtinsert, Tabella, iErr)
+            If Not String.IsNullOrEmpty(iErr) Then
+                Dim ErrDrop As String = ""
+                prg200.EseguiScript("Drop table " & Tabella, ErrDrop)
+                Return False
+            End If
 
             Dim Sql As String =
                     "delete T  " &

@@ -352,8 +352,14 @@ Partial Public Class DocenteOrario
         Dim TBLSWP As String = "SWP_" & Now.ToString("ddMMyyyy") & Now.ToString("HHmmss")
         Dim sSQl As String = "Create table " & TBLSWP & " (codice Varchar(100))"
         EseguiComando.EseguiScript(sSQl, iErr)
+        If Not String.IsNullOrEmpty(iErr) Then Return False
         iErr = ""
         Dbbind.InsertMassivo(Dtinsert, TBLSWP, iErr)
+        If Not String.IsNullOrEmpty(iErr) Then
+            Dim ErrDrop As String = ""
+            EseguiComando.EseguiScript("Drop table " & TBLSWP, ErrDrop)
+            Return False
+        End If
         sSQl = "delete T  from  Tbl_DocenteOrari T  inner join  " & TBLSWP & " S on T.CodFis=S.codice"
         Dim cnMyCon As New SqlConnection
         Try
@@ -373,12 +379,15 @@ Partial Public Class DocenteOrario
             Dim cmdMyCmd As SqlCommand = cnMyCon.CreateCommand
             cmdMyCmd.CommandText = sSQl
             cmdMyCmd.Connection = cnMyCon
-            cmdMyCmd.ExecuteNonQuery()
-            If cnMyCon.State <> ConnectionState.Closed Then
-                cnMyCon.Close()
-            End If
-            sSQl = "Drop table " & TBLSWP
-            EseguiComando.EseguiScript(sSQl, iErr)
+            Try
+                cmdMyCmd.ExecuteNonQuery()
+            Finally
+                If cnMyCon.State <> ConnectionState.Closed Then
+                    cnMyCon.Close()
+                End If
+                sSQl = "Drop table " & TBLSWP
+                EseguiComando.EseguiScript(sSQl, iErr)
+            End Try
 
             Return True
         Catch ex As Exception

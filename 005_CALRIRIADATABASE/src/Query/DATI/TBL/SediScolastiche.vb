@@ -363,8 +363,14 @@ Public Class SediScolastiche
         sNomeTabella = "SWP_" & Now.ToString("ddMMyyyy") & Now.ToString("HHmmss")
         sSql = "Create table " & sNomeTabella & " (codice Varchar(100))"
         Esegui.EseguiScript(sSql, iErr)
+        If Not String.IsNullOrEmpty(iErr) Then Return False
         iErr = ""
         Query.Application.Dbbind.InsertMassivo(dtInsert, sNomeTabella, iErr)
+        If Not String.IsNullOrEmpty(iErr) Then
+            Dim ErrDrop As String = ""
+            Esegui.EseguiScript("Drop table " & sNomeTabella, ErrDrop)
+            Return False
+        End If
 
         sSql = "delete T  from  SediScolastiche T " & _
                " inner join  " & sNomeTabella & " S on T.codsede=S.codice"
@@ -386,10 +392,13 @@ Public Class SediScolastiche
             Dim comm As SqlClient.SqlCommand = conn.CreateCommand
             comm.CommandText = sSql
             comm.Connection = conn
-            comm.ExecuteNonQuery()
-            If Not conn.State = ConnectionState.Closed Then conn.Close()
-            sSql = "Drop table " & sNomeTabella
-            Esegui.EseguiScript(sSql, iErr)
+            Try
+                comm.ExecuteNonQuery()
+            Finally
+                If Not conn.State = ConnectionState.Closed Then conn.Close()
+                sSql = "Drop table " & sNomeTabella
+                Esegui.EseguiScript(sSql, iErr)
+            End Try
             Return True
         Catch ex As Exception
             If conn.State <> ConnectionState.Closed Then conn.Close()
