@@ -154,11 +154,15 @@ sealed class Translator
 
     static readonly HashSet<string> OldSysTables = new(StringComparer.OrdinalIgnoreCase) { "sysobjects", "sysdatabases", "syscolumns" };
 
+    static readonly HashSet<string> OfDatabase = new(StringComparer.OrdinalIgnoreCase) { "INFORMATION_SCHEMA_TABLES", "INFORMATION_SCHEMA_COLUMNS" };
+
     /// <summary>db.schema.name: databases are schemas, dbo and other schema names drop out, sys.* and
-    /// INFORMATION_SCHEMA.* are the tsql views.</summary>
+    /// INFORMATION_SCHEMA.* are the tsql views; db.INFORMATION_SCHEMA.TABLES / .COLUMNS read that database.</summary>
     public string Name(SchemaObjectName s)
     {
         string schema = s.SchemaIdentifier?.Value, db = s.DatabaseIdentifier?.Value, b = s.BaseIdentifier.Value;
+        if (schema != null && db != null && OfDatabase.Contains(schema + "_" + b))
+            return "tsql." + Q(schema + "_" + b + "_of") + "(" + Lit(db.ToLowerInvariant()) + ")";
         if (schema != null && (schema.Equals("sys", StringComparison.OrdinalIgnoreCase) || schema.Equals("INFORMATION_SCHEMA", StringComparison.OrdinalIgnoreCase)))
             return "tsql." + Q(schema + "_" + b);
         if (OldSysTables.Contains(b) && (schema == null || schema.Equals("dbo", StringComparison.OrdinalIgnoreCase)))

@@ -241,22 +241,30 @@ CREATE OR REPLACE VIEW tsql.sys_columns AS
          a.attnum::integer AS column_id, NOT a.attnotnull AS is_nullable, a.attidentity <> '' AS is_identity
     FROM pg_attribute a JOIN pg_class c ON c.oid = a.attrelid JOIN pg_namespace n ON n.oid = c.relnamespace
    WHERE n.nspname = current_schema() AND c.relkind IN ('r', 'v', 'p') AND a.attnum > 0 AND NOT a.attisdropped;
-CREATE OR REPLACE VIEW tsql.information_schema_tables AS
-  SELECT tsql.db_name() AS table_catalog, 'dbo'::tsql.citext AS table_schema,
-         tsql.orig_name(obj_description(c.oid, 'pg_class'), c.relname) AS table_name,
-         (CASE c.relkind WHEN 'v' THEN 'VIEW' ELSE 'BASE TABLE' END)::tsql.citext AS table_type
+-- INFORMATION_SCHEMA.TABLES and .COLUMNS of the database whose schema is $1: the views read the
+-- current database, db.INFORMATION_SCHEMA.TABLES / .COLUMNS (Translator.Name) a named one.
+CREATE OR REPLACE FUNCTION tsql.information_schema_tables_of(text)
+  RETURNS TABLE (table_catalog tsql.citext, table_schema tsql.citext, table_name tsql.citext, table_type tsql.citext) LANGUAGE sql STABLE SET search_path = pg_catalog, tsql AS $$
+  SELECT coalesce((SELECT d.name FROM tsql.databases d WHERE pg_catalog.lower(d.name::text) = $1), $1::tsql.citext), 'dbo'::tsql.citext,
+         tsql.orig_name(obj_description(c.oid, 'pg_class'), c.relname),
+         (CASE c.relkind WHEN 'v' THEN 'VIEW' ELSE 'BASE TABLE' END)::tsql.citext
     FROM pg_class c JOIN pg_namespace n ON n.oid = c.relnamespace
-   WHERE n.nspname = current_schema() AND c.relkind IN ('r', 'v', 'p');
-CREATE OR REPLACE VIEW tsql.information_schema_columns AS
-  SELECT tsql.db_name() AS table_catalog, 'dbo'::tsql.citext AS table_schema,
-         tsql.orig_name(obj_description(c.oid, 'pg_class'), c.relname) AS table_name,
-         tsql.orig_name(col_description(c.oid, a.attnum), a.attname) AS column_name,
-         a.attnum::integer AS ordinal_position, pg_get_expr(d.adbin, d.adrelid)::tsql.citext AS column_default,
-         (CASE WHEN a.attnotnull THEN 'NO' ELSE 'YES' END)::tsql.citext AS is_nullable,
-         coalesce(nullif(split_part(split_part(col_description(c.oid, a.attnum), '|', 2), '(', 1), ''), format_type(a.atttypid, NULL))::tsql.citext AS data_type
+   WHERE n.nspname = $1 AND c.relkind IN ('r', 'v', 'p') $$;
+CREATE OR REPLACE FUNCTION tsql.information_schema_columns_of(text)
+  RETURNS TABLE (table_catalog tsql.citext, table_schema tsql.citext, table_name tsql.citext, column_name tsql.citext, ordinal_position integer,
+                 column_default tsql.citext, is_nullable tsql.citext, data_type tsql.citext) LANGUAGE sql STABLE SET search_path = pg_catalog, tsql AS $$
+  SELECT coalesce((SELECT d.name FROM tsql.databases d WHERE pg_catalog.lower(d.name::text) = $1), $1::tsql.citext), 'dbo'::tsql.citext,
+         tsql.orig_name(obj_description(c.oid, 'pg_class'), c.relname),
+         tsql.orig_name(col_description(c.oid, a.attnum), a.attname),
+         a.attnum::integer, pg_get_expr(ad.adbin, ad.adrelid)::tsql.citext,
+         (CASE WHEN a.attnotnull THEN 'NO' ELSE 'YES' END)::tsql.citext,
+         coalesce(nullif(split_part(split_part(col_description(c.oid, a.attnum), '|', 2), '(', 1), ''), format_type(a.atttypid, NULL))::tsql.citext
     FROM pg_attribute a JOIN pg_class c ON c.oid = a.attrelid JOIN pg_namespace n ON n.oid = c.relnamespace
-    LEFT JOIN pg_attrdef d ON d.adrelid = a.attrelid AND d.adnum = a.attnum
-   WHERE n.nspname = current_schema() AND c.relkind IN ('r', 'v', 'p') AND a.attnum > 0 AND NOT a.attisdropped;
+    LEFT JOIN pg_attrdef ad ON ad.adrelid = a.attrelid AND ad.adnum = a.attnum
+   WHERE n.nspname = $1 AND c.relkind IN ('r', 'v', 'p') AND a.attnum > 0 AND NOT a.attisdropped $$;
+DROP VIEW IF EXISTS tsql.information_schema_tables, tsql.information_schema_columns;
+CREATE VIEW tsql.information_schema_tables AS SELECT * FROM tsql.information_schema_tables_of(current_schema()::text);
+CREATE VIEW tsql.information_schema_columns AS SELECT * FROM tsql.information_schema_columns_of(current_schema()::text);
 COMMENT ON COLUMN tsql.information_schema_tables.table_catalog IS 'TABLE_CATALOG|nvarchar(128)';
 COMMENT ON COLUMN tsql.information_schema_tables.table_schema IS 'TABLE_SCHEMA|nvarchar(128)';
 COMMENT ON COLUMN tsql.information_schema_tables.table_name IS 'TABLE_NAME|nvarchar(128)';
