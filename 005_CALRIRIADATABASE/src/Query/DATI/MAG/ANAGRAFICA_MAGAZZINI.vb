@@ -63,11 +63,10 @@ Public Class ANAGRAFICA_MAGAZZINI
             Try
                 myCommand.ExecuteNonQuery()
             Finally
-                myConnection.Close()
+                If myConnection.State <> ConnectionState.Closed Then
+                    myConnection.Close()
+                End If
             End Try
-            If myConnection.State <> ConnectionState.Closed Then
-                myConnection.Close()
-            End If
             Return True
         Catch ex As Exception
             iErr = ex.ToString
@@ -109,11 +108,10 @@ Public Class ANAGRAFICA_MAGAZZINI
             Try
                 myCommand.ExecuteNonQuery()
             Finally
-                myConnection.Close()
+                If myConnection.State <> ConnectionState.Closed Then
+                    myConnection.Close()
+                End If
             End Try
-            If myConnection.State <> ConnectionState.Closed Then
-                myConnection.Close()
-            End If
             Return True
         Catch ex As Exception
             iErr = ex.ToString
@@ -145,11 +143,10 @@ Public Class ANAGRAFICA_MAGAZZINI
             Try
                 myCommand.ExecuteNonQuery()
             Finally
-                myConnection.Close()
+                If myConnection.State <> ConnectionState.Closed Then
+                    myConnection.Close()
+                End If
             End Try
-            If myConnection.State <> ConnectionState.Closed Then
-                myConnection.Close()
-            End If
             Return True
         Catch ex As Exception
             iErr = ex.ToString

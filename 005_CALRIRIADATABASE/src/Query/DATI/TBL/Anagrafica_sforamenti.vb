@@ -78,13 +78,10 @@ Public Class Anagrafica_sforamenti
             Try
                 S.ExecuteNonQuery()
             Finally
-                myConnection.Close()
+                If myConnection.State <> ConnectionState.Closed Then
+                    myConnection.Close()
+                End If
             End Try
-
-
-            If myConnection.State <> ConnectionState.Closed Then
-                myConnection.Close()
-            End If
 
             Return True
 
@@ -140,13 +137,10 @@ Public Class Anagrafica_sforamenti
             Try
                 S.ExecuteNonQuery()
             Finally
-                myConnection.Close()
+                If myConnection.State <> ConnectionState.Closed Then
+                    myConnection.Close()
+                End If
             End Try
-
-
-            If myConnection.State <> ConnectionState.Closed Then
-                myConnection.Close()
-            End If
 
             Return True
 
@@ -203,12 +197,10 @@ Public Class Anagrafica_sforamenti
             Try
                 S.ExecuteNonQuery()
             Finally
-                myConnection.Close()
+                If myConnection.State <> ConnectionState.Closed Then
+                    myConnection.Close()
+                End If
             End Try
-
-            If myConnection.State <> ConnectionState.Closed Then
-                myConnection.Close()
-            End If
 
             Return True
 
