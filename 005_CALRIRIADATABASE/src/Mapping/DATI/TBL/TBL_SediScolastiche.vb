@@ -159,11 +159,11 @@ Namespace Mapping.DATI.TBL
             Indirizzo = mydt.Rows(0)("Indirizzo").ToString
             Frazione = mydt.Rows(0)("Frazione").ToString
             Cap = mydt.Rows(0)("Cap").ToString
-            ' IdComune, IdProvincia and IdRegione are converted from text to Int32, and a null in
-            ' these columns gives "" and leaves the id at its initial value.
-            If Not String.IsNullOrEmpty(mydt.Rows(0)("IdComune").ToString) Then IdComune = mydt.Rows(0)("IdComune").ToString
-            If Not String.IsNullOrEmpty(mydt.Rows(0)("IdProvincia").ToString) Then IdProvincia = mydt.Rows(0)("IdProvincia").ToString
-            If Not String.IsNullOrEmpty(mydt.Rows(0)("IdRegione").ToString) Then IdRegione = mydt.Rows(0)("IdRegione").ToString
+            ' IdComune, IdProvincia and IdRegione are converted from text to Int32; a null in
+            ' these columns leaves the id at its initial value.
+            If Not IsDBNull(mydt.Rows(0)("IdComune")) Then IdComune = mydt.Rows(0)("IdComune").ToString
+            If Not IsDBNull(mydt.Rows(0)("IdProvincia")) Then IdProvincia = mydt.Rows(0)("IdProvincia").ToString
+            If Not IsDBNull(mydt.Rows(0)("IdRegione")) Then IdRegione = mydt.Rows(0)("IdRegione").ToString
             Telefono = mydt.Rows(0)("Telefono").ToString
             Telefono2 = mydt.Rows(0)("Telefono2").ToString
             Fax = mydt.Rows(0)("Fax").ToString

@@ -59,7 +59,7 @@ Public Class TemplateGriglia_Utenti
                "     versione=" & iClasse.Versione & " " & _
                " Where 1=1 "
 
-        sSql += IIf(iClasse.Id > 0, " And Id=" & iClasse.Id, " And 1=0 ")
+        sSql += " And Id=" & iClasse.Id
 
         Try
             Dim sCn As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
