@@ -3,11 +3,6 @@ Imports CALRIRIA.DATABASE.Mapping.DATI.TBL
 
 Public Class AgenzieAdozioniTests
 
-    Private Shared Sub Esegui(ByVal iSql As String)
-        Dim err As String = ""
-        Assert.True(New Query.Application.EseguiComando().EseguiScript(iSql, err), err)
-    End Sub
-
     ''' <summary>Two schools of one province, each with one adopted book.</summary>
     Private Shared Sub DueScuoleConAdozioni(ByVal iTabella As String)
         Esegui("INSERT INTO Province (IDProvincia, IDRegione, Provincia, NomeProvincia) VALUES (58, 12, 'RM', 'Roma')")

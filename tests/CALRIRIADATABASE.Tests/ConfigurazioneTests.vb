@@ -4,13 +4,6 @@ Imports CALRIRIA.DATABASE.Mapping.DATI.MAG
 
 Public Class ConfigurazioneTests
 
-    Private Shared Function Leggi(ByVal iSql As String) As DataTable
-        Dim err As String = ""
-        Dim dt As DataTable = Query.Application.Dbbind.PopolaDATI(iSql, err)
-        Assert.True(dt IsNot Nothing, err)
-        Return dt
-    End Function
-
     <Fact>
     Public Sub ColumnCheck_FindsTheColumnOfTheNamedDatabase()
         Database.Prepara("dbObtaFen_cfgColonna")
@@ -44,7 +37,7 @@ Public Class ConfigurazioneTests
     Public Sub UserGridLayout_UnsavedRecord_LeavesTheUsersLayoutsAlone()
         Database.Prepara("dbObtaFen_cfgGrigliaUt")
         Dim err As String = ""
-        Assert.True(New Query.Application.EseguiComando().EseguiScript("INSERT INTO CNF_TemplateGriglia_Utenti (id_TemplateGriglia, id_Utente, TipoFlusso, SubTipoFlusso, ParametriGriglia, ParametriTextGriglia, DimensioneFont, Versione) VALUES (1, 5, 'SEDI_SCOLASTICHE', '', 'a', '', 9, 1), (9, 6, 'EDITORI', '', 'b', '', 9, 1)", err), err)
+        Esegui("INSERT INTO CNF_TemplateGriglia_Utenti (id_TemplateGriglia, id_Utente, TipoFlusso, SubTipoFlusso, ParametriGriglia, ParametriTextGriglia, DimensioneFont, Versione) VALUES (1, 5, 'SEDI_SCOLASTICHE', '', 'a', '', 9, 1), (9, 6, 'EDITORI', '', 'b', '', 9, 1)")
         Dim nuovo As New CNF_TemplateGriglia_Utenti()
         nuovo.id_TemplateGriglia = 8
         nuovo.id_Utente = 7

@@ -23,6 +23,20 @@ Friend Module Database
         Assert.True(New Query.Application.EseguiComando().EseguiScript(script, err), err)
     End Sub
 
+    ''' <summary>Runs a script on the database in use.</summary>
+    Friend Sub Esegui(ByVal iSql As String)
+        Dim err As String = ""
+        Assert.True(New Query.Application.EseguiComando().EseguiScript(iSql, err), err)
+    End Sub
+
+    ''' <summary>Reads a query's rows from the database in use.</summary>
+    Friend Function Leggi(ByVal iSql As String) As DataTable
+        Dim err As String = ""
+        Dim dt As DataTable = Query.Application.Dbbind.PopolaDATI(iSql, err)
+        Assert.True(dt IsNot Nothing, err)
+        Return dt
+    End Function
+
     Friend Sub Usa(ByVal iNome As String)
         PublicVariabili.Connessione._StringheDiConnessione.StringaDati = Server & iNome
     End Sub

@@ -14,18 +14,6 @@ Public Class DocentiTests
         Return d
     End Function
 
-    Private Shared Sub Esegui(ByVal iScript As String)
-        Dim err As String = ""
-        Assert.True(New Query.Application.EseguiComando().EseguiScript(iScript, err), err)
-    End Sub
-
-    Private Shared Function Leggi(ByVal iSql As String) As DataTable
-        Dim err As String = ""
-        Dim dt As DataTable = Query.Application.Dbbind.PopolaDATI(iSql, err)
-        Assert.True(dt IsNot Nothing, err)
-        Return dt
-    End Function
-
     <Fact>
     Public Sub Teacher_BirthDate_OnMonthFirstLogin_IsStoredAsGiven()
         Database.Prepara("dbObtaFen_t005docdata")

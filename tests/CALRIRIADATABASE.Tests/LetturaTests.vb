@@ -4,11 +4,6 @@ Imports CALRIRIA.DATABASE.Mapping.DATI.TBL
 
 Public Class LetturaTests
 
-    Private Shared Sub Esegui(ByVal iSql As String)
-        Dim err As String = ""
-        Assert.True(New Query.Application.EseguiComando().EseguiScript(iSql, err), err)
-    End Sub
-
     <Fact>
     Public Sub Counter_LoadedByCode_KeepsItsLastDate()
         Database.Prepara("dbObtaFen_t005lettura_progressivi")

@@ -6,11 +6,6 @@ Imports CALRIRIA.DATABASE.Mapping.DATI.TBL
 ''' </summary>
 Public Class MappingTests
 
-    Private Shared Sub Esegui(ByVal iSql As String)
-        Dim err As String = ""
-        Assert.True(New Query.Application.EseguiComando().EseguiScript(iSql, err), err)
-    End Sub
-
     Private Shared Function UltimoId(ByVal iTabella As String) As Integer
         Dim err As String = ""
         Return CInt(Query.Application.Dbbind.PopolaDATI("SELECT MAX(id) FROM " & iTabella, err).Rows(0)(0))
