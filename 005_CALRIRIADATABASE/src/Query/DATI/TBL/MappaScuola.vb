@@ -260,11 +260,34 @@ Public Class MappaScuola
 				wStringaSQL += " ) " & vbCrLf
 			End If
 
+		Else
+			wStringaSQL += " Select  r.CODSCUOLA from  " & vbCrLf & _
+							" (select distinct  T.CODSCUOLA,p.coded " & vbCrLf & _
+							"   from AgenzieProvince P " & vbCrLf & _
+							"   inner join ( SELECT DISTINCT MappaScuola.codscuola,PROVINCE.IDPROVINCIA, " & vbCrLf & _
+							"         case  TIPOSCUOLA " & vbCrLf & _
+							"		     when  'EE' then 'EE' " & vbCrLf & _
+							"		     when  'MM' THEN 'MM' " & vbCrLf & _
+							"		   ELSE  'SU' " & vbCrLf & _
+							"		  END TipoScuola " & vbCrLf & _
+							" FROM MappaScuola    " & vbCrLf & _
+							"      INNER JOIN Scuole ON MappaScuola.CodScuola=SCUOLE.CodScuola  " & vbCrLf & _
+							"      inner JOIN PROVINCE ON SCUOLE.IDPROVINCIA= PROVINCE.IDPROVINCIA) T on " & vbCrLf & _
+							"			T.IDPROVINCIA=p.IDPROVINCIA AND " & vbCrLf & _
+							"			( (t.tiposcuola='MM' and p.scuoleMM=1) OR " & vbCrLf & _
+							"			  (t.tiposcuola='EE' and p.scuoleEE=1) OR " & vbCrLf & _
+							"			  (t.tiposcuola='SU' and p.scuoleSU=1) " & vbCrLf & _
+							"			)" & vbCrLf & _
+							"   except " & vbCrLf & _
+							" SELECT CodMeccanografico codscuola ,CodEditore Coded " & vbCrLf & _
+							"  FROM ZONAAGENTI " & vbCrLf
+			If idSubAgente > 0 Then
+				wStringaSQL += "    wHERE IdSubAgente=" & idSubAgente & ") R " & vbCrLf
+			Else
+				wStringaSQL += " ) R " & vbCrLf
+			End If
+			wStringaSQL += "  ) "
 		End If
-		wStringaSQL += " group by " & vbCrLf & _
-						"           SCUOLE.CodSede + ' ' + isnull(SediScolastiche.NomeSede,SCUOLE.NomeScuola) , " & vbCrLf & _
-						"           MappaScuola.codscuola , " & vbCrLf & _
-						"           SCUOLE.NomeScuola ,COMUNI.COMUNE,PROVINCE.Provincia,scuole.Indirizzo"
 		If Not String.IsNullOrEmpty(isubQueryParitarie) Then
 			If isubQueryParitarie.ToUpper.Contains("AND") Then
 				wStringaSQL += isubQueryParitarie & vbCrLf
@@ -272,6 +295,13 @@ Public Class MappaScuola
 				wStringaSQL += " And " & isubQueryParitarie & vbCrLf
 			End If
 
+		End If
+		wStringaSQL += " group by " & vbCrLf & _
+						"           SCUOLE.CodSede + ' ' + isnull(SediScolastiche.NomeSede,SCUOLE.NomeScuola) , " & vbCrLf & _
+						"           MappaScuola.codscuola , " & vbCrLf & _
+						"           SCUOLE.NomeScuola ,COMUNI.COMUNE,PROVINCE.Provincia,scuole.Indirizzo"
+		If iFlagIncludiZonario Then
+			wStringaSQL += " ,MappaScuola.TipoScuola " & vbCrLf
 		End If
 
 		Try
@@ -503,7 +533,11 @@ Public Class MappaScuola
 						"       inner JOIN COMUNI ON SCUOLE.IDCOMUNE = COMUNI.IDCOMUNE" & vbCrLf & _
 						"       inner JOIN PROVINCE ON SCUOLE.IDPROVINCIA= PROVINCE.IDPROVINCIA" & vbCrLf
 		If IncludiDescrizionEditore Then
-			wStringaSQL += " inner join zonaagenti on Scuole.CodScuola=zonaagenti.CodMeccanografico " & vbCrLf
+			If idSubAgente > 0 Then
+				wStringaSQL += " inner join (select * from  zonaagenti where   IdSubAgente=" & idSubAgente & ") zonaagenti on Scuole.CodScuola=zonaagenti.CodMeccanografico " & vbCrLf
+			Else
+				wStringaSQL += " inner join zonaagenti on Scuole.CodScuola=zonaagenti.CodMeccanografico " & vbCrLf
+			End If
 			wStringaSQL += " inner join Editori on EDITORi.CODED=ZonaAgenti.CodEditore" & vbCrLf
 		End If
 
@@ -595,7 +629,11 @@ Public Class MappaScuola
 						"       inner JOIN COMUNI ON SCUOLE.IDCOMUNE = COMUNI.IDCOMUNE" & vbCrLf & _
 						"       inner JOIN PROVINCE ON SCUOLE.IDPROVINCIA= PROVINCE.IDPROVINCIA" & vbCrLf
 		If IncludiDescrizionEditore Then
-			wStringaSQL += " inner join zonaagenti on Scuole.CodScuola=zonaagenti.CodMeccanografico " & vbCrLf
+			If idSubAgente > 0 Then
+				wStringaSQL += " inner join (select * from  zonaagenti where   IdSubAgente=" & idSubAgente & ") zonaagenti on Scuole.CodScuola=zonaagenti.CodMeccanografico " & vbCrLf
+			Else
+				wStringaSQL += " inner join zonaagenti on Scuole.CodScuola=zonaagenti.CodMeccanografico " & vbCrLf
+			End If
 			wStringaSQL += " inner join Editori on EDITORi.CODED=ZonaAgenti.CodEditore" & vbCrLf
 		End If
 
