@@ -59,6 +59,8 @@ Namespace Query.DATI.TBL
                   "        inner join Province on scuole.IdProvincia=Province.IDProvincia" &
                   "        left join   (select distinct(CodSede_Scuole)  from tbl_docenteMappa  ) TMappa on TMappa.CodSede_Scuole=scuole.CodSede" &
                   " WHERE 1=1"
+            SQL &= IIf(idProvincia > 0, " And Province.idprovincia=" & idProvincia, "")
+            SQL &= If(String.IsNullOrEmpty(icomune), "", " And comuni.Comune='" & icomune.Trim.Replace("'", "''") & "'")
             If Not String.IsNullOrEmpty(iSubstringParitarie) Then
                 SQL = SQL & iSubstringParitarie
             End If
@@ -98,6 +100,7 @@ Namespace Query.DATI.TBL
                   "          max(         case   [ScuoleMM]          when 1  then 1          when 0  then 0          end          ) MM," &
                   "                   max(         case   [ScuoleEE]          when 1  then 1          when 0  then 0          end          ) EE " & vbTab &
                   " from AgenzieProvince group by idprovincia"
+            Try
             Dim AppoTable As DataTable = Application.Dbbind.PopolaDATI(SQL, err)
 
             SQL = "SELECT COUNT(SCUOLE.COdSCUOLA)   FROM  Scuole  Where "
@@ -123,7 +126,6 @@ Namespace Query.DATI.TBL
             Next
             AppoWhere = AppoWhere.Substring(0, AppoWhere.Trim.Length - 2)
             SQL += "(" & AppoWhere & ")"
-            Try
                 Return Convert.ToInt32(Application.Dbbind.PopolaDATI(SQL, err).Rows(0)(0).ToString)
             Catch ex As Exception
                 err = ex.Message.ToString
@@ -280,7 +282,7 @@ Namespace Query.DATI.TBL
             End If
             SQL &= ",isnull(JsonDettaglio,'') JsonDettaglio"
             SQL &= "  FROM  Scuole LEFT join     " & vbCrLf &
-                   "       (" & GetQueryPresidenze(idProvincia, idComune, iOrderBy, iErr) & ") PRES " & vbCrLf &
+                   "       (" & GetQueryPresidenze(idProvincia, idComune, "", iErr) & ") PRES " & vbCrLf &
                    "             on SCUOLE.CodSede=PRES.CodSede" & vbCrLf &
                    " " & vbTab & vbTab & "inner join comuni on  comuni.IDComune=Scuole.IdComune " & vbCrLf &
                    " " & vbTab & vbTab & "inner join Province on Province.IDProvincia=scuole.IdProvincia " & vbCrLf &
@@ -359,6 +361,8 @@ Namespace Query.DATI.TBL
             SQL &= " WHERE SCUOLE.TipoIstituto IN ('1M','MM')                                               " & vbCrLf &
                    " and len(ISNULL(MATERIE.SIGLA,''))>0"
             SQL += IIf(iCodScuolaIn.Trim.Length > 0, " And ADOZIONI.codscuola in (" & iCodScuolaIn & ")", "")
+            SQL += If(String.IsNullOrWhiteSpace(idProvinciain), "", " And Scuole.IdProvincia in (" & idProvinciain & ")")
+            SQL += If(String.IsNullOrWhiteSpace(idComunein), "", " And Scuole.idComune in (" & idComunein & ")")
 
             If idSubAgente > 0 Then
                 SQL &= " AND  ZonaAgenti.IdSubAgente=" & idSubAgente & vbCrLf
