@@ -265,12 +265,31 @@ Namespace Query.DATI.TBL
                 Else
                     StrSql &= " ) " & vbCrLf
                 End If
+            Else
+                StrSql &= " Select  r.CODSCUOLA from  " & vbCrLf & " (select distinct  T.CODSCUOLA,p.coded " & vbCrLf
+                StrSql &= "   from AgenzieProvince P " & vbCrLf
+                StrSql &= "   inner join ( SELECT DISTINCT TBL_Report_MappaScuola_A_SOSTITUZIONE.codscuola,PROVINCE.IDPROVINCIA, " & vbCrLf & _
+                            "         case  TIPOSCUOLA " & vbCrLf & _
+                            "		     when  'EE' then 'EE' " & vbCrLf & _
+                            "		     when  'MM' THEN 'MM' " & vbCrLf & _
+                            "		   ELSE  'SU' " & vbCrLf & _
+                            "		  END TipoScuola " & vbCrLf & _
+                            " FROM TBL_Report_MappaScuola_A_SOSTITUZIONE    " & vbCrLf & _
+                            "      INNER JOIN Scuole ON TBL_Report_MappaScuola_A_SOSTITUZIONE.CodScuola=SCUOLE.CodScuola  " & vbCrLf & _
+                            "      inner JOIN PROVINCE ON SCUOLE.IDPROVINCIA= PROVINCE.IDPROVINCIA) T on " & vbCrLf & _
+                            "			T.IDPROVINCIA=p.IDPROVINCIA AND " & vbCrLf & _
+                            "			( (t.tiposcuola='MM' and p.scuoleMM=1) OR " & vbCrLf & _
+                            "			  (t.tiposcuola='EE' and p.scuoleEE=1) OR " & vbCrLf & _
+                            "			  (t.tiposcuola='SU' and p.scuoleSU=1) " & vbCrLf & _
+                            "			)" & vbCrLf
+                StrSql &= "   except " & vbCrLf & " SELECT CodMeccanografico codscuola ,CodEditore Coded " & vbCrLf & "  FROM ZONAAGENTI " & vbCrLf
+                If idSubAgente > 0 Then
+                    StrSql &= "    wHERE IdSubAgente=" & idSubAgente & ") R " & vbCrLf
+                Else
+                    StrSql &= " ) R " & vbCrLf
+                End If
+                StrSql &= "  ) " & vbCrLf
             End If
-
-            StrSql &= " group by " & vbCrLf & _
-                "           SCUOLE.CodSede + ' ' + isnull(SediScolastiche.NomeSede,SCUOLE.NomeScuola) , " & vbCrLf & _
-                "           TBL_Report_MappaScuola_A_SOSTITUZIONE.codscuola , " & vbCrLf & _
-                "           SCUOLE.NomeScuola ,COMUNI.COMUNE,PROVINCE.Provincia,scuole.Indirizzo"
 
             If Not String.IsNullOrEmpty(isubQueryParitarie) Then
 
@@ -282,6 +301,11 @@ Namespace Query.DATI.TBL
                 End If
 
             End If
+
+            StrSql &= " group by " & vbCrLf & _
+                "           SCUOLE.CodSede + ' ' + isnull(SediScolastiche.NomeSede,SCUOLE.NomeScuola) , " & vbCrLf & _
+                "           TBL_Report_MappaScuola_A_SOSTITUZIONE.codscuola , " & vbCrLf & _
+                "           SCUOLE.NomeScuola ,COMUNI.COMUNE,PROVINCE.Provincia,scuole.Indirizzo"
 
             Try
                 GetMappaxsubAgente_Spezzone = Dbbind.PopolaDATI(StrSql, Ierr)
@@ -543,8 +567,12 @@ Namespace Query.DATI.TBL
                       "       inner JOIN PROVINCE ON SCUOLE.IDPROVINCIA= PROVINCE.IDPROVINCIA" & vbCrLf
 
             If IncludiDescrizionEditore Then
-                StrSql &= " inner join zonaagenti on Scuole.CodScuola=zonaagenti.CodMeccanografico " & vbCrLf & _
-                          " inner join Editori on EDITORi.CODED=ZonaAgenti.CodEditore" & vbCrLf
+                If idSubAgente > 0 Then
+                    StrSql &= " inner join (select * from  zonaagenti where   IdSubAgente=" & idSubAgente & ") zonaagenti on Scuole.CodScuola=zonaagenti.CodMeccanografico " & vbCrLf
+                Else
+                    StrSql &= " inner join zonaagenti on Scuole.CodScuola=zonaagenti.CodMeccanografico " & vbCrLf
+                End If
+                StrSql &= " inner join Editori on EDITORi.CODED=ZonaAgenti.CodEditore" & vbCrLf
             End If
 
             StrSql &= "       inner join  (" & vbCrLf & _
@@ -773,7 +801,7 @@ Namespace Query.DATI.TBL
         Public Function GetMappaxsubAgente_Cl1_AnnoSuccessivo(ByVal idSubAgente As Integer, ByVal iFlagIncludiZonario As Boolean, ByVal iTipoScolaString As String, ByVal GestioneAgenti As Integer, ByRef Ierr As String) As DataTable
             Dim StrSql As String
 
-            StrSql = "Select  SCUOLE.CodSede + ' ' + SediScolastiche.NomeSede CODSEDE , " & _
+            StrSql = "Select  SCUOLE.CodSede + ' ' + isnull(SediScolastiche.NomeSede,SCUOLE.NomeScuola) CODSEDE , " & _
                      "        TBL_Report_MappaScuola_A_SOSTITUZIONE.codscuola codice, TBL_Report_MappaScuola_A_SOSTITUZIONE.TipoScuola, " & _
                      "        SCUOLE.NomeScuola ,COMUNI.COMUNE,PROVINCE.Provincia"
             StrSql &= "        ,count(classe) NClassi1 , sum (alunni) Nalunni,
@@ -783,7 +811,7 @@ Namespace Query.DATI.TBL
         end  Paritaria"
             StrSql &= "  FROM TBL_Report_MappaScuola_A_SOSTITUZIONE " & _
                       "       INNER JOIN Scuole ON TBL_Report_MappaScuola_A_SOSTITUZIONE.CodScuola=SCUOLE.CodScuola" & _
-                      "       RIGHT join SediScolastiche ON Scuole.CODSEDE = SediScolastiche.CODSEDE" & _
+                      "       left join SediScolastiche ON Scuole.CODSEDE = SediScolastiche.CODSEDE" & _
                       "       inner JOIN COMUNI ON SCUOLE.IDCOMUNE = COMUNI.IDCOMUNE" & _
                       "       inner JOIN PROVINCE ON SCUOLE.IDPROVINCIA= PROVINCE.IDPROVINCIA" & _
                       " WHERE classe =1"
