@@ -53,6 +53,8 @@ Public Class TipiScuola
             sSQL = sSQL & IIf(sSQL.Trim.Length > 0, " UNION " & sTipiScuola, sTipiScuola)
         End If
 
+        If sSQL.Trim.Length = 0 Then sSQL = "SELECT * FROM TIPISCUOLA WHERE 1=0"
+
         If iOrderBy.Trim.Length > 0 Then
             sSQL += " Order By " & iOrderBy
         End If
