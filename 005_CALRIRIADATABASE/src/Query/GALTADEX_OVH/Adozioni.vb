@@ -39,9 +39,9 @@ Public Class Adozioni
         End If
 
         Try
-            Return Application.Dbbind.PopolaOVH(sSQL, iIdAnnoSociale, iFlagTest, sSubQuerySWP)
+            Return Application.Dbbind.PopolaOVH(sSQL, iIdAnnoSociale, iFlagTest, iErr)
         Catch ex As Exception
-            sSubQuerySWP = ex.Message.ToString
+            iErr = ex.Message.ToString
             Return Nothing
         End Try
     End Function
@@ -107,14 +107,17 @@ Public Class Adozioni
         End If
         If String.IsNullOrEmpty(sSubQuerySWP) = False Then
             sSQL += " inner join " & sSubQuerySWP & " on GALTADEX_CNF_STATISTICHE_ADOZIONALI.Coded=" & sSubQuerySWP & ".Codice" & vbCrLf
-            sSQLCommenti += " inner join " & sSubQuerySWP & " on GALTADEX_CNF_STATISTICHE_ADOZIONALI.Coded<>" & sSubQuerySWP & ".Codice" & vbCrLf
+            sSQLCommenti += " left join " & sSubQuerySWP & " on GALTADEX_CNF_STATISTICHE_ADOZIONALI.Coded=" & sSubQuerySWP & ".Codice" & vbCrLf
         End If
         If String.IsNullOrEmpty(sSubQueryZona) = False Then
-            sSQL += " inner join " & sSubQueryZona & " on   convert(varchar(10), CODED) + GALTADEX_CNF_STATISTICHE_ADOZIONALI.CodScuola=" & sSubQueryZona & ".Codice" & vbCrLf
-            sSQLCommenti += " inner join " & sSubQueryZona & " on   convert(varchar(10), CODED) + GALTADEX_CNF_STATISTICHE_ADOZIONALI.CodScuola=" & sSubQueryZona & ".Codice" & vbCrLf
+            sSQL += " inner join " & sSubQueryZona & " on   convert(varchar(10), GALTADEX_CNF_STATISTICHE_ADOZIONALI.CODED) + GALTADEX_CNF_STATISTICHE_ADOZIONALI.CodScuola=" & sSubQueryZona & ".Codice" & vbCrLf
+            sSQLCommenti += " inner join " & sSubQueryZona & " on   convert(varchar(10), GALTADEX_CNF_STATISTICHE_ADOZIONALI.CODED) + GALTADEX_CNF_STATISTICHE_ADOZIONALI.CodScuola=" & sSubQueryZona & ".Codice" & vbCrLf
         End If
         sSQL += " WHERE 1=1"
         sSQLCommenti += " WHERE 1=1"
+        If String.IsNullOrEmpty(sSubQuerySWP) = False Then
+            sSQLCommenti += " AND " & sSubQuerySWP & ".Codice is null" & vbCrLf
+        End If
         If iFiltroAggiuntivo.Trim.Length > 0 Then
             sSQL += " AND " & iFiltroAggiuntivo & vbCrLf
             sSQLCommenti += " AND " & iFiltroAggiuntivo & vbCrLf
@@ -146,7 +149,7 @@ Public Class Adozioni
         If WhereCodEd.Trim.Length > 0 Then
             If Not WhereCodEd.Contains(",") Then
                 sSQL += " AND GALTADEX_CNF_STATISTICHE_ADOZIONALI.Coded =" & WhereCodEd & vbCrLf
-                sSQLCommenti += " AND GALTADEX_CNF_STATISTICHE_ADOZIONALI.Coded =" & WhereCodEd & vbCrLf
+                sSQLCommenti += " AND GALTADEX_CNF_STATISTICHE_ADOZIONALI.Coded <>" & WhereCodEd & vbCrLf
             End If
             sSQL += " Group by GALTADEX_CNF_STATISTICHE_ADOZIONALI.Coded, " & vbCrLf &
                     "          case ISNULL(Editori.RAGGEDI,GALTADEX_CNF_STATISTICHE_ADOZIONALI.Coded ) " & vbCrLf &
@@ -326,7 +329,7 @@ Public Class Adozioni
     Function Create_tbl_SWP_Adozioni(ByVal Dtinsert As DataTable, ByVal iAnno As Integer, ByRef iErr As String) As String
         Dim cmd As New Application.EseguiComando
         iErr = ""
-        Dim sTabellaSWP_CodEd As String = "SWP_ADOZIONI_" & Now.ToString("ddMMyyyy") & Now.ToString("HHmmss")
+        Dim sTabellaSWP_CodEd As String = "SWP_ADOZIONI_" & Now.ToString("ddMMyyyy") & Now.ToString("HHmmss") & "_" & Guid.NewGuid().ToString("N")
         Dim sSql As String = "Create table " & sTabellaSWP_CodEd & " (codice Varchar(100))"
         cmd.EseguiScript_OVH(sSql, iAnno, False, iErr)
         iErr = ""
@@ -337,7 +340,7 @@ Public Class Adozioni
     Function Create_tbl_SWP_CodiciZonario(ByVal Dtinsert As DataTable, ByVal iAnno As Integer, ByRef iErr As String) As String
         Dim cmd As New Application.EseguiComando
         iErr = ""
-        Dim sTabellaSWP_CodEd As String = "SWP_CODICIZONARIO_" & Now.ToString("ddMMyyyy") & Now.ToString("HHmmss")
+        Dim sTabellaSWP_CodEd As String = "SWP_CODICIZONARIO_" & Now.ToString("ddMMyyyy") & Now.ToString("HHmmss") & "_" & Guid.NewGuid().ToString("N")
         Dim sSql As String = "Create table " & sTabellaSWP_CodEd & " (codice Varchar(100))"
         cmd.EseguiScript_OVH(sSql, iAnno, False, iErr)
         iErr = ""
@@ -355,9 +358,9 @@ Public Class Adozioni
             " inner join qualifiche on socioagenzie.idqualifica=qualifiche.IdQualifica  " &
             "WHERE socioagenzie.idagenzia=" & iidAgenzia & "  ORDER  BY COGNOME"
         Try
-            Return Application.Dbbind.PopolaOVH(sSQL, iIdAnnoSociale, iFlagTest, sSubQuerySWP)
+            Return Application.Dbbind.PopolaOVH(sSQL, iIdAnnoSociale, iFlagTest, iErr)
         Catch ex As Exception
-            sSubQuerySWP = ex.Message.ToString
+            iErr = ex.Message.ToString
             Return Nothing
         End Try
     End Function
