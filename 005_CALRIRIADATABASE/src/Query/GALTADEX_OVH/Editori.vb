@@ -23,10 +23,13 @@ Public Class Editori
 
         Try
             'apro la connessione con il Server
-            Return Dbbind.PopolaOVH(sSQL, iIdAnnoSociale, iFlagTest, vErr)
+            Dim dt As DataTable = Dbbind.PopolaOVH(sSQL, iIdAnnoSociale, iFlagTest, vErr)
+            iErr = vErr
+            Return dt
 
         Catch ex As Exception
             vErr = ex.Message.ToString
+            iErr = vErr
 
             Return Nothing
         End Try
