@@ -20,7 +20,7 @@ Public Class ExpAdozioni
                             "  where idclient = 3      " &
                             "  and Esportato=0)"
         Try
-            GetAdozioniDaImportare = Application.Dbbind.PopolaOVH(SQL, iIdAnnoSociale, iFlagTest, Query)
+            GetAdozioniDaImportare = Application.Dbbind.PopolaOVH(SQL, iIdAnnoSociale, iFlagTest, iErr)
         Catch ex As Exception
             iErr = ex.Message.ToString
             GetAdozioniDaImportare = Nothing
