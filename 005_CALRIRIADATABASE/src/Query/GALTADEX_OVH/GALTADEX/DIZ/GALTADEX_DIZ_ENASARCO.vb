@@ -7,9 +7,9 @@ Namespace Query.GALTADEX_OVH.GALTADEX.DIZ
             Dim iStrErr As String = ""
             Dim strSql$ = "Select *   FROM GALTADEX_DIZ_ENASARCO  order by anno "
             Try
-                Return Application.Dbbind.PopolaOVH(strSql, iIdAnnoSociale, iFlagtest, iStrErr)
+                Return Application.Dbbind.PopolaOVH(strSql, iIdAnnoSociale, iFlagtest, iErr)
             Catch ex As Exception
-                iStrErr = ex.Message.ToString
+                iErr = ex.Message.ToString
                 Return Nothing
             End Try
         End Function
