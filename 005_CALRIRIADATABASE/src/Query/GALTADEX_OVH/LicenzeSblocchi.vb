@@ -227,7 +227,11 @@ Public Class LicenzeSblocchi
             comm.Connection = myconnection
             ' The affected row count is not read, so a Codice that matches nothing still returns
             ' True.
-            comm.ExecuteNonQuery()
+            Try
+                comm.ExecuteNonQuery()
+            Finally
+                myconnection.Close()
+            End Try
 
 
             'chiudo la connessione 
@@ -369,7 +373,11 @@ Public Class LicenzeSblocchi
             Dim comm As SqlCommand = myconnection.CreateCommand()
             comm.CommandText = sSQL
             comm.Connection = myconnection
-            comm.ExecuteNonQuery()
+            Try
+                comm.ExecuteNonQuery()
+            Finally
+                myconnection.Close()
+            End Try
 
             'chiudo la connessione 
             If myconnection.State <> ConnectionState.Closed Then
@@ -425,7 +433,11 @@ Public Class LicenzeSblocchi
                 ' Server accepts at most 2100 parameters per request, which caps the list length.
                 comm.Parameters.AddWithValue(nomiParametri(k), valoriIN(k))
             Next
-            comm.ExecuteNonQuery()
+            Try
+                comm.ExecuteNonQuery()
+            Finally
+                myconnection.Close()
+            End Try
 
             'chiudo la connessione 
             If myconnection.State <> ConnectionState.Closed Then
@@ -475,7 +487,11 @@ Public Class LicenzeSblocchi
             Dim comm As SqlCommand = myconnection.CreateCommand()
             comm.CommandText = sSQL
             comm.Connection = myconnection
-            comm.ExecuteNonQuery()
+            Try
+                comm.ExecuteNonQuery()
+            Finally
+                myconnection.Close()
+            End Try
 
             'chiudo la connessione 
             If myconnection.State <> ConnectionState.Closed Then
