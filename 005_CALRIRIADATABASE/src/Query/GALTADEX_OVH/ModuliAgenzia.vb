@@ -15,7 +15,7 @@ Public Class ModuliAgenzia
                             "    FROM GALTADEX_CNF_Moduli_Agenzia " & _
                             " WHERE idAgenziaAlnerel=" & IdAgenziaAlnerel
         Try
-            GetModuliAgenzia = Application.Dbbind.PopolaOVH(SQL, iIdAnnoSociale, iflagtest, Query)
+            GetModuliAgenzia = Application.Dbbind.PopolaOVH(SQL, iIdAnnoSociale, iflagtest, iErr)
         Catch ex As Exception
             iErr = ex.Message.ToString
             GetModuliAgenzia = Nothing
