@@ -11,9 +11,11 @@ Public Class SediScolastiche
         & "      ,[Distretto], isnull(xSocio,'') xSocio,TipoScuola" _
         & "      ,isnull(ScuolaStatale,0) ScuolaStatale,Preside" _
         & "      ,VicePreside,Bibliotecario,isnull(XSezioni,'') xSezioni" _
-        & "      ,isnull(XAlunni,'') XAlunni,       case isnull(SeggioElettorale,0)" _
+        & "      ,isnull(XAlunni,'') XAlunni,       case isnull(SeggioElettorale,'')" _
         & "            when '' then 0" _
-        & "            else isnull(SeggioElettorale,0)" _
+        & "            when 'S' then 1" _
+        & "            when 's' then 1" _
+        & "            else 0" _
         & "       end SeggioElettorale" _
         & "      ,SantoPatrono,PartitaIva," _
         & "       case isnull([xAlnerel],'N')" _
@@ -80,11 +82,11 @@ Public Class SediScolastiche
         & "      getdate() DataIns," _
         & "       getdate() DataMod " _
         & "  FROM [SediScolastiche] WHERE IdProvincia in ( " & IdProv_IN & ")  " _
-        & " AND (case isnull([xAlnerel],'N')" _
+        & If(iUsaPerAlnerel, " AND (case isnull([xAlnerel],'N')" _
         & "     when 'S' then 1" _
         & "      when 's' then 1" _
         & "      else 0" _
-        & "    end)=1 " _
+        & "    end)=1 ", "") _
             & " "
 
         Try
