@@ -8,9 +8,9 @@ Namespace Query.GALTADEX_OVH
                 "     , [ESPORT], [CONTROLLO], [ControlloLetti]   " & vbCrLf &
                 "  FROM RaggDistrProm "
             Try
-                Return Application.Dbbind.PopolaOVH(strSql, iIdAnnoSociale, iFlagTest, iStrErr)
+                Return Application.Dbbind.PopolaOVH(strSql, iIdAnnoSociale, iFlagTest, iErr)
             Catch ex As Exception
-                iStrErr = ex.Message.ToString
+                iErr = ex.Message.ToString
                 Return Nothing
             End Try
         End Function
