@@ -766,7 +766,7 @@ Public Class MappaScuola
 		End Try
 	End Function
 	Public Function GetMappaxsubAgente_Cl1_AnnoSuccessivo(idSubAgente As Integer, iFlagIncludiZonario As Boolean, iTipoScolaString As String, GestioneAgenti As Integer, ByRef Ierr As String) As DataTable
-		Dim wStringaSQL As String = "Select  SCUOLE.CodSede + ' ' + SediScolastiche.NomeSede CODSEDE , " & _
+		Dim wStringaSQL As String = "Select  SCUOLE.CodSede + ' ' + isnull(SediScolastiche.NomeSede,SCUOLE.NomeScuola) CODSEDE , " & _
 		   "        MappaScuola.codscuola codice, MappaScuola.TipoScuola, " & _
 		   "        SCUOLE.NomeScuola ,COMUNI.COMUNE,PROVINCE.Provincia"
 		wStringaSQL += "        ,count(classe) NClassi1 , sum (alunni) Nalunni," & vbCrLf & _
@@ -776,7 +776,7 @@ Public Class MappaScuola
 						"        end  Paritaria"
 		wStringaSQL += "  FROM MappaScuola  " & _
 						"      INNER JOIN Scuole ON MappaScuola.CodScuola=SCUOLE.CodScuola" & _
-						"       RIGHT join SediScolastiche ON Scuole.CODSEDE = SediScolastiche.CODSEDE" & _
+						"       left join SediScolastiche ON Scuole.CODSEDE = SediScolastiche.CODSEDE" & _
 						"       inner JOIN COMUNI ON SCUOLE.IDCOMUNE = COMUNI.IDCOMUNE" & _
 						"       inner JOIN PROVINCE ON SCUOLE.IDPROVINCIA= PROVINCE.IDPROVINCIA" & _
 						" WHERE classe =1"
@@ -801,7 +801,7 @@ Public Class MappaScuola
 		End Try
 	End Function
 	Public Function GetMappaxsubAgente_CL3_annoSuccessivo(idSubAgente As Integer, iFlagIncludiZonario As Boolean, iTipoScolaString As String, GestioneAgenti As Integer, ByRef Ierr As String) As DataTable
-		Dim wStringaSQL As String = "SELECT  SCUOLE.CodSede + ' ' + SediScolastiche.NomeSede CODSEDE , " & _
+		Dim wStringaSQL As String = "SELECT  SCUOLE.CodSede + ' ' + isnull(SediScolastiche.NomeSede,SCUOLE.NomeScuola) CODSEDE , " & _
 		   "        MappaScuola.codscuola codice, MappaScuola.TipoScuola, " & _
 		   "        SCUOLE.NomeScuola ,COMUNI.COMUNE,PROVINCE.Provincia"
 		wStringaSQL += "        ,count(classe) NClassi3, sum (alunni) Nalunni," & vbCrLf & _
@@ -811,7 +811,7 @@ Public Class MappaScuola
 						"        end  Paritaria"
 		wStringaSQL += "  FROM MappaScuola  " & _
 						"      INNER JOIN Scuole ON MappaScuola.CodScuola=SCUOLE.CodScuola" & _
-						"       RIGHT join SediScolastiche ON Scuole.CODSEDE = SediScolastiche.CODSEDE" & _
+						"       left join SediScolastiche ON Scuole.CODSEDE = SediScolastiche.CODSEDE" & _
 						"       inner JOIN COMUNI ON SCUOLE.IDCOMUNE = COMUNI.IDCOMUNE" & _
 						"       inner JOIN PROVINCE ON SCUOLE.IDPROVINCIA= PROVINCE.IDPROVINCIA" & _
 						" WHERE classe =3"
