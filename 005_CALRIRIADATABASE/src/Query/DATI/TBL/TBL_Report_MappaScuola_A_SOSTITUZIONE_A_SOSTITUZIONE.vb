@@ -306,6 +306,9 @@ Namespace Query.DATI.TBL
                 "           SCUOLE.CodSede + ' ' + isnull(SediScolastiche.NomeSede,SCUOLE.NomeScuola) , " & vbCrLf & _
                 "           TBL_Report_MappaScuola_A_SOSTITUZIONE.codscuola , " & vbCrLf & _
                 "           SCUOLE.NomeScuola ,COMUNI.COMUNE,PROVINCE.Provincia,scuole.Indirizzo"
+            If iFlagIncludiZonario = True Then
+                StrSql &= " ,TBL_Report_MappaScuola_A_SOSTITUZIONE.TipoScuola " & vbCrLf
+            End If
 
             Try
                 GetMappaxsubAgente_Spezzone = Dbbind.PopolaDATI(StrSql, Ierr)
@@ -681,8 +684,12 @@ Namespace Query.DATI.TBL
                       "       inner JOIN PROVINCE ON SCUOLE.IDPROVINCIA= PROVINCE.IDPROVINCIA" & vbCrLf
 
             If IncludiDescrizionEditore = True Then
-                StrSql &= " inner join zonaagenti on Scuole.CodScuola=zonaagenti.CodMeccanografico " & vbCrLf & _
-                          " inner join Editori on EDITORi.CODED=ZonaAgenti.CodEditore" & vbCrLf
+                If idSubAgente > 0 Then
+                    StrSql &= " inner join (select * from  zonaagenti where   IdSubAgente=" & idSubAgente & ") zonaagenti on Scuole.CodScuola=zonaagenti.CodMeccanografico " & vbCrLf
+                Else
+                    StrSql &= " inner join zonaagenti on Scuole.CodScuola=zonaagenti.CodMeccanografico " & vbCrLf
+                End If
+                StrSql &= " inner join Editori on EDITORi.CODED=ZonaAgenti.CodEditore" & vbCrLf
             End If
 
             StrSql &= "       inner join  (" & vbCrLf & _
