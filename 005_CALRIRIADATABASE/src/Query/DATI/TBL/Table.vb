@@ -164,7 +164,7 @@ Public Class Libri
         Dim lSQL As String
 
         lSQL = "select DISTINCT CodISBN,AUTORE ,DEPAR Titolo,EURO,libri.Coded,ALIVA " _
-     & " from libri inner join        agenzieprovince on libri.coded <> agenzieprovince.coded " _
+     & " from libri where not exists (select 1 from agenzieprovince where agenzieprovince.coded = libri.coded) " _
     & ""
 
 
@@ -284,7 +284,7 @@ Public Class Libri
                 "EURO," &
                 "VARIATO," &
                 "DATPRE," &
-                "CONTROLLO " &
+                "CONTROLLO," &
                 "TIPSCU," &
                 "CL1," &
                 "CL2," &
@@ -295,7 +295,7 @@ Public Class Libri
                 "TIPSCU2," &
                 "TIPSCU3," &
                 "PAGINE," &
-                "PAGINE2," &
+                "PAGINE1," &
                 "NOVITA," &
                 "SCONTO," &
                 "TIPLIB," &
@@ -307,7 +307,7 @@ Public Class Libri
                 "UBICAZ," &
                 "ESPORT," &
                 "ANNOEDI," &
-                "CodISBN  " &
+                "CodISBN)  " &
              " VALUES (" &
              "'" & iClasse.DATA.Replace("'", "''").Trim & "', " &
              "'" & iClasse.UTENTE.Replace("'", "''").Trim & "', " &
@@ -329,7 +329,7 @@ Public Class Libri
              "'" & iClasse.EURO & "', " &
              "'" & iClasse.VARIATO.Replace("'", "''").Trim & "', " &
              "'" & iClasse.DATPRE.Replace("'", "''").Trim & "', " &
-             "'" & iClasse.CONTROLLO.Replace("'", "''").Trim & "' " &
+             "'" & iClasse.CONTROLLO.Replace("'", "''").Trim & "', " &
              "'" & iClasse.TIPSCU.Replace("'", "''").Trim & "', " &
              "'" & iClasse.CL1.Replace("'", "''").Trim & "', " &
              "'" & iClasse.CL2.Replace("'", "''").Trim & "', " &
@@ -342,6 +342,7 @@ Public Class Libri
              "'" & iClasse.PAGINE & "', " &
              "'" & iClasse.PAGINE1 & "', " &
              "'" & iClasse.NOVITA.Replace("'", "''").Trim & "', " &
+             "'" & iClasse.SCONTO & "', " &
              "'" & iClasse.TIPLIB.Replace("'", "''").Trim & "', " &
              "'" & iClasse.ALIVA.Replace("'", "''").Trim & "', " &
              "'" & iClasse.ESAURITO.Replace("'", "''").Trim & "', " &
@@ -351,8 +352,8 @@ Public Class Libri
              "'" & iClasse.UBICAZ.Replace("'", "''").Trim & "', " &
              "'" & iClasse.ESPORT.Replace("'", "''").Trim & "', " &
              "'" & iClasse.ANNOEDI.Replace("'", "''").Trim & "', " &
-             "'" & iClasse.CodISBN.Replace("'", "''").Trim & "', " &
-             "')"
+             "'" & iClasse.CodISBN.Replace("'", "''").Trim & "'" &
+             ")"
 
         Dim Connection As New SqlClient.SqlConnection
         Try
