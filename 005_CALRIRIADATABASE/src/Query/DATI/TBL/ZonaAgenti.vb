@@ -76,7 +76,7 @@ Public Class ZonaAgenti
         End Try
     End Function
     Public Function GetCodiciEditori(ByVal CodMeccanografico As String, ByRef iErr As String) As DataTable
-        Dim sSQL = "SELECT  Distinct CodEd" +
+        Dim sSQL = "SELECT  Distinct CodEditore" +
                "  FROM ZonaAgenti " +
                " WHERE CodMeccanografico ='" & Replace(CodMeccanografico, "'", "''") & "'"
 
@@ -184,15 +184,18 @@ Public Class ZonaAgenti
             vbCrLf & "Impossibile continuare "
             Return False
         End Try
+        Dim tran As SqlClient.SqlTransaction = Nothing
         Try
+            tran = connection.BeginTransaction()
             Dim cmd As SqlClient.SqlCommand = connection.CreateCommand
             cmd.Connection = connection
+            cmd.Transaction = tran
             Dim iSQL As String = "TRUNCATE  TABLE ZonaAgenti "
 
             cmd.CommandText = iSQL
             cmd.ExecuteNonQuery()
 
-            Dim bulkCopy As New System.Data.SqlClient.SqlBulkCopy(connection)
+            Dim bulkCopy As New System.Data.SqlClient.SqlBulkCopy(connection, System.Data.SqlClient.SqlBulkCopyOptions.Default, tran)
 
             With bulkCopy
                 ' Set the destination table name
@@ -206,15 +209,19 @@ Public Class ZonaAgenti
                 Catch ex As Exception
                     .Close()
                     Err = ex.Message
+                    tran.Rollback()
                     Return False
                 End Try
             End With
+            tran.Commit()
 
             Return True
 
 
         Catch ex As Exception
+            Err = ex.Message
             Try
+                If tran IsNot Nothing Then tran.Rollback()
             Catch ex2 As Exception
 
             End Try
