@@ -37,7 +37,7 @@ Public Class ZonaAgenti_temp
         End Try
     End Function    
     Public Function GetCodiciEditori(ByVal CodMeccanografico As String, ByRef iErr As String) As DataTable
-        Dim sSQL = "SELECT  Distinct CodEd" +
+        Dim sSQL = "SELECT  Distinct CodEditore" +
                "  FROM TBL_ZonaAgenti_temp " +
                " WHERE CodMeccanografico ='" & Replace(CodMeccanografico, "'", "''") & "'"
 
