@@ -224,7 +224,7 @@ Public Class Prenotazioni_Righe
             cQuery += ",DataRicevuto='" + iClasse.DataRicevuto.ToString("dd/MM/yyyy HH:mm") + "'" + vbCrLf
         End If
 
-        If iClasse.DataRicevuto = Nothing OrElse iClasse.DataConsegna.Year < 2000 Then
+        If iClasse.DataConsegna = Nothing OrElse iClasse.DataConsegna.Year < 2000 Then
         Else
             cQuery += ",DataConsegna='" + iClasse.DataConsegna.ToString("dd/MM/yyyy HH:mm") + "'" + vbCrLf
         End If
