@@ -118,11 +118,16 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
             Dim objcomandoscript As New EseguiComando
 
             iErr = ""
-            Dim table_temp = "SWP_" & Now.ToString("ddMMyyyy") & Now.ToString("HHmmss")
+            Dim table_temp = "SWP_" & Now.ToString("ddMMyyyy") & Now.ToString("HHmmss") & "_" & Guid.NewGuid().ToString("N")
             Dim comando = "Create table " & table_temp & " (codfis Varchar(150))"
             objcomandoscript.EseguiScript_OVH(comando, iAnnoSociale, iFlagTest, iErr)
+            If Not String.IsNullOrEmpty(iErr) Then Return Nothing
             iErr = ""
-            Dbbind.InsertMassivoOVH(dtinsert, table_temp, iAnnoSociale, iFlagTest, iErr)
+            If Not CBool(Dbbind.InsertMassivoOVH(dtinsert, table_temp, iAnnoSociale, iFlagTest, iErr)) Then
+                Dim ErrDrop As String = ""
+                objcomandoscript.EseguiScript_OVH("Drop table " & table_temp, iAnnoSociale, iFlagTest, ErrDrop)
+                Return Nothing
+            End If
             Dim strSQL As String = "SELECT " _
             + " [id],[Codice_Docenti],[CodScuole_Scuole],[CodSede_Scuole],Istituto,[CodiceGruppoMaterie]," _
             + "          [Materia],[Classe],[Sezione],[TipoIstituto_Scuole],[CodiceSperim_Mappa]," _
@@ -132,14 +137,15 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
             + " on GALTADEX_TBL_DOCENTEMAPPA.codfis_docenti=" & table_temp & ".codfis"
             Try
                 rstemp = Dbbind.PopolaOVH(strSQL, iAnnoSociale, iFlagTest, iErr)
-                comando = "Drop table " & table_temp
-                iErr = ""
-
-                objcomandoscript.EseguiScript_OVH(comando, iAnnoSociale, iFlagTest, iErr)
                 Return rstemp
             Catch ex As Exception
                 iErr = ex.Message.ToString
                 Return Nothing
+            Finally
+                comando = "Drop table " & table_temp
+                Dim ErrDrop As String = ""
+                objcomandoscript.EseguiScript_OVH(comando, iAnnoSociale, iFlagTest, ErrDrop)
+                If String.IsNullOrEmpty(iErr) Then iErr = ErrDrop
             End Try
         End Function
         Public Function _UpdateRowById(ByVal iClasse As TBL_DOCENTEMAPPA, ByVal iAnnoSociale As Integer, ByVal iFlagTest As Boolean, ByRef iErr As String) As Boolean
