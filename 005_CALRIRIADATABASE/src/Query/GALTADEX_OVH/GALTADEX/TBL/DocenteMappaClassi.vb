@@ -45,12 +45,17 @@ Public Class DocenteMappaClassi
         Dim Scritta As New Query.Application.EseguiComando
         iErr = ""
 
-        Dim Tabella_TEMP As String = "SWP_" & Now.ToString("ddMMyyyy") & Now.ToString("HHmmss")
+        Dim Tabella_TEMP As String = "SWP_" & Now.ToString("ddMMyyyy") & Now.ToString("HHmmss") & "_" & Guid.NewGuid().ToString("N")
         Dim _SQL As String = "Create table " & Tabella_TEMP & " (codfis Varchar(150))"
         Scritta.EseguiScript_OVH(_SQL, iAnnoSociale, iFlagTest, iErr)
+        If Not String.IsNullOrEmpty(iErr) Then Return Nothing
 
         iErr = ""
-        Query.Application.Dbbind.InsertMassivoOVH(dtinsert, Tabella_TEMP, iAnnoSociale, iFlagTest, iErr)
+        If Not CBool(Query.Application.Dbbind.InsertMassivoOVH(dtinsert, Tabella_TEMP, iAnnoSociale, iFlagTest, iErr)) Then
+            Dim ErrDrop As String = ""
+            Scritta.EseguiScript_OVH("Drop table " & Tabella_TEMP, iAnnoSociale, iFlagTest, ErrDrop)
+            Return Nothing
+        End If
 
         Dim _sql2 As String = "SELECT [id],[Codice_Docenti],[Classe],[sezione],[CodiceSperim_Mappa], " & _
         "        [CodiceSpecializ_Mappa],[Cod_Materie],[Disciplina],[Idutente],        [Utente],[DataIns],[DataMod],CodSede_Scuole,codfis_docenti " & _
@@ -60,12 +65,15 @@ Public Class DocenteMappaClassi
 
         Try
             Dim DTRets As DataTable = Query.Application.Dbbind.PopolaOVH(_sql2, iAnnoSociale, iFlagTest, iErr)
-            _SQL = "Drop table " & Tabella_TEMP
-            Scritta.EseguiScript_OVH(_SQL, iAnnoSociale, iFlagTest, iErr)
             Return DTRets
         Catch ex As Exception
             iErr = ex.Message.ToString
             Return Nothing
+        Finally
+            _SQL = "Drop table " & Tabella_TEMP
+            Dim ErrDrop As String = ""
+            Scritta.EseguiScript_OVH(_SQL, iAnnoSociale, iFlagTest, ErrDrop)
+            If String.IsNullOrEmpty(iErr) Then iErr = ErrDrop
         End Try
     End Function
 
