@@ -37,12 +37,17 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
             Dim conexec As New Query.Application.EseguiComando
             Dim sSQL As String = ""
             iErr = ""
-            Dim Tabella_SWP As String = "SWP_" + Now.ToString("ddMMyyyy") + Now.ToString("HHmmss")
+            Dim Tabella_SWP As String = "SWP_" + Now.ToString("ddMMyyyy") + Now.ToString("HHmmss") + "_" + Guid.NewGuid().ToString("N")
             sSQL = "Create table " + Tabella_SWP + " (codfis Varchar(150))"
             conexec.EseguiScript_OVH(sSQL, iAnnoSociale, iFlagTest, iErr)
+            If Not String.IsNullOrEmpty(iErr) Then Return Nothing
 
             iErr = ""
-            CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoOVH(dtinsert, Tabella_SWP, iAnnoSociale, iFlagTest, iErr)
+            If Not CBool(CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoOVH(dtinsert, Tabella_SWP, iAnnoSociale, iFlagTest, iErr)) Then
+                Dim ErrDrop As String = ""
+                conexec.EseguiScript_OVH("Drop table " + Tabella_SWP, iAnnoSociale, iFlagTest, ErrDrop)
+                Return Nothing
+            End If
 
             sSQL = "SELECT [id],[Codice_Docenti],[Lun],[Mar],[Mer],[Gio],[Ven],[Sab],GALTADEX_Tbl_DocenteOrari.CodFis   FROM GALTADEX_Tbl_DocenteOrari" & _
                    " inner join " & Tabella_SWP & _
@@ -50,13 +55,16 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
 
             Try
                 Dim dtResults As System.Data.DataTable = CALRIRIA.DATABASE.Query.Application.Dbbind.PopolaOVH(sSQL, iAnnoSociale, iFlagTest, iErr)
-                sSQL = "Drop table " + Tabella_SWP
-                conexec.EseguiScript_OVH(sSQL, iAnnoSociale, iFlagTest, iErr)
 
                 Return dtResults
             Catch ex As Exception
                 iErr = ex.Message.ToString
                 Return Nothing
+            Finally
+                sSQL = "Drop table " + Tabella_SWP
+                Dim ErrDrop As String = ""
+                conexec.EseguiScript_OVH(sSQL, iAnnoSociale, iFlagTest, ErrDrop)
+                If String.IsNullOrEmpty(iErr) Then iErr = ErrDrop
             End Try
         End Function
         Public Function GetParametrico(iCampi As String, iWhere As String, iGroupBy As String, iOrderBy As String, iAnnoSociale As Integer, iFlagTest As Boolean, ByRef err As String) As DataTable
