@@ -186,7 +186,7 @@ END $$;
 CREATE OR REPLACE FUNCTION tsql.object_id(text, text DEFAULT NULL) RETURNS integer LANGUAGE sql STABLE AS $$
   SELECT c.oid::integer FROM pg_class c JOIN pg_namespace n ON n.oid = c.relnamespace
    WHERE n.nspname = coalesce(pg_catalog.lower(tsql.parsename($1, 3)::text), current_schema()::text)
-     AND c.relname = pg_catalog.lower(tsql.parsename($1, 1)::text) AND c.relkind IN ('r', 'v', 'p')
+     AND c.relname = pg_catalog.left(pg_catalog.lower(tsql.parsename($1, 1)::text), 63) AND c.relkind IN ('r', 'v', 'p')
      AND ($2 IS NULL OR ($2 = 'U' AND c.relkind IN ('r', 'p')) OR ($2 = 'V' AND c.relkind = 'v')) $$;
 CREATE OR REPLACE FUNCTION tsql.object_name(integer, integer DEFAULT NULL) RETURNS tsql.citext LANGUAGE sql STABLE AS
   $$SELECT coalesce(obj_description($1::oid, 'pg_class'), relname::text)::tsql.citext FROM pg_class WHERE oid = $1::oid$$;
