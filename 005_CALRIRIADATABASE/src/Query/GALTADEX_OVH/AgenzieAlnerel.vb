@@ -52,7 +52,7 @@ Public Class AgenzieAlnerel
                 "                    inner Join sezioni on AgenzieAlnerel.idsezione=sezioni.idsezAlnerel" & _
                 " WHERE 1=1"
         Try
-            GetAgenzie = Application.Dbbind.PopolaOVH(SQL, iIdAnnoSociale, iFlagTest, Query)
+            GetAgenzie = Application.Dbbind.PopolaOVH(SQL, iIdAnnoSociale, iFlagTest, iErr)
         Catch ex As Exception
             iErr = ex.Message.ToString
             GetAgenzie = Nothing
@@ -68,7 +68,7 @@ Public Class AgenzieAlnerel
                             " FROM AgenzieAlnerel" &
                             " WHERE IdAgenziaAlnerel=" & iidAgenziaAlnerel
         Try
-            GetRecordById = Application.Dbbind.PopolaOVH(SQL, iIdAnnoSociale, iFlagTest, Query)
+            GetRecordById = Application.Dbbind.PopolaOVH(SQL, iIdAnnoSociale, iFlagTest, iErr)
         Catch ex As Exception
             iErr = ex.Message.ToString
             GetRecordById = Nothing

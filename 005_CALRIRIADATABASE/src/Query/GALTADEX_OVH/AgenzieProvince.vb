@@ -14,7 +14,7 @@ Public Class AgenzieProvince
                             "    FROM AgenzieProvince " & _
                             " WHERE IDAGENZIA=" & IdAgenziaAlnerel
         Try
-            GetElencoTipoScuola = Application.Dbbind.PopolaOVH(SQL, iIdAnnoSociale, iflagtest, Query)
+            GetElencoTipoScuola = Application.Dbbind.PopolaOVH(SQL, iIdAnnoSociale, iflagtest, iErr)
         Catch ex As Exception
             iErr = ex.Message.ToString
             GetElencoTipoScuola = Nothing
@@ -34,7 +34,7 @@ Public Class AgenzieProvince
                             "      inner join Province on AgenzieProvince.IdProvincia=Province.IDProvincia" & _
                             " WHERE IDAGENZIA=" & IdAgenziaAlnerel
         Try
-            GetElencoTipoScuolaCompleto = Application.Dbbind.PopolaOVH(SQL, iIdAnnoSociale, iflagtest, Query)
+            GetElencoTipoScuolaCompleto = Application.Dbbind.PopolaOVH(SQL, iIdAnnoSociale, iflagtest, iErr)
         Catch ex As Exception
             iErr = ex.Message.ToString
             GetElencoTipoScuolaCompleto = Nothing

@@ -33,7 +33,7 @@ Public Class SocioAgenzia
                             " WHERE socioagenzie.idagenzia=" & iidAgenzia & " " &
                             " ORDER  BY COGNOME"
         Try
-            GetSoci = Application.Dbbind.PopolaOVH(SQL, iIdAnnoSociale, iFlagTest, Query)
+            GetSoci = Application.Dbbind.PopolaOVH(SQL, iIdAnnoSociale, iFlagTest, iErr)
         Catch ex As Exception
             iErr = ex.Message.ToString
             GetSoci = Nothing
