@@ -326,6 +326,8 @@ Module modPrivato
             Process.StartInfo.FileName = path
             Process.Start()
             Process.WaitForInputIdle()
+        Catch ex As System.ComponentModel.Win32Exception
+            MsgBox("Errore:" & ex.Message, MsgBoxStyle.Critical, "Messaggio...")
         Catch
         End Try
     End Sub
@@ -345,7 +347,7 @@ Module modPrivato
                 If strArray = "" Then
                     strArray &= "" & item.ToString
                 Else
-                    strArray &= item.ToString
+                    strArray &= ", " & item.ToString
                 End If
             Next
             strArray &= "."
@@ -374,6 +376,8 @@ Module modPrivato
             TotRighi = cm.ExecuteScalar
         Catch ex As Exception
             MsgBox("Si è verificato un errore in fase di creazione della vista: " & ex.Message, MsgBoxStyle.Critical, "Attenzione")
+        Finally
+            cn.Dispose()
         End Try
     End Sub
 
@@ -387,7 +391,7 @@ Module modPrivato
                              " DROP TABLE [dbo].[" & NomeTabella & "] "
             cm.Connection = cn
             cm.ExecuteNonQuery()
-            strSql = Replace(UCase(sSql), "FROM", " Into " & NomeTabella & " From ")
+            strSql = New System.Text.RegularExpressions.Regex("\bFROM\b", System.Text.RegularExpressions.RegexOptions.IgnoreCase).Replace(sSql, " Into " & NomeTabella & " From ", 1)
             cm.CommandText = strSql
             cm.CommandTimeout = 180
             cm.Connection = cn
@@ -398,6 +402,8 @@ Module modPrivato
             TotRighi = cm.ExecuteScalar
         Catch ex As Exception
             MsgBox("Si è verificato un errore in fase di creazione della tabella temporanea: " & ex.Message, MsgBoxStyle.Critical, "Attenzione")
+        Finally
+            cn.Dispose()
         End Try
     End Sub
 
@@ -456,6 +462,8 @@ Module modPrivato
             End If
             strRitorno = strRitorno & " or "
         End While
+        rdrSql.Close()
+        cnSql.Close()
         If Trim(strRitorno) <> "" Then
             Return Mid(strRitorno, 1, Len(strRitorno) - 3)
         Else
@@ -563,6 +571,7 @@ Module modPrivato
             Next
             tbTables.Clear()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Function
 
@@ -772,6 +781,8 @@ Module modPrivato
             End If
         Catch ex As Exception
             ProgContatoreRemoto = 0
+        Finally
+            If cnSql IsNot Nothing Then cnSql.Dispose()
         End Try
         Return ProgContatoreRemoto
     End Function
