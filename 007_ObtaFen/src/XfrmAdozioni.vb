@@ -18,6 +18,7 @@ Public Class XfrmAdozioni
     ''' Holds the values of the last class row clicked, by position; see gridClassi_Click.
     ''' </summary>
     Dim RigaClasse As New ArrayList
+    Dim ScuolaCorrente As String = ""
     Dim Legenda As String = ""
     ''' <summary>
     ''' Both are set from frmSceltaStampante before any direct print and are read by the print
@@ -52,6 +53,7 @@ Public Class XfrmAdozioni
         Me.Left = 0
         If TestConnessione() = False Then
             Me.Close()
+            Exit Sub
         End If
         Dim connection As New SqlClient.SqlConnection(GetConnectionString())
         Dim dta As SqlDataAdapter
@@ -307,7 +309,7 @@ Public Class XfrmAdozioni
             If chkNonStampate.Checked = True Then StrSql += ", Protocollo.Stampato"
             ' DataArrivo is the latest protocol date of the school. ImpostaGrigliaScuola adds its
             ' column only when this check box is ticked, so both places read the same state.
-            If chkRaggruppamento.Checked = True Then StrSql += ", max(Protocollo.DataProtocollo) as DataArrivo"
+            If chkRaggruppamento.Checked = True Then StrSql += ", convert(char(10),max(convert(datetime,Protocollo.DataProtocollo,103)),103) as DataArrivo"
             If VerificaDistretti = False Then
                 StrSql += " FROM (Comuni RIGHT JOIN ((Scuole INNER JOIN Adozioni ON Scuole.CodScuola = Adozioni.CodScuola) LEFT JOIN SediScolastiche ON Scuole.CodSede = SediScolastiche.CodSede) ON Comuni.IDComune = SediScolastiche.IdComune)"
                 StrSql += " INNER JOIN Protocollo ON Scuole.CodScuola = Protocollo.CodScuola "
@@ -405,6 +407,7 @@ Public Class XfrmAdozioni
             grdScuole.ExpandAllGroups()
 
         Finally
+            SQLConnection.Close()
             DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
         End Try
         Cursor = Cursors.Default
@@ -428,6 +431,7 @@ Public Class XfrmAdozioni
         Dim cont As Integer
 
         RigaGriglia.Clear()
+        RigaClasse.Clear()
         ' Values are copied by position, and only as many as the grid has columns. RigaGriglia
         ' therefore follows the query order NomeSede, CodScuola, NomeScuola, TipoIstituto and,
         ' when grouping by date, DataArrivo. Elsewhere in this form, Item(1) is the school code
@@ -435,6 +439,7 @@ Public Class XfrmAdozioni
         For cont = 0 To grdScuole.Columns.Count - 1
             RigaGriglia.Add(dr(cont).ToString())
         Next cont
+        ScuolaCorrente = RigaGriglia.Item(1).ToString
 
         LoadGridexScuole()
 
@@ -563,7 +568,7 @@ Public Class XfrmAdozioni
         Dim ScuolaSel As String
         SQLcommand = New SqlCommand
 
-        ScuolaSel = RigaGriglia.Item(1).ToString
+        ScuolaSel = ScuolaCorrente
         ' The reprint question comes before the blank-code check. An empty code finds no printed
         ' row and goes on to the message below.
         If ScuolaStampata(ScuolaSel) Then
@@ -574,7 +579,7 @@ Public Class XfrmAdozioni
             MsgBox("Attenzione Scuola non Selezionata", MsgBoxStyle.Critical, "Messaggio...")
             Exit Sub
         End If
-        StrSql = "Select Max(NumProtocollo) as  Protocollo ,Max(dataProtocollo) as Data  from Protocollo Where CodScuola='" & ScuolaSel.Replace("'", "''") & "'"
+        StrSql = "Select Max(NumProtocollo) as  Protocollo ,convert(char(10),Max(convert(datetime,dataProtocollo,103)),103) as Data  from Protocollo Where CodScuola='" & ScuolaSel.Replace("'", "''") & "'"
         CreateView(StrSql, "qryNumProtocollo_" & Utente.idUtente, Nrec)
 
 
@@ -644,6 +649,7 @@ Public Class XfrmAdozioni
             ' Item(3) is the Classe column of the clicked row; a blank class stops the print.
             If Trim(PuntatoreSezione) = "" Then
                 MsgBox("Attenzione Selezionare Una Classe", MsgBoxStyle.Critical, "Messaggio...")
+                SQLConnection.Close()
                 Exit Sub
             End If
             Sezione = RigaClasse.Item(2).ToString
@@ -685,6 +691,7 @@ Public Class XfrmAdozioni
             SQLcommand.Connection = SQLConnection
             SQLcommand.ExecuteNonQuery()
         End If
+        SQLConnection.Close()
 
     End Sub
     ''' <summary>
@@ -700,6 +707,7 @@ Public Class XfrmAdozioni
         SQLcommand.CommandType = CommandType.Text
         SQLcommand.Connection = SQLConnection
         Dim Nrec As Long = SQLcommand.ExecuteScalar
+        SQLConnection.Close()
         If Nrec > 0 Then
             Return True
         Else
@@ -945,6 +953,9 @@ Public Class XfrmAdozioni
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Attenzione...")
+        Finally
+            ReportDocument.Close()
+            ReportDocument.Dispose()
         End Try
 
     End Sub
@@ -981,7 +992,7 @@ Public Class XfrmAdozioni
         Dim NomeReport As String = ""
         SQLcommand = New SqlCommand
 
-        StrSql = "Select Max(NumProtocollo) as  Protocollo ,Max(dataProtocollo) as Data  from Protocollo Where CodScuola='" & Scuola.Replace("'", "''") & "'"
+        StrSql = "Select Max(NumProtocollo) as  Protocollo ,convert(char(10),Max(convert(datetime,dataProtocollo,103)),103) as Data  from Protocollo Where CodScuola='" & Scuola.Replace("'", "''") & "'"
 
         CreateView(StrSql, "qryNumProtocollo_" & Utente.idUtente, Nrec)
         Try
@@ -1057,7 +1068,7 @@ Public Class XfrmAdozioni
 
         Esegui_Stampa(NomeReport, "qryAdozioni_" & Utente.idUtente, StrSql, 1, Copertina)
 
-        ' An error while marking the school as printed is ignored, and the school stays unmarked.
+        ' An error while marking the school as printed is shown, and the school stays unmarked.
         Try
             SQLConnection.Open()
 
@@ -1067,7 +1078,8 @@ Public Class XfrmAdozioni
             SQLcommand.ExecuteNonQuery()
             SQLConnection.Close()
         Catch ex As Exception
-
+            SQLConnection.Close()
+            MsgBox("Errore in fase di aggiornamento stato stampa." & ex.Message, MsgBoxStyle.Critical, "Messaggio...")
         End Try
 
 
