@@ -33,12 +33,13 @@ Public Class XfrmAgenzie
         Dim cnnDB As String = GetConnectionString()
         Dim cnn As New SqlConnection(cnnDB)
         Dim cmd As New SqlCommand
-        Dim dr As SqlDataReader
+        Dim dr As SqlDataReader = Nothing
         Dim sSql As String
         ' Fields are cleared first because NULL columns are skipped below, and they would
         ' otherwise keep the previous agency's values.
         Pulisci_Campi()
         cnn.Open()
+        Try
         sSql = "Select AgenzieAlnerel.*,Comuni.Comune,Province.Provincia,Regioni.Regione "
         sSql = sSql & ",Sezioni.RagSoc as Sezione "
         sSql = sSql & " FROM Sezioni RIGHT OUTER JOIN"
@@ -79,9 +80,11 @@ Public Class XfrmAgenzie
             txtCodiceAgenzia.Focus()
         End If
 
+        Finally
         ' The reader is closed before its connection.
-        dr.Close()
+        If dr IsNot Nothing Then dr.Close()
         cnn.Close()
+        End Try
     End Sub
 
     Private Sub btnMandati_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMandati.Click
