@@ -130,9 +130,9 @@ Public Class XfrmAssociazioneAgenteScuola
             ' "TipoIstituto<>'XX' And " becomes "TipoIstituto<>'XX' ".
             If FiltroScuole.Length > 4 Then
                 FiltroScuole = Mid(FiltroScuole, 1, Len(FiltroScuole) - 4)
-                ' Later reloads after add, remove or a type change read the filter from this Tag.
-                lblFiltroAttivo.Tag = FiltroScuole
             End If
+            ' Later reloads after add, remove or a type change read the filter from this Tag.
+            lblFiltroAttivo.Tag = FiltroScuole
 
         End If
         FrmFiltroScuole.Dispose()
@@ -230,6 +230,7 @@ Public Class XfrmAssociazioneAgenteScuola
         If rdTipoScuole.SelectedIndex = 0 Then strSQL &= " substring(codscuola,3,2) in ('EE','1E') "
         If rdTipoScuole.SelectedIndex = 1 Then strSQL &= " substring(codscuola,3,2) in ('MM','1M') "
         If rdTipoScuole.SelectedIndex = 2 Then strSQL &= " substring(codscuola,3,2) not in ('EE','1E','MM','1M')"
+        If rdTipoScuole.SelectedIndex < 0 Then strSQL &= " 1=0 "
         strSQL &= " Order By CodSede,Comune"
 
         dad = New SqlClient.SqlDataAdapter(strSQL, GetConnectionString)
@@ -378,6 +379,7 @@ Public Class XfrmAssociazioneAgenteScuola
             MsgBox(ex.Message, MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Messaggio...")
         Finally
             SplashScreenManager.CloseForm(False)
+            cnn.Close()
         End Try
 
         'Ricarico le griglie
@@ -444,11 +446,11 @@ Public Class XfrmAssociazioneAgenteScuola
         Else
             ' 'P' rows are painted red by grdScuoleAgente and make the school-code tooltip list
             ' this agent's publishers.
-            strSQL &= " ,(CASE WHEN (Select COUNT(*) From ZonaAgenti Where ZonaAgenti.CodMeccanografico=Scuole.CodScuola and substring(ZonaAgenti.CodMeccanografico,3,2) in ('EE','1E')) <> " & NumEditoriDistribuitiEE & " THEN 'P' "
+            strSQL &= " ,(CASE WHEN substring(Scuole.CodScuola,3,2) in ('EE','1E') And (Select COUNT(*) From ZonaAgenti Where ZonaAgenti.CodMeccanografico=Scuole.CodScuola and substring(ZonaAgenti.CodMeccanografico,3,2) in ('EE','1E')) <> " & NumEditoriDistribuitiEE & " THEN 'P' "
             strSQL &= " ELSE "
-            strSQL &= "  CASE WHEN (Select COUNT(*) From ZonaAgenti Where ZonaAgenti.CodMeccanografico=Scuole.CodScuola and substring(ZonaAgenti.CodMeccanografico,3,2) in ('MM','1M')) <> " & NumEditoriDistribuitiMM & " THEN 'P' "
+            strSQL &= "  CASE WHEN substring(Scuole.CodScuola,3,2) in ('MM','1M') And (Select COUNT(*) From ZonaAgenti Where ZonaAgenti.CodMeccanografico=Scuole.CodScuola and substring(ZonaAgenti.CodMeccanografico,3,2) in ('MM','1M')) <> " & NumEditoriDistribuitiMM & " THEN 'P' "
             strSQL &= " ELSE "
-            strSQL &= "  CASE WHEN (Select COUNT(*) From ZonaAgenti Where ZonaAgenti.CodMeccanografico=Scuole.CodScuola and substring(ZonaAgenti.CodMeccanografico,3,2) not in ('EE','1E','MM','1M')) <> " & NumEditoriDistribuitiSU & " THEN 'P' "
+            strSQL &= "  CASE WHEN substring(Scuole.CodScuola,3,2) not in ('EE','1E','MM','1M') And (Select COUNT(*) From ZonaAgenti Where ZonaAgenti.CodMeccanografico=Scuole.CodScuola and substring(ZonaAgenti.CodMeccanografico,3,2) not in ('EE','1E','MM','1M')) <> " & NumEditoriDistribuitiSU & " THEN 'P' "
             strSQL &= " ELSE 'C' END END END ) as Editori"
         End If
         strSQL &= " FROM SediScolastiche right JOIN"
@@ -497,6 +499,7 @@ Public Class XfrmAssociazioneAgenteScuola
             MsgBox("Rimozione degli abbinamenti per l'agente riuscita con successo", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Messaggio...")
         Catch ex
             SplashScreenManager.CloseForm(False)
+            cnn.Close()
             MsgBox("Errore in fase di rimozione degli abbinamenti agente." & ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Messaggio...")
         End Try
 
@@ -566,7 +569,7 @@ Public Class XfrmAssociazioneAgenteScuola
                 objR.DataDefinition.FormulaFields.Item("AlunniS").Text = "'" & txtTotK1Alunni.Text & "'"
 
             Else
-                objR.DataDefinition.FormulaFields.Item("NomeAgente").Text = "'" & cmbAgenti.Text & "'"
+                objR.DataDefinition.FormulaFields.Item("NomeAgente").Text = "'" & Apici(cmbAgenti.Text) & "'"
             End If
 
             tbss = objR.Database.Tables
@@ -603,6 +606,9 @@ Public Class XfrmAssociazioneAgenteScuola
 
         Catch ex
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Attenzione...")
+        Finally
+            objR.Close()
+            objR.Dispose()
         End Try
 
     End Sub
@@ -655,6 +661,7 @@ Public Class XfrmAssociazioneAgenteScuola
             ' Errors end the loop without a message. Schools already removed stay removed, and the
             ' grids are still reloaded.
             SplashScreenManager.CloseForm(False)
+            Cnn.Close()
         End Try
 
         Me.Cursor = Cursors.WaitCursor
@@ -674,8 +681,8 @@ Public Class XfrmAssociazioneAgenteScuola
 
     End Sub
     ''' <summary>
-    ''' Fills the five class and pupil totals for the agent. Errors are swallowed and leave earlier
-    ''' values in the boxes.
+    ''' Fills the five class and pupil totals for the agent. Errors are swallowed and clear the
+    ''' boxes.
     ''' </summary>
     Private Sub CaricaTotaliAgente()
         Dim Cnn As New SqlClient.SqlConnection(GetConnectionString)
@@ -784,6 +791,16 @@ Public Class XfrmAssociazioneAgenteScuola
             txtTotK13Alunni.Text = Alunni
             Cnn.Close()
         Catch ex
+            txtTotEE.Text = ""
+            txtTotEEAlunni.Text = ""
+            txtTotK1.Text = ""
+            txtTotK1Alunni.Text = ""
+            txtTotMM.Text = ""
+            txtTotMMAlunni.Text = ""
+            txtTot3K1.Text = ""
+            txtTotK13Alunni.Text = ""
+            txtTotEE4.Text = ""
+            txtTotEE4Alunni.Text = ""
         End Try
     End Sub
     ''' <summary>
@@ -856,6 +873,7 @@ Public Class XfrmAssociazioneAgenteScuola
 
             Esegui_Stampa(0, 1)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Attenzione...")
         End Try
 
     End Sub
