@@ -242,7 +242,9 @@ Public Class XfrmCambi
 
             ' Every clause above ends with "And " or "AND ", so cutting 4 characters removes the
             ' last connector.
-            sFiltro = Mid(sFiltro, 1, Len(sFiltro) - 4)
+            If sFiltro <> "" Then
+                sFiltro = Mid(sFiltro, 1, Len(sFiltro) - 4)
+            End If
 
             Carica_Scuole(sFiltro)
         End If
@@ -480,7 +482,7 @@ Public Class XfrmCambi
                         End If
                     End If
                     If Trim(sSql) <> "" Then
-                        cmdNet.CommandTimeout = 120
+                        cmdNet2.CommandTimeout = 120
                         cmdNet2.Connection = cnn2
                         cmdNet2.CommandText = sSql
                         cmdNet2.CommandType = CommandType.Text
@@ -504,7 +506,7 @@ Public Class XfrmCambi
             sSql = "Delete From " & NomeTab & " Where Annullato='S';"
             ' The three class-specific codes are folded into 100048 with sigla 'MAT', so the
             ' grouping below treats them as one subject.
-            sSql = "Update " & NomeTab & " Set Cod=100048,Materie_Sigla='MAT' Where Cod in (100333,100334,100335);"
+            sSql = sSql & "Update " & NomeTab & " Set Cod=100048,Materie_Sigla='MAT' Where Cod in (100333,100334,100335);"
             My.Forms.frmInizio.stsProgressBar.PerformStep()
             cmdNet.CommandTimeout = 120
             cmdNet.CommandText = sSql
@@ -675,6 +677,12 @@ Public Class XfrmCambi
             If cnn.State = ConnectionState.Open Then
                 cnn.Close()
             End If
+        Finally
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then
+                dr.Close()
+            End If
+            cnn2.Close()
+            cnn.Close()
         End Try
         ImpostaprgBar(0)
     End Sub
@@ -741,6 +749,9 @@ Public Class XfrmCambi
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Attenzione...")
+        Finally
+            Report.Close()
+            Report.Dispose()
         End Try
 
     End Sub
