@@ -12,6 +12,7 @@ Public Class XfrmCambiSuperiori
             If TypeOf ctrl Is TextEdit Then
                 Dim txtEdit As TextEdit = CType(ctrl, TextEdit)
                 txtEdit.Text = ""
+                txtEdit.Tag = Nothing
             End If
         Next
     End Sub
@@ -85,6 +86,11 @@ Public Class XfrmCambiSuperiori
             ' Every WHERE built below needs at least one school-type branch. With none checked,
             ' the trailing-" OR " trim would cut into the "where (" text.
             MsgBox("Attenzione selezionare almeno un tipo scuola.", MsgBoxStyle.Critical, "Messaggio...")
+            Exit Sub
+        End If
+
+        If rdMamm.SelectedIndex = 1 AndAlso Trim(CStr(txtAgente.Tag)) = "" Then
+            MsgBox("Attenzione selezionare un agente.", MsgBoxStyle.Critical, "Messaggio...")
             Exit Sub
         End If
 
@@ -264,6 +270,7 @@ Public Class XfrmCambiSuperiori
             ' The reader is left open. Closing the connection here also ends it, and this happens
             ' on both success and error.
             If connMAMM.State = Data.ConnectionState.Open Then connMAMM.Close()
+            If connUpdate.State = Data.ConnectionState.Open Then connUpdate.Close()
             Me.Cursor = System.Windows.Forms.Cursors.Default
             ' The progress bar is reset on every exit path, including errors.
             Call ImpostaprgBar(0)
@@ -305,7 +312,7 @@ Public Class XfrmCambiSuperiori
             sqlCmm.CommandTimeout = 300
             sqlCmm.ExecuteNonQuery()
         Catch ex As Exception
-            MsgBox("Errore:" & ex.Message, MsgBoxStyle.Critical, "Attenzione...")
+            Throw
         Finally
             If connTabella.State = ConnectionState.Open Then connTabella.Close()
         End Try
@@ -371,6 +378,9 @@ Public Class XfrmCambiSuperiori
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Attenzione...")
+        Finally
+            report.Close()
+            report.Dispose()
         End Try
     End Sub
 
@@ -483,7 +493,7 @@ Public Class XfrmCambiSuperiori
                 sql_where += " CharIndex(TipoIstituto,'" & Trim(filtraScuole.txtTipiScuola.Tag) & "')<>0 And "
             End If
             ' This cuts the final "And " / "AND " (4 characters) left by the last condition.
-            sql_where = Mid(sql_where, 1, Len(sql_where) - 4)
+            If sql_where <> "" Then sql_where = Mid(sql_where, 1, Len(sql_where) - 4)
             Call Carica_Scuole(sql_where)
         End If
         filtraScuole.Dispose()
