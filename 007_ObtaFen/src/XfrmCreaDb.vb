@@ -51,6 +51,8 @@ Public Class XfrmCreaDb
                 MsgBox("Errore in fase di creazione tabella: " & nomeTabella & vbNewLine & ex.Message,
                        MsgBoxStyle.Critical,
                        "Messaggio...")
+            Finally
+                Connessione.Close()
             End Try
         End If
 
@@ -83,6 +85,8 @@ Public Class XfrmCreaDb
                 End With
             Catch ex As Exception
                 MsgBox("Errore in fase di creazione tabella: " & nomeTabella & vbNewLine & ex.Message, MsgBoxStyle.Critical, "Messaggio...")
+            Finally
+                Connessione.Close()
             End Try
         End If
 
@@ -116,6 +120,8 @@ Public Class XfrmCreaDb
             Catch ex As Exception
                 MsgBox("Errore in fase di creazione tabella: " & nomeFile & vbNewLine & ex.Message,
                        MsgBoxStyle.Critical, "Messaggio...")
+            Finally
+                Connessione.Close()
             End Try
         End If
 
@@ -397,7 +403,7 @@ Public Class XfrmCreaDb
                 ' An empty file skips the loop and the function returns Nothing. The callers'
                 ' Script = "" test treats Nothing the same as a missing file.
                 While Lettore.Peek >= 0
-                    Return Lettore.ReadToEnd
+                    LeggiScript = Lettore.ReadToEnd
                 End While
                 Lettore.Close()
             Catch ex As Exception
