@@ -15,12 +15,13 @@ Public Class XfrmDettaglioLibro
     Private Sub cerca(ByVal strCodice As String)
         Dim conn As SqlConnection
         Dim cmd As SqlCommand
-        Dim dr As SqlDataReader
+        Dim dr As SqlDataReader = Nothing
         Dim strConn As String = GetConnectionString()
         Dim SQL As String
 
         conn = New SqlConnection(strConn)
         cmd = New SqlCommand
+        Try
         conn.Open()
 
         SQL = "SELECT Libri.CodISBN, Libri.CdPar, Libri.Autore, Libri.DEPAR as Titolo, Libri.CodMat, Materie.DESCRI as Materia, Libri.CodEd, Editori.Editore, "
@@ -84,8 +85,10 @@ Public Class XfrmDettaglioLibro
             Me.txtCodISBN.Text = ""
             Me.txtCodISBN.Focus()
         End If
-        dr.Close()
-        conn.Close()
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            conn.Close()
+        End Try
     End Sub
 
 
@@ -98,7 +101,7 @@ Public Class XfrmDettaglioLibro
         Me.txtMateria.Text = ""
         Me.txtPagine.Text = ""
         Me.txtVol.Text = ""
-        Me.txtEditore.Text = ""
+        Me.txtPrezzo.Text = ""
         Me.txtDataPrezzo.Text = ""
     End Sub
 
