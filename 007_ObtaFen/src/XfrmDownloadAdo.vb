@@ -69,6 +69,7 @@ Public Class XfrmDownloadAdo
             cmd.ExecuteNonQuery()
             ConnLicenza.Close()
         Catch ex As Exception
+            ConnLicenza.Close()
             MsgBox("Errore in fase di aggiornamento contatore esport", MsgBoxStyle.Critical, "Messaggio...")
         End Try
     End Sub
@@ -92,7 +93,7 @@ Public Class XfrmDownloadAdo
             Exit Sub
         End If
         Leggi_Siti_Download()
-        If HttpServizi.Trim = "" And HttpAlnerel.Trim = "" Then
+        If Trim(HttpServizi) = "" And Trim(HttpAlnerel) = "" Then
             MsgBox("File configurazione download non valido.Contattare assistenza", MsgBoxStyle.Critical, "Messaggio...")
         End If
         Me.Text = "Scarica Adozioni (" & HttpServizi & ")"
@@ -118,7 +119,7 @@ Public Class XfrmDownloadAdo
                         HttpServizi = Mid(line, 9)
                     End If
                     If InStr(UCase(line), "ALNEREL=") <> 0 Then
-                        HttpAlnerel = Mid(line, 8)
+                        HttpAlnerel = Mid(line, 9)
                     End If
                     If line Is Nothing Then Exit Do
                 Loop
@@ -793,6 +794,8 @@ Public Class XfrmDownloadAdo
                         stringSql += "'N')"
                     ElseIf rsTmp("DaAcquistare").ToString.Trim = "S" Then
                         stringSql += "'S')"
+                    Else
+                        stringSql += "'')"
                     End If
                 Else
                     stringSql += "'')"
@@ -1286,17 +1289,17 @@ Public Class XfrmDownloadAdo
                         stringSql += "'',"
                     End If
                     If Not IsDBNull(rsTmp("NewISBN")) Then
-                        stringSql = stringSql & "'" & rsTmp("NewIsbn") & "',"
+                        stringSql = stringSql & "'" & ScriviTesto(rsTmp("NewIsbn").ToString) & "',"
                     Else
                         stringSql += "'',"
                     End If
                     If Not IsDBNull(rsTmp("TotLibriPrima")) Then
-                        stringSql = stringSql & "'" & rsTmp("TotLibriPrima") & "',"
+                        stringSql = stringSql & "'" & ScriviTesto(rsTmp("TotLibriPrima").ToString) & "',"
                     Else
                         stringSql += "'',"
                     End If
                     If Not IsDBNull(rsTmp("TotLibriDopo")) Then
-                        stringSql = stringSql & "'" & rsTmp("TotLibriDopo") & "')"
+                        stringSql = stringSql & "'" & ScriviTesto(rsTmp("TotLibriDopo").ToString) & "')"
                     Else
                         stringSql += "'')"
                     End If
@@ -1946,6 +1949,7 @@ Public Class XfrmDownloadAdo
             cmdSql.Connection = ConnSQL
             cmdSql.CommandTimeout = 0
             cmdSql.Transaction = Tras
+            cmdSql.ExecuteNonQuery()
             cmdSql.CommandText = "UPDATE CombinazioniTipoSprSpe Set CodSpr='.' where isnull(CodSpr,'')='';"
             cmdSql.CommandType = CommandType.Text
             cmdSql.Connection = ConnSQL
@@ -2067,7 +2071,7 @@ Public Class XfrmDownloadAdo
             End Using
 
         Catch exc1 As Exception
-            MsgBox(exc1.Message, MsgBoxStyle.OkOnly)
+            Throw
         End Try
     End Sub
 
@@ -2087,6 +2091,7 @@ Public Class XfrmDownloadAdo
         cmd.CommandType = CommandType.Text
         cmd.Connection = ConnSQL
         cmd.ExecuteNonQuery()
+        ConnSQL.Close()
     End Sub
 
     Private Sub Esegui_Stampa(NomeReport As String, qryNome As String, qrySelect As String, TipoStampa As Integer)
