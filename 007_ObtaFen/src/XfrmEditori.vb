@@ -65,6 +65,7 @@ Public Class XfrmEditori
     End Sub
     Private Sub grdVista_RowClick(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowClickEventArgs) Handles grdVista.RowClick
         ShowDataRow(grdVista.GetDataRow(e.RowHandle), "", Drawing.Color.White)
+        If e.RowHandle < 0 OrElse RigaGriglia.Count = 0 Then Exit Sub
         ' The first stored value is taken as the publisher code for the detail query.
         cerca_editore(CLng(RigaGriglia(0)))
     End Sub
@@ -88,7 +89,10 @@ Public Class XfrmEditori
     Private Sub XfrmEditori_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Me.Top = 0
         Me.Left = 0
-        If Not TestConnessione() Then Me.Close()
+        If Not TestConnessione() Then
+            Me.Close()
+            Exit Sub
+        End If
         Carica_Griglia()
     End Sub
 
@@ -96,7 +100,7 @@ Public Class XfrmEditori
     Private Sub cerca_editore(ByVal nCodEd As Long)
         Dim objCmdSQLSERVER As SqlClient.SqlCommand
         Dim objCnxSQLSERVER As SqlClient.SqlConnection
-        Dim objRecSQLSERVER As SqlClient.SqlDataReader
+        Dim objRecSQLSERVER As SqlClient.SqlDataReader = Nothing
         Dim strSQL As String
 
         Dim strCnxSQLSERVER As String = GetConnectionString()
@@ -111,6 +115,7 @@ Public Class XfrmEditori
         Pulisci_Campi()
 
         '### APRI CONNESIONI ###
+        Try
         objCnxSQLSERVER.Open()
 
         '### DICHIARA QUERY ###
@@ -147,10 +152,12 @@ Public Class XfrmEditori
             txtCodEd.Text = ""
         End If
 
+        Finally
         '### CHIUDI RECORDSET  #
-        objRecSQLSERVER.Close()
+        If objRecSQLSERVER IsNot Nothing Then objRecSQLSERVER.Close()
         '### CHIUDI CONNESSIONE  #
         objCnxSQLSERVER.Close()
+        End Try
     End Sub
 
     Private Sub Pulisci_Campi()
