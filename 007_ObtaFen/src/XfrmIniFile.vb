@@ -7,6 +7,8 @@ Imports System.IO
 
 Public Class XfrmIniFile
 
+    Private m_FileIniScritto As Boolean
+
     Private Sub btnEsci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEsci.Click
         Me.Close()
     End Sub
@@ -15,6 +17,7 @@ Public Class XfrmIniFile
         ' The file is written and read back before the test, so the test checks saved values. A
         ' failed test keeps the new file and leaves the form open.
         Call Scrivi_File_Ini()
+        If Not m_FileIniScritto Then Exit Sub
         Call Leggi_File_Ini()
         If MasterTestConnessione() = False Then
             MsgBox("Attenzione! Parametri connessione errati.", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Messaggio...")
@@ -25,6 +28,7 @@ Public Class XfrmIniFile
     End Sub
     Private Sub Scrivi_File_Ini()
         Dim file As String = Application.StartupPath & "\ObtaFen.Ini"
+        m_FileIniScritto = False
         Try
             ' This overwrites any existing file, so all four keys are rewritten on each save.
             Using sw As StreamWriter = New StreamWriter(file)
@@ -33,9 +37,10 @@ Public Class XfrmIniFile
                 sw.WriteLine("Report=" & txtPercorsoReport.Text)
                 sw.WriteLine("Backup=" & txtPercorsoBackup.Text)
             End Using
+            m_FileIniScritto = True
             MsgBox("Salvataggio eseguito con successo", MsgBoxStyle.OkOnly, "Messaggio...")
         Catch ex As Exception
-            ' A write error is only reported, and the caller still reloads and tests.
+            ' A write error is reported, and the caller skips the reload and the test.
             MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "Messaggio...")
         End Try
 
