@@ -69,6 +69,9 @@ Public Class XfrmIniziCiclo
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Attenzione...")
+        Finally
+            Report.Close()
+            Report.Dispose()
         End Try
 
 
@@ -102,6 +105,7 @@ Public Class XfrmIniziCiclo
 
         If Not TestConnessione() Then
             Me.Close()
+            Exit Sub
         End If
 
 
@@ -244,6 +248,7 @@ Public Class XfrmIniziCiclo
                 End If
             Catch ex1 As Exception
                 DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
+                MsgBox(ex1.Message, MsgBoxStyle.Critical, "Attenzione...")
             End Try
 
             ' Stops the per-school branch from running after the totals.
@@ -382,6 +387,7 @@ Public Class XfrmIniziCiclo
             End If
         Catch ex1 As Exception
             DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
+            MsgBox(ex1.Message, MsgBoxStyle.Critical, "Attenzione...")
         End Try
 
     End Sub
