@@ -35,10 +35,11 @@ Public Class XfrmLibri
     Private Sub XfrmAgenzie_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Top = 0
         Me.Left = 0
-        ' Close does not end this method, so CaricaCombo still runs after a failed connection
+        ' Close does not end this method, so it returns at once after a failed connection
         ' test.
         If TestConnessione() = False Then
             Me.Close()
+            Exit Sub
         End If
 
         Call CaricaCombo()
@@ -195,7 +196,7 @@ Public Class XfrmLibri
             Exit Sub
         End If
         Me.Cursor = Cursors.WaitCursor
-
+        Try
         con.Open()
 
 
@@ -220,12 +221,13 @@ Public Class XfrmLibri
         cmd.Parameters.AddWithValue("@CodISBN", strCodice)
 
         dr = cmd.ExecuteReader()
+        Call Pulisci_Campi()
         If dr.HasRows = True Then
             ' If several rows match, the last one read sets the fields.
             While dr.Read
 
-                ' A NULL column leaves the field's previous text unchanged, because the fields are
-                ' not cleared before loading.
+                ' A NULL column leaves the field empty, because the fields are cleared before
+                ' loading.
                 If Not IsDBNull(dr("CodISBN")) Then
                     txtCodISBN.Text = dr("CodISBN")
                 End If
@@ -341,7 +343,7 @@ Public Class XfrmLibri
                 End If
 
                 If Not IsDBNull(dr("TipLib")) Then
-                    ' Codes outside 0 to 9 leave the previous text in the field.
+                    ' Codes outside 0 to 9 leave the field as cleared before loading.
                     Select Case dr("TipLib")
                         Case "0"
                             txtTipLib.Text = "Scuola Materna"
@@ -386,8 +388,13 @@ Public Class XfrmLibri
             MsgBox("Libro non presente in archivio.", MsgBoxStyle.Critical, "Attenzione...")
         End If
 
-        con.Close()
-        Me.Cursor = Cursors.Default
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            con.Close()
+            concons.Close()
+            Me.Cursor = Cursors.Default
+        End Try
     End Sub
 
     ''' <summary>
