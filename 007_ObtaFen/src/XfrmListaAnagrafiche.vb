@@ -19,6 +19,11 @@ Public Class XfrmListaAnagrafiche
 
         ' A first cell of "0" leaves the current choice untouched.
         If RigaGriglia(0) <> "0" Then
+            ' A different province clears the chosen town, which belongs to the old one.
+            If CStr(txtProvincia.Tag) <> CStr(RigaGriglia(0)) Then
+                txtComune.Text = ""
+                txtComune.Tag = "0"
+            End If
             txtProvincia.Text = RigaGriglia(1)
             txtProvincia.Tag = RigaGriglia(0)
         End If
@@ -142,6 +147,9 @@ Public Class XfrmListaAnagrafiche
 
         Catch se As CrystalDecisions.Shared.CrystalReportsException
             MsgBox(se.Message, MsgBoxStyle.Critical, "Attenzione...")
+        Finally
+            oRpt.Close()
+            oRpt.Dispose()
         End Try
     End Sub
 
