@@ -37,6 +37,7 @@ Public Class XfrmPossesso
 
         If Not TestConnessione() Then
             Me.Close()
+            Exit Sub
         End If
 
         Dim strsql As String
@@ -187,32 +188,34 @@ Public Class XfrmPossesso
 
         Me.Cursor = Cursors.WaitCursor
 
-        conn.Open()
-
         cmd.Connection = conn
         cmd.CommandType = CommandType.Text
 
+        Dim dt As DataTable = TryCast(gridVista.DataSource, DataTable)
+
         Try
 
-            ' Handles 0 to RowCount - 1 are data rows; group rows have negative handles and are
-            ' not visited.
-            For i As Integer = 0 To grdVista.RowCount - 1
+            conn.Open()
+
+            ' Every row of the loaded table is visited, including rows hidden by collapsed
+            ' groups or by a filter.
+            For i As Integer = 0 To If(dt Is Nothing, 0, dt.Rows.Count) - 1
                 ' An error on one row is caught here, so the loop goes on with the next row.
                 Try
                     ' Indexes follow the SELECT order in CaricaGriglia: 9 is ExPossessoAgenti as
                     ' loaded, 10 is the edited PossessoAgenti, and 11 is IdAdozioni. Both flags
                     ' start from the same isnull, so they differ only after a click; clicking
                     ' twice restores equality and nothing is written.
-                    If grdVista.GetDataRow(i)(9).ToString <> grdVista.GetDataRow(i)(10).ToString Then
+                    If dt.Rows(i)(9).ToString <> dt.Rows(i)(10).ToString Then
                         listaQuery = "Update Adozioni Set PossessoAgenti=@PossessoAgenti Where IdAdozioni=@IdAdozioni"
                         cmd.CommandText = listaQuery
                         cmd.Parameters.Clear()
-                        cmd.Parameters.AddWithValue("@PossessoAgenti", grdVista.GetDataRow(i)(10).ToString)
-                        cmd.Parameters.AddWithValue("@IdAdozioni", grdVista.GetDataRow(i)(11))
+                        cmd.Parameters.AddWithValue("@PossessoAgenti", dt.Rows(i)(10).ToString)
+                        cmd.Parameters.AddWithValue("@IdAdozioni", dt.Rows(i)(11))
                         cmd.ExecuteNonQuery()
                     End If
                 Catch ex As Exception
-
+                    bError = True
                 End Try
 
             Next
