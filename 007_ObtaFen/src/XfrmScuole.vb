@@ -93,9 +93,9 @@ Public Class XfrmScuole
 
         rs = cmd.ExecuteReader()
 
-        ' A NULL column skips its assignment, so that field keeps the text of the previously shown
-        ' school.
+        ' The detail fields are cleared first, so a NULL column leaves its field empty.
         If rs.HasRows Then
+            Pulisci_Campi()
             Do While rs.Read
                 If Not IsDBNull(rs("CodScuola")) Then
                     txtMeccanografico.Text = rs("CodScuola")
@@ -467,6 +467,9 @@ Public Class XfrmScuole
                 End If
                 If ee = False And mm = False And su = True Then
                     strSqlScuola = " And TipoIstituto Not In('EE','1E' ,'MM','1M'))"
+                End If
+                If ee = False And mm = False And su = False Then
+                    strSqlScuola = " And 1=0)"
                 End If
                 ' Each province clause opens a parenthesis, and every strSqlScuola value ends with
                 ' ")" to close it. The trailing " Or " is cut off by the caller. For example,
