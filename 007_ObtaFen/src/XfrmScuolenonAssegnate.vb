@@ -143,6 +143,9 @@ Public Class XfrmScuolenonAssegnate
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Attenzione...")
+        Finally
+            Report.Close()
+            Report.Dispose()
         End Try
 
     End Sub
