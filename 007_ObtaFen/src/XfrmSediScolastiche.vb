@@ -63,7 +63,7 @@ Public Class XfrmSediScolastiche
     Private Sub cerca(ByVal strCodice As String)
         Dim tmpsql As String
         Dim tmpconn As String = GetConnectionString()
-        Dim tmpConnessione As New SqlClient.SqlConnection(tmpconn) ' crea una connessione
+        Using tmpConnessione As New SqlClient.SqlConnection(tmpconn) ' crea una connessione
         Dim tmpcomando As New SqlClient.SqlCommand
         tmpConnessione.Open()
         tmpsql = "SELECT SediScolastiche.CodSede, SediScolastiche.NomeSede, SediScolastiche.Indirizzo, SediScolastiche.Frazione, SediScolastiche.Cap, Comuni.Comune, "
@@ -80,10 +80,10 @@ Public Class XfrmSediScolastiche
         tmpcomando.Connection = tmpConnessione
         tmpcomando.CommandType = CommandType.Text
         tmpcomando.Parameters.AddWithValue("@CodSede", strCodice)
-        Dim tmpLettore As SqlClient.SqlDataReader
-        tmpLettore = tmpcomando.ExecuteReader
+        Using tmpLettore As SqlClient.SqlDataReader = tmpcomando.ExecuteReader
         ' No row for the code: the user is warned and the code field is emptied.
         If tmpLettore.HasRows Then
+            Pulisci_Campi()
             While tmpLettore.Read
                 If Not IsDBNull(tmpLettore("CodSede")) Then txtMeccanografico.Text = tmpLettore("CodSede")
                 If Not IsDBNull(tmpLettore("NomeSede")) Then txtDenominazione.Text = tmpLettore("NomeSede")
@@ -106,7 +106,9 @@ Public Class XfrmSediScolastiche
             txtMeccanografico.Focus()
         End If
         tmpLettore.Close()
+        End Using
         tmpConnessione.Close()
+        End Using
     End Sub
 
     Private Sub tbRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -306,6 +308,7 @@ Public Class XfrmSediScolastiche
         tmpsql &= " Where AgenzieProvince.IdAgenzia=" & Agenzia.IdAgenzia
 
         connessione.Open()
+        Try
         comando.CommandType = CommandType.Text
         comando.CommandText = tmpsql
         ' The agency-province lookup may run for up to 120 seconds before timing out.
@@ -320,7 +323,9 @@ Public Class XfrmSediScolastiche
         End If
         lettore.Close()
         lettore.Dispose()
+        Finally
         connessione.Close()
+        End Try
 
         Return tmpWhere
     End Function
