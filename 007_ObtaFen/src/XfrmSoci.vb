@@ -73,7 +73,7 @@ Public Class XfrmSoci
     End Sub
 
     Private Sub grdVista_RowClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Grid.RowClickEventArgs) Handles grdVista.RowClick
-        If grdVista.RowCount <> 0 Then
+        If grdVista.RowCount <> 0 AndAlso e.RowHandle >= 0 Then
             ShowDataRow(grdVista.GetDataRow(e.RowHandle), "", Color.White)
             ' RigaGriglia(0) holds idSocio and is converted to Long for the lookup.
             Cerca_Socio(RigaGriglia(0))
@@ -180,8 +180,9 @@ Public Class XfrmSoci
 
         rdrRicerca = cmdRicerca.ExecuteReader()
         If rdrRicerca.HasRows Then
+            Pulisci_campi()
             Do While rdrRicerca.Read()
-                ' A NULL column skips its assignment, so that box keeps whatever it held before.
+                ' A NULL column skips its assignment, so that box stays cleared.
                 If Not IsDBNull(rdrRicerca.Item("NumTessera")) Then
                     txtNumTessera.Text = rdrRicerca.Item("NumTessera")
                 End If
