@@ -59,6 +59,8 @@ Public Class XfrmSostituzioneAgente
             ' Tr stays Nothing when Open or BeginTransaction throws, so there is nothing to roll
             ' back then.
             If Tr IsNot Nothing Then Tr.Rollback()
+            conn.Close()
+            comm.Dispose()
             MsgBox("Errore in fase di aggiornamento archivio." + errsql.Message, MsgBoxStyle.Information, "Messaggio...")
 
         End Try
