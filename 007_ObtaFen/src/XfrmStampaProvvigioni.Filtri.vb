@@ -44,6 +44,7 @@ Partial Public Class XfrmStampaProvvigioni
         Dim AddApex As String = Nothing
         If TestConnessione() = False Then
             Me.Close()
+            Exit Sub
         End If
 
         Try
@@ -403,22 +404,34 @@ Partial Public Class XfrmStampaProvvigioni
     End Sub
     Private Sub RemoveControl(Contatore As Integer, NomeText As String, NomeCombo As String, NomeRd As String, NomeLabel As String, NomePnl As Panel)
 
-        NomePnl.Controls.Remove(CType(NomePnl.Controls.Item(NomeCombo & Contatore), ComboBox))
-        NomePnl.Controls.Remove(CType(NomePnl.Controls.Item(NomeRd & Contatore), DevExpress.XtraEditors.RadioGroup))
+        Dim cmbRem As ComboBox = CType(NomePnl.Controls.Item(NomeCombo & Contatore), ComboBox)
+        Dim rdRem As DevExpress.XtraEditors.RadioGroup = CType(NomePnl.Controls.Item(NomeRd & Contatore), DevExpress.XtraEditors.RadioGroup)
+        NomePnl.Controls.Remove(cmbRem)
+        NomePnl.Controls.Remove(rdRem)
+        If cmbRem IsNot Nothing Then cmbRem.Dispose()
+        If rdRem IsNot Nothing Then rdRem.Dispose()
 
         'Solo per il combo Scuola rimuovo anche la TextBox della classe
         If NomePnl.Name = "pnlTipoScuola" Then
 
-            NomePnl.Controls.Remove(CType(NomePnl.Controls.Item("txtClasse" & Contatore), TextBox))
-            NomePnl.Controls.Remove(CType(NomePnl.Controls.Item("lblClasse" & Contatore), Label))
+            Dim txtRem As TextBox = CType(NomePnl.Controls.Item("txtClasse" & Contatore), TextBox)
+            Dim lblRem As Label = CType(NomePnl.Controls.Item("lblClasse" & Contatore), Label)
+            NomePnl.Controls.Remove(txtRem)
+            NomePnl.Controls.Remove(lblRem)
+            If txtRem IsNot Nothing Then txtRem.Dispose()
+            If lblRem IsNot Nothing Then lblRem.Dispose()
         End If
 
 
     End Sub
     Private Sub RemoveControlISBN(Contatore As Integer)
 
-        pnlISBN.Controls.Remove(CType(pnlISBN.Controls.Item("txtISBN" & Contatore), TextBox))
-        pnlISBN.Controls.Remove(CType(pnlISBN.Controls.Item("rdISBN" & Contatore), DevExpress.XtraEditors.RadioGroup))
+        Dim txtRem As TextBox = CType(pnlISBN.Controls.Item("txtISBN" & Contatore), TextBox)
+        Dim rdRem As DevExpress.XtraEditors.RadioGroup = CType(pnlISBN.Controls.Item("rdISBN" & Contatore), DevExpress.XtraEditors.RadioGroup)
+        pnlISBN.Controls.Remove(txtRem)
+        pnlISBN.Controls.Remove(rdRem)
+        If txtRem IsNot Nothing Then txtRem.Dispose()
+        If rdRem IsNot Nothing Then rdRem.Dispose()
 
     End Sub
 
