@@ -76,6 +76,7 @@ Partial Public Class XfrmStampaProvvigioni
             Trattenuta = Me.rdTrattenuta.SelectedIndex
             Agente = Me.rdTipoAgente.SelectedIndex
             Cn.Open()
+            EseguiComandoSql(Cn, "BEGIN TRANSACTION")
             SqlStr = "Delete From Parametri_Provvigioni Where IdAgente=" & Me.cmbAgente.SelectedValue
 
             EseguiComandoSql(Cn, SqlStr)
@@ -195,8 +196,12 @@ Partial Public Class XfrmStampaProvvigioni
                 SqlStr += CStr(Agente) & ")"
                 EseguiComandoSql(Cn, SqlStr)
             End If
+            EseguiComandoSql(Cn, "COMMIT TRANSACTION")
             MsgBox("Salvataggio avvenuto con successo.", MsgBoxStyle.Information, "Messaggio...")
         Catch ex As Exception
+            If Cn.State = ConnectionState.Open Then
+                EseguiComandoSql(Cn, "IF @@TRANCOUNT > 0 ROLLBACK TRANSACTION")
+            End If
             MsgBox("Errore " & ex.Message, MsgBoxStyle.Critical, "Messaggio...")
         Finally
             If Cn.State = ConnectionState.Open Then
