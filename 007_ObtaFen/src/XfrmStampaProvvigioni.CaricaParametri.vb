@@ -113,6 +113,8 @@ Partial Public Class XfrmStampaProvvigioni
 
             Catch ex As Exception
                 MsgBox(ex.Message)
+                reader.Close()
+                connection.Close()
             End Try
         Else
             connection.Close()
