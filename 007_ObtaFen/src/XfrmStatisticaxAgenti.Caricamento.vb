@@ -25,6 +25,7 @@ Partial Public Class XfrmStatisticaxAgenti
         Me.Left = 0
         If TestConnessione() = False Then
             Me.Close()
+            Exit Sub
         End If
 
         CreaArray()
@@ -195,11 +196,13 @@ Partial Public Class XfrmStatisticaxAgenti
         frmInizio.stsProgressBar.PerformStep()
 
         If contaRec = 0 Then
+            DevExpress.XtraSplashScreen.SplashScreenManager.CloseForm(False)
+            ImpostaprgBar(0)
             MsgBox("Attenzione!Nessun risultato trovato per la stampa selezionata", MsgBoxStyle.Information, "Messaggio...")
         Else
             ' ----------------- SELEZIONE (CICLO = VERO)
             'Adozioni pervenute Inizo ciclo
-            If rdTipoAdozione2.Checked = True And Len(Trim(varFiltro)) <> 0 Then
+            If rdTipoAdozione2.Checked = True Then
                 Didascalie = "Stampa Adozioni Pervenute anno " & AnnoSociale & " : INIZIO CICLO"
                 ' Start of cycle means classes 1 and 4 for EE/1E, class 1 for MM/1M, and classes 1
                 ' and 3 for any other school type. %1 is replaced below with the user's first
@@ -207,7 +210,7 @@ Partial Public Class XfrmStatisticaxAgenti
                 strsql = "Select * from %1  Where (Classe in ('1','4') And CodTipoScuola in ('EE','1E')) Or (Classe='1' And CodTipoScuola in ('MM','1M')) Or (CodTipoScuola not in ('MM','EE','1E','1M') AND Classe in ('1','3')) "
             Else
                 'Adozioni pervenute Nuove
-                If rdTipoAdozione4.Checked = True And Len(Trim(varFiltro)) <> 0 Then
+                If rdTipoAdozione4.Checked = True Then
                     Didascalie = "Stampa Adozioni Pervenute anno " & AnnoSociale & " : NUOVE"
                     strsql = "Select * from %1 Where NuovaAdozione='S'"
                 Else
@@ -426,6 +429,8 @@ Partial Public Class XfrmStatisticaxAgenti
                 Connessione.Close()
             Catch err As Exception
                 MsgBox(err.Message)
+            Finally
+                Connessione.Close()
             End Try
 
         Else
