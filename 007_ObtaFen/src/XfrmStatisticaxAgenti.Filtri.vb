@@ -333,6 +333,7 @@ Partial Public Class XfrmStatisticaxAgenti
         ' With no rows, the method returns here, before any second view or report is built.
         If records = 0 Then
             MsgBox("Attenzione!Nessun risultato trovato per la stampa selezionata", MsgBoxStyle.Information, "Messaggio...")
+            ImpostaprgBar(0)
             Exit Sub
         End If
 
