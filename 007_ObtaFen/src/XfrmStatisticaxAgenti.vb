@@ -144,13 +144,16 @@ Partial Public Class XfrmStatisticaxAgenti
         End If
 
         Me.Cursor = Cursors.WaitCursor
-        ' Mid drops the trailing comma, so "A,B," becomes "A,B". Rows come from the per-user query
-        ' whose name ends in the user id.
-        sql = "Select " & Mid(campi, 1, Len(campi) - 1) & " From qryStatAdozioniGen_" & CStr(Utente.idUtente)
-        da = New SqlClient.SqlDataAdapter(sql, cn)
-        da.Fill(ds, "Statistica")
-        ExportDatasetToCsv(ds)
-        Me.Cursor = Cursors.Default
+        Try
+            ' Mid drops the trailing comma, so "A,B," becomes "A,B". Rows come from the per-user query
+            ' whose name ends in the user id.
+            sql = "Select " & Mid(campi, 1, Len(campi) - 1) & " From qryStatAdozioniGen_" & CStr(Utente.idUtente)
+            da = New SqlClient.SqlDataAdapter(sql, cn)
+            da.Fill(ds, "Statistica")
+            ExportDatasetToCsv(ds)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
 
@@ -183,7 +186,7 @@ Partial Public Class XfrmStatisticaxAgenti
 
         ' The path is asked only after the query has already run.
         Dim dirExport As String = ChiediPercorsoExport()
-        Dim fileWowWriter As StreamWriter
+        Dim fileWowWriter As StreamWriter = Nothing
 
         Try
             For i As Integer = 0 To dataSource.Tables.Count - 1
@@ -215,9 +218,9 @@ Partial Public Class XfrmStatisticaxAgenti
 
                     For column As Integer = 0 To dataSource.Tables(i).Columns.Count - 1
                         If column < dataSource.Tables(i).Columns.Count - 1 Then
-                            fileWowWriter.Write("""" & dataSource.Tables(i).Rows(row)(column) & """" & ";")
+                            fileWowWriter.Write("""" & Replace("" & dataSource.Tables(i).Rows(row)(column), """", """""") & """" & ";")
                         Else
-                            fileWowWriter.WriteLine("""" & dataSource.Tables(i).Rows(row)(column) & """" & ";")
+                            fileWowWriter.WriteLine("""" & Replace("" & dataSource.Tables(i).Rows(row)(column), """", """""") & """" & ";")
                         End If
                     Next
                 Next
@@ -228,6 +231,10 @@ Partial Public Class XfrmStatisticaxAgenti
         Catch ex As Exception
             ' The failure reaches the caller with the original message appended.
             Throw New Exception("Errore durante la generazione del documento CSV. Messaggio dell'eccezione: " & ex.Message)
+        Finally
+            If fileWowWriter IsNot Nothing Then
+                fileWowWriter.Close()
+            End If
         End Try
     End Sub
 
