@@ -23,7 +23,7 @@ Public Class XfrmSubAgenti
    Me.Top = 0
    Me.Left = 0
 
-   If TestConnessione() = False Then Me.Close()
+   If TestConnessione() = False Then Me.Close() : Exit Sub
 
    'Mi connetto al server e carico i dati nella griglia.
    Carica_Griglia()
@@ -93,6 +93,8 @@ Public Class XfrmSubAgenti
    Cursor = Cursors.WaitCursor
    Pulisci_Campi()
 
+   Dim oDR As SqlDataReader = Nothing
+   Try
    sqlConn.Open()
 
    'costruisco la stringa sql.
@@ -105,7 +107,7 @@ Public Class XfrmSubAgenti
    sqlcmd.Connection = sqlConn
    sqlcmd.CommandType = CommandType.Text
 
-   Dim oDR As SqlDataReader = sqlcmd.ExecuteReader()
+   oDR = sqlcmd.ExecuteReader()
 
    If oDR.HasRows Then
      While oDR.Read()
@@ -151,9 +153,11 @@ Public Class XfrmSubAgenti
      txtNomeUser.Enabled = True
    End If
 
-   oDR.Close()
-   sqlConn.Close()
-   Cursor = Cursors.Default
+   Finally
+     If oDR IsNot Nothing Then oDR.Close()
+     sqlConn.Close()
+     Cursor = Cursors.Default
+   End Try
  End Sub
 
  Private Sub ShowDataRow(ByVal dr As System.Data.DataRow, ByVal fs As String, ByVal c As Color)
@@ -313,16 +317,21 @@ Public Class XfrmSubAgenti
      If sqlConn.State = ConnectionState.Open Then sqlConn.Close()
    Catch objException As Exception
      MsgBox("Attenzione!Errore in fase di salvataggio dati anagrafici." & objException.Message, MsgBoxStyle.Critical, "Attenzione...")
+     Cursor = Cursors.Default
+     Exit Sub
+   Finally
+     If sqlConn.State = ConnectionState.Open Then sqlConn.Close()
    End Try
 
    If Val(txtId.Text) <> 0 Then
      lngCodice = grdVista.FocusedRowHandle
    Else
-     lngCodice = grdVista.RowCount - 1
+     lngCodice = Long.MinValue
    End If
 
    Pulisci_Campi()
    Carica_Griglia()
+   If lngCodice = Long.MinValue Then lngCodice = grdVista.RowCount - 1
    grdVista.FocusedRowHandle = CInt(lngCodice)
 
    Cursor = Cursors.Default
@@ -340,7 +349,9 @@ Public Class XfrmSubAgenti
 
    If Val(txtId.Text) = 0 Then Exit Sub
 
-   If CTRL_subAgente() > 0 Then
+   Dim lngTot As Long = CTRL_subAgente()
+   If lngTot < 0 Then Exit Sub
+   If lngTot > 0 Then
      MsgBox("Attenzione!Agente movimentato impossibile eliminarlo.", MsgBoxStyle.Critical, "Messaggio...")
      Exit Sub
    End If
@@ -359,6 +370,8 @@ Public Class XfrmSubAgenti
 
    Catch objException As Exception
      MsgBox("Attenzione!Errore in fase di cancellazione anagrafica." & objException.Message, MsgBoxStyle.Critical, "Attenzione...")
+   Finally
+     If sqlConn.State = ConnectionState.Open Then sqlConn.Close()
    End Try
 
    grdVista.FocusedRowHandle = 0
@@ -384,7 +397,7 @@ Public Class XfrmSubAgenti
 
      sqlConn.Close()
    Catch objException As Exception
-     totR = 0
+     totR = -1
      MsgBox("Attenzione!Errore in fase di ricerca agenti." & objException.Message, MsgBoxStyle.Critical, "Attenzione...")
    End Try
    Cursor = Cursors.Default
