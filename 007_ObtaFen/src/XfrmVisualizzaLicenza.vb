@@ -15,6 +15,7 @@ Public Class XfrmVisualizzaLicenza
         Me.Left = 0
         If TestConnessione() = False Then
             Me.Close()
+            Exit Sub
         End If
 
         Leggi_Dati()
@@ -103,6 +104,8 @@ Public Class XfrmVisualizzaLicenza
             Exit Sub
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            cn.Close()
         End Try
     End Sub
 
@@ -148,6 +151,9 @@ Public Class XfrmVisualizzaLicenza
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Attenzione...")
+        Finally
+            rpDoc.Close()
+            rpDoc.Dispose()
         End Try
     End Sub
 
@@ -186,6 +192,8 @@ Public Class XfrmVisualizzaLicenza
             Exit Sub
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Attenzione...")
+        Finally
+            cn.Close()
         End Try
     End Sub
 End Class
