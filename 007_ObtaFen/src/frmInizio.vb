@@ -182,6 +182,9 @@ Public Class frmInizio
         Catch ex As Exception
 
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Attenzione...")
+        Finally
+            rep.Close()
+            rep.Dispose()
         End Try
         '------------------------------------------
 
@@ -410,6 +413,7 @@ Public Class frmInizio
         Dim cmd As New SqlCommand
 
         conn.Open()
+        Try
         Using mysr As New StreamReader(nomeFile)
             Dim Sqlstr As String
             Do
@@ -436,7 +440,9 @@ Public Class frmInizio
             Loop Until Sqlstr Is Nothing
             mysr.Close()
         End Using
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
 
     End Sub
     Private Sub AggiornaVersionePrg(ByVal Versione As String)
@@ -542,12 +548,15 @@ Public Class frmInizio
 
         End Try
 
+        If String.IsNullOrEmpty(VersioneArchivio) Then
+            Exit Sub
+        End If
         If CLng(VersioneArchivio) >= CLng(VersionePrgr) Then
             Exit Sub
 
         End If
 
-        If CLng(VersionePrgr) <= 1110 Then
+        If CLng(VersioneArchivio) < 1110 And CLng(VersionePrgr) >= 1110 Then
             Try
                 SplashScreenManager.ShowForm(Me, GetType(xfrmWait), True, True, False)
                 SplashScreenManager.Default.SetWaitFormDescription("Adeguamento archivi in corso...")
@@ -568,6 +577,8 @@ Public Class frmInizio
                 MsgBox("Adeguamento archivi eseguito con successo.", MsgBoxStyle.Information, "Messaggio...")
             Catch ex As Exception
                 SplashScreenManager.CloseForm(False)
+                MsgBox("Errore in fase di adeguamento archivi" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Messaggio...")
+                Exit Sub
             Finally
                 If conn.State = ConnectionState.Open Then
                     conn.Close()
@@ -577,7 +588,7 @@ Public Class frmInizio
             End Try
         End If
 
-        If CLng(VersionePrgr) <= 1120 Then
+        If CLng(VersioneArchivio) < 1120 And CLng(VersionePrgr) >= 1120 Then
             Try
                 SplashScreenManager.ShowForm(Me, GetType(xfrmWait), True, True, False)
                 SplashScreenManager.Default.SetWaitFormDescription("Adeguamento archivi in corso...")
@@ -596,6 +607,8 @@ Public Class frmInizio
                 MsgBox("Adeguamento archivi eseguito con successo.", MsgBoxStyle.Information, "Messaggio...")
             Catch ex As Exception
                 SplashScreenManager.CloseForm(False)
+                MsgBox("Errore in fase di adeguamento archivi" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Messaggio...")
+                Exit Sub
             Finally
                 If conn.State = ConnectionState.Open Then
                     conn.Close()
@@ -605,7 +618,7 @@ Public Class frmInizio
             End Try
         End If
 
-        If CLng(VersionePrgr) <= 1130 Then
+        If CLng(VersioneArchivio) < 1130 And CLng(VersionePrgr) >= 1130 Then
             Try
                 SplashScreenManager.ShowForm(Me, GetType(xfrmWait), True, True, False)
                 SplashScreenManager.Default.SetWaitFormDescription("Adeguamento archivi in corso...")
@@ -623,6 +636,8 @@ Public Class frmInizio
                 MsgBox("Adeguamento archivi eseguito con successo.", MsgBoxStyle.Information, "Messaggio...")
             Catch ex As Exception
                 SplashScreenManager.CloseForm(False)
+                MsgBox("Errore in fase di adeguamento archivi" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Messaggio...")
+                Exit Sub
             Finally
                 If conn.State = ConnectionState.Open Then
                     conn.Close()
@@ -632,7 +647,7 @@ Public Class frmInizio
             End Try
         End If
 
-        If CLng(VersionePrgr) <= 1160 Then
+        If CLng(VersioneArchivio) < 1160 And CLng(VersionePrgr) >= 1160 Then
             Try
                 SplashScreenManager.ShowForm(Me, GetType(xfrmWait), True, True, False)
                 SplashScreenManager.Default.SetWaitFormDescription("Adeguamento archivi in corso...")
@@ -653,6 +668,8 @@ Public Class frmInizio
                 MsgBox("Adeguamento archivi eseguito con successo.", MsgBoxStyle.Information, "Messaggio...")
             Catch ex As Exception
                 SplashScreenManager.CloseForm(False)
+                MsgBox("Errore in fase di adeguamento archivi" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Messaggio...")
+                Exit Sub
             Finally
                 If conn.State = ConnectionState.Open Then
                     conn.Close()
@@ -662,7 +679,7 @@ Public Class frmInizio
             End Try
         End If
 
-        If CLng(VersionePrgr) <= 1210 Then
+        If CLng(VersioneArchivio) < 1210 And CLng(VersionePrgr) >= 1210 Then
             Try
                 SplashScreenManager.ShowForm(Me, GetType(xfrmWait), True, True, False)
                 SplashScreenManager.Default.SetWaitFormDescription("Adeguamento archivi in corso...")
@@ -680,6 +697,8 @@ Public Class frmInizio
                 MsgBox("Adeguamento archivi eseguito con successo.", MsgBoxStyle.Information, "Messaggio...")
             Catch ex As Exception
                 SplashScreenManager.CloseForm(False)
+                MsgBox("Errore in fase di adeguamento archivi" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Messaggio...")
+                Exit Sub
             Finally
                 If conn.State = ConnectionState.Open Then
                     conn.Close()
@@ -689,7 +708,7 @@ Public Class frmInizio
             End Try
         End If
 
-        If CLng(VersionePrgr) <= 1500 And AnnoSociale = 2015 Then
+        If CLng(VersioneArchivio) < 1500 And CLng(VersionePrgr) >= 1500 And AnnoSociale = 2015 Then
             Try
                 SplashScreenManager.ShowForm(Me, GetType(xfrmWait), True, True, False)
                 SplashScreenManager.Default.SetWaitFormDescription("Adeguamento archivi in corso...")
@@ -709,6 +728,8 @@ Public Class frmInizio
                 MsgBox("Adeguamento archivi eseguito con successo.", MsgBoxStyle.Information, "Messaggio...")
             Catch ex As Exception
                 SplashScreenManager.CloseForm(False)
+                MsgBox("Errore in fase di adeguamento archivi" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Messaggio...")
+                Exit Sub
             Finally
                 If conn.State = ConnectionState.Open Then
                     conn.Close()
@@ -718,7 +739,7 @@ Public Class frmInizio
             End Try
         End If
 
-        If CLng(VersionePrgr) <= 1530 Then
+        If CLng(VersioneArchivio) < 1530 And CLng(VersionePrgr) >= 1530 Then
             Try
                 SplashScreenManager.ShowForm(Me, GetType(xfrmWait), True, True, False)
                 SplashScreenManager.Default.SetWaitFormDescription("Adeguamento archivi in corso...")
@@ -741,6 +762,8 @@ Public Class frmInizio
                 MsgBox("Adeguamento archivi eseguito con successo.", MsgBoxStyle.Information, "Messaggio...")
             Catch ex As Exception
                 SplashScreenManager.CloseForm(False)
+                MsgBox("Errore in fase di adeguamento archivi" & vbCrLf & ex.Message, MsgBoxStyle.Critical, "Messaggio...")
+                Exit Sub
             Finally
                 If conn.State = ConnectionState.Open Then
                     conn.Close()
