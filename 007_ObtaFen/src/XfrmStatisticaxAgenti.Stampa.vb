@@ -79,10 +79,11 @@ Partial Public Class XfrmStatisticaxAgenti
                         cmd.CommandText = sSQL
                         cmd.ExecuteNonQuery()
                     Loop
-                    Rs.Close()
                 End If
+                Rs.Close()
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Throw
             End Try
 
             'Cancello le righe dove l'agente non ha le agenzie per tutte le case editrici per quella provvincia
@@ -127,6 +128,7 @@ Partial Public Class XfrmStatisticaxAgenti
                 End If
             Catch ex As Exception
                 MsgBox(ex.Message)
+                Throw
             End Try
 
 
@@ -240,7 +242,7 @@ Partial Public Class XfrmStatisticaxAgenti
                 End If
             Next
             If FiltroTipoScuolaA.ToString <> "" Then
-                FiltroTipoScuolaA = Mid(FiltroTipoScuolaA, 1, Len(FiltroTipoScuolaA) - 4)
+                FiltroTipoScuolaA = "(" & Mid(FiltroTipoScuolaA, 1, Len(FiltroTipoScuolaA) - 4) & ")"
             End If
             If FiltroTipoScuolaE.ToString <> "" Then
                 FiltroTipoScuolaE = Mid(FiltroTipoScuolaE, 1, Len(FiltroTipoScuolaE) - 4)
@@ -330,6 +332,7 @@ Partial Public Class XfrmStatisticaxAgenti
             MsgBox("Errore " & ex.Message, MsgBoxStyle.Critical, "Messaggio...")
         Finally
             If conAdozioni.State = ConnectionState.Open Then conAdozioni.Close()
+            If conTmp.State = ConnectionState.Open Then conTmp.Close()
             SplashScreenManager.CloseForm(False)
         End Try
 
