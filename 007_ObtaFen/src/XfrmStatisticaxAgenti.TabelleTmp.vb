@@ -51,9 +51,10 @@ Partial Public Class XfrmStatisticaxAgenti
             rsAdozioni.CommandText = SQLAdozioni
             rsAdozioni.ExecuteNonQuery()
         Catch ex As Exception
-            ' Errors are only shown to the user. The caller continues as if the table had been
-            ' built.
+            ' Errors are shown to the user and then passed on, so the caller does not continue
+            ' as if the table had been built.
             MsgBox("Errore:" & ex.Message)
+            Throw
         Finally
             If cnScuole.State = ConnectionState.Open Then cnScuole.Close()
         End Try
