@@ -71,7 +71,7 @@ Public Class XfrmStatistiche
         Me.Left = 0
 
         'Controllo la connessione al database
-        If Not TestConnessione() Then Me.Close()
+        If Not TestConnessione() Then Me.Close() : Exit Sub
         ' CreaArray must run before any export fills chkCampi.
         CreaArray()
         ' Carica il combo con le date di protocollo presenti sul dbase
@@ -389,7 +389,7 @@ Public Class XfrmStatistiche
             ' performs only four.
             ImpostaprgBar(5)
             'carica la determinazione della data ultimo protocollo e la creazione della vista x il recupero dei dati
-            strQueryDataArrivoLibro = "SELECT DISTINCT CodScuola, Max(DataProtocollo) AS DataArrivo From Protocollo GROUP BY codScuola;"
+            strQueryDataArrivoLibro = "SELECT DISTINCT CodScuola, convert(char(10),cast(Max(substring(DataProtocollo,7,4)+substring(DataProtocollo,4,2)+substring(DataProtocollo,1,2)) as Datetime),103) AS DataArrivo From Protocollo GROUP BY codScuola;"
 
 
             ' DataArrivo is the latest protocol date of each school.
