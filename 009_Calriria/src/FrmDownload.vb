@@ -59,9 +59,9 @@ Public Class FrmDownload
         Dim sRemotePath As String
         Dim fileVarRemoto As String
         Dim bCopiato As Boolean
-        Dim web As System.Net.WebClient
+        Dim web As System.Net.WebClient = Nothing
         Dim strFiles As String
-        Dim sr As System.IO.StreamReader
+        Dim sr As System.IO.StreamReader = Nothing
         fileVarRemoto = "file.Dat"
         sRemotePath = RemotePath
         Dim MyString() As String
@@ -80,17 +80,17 @@ Public Class FrmDownload
                 MyString = Split(strFiles, "|")
                 For j As Integer = 0 To MyString.Length() - 1
                     Me.PictureBox2.Refresh()
-                    Me.ProgressBarX1.Value = Me.ProgressBarX1.Value + 5
+                    Me.ProgressBarX1.Value = Math.Min(Me.ProgressBarX1.Value + 5, Me.ProgressBarX1.Maximum)
                     If MyString(j).Trim.Length > 0 Then
                         MyString(j) = MyString(j).Trim
                         Dim sFileLocale As String = PercorsoLocale(PathLocale, MyString(j))
                         If sFileLocale Is Nothing Then Continue For
-                        Me.lblStato.Text = "Inizio Download del file " & MyString(j).Split("."c)(1)
+                        Me.lblStato.Text = "Inizio Download del file " & Path.GetFileName(MyString(j))
                         Me.lblStato.Refresh()
                         web.DownloadFile(RemotePath & MyString(j), sFileLocale)
 
-                        Me.ProgressBarX1.Value = Me.ProgressBarX1.Value + 5
-                        Me.lblStato.Text = "Fine Download del file " & MyString(j).Split("."c)(1)
+                        Me.ProgressBarX1.Value = Math.Min(Me.ProgressBarX1.Value + 5, Me.ProgressBarX1.Maximum)
+                        Me.lblStato.Text = "Fine Download del file " & Path.GetFileName(MyString(j))
                         Me.lblStato.Refresh()
                         Me.PictureBox3.Visible = True
                         bCopiato = True
@@ -107,6 +107,9 @@ Public Class FrmDownload
 
             AutoUpdate = False
             Exit Function
+        Finally
+            If sr IsNot Nothing Then sr.Close()
+            If web IsNot Nothing Then web.Dispose()
         End Try
 
         AutoUpdate = bCopiato
