@@ -9,8 +9,8 @@ Public Class FrmNuovoAnno
     Private m_sResult As String
     Private _PathBackup As String = String.Empty
     ''' <summary>
-    ''' True unless DoWork set e.Cancel, which happens when the backup or table-clearing step
-    ''' returns False.
+    ''' True unless DoWork set e.Cancel, which happens when the backup, restore or table-clearing
+    ''' step returns False, or DoWork threw an exception.
     ''' </summary>
     Public ReadOnly Property Esito() As Boolean
         Get
@@ -19,7 +19,7 @@ Public Class FrmNuovoAnno
     End Property
     ''' <summary>
     ''' Empty after success. Otherwise it holds the error text of the step that stopped the work. It
-    ''' is written on the worker thread and read only after the form has closed.
+    ''' is written before the form closes and read only after the form has closed.
     ''' </summary>
     Public ReadOnly Property Result() As String
         Get
@@ -104,6 +104,9 @@ Public Class FrmNuovoAnno
         BackgroundWorkerMain.ReportProgress(1)
         'poi lo faccio ripristinare con il nuovo nome clone
         If Not RunRestoreCloneDati(iFileBackup, iErr) Then
+            e.Cancel = True
+            m_sResult = iErr
+            Exit Sub
         End If
 
         BackgroundWorkerMain.ReportProgress(2)
@@ -151,6 +154,9 @@ Public Class FrmNuovoAnno
         Dim bEsito As Boolean = True
         If (e.Cancelled) Then
             bEsito = False
+        ElseIf e.Error IsNot Nothing Then
+            bEsito = False
+            m_sResult = e.Error.Message
         End If
         m_bEsito = bEsito
         ' Closing ends ShowDialog in the caller.
@@ -176,6 +182,7 @@ Public Class FrmNuovoAnno
             Dim di As System.Security.AccessControl.DirectorySecurity = System.IO.Directory.GetAccessControl(sSource)
             Dim sid As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.WorldSid, Nothing)
             di.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(sid, System.Security.AccessControl.FileSystemRights.FullControl, System.Security.AccessControl.AccessControlType.Allow))
+            System.IO.Directory.SetAccessControl(sSource, di)
             End If
         End If
 
@@ -306,11 +313,14 @@ Public Class FrmNuovoAnno
         ' "Dati_2024", and "Dati" gives "Dati_2024" too.
         Dim CloneDbName As String = m_SqlManage.Database.Split("_"c)(0) & "_" & sYear
         ' Every occurrence of the previous year in the path is replaced: "D:\SQL\Dati_2023.mdf"
-        ' becomes "D:\SQL\Dati_2024.mdf". A path without that year is kept as is.
+        ' becomes "D:\SQL\Dati_2024.mdf". A path without that year gets the clone database's name
+        ' in the same folder.
         Dim sCloneMdfName As String = sPhysicalNameDb.Replace((CInt(sYear) - 1).ToString, sYear)
+        If sCloneMdfName = sPhysicalNameDb Then sCloneMdfName = Path.Combine(Path.GetDirectoryName(sPhysicalNameDb), CloneDbName & ".mdf")
         ' The extension is added only when "mdf" appears nowhere in the path, in any case.
         If Not sCloneMdfName.ToLower.Contains("mdf") Then sCloneMdfName &= ".mdf"
         Dim sCloneLdfName As String = sPhysicalNameLog.Replace((CInt(sYear) - 1).ToString, sYear)
+        If sCloneLdfName = sPhysicalNameLog Then sCloneLdfName = Path.Combine(Path.GetDirectoryName(sPhysicalNameLog), CloneDbName & "_log.ldf")
         If Not sCloneLdfName.ToLower.Contains("ldf") Then sCloneLdfName &= ".ldf"
         ' Logical file names are not changed by a MOVE restore, so this is also the clone's
         ' logical data name.
