@@ -85,7 +85,7 @@ Public Class frmDownloadAgg
             frmDownloadAgg.operationCanceled = True
         ElseIf Not e.Error Is Nothing Then
             frmDownloadAgg.lblMessaggio.Text = ""
-            MsgBox("Nessun aggiornamento trovato.", MsgBoxStyle.Information, "Messaggio...")
+            MsgBox("Nessun aggiornamento trovato." + vbCrLf + e.Error.Message, MsgBoxStyle.Information, "Messaggio...")
         Else
             frmDownloadAgg.lblMessaggio.Text = String.Format("File aggiornamento scaricato con successo.")
 
