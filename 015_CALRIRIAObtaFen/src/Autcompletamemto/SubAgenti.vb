@@ -63,7 +63,7 @@ Public Class SubAgenti
         idt.Rows.InsertAt(NewRow, 0)
 
         With icomboBox
-            .ValueMember = "idSubAgente"
+            .ValueMember = "id"
             .DisplayMember = "Denominazione"
             .DataSource = idt
             If IFlagAutoCompleta Then
