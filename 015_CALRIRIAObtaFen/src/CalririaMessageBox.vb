@@ -8,23 +8,26 @@ Module CalririaMessageBox
 
     Public Function ShowAllarme(ByVal sTitolo As String, ByVal sMessage As String) As DialogResult
 
-        Dim dxMessaggio As New FrmMessageBox(sTitolo, sMessage, "ALERT_BOX")
+        Using dxMessaggio As New FrmMessageBox(sTitolo, sMessage, "ALERT_BOX")
                 Return dxMessaggio.ShowDialog()
+        End Using
 
     End Function
 
     Public Function ShowDomanda(ByVal sTitolo As String, ByVal sMessage As String) As DialogResult
 
 
-        Dim dxMessaggio As New FrmMessageBox(sTitolo, sMessage, "QUESTION_BOX_YESNO")
+        Using dxMessaggio As New FrmMessageBox(sTitolo, sMessage, "QUESTION_BOX_YESNO")
                 Return dxMessaggio.ShowDialog()
+        End Using
     End Function
 
     Public Function ShowInformazione(ByVal sTitolo As String, ByVal sMessage As String) As DialogResult
 
 
-        Dim dxMessaggio As New FrmMessageBox(sTitolo, sMessage, "INFORMATION_BOX")
+        Using dxMessaggio As New FrmMessageBox(sTitolo, sMessage, "INFORMATION_BOX")
                 Return dxMessaggio.ShowDialog()
+        End Using
 
     End Function
 
