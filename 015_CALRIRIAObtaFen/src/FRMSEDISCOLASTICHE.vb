@@ -64,7 +64,7 @@ Public Class FrmSediScolastiche
         ComboProvince.DropDownColumns = "NomeProvincia,Provincia"
         ComboProvince.DropDownColumnsHeaders = "Provincia, Targa"
         ' With a single row, no placeholder is added and no autocomplete is set.
-        If _DtAdozioniLibriStampe.Rows.Count = 1 Then
+        If _DtAgenzieProvinceElenco.Rows.Count = 1 Then
             ComboProvince.Enabled = True
             ComboProvince.DataSource = _DtAgenzieProvinceElenco
             ComboProvince.SelectedIndex = 0
@@ -142,6 +142,7 @@ Public Class FrmSediScolastiche
 
         ' A negative id is the placeholder row. It clears the province filter and disables the
         ' comuni combo.
+        _idComune = -1
         If iidProvincia < 0 Then
             ComboComuni.Enabled = False
             _idProvincia = -1
@@ -313,7 +314,7 @@ Public Class FrmSediScolastiche
 
         End If
 
-        If ComboComuni.SelectedIndex > 0 Then
+        If ComboComuni.Enabled AndAlso ComboComuni.SelectedIndex > 0 Then
             _idComune = ComboComuni.SelectedItem("IDComune")
         End If
 
@@ -390,8 +391,8 @@ Public Class FrmSediScolastiche
             DgvOggetto.Rows(0).Selected = True
         Else
 
-            ' At row 0 the index -1 throws and the exception is swallowed. The selection stays
-            ' cleared and the current row does not move.
+            ' At row 0 the index -1 throws and the exception is caught. The current row does
+            ' not move and is selected again.
             Dim ImRow As Integer = DgvOggetto.CurRow.Index
             Try
 
@@ -399,7 +400,7 @@ Public Class FrmSediScolastiche
                 DgvOggetto.CurRow = DgvOggetto.Rows(ImRow - 1)
                 DgvOggetto.Rows(ImRow - 1).Selected = True
             Catch ex As Exception
-
+                DgvOggetto.Rows(ImRow).Selected = True
             End Try
 
         End If
@@ -416,15 +417,15 @@ Public Class FrmSediScolastiche
             DgvOggetto.Rows(0).Selected = True
         Else
 
-            ' At the last row, ImRow + 1 is past the end. The exception is swallowed as for
-            ' Previous.
+            ' At the last row, ImRow + 1 is past the end. The exception is caught and the
+            ' current row is selected again, as for Previous.
             Dim ImRow As Integer = DgvOggetto.CurRow.Index
             Try
 
                 DgvOggetto.CurRow = DgvOggetto.Rows(ImRow + 1)
                 DgvOggetto.Rows(ImRow + 1).Selected = True
             Catch ex As Exception
-
+                DgvOggetto.Rows(ImRow).Selected = True
             End Try
 
         End If
