@@ -46,7 +46,13 @@ Public Class FRM_MAG_CATEGORIA_ART
                 Me.txtCodice.Focus()
             Case CALRIRIA.COSTANTI.Form.StatoDelForm.Modalita.TipoOperazione.Modifica
                 ' Inserimento dei Dati nei Campi.
+                Errori._GenericError = ""
                 Dim qDIZ_CATEGORIE_ART As New DIZ_CATEGORIE_ART(_Codice, Errori._GenericError)
+                If Errori._GenericError.Trim.Length > 0 Then
+                    MessageBox.Show(Errori._GenericError, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    Me.Close()
+                    Exit Sub
+                End If
                 Me.txtCodice.Text = qDIZ_CATEGORIE_ART.Codice
                 Me.TxtDescrizione.Text = qDIZ_CATEGORIE_ART.Descrizione
                 ' Non Modificabile.
@@ -107,7 +113,7 @@ Public Class FRM_MAG_CATEGORIA_ART
             Return False
         End If
         ' Ritorno il Risultato della Creazione.
-        Return True
+        Return Inserimento
     End Function
 
     '****************************************************************************** SEZIONE MODIFICA DATI CATEGORIA
@@ -118,10 +124,19 @@ Public Class FRM_MAG_CATEGORIA_ART
         Errori._GenericError = ""
         ' txtCodice is disabled in Modifica mode, so this is the code that was loaded in Shown.
         Dim qDIZ_CATEGORIE_ART As New DIZ_CATEGORIE_ART(txtCodice.Text, Errori._GenericError)
+        If Errori._GenericError.Trim.Length > 0 Then
+            MessageBox.Show(Errori._GenericError, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Return False
+        End If
         qDIZ_CATEGORIE_ART.Descrizione = TxtDescrizione.Text
         ' Cleared again so a message from the load above does not carry into _Modifica.
         Errori._GenericError = ""
-        Return qDIZ_CATEGORIE_ART._Modifica(qDIZ_CATEGORIE_ART, Errori._GenericError)
+        Modifica = qDIZ_CATEGORIE_ART._Modifica(qDIZ_CATEGORIE_ART, Errori._GenericError)
+        If Errori._GenericError.Trim.Length > 0 Then
+            MessageBox.Show(Errori._GenericError, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Return False
+        End If
+        Return Modifica
     End Function
 
     ''' <summary>
