@@ -67,10 +67,11 @@ Public Class FRM_MAG_CATEGORIE_ARTICOLI
 
     Private Function InserisciRiga() As Boolean
         ' An empty code with Inserimento opens the dialog for a new category.
-        Dim ArchCats As New FRM_MAG_CATEGORIA_ART("", Form.StatoDelForm.Modalita.TipoOperazione.Inserimento)
-        ArchCats.ShowDialog(Me)
-        '
-        Return ArchCats._Esito
+        Using ArchCats As New FRM_MAG_CATEGORIA_ART("", Form.StatoDelForm.Modalita.TipoOperazione.Inserimento)
+            ArchCats.ShowDialog(Me)
+            '
+            Return ArchCats._Esito
+        End Using
     End Function
     Private Function ModificaRiga() As Boolean
 
@@ -82,10 +83,11 @@ Public Class FRM_MAG_CATEGORIE_ARTICOLI
 
         Dim CodiceCat = ugriglia.GetRigaSelezionata.Cells("Codice").Value
         '
-        Dim ArchCats As New FRM_MAG_CATEGORIA_ART(CStr(CodiceCat), Form.StatoDelForm.Modalita.TipoOperazione.Modifica)
-        ArchCats.ShowDialog(Me)
-        '
-        Return ArchCats._Esito
+        Using ArchCats As New FRM_MAG_CATEGORIA_ART(CStr(CodiceCat), Form.StatoDelForm.Modalita.TipoOperazione.Modifica)
+            ArchCats.ShowDialog(Me)
+            '
+            Return ArchCats._Esito
+        End Using
     End Function
 
 
