@@ -1102,7 +1102,7 @@ Partial Class FRM_MAG_SCARICO
         Me.cmdCancellaRiga.Location = New System.Drawing.Point(975, 412)
         Me.cmdCancellaRiga.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.cmdCancellaRiga.Name = "cmdCancellaRiga"
-        Me.cmdCancellaRiga.Shortcuts.Add(DevComponents.DotNetBar.eShortcut.CtrlE)
+        Me.cmdCancellaRiga.Shortcuts.Add(DevComponents.DotNetBar.eShortcut.CtrlD)
         Me.cmdCancellaRiga.Size = New System.Drawing.Size(101, 94)
         Me.cmdCancellaRiga.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
         Me.cmdCancellaRiga.TabIndex = 245
