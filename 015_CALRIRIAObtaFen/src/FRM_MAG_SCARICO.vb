@@ -187,9 +187,14 @@ Public Class FRM_MAG_SCARICO
         Dim objLoc As Point = New Point()
         Dim objSize As Size = New Size()
         URicerca.SetInterfaccia(idt) = iTipoInterfaccia
-        ' Only the subject-search kinds set a position and size; any other kind keeps the Point
-        ' and Size built above.
+        ' Only the subject-search and book-search kinds set a position and size; any other kind
+        ' keeps the Point and Size built above.
         Select Case iTipoInterfaccia
+            Case COSTANTI.Interfacce.TipoTabelle.Gestione.SODOGGETTARTICOLI_LIBRI
+                objLoc.X = PanelInfo.Location.X
+                objLoc.Y = 0
+                objSize.Width = PanelInfo.Width - 20
+                objSize.Height = Me.Height - 40
             Case COSTANTI.Interfacce.TipoTabelle.Gestione.SODOGGETTARTICOLI, COSTANTI.Interfacce.TipoTabelle.Gestione.SodoggettArticoli_Presidenza, COSTANTI.Interfacce.TipoTabelle.Gestione.SodoggettArticoli_SubAgente
                 objLoc.X = PanelInfo.Location.X
                 objLoc.Y = 0
@@ -238,6 +243,7 @@ Public Class FRM_MAG_SCARICO
             Case "PREZZOUNITARIO"
 
                 iGridBanco.Rows(indiceRiga).Cells("PrezzoTot").Value = iGridBanco.Rows(indiceRiga).Cells("QTA").Value * iGridBanco.Rows(indiceRiga).Cells("PrezzoUnitario").Value
+                _DtMovimentoSCARICO.Rows(indiceRiga).Item("PrezzoTot") = iGridBanco.Rows(indiceRiga).Cells("PrezzoTot").Value
                 _DtMovimentoSCARICO.Rows(indiceRiga).Item("PrezzoUnitario") = iGridBanco.Rows(indiceRiga).Cells("PrezzoUnitario").Value
 
         End Select
@@ -714,10 +720,6 @@ Public Class FRM_MAG_SCARICO
         ' Cleared so only errors raised by this save are seen at the final check.
         Errori._GenericError = ""
 
-        If Check_Doc_Man.Checked Then
-            ControllaNumerazioneDoc(True)
-        End If
-
         Select Case _TipoOperazione
             Case COSTANTI.Form.StatoDelForm.Modalita.TipoOperazione.AGGIUNGI
 
@@ -726,6 +728,7 @@ Public Class FRM_MAG_SCARICO
                 Dim iNewId As Integer = _cMovimenti.GetMaxIdTestata(Errori._GenericError) + 1
 
                 If ck_Ana_SubAgente.Checked Then
+                    _DtMovimentoCARICO.Clear()
                     InserisciRighe_CARICO()
                     For z As Integer = 0 To _DtMovimentoCARICO.Rows.Count - 1
                         _DtMovimentoCARICO.Rows(z).Item("idTestata") = iNewId
@@ -752,6 +755,10 @@ Public Class FRM_MAG_SCARICO
             Case COSTANTI.Form.StatoDelForm.Modalita.TipoOperazione.MODIFICA
                 Exit Sub
         End Select
+        ' The group counter is advanced once the document is saved, after its rows took the number.
+        If Not Check_Doc_Man.Checked Then
+            ControllaNumerazioneDoc(True)
+        End If
         MessageBox.Show("OPERAZIONE TERMIANTA CON SUCCESSO", "OK", MessageBoxButtons.OK, MessageBoxIcon.Information)
         LabelXWait.Visible = False
         ProgressBar_Caricamento.Visible = False
