@@ -50,6 +50,8 @@ Public Class frm_Recupero_Dati
         ' visited twice. The steps run in a fixed order: remote class map, local school map,
         ' remote school map, local timetable, then the local teacher record.
         For r = 0 To _DtCodiciMappaClassiLettura.Rows.Count - 1
+            Dim mappaLocaleInserita As Boolean = False
+            Dim orarioInserito As Boolean = False
             '
             ' Ricerca mappaclasse remota
             '
@@ -69,6 +71,7 @@ Public Class frm_Recupero_Dati
             DwMappadocentiScuole.RowFilter = " Codice_Docenti='" & _DtCodiciMappaClassiLettura.Rows(r)("CODICE_DOCENTI").ToString.Replace("'", "''").Trim() & "'" & " and " & "CodSede_scuole='" & _DtCodiciMappaClassiLettura.Rows(r)("codsede_scuole").ToString.Replace("'", "''").Trim() & "'"
             If DwMappadocentiScuole.Count = 0 Then
                 InserisciMappaScuola(_DtCodiciMappaClassiLettura.Rows(r)("codsede_scuole").ToString, _DtCodiciMappaClassiLettura.Rows(r)("CODICE_DOCENTI").ToString)
+                mappaLocaleInserita = True
                 Label_MAPPA_INSERITI.Text = " MAPPA INSERITI " & InseritiMappa
                 Application.DoEvents()
             End If
@@ -77,7 +80,7 @@ Public Class frm_Recupero_Dati
             '
             DwMappadocentiScuoleRemote.RowFilter = ""
             DwMappadocentiScuoleRemote.RowFilter = " Codice_Docenti='" & _DtCodiciMappaClassiLettura.Rows(r)("CODICE_DOCENTI").ToString.Replace("'", "''").Trim() & "'" & " and " & "CodSede_scuole='" & _DtCodiciMappaClassiLettura.Rows(r)("codsede_scuole").ToString.Replace("'", "''").Trim() & "'"
-            If DwMappadocentiScuoleRemote.Count = 0 Then
+            If DwMappadocentiScuoleRemote.Count = 0 AndAlso Not mappaLocaleInserita Then
                 InserisciMappaScuolaRemota(_DtCodiciMappaClassiLettura.Rows(r)("codsede_scuole").ToString, _DtCodiciMappaClassiLettura.Rows(r)("CODICE_DOCENTI").ToString)
                 Label_MAPPA_INSERITI.Text = " MAPPA INSERITI " & InseritiMappa
                 Application.DoEvents()
@@ -91,6 +94,7 @@ Public Class frm_Recupero_Dati
             DwDocentiOrario.RowFilter = "Codice_Docenti='" & _DtCodiciMappaClassiLettura.Rows(r)("CODICE_DOCENTI").ToString.Replace("'", "''").Trim() & "'"
             If DwDocentiOrario.Count = 0 Then
                 InserisciOrario(_DtCodiciMappaClassiLettura.Rows(r)("CODICE_DOCENTI").ToString)
+                orarioInserito = True
                 Label_ORARIO_INSERITI.Text = " ORARIO INSERITI  " & inseritiOrario
                 Application.DoEvents()
             End If
@@ -111,7 +115,7 @@ Public Class frm_Recupero_Dati
                 ' inserisco orario
                 DwDocentiOrario.RowFilter = ""
                 DwDocentiOrario.RowFilter = "Codice_Docenti='" & _DtCodiciMappaClassiLettura.Rows(r)("CODICE_DOCENTI").ToString.Replace("'", "''").Trim() & "'"
-                If DwDocentiOrario.Count = 0 Then
+                If DwDocentiOrario.Count = 0 AndAlso Not orarioInserito Then
                     inseritiOrario += 1
                     Label_ORARIO_INSERITI.Text = " ORARIO INSERITI  " & inseritiOrario
                     Application.DoEvents()
@@ -120,7 +124,7 @@ Public Class frm_Recupero_Dati
                 ' inserisco Docente
                 DwMappadocentiScuole.RowFilter = ""
                 DwMappadocentiScuole.RowFilter = " Codice_Docenti='" & _DtCodiciMappaClassiLettura.Rows(r)("CODICE_DOCENTI").ToString.Replace("'", "''").Trim() & "'" & " and " & "CodSede_scuole='" & _DtCodiciMappaClassiLettura.Rows(r)("codsede_scuole").ToString.Replace("'", "''").Trim() & "'"
-                If DwMappadocentiScuole.Count = 0 Then
+                If DwMappadocentiScuole.Count = 0 AndAlso Not mappaLocaleInserita Then
                     InseritiMappa += 1
                     Label_MAPPA_INSERITI.Text = " MAPPA INSERITI " & InseritiMappa
                     Application.DoEvents()
@@ -161,7 +165,7 @@ Public Class frm_Recupero_Dati
         DtMappaClassiDocenteRemote = _cMappaDocentiClassi_Remota._GetRecord(_cMappaDocentiClassi_Remota, Now.Year, InfoUtente.FlagConnessioneRemotaTest, Errori._GenericError)
         DwMappaClassiDocenteRemote = DtMappaClassiDocenteRemote.AsDataView
         '
-        DtMappaDocentiScuoleRemote = _CMappaDocentiScuole_Remoto._GetRecord(_CMappaDocentiScuole_Remoto, Now.Year, STRUTTURE.Province.ModuleProvince.Flag_StrutturaProvinceCaricata, Errori._GenericError)
+        DtMappaDocentiScuoleRemote = _CMappaDocentiScuole_Remoto._GetRecord(_CMappaDocentiScuole_Remoto, Now.Year, InfoUtente.FlagConnessioneRemotaTest, Errori._GenericError)
         DwMappadocentiScuoleRemote = DtMappaDocentiScuoleRemote.AsDataView
 
         '
@@ -410,7 +414,7 @@ Public Class frm_Recupero_Dati
 
         ' The joined digit run is removed from the code. "AAA BBB 123" gives "AAA BBB". If the
         ' digits are split, as in "AAA 1 BBB 23", then "123" is not found and nothing is removed.
-        Denominazione = iCodDocente.Replace(num, "").Trim
+        Denominazione = If(num.Length > 0, iCodDocente.Replace(num, ""), iCodDocente).Trim
 
         ' The split is on a single space, so a double space yields an empty part and changes the
         ' count.
