@@ -20,15 +20,19 @@ Namespace FogliExcel
                 Return Nothing
             End Try
 
-            ' The extension is taken from the last dot and lowercased, so "Soci.CSV" matches. A
-            ' name with no dot gives LastIndexOf -1, and Substring then throws.
-            If FileName.Substring(FileName.LastIndexOf("."c)).ToLower = ".csv" Then
-                reader = ExcelReaderFactory.CreateCsvReader(stream)
-            End If
+            Try
+                ' The extension is taken from the last dot and lowercased, so "Soci.CSV" matches. A
+                ' name with no dot gives LastIndexOf -1, and Substring then throws.
+                If FileName.Substring(FileName.LastIndexOf("."c)).ToLower = ".csv" Then
+                    reader = ExcelReaderFactory.CreateCsvReader(stream)
+                End If
 
-            Dim ds As DataSet = reader.AsDataSet()
-            reader.Close()
-            Return ds.Tables(0)
+                Dim ds As DataSet = reader.AsDataSet()
+                Return ds.Tables(0)
+            Finally
+                If reader IsNot Nothing Then reader.Close()
+                stream.Close()
+            End Try
 
         End Function
 
@@ -39,7 +43,7 @@ Namespace FogliExcel
         ''' </summary>
         Public Shared Function ImportExcelXLS_TODATASET(ByVal FileName As String, ByRef iErrore As String) As DataSet
             Dim stream As FileStream
-            Dim reader As IExcelDataReader
+            Dim reader As IExcelDataReader = Nothing
             Try
                 stream = System.IO.File.Open(FileName, FileMode.Open, FileAccess.Read)
             Catch ex As Exception
@@ -47,15 +51,19 @@ Namespace FogliExcel
                 Return Nothing
             End Try
 
-            If Not (FileName.Substring(FileName.LastIndexOf("."c)).ToLower <> ".xlsx" AndAlso FileName.Substring(FileName.LastIndexOf("."c)).ToLower <> ".xls") OrElse FileName.Substring(FileName.LastIndexOf("."c)).ToLower = ".csv" Then
-                reader = ExcelReaderFactory.CreateOpenXmlReader(stream)
-            Else
-                reader = ExcelReaderFactory.CreateBinaryReader(stream)
-            End If
+            Try
+                If FileName.Substring(FileName.LastIndexOf("."c)).ToLower = ".xlsx" OrElse FileName.Substring(FileName.LastIndexOf("."c)).ToLower = ".csv" Then
+                    reader = ExcelReaderFactory.CreateOpenXmlReader(stream)
+                Else
+                    reader = ExcelReaderFactory.CreateBinaryReader(stream)
+                End If
 
-            Dim ds As DataSet = reader.AsDataSet()
-            reader.Close()
-            Return ds
+                Dim ds As DataSet = reader.AsDataSet()
+                Return ds
+            Finally
+                If reader IsNot Nothing Then reader.Close()
+                stream.Close()
+            End Try
 
         End Function
 
