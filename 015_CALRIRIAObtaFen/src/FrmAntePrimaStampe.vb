@@ -111,7 +111,7 @@ Public Class FrmAntePrimaStampe
                 '=============================================================''
                 '           CARICO LA STAMPA DI INTE
                 '=============================================================''
-                Me.Text = "Stampa Scheda Registrazione Agente "
+                Me.Text = "Stampa Scuole Pervenute / Non Pervenute "
                 '===========================================================
                 '    assegno il nome dell' Xsd
                 '===========================================================
@@ -522,8 +522,10 @@ Public Class FrmAntePrimaStampe
                                 SubReport_Copertina_Tip_A.SetDataSource(_DataTableOut)
 
 
-                                SubReport_ElencoPlessi.Load(NomeSubReportSub)
-                                SubReport_ElencoPlessi.SetDataSource(_DataTableOut)
+                                If NomeSubReportSub.Trim.Length > 0 Then
+                                    SubReport_ElencoPlessi.Load(NomeSubReportSub)
+                                    SubReport_ElencoPlessi.SetDataSource(_DataTableOut)
+                                End If
                             Case "Adozioni_StampaClasse_B"
                                 SubReport_Copertina_Tip_A = Report.OpenSubreport("Rpt_Adozioni_Copertina_B")
                                 SubReport_Copertina_Tip_A.Load(NomeSubReport)
@@ -657,19 +659,20 @@ Public Class FrmAntePrimaStampe
                     Report.PrintToPrinter(1, False, 0, 0)
                 Catch ex As Exception
                     ' Only an error whose text contains "VALIDA", in any case, gets the message
-                    ' about the printer not being reachable. Other print errors end here without a
-                    ' message.
+                    ' about the printer not being reachable. Other print errors show the full
+                    ' error text.
                     If ex.ToString.ToUpper.Contains("VALIDA") Then
                         MessageBox.Show("Attenzione !!! " + ControlChars.CrLf + "La stampante Associata :" + _NomeStampante + " non è disponibile in rete", "Errore Stampante", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Else
+                        MessageBox.Show("Errore Da Comunicare : " + ControlChars.NewLine + ex.ToString, "Errore Stampante", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End If
                 End Try
             End If
-            ' Immediate output never shows the viewer. After printing or exporting, the report,
-            ' viewer and form are released here.
+            ' Immediate output never shows the viewer. After printing or exporting, the report
+            ' and viewer are released here, and the form closes once the show call has returned.
             Report.Close()
             cr.Dispose()
-            Me.Dispose()
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
         End If
 
     End Sub
