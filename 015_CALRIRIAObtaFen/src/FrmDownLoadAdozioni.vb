@@ -44,6 +44,7 @@ Public Class FrmDownLoadAdozioni
             Dim directorySecurity As DirectorySecurity = GetAccessControl(_DirectoryLocale)
             Dim identity As SecurityIdentifier = New SecurityIdentifier(WellKnownSidType.WorldSid, Nothing)
             directorySecurity.AddAccessRule(New FileSystemAccessRule(identity, FileSystemRights.FullControl, AccessControlType.Allow))
+            SetAccessControl(_DirectoryLocale, directorySecurity)
         End If
 
         _PathCompletaLocale = _DirectoryLocale & _NomeFile
@@ -72,8 +73,9 @@ Public Class FrmDownLoadAdozioni
 
 
 
-            Dim WebC As New WebClient
-            WebC.DownloadFile(RemotePath, PathLocale)
+            Using WebC As New WebClient
+                WebC.DownloadFile(RemotePath, PathLocale)
+            End Using
             Application.DoEvents()
             lblStato.Text = "Fine Download del file di Adozioni "
 
@@ -104,7 +106,13 @@ Public Class FrmDownLoadAdozioni
 
         ProgressBarX1.Value = 20
 
-        AutoUpdate(_FileRemoto, _PathCompletaLocale)
+        If AutoUpdate(_FileRemoto, _PathCompletaLocale) Then
+            _Stato = "OK"
+            _MessaggioFinale = "Download del file di Adozioni completato"
+        Else
+            _Stato = "X"
+            _MessaggioFinale = "Errore durante il download del file di Adozioni"
+        End If
 
         ProgressBarX1.Value = 30
 
