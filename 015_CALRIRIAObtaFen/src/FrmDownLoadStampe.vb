@@ -65,8 +65,9 @@ Public Class FrmDownLoadStampe
 
         Try
 
-            Dim Client As New Net.WebClient
-            Client.DownloadFile(RemotePath, PathLocale)
+            Using Client As New Net.WebClient
+                Client.DownloadFile(RemotePath, PathLocale)
+            End Using
             Application.DoEvents()
             lblStato.Text = "Fine Download del file di versioning "
             lblStato.Refresh()
