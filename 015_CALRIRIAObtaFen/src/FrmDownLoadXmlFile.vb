@@ -64,9 +64,9 @@ Public Class FrmDownLoadXmlFile
                 Dim Esito As Boolean = False
 
                 Try
-                    Dim wc As System.Net.WebClient
-                    wc = New System.Net.WebClient
-                    wc.DownloadFile(RemotePath, PathLocale)
+                    Using wc As New System.Net.WebClient
+                        wc.DownloadFile(RemotePath, PathLocale)
+                    End Using
 
                     System.Windows.Forms.Application.DoEvents()
                     lblStato.Text = "Fine Download del file di versioning "
