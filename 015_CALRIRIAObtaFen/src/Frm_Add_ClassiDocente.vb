@@ -134,6 +134,7 @@ Public Class Frm_Add_ClassiDocente
 
     Private Sub ApplicaFiltri()
         Dim iStrFiltro As String = ""
+        If iDwMappaScuola Is Nothing Then Exit Sub
         iDwMappaScuola.RowFilter = ""
         'applico il filtro
         If Me.txtCombinazione.Text.Trim.Length > 0 Then
