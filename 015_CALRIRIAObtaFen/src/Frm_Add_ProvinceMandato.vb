@@ -137,7 +137,7 @@ Public Class Frm_Add_ProvinceMandato
             iMessaggioErrore &= "<p>* Inserire Campo Provincia</p>"
             iEsito = False
         Else
-            If TxtCodProv.Text.Trim = "-999" AndAlso String.IsNullOrEmpty(SLE_Editore.Text) Then
+            If TxtCodProv.Text.Trim = "-999" AndAlso String.IsNullOrEmpty(SLE_REGIONE.Text) Then
                 If TxtCodProv.Text.Trim = "-999" Then
                     iMessaggioErrore &= "<p>* Inserire Campo Regione o Provincia </p>"
                 Else
