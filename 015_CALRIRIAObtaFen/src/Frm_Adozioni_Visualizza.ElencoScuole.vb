@@ -336,6 +336,7 @@ Partial Public Class Frm_Adozioni_Visualizza
 
         ' The grouping column and the sort column both follow the same checkbox. Grouping by site
         ' expands every group, and grouping by date collapses them.
+        Me.DgvOggetto.GroupObject.Clear()
         If ck_RaggrSede.Checked Then
             Me.DgvOggetto.GroupObject.Add("SEDE")
 
