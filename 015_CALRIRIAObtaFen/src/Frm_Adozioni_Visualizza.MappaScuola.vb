@@ -68,6 +68,7 @@ Partial Public Class Frm_Adozioni_Visualizza
         ' copy, so the shared grouped view is not altered. Add throws if the copy already has a
         ' column of the same name.
         AggiungiColonna_GrigliaMappa(iDtMappaScuola)
+        PreBindElencoLibri(iCodiceScuola)
         ''LOOK_2017
         Dim iRestrizione As String
         For i As Integer = 0 To iDtMappaScuola.Rows.Count - 1
@@ -143,10 +144,9 @@ Partial Public Class Frm_Adozioni_Visualizza
             End If
 
             If iDtMappaScuola.Rows(i).Item("SOSTITUZIONE") = "NO" Then
-                ' This view is filled only by PreBindElencoLibri, which runs after this loop. On
-                ' the first call it is Nothing and the book comparison is skipped. On later calls
-                ' it holds what the previous call loaded, and because the filter includes
-                ' CODMECCANOGRAFICO, rows of another school never pass.
+                ' This view is filled by PreBindElencoLibri, which runs before this loop for the
+                ' same school, and because the filter includes CODMECCANOGRAFICO, rows of another
+                ' school never pass.
                 If Not iDwAdozioniLibri_Sostitutzione Is Nothing Then
                     iDwAdozioniLibri_Sostitutzione.RowFilter = ""
                     iDwAdozioniLibri_Sostitutzione.RowFilter = iRestrizioneJoin
@@ -159,6 +159,9 @@ Partial Public Class Frm_Adozioni_Visualizza
                         iDwAdozioniLibri_Sostitutzione.Sort = " ISBN"
                         iDwAdozioniLibri_Tmp.Sort = " ISBN"
                         '' controlla che gli Sostituzione corrispondano esattamente con che non sono stati sostituiti . 20110606
+                        If iDwAdozioniLibri_Tmp.Count <> iDwAdozioniLibri_Sostitutzione.Count Then
+                            iDtMappaScuola.Rows(i).Item("SOSTITUZIONE") = "SI"
+                        Else
                         For iSostituzione As Integer = 0 To iDwAdozioniLibri_Sostitutzione.Count - 1
                             ' Under Option Compare Text these <> tests ignore letter case. Values
                             ' that differ only in case count as equal and do not flag a
@@ -198,6 +201,7 @@ Partial Public Class Frm_Adozioni_Visualizza
                                 End If
                             End If
                         Next iSostituzione
+                        End If
                     End If
                 End If
             End If
