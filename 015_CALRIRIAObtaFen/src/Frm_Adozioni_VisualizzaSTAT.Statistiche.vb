@@ -171,10 +171,16 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT : Inherits DevComponents.DotNet
             End If
 
             If Me.CK_TA_NONINPOSSESSO.Checked = True Then
+                If _filtroAggiuntivo.Trim.Length > 0 Then
+                    _filtroAggiuntivo &= " AND "
+                End If
                 _filtroAggiuntivo &= " DaAcquistare='S'"
                 FadaVisualizzare &= " DaAcquistare='S'"
             End If
             If Me.CK_TA_NUOVAADOZIONE.Checked = True Then
+                If _filtroAggiuntivo.Trim.Length > 0 Then
+                    _filtroAggiuntivo &= " AND "
+                End If
                 _filtroAggiuntivo &= " NuovaAdozione='S'"
                 FadaVisualizzare &= " NuovaAdozione='S'"
             End If
@@ -227,7 +233,7 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT : Inherits DevComponents.DotNet
                 If WaitManager.IsSplashFormVisible Then
                     WaitManager.CloseWaitForm()
                 End If
-                MessageBox.Show("fa: " & _filtroAggiuntivo)
+                MessageBox.Show(Errori._GenericError & vbCrLf & "fa: " & _filtroAggiuntivo)
             End If
             ' On error the method stops here. DtStatistiche keeps only the rows of earlier passes,
             ' and the grid and chart are not refreshed.
