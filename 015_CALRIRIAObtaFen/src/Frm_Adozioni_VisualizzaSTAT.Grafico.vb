@@ -155,7 +155,7 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT
                         ' a substring test, so a tag already contained in an earlier tag is not
                         ' added again.
                         If dwAnno1(j)("Sigla").ToString.Trim.Length > 0 Then
-                            If strSigleAnno1.ToUpper.Contains(dwAnno1(j)("Sigla").ToString.Trim.ToUpper) = False Then
+                            If strSigleAnno1.ToUpper.Replace("<BACKCOLOR='LIGHTGREEN'><B>", "").Replace("</B></BACKCOLOR>", "").Contains(dwAnno1(j)("Sigla").ToString.Trim.ToUpper) = False Then
                                 ' Only the newest year's tags carry the light-green, bold markup.
                                 strSigleAnno1 = strSigleAnno1 & "<backcolor='Lightgreen'><b>" & dwAnno1(j)("Sigla").ToString.Trim.ToUpper & "</b></backcolor>,"
                             End If
