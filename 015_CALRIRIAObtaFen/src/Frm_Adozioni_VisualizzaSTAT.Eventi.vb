@@ -37,6 +37,7 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT
         CK_SU.ForeColor = Color.Gray
         _inLoading = False
 
+        If DgvOggettoElencoScuoleStatistico.SelectedRows.Count = 0 Then Exit Sub
         Dim CodSede As String = CType(DgvOggettoElencoScuoleStatistico.SelectedRows(0).Cells("CODSEDE").Value, String)
         Dim CodInt As Integer = CType(DgvOggettoElencoScuoleStatistico.SelectedRows(0).Cells("idprovincia").Value, String)
 
@@ -223,6 +224,7 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT
 
             _inLoading = False
         Else
+            _inLoading = False
         End If
 
     End Sub
