@@ -477,9 +477,9 @@ Partial Public Class Frm_Anagrafica_Add
             Exit Sub
         End If
 
-        ' Each day column is split on '@' and slots 0 to 6 are read, so every stored value needs
-        ' at least six separators. For example, "8@9@@@@@" gives seven slots, five of them empty.
-        ' With fewer separators, or an empty column, this throws IndexOutOfRangeException. Only
+        ' Each day column is split on '@' and slots 0 to 6 are read. For example, "8@9@@@@@"
+        ' gives seven slots, five of them empty.
+        ' With fewer separators, or an empty column, the missing slots are left empty. Only
         ' the first returned row is used.
         lunOrario = DtOrario.Rows(0).Item("LUN").ToString.Split("@"c)
         marOrario = DtOrario.Rows(0).Item("MAR").ToString.Split("@"c)
@@ -487,6 +487,12 @@ Partial Public Class Frm_Anagrafica_Add
         gioOrario = DtOrario.Rows(0).Item("GIO").ToString.Split("@"c)
         venOrario = DtOrario.Rows(0).Item("VEN").ToString.Split("@"c)
         sabOrario = DtOrario.Rows(0).Item("SAB").ToString.Split("@"c)
+        If lunOrario.Length < 7 Then ReDim Preserve lunOrario(6)
+        If marOrario.Length < 7 Then ReDim Preserve marOrario(6)
+        If merOrario.Length < 7 Then ReDim Preserve merOrario(6)
+        If gioOrario.Length < 7 Then ReDim Preserve gioOrario(6)
+        If venOrario.Length < 7 Then ReDim Preserve venOrario(6)
+        If sabOrario.Length < 7 Then ReDim Preserve sabOrario(6)
 
         Me.Txtlun1.Text = lunOrario(0)
         Me.Txtlun2.Text = lunOrario(1)
