@@ -26,7 +26,7 @@ Partial Public Class Frm_Anagrafica_Add
 
 
     Private Sub CaricaDatiAutocompletametoDocenti()
-        If STRUTTURE.InfoDataTable.DATI.Docenti._DtDocenti IsNot Nothing Then
+        If STRUTTURE.InfoDataTable.DATI.Docenti._DtDocenti Is Nothing Then
             STRUTTURE.InfoDataTable.DATI.Docenti._DtDocenti = InfoDocenti._CDocenti._GetRecordMappaIstituti(InfoDocenti._CDocenti, False, "", Errori._GenericError)
         End If
         If STRUTTURE.InfoDataTable.DATI.Docenti._DtDocenti IsNot Nothing Then
