@@ -11,8 +11,8 @@ Partial Public Class Frm_Anagrafica_Add
 
 #Region "INSERISCI DOCENTE"
     ''' <summary>
-    ''' Returns only the outcome of the local teacher insert. Errors from the map, class and
-    ''' timetable steps are cleared or ignored and never change the result.
+    ''' Returns only the outcome of the local teacher insert. Errors from the map and the local
+    ''' timetable steps are shown, the others cleared or ignored; none of them changes the result.
     ''' </summary>
     Private Function Inserimento() As Boolean
         Dim myResult As Boolean = True
@@ -116,7 +116,12 @@ Partial Public Class Frm_Anagrafica_Add
             ' does not duplicate the assignments.
             _cMappaDocente._Cancella_ByCodiceDocenteCodScuola(myIdDocente, _cDocente.CodFis, txtCodMeccanografico.Text, Errori._GenericError)
 
-            _cMappaDocente._InsertMassivo(Me.DtMappaDocente, Errori._GenericError)
+            If Errori._GenericError.Trim.Length = 0 Then
+                _cMappaDocente._InsertMassivo(Me.DtMappaDocente, Errori._GenericError)
+            End If
+            If Errori._GenericError.Trim.Length > 0 Then
+                MessageBox.Show(Errori._GenericError)
+            End If
             ' A failure in the local copy is swallowed and does not stop the save.
             Try
                 _cMappaDocenteLOCALE._InsertMassivo(Me.DtMappaDocente, Errori._GenericError)
@@ -139,7 +144,7 @@ Partial Public Class Frm_Anagrafica_Add
         'SALVO LA MAPPA DELLE CLASSI INSIEME AL DOCENTE;
         'UTILIZZERO' LA DTCLASSIDOCENTI DELL'INSERIMENTO MAPPE;
 
-        If Me.DtClassiDocente IsNot Nothing AndAlso Me.DtMappaDocente.Rows.Count > 0 Then
+        If Me.DtClassiDocente IsNot Nothing AndAlso Me.DtClassiDocente.Rows.Count > 0 Then
             Dim cDocenteMapClasse As New DATABASE.Mapping.DATI.TBL.TBL_DOCENTEMAPPACLASSI
             Dim rDocenteMapClasse As New DATABASE.Mapping.OVH.GALTADEX.TBL.TBL_DOCENTEMAPPACLASSI
 
@@ -215,8 +220,10 @@ Partial Public Class Frm_Anagrafica_Add
             .Sab = IIf(txtSab1.Text.Trim.Length > 0, txtSab1.Text.Trim, "_") & "@" & IIf(txtSab2.Text.Trim.Length > 0, txtSab2.Text.Trim, "_").trim & "@" & IIf(txtSab3.Text.Trim.Length > 0, txtSab3.Text.Trim, "_").trim & "@" & IIf(txtSab4.Text.Trim.Length > 0, txtSab4.Text.Trim, "_").trim & "@" & IIf(txtSab5.Text.Trim.Length > 0, txtSab5.Text.Trim, "_").trim & "@" & IIf(txtSab6.Text.Trim.Length > 0, txtSab6.Text.Trim, "_").trim & "@" & IIf(txtSab7.Text.Trim.Length > 0, txtSab7.Text.Trim, "_").trim & "@"
             Errori._GenericError = ""
             _cDocenteOrario._inserisci(_cDocenteOrario, Errori._GenericError)
-            ' Any error from the local timetable insert is cleared here, so it is neither shown
-            ' nor returned.
+            ' Any error from the local timetable insert is shown, then cleared.
+            If Errori._GenericError.Trim.Length > 0 Then
+                MessageBox.Show(Errori._GenericError)
+            End If
             Errori._GenericError = ""
             '5/9/2019;
             _cDocenteOrarioRemoto = New DATABASE.Mapping.OVH.GALTADEX.TBL.TBL_DOCENTEORARIO
