@@ -183,7 +183,7 @@ Partial Public Class Frm_Anagrafica_Add
         ' the whole class-map section below is skipped.
         _CMappaDocenteClassi._GetSchema(TabellaMappaDocenteClassi, Errori._GenericError)
 
-        If Not DtClassiDocente Is Nothing AndAlso DtMappaDocente.Rows.Count > 0 Then
+        If Not DtClassiDocente Is Nothing Then
             If DtClassiDocente.Rows.Count > 0 Then
                 For X As Integer = 0 To DtClassiDocente.Rows.Count - 1
 
