@@ -53,7 +53,7 @@ Partial Public Class Frm_Anagrafica_Add
       End If
     End If
     'Controllo ma non abitualmente  valorizzo non abitualmente uso il Codice fiscale 
-    If _CodiceDocente.Trim.Length = 0 Then
+    If _CodiceDocente.Trim.Length = 0 AndAlso Not String.IsNullOrEmpty(SLE_Cattedra.EditValue) Then
       ' The lookup key is the trimmed name plus the upper-cased chair. The same person with a
       ' different chair does not match.
       Dim cheky As String = Text_Denominazione.Text.Trim + SLE_Cattedra.EditValue.ToString().Trim.ToUpper
@@ -71,7 +71,7 @@ Partial Public Class Frm_Anagrafica_Add
           _CodiceDocente = NewDoce.Codice
           _CodiceSede = txtCodMeccanografico.Text
           ilistMessage = ilistMessage + "<p> <b>Docente : </b>" + Text_Denominazione.Text + "  Già esistente in un altro Istituto (Cliccare <b>OK</b> Per Continuare)</p>"
-          CondizioneResult = True
+          If CondizioneResult Then CalririaMessageBox.ShowAllarme("Attenzione", ilistMessage)
         Else
           ' A mapping for the same school already exists, so the teacher cannot be registered
           ' again.
@@ -401,6 +401,7 @@ Partial Public Class Frm_Anagrafica_Add
       ' stay aligned.
       SLE_Presidenza.EditValue = sf._Codice
     End If
+    sf.Dispose()
   End Sub
 
   Private Sub Text_Comune_Validated(sender As Object, e As EventArgs) Handles Text_Comune.Validated
@@ -460,7 +461,12 @@ Partial Public Class Frm_Anagrafica_Add
       _cTitoloDocenti.Descrizione = Txt_TitoloDocenti.Text
       ' The new title is saved to the dictionary. The text box is then cleared and hidden, and the
       ' combo is enabled again.
+      _GenericError = ""
       _cTitoloDocenti._inserisci(_cTitoloDocenti, _GenericError)
+      If _GenericError.Trim.Length > 0 Then
+        CalririaMessageBox.ShowAllarme("Attenzione", _GenericError)
+        Exit Sub
+      End If
       Txt_TitoloDocenti.Text=""
     End If
     Txt_TitoloDocenti.Visible = False
