@@ -130,14 +130,14 @@ Partial Public Class Frm_Anagrafica_Add
             Dim dr As DataRow = UT_DevExpress.GetLookUpDataRow(SLE_Presidenza)
             ' This uses the same row-count rule as the school lookup, but also passes the chosen
             ' chair's code and text.
-            Select Case DtMappaDocente.Rows.Count
+            Select Case If(dr Is Nothing, -1, DtMappaDocente.Rows.Count)
                 Case 0
-                    InserisciRigaMappaScuola(True, SLE_Presidenza.EditValue.ToString, dr("NOMESEDE").ToString.Trim, SLE_Cattedra.EditValue.ToString.Trim, SLE_Cattedra.Text.Trim)
+                    InserisciRigaMappaScuola(True, Convert.ToString(SLE_Presidenza.EditValue), dr("NOMESEDE").ToString.Trim, Convert.ToString(SLE_Cattedra.EditValue).Trim, SLE_Cattedra.Text.Trim)
                     BindGrigliaIstituti()
 
                 Case 1
                     DtMappaDocente.Rows.Clear()
-                    InserisciRigaMappaScuolaSecondaria(CType(SLE_Presidenza.EditValue, String), dr("NOMESEDE").ToString.Trim, SLE_Cattedra.EditValue.ToString.Trim, SLE_Cattedra.Text.Trim)
+                    InserisciRigaMappaScuolaSecondaria(CType(SLE_Presidenza.EditValue, String), dr("NOMESEDE").ToString.Trim, Convert.ToString(SLE_Cattedra.EditValue).Trim, SLE_Cattedra.Text.Trim)
                     BindGrigliaIstituti()
             End Select
 
@@ -296,10 +296,10 @@ Partial Public Class Frm_Anagrafica_Add
             ' non-principal, and the grid is rebound only when the insert reports success.
             Select Case DtMappaDocente.Rows.Count
                 Case 0
-                    InserisciRigaMappaScuola(True, xCodSede, xDesSede, SLE_Cattedra.EditValue.ToString.Trim, SLE_Cattedra.Text)
+                    InserisciRigaMappaScuola(True, xCodSede, xDesSede, Convert.ToString(SLE_Cattedra.EditValue).Trim, SLE_Cattedra.Text)
                     BindGrigliaIstituti()
                 Case Else
-                    Dim Esito As Boolean = InserisciRigaMappaScuola(False, xCodSede, xDesSede, SLE_Cattedra.EditValue.ToString.Trim, SLE_Cattedra.Text)
+                    Dim Esito As Boolean = InserisciRigaMappaScuola(False, xCodSede, xDesSede, Convert.ToString(SLE_Cattedra.EditValue).Trim, SLE_Cattedra.Text)
                     If Esito Then
                         BindGrigliaIstituti()
                     End If
@@ -462,7 +462,7 @@ Partial Public Class Frm_Anagrafica_Add
         End If
 
 
-        Dim Risposta As DialogResult = CalririaMessageBox.ShowDomanda("Sicuro", "Sicuro di voler cancellare " & IIf(IGridMappa.Rows.Count = 1, "la ", "le ") & "<b>" & IGridMappa.SelectedRows.Count & "</b>" & IIf(IGridMappa.Rows.Count = 1, " Riga", " Righe") & IIf(IGridMappa.Rows.Count = 1, " selezionata", " selezionate") & " ?")
+        Dim Risposta As DialogResult = CalririaMessageBox.ShowDomanda("Sicuro", "Sicuro di voler cancellare " & IIf(IGridMappa.SelectedRows.Count = 1, "la ", "le ") & "<b>" & IGridMappa.SelectedRows.Count & "</b>" & IIf(IGridMappa.SelectedRows.Count = 1, " Riga", " Righe") & IIf(IGridMappa.SelectedRows.Count = 1, " selezionata", " selezionate") & " ?")
         If Risposta = Windows.Forms.DialogResult.No Then Exit Sub
 
 
