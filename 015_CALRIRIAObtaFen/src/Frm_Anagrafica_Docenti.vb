@@ -82,6 +82,7 @@ Public Class Frm_Anagrafica_Docenti
         Dim iCodFis As String = uGrigliaDocenti.GetCellValue(indexrow(0), "CodFis").ToString
         Dim FormPrenotaLibri As New ORDINI.FORM.FRM_ADD_PRENOTAZIONE("", iCodFis)
         FormPrenotaLibri.ShowDialog(Me)
+        FormPrenotaLibri.Dispose()
     End Sub
 
     ''' <summary>
@@ -125,6 +126,7 @@ Public Class Frm_Anagrafica_Docenti
             End If
 
         End If
+        Form.Dispose()
 
 
     End Sub
@@ -142,13 +144,14 @@ Public Class Frm_Anagrafica_Docenti
             CARICAMENTODATI.Docenti.CaricaTuttiiDocenti("")
             ConnettiGriglia()
         End If
+        Form.Dispose()
     End Sub
 
 
     ''' <summary>
     ''' Removes one teacher-school link locally and, for partner-association schools, remotely. An
     ''' empty school code stops before anything is deleted. Schedules are deleted by fiscal code
-    ''' alone, not limited to iCodSede.
+    ''' only when the teacher record itself is dropped.
     ''' </summary>
     Private Sub CancellaDocenteConSede(iCodiceDocente As String, iCodiceFiscale As String, iCodSede As String)
         If String.IsNullOrEmpty(iCodSede) = True Then
@@ -172,16 +175,21 @@ Public Class Frm_Anagrafica_Docenti
         '<<<<<<<< ----------------  strutture_locali-------------------<<<<<<<<<<<<<<<<<
         cDocentemappe._Cancella_ByCodiceDocenteCodScuola(iCodiceDocente, iCodiceFiscale, iCodSede, Errori._GenericError)
         cDocenteClassi._Cancella_ByCodiceFiscale_E_codScuola(iCodiceFiscale, iCodSede, Errori._GenericError)
-        cDocenteOrario._Cancella_ByCodFisDocente(iCodiceFiscale, Errori._GenericError)
 
         cDocente.Codice = iCodiceDocente
         Dim TotDocenti As DataTable = cDocente._GetRecordSoloDocenti(cDocente, False, "", Errori._GenericError)
+        ' Map rows left for the code mean the teacher still works at another school.
+        cDocentemappe = New DATABASE.Mapping.DATI.TBL.TBL_DOCENTEMAPPA
+        cDocentemappe.Codice_Docenti = iCodiceDocente
+        Dim xDtDocentiMappa As DataTable = cDocentemappe._GetRecord(cDocentemappe, False, Errori._GenericError)
 
         Dim xcount As Integer = TotDocenti.Rows.Count
-        ' The teacher record itself is dropped only when exactly one record exists for this code.
-        If xcount = 1 Then
+        ' The teacher record itself is dropped only when exactly one record exists for this code
+        ' and no other school keeps him.
+        If xcount = 1 AndAlso xDtDocentiMappa.Rows.Count = 0 Then
             'Il Professore che si sta cancellando , non è piu nella mappa scuole locale , quindi lo si deve cancellare dalle strutture locali
             Dim esito As Boolean = cDocente._Cancella_ByCodiceDocente(iCodiceDocente, Errori._GenericError)
+            cDocenteOrario._Cancella_ByCodFisDocente(iCodiceFiscale, Errori._GenericError)
 
         End If
 
@@ -196,13 +204,14 @@ Public Class Frm_Anagrafica_Docenti
 
                     cDocMappe._Cancella_ByCodiceFiscale_E_CodSede(iCodiceFiscale, iCodSede, Now.Year, InfoUtente.FlagConnessioneRemotaTest, Errori._GenericError)
                     cDocClasse._Cancella_ByCodiceFiscaleECodScuola(iCodiceFiscale, iCodSede, Now.Year, InfoUtente.FlagConnessioneRemotaTest, Errori._GenericError)
-                    cDocenteOrarioRemoto._Cancella_ByCodFisDocente(iCodiceFiscale, Now.Year, InfoUtente.FlagConnessioneRemotaTest, Errori._GenericError)
+
 
                     ' TotDocenti was read before the local teacher deletion, so this count equals
                     ' xcount.
                     Dim xcount2 As Integer = TotDocenti.Rows.Count
-                    If xcount2 = 1 Then
+                    If xcount2 = 1 AndAlso xDtDocentiMappa.Rows.Count = 0 Then
                         Dim esito As Boolean = cDocenteRemoto._Cancella_ByCodiceFiscale(iCodiceFiscale, Now.Year, InfoUtente.FlagConnessioneRemotaTest, Errori._GenericError)
+                        cDocenteOrarioRemoto._Cancella_ByCodFisDocente(iCodiceFiscale, Now.Year, InfoUtente.FlagConnessioneRemotaTest, Errori._GenericError)
 
                     End If
 
@@ -292,7 +301,7 @@ Public Class Frm_Anagrafica_Docenti
         cDocentemappe._Cancella_ByCodiceDocenteCodScuola(Codice, CodFis, CodSede, Errori._GenericError)
         cDocenteClassi._Cancella_ByCodiceFiscale_E_codScuola(CodFis, CodSede, Errori._GenericError)
         cDocenteMappalocale._Cancella_ByCodiceFiscaleCodScuola(CodFis, CodSede, Errori._GenericError)
-        cDocenteClassilocale._Cancella_ByCodiceFiscale_E_codScuola(Codice, CodSede, Errori._GenericError)
+        cDocenteClassilocale._Cancella_ByCodiceFiscale_E_codScuola(CodFis, CodSede, Errori._GenericError)
 
         '<<<<<<<< ----------------  strutture_locali-------------------<<<<<<<<<<<<<<<<<
 
