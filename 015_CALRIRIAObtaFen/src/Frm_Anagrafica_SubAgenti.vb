@@ -263,6 +263,10 @@ Public Class Frm_Anagrafica_SubAgenti
 
         Errori._GenericError = ""
         InfoAgenti._cAnagraficaSubAgenti._storicizzaRipristina(IdSubAgenteSelezionato, Storico, Errori._GenericError)
+        If Errori._GenericError <> "" Then
+            CALRIRIA.ObtaFen.CalririaMessageBox.ShowInformazione("Attenzione", Errori._GenericError)
+            Exit Sub
+        End If
 
 
         ' Only archiving removes the sub-agent's zone assignments, after the status change above.
@@ -272,6 +276,9 @@ Public Class Frm_Anagrafica_SubAgenti
             ' devo verificare se sono già abbinati a delle agenzie Anche lo zonario
             Dim TblZonaVenditrici As New TBL_ZonaAgenti
             InfoAgenzia._cZonaAgenti._DeleteAll_ByIdSubAgente(IdSubAgenteSelezionato, Errori._GenericError)
+            If Errori._GenericError <> "" Then
+                CALRIRIA.ObtaFen.CalririaMessageBox.ShowInformazione("Attenzione", Errori._GenericError)
+            End If
         End If
 
         Errori._GenericError = ""
@@ -352,8 +359,8 @@ Public Class Frm_Anagrafica_SubAgenti
     End Sub
 
     ''' <summary>
-    ''' Deselects first, then moves to the previous row. From the first row the index becomes -1,
-    ''' and any exception from that is swallowed after the deselect has already run.
+    ''' Deselects first, then moves to the previous row. From the first row it selects the first
+    ''' row again.
     ''' </summary>
     Private Sub TPrec_Click(sender As Object, e As EventArgs) Handles TPrec.Click
         If dgvSubAgenti.Rows.Count = 0 Then Exit Sub
@@ -364,7 +371,7 @@ Public Class Frm_Anagrafica_SubAgenti
             Exit Sub
         End If
 
-        Dim ies As Integer = dgvSubAgenti.CurRow.Index
+        Dim ies As Integer = Math.Max(dgvSubAgenti.CurRow.Index, 1)
         Try
             Me.dgvSubAgenti.CurRow = dgvSubAgenti.Rows(ies - 1)
             dgvSubAgenti.Rows(ies - 1).Selected = True
@@ -374,8 +381,7 @@ Public Class Frm_Anagrafica_SubAgenti
     End Sub
 
     ''' <summary>
-    ''' Same pattern as TPrec. From the last row the index goes past the end and any exception is
-    ''' swallowed.
+    ''' Same pattern as TPrec. From the last row it selects the last row again.
     ''' </summary>
     Private Sub TSucc_Click(sender As Object, e As EventArgs) Handles TSucc.Click
         If dgvSubAgenti.Rows.Count = 0 Then Exit Sub
@@ -387,7 +393,7 @@ Public Class Frm_Anagrafica_SubAgenti
             Exit Sub
         End If
 
-        Dim ies As Integer = dgvSubAgenti.CurRow.Index
+        Dim ies As Integer = Math.Min(dgvSubAgenti.CurRow.Index, dgvSubAgenti.Rows.Count - 2)
         Try
             Me.dgvSubAgenti.CurRow = dgvSubAgenti.Rows(ies + 1)
             dgvSubAgenti.Rows(ies + 1).Selected = True
@@ -431,9 +437,17 @@ Public Class Frm_Anagrafica_SubAgenti
         Errori._GenericError = ""
         WaitForm.SetWaitFormDescription("invio Dati Server Remoto in Corso")
         CLASSI.REMOTO.AnagraficaSubAgenti.InviaSincronizzaAgenti_ToRemoto(InfoAzienda._DatiAziendali.Idagenzia, Errori._GenericError)
+        Dim ErroriInvio As String = Errori._GenericError
+        Errori._GenericError = ""
         CLASSI.REMOTO.ProvvigioniSubAgenti.InviaSincronizzaAgenti_ToRemoto(InfoAzienda._DatiAziendali.Idagenzia, Errori._GenericError)
+        If Errori._GenericError <> "" Then ErroriInvio &= "<br/>" & Errori._GenericError
+        Errori._GenericError = ""
         CLASSI.REMOTO.ZonarioSubAgenti.InviaSincronizzaAgenti_ToRemoto(InfoAzienda._DatiAziendali.Idagenzia, Errori._GenericError)
+        If Errori._GenericError <> "" Then ErroriInvio &= "<br/>" & Errori._GenericError
         If WaitForm.IsSplashFormVisible Then WaitForm.CloseWaitForm()
+        If ErroriInvio <> "" Then
+            CALRIRIA.ObtaFen.CalririaMessageBox.ShowInformazione("Attenzione", ErroriInvio)
+        End If
     End Sub
 
     Private Sub TEsci_Click(sender As Object, e As EventArgs) Handles TEsci.Click
