@@ -223,8 +223,12 @@ Public Class Frm_ArchiviBase_SediScolastiche
     ''' would never be removed.
     ''' </summary>
     Private Function SganciaMappaScuola() As Boolean
-        If ucgriglia.GetRigheSelezionate.Count = 0 Then
+        If ucgriglia.GetRigheSelezionate Is Nothing OrElse ucgriglia.GetRigheSelezionate.Count = 0 Then
             CalririaMessageBox.ShowInformazione("Attenzione", "Necessario Selezionare una istituto Da Sedi Scolastiche")
+            Return False
+        End If
+        If Me.uGrigliaDocenti.GetRigheSelezionate Is Nothing OrElse Me.uGrigliaDocenti.GetRigheSelezionate.Count = 0 Then
+            CalririaMessageBox.ShowInformazione("Attenzione", "Nessuna Riga <b>Docente</b> Selezionata")
             Return False
         End If
         ' At least one teacher row must be selected here, since the message and the index read row
@@ -256,7 +260,7 @@ Public Class Frm_ArchiviBase_SediScolastiche
             cDocenteMappa._Cancella_ByCodiceDocenteCodScuola(CodiceDocenti, CodiceFiscaleDocente, CodiceSede, Errori._GenericError)
             cDocenteClasseMappa._Cancella_ByCodiceFiscale_E_codScuola(CodiceFiscaleDocente, CodiceSede, Errori._GenericError)
             cDocenteMappaLocale._Cancella_ByCodiceFiscaleCodScuola(CodiceFiscaleDocente, CodiceSede, Errori._GenericError)
-            cDocenteClasseMappaLocale._Cancella_ByCodiceFiscale_E_codScuola(CodiceDocenti, CodiceSede, Errori._GenericError)
+            cDocenteClasseMappaLocale._Cancella_ByCodiceFiscale_E_codScuola(CodiceFiscaleDocente, CodiceSede, Errori._GenericError)
             cDocenteMappa = New DATABASE.Mapping.DATI.TBL.TBL_DOCENTEMAPPA
             cDocenteMappa.Codice_Docenti = CodiceDocenti
             Dim DtMappaDOcente As DataTable = cDocenteMappa._GetRecord(cDocenteMappa, False, Errori._GenericError)
@@ -472,10 +476,10 @@ Public Class Frm_ArchiviBase_SediScolastiche
                 Else
                     CodiceSpecializazzione = iCodicSperimentazione.Rows(i).Item("CodiceSpecializ_Mappa").ToString.Trim
                 End If
-                ChiaveCodice = CodiceSperimentazione.Trim & CodiceSpecializazzione.Trim
+                ChiaveCodice = CodiceSperimentazione.Trim & "|" & CodiceSpecializazzione.Trim
                 ChiaveCodice = ChiaveCodice.Trim
                 ' Blank parts become "." so the key is never empty and the two blank positions
-                ' stay distinct: "" + "AB" gives ".AB", and both blank gives "..". Keys that
+                ' stay distinct: "" + "AB" gives ".|AB", and both blank gives ".|.". Keys that
                 ' collide after trimming make Hashtable.Add throw; the catch skips that pair, so
                 ' its codes get no legend entry and the numbers keep a gap.
                 iHasCodiceDescrizioneSperimentazione.Add(ChiaveCodice, i + 1)
@@ -528,7 +532,7 @@ Public Class Frm_ArchiviBase_SediScolastiche
             Else
                 CodiceSpecializazzione = dtDocentiMadre.Rows(i).Item("CodiceSpecializ_Mappa").ToString.Trim
             End If
-            ChiaveCodice = CodiceSperimentazione.Trim & CodiceSpecializazzione.Trim
+            ChiaveCodice = CodiceSperimentazione.Trim & "|" & CodiceSpecializazzione.Trim
             ChiaveCodice = ChiaveCodice.Trim
             Try
                 ' A key missing from the table returns Nothing, so ToString throws and APICE stays
@@ -557,6 +561,7 @@ Public Class Frm_ArchiviBase_SediScolastiche
         Dim _Frm As New FrmAntePrimaStampe(iTipoStampa, False, "", Nothing, dsStampa, False, False, "", "")
         If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
         _Frm.ShowDialog(Me)
+        _Frm.Dispose()
     End Sub
     Private Sub Stampa_Nuova(iCodiceSede As String, iTipoStampa As String)
         If Not WaitManager.IsSplashFormVisible Then WaitManager.ShowWaitForm()
@@ -746,6 +751,7 @@ Public Class Frm_ArchiviBase_SediScolastiche
         Dim _Frm As New FrmAntePrimaStampe("StampaSediScolasticheFoglioScuola_Nuova", False, "", Nothing, dsStampa, False, False, "", "")
         If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
         _Frm.ShowDialog(Me)
+        _Frm.Dispose()
     End Sub
     Private Sub Stampa_Nuova_V2(iCodiceSede As String, iTipoStampa As String)
         If Not WaitManager.IsSplashFormVisible Then WaitManager.ShowWaitForm()
@@ -989,6 +995,7 @@ Public Class Frm_ArchiviBase_SediScolastiche
         Dim _Frm As New FrmAntePrimaStampe("StampaSediScolasticheFoglioScuola_Nuova_V2", False, "", Nothing, dsStampa, False, False, "", "")
         If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
         _Frm.ShowDialog(Me)
+        _Frm.Dispose()
     End Sub
 #End Region
 
