@@ -258,6 +258,7 @@ Partial Public Class Frm_MAG_CARICO
 
             Case "PREZZOUNITARIO"
                 iGridBanco.Rows(indiceRiga).Cells("PrezzoTot").Value = iGridBanco.Rows(indiceRiga).Cells("QTA").Value * iGridBanco.Rows(indiceRiga).Cells("PrezzoUnitario").Value
+                _DtMovimentoCARICO.Rows(indiceRiga)("PrezzoTot") = iGridBanco.Rows(indiceRiga).Cells("PrezzoTot").Value
                 _DtMovimentoCARICO.Rows(indiceRiga)("PrezzoUnitario") = iGridBanco.Rows(indiceRiga).Cells("PrezzoUnitario").Value
         End Select
     End Sub
