@@ -187,7 +187,7 @@ Partial Public Class Frm_MAG_CARICO
                     CaricaRicerca(DATI.AgenzieSubAgenti._DtSubAgenti, COSTANTI.Interfacce.TipoTabelle.Gestione.SubAgenti)
                 End If
             Catch ex As Exception
-
+                MessageBox.Show(ex.Message)
             End Try
         End If
     End Sub
@@ -221,7 +221,7 @@ Partial Public Class Frm_MAG_CARICO
                                     CaricaRicerca(DATI.AgenzieSubAgenti._DtSubAgenti, COSTANTI.Interfacce.TipoTabelle.Gestione.SubAgenti)
                                 End If
                             Catch ex As Exception
-
+                                MessageBox.Show(ex.Message)
                             End Try
                         End If
 
@@ -360,6 +360,11 @@ Partial Public Class Frm_MAG_CARICO
                             myDBMag.CodiceEsterno = TxtCodFornitore.Text
                             _GenericError = ""
                             myDBMag._inserisci(myDBMag, _GenericError)
+                            If _GenericError.Trim.Length > 0 Then
+                                MessageBox.Show(_GenericError)
+                                _InLoading = False
+                                Exit Sub
+                            End If
                             CARICAMENTODATI.MAG.ANAGRAFICA_MAGAZZINI.CaricaDati(_GenericError)
                             'Carico CobomagazzinoCarico
                             CaricaComboMagazzinoCarico()
@@ -514,12 +519,21 @@ Partial Public Class Frm_MAG_CARICO
                 If ck_Ana_SubAgente.Checked = True Then
                     ' SCA rows are built at save time from the final CARICO rows, so grid edits
                     ' made after scanning are carried over.
+                    _DtMovimentoSCARICO.Clear()
                     InserisciRighe_SCARICO()
                     'Scarico
                     For X As Integer = 0 To _DtMovimentoSCARICO.Rows.Count - 1
                         _DtMovimentoSCARICO.Rows(X)("idTestata") = imax
                     Next
                     _cMovimenti._InsertMassivo(_DtMovimentoSCARICO, _GenericError)
+                    If _GenericError.Trim.Length > 0 Then
+                        MessageBox.Show(_GenericError)
+                        LabelXWait.Visible = False
+                        ProgressBar_Caricamento.Visible = False
+                        Application.DoEvents()
+
+                        Exit Sub
+                    End If
                 End If
             Case StatoDelForm.Modalita.TipoOperazione.Aggiornamento
 
