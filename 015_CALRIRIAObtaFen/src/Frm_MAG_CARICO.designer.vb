@@ -723,7 +723,7 @@ Partial Class Frm_MAG_CARICO
         cmdCancellaRiga.Location = New Point(975, 401)
         cmdCancellaRiga.Margin = New Padding(4, 5, 4, 5)
         cmdCancellaRiga.Name = "cmdCancellaRiga"
-        cmdCancellaRiga.Shortcuts.Add(DevComponents.DotNetBar.eShortcut.CtrlE)
+        cmdCancellaRiga.Shortcuts.Add(DevComponents.DotNetBar.eShortcut.CtrlD)
         cmdCancellaRiga.Size = New Size(101, 94)
         cmdCancellaRiga.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
         cmdCancellaRiga.TabIndex = 89
