@@ -10,6 +10,7 @@ Public Class Frm_MAG_MOVIMENTI
     Private Sub Frm_MAG_MOVIMENTI_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         ' Loading runs on Shown, after Load has already set the toolbar interface.
         CaricaDatiGriglia()
+        _InLoading = False
     End Sub
 
     Private Sub utoolBar_RequestCommand(ByVal sender As Object, ByVal sCommand As CALRIRIA.COSTANTI.Interfacce.ToolBar.Eventi, ByVal e As System.EventArgs) Handles utoolBar.RequestCommand
@@ -30,13 +31,16 @@ Public Class Frm_MAG_MOVIMENTI
                         ' The grid reloads only when the entry form reports success; a cancelled
                         ' dialog leaves it unchanged.
                         If f._Esito Then CaricaDatiGriglia()
+                        f.Dispose()
 
                     Case CALRIRIA.COSTANTI.Interfacce.Magazzino.TipoOperazione.Scarico
                         Dim f As New FRM_MAG_SCARICO(-1, CALRIRIA.COSTANTI.Form.StatoDelForm.Modalita.TipoOperazione.NuovoInserimento)
                         f.ShowDialog(Me)
                         If f._Esito Then CaricaDatiGriglia()
+                        f.Dispose()
 
                 End Select
+                SceltaTipoMov.Dispose()
 
             Case CALRIRIA.COSTANTI.Interfacce.ToolBar.Eventi.Chiudi
                 Me.Close()
