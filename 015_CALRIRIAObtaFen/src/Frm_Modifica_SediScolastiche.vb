@@ -261,14 +261,17 @@ Public Class Frm_Modifica_SediScolastiche
                 ' remote update only.
                 Errori._GenericError = ""
                 Me._cSediScolasticheremote._UpdateRow(Me._cSediScolasticheremote, XmlConfig.ConnectionString.AnnoSocialeGlobale, InfoUtente.FlagConnessioneRemotaTest, Errori._GenericError)
+                If Not String.IsNullOrEmpty(Errori._GenericError) Then
+                    MessageBox.Show(Errori._GenericError)
+                End If
             Else
                 Return True
             End If
 
         End If
 
-        ' This is reached only after the local save has succeeded. The remote outcome does not
-        ' change the return value.
+        ' This is reached only after the local save has succeeded. A remote error is shown
+        ' above; the local save stands, so the caller still reloads its list.
         Return True
 
     End Function
