@@ -295,6 +295,7 @@ Public Class Frm_S_tampeStatistiche_MAMM
         Next
         ' Must be cleared before ApplicaCheckProvincia, which exits while _inLoading is True.
         _inLoading = False
+        If IGridMaterie.Rows.Count = 0 AndAlso DtMaterieConPriorita.Columns.Contains("SEL") Then IGridMaterie.FillWithData(DtMaterieConPriorita, True)
         ApplicaCheckProvincia()
         _inLoading = False
     End Sub
@@ -343,14 +344,14 @@ Public Class Frm_S_tampeStatistiche_MAMM
         If _DtComuniSwap.Rows.Count > 0 Then
             Dim t As String = ""
             For r As Integer = 0 To _DtComuniSwap.Rows.Count - 1
-                ' Rows are compared by Comune name only. Two adjacent towns with the same name in
-                ' different provinces collapse to the first one.
-                If t = _DtComuniSwap.Rows(r)("Comune").ToString.Trim Then
+                ' Rows are compared by Comune name and IdProvincia. Two adjacent towns with the same
+                ' name in different provinces are both kept.
+                If t = _DtComuniSwap.Rows(r)("Comune").ToString.Trim & "|" & _DtComuniSwap.Rows(r)("IdProvincia").ToString Then
                     ReDim Preserve piccolaPrimaria(q)
                     piccolaPrimaria(q) = _DtComuniSwap.Rows(r)
                     q = q + 1
                 Else
-                    t = _DtComuniSwap.Rows(r)("Comune").ToString.Trim
+                    t = _DtComuniSwap.Rows(r)("Comune").ToString.Trim & "|" & _DtComuniSwap.Rows(r)("IdProvincia").ToString
                 End If
                 _DtComuniSwap.Rows(r)("sel") = True
             Next
