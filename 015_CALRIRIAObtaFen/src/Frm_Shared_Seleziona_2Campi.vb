@@ -87,8 +87,8 @@ Public Class Frm_Shared_Seleziona_2Campi
 
     ''' <summary>
     ''' Only the first selected index is used. ClassiGiusto reads the COD/DESCRI columns and
-    ''' Istituto reads CodSede/NomeSede; for other types nothing is read and _Codice keeps its
-    ''' previous value.
+    ''' Istituto reads CodSede/NomeSede; for other types with a supplied table the first columns of
+    ''' that table are read, otherwise nothing is read and _Codice keeps its previous value.
     ''' </summary>
     Private Sub SelezionaRiga(ByVal indiceRiga() As Integer)
         ' Set before the code is checked; a blank code keeps the form open but does not reset
@@ -102,6 +102,13 @@ Public Class Frm_Shared_Seleziona_2Campi
             Case CALRIRIA.COSTANTI.Interfacce.TipoTabelle.Gestione.Istituto
                 _Codice = UGriglia.GetCellValue(indiceRiga(0), "CodSede").ToString
                 _Descrizione1 = UGriglia.GetCellValue(indiceRiga(0), "NomeSede").ToString
+
+            Case Else
+                If _DtGenerica IsNot Nothing AndAlso _DtGenerica.Columns.Count > 0 Then
+                    _Codice = UGriglia.GetCellValue(indiceRiga(0), _DtGenerica.Columns(0).ColumnName).ToString
+                    If _DtGenerica.Columns.Count > 1 Then _Descrizione1 = UGriglia.GetCellValue(indiceRiga(0), _DtGenerica.Columns(1).ColumnName).ToString
+                    If _DtGenerica.Columns.Count > 2 Then _Descrizione2 = UGriglia.GetCellValue(indiceRiga(0), _DtGenerica.Columns(2).ColumnName).ToString
+                End If
 
         End Select
         If _Codice.Trim.Length = 0 Then
