@@ -20,13 +20,13 @@ Partial Public Class Frm_Splash
         If Not fVerificaCampi Then
             XmlConfig.ConnectionString.AnnoSocialeGlobale = Now.Year
         Else
-            XmlConfig.ConnectionString.AnnoSocialeGlobale = CInt(Text_AnnoSociale.Text)
+            If Text_AnnoSociale.Text.Trim.Length > 0 Then XmlConfig.ConnectionString.AnnoSocialeGlobale = CInt(Text_AnnoSociale.Text)
         End If
 
         labelErrorAccesso.Visible = False
         Application.DoEvents()
         If fVerificaCampi Then
-            If Not VerificaCampi() Then
+            If Not VerificaCampi() OrElse Text_AnnoSociale.Text.Trim.Length = 0 Then
                 labelErrorAccesso.Text = "Campi Mancanti"
                 labelErrorAccesso.Visible = True
 
@@ -63,7 +63,7 @@ Partial Public Class Frm_Splash
 
         Errori._GenericError = ""
         Dim countDir As String = ModuloDirectory.BackupDirectory
-        Dim isEmpty As Boolean = If(Directory.GetFiles(countDir).Count = 0, True, False)
+        Dim isEmpty As Boolean = If(Not Directory.Exists(countDir) OrElse Directory.GetFiles(countDir).Count = 0, True, False)
 
         If isEmpty Then
 
@@ -80,18 +80,21 @@ Partial Public Class Frm_Splash
 
                 dSecurity00.AddAccessRule(New FileSystemAccessRule(everyone, FileSystemRights.FullControl, AccessControlType.Allow))
                 dSecurity00.AddAccessRule(New FileSystemAccessRule(authUsers, FileSystemRights.FullControl, AccessControlType.Allow))
+                System.IO.Directory.SetAccessControl(countDir, dSecurity00)
             Catch ex As PlatformNotSupportedException
             End Try
 
             Dim fbkpObject As New BACKUP.Backup
             Dim fSourceConn As String = ServerInformation.NomeServer & "\" & ServerInformation.NomeInstanza
-            If Not fbkpObject.Connect(fSourceConn, DB, User, Password, Errori._GenericError) Then
+            Dim BackupConnesso As Boolean = fbkpObject.Connect(fSourceConn, DB, User, Password, Errori._GenericError)
+            If Not BackupConnesso Then
 
                 Directory.Delete(countDir)
             End If
             Dim fDestinazione As String = ModuloDirectory.BackupDirectory
-            Errori._GenericError = ""
-            If Not fbkpObject.EseguiBackup(fDestinazione, Errori._GenericError) Then
+            If BackupConnesso Then Errori._GenericError = ""
+            If Not BackupConnesso OrElse Not fbkpObject.EseguiBackup(fDestinazione, Errori._GenericError) Then
+                MessageBox.Show("Backup non eseguito." & vbCrLf & Errori._GenericError, "Backup", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Else
 
@@ -345,6 +348,7 @@ Partial Public Class Frm_Splash
                         Percorso = Percorso & PercorsoSost(riga1) & "\"
                     Next
                     Dim PercorsoScrittura As String = PercorsoFileLog.Replace("Galtadex", "testScrittura")
+                    If PercorsoScrittura = PercorsoFileLog Then PercorsoScrittura = Percorso & "testScrittura.txt"
                     Dim TESTOK As Boolean = False
                     While Not TESTOK
                         Try
@@ -361,10 +365,11 @@ Partial Public Class Frm_Splash
                             Fmsg.ShowDialog(Me)
                             Process.Start(Percorso)
                             TESTOK = False
+                            If MessageBox.Show("Riprovare la verifica dei permessi di scrittura?", "Attenzione", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit While
                         End Try
                     End While
 
-                    If DATABASE.Mapping.Application.CHECKDB.SetDE_Attach(ConnectionToDB.StringaDati, DB, Errori._GenericError) Then
+                    If TESTOK AndAlso DATABASE.Mapping.Application.CHECKDB.SetDE_Attach(ConnectionToDB.StringaDati, DB, Errori._GenericError) Then
                         System.IO.File.Delete(PercorsoFileLog)
                         If Not System.IO.File.Exists(PercorsoFileLog) Then
                             PercorsoFileDati = PercorsoFileDati.Replace(DB, DB)
@@ -427,6 +432,22 @@ Partial Public Class Frm_Splash
             cLogin.Login = txt_login.Text
             cLogin.Password = txt_Password.Text
             DTAgenzia = cLogin._GetRecord(cLogin, "", False, Errori._GenericError)
+            If DTAgenzia Is Nothing OrElse DTAgenzia.Rows.Count = 0 OrElse
+                (Not DTAgenzia.Rows(0)("login").ToString.Trim.ToUpper = txt_login.Text.Trim.ToUpper) OrElse
+                (Not DTAgenzia.Rows(0)("Password").ToString.Trim.ToUpper = txt_Password.Text.Trim.ToUpper) Then
+                labelErrorAccesso.Text = "Dati inseriti non validi"
+                labelErrorAccesso.Visible = True
+
+                txt_login.Text = ""
+                txt_Password.Text = ""
+                txt_login.Focus()
+
+                Progress_Login.Position = 0
+                Progress_Login.Visible = False
+                labelnfoAccesso.Visible = False
+                Application.DoEvents()
+                Return False
+            End If
         Else
             'Gestione della nuova Autenticazione 2023-2024
 
