@@ -42,7 +42,7 @@ Partial Public Class Frm_Splash
             For r As Integer = 0 To iDtgriglieRemoto.Rows.Count - 1
                 Dim dvTemp As DataView = Dt.AsDataView()
                 dvTemp.RowFilter = ""
-                dvTemp.RowFilter = " TipoFlusso='" & iDtgriglieRemoto.Rows(r).Item("TipoFlusso").ToString().Trim() & "' ANd SubTipoFlusso='" & iDtgriglieRemoto.Rows(r).Item("SUBTIPOFLUSSO").ToString().Trim & "'"
+                dvTemp.RowFilter = " TipoFlusso='" & iDtgriglieRemoto.Rows(r).Item("TipoFlusso").ToString().Trim().Replace("'", "''") & "' ANd SubTipoFlusso='" & iDtgriglieRemoto.Rows(r).Item("SUBTIPOFLUSSO").ToString().Trim.Replace("'", "''") & "'"
                 If dvTemp Is Nothing OrElse dvTemp.Count = 0 Then
                     'Aggiunge il template
                     _GenericError = ""
@@ -81,7 +81,8 @@ Partial Public Class Frm_Splash
             TemplateGriglia.CaricaTemplateGriglia()
 
         Catch ex As Exception
-
+            _GenericError = ex.Message
+            FLAYOUTMESSAGE.Mostra(Me, "ATTENZIONE", ex.Message, Messaggio.Tipo.Errore)
         End Try
     End Sub
     ''' <summary>
@@ -414,7 +415,7 @@ Partial Public Class Frm_Splash
         Me.cmdEsci.Visible = True
         System.Windows.Forms.Application.DoEvents()
         Main_Frame.SelectedPage = Page_Accesso
-        Text_EmailRecuperaPassword.Focus()
+        txt_login.Focus()
     End Sub
 
 
@@ -449,7 +450,12 @@ Partial Public Class Frm_Splash
 
         End If
         cLoginRemoto.Idagenzia = InfoAzienda._DatiAziendali.Idagenzia
+        _GenericError = ""
         Dim Dt As DataTable = cLoginRemoto._GetRecord(cLoginRemoto, XmlConfig.ConnectionString.AnnoSocialeGlobale, False, _GenericError)
+        If Not String.IsNullOrEmpty(_GenericError) Then
+            FLAYOUTMESSAGE.Mostra(Me, "ATTENZIONE", _GenericError, Messaggio.Tipo.Errore)
+            Exit Sub
+        End If
         If Dt Is Nothing OrElse Dt.Rows.Count = 0 Then
             FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Non esiste nessuna utennza registrata all'indirizzo mail fornito", Messaggio.Tipo.Warning)
             Text_EmailRecuperaPassword.Text = ""
