@@ -79,6 +79,9 @@ Public Class Frm_StampaSubAgente_InizioCiclo
         ' With no sub-agent having a zonario, the form is disposed right away and _InLoading stays
         ' True.
         If InfoDataTable.DATI.AgenzieSubAgenti._DtSubAgentiConZonario Is Nothing OrElse InfoDataTable.DATI.AgenzieSubAgenti._DtSubAgentiConZonario.Rows.Count = 0 Then
+            If WaitManager.IsSplashFormVisible Then
+                WaitManager.CloseWaitForm()
+            End If
             MessageBox.Show("ATTENZIONE !!!Non esiste nessun Agente Con zonario." & vbNewLine & "Inserire Almeno uno Zonario per un Agente per accedere a questa Funzionalita", "attenzione", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Me.Dispose()
             Me.Close()
@@ -475,6 +478,8 @@ Public Class Frm_StampaSubAgente_InizioCiclo
                         Dim vDtElemClasse1 As DataTable = vDvClasse.ToTable(True, New String() {"EDITORE"})
                         For _RigaE As Integer = 0 To vDtElemClasse1.Rows.Count - 1
 
+                            _TotClasseElementareI = 0
+                            _TotAlunniElementareI = 0
                             Try
                                 ' Quotes in editor names are doubled for the filter expression, so
                                 ' a name like A'B becomes 'A''B'.
@@ -505,6 +510,8 @@ Public Class Frm_StampaSubAgente_InizioCiclo
                         Dim vDtElemClasse4 As DataTable = vDvClasse.ToTable(True, New String() {"EDITORE"})
                         For _RigaE As Integer = 0 To vDtElemClasse4.Rows.Count - 1
 
+                            _TotClasseElementareIV = 0
+                            _TotAlunniElementareIV = 0
                             Try
                                 _TotClasseElementareIV = _DtZonarioAgente_Cl4.Compute("Sum (Nclassi3)", " Tiposcuola='EE' And Editore='" & vDtElemClasse4.Rows(_RigaE).Item("Editore").ToString.Replace("'", "''") & "' and idAgente=" & _dtSubAgenti.Rows(_Riga).Item("id"))
                                 _TotAlunniElementareIV = _DtZonarioAgente_Cl4.Compute("Sum (NAlunni)", " Tiposcuola='EE' And Editore='" & vDtElemClasse4.Rows(_RigaE).Item("Editore").ToString.Replace("'", "''") & "' and idAgente=" & _dtSubAgenti.Rows(_Riga).Item("id"))
@@ -533,6 +540,8 @@ Public Class Frm_StampaSubAgente_InizioCiclo
                         Dim vDtElemClasse1 As DataTable = vDvClasse.ToTable(True, New String() {"EDITORE"})
 
                         For _RigaE As Integer = 0 To vDtElemClasse1.Rows.Count - 1
+                            _TotClasseMedieI = 0
+                            _TotAlunniMedieI = 0
                             Try
                                 _TotClasseMedieI = _DtZonarioAgente_Cl1.Compute("Sum (Nclassi1)", " Tiposcuola='MM' And Editore='" & vDtElemClasse1.Rows(_RigaE).Item("Editore").ToString.Replace("'", "''") & "' and idAgente=" & _dtSubAgenti.Rows(_Riga).Item("id"))
                                 _TotAlunniMedieI = _DtZonarioAgente_Cl1.Compute("Sum (NAlunni)", " Tiposcuola='MM'And Editore='" & vDtElemClasse1.Rows(_RigaE).Item("Editore").ToString.Replace("'", "''") & "' and idAgente=" & _dtSubAgenti.Rows(_Riga).Item("id"))
@@ -561,6 +570,8 @@ Public Class Frm_StampaSubAgente_InizioCiclo
                         Dim vDtElemClasse1 As DataTable = vDvClasse.ToTable(True, New String() {"EDITORE"})
 
                         For _RigaE As Integer = 0 To vDtElemClasse1.Rows.Count - 1
+                            _TotClasseSupI = 0
+                            _TotAlunniSupI = 0
                             Try
                                 _TotClasseSupI = _DtZonarioAgente_Cl1.Compute("Sum (Nclassi1)", "not TipoScuola in ('EE','MM') And Editore='" & vDtElemClasse1.Rows(_RigaE).Item("Editore").ToString.Replace("'", "''") & "' and idAgente=" & _dtSubAgenti.Rows(_Riga).Item("id"))
                                 _TotAlunniSupI = _DtZonarioAgente_Cl1.Compute("Sum (NAlunni)", " not TipoScuola in ('EE','MM') And Editore='" & vDtElemClasse1.Rows(_RigaE).Item("Editore").ToString.Replace("'", "''") & "' and idAgente=" & _dtSubAgenti.Rows(_Riga).Item("id"))
@@ -587,6 +598,8 @@ Public Class Frm_StampaSubAgente_InizioCiclo
                         vDvClasse.RowFilter = " not TipoScuola in ('EE','MM') and idAgente=" & _dtSubAgenti.Rows(_Riga).Item("id")
                         Dim vDtElemClasse1 As DataTable = vDvClasse.ToTable(True, New String() {"EDITORE"})
                         For _RigaE As Integer = 0 To vDtElemClasse1.Rows.Count - 1
+                            _TotClasseSupIII = 0
+                            _TotAlunniSupIII = 0
                             Try
                                 _TotClasseSupIII = _DtZonarioAgente_Cl3.Compute("Sum (Nclassi3)", "not TipoScuola in ('EE','MM') And Editore='" & vDtElemClasse1.Rows(_RigaE).Item("Editore").ToString.Replace("'", "''") & "' and idAgente=" & _dtSubAgenti.Rows(_Riga).Item("id"))
                                 _TotAlunniSupIII = _DtZonarioAgente_Cl3.Compute("Sum (NAlunni)", " not TipoScuola in ('EE','MM') And Editore='" & vDtElemClasse1.Rows(_RigaE).Item("Editore").ToString.Replace("'", "''") & "' and idAgente=" & _dtSubAgenti.Rows(_Riga).Item("id"))
