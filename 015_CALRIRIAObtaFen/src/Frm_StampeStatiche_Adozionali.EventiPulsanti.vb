@@ -469,9 +469,10 @@ Partial Public Class Frm_StampeStatiche_Adozionali
             Dim dr As Object = SLE_iSBN.GetSelectedDataRow()
             Try
                 ' If there is no selected row or a column is missing, the exception is swallowed
-                ' and the label stays visible with its previous text.
+                ' and the label is hidden.
                 Label_InfoISBN.Text = dr("Titolo") & " <b>" & dr("Mandati") & "</b> su <b>" & dr("Nazionale") & "</b>"
             Catch ex As Exception
+                Label_InfoISBN.Visible = False
 
             End Try
 
