@@ -154,6 +154,10 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                 ' Cleared so any message after the call comes from this query only.
                 _GenericError = ""
                 Dim DtProtocolli As DataTable = iProtocollo._GetListDateProtocolli(iProtocollo, False, "", _GenericError)
+                If _GenericError IsNot Nothing AndAlso _GenericError.Trim.Length > 0 Then
+                    MessageBox.Show(_GenericError, "attenzione", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Return
+                End If
 
                 URicerche.SetInterfaccia(DtProtocolli) = iTipoRicerca
 
@@ -399,7 +403,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                                 ' checked provinces; the trailing comma is replaced by ")" below.
                                 _FiltriEditoriAdozionali = " CODED in ("
                                 For i As Integer = 0 To _DwProvinceCompletoSwap.Count - 1
-                                    If Not _FiltriEditoriAdozionali.Contains(_DwProvinceCompletoSwap(i)("CodEd")) Then
+                                    If Not _FiltriEditoriAdozionali.Replace("(", ",").Contains("," & _DwProvinceCompletoSwap(i)("CodEd").ToString & ",") Then
                                         _FiltriEditoriAdozionali += _DwProvinceCompletoSwap(i)("CodEd") & ","
                                     End If
                                 Next
