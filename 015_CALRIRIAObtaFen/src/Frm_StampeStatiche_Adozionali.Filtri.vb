@@ -440,8 +440,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
         End If
         If ck_PA_Motorie.Checked OrElse ck_PA_Narrative.Checked OrElse ck_PA_Religione.Checked Then
-            If StringaFiltro.Trim.Length > 0 Then StringaFiltro &= " AND "
-            StringaFiltro &= " Disciplina not in ("
 
             Dim ExtraFilter As String = ""
 
@@ -461,7 +459,10 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                 End If
             End If
 
-            StringaFiltro &= ExtraFilter & ")"
+            If ExtraFilter.Trim.Length > 0 Then
+                If StringaFiltro.Trim.Length > 0 Then StringaFiltro &= " AND "
+                StringaFiltro &= " Disciplina not in (" & ExtraFilter & ")"
+            End If
             If ExtraFilter.Trim.Length > 0 Then ExtraFilter &= " AND "
         End If
 
@@ -514,16 +515,16 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                     Next
                     ' Drops the trailing comma from the quoted code list. For example, 'A','B',
                     ' becomes 'A','B'.
-                    StringaScuolaZonarioCodMeccanografico = StringaScuolaZonarioCodMeccanografico.Substring(0, StringaScuolaZonarioCodMeccanografico.Trim.Length - 1)
+                    If StringaScuolaZonarioCodMeccanografico.Length > 0 Then StringaScuolaZonarioCodMeccanografico = StringaScuolaZonarioCodMeccanografico.Substring(0, StringaScuolaZonarioCodMeccanografico.Trim.Length - 1)
                     For I As Integer = 0 To InfoDataTable.DATI.Zonario._DwZonario.Count - 1
                         StringaScuolaZonario &= "'" & InfoDataTable.DATI.Zonario._DwZonario(I)("CODmeccanografico").ToString & "',"
                     Next
-                    StringaScuolaZonario = StringaScuolaZonario.Substring(0, StringaScuolaZonario.Trim.Length - 1)
+                    If StringaScuolaZonario.Length > 0 Then StringaScuolaZonario = StringaScuolaZonario.Substring(0, StringaScuolaZonario.Trim.Length - 1)
                 Else
                     For I As Integer = 0 To InfoDataTable.DATI.Zonario._DwZonario.Count - 1
                         StringaScuola &= "'" & InfoDataTable.DATI.Zonario._DwZonario(I)("CODmeccanografico").ToString & "',"
                     Next
-                    StringaScuola = StringaScuola.Substring(0, StringaScuola.Trim.Length - 1)
+                    If StringaScuola.Length > 0 Then StringaScuola = StringaScuola.Substring(0, StringaScuola.Trim.Length - 1)
                 End If
 
             End If
@@ -543,6 +544,10 @@ Partial Public Class Frm_StampeStatiche_Adozionali
             'non mai non mancare la querta "  '"
             If StringaSole.Trim.Length > 0 Then StringaFiltro &= " AND "
             StringaSole &= " codscuola in (" & StringaScuolaZonarioCodMeccanografico & ")"
+        End If
+        If StringaScuolaZonario.Trim.Length > 0 Then
+            If StringaFiltro.Trim.Length > 0 Then StringaFiltro &= " AND "
+            StringaFiltro &= " GALTADEX_CNF_STATISTICHE_ADOZIONALI.codscuola in (" & StringaScuolaZonario & ")"
         End If
 
         Return StringaFiltro
