@@ -181,7 +181,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                         End If
                     End If
 
-                If Not (ck_PA_Motorie.Checked = False AndAlso ck_PA_Narrative.Checked = False) OrElse ck_PA_Religione.Checked = True Then
+                If ck_PA_Motorie.Checked OrElse ck_PA_Religione.Checked = True Then
 
                     If strSelectCriteria.Trim.Length > 0 Then
                         strSelectCriteria &= " AND "
@@ -289,6 +289,15 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
                                 Dim _dtZonari = zonarioAgenti._GetCodiciMeccanograficiCOncatCodEd(_IdSubAgenteSelezionato, Errori._GenericError)
 
+                                If Errori._GenericError.Trim.Length > 0 OrElse _dtZonari Is Nothing Then
+                                    If WaitManager.IsSplashFormVisible Then
+                                        WaitManager.CloseWaitForm()
+                                    End If
+                                    MessageBox.Show(Errori._GenericError, "attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                    _inLoading = False
+                                    Exit Sub
+                                End If
+
                                 Dim strListaZonari As String = ""
 
                                 For iZonario = 0 To _dtZonari.Rows.Count - 1
@@ -296,7 +305,9 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                                     strSelectCriteria_ZonarioCodMeccanografico_ordini &= "'" & _dtZonari.Rows(iZonario).Item("codiceZonario") & "',"
                                 Next
 
-                                strSelectCriteria_ZonarioCodMeccanografico_ordini = strSelectCriteria_ZonarioCodMeccanografico_ordini.Substring(0, strSelectCriteria_ZonarioCodMeccanografico_ordini.Trim.Length - 1)
+                                If strSelectCriteria_ZonarioCodMeccanografico_ordini.Trim.Length > 0 Then
+                                    strSelectCriteria_ZonarioCodMeccanografico_ordini = strSelectCriteria_ZonarioCodMeccanografico_ordini.Substring(0, strSelectCriteria_ZonarioCodMeccanografico_ordini.Trim.Length - 1)
+                                End If
 
                                 For IZonario = 0 To InfoDataTable.DATI.Zonario._DwZonario.Count - 1
 
