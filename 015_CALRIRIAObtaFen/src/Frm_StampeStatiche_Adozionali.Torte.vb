@@ -183,7 +183,11 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
                                     ' The percentage is computed from the cell text, converted by
                                     ' late binding under the current culture.
-                                    percentuale = 100 * DVSource(d)("TotAdozioni").ToString / DVSource(d)("TotAdozgenerale").ToString
+                                    If DVSource(d)("TotAdozgenerale").ToString = 0.0 Then
+                                        percentuale = 0.0
+                                    Else
+                                        percentuale = 100 * DVSource(d)("TotAdozioni").ToString / DVSource(d)("TotAdozgenerale").ToString
+                                    End If
                                     totale = totale + percentuale
 
                                     ' A new entry is built with every field copied and percentuale
@@ -300,7 +304,11 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                         For d = 0 To DVSource.Count - 1
                             For c = 0 To _ArrayIndiciEditori.Count - 1
                                 If _ArrayIndiciEditori(c).CODED = DVSource(d)("coded") Then
-                                    percentuale = 100 * DVSource(d)("TotAdozioni").ToString / DVSource(d)("TotAdozgenerale").ToString
+                                    If DVSource(d)("TotAdozgenerale").ToString = 0.0 Then
+                                        percentuale = 0.0
+                                    Else
+                                        percentuale = 100 * DVSource(d)("TotAdozioni").ToString / DVSource(d)("TotAdozgenerale").ToString
+                                    End If
                                     totale = totale + percentuale
 
                                     Dim gg As New STRUTTURE.Statistiche.Editori
@@ -394,7 +402,11 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                         For d = 0 To DVSource.Count - 1
                             For c = 0 To _ArrayIndiciEditori.Count - 1
                                 If _ArrayIndiciEditori(c).CODED = DVSource(d)("coded") Then
-                                    percentuale = 100 * DVSource(d)("TotAdozioni").ToString / DVSource(d)("TotAdozgenerale").ToString
+                                    If DVSource(d)("TotAdozgenerale").ToString = 0.0 Then
+                                        percentuale = 0.0
+                                    Else
+                                        percentuale = 100 * DVSource(d)("TotAdozioni").ToString / DVSource(d)("TotAdozgenerale").ToString
+                                    End If
                                     totale = totale + percentuale
 
                                     Dim gg As New STRUTTURE.Statistiche.Editori
