@@ -143,7 +143,9 @@ Partial Class Frm_StampeStatiche_Adozionali
             Else
                 Where_MAterie = Where_MAterie.Substring(0, Where_MAterie.Trim.Length - 1)
 
-                Where_TipoScuola = Where_TipoScuola.Substring(0, Where_TipoScuola.Trim.Length - 1)
+                If Where_TipoScuola.Trim.Length > 0 Then
+                    Where_TipoScuola = Where_TipoScuola.Substring(0, Where_TipoScuola.Trim.Length - 1)
+                End If
             End If
         End If
 
@@ -330,9 +332,20 @@ Partial Class Frm_StampeStatiche_Adozionali
             Dim _Tbl As New TBL_Protocollo()
             Errori._GenericError = ""
             DTCodeScuola_Prot = _Tbl._GetListCodScuolaProtocolli(Date_Prot_Str, "", Errori._GenericError)
+            If String.IsNullOrEmpty(Errori._GenericError) = False Then
+                If WaitManager.IsSplashFormVisible = True Then
+                    WaitManager.CloseWaitForm()
+                End If
+                MessageBox.Show(Errori._GenericError)
+                _inLoading = False
+                Return Nothing
+            End If
             ' Schools with a protocol on that date are appended to the school list built above.
             ' When none are found, the school list is left unchanged.
             If DTCodeScuola_Prot IsNot Nothing AndAlso DTCodeScuola_Prot.Rows.Count > 0 Then
+                If Where_CodScuola.Trim.Length > 0 Then
+                    Where_CodScuola &= ","
+                End If
                 For i1 As Integer = 0 To DTCodeScuola_Prot.Rows.Count - 1
                     Where_CodScuola &= "'" & DTCodeScuola_Prot.Rows(i1)("CodScuola").ToString & "',"
                 Next
