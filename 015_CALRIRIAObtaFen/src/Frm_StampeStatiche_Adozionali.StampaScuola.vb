@@ -19,11 +19,11 @@ Partial Public Class Frm_StampeStatiche_Adozionali
             If ckAbilitaSaltoPagina_Compatte.Checked = True Then
                 _Mess = _Mess & " con salto pagina"
             End If
+        Else
+            _Mess = _Mess & " In Corso"
             If ckAbilitaSaltoPagina_Valorizzate.Checked = True Then
                 _Mess = _Mess & " con salto pagina"
             End If
-        Else
-            _Mess = _Mess & " In Corso"
         End If
         If Not WaitManager.IsSplashFormVisible Then
             WaitManager.ShowWaitForm()
@@ -187,6 +187,9 @@ Partial Public Class Frm_StampeStatiche_Adozionali
             Errori._GenericError = ""
             Dim _DtCodiciProtocolli As DataTable = _DbProtocolli._GetListCodScuolaProtocolli(FiltroProt, "", Errori._GenericError)
             If _DtCodiciProtocolli IsNot Nothing AndAlso _DtCodiciProtocolli.Rows.Count > 0 Then
+                If ListCodScuola.Trim.Length > 0 Then
+                    ListCodScuola = ListCodScuola & ","
+                End If
 
                 For i As Integer = 0 To _DtCodiciProtocolli.Rows.Count - 1
                     ListCodScuola = ListCodScuola & "'" & _DtCodiciProtocolli.Rows(i).Item("CodScuola").ToString & "',"
@@ -198,7 +201,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
         If ListCodScuola.Trim.Length > 0 Then
             WhereArr = WhereArr & " and CodScuola in (" & ListCodScuola & ")"
-            WhereMapScu = WhereMapScu & " and (" & WhereEdit & ")"
+            WhereMapScu = WhereMapScu & " and Scuole.CodScuola in (" & ListCodScuola & ")"
         End If
         ' DeterminaSubFilter returns "" or text starting with " AND", so it can be appended
         ' directly.
