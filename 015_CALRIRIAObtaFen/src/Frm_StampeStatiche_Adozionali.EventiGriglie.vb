@@ -79,8 +79,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                         Next
 
                         If _CodiciEditoriSelezionati.Contains(_codioEditore) Then
-                            _CodiciEditoriSelezionati = _CodiciEditoriSelezionati.Replace(_codioEditore, "")
-                            _CodiciEditoriSelezionati = _CodiciEditoriSelezionati.Replace(",,", ",")
+                            _CodiciEditoriSelezionati = RimuoviCodiceEditore(_CodiciEditoriSelezionati, _codioEditore)
                         End If
 
 
@@ -122,7 +121,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
                                     ' Codes are kept comma-separated, and the first code has no
                                     ' leading comma. For example, "" becomes "12", then "12,34".
-                                    If Not _CodiciEditoriSelezionati.Contains(_codioEditore) Then
+                                    If Not ContieneCodiceEditore(_CodiciEditoriSelezionati, _codioEditore) Then
                                         If _CodiciEditoriSelezionati.Trim.Length = 0 Then
                                             _CodiciEditoriSelezionati = _codioEditore
                                         Else
@@ -214,24 +213,25 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
                         If Not _itemSelected Then
 
-                            ' If the list is already empty, the handler returns here. Later member
-                            ' rows are not visited and the results are not refreshed.
-                            If _ArrayIndiciEditori.Count = 0 Then _inLoading = False : Return
+                            ' If the list is already empty, nothing is removed from it, but the
+                            ' member row is still unticked and later member rows are visited.
+                            If _ArrayIndiciEditori.Count > 0 Then
 
-                            Dim _idX As String = dgvEditori.Rows(_indx).Cells("coded").Value
+                                Dim _idX As String = dgvEditori.Rows(_indx).Cells("coded").Value
 
-                            For Each _Editore As Statistiche.Editori In _ArrayIndiciEditori
-                                If _Editore.CODED = _idX Then
-                                    _ArrayIndiciEditori.Remove(_Editore)
-                                    Exit For
-                                End If
-                            Next
+                                For Each _Editore As Statistiche.Editori In _ArrayIndiciEditori
+                                    If _Editore.CODED = _idX Then
+                                        _ArrayIndiciEditori.Remove(_Editore)
+                                        Exit For
+                                    End If
+                                Next
+
+                            End If
 
                             dgvEditori.Rows(_indx).Cells("sel").Value = False
 
                             If _CodiciEditoriSelezionati.Contains(_codioEditore) Then
-                                _CodiciEditoriSelezionati = _CodiciEditoriSelezionati.Replace(_codioEditore & ",", "")
-                                _CodiciEditoriSelezionati = _CodiciEditoriSelezionati.Replace(",,", ",")
+                                _CodiciEditoriSelezionati = RimuoviCodiceEditore(_CodiciEditoriSelezionati, _codioEditore)
                             End If
 
                         Else
@@ -248,7 +248,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                                                                                 dgvEditori.Rows(_row).Cells("SS").value, dgvEditori.Rows(_row).Cells("MM").value, dgvEditori.Rows(_row).Cells("EE").value)
 
                                         If _ArrayIndiciEditori.Count > 0 Then
-                                            Dim _idX As String = dgvEditori.Rows(_row).Cells("coded").Value
+                                            Dim _idX As String = dgvEditori.Rows(_indx).Cells("coded").Value
                                             For Each _EditorePresente As Statistiche.Editori In _ArrayIndiciEditori
                                                 If _EditorePresente.CODED = _idX Then
                                                     _ArrayIndiciEditori.Remove(_EditorePresente)
@@ -260,7 +260,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                                         _ArrayIndiciEditori.Add(_Editore)
                                         dgvEditori.Rows(_indx).Cells("sel").Value = True
 
-                                        If Not _CodiciEditoriSelezionati.Contains(_codioEditore) Then
+                                        If Not ContieneCodiceEditore(_CodiciEditoriSelezionati, _codioEditore) Then
                                             If _CodiciEditoriSelezionati.Trim.Length = 0 Then
                                                 _CodiciEditoriSelezionati = _codioEditore
                                             Else
@@ -308,6 +308,16 @@ Partial Public Class Frm_StampeStatiche_Adozionali
         _inLoading = False
 
     End Sub
+
+    Private Function ContieneCodiceEditore(_codici As String, _codice As String) As Boolean
+        Return Array.Exists(_codici.Split(","c), Function(c) c.Trim = _codice.Trim)
+    End Function
+
+    Private Function RimuoviCodiceEditore(_codici As String, _codice As String) As String
+        Dim _lista As New System.Collections.Generic.List(Of String)(_codici.Split(","c))
+        _lista.RemoveAll(Function(c) c.Trim.Length = 0 OrElse c.Trim = _codice.Trim)
+        Return String.Join(",", _lista.ToArray())
+    End Function
 #End Region
 
 #Region "CheckBox Griglia Materie"
@@ -338,9 +348,8 @@ Partial Public Class Frm_StampeStatiche_Adozionali
             If _ArrayIndiriMaterie.Count = 0 Then _inLoading = False : Return
 
             For Each _Materie In _ArrayIndiriMaterie
-                ' Unticking removes the first entry with this subject, whatever its school type.
-                ' Ticking matches on both subject and school type.
-                If _Materie.Materia = _Disciplina Then
+                ' Unticking and ticking both match on subject and school type.
+                If _Materie.Materia = _Disciplina AndAlso _Materie.TipoScuola = _TipoScuola Then
                     _ArrayIndiriMaterie.Remove(_Materie)
                     Exit For
                 End If
