@@ -227,6 +227,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
         If InfoDataTable.DATI.SediScolatistiche._DtSediScolastiche Is Nothing Then
             Errori._GenericError = ""
             CARICAMENTODATI.SediScolatiche.CaricaSediScolastiche(Errori._GenericError)
+            DtsediScoalstiche = STRUTTURE.InfoDataTable.DATI.SediScolatistiche._DtSediScolastiche
         End If
         Dim dw As DataView = DtsediScoalstiche.AsDataView
         Dim Sede As String = ""
