@@ -102,7 +102,7 @@ Partial Class Frm_StampeStatiche_Adozionali_NEW
                 ' _CodiciEditoriSelezionati is a comma-separated list of CODED values, kept
                 ' alongside _ArrayIndiciEditori for single rows.
                 If _CodiciEditoriSelezionati.Contains(nCoded) = True Then
-                    _CodiciEditoriSelezionati = _CodiciEditoriSelezionati.Replace(nCoded, "")
+                    _CodiciEditoriSelezionati = String.Join(",", Array.FindAll(_CodiciEditoriSelezionati.Split(","c), Function(c) c <> nCoded))
                     _CodiciEditoriSelezionati = _CodiciEditoriSelezionati.Replace(",,", ",")
                 End If
             Else
@@ -110,7 +110,7 @@ Partial Class Frm_StampeStatiche_Adozionali_NEW
                     ' If building the entry from the row's cells fails, the row is silently left
                     ' out of the list.
                     Try
-                        Dim EdNew As New Editori(sender.curRow.Cells("coded").Value, sender.curRow.Cells("EDITORE").Value.ToString, sender.curRow.Cells("CodRaggruppato").Value, sender.curRow.Cells("Gruppo").Value.ToString, sender.curRow.Cells("Sigla").Value.ToString, sender.curRow.Cells("isgruppo").Value, sender.curRow.Cells("SS").value, sender.curRow.Cells("MM").value, sender.curRow.Cells("EE").value)
+                        Dim EdNew As New Editori(sender.curRow.Cells("coded").Value, Convert.ToString(sender.curRow.Cells("EDITORE").Value), sender.curRow.Cells("CodRaggruppato").Value, Convert.ToString(sender.curRow.Cells("Gruppo").Value), Convert.ToString(sender.curRow.Cells("Sigla").Value), sender.curRow.Cells("isgruppo").Value, sender.curRow.Cells("SS").value, sender.curRow.Cells("MM").value, sender.curRow.Cells("EE").value)
                         ' Any earlier entry with the same CODED is dropped before adding. This
                         ' keeps one entry per code, carrying the row's current SS/MM/EE ticks.
                         If Me._ArrayIndiciEditori.Count > 0 Then
@@ -125,7 +125,7 @@ Partial Class Frm_StampeStatiche_Adozionali_NEW
                         Me._ArrayIndiciEditori.Add(EdNew)
                         ' The first code is stored without a comma and later ones are appended.
                         ' For example, "" becomes "12", then "12,34".
-                        If _CodiciEditoriSelezionati.Contains(nCoded) = False Then
+                        If Array.IndexOf(_CodiciEditoriSelezionati.Split(","c), nCoded) < 0 Then
                             If _CodiciEditoriSelezionati.Trim.Length = 0 Then
                                 _CodiciEditoriSelezionati = nCoded
                             Else
@@ -157,7 +157,7 @@ Partial Class Frm_StampeStatiche_Adozionali_NEW
             Else
                 If FlagSel = ValoreSelezionato Then  'aggiungo elemento
                     Try
-                        Dim EdNew As New Editori(dgvEditori.Rows(RowIndex).Cells("coded").Value, dgvEditori.Rows(RowIndex).Cells("EDITORE").Value.ToString, dgvEditori.Rows(RowIndex).Cells("CodRaggruppato").Value, dgvEditori.Rows(RowIndex).Cells("Gruppo").Value.ToString, dgvEditori.Rows(RowIndex).Cells("Sigla").Value.ToString, dgvEditori.Rows(RowIndex).Cells("isgruppo").Value, dgvEditori.Rows(RowIndex).Cells("SS").Value, dgvEditori.Rows(RowIndex).Cells("MM").Value, dgvEditori.Rows(RowIndex).Cells("EE").Value)
+                        Dim EdNew As New Editori(dgvEditori.Rows(RowIndex).Cells("coded").Value, Convert.ToString(dgvEditori.Rows(RowIndex).Cells("EDITORE").Value), dgvEditori.Rows(RowIndex).Cells("CodRaggruppato").Value, Convert.ToString(dgvEditori.Rows(RowIndex).Cells("Gruppo").Value), Convert.ToString(dgvEditori.Rows(RowIndex).Cells("Sigla").Value), dgvEditori.Rows(RowIndex).Cells("isgruppo").Value, dgvEditori.Rows(RowIndex).Cells("SS").Value, dgvEditori.Rows(RowIndex).Cells("MM").Value, dgvEditori.Rows(RowIndex).Cells("EE").Value)
                         If Me._ArrayIndiciEditori.Count > 0 Then
                             Dim codedOrig As String = dgvEditori.Rows(RowIndex).Cells("coded").Value
                             For Each ED As Editori In Me._ArrayIndiciEditori
@@ -180,24 +180,22 @@ Partial Class Frm_StampeStatiche_Adozionali_NEW
             While i < dgvEditori.Rows.Count AndAlso CODRAGR_INIZ = dgvEditori.Rows(i).Cells("CodRaggruppato").Value
                 nCoded = dgvEditori.Rows(i).Cells("CODED").Value
                 If FlagSel = False Then 'rimuovo elemento
-                    ' An empty list here leaves the handler early, before the member SEL ticks
-                    ' change and before the refresh below.
-                    If Me._ArrayIndiciEditori.Count = 0 Then
-                        _inLoading = False
-                        Exit Sub
+                    ' An empty list here has no entry to remove; the member SEL ticks still
+                    ' change and the refresh below still runs.
+                    If Me._ArrayIndiciEditori.Count > 0 Then
+                        Dim codedOrig As String = CStr(dgvEditori.Rows(i).Cells("coded").Value)
+                        For Each ED As Editori In Me._ArrayIndiciEditori
+                            If ED.CODED = codedOrig Then
+                                Me._ArrayIndiciEditori.Remove(ED)
+                                Exit For
+                            End If
+                        Next
                     End If
-                    Dim codedOrig As String = CStr(dgvEditori.Rows(i).Cells("coded").Value)
-                    For Each ED As Editori In Me._ArrayIndiciEditori
-                        If ED.CODED = codedOrig Then
-                            Me._ArrayIndiciEditori.Remove(ED)
-                            Exit For
-                        End If
-                    Next
                     ' The member's SEL tick follows the group row's tick.
                     dgvEditori.Rows(i).Cells("sel").Value = False
 
                     If _CodiciEditoriSelezionati.Contains(nCoded) = True Then
-                        _CodiciEditoriSelezionati = _CodiciEditoriSelezionati.Replace(nCoded & ",", "")
+                        _CodiciEditoriSelezionati = String.Join(",", Array.FindAll(_CodiciEditoriSelezionati.Split(","c), Function(c) c <> nCoded))
                         _CodiciEditoriSelezionati = _CodiciEditoriSelezionati.Replace(",,", ",")
                     End If
                 Else
@@ -205,7 +203,7 @@ Partial Class Frm_StampeStatiche_Adozionali_NEW
                         Try
                             ' Members take their SS/MM/EE values from the group row, not from
                             ' their own cells.
-                            Dim EdNew As New Editori(dgvEditori.Rows(i).Cells("coded").Value, dgvEditori.Rows(i).Cells("EDITORE").Value.ToString, dgvEditori.Rows(i).Cells("CodRaggruppato").Value, dgvEditori.Rows(i).Cells("Gruppo").Value.ToString, dgvEditori.Rows(i).Cells("Sigla").Value.ToString, dgvEditori.Rows(i).Cells("isgruppo").Value, dgvEditori.Rows(RowIndex).Cells("SS").Value, dgvEditori.Rows(RowIndex).Cells("MM").Value, dgvEditori.Rows(RowIndex).Cells("EE").Value)
+                            Dim EdNew As New Editori(dgvEditori.Rows(i).Cells("coded").Value, Convert.ToString(dgvEditori.Rows(i).Cells("EDITORE").Value), dgvEditori.Rows(i).Cells("CodRaggruppato").Value, Convert.ToString(dgvEditori.Rows(i).Cells("Gruppo").Value), Convert.ToString(dgvEditori.Rows(i).Cells("Sigla").Value), dgvEditori.Rows(i).Cells("isgruppo").Value, dgvEditori.Rows(RowIndex).Cells("SS").Value, dgvEditori.Rows(RowIndex).Cells("MM").Value, dgvEditori.Rows(RowIndex).Cells("EE").Value)
                             If Me._ArrayIndiciEditori.Count > 0 Then
                                 Dim codedOrig As String = dgvEditori.Rows(i).Cells("coded").Value
                                 For Each ED As Editori In Me._ArrayIndiciEditori
@@ -217,7 +215,7 @@ Partial Class Frm_StampeStatiche_Adozionali_NEW
                             End If
                             Me._ArrayIndiciEditori.Add(EdNew)
                             dgvEditori.Rows(i).Cells("sel").Value = True
-                            If _CodiciEditoriSelezionati.Contains(nCoded) = False Then
+                            If Array.IndexOf(_CodiciEditoriSelezionati.Split(","c), nCoded) < 0 Then
                                 If _CodiciEditoriSelezionati.Trim.Length = 0 Then
                                     _CodiciEditoriSelezionati = nCoded
                                 Else
