@@ -86,12 +86,15 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
 
                 ' On untick with an empty list there is nothing to remove, so the handler returns
                 ' before the panel or the statistics are touched.
-                If _ArrayIndiriMaterie.Count = 0 Then Exit Sub
+                If _ArrayIndiriMaterie.Count = 0 Then
+                    _inLoading = False
+                    Exit Sub
+                End If
 
-                ' On untick, only the first entry with the same subject code is removed, whatever
-                ' its school type.
+                ' On untick, only the first entry with the same subject code and school type is
+                ' removed.
                 For Each iMateria As Statistiche.Materie In _ArrayIndiriMaterie
-                    If iMateria.Materia = codMateria Then
+                    If iMateria.Materia = codMateria AndAlso iMateria.TipoScuola = tipoScuola Then
                         ' The loop must end right after Remove: continuing a For Each over a
                         ' collection that has just been modified makes the enumerator throw.
                         _ArrayIndiriMaterie.Remove(iMateria)
