@@ -165,6 +165,8 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
 
         Else
 
+            _inLoading = False
+
         End If
 
 
@@ -859,10 +861,12 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
 
                 ' For example, Mandati 12 and Nazionale 340 give "<title> <b>12</b> su
                 ' <b>340</b>". The <b> tags are label markup. If no row is selected the lookup
-                ' throws, and the label keeps its previous text while staying visible.
+                ' throws, and the label is hidden.
                 Label_InfoISBN.Text = DRV("Titolo") & " <b>" & DRV("Mandati") & "</b> su <b>" & DRV("Nazionale") & "</b>"
 
             Catch ex As Exception
+
+                Label_InfoISBN.Visible = False
 
             End Try
 
