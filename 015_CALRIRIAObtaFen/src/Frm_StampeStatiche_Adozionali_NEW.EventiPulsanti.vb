@@ -503,6 +503,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
 
         CMB_VIEW_X_EDITORE.Appearance.BackColor = DevExpress.LookAndFeel.DXSkinColors.FillColors.Danger
         CMB_VIEW_X_AGENZIA.Appearance.BackColor = DevExpress.LookAndFeel.DXSkinColors.FillColors.Success
+        CMB_VIEW_X_GRUPPO.Appearance.BackColor = DevExpress.LookAndFeel.DXSkinColors.FillColors.Danger
 
         _inLoading = False
 
