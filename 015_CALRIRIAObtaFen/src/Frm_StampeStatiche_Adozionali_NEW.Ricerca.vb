@@ -390,10 +390,12 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         End If
         '1.C SOLO NON POSSESSO
         If Me.CK_TA_NONINPOSSESSO.Checked = True Then
+            If Filtro.Trim.Length > 0 Then Filtro &= " AND "
             Filtro &= " DaAcquistare='S'"
         End If
         '1.D SOLO NUOVA ADOZIONE
         If Me.CK_TA_NUOVAADOZIONE.Checked = True Then
+            If Filtro.Trim.Length > 0 Then Filtro &= " AND "
             Filtro &= " NuovaAdozione='S'"
         End If
 
@@ -424,9 +426,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         End If
         '4- ESCLUDI DISCIPLINE
         If ck_PA_Motorie.Checked OrElse ck_PA_Narrative.Checked OrElse ck_PA_Religione.Checked Then
-            If Filtro.Trim.Length > 0 Then Filtro &= " AND "
 
-            Filtro &= " Disciplina not in ("
             Dim filtroAddDiscipline As String = ""
             If ck_PA_Motorie.Checked Then
                 filtroAddDiscipline &= "'SCIENZE MOTORIE E SPORTIVE',"
@@ -437,7 +437,10 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
             If filtroAddDiscipline.Trim.Length > 0 AndAlso filtroAddDiscipline.EndsWith(",") Then
                 filtroAddDiscipline = filtroAddDiscipline.Substring(0, filtroAddDiscipline.Trim.Length - 1)
             End If
-            Filtro &= filtroAddDiscipline & ")"
+            If filtroAddDiscipline.Trim.Length > 0 Then
+                If Filtro.Trim.Length > 0 Then Filtro &= " AND "
+                Filtro &= " Disciplina not in (" & filtroAddDiscipline & ")"
+            End If
             If filtroAddDiscipline.Trim.Length > 0 Then filtroAddDiscipline &= " AND "
         End If
         If ck_PA_Dizionari.Checked = True Then
@@ -462,6 +465,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
             InfoDataTable.DATI.Zonario._DwZonario.RowFilter = " idSubagente=" & _IdSubAgenteSelezionato
             If InfoDataTable.DATI.Zonario._DwZonario.Count = 0 Then
                 If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
+                Return Filtro
             End If
             If InfoAzienda._DatiAziendali.GestioneAgenti = 1 Then
                 Dim ZonaAgent As New DATABASE.Mapping.DATI.TBL.TBL_ZonaAgenti
@@ -500,8 +504,9 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
 
         End If
         If FiltrosediscolasticheAgente.Trim.Length > 0 Then
-            If FiltroConSub.Trim.Length > 0 Then Filtro &= " AND "
+            If Filtro.Trim.Length > 0 Then Filtro &= " AND "
             FiltroConSub &= " codscuola in (" & FiltrosediscolasticheAgente & ")"
+            Filtro &= " GALTADEX_CNF_STATISTICHE_ADOZIONALI.codscuola in (" & FiltrosediscolasticheAgente & ")"
         End If
 
         Return Filtro
