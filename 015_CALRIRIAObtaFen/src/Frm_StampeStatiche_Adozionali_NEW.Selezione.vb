@@ -131,7 +131,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                             For i As Integer = 0 To _DwProvinceCompletoSwap.Count - 1
                                 ' A code already present in the text built so far is not appended
                                 ' again, because several filtered provinces can share a publisher.
-                                If _FiltriEditoriAdozionali.Contains(_DwProvinceCompletoSwap.Item(i).Item("CodEd")) = False Then
+                                If _FiltriEditoriAdozionali.Replace("(", ",").Contains("," & _DwProvinceCompletoSwap.Item(i).Item("CodEd") & ",") = False Then
                                     _FiltriEditoriAdozionali += _DwProvinceCompletoSwap.Item(i).Item("CodEd") & ","
                                 End If
                             Next
