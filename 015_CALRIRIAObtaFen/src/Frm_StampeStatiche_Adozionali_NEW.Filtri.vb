@@ -64,6 +64,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         Next
         ' With all subjects selected, the panel shows one "TUTTE" label instead of one label per
         ' subject.
+        RilasciaEtichettePannello()
         FlowPanel_EDitori.Controls.Clear()
         Dim LB As New DevExpress.XtraEditors.LabelControl
         LB.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Bold)
@@ -90,6 +91,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         Next
         ' Results are recomputed before the panel is rebuilt with the no-subject label.
         PopolaRisultatiStatisticiMaterie()
+        RilasciaEtichettePannello()
         FlowPanel_EDitori.Controls.Clear()
         Dim LB As New DevExpress.XtraEditors.LabelControl
         LB.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Bold)
@@ -134,6 +136,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                 End If
             End If
         Next
+        RilasciaEtichettePannello()
         FlowPanel_EDitori.Controls.Clear()
         If _ArrayIndiriMaterie.Count = 0 Then
             Dim LB As New DevExpress.XtraEditors.LabelControl
@@ -166,6 +169,17 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
             Next
         End If
         _inLoading = False
+    End Sub
+    Private Sub RilasciaEtichettePannello()
+        Do While FlowPanel_EDitori.Controls.Count > 0
+            Dim Vecchio As Control = FlowPanel_EDitori.Controls(0)
+            Dim VecchiaLb As DevExpress.XtraEditors.LabelControl = TryCast(Vecchio, DevExpress.XtraEditors.LabelControl)
+            Dim VecchioFont As Font = Nothing
+            If VecchiaLb IsNot Nothing AndAlso VecchiaLb.Appearance.Options.UseFont Then VecchioFont = VecchiaLb.Appearance.Font
+            FlowPanel_EDitori.Controls.Remove(Vecchio)
+            Vecchio.Dispose()
+            If VecchioFont IsNot Nothing Then VecchioFont.Dispose()
+        Loop
     End Sub
     Private Sub ControllaCodiciEditoriSelezionati()
         _CodiciEditoriSelezionati = ""
@@ -307,8 +321,8 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                 ExtraWhereDiscipline = " inizioCiclo = 1 "
             End If
         End If
-        If CK_TA_NONINPOSSESSO.Checked Then ExtraWhereDiscipline &= " DaAcquistare='S'"
-        If CK_TA_NUOVAADOZIONE.Checked Then ExtraWhereDiscipline &= " NuovaAdozione='S'"
+        If CK_TA_NONINPOSSESSO.Checked Then ExtraWhereDiscipline &= If(ExtraWhereDiscipline.Trim.Length > 0, " AND ", "") & " DaAcquistare='S'"
+        If CK_TA_NUOVAADOZIONE.Checked Then ExtraWhereDiscipline &= If(ExtraWhereDiscipline.Trim.Length > 0, " AND ", "") & " NuovaAdozione='S'"
         Return ExtraWhereDiscipline
     End Function
     Private Sub ApplicaFiltriDiscipline()
