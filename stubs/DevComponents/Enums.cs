@@ -11,7 +11,7 @@ namespace DevComponents.DotNetBar
         ItemPressedBackground, ItemPressedBackground2, ItemPressedBorder, ItemPressedText, ItemText, MenuBackground,
         PanelBackground, PanelBackground2, PanelBorder, PanelText, PanelToolBarText
     }
-    public enum eShortcut { None = 0, F1, F2, F3, F4, F5, F6, F7, F8, F9, F10, CtrlE, CtrlS, AltDown, AltDownArrow }
+    public enum eShortcut { None = 0, F1, F2, F3, F4, F5, F6, F7, F8, F9, F10, CtrlD, CtrlE, CtrlS, AltDown, AltDownArrow }
     public enum eTooltipColor { Default = 0, Blue, Yellow, Green, Red, Gray, Lemon, Office2003, Office2007, System }
     public enum eButtonColor { Flat = 0, BlueOrb, BlueWithBackground, Magenta, Office2007WithBackground, Orange, OrangeWithBackground }
     public enum eHotTrackingStyle { Default = 0, None, Glow, HotImage, Image, Underline }
