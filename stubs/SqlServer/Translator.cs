@@ -265,6 +265,18 @@ sealed class Translator
     {
         if (u.FromClause == null)
             return "UPDATE " + TableName(u.Target) + " SET " + SetClauses(u) + (u.WhereClause != null ? " " + Tr(u.WhereClause) : "");
+        // The target leftmost in a chain of inner joins: UPDATE t SET .. FROM the others WHERE the joins'
+        // conditions, so that an unqualified column in a SET value names the target alone, as in SQL Server.
+        if (u.FromClause.TableReferences.Count == 1 && u.Target is NamedTableReference nt)
+        {
+            var (t, rest, on) = Peel(u.FromClause.TableReferences[0], nt.SchemaObject.BaseIdentifier.Value);
+            if (t != null && rest.Count > 0)
+            {
+                if (u.WhereClause != null) on.Add(Tr(u.WhereClause.SearchCondition));
+                return "UPDATE " + Name(t.SchemaObject) + (t.Alias != null ? " AS " + Q(t.Alias.Value) : "") + " SET " + SetClauses(u)
+                    + " FROM " + string.Join(", ", rest) + " WHERE (" + string.Join(") AND (", on) + ")";
+            }
+        }
         var (table, exposed) = FindTarget(u.Target, u.FromClause);
         if (table == null)
             return "UPDATE " + TableName(u.Target) + " SET " + SetClauses(u) + " " + Tr(u.FromClause) + (u.WhereClause != null ? " " + Tr(u.WhereClause) : "");
@@ -282,6 +294,20 @@ sealed class Translator
             return "DELETE FROM " + TableName(d.Target) + " USING " + from + (d.WhereClause != null ? " " + Tr(d.WhereClause) : "");
         return "DELETE FROM " + table + " AS __t USING " + from + " WHERE __t.ctid = " + exposed + ".ctid"
             + (d.WhereClause != null ? " AND (" + Tr(d.WhereClause.SearchCondition) + ")" : "");
+    }
+
+    /// <summary>In a chain of inner joins with the table named want leftmost: that table, the other tables and the ON conditions.</summary>
+    (NamedTableReference, List<string>, List<string>) Peel(TableReference r, string want)
+    {
+        if (r is NamedTableReference n)
+            return (n.Alias?.Value ?? n.SchemaObject.BaseIdentifier.Value).Equals(want, StringComparison.OrdinalIgnoreCase)
+                ? (n, new List<string>(), new List<string>()) : (null, null, null);
+        if (r is not QualifiedJoin j || j.QualifiedJoinType != QualifiedJoinType.Inner) return (null, null, null);
+        var (t, rest, on) = Peel(j.FirstTableReference, want);
+        if (t == null) return (null, null, null);
+        rest.Add(Tr(j.SecondTableReference));
+        on.Add(Tr(j.SearchCondition));
+        return (t, rest, on);
     }
 
     /// <summary>The table in FROM that the UPDATE/DELETE target names (by alias or by table name).</summary>
