@@ -765,8 +765,7 @@ Public Class XfrmCambi
     End Sub
 
     ''' <summary>
-    ''' Only Text is emptied. Tag values stay, and Crea_Tabella_Mamm reads Tag for province, town
-    ''' and agent.
+    ''' Text and Tag are emptied, since Crea_Tabella_Mamm reads Tag for province, town and agent.
     ''' </summary>
     Private Sub Pulisci_Campi()
         Dim oControl As Windows.Forms.Control
@@ -778,6 +777,7 @@ Public Class XfrmCambi
             If TypeOf oControl Is DevExpress.XtraEditors.TextEdit Then
                 oTextBox = oControl
                 oTextBox.Text = ""
+                oTextBox.Tag = Nothing
             End If
         Next
 
@@ -785,6 +785,7 @@ Public Class XfrmCambi
             If TypeOf oControl Is DevExpress.XtraEditors.TextEdit Then
                 oTextBox = oControl
                 oTextBox.Text = ""
+                oTextBox.Tag = Nothing
             End If
         Next
 
