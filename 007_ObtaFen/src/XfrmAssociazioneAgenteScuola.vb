@@ -37,7 +37,10 @@ Public Class XfrmAssociazioneAgenteScuola
 
         Dim strCombo As String
         Dim i As Integer
-        If Not TestConnessione() Then Me.Close()
+        If Not TestConnessione() Then
+            Me.Close()
+            Exit Sub
+        End If
 
         ' With sub-agent management off, one publisher per group is assumed. One ZonaAgenti row
         ' for a school then marks it complete, and CodEditore is stored as 0.
