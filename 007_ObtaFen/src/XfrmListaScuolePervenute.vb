@@ -321,6 +321,11 @@ Public Class XfrmListaScuolePervenute
         frmGriglia.nomefileVisualizzazione = "lstAgenzie"
         frmGriglia.ShowDialog()
         If RigaGriglia(0) <> "0" Then
+            ' A different province clears the chosen town, which belongs to the old one.
+            If CStr(txtProvincia.Tag) <> CStr(RigaGriglia(0)) Then
+                txtComune.Text = ""
+                txtComune.Tag = "0"
+            End If
             ' Index 2 is NomeProvincia and index 0 is IDProvincia, in the SELECT column order.
             txtProvincia.Text = RigaGriglia(2)
             txtProvincia.Tag = RigaGriglia(0)

@@ -231,6 +231,11 @@ Public Class XfrmScuole
         frmGriglia.ShowDialog()
         ' A first value of "0" is treated as no selection and leaves the filter unchanged.
         If RigaGriglia(0) <> "0" Then
+            ' A different province clears the chosen town, which belongs to the old one.
+            If CStr(txtFiltraPr.Tag) <> CStr(RigaGriglia(0)) Then
+                txtFiltraComune.Text = ""
+                txtFiltraComune.Tag = ""
+            End If
             ' Index 2 is NomeProvincia and index 0 is IDProvincia, in SELECT order.
             txtFiltraPr.Text = RigaGriglia(2)
             txtFiltraPr.Tag = RigaGriglia(0)

@@ -297,6 +297,11 @@ Public Class XfrmScuolenonAssegnate
         frmGriglia.ShowDialog()
 
         If RigaGriglia(0) <> "0" Then
+            ' A different province clears the chosen town, which belongs to the old one.
+            If CStr(txtProvincia.Tag) <> CStr(RigaGriglia(0)) Then
+                txtComune.Text = ""
+                txtComune.Tag = "0"
+            End If
             txtProvincia.Text = RigaGriglia(2)
             txtProvincia.Tag = RigaGriglia(0)
         End If

@@ -173,6 +173,11 @@ Public Class XfrmSediScolastiche
         ' Values are read by the SELECT column order: 0 is IDProvincia and 2 is NomeProvincia. A
         ' first value of "0" leaves the current filter unchanged.
         If RigaGriglia(0) <> "0" Then
+            ' A different province clears the chosen town, which belongs to the old one.
+            If CStr(txtFiltraPr.Tag) <> CStr(RigaGriglia(0)) Then
+                txtFiltraComune.Text = ""
+                txtFiltraComune.Tag = ""
+            End If
             txtFiltraPr.Text = RigaGriglia(2) 'NomeProvincia
             txtFiltraPr.Tag = RigaGriglia(0) 'IdProvincia
         End If
