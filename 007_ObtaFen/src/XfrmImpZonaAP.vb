@@ -409,6 +409,9 @@ Public Class XfrmImpZonaAP
             frmPreview.ShowDialog()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Attenzione...")
+        Finally
+            MyReport.Close()
+            MyReport.Dispose()
         End Try
 
     End Sub

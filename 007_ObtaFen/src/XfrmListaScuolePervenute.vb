@@ -191,6 +191,9 @@ Public Class XfrmListaScuolePervenute
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Attenzione...")
+        Finally
+            repStamp.Close()
+            repStamp.Dispose()
         End Try
     End Sub
 
