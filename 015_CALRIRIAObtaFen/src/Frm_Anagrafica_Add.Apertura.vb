@@ -136,9 +136,9 @@ Partial Public Class Frm_Anagrafica_Add
 
         If InfoDataTable.DATI.Docenti._DtDocenti IsNot Nothing Then
             CALRIRIA.CARICAMENTODATI.Docenti.CaricaTuttiiDocenti("")
-            CaricaDatiAutocompletametoDocenti()
-
         End If
+        ' Loads the shared table itself when it is not loaded yet.
+        CaricaDatiAutocompletametoDocenti()
         ' The lookups and combos are filled before CaricaDati, so the values it assigns (title,
         ' subject group, school) can match existing items.
         CaricaDatiAutocompletametoTitoloDocenti()
