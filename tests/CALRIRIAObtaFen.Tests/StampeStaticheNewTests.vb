@@ -65,7 +65,9 @@ Public Class StampeStaticheNewTests
                             End Using
                         End Sub)
         Finally
+            ' The program's own settings again (the database name the login read from the copy).
             Imposta("ModuloFile", "SettaggiGenerali", Path.Combine(bin, "XmlFile", "Config.Xml"))
+            CALRIRIA.ObtaFen.ReadWriteUtility.StringaConnessione.InizializzaStringaConnessione(True)
             If rigaLicenza Then Esegui("dbObtaFenLicenza", "DELETE FROM AgenziaLicenzataria WHERE AnnoSociale = @anno AND Idagenzia = -1", "@anno", anno)
             Directory.Delete(cartella, True)
         End Try
