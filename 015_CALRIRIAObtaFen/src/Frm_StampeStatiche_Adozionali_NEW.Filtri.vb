@@ -122,10 +122,9 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                         If _ArrayIndiriMaterie.Count > 0 Then
                             Dim _TrO As String = CStr(dgvMaterie.Rows(A).Cells("disciplina").Value)
                             For Each _TR As Materie In _ArrayIndiriMaterie
-                                ' Entries match on Materia only, so two rows with the same
-                                ' discipline and a different Tipo leave only the later one in the
-                                ' list.
-                                If _TR.Materia = _TrO Then
+                                ' Entries match on Materia and Tipo, so two rows with the same
+                                ' discipline and a different Tipo both stay in the list.
+                                If _TR.Materia = _TrO AndAlso _TR.TipoScuola = TipoSelezionato Then
                                     _ArrayIndiriMaterie.Remove(_TR)
                                     Exit For
                                 End If
