@@ -199,6 +199,10 @@ Public Class FrmBackup
     Dim bEsito As Boolean = True
 
     If e.Cancelled Then bEsito = False
+    If e.Error IsNot Nothing Then
+      bEsito = False
+      m_sResult = e.Error.Message
+    End If
 
     Me.m_bEsito = bEsito
 
@@ -233,6 +237,7 @@ Public Class FrmBackup
       _Security.AddAccessRule(New FileSystemAccessRule(_Account,
       FileSystemRights.FullControl,
       AccessControlType.Allow))
+      Directory.SetAccessControl(sPath, _Security)
       End If
     End If
 
