@@ -108,8 +108,10 @@ Public Class Backup
         ' database "Dati_2024".
         Dim CloneDbName As String = m_SqlManage.Database.Split("_"c)(0) & "_" & sYear
         Dim sCloneMdfName As String = sPhysicalNameDb.Replace((CInt(sYear) - 1).ToString, sYear)
+        If sCloneMdfName = sPhysicalNameDb Then sCloneMdfName = IO.Path.Combine(IO.Path.GetDirectoryName(sPhysicalNameDb), CloneDbName & ".mdf")
         If Not sCloneMdfName.ToLower.Contains("mdf") Then sCloneMdfName &= ".mdf"
         Dim sCloneLdfName As String = sPhysicalNameLog.Replace((CInt(sYear) - 1).ToString, sYear)
+        If sCloneLdfName = sPhysicalNameLog Then sCloneLdfName = IO.Path.Combine(IO.Path.GetDirectoryName(sPhysicalNameLog), CloneDbName & "_log.ldf")
         If Not sCloneLdfName.ToLower.Contains("ldf") Then sCloneLdfName &= ".ldf"
         Dim sNomeLogicoDatabase As String = sLogicalNameDb
 
