@@ -43,6 +43,7 @@ Public Class FrmDownLoadStampe
                 Dim dSecurit As System.Security.AccessControl.DirectorySecurity = IO.Directory.GetAccessControl(Me._DirectoryLocale)
                 Dim sid As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.WorldSid, Nothing)
                 dSecurit.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(sid, System.Security.AccessControl.FileSystemRights.FullControl, System.Security.AccessControl.AccessControlType.Allow))
+                IO.Directory.SetAccessControl(Me._DirectoryLocale, dSecurit)
             Catch ex As PlatformNotSupportedException
                 ' No Windows ACLs here (Mono): the new folder keeps the rights it was created with.
             End Try

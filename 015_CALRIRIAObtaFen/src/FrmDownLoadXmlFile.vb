@@ -43,6 +43,7 @@ Public Class FrmDownLoadXmlFile
                         Dim everyoneSid As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.WorldSid, Nothing)
                         accessControl.AddAccessRule( _
                         New System.Security.AccessControl.FileSystemAccessRule(everyoneSid, System.Security.AccessControl.FileSystemRights.FullControl, System.Security.AccessControl.AccessControlType.Allow))
+                        System.IO.Directory.SetAccessControl(dir, accessControl)
                     Catch ex As PlatformNotSupportedException
                     End Try
                 End If

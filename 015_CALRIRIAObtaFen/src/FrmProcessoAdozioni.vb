@@ -906,6 +906,7 @@ Public Class FrmProcessoAdozioni
             Dim folderInfo = IO.Directory.GetAccessControl(_DirectoryLocale)
             Dim accoutID As New System.Security.Principal.SecurityIdentifier(System.Security.Principal.WellKnownSidType.WorldSid, Nothing)
             folderInfo.AddAccessRule(New System.Security.AccessControl.FileSystemAccessRule(accoutID, System.Security.AccessControl.FileSystemRights.FullControl, System.Security.AccessControl.AccessControlType.Allow))
+            IO.Directory.SetAccessControl(_DirectoryLocale, folderInfo)
 
         End If
         KsDownload.Value = 15

@@ -166,6 +166,7 @@ Partial Public Class Frm_Splash
                 DirInfo.AddAccessRule(New Security.AccessControl.FileSystemAccessRule(NTAccount,
                                                                           Security.AccessControl.FileSystemRights.FullControl,
                                                                           Security.AccessControl.AccessControlType.Allow))
+                IO.Directory.SetAccessControl(ModuloDirectory.PathFileTemp, DirInfo)
             Catch ex As PlatformNotSupportedException
             End Try
 
