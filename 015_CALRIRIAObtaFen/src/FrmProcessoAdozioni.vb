@@ -953,13 +953,14 @@ Public Class FrmProcessoAdozioni
         Try
             KsDownload.Value = 50
             Application.DoEvents()
-            Dim Client As New System.Net.WebClient
-            KsDownload.Value = 55
-            Application.DoEvents()
+            Using Client As New System.Net.WebClient
+                KsDownload.Value = 55
+                Application.DoEvents()
 
-            ' DownloadFile blocks the UI thread until the transfer ends, so the knob does not move
-            ' during the download. An existing local file with the same name is overwritten.
-            Client.DownloadFile(RemotePath, PathLocale)
+                ' DownloadFile blocks the UI thread until the transfer ends, so the knob does not move
+                ' during the download. An existing local file with the same name is overwritten.
+                Client.DownloadFile(RemotePath, PathLocale)
+            End Using
             KsDownload.Value = 65
             Application.DoEvents()
             DownLoadautorizzato = True

@@ -51,12 +51,13 @@ Partial Public Class Frm_Splash
         Dim ret As Boolean = False
 
         Try
-            Dim wClient As New System.Net.WebClient()
+            Using wClient As New System.Net.WebClient()
 
-            label_MessaggioAttesa_Pg1.Text += vbCrLf + "Inizio Download Versioning"
-            System.Windows.Forms.Application.DoEvents()
+                label_MessaggioAttesa_Pg1.Text += vbCrLf + "Inizio Download Versioning"
+                System.Windows.Forms.Application.DoEvents()
 
-            wClient.DownloadFile(RemotePath, PathLocale & "Ver.xml")
+                wClient.DownloadFile(RemotePath, PathLocale & "Ver.xml")
+            End Using
             System.Windows.Forms.Application.DoEvents()
 
             label_MessaggioAttesa_Pg1.Text += vbCrLf + "Fine Download del file di versioning "
