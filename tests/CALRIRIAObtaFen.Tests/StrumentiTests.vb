@@ -345,8 +345,6 @@ Public Class StrumentiTests
             Assert.Equal({"Backup Procedura di Backup completata  con successo!!!", "ok"}, viste.Select(Function(v) v.Split({" OK"}, StringSplitOptions.None)(0)).ToArray)
             Assert.NotEmpty(Directory.GetFiles(cartella, "*", SearchOption.AllDirectories).Where(Function(x) Not x.EndsWith("Config.Xml")))
             Assert.Equal({"VERDI ANNA F LETTERE"}, Righe(Db, "SELECT Cognome, Nome, Sesso, Materia FROM TBL_DOCENTE WHERE Codice = @d", "@d", Docente))
-            ' The loop reads the tables once, so a teacher rebuilt whole gets his school map and
-            ' timetable twice (rows alike).
             Assert.Equal({"IC RECUPERO 108187 LETTERE"}, Righe(Db, "SELECT DISTINCT Istituto, CodiceGruppoMaterie, Materia FROM TBL_DOCENTEMAPPA WHERE Codice_Docenti = @d", "@d", Docente))
             Assert.Equal({"@@@@@@@"}, Righe(Db, "SELECT DISTINCT Lun FROM Tbl_DocenteOrari WHERE Codice_Docenti = @d", "@d", Docente))
             Dim r As String = "dbServiziEditoriali"
