@@ -206,13 +206,21 @@ Partial Public Class Frm_MAG_CARICO
 
         URicerca.SetInterfaccia(idt) = iTipoInterfaccia
 
-        ' Only the three registry types set a position and size. For any other type, ipoint and
-        ' ipointsize keep their zero defaults.
+        ' Only the registry and subject types and the book search set a position and size. For
+        ' any other type, ipoint and ipointsize keep their zero defaults.
         Select Case iTipoInterfaccia
+            Case COSTANTI.Interfacce.TipoTabelle.Gestione.Libri
+                ipoint.X = PanelInfo.Location.X
+                ipoint.Y = 0
+                ipointsize.Width = Me.PanelInfo.Width - 20
+                ipointsize.Height = Me.Height - 40
 
             Case COSTANTI.Interfacce.TipoTabelle.Gestione.Anagrafica_Agente, _
                  COSTANTI.Interfacce.TipoTabelle.Gestione.Anagrafica_Vettore, _
-                 COSTANTI.Interfacce.TipoTabelle.Gestione.Anagrafica_Fornitori
+                 COSTANTI.Interfacce.TipoTabelle.Gestione.Anagrafica_Fornitori, _
+                 COSTANTI.Interfacce.TipoTabelle.Gestione.GruppoEditoriale, _
+                 COSTANTI.Interfacce.TipoTabelle.Gestione.Editori, _
+                 COSTANTI.Interfacce.TipoTabelle.Gestione.SubAgenti
 
 
                 ipoint.X = PanelInfo.Location.X
