@@ -535,6 +535,10 @@ Partial Public Class Frm_MAG_CARICO
                         Exit Sub
                     End If
                 End If
+                ' The group counter is advanced once the document is saved, after its rows took the number.
+                If Not Check_Doc_Man.Checked Then
+                    ControllaNumerazioneDoc(True)
+                End If
             Case StatoDelForm.Modalita.TipoOperazione.Aggiornamento
 
         End Select
