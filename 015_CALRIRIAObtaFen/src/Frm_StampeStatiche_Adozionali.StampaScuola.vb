@@ -461,7 +461,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali
             End If
         End If
         If ck_PA_Motorie.Checked OrElse ck_PA_Narrative.Checked OrElse ck_PA_Religione.Checked Then
-            SubFiltro = SubFiltro & " AND materia not in ("
             Dim Temp As String = ""
             If ck_PA_Motorie.Checked Then
                 Temp = Temp & "'SCIENZE MOTORIE E SPORTIVE',"
@@ -475,7 +474,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
             If Temp.Trim.Length > 0 AndAlso Temp.EndsWith(",") Then
                 Temp = Temp.Substring(0, Temp.Trim.Length - 1)
             End If
-            SubFiltro = SubFiltro & Temp & ")"
+            If Temp.Trim.Length > 0 Then SubFiltro = SubFiltro & " AND materia not in (" & Temp & ")"
         End If
         If CK_TA_NUOVAADOZIONE.Checked = True Then
             ' Avoids adding Nuova='S' a second time when CK_TA_INIZIOCICLO_SOLO_NAD already added
