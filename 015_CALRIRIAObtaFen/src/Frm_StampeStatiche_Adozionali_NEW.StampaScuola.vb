@@ -475,7 +475,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
             End If
         End If
 
-        If ck_PA_Motorie.Checked = True OrElse ck_PA_Narrative.Checked OrElse ck_PA_Religione.Checked Then
+        If ck_PA_Motorie.Checked = True OrElse ck_PA_Religione.Checked Then
             whereSottoFiltro &= " AND materia not in ("
             Dim materieexc As String = ""
             ' Only the sports and religion options add subjects to this exclusion list.

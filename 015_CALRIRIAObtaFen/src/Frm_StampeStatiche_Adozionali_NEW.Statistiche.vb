@@ -154,7 +154,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                         strFa += " len(isnull(consigliato,''))>0"
                     End If
                 End If
-                If ck_PA_Motorie.Checked Or ck_PA_Narrative.Checked Or ck_PA_Religione.Checked Then
+                If ck_PA_Motorie.Checked Or ck_PA_Religione.Checked Then
                     If strFa.Trim.Length > 0 Then strFa += " AND "
                     strFa += " Disciplina not in ("
                     Dim strMateria As String = ""
