@@ -280,6 +280,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
             ' The schools with a matching protocol are appended to the school-code list built so
             ' far.
             If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
+                If whereCodScuola.Trim.Length > 0 Then whereCodScuola &= ","
                 For i As Integer = 0 To dt.Rows.Count - 1
                     whereCodScuola &= "'" & dt.Rows.Item(i).Item("CodScuola").ToString() & "',"
                 Next

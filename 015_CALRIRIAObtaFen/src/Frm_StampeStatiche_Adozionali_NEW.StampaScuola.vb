@@ -192,6 +192,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
             Errori._GenericError = ""
             Dim DtResult = TBL._GetListCodScuolaProtocolli(WhereProt, "", Errori._GenericError)
             If DtResult IsNot Nothing AndAlso DtResult.Rows.Count > 0 Then
+                If CodScuoleWhereIn.Trim.Length > 0 Then CodScuoleWhereIn &= ","
                 For i = 0 To DtResult.Rows.Count - 1
                     CodScuoleWhereIn &= "'" & DtResult.Rows(i)("CodScuola").ToString & "',"
                 Next
