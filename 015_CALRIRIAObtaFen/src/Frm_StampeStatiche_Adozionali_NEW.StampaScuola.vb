@@ -202,7 +202,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
 
         If (CodScuoleWhereIn.Trim.Length > 0) Then
             WhereAdozioni_Doc &= " and CodScuola in (" & CodScuoleWhereIn & ")"
-            WhereAdozioni_Sql &= " and (" & WhereAdozioniSoloEditoriSelezionato & ")"
+            WhereAdozioni_Sql &= " and Scuole.CodScuola in (" & CodScuoleWhereIn & ")"
         End If
         ' The sub-filter is built separately for each string but returns the same text both times.
         WhereAdozioni_Doc &= DeterminaSubFilter()
