@@ -121,7 +121,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                 Return Nothing
             Else
                 whereMaterie = whereMaterie.Substring(0, whereMaterie.Trim.Length - 1)
-                whereTipoScuole = whereTipoScuole.Substring(0, whereTipoScuole.Trim.Length - 1)
+                If whereTipoScuole.Trim.Length > 0 Then whereTipoScuole = whereTipoScuole.Substring(0, whereTipoScuole.Trim.Length - 1)
             End If
         End If
         If txtCodScuola.Text.Trim.Length > 0 Then
