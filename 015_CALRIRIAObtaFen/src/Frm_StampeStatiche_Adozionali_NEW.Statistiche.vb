@@ -241,7 +241,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                         For n = 0 To dtCodMeccanografico.Rows.Count - 1
                             strCodScuolaZonario = strCodScuolaZonario & "'" & dtCodMeccanografico.Rows(n)("codiceZonario") & "',"
                         Next
-                        strCodScuolaZonario = strCodScuolaZonario.Substring(0, strCodScuolaZonario.Trim.Length - 1)
+                        If strCodScuolaZonario.Trim.Length > 0 Then strCodScuolaZonario = strCodScuolaZonario.Substring(0, strCodScuolaZonario.Trim.Length - 1)
                         For n = 0 To InfoDataTable.DATI.Zonario._DwZonario.Count - 1
                             strCodScuolaCeZonario = strCodScuolaCeZonario & "'" & InfoDataTable.DATI.Zonario._DwZonario(n)("CODmeccanografico").ToString & "',"
                         Next
