@@ -1,0 +1,101 @@
+Imports CALRIRIA.STRUTTURE
+
+''' <summary>
+''' The statistics' pickers and selections against the SQL Server stand-in: the school picker fed with a
+''' table (Frm_Shared_Seleziona_2Campi, as Frm_Stampe_Fogli_Scuole opens it) and the three-year middle
+''' school statistics (Frm_S_tampeStatistiche_MAMM): towns of two provinces, subjects after a sub-agent.
+''' </summary>
+Public Class StampeStaticheTests
+    Const Db As String = "mends_g"
+    Const Anno As Integer = 2034
+    Const Agenzia As Integer = 1701
+
+    ''' <summary>The picker as the school sheets' search opens it: the chosen row's code and name come back.</summary>
+    <Fact>
+    Public Sub SelezionaSede_DaTabella_CodiceENomeDellaRigaScelta()
+        Semina()
+        Dim err As String = ""
+        CALRIRIA.CARICAMENTODATI.SediScolatiche.CaricaSediScolastiche(err)
+        Assert.Equal("", err)
+        Dim esito As Boolean, codice As String = "", nome As String = ""
+        SuThreadSTA(Sub()
+                        Dim f As New CALRIRIA.ObtaFen.Frm_Shared_Seleziona_2Campi(CALRIRIA.COSTANTI.Interfacce.TipoTabelle.Gestione.SediScolastiche, "",
+                                                                                 InfoDataTable.DATI.SediScolatistiche._DwSediScolastiche.ToTable)
+                        f.Show()
+                        Attendi()
+                        Dim g = DirectCast(Controllo(f, "UGriglia"), CALRIRIA.GRIGLIA.uc.ucGriglia)
+                        g.CurrentGridView.FocusedRowHandle = Enumerable.Range(0, g.GetRowCount).Single(Function(i) g.GetCellValue(i, "CodSede").ToString = "LTIC17200Y")
+                        DirectCast(Controllo(f, "CmdSalva"), Button).PerformClick()
+                        Attendi()
+                        esito = f._Esito : codice = f._Codice : nome = f._Descrizione1
+                    End Sub)
+        Assert.True(esito)
+        Assert.Equal("LTIC17200Y", codice)
+        Assert.Equal("IC LATINA", nome)
+    End Sub
+
+    ''' <summary>Two provinces each with a town named SAN FELICE: both towns are listed.</summary>
+    <Fact>
+    Public Sub TriennioMedie_ComuniOmonimiDiDueProvince_EntrambiElencati()
+        Semina()
+        Dim comuni As New List(Of String)
+        SuThreadSTA(Sub()
+                        Using f As New CALRIRIA.ObtaFen.Frm_S_tampeStatistiche_MAMM
+                            f.Show()
+                            Attendi()
+                            Dim g As Object = Controllo(f, "dgvComuni")
+                            For r As Integer = 0 To g.Rows.Count - 1
+                                comuni.Add(CStr(g.Cells(r, "Comune").Value) & "/" & CStr(g.Cells(r, "IdProvincia").Value))
+                            Next
+                        End Using
+                    End Sub)
+        comuni.Sort()
+        Assert.Equal({"SAN FELICE/1701", "SAN FELICE/1702"}, comuni)
+    End Sub
+
+    ''' <summary>A sub-agent without provinces is chosen, then the choice is cleared: the subjects are listed again.</summary>
+    <Fact>
+    Public Sub TriennioMedie_SubAgenteSenzaProvinceEPoiNessuno_MaterieDiNuovoElencate()
+        Semina()
+        Dim prima, durante, dopo As Integer
+        SuThreadSTA(Sub()
+                        Using f As New CALRIRIA.ObtaFen.Frm_S_tampeStatistiche_MAMM
+                            f.Show()
+                            Attendi()
+                            Dim materie As Object = Controllo(f, "IGridMaterie")
+                            Dim agente As Object = Controllo(f, "SLE_SubAgente")
+                            prima = materie.Rows.Count
+                            agente.EditValue = 1701
+                            Attendi()
+                            durante = materie.Rows.Count
+                            agente.EditValue = Nothing
+                            Attendi()
+                            dopo = materie.Rows.Count
+                        End Using
+                    End Sub)
+        Assert.Equal(1, prima)
+        Assert.Equal(0, durante)
+        Assert.Equal(1, dopo)
+    End Sub
+
+    ''' <summary>
+    ''' Two provinces (RM, LT) of the agency with a town SAN FELICE each, a school site in each, one
+    ''' subject, a sub-agent with no zone; the tables the splash loads after a login.
+    ''' </summary>
+    Private Shared Sub Semina()
+        Prepara(Db, Anno, Agenzia, "RM")
+        Esegui(Db,
+            "INSERT INTO Regioni (IDRegione, Regione) VALUES (1701, 'LAZIO');" &
+            "INSERT INTO Province (IDProvincia, IDRegione, Provincia, NomeProvincia, CapoluogoProvincia) VALUES (1701, 1701, 'RM', 'ROMA', 1), (1702, 1701, 'LT', 'LATINA', 1);" &
+            "INSERT INTO Comuni (IDComune, IDProvincia, Comune, CAP) VALUES (170101, 1701, 'SAN FELICE', '00100'), (170201, 1702, 'SAN FELICE', '04100');" &
+            "INSERT INTO AgenzieProvince (IdAgenzia, IdProvincia, ScuoleSU, ScuoleMM, ScuoleEE, CodEd) VALUES (1701, 1701, 1, 1, 1, 1701), (1701, 1702, 1, 1, 1, 1701);" &
+            "INSERT INTO SediScolastiche (CodSede, NomeSede, Indirizzo, Cap, IdComune, IdProvincia, IdRegione) VALUES " &
+            "('RMIC17100X', 'IC ROMA', 'VIA UNO', '00100', 170101, 1701, 1701), ('LTIC17200Y', 'IC LATINA', 'VIA DUE', '04100', 170201, 1702, 1701);" &
+            "INSERT INTO Materie (COD, SIGLA, PRIORITA, DESCRI) VALUES (1, 'MAT', '1', 'MATEMATICA');" &
+            "INSERT INTO AnagraficaSubAgente (Id, Cognome, Nome, isDeleted) VALUES (1701, 'ROSSI', 'MARIO', 0);")
+        CALRIRIA.STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole = Nothing
+        CALRIRIA.CARICAMENTODATI.AgenzieProvince.CaricaAgenzieProvinceElenco()
+        CALRIRIA.CARICAMENTODATI.AgenzieProvince.CaricaAgenziaProvinceCompleto()
+        CALRIRIA.CARICAMENTODATI.Comuni.CaricaComuni()
+    End Sub
+End Class
