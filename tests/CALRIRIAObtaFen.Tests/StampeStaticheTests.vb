@@ -3,7 +3,8 @@ Imports CALRIRIA.STRUTTURE
 ''' <summary>
 ''' The statistics' pickers and selections against the SQL Server stand-in: the school picker fed with a
 ''' table (Frm_Shared_Seleziona_2Campi, as Frm_Stampe_Fogli_Scuole opens it) and the three-year middle
-''' school statistics (Frm_S_tampeStatistiche_MAMM): towns of two provinces, subjects after a sub-agent.
+''' school statistics (Frm_S_tampeStatistiche_MAMM): towns of two provinces, subjects after a sub-agent; the adoption
+''' statistics' print with only the narrative exclusion ticked.
 ''' </summary>
 Public Class StampeStaticheTests
     Const Db As String = "mends_g"
@@ -78,9 +79,38 @@ Public Class StampeStaticheTests
         Assert.Equal(1, dopo)
     End Sub
 
+    ''' <summary>Only the narrative exclusion ticked (it adds no subject): the print by publisher still opens its preview.</summary>
+    <Theory>
+    <InlineData(GetType(CALRIRIA.ObtaFen.Frm_StampeStatiche_Adozionali_NEW))>
+    <InlineData(GetType(CALRIRIA.ObtaFen.Frm_StampeStatiche_Adozionali))>
+    Public Sub StatisticheAdozionali_SoloEsclusioneNarrative_StampaPerEditore(ByVal iForm As Type)
+        Semina()
+        Dim viste As New HashSet(Of Form), anteprime As Integer
+        SuThreadSTA(Sub()
+                        ' Answers as a user: closes each message and preview shown modally.
+                        Using t As New Windows.Forms.Timer With {.Interval = 100}
+                            AddHandler t.Tick, Sub()
+                                                   For Each a As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible AndAlso viste.Add(x)).ToList()
+                                                       If TypeOf a Is CALRIRIA.ObtaFen.FrmAntePrimaStampe Then anteprime += 1
+                                                       a.Close()
+                                                   Next
+                                               End Sub
+                            t.Start()
+                            Using f As Form = CType(Activator.CreateInstance(iForm), Form)
+                                f.Show()
+                                Attendi()
+                                CType(Controllo(f, "ck_PA_Narrative"), Object).Checked = True
+                                CType(Controllo(f, "CmStampElenco"), Object).PerformClick()
+                                Attendi()
+                            End Using
+                        End Using
+                    End Sub)
+        Assert.Equal(1, anteprime)
+    End Sub
+
     ''' <summary>
     ''' Two provinces (RM, LT) of the agency with a town SAN FELICE each, a school site in each, one
-    ''' subject, a sub-agent with no zone; the tables the splash loads after a login.
+    ''' subject, a sub-agent with no zone, a middle school with one adoption; the tables the splash loads after a login.
     ''' </summary>
     Private Shared Sub Semina()
         Prepara(Db, Anno, Agenzia, "RM")
@@ -92,10 +122,24 @@ Public Class StampeStaticheTests
             "INSERT INTO SediScolastiche (CodSede, NomeSede, Indirizzo, Cap, IdComune, IdProvincia, IdRegione) VALUES " &
             "('RMIC17100X', 'IC ROMA', 'VIA UNO', '00100', 170101, 1701, 1701), ('LTIC17200Y', 'IC LATINA', 'VIA DUE', '04100', 170201, 1702, 1701);" &
             "INSERT INTO Materie (COD, SIGLA, PRIORITA, DESCRI) VALUES (1, 'MAT', '1', 'MATEMATICA');" &
-            "INSERT INTO AnagraficaSubAgente (Id, Cognome, Nome, isDeleted) VALUES (1701, 'ROSSI', 'MARIO', 0);")
+            "INSERT INTO AnagraficaSubAgente (Id, Cognome, Nome, isDeleted) VALUES (1701, 'ROSSI', 'MARIO', 0);" &
+            "INSERT INTO TipiScuola (CodTipoSc, DescTipoScuola) VALUES ('MM', 'SECONDARIA DI PRIMO GRADO');" &
+            "INSERT INTO Scuole (CodScuola, NomeScuola, Indirizzo, Cap, IdComune, IdProvincia, IdRegione, TipoIstituto, CodSede) VALUES ('RMMM17101A', 'MEDIA UNO', 'VIA UNO', '00100', 170101, 1701, 1701, 'MM', 'RMIC17100X');" &
+            "INSERT INTO Editori (CODED, SIGLA, EDITORE, RAGGEDI) VALUES (1701, 'ED1', 'EDITORE UNO', 0);" &
+            "INSERT INTO Libri (CodISBN, AUTORE, DEPAR, CODED, CODMAT, EURO, NOVITA, CODOPE) VALUES ('9781701000011', 'ROSSI', 'MATEMATICA OGGI', 1701, 1, 20.5, 'N', '');" &
+            "INSERT INTO Adozioni (CodTipoScuola, CodScuola, Classe, Sezione, CodSperimentazione, CodSpecializzazione, Combinazione, CodISBN, CodEditore, NuovaAdozione, Consigliato, DaAcquistare, Disciplina, AnnoAdo, Tipologia) VALUES " &
+            "('MM', 'RMMM17101A', '1', 'A', '', '', 'ORDINARIO', '9781701000011', 1701, 'S', '', 'S', 'MATEMATICA', 2034, 'A');" &
+            "INSERT INTO MappaScuola (CodScuola, TipoScuola, CodSpr, CodSpe, Classe, Sezione, Alunni) VALUES ('RMMM17101A', 'MM', '', '', '1', 'A', 21);")
         CALRIRIA.STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole = Nothing
         CALRIRIA.CARICAMENTODATI.AgenzieProvince.CaricaAgenzieProvinceElenco()
         CALRIRIA.CARICAMENTODATI.AgenzieProvince.CaricaAgenziaProvinceCompleto()
         CALRIRIA.CARICAMENTODATI.Comuni.CaricaComuni()
+        CALRIRIA.CARICAMENTODATI.Editori.CaricaEditori()
+        CALRIRIA.CARICAMENTODATI.Editori.CaricaEditoriAdozionali()
+        CALRIRIA.CARICAMENTODATI.Adozioni.CaricaAdozioniRaggruppate()
+        CALRIRIA.CARICAMENTODATI.MappaScuole.CaricaMappaScuola()
+        Dim err As String = ""
+        CALRIRIA.CARICAMENTODATI.Adozioni.CaricaAdozioniStampeLibri(CType(Programma.GetType("CALRIRIA.ObtaFen.InfoAzienda").GetField("_DatiAziendali").GetValue(Nothing), CALRIRIA.DATABASE.Mapping.CMS.APP.AgenziaLicenzataria), err)
+        Assert.Equal("", err)
     End Sub
 End Class
