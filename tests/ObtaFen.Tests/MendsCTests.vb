@@ -70,4 +70,29 @@ Public Class MendsCTests
             Esegui(GetConnectionString, "DELETE FROM Protocollo WHERE NumProtocollo IN (901, 902)")
         End Try
     End Sub
+
+    ''' <summary>
+    ''' XfrmStatisticaxAgenti: a reduction by two school-type entries and a discipline (the sub-agent's
+    ''' saved parameters) reduces only that discipline's rows; another discipline keeps its price.
+    ''' </summary>
+    <Fact>
+    Public Sub StatisticaxAgenti_Stampa_ReducesOnlyTheDisciplineOfTheSchoolTypes()
+        Const Par As String = "INSERT INTO Parametri_Provvigioni (IdAgente, TipoFiltro, Prog, Scelta, Classe, Azione, Abbattimento, Possesso, ProvvigioneEE, ProvvigioneMM, ProvvigioneSU, Defiscalizzazione, Trattenuta, TipoTrattenuta) VALUES (2, "
+        Try
+            Esegui(GetConnectionString,
+                   "INSERT INTO Adozioni (IdAdozioni, CodTipoScuola, CodScuola, Classe, Sezione, CodISBN, CodMateria, CodEditore, NuovaAdozione, Consigliato, DaAcquistare, Disciplina, AnnoAdo) VALUES (960, 'EE', 'TOEE000002', '1', 'A', '" & Isbn & "', 5, 100, 'S', 'N', 'S', 'Storia', 2030)",
+                   Par & "'S', 1, 'Scuola Primaria', '2', 1, 50, 0, 0, 0, 0, 0, 0, 0)",
+                   Par & "'S', 2, 'Scuola Primaria', '1', 1, 50, 0, 0, 0, 0, 0, 0, 0)",
+                   Par & "'D', 1, 'Matematica', '', 1, 50, 0, 0, 0, 0, 0, 0, 0)")
+            Dim r = Apri(Function() Maschere.XfrmStatisticaxAgenti,
+                         Sub(f)
+                             f.cmbAgenti.SelectedValue = 2
+                             f.btnStampa.PerformClick()
+                         End Sub)
+            Dim euro = Function(id As Integer) CDec(Valore(GetConnectionString, "SELECT Euro FROM [1_Adozioni] WHERE IdAdozioni=" & id))
+            Assert.True(euro(1) = 5.25D AndAlso euro(960) = 10.5D, euro(1) & " " & euro(960) & " | " & String.Join(" | ", r.Messaggi))
+        Finally
+            Esegui(GetConnectionString, "DELETE FROM Parametri_Provvigioni WHERE IdAgente=2", "DELETE FROM Adozioni WHERE IdAdozioni=960")
+        End Try
+    End Sub
 End Class
