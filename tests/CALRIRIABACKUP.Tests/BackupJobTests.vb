@@ -10,7 +10,7 @@ Imports CALRIRIA.BACKUP
 ''' </summary>
 Public Class BackupJobTests
 
-    Private Const Server As String = "127.0.0.1,1433"
+    Friend Const Server As String = "127.0.0.1,1433"
     Private ReadOnly m_Nome As String = "bck" & Guid.NewGuid().ToString("N").Substring(0, 10)
     ' Named as the program names its backup folder (StartupPath & "\BackupDB\"): MONO_IOMAP and the
     ' stand-in take the backslashes as separators.
@@ -34,7 +34,7 @@ Public Class BackupJobTests
             Esegui("master", "RESTORE DATABASE [" & m_Nome & "_copia] FROM DISK = '" & bak & "' WITH MOVE '" & db & "' TO '/tmp/" & m_Nome & ".mdf', MOVE '" & db & "_log' TO '/tmp/" & m_Nome & ".ldf'")
             Assert.Equal("9.9.9", Valore(m_Nome & "_copia", "SELECT VersionePrg FROM Versione"))
         Finally
-            Elimina(db, m_Nome & "_copia")
+            Elimina(m_Dir, db, m_Nome & "_copia")
         End Try
     End Sub
 
@@ -64,7 +64,7 @@ Public Class BackupJobTests
             Assert.Equal("1", Valore(nuovo, "SELECT IdAdozioni FROM Adozioni"))
             Assert.Equal("2 1", Valore(vecchio, "SELECT CONCAT((SELECT COUNT(*) FROM Adozioni), ' ', (SELECT COUNT(*) FROM sys.tables WHERE name = '1_ADOZIONI'))"))
         Finally
-            Elimina(vecchio, nuovo)
+            Elimina(m_Dir, vecchio, nuovo)
         End Try
     End Sub
 
@@ -76,29 +76,30 @@ Public Class BackupJobTests
         Esegui(db, File.ReadAllText(Path.Combine(dirScript, "SQL_SCRIPT2.txt")))
     End Sub
 
-    Private Sub Esegui(db As String, sql As String)
+    Friend Shared Sub Esegui(db As String, sql As String)
         Using cn As New SqlConnection(Connessione(db)), cmd As New SqlCommand(sql, cn)
             cn.Open()
             cmd.ExecuteNonQuery()
         End Using
     End Sub
 
-    Private Function Valore(db As String, sql As String) As String
+    Friend Shared Function Valore(db As String, sql As String) As String
         Using cn As New SqlConnection(Connessione(db)), cmd As New SqlCommand(sql, cn)
             cn.Open()
             Return Convert.ToString(cmd.ExecuteScalar())
         End Using
     End Function
 
-    Private Sub Elimina(ParamArray dbs As String())
+    ''' <summary>Drops the databases and removes the test's folder.</summary>
+    Friend Shared Sub Elimina(dir As String, ParamArray dbs As String())
         SqlConnection.ClearAllPools()
         For Each db In dbs
             Esegui("master", "IF DB_ID(N'" & db & "') IS NOT NULL DROP DATABASE [" & db & "]")
         Next
-        If Directory.Exists(m_Dir) Then Directory.Delete(m_Dir, True)
+        If Directory.Exists(dir) Then Directory.Delete(dir, True)
     End Sub
 
-    Private Shared Function Connessione(db As String) As String
+    Friend Shared Function Connessione(db As String) As String
         Return "Data Source=" & Server & ";Initial Catalog=" & db & ";User ID=sa;Password=sa"
     End Function
 

@@ -1,7 +1,7 @@
-Imports System.Data.SqlClient
 Imports System.IO
 Imports Xunit
 Imports CALRIRIA.BACKUP
+Imports CALRIRIABACKUP.Tests.BackupJobTests
 
 ''' <summary>
 ''' The mended faults of the year rollover (FrmNuovoAnno) and of the backup (FrmBackup), called as the
@@ -10,7 +10,6 @@ Imports CALRIRIA.BACKUP
 ''' </summary>
 Public Class MendsDTests
 
-    Private Const Server As String = "127.0.0.1,1433"
     Private ReadOnly m_Dir As String = Path.Combine(Path.GetTempPath(), "mends_d_" & Guid.NewGuid().ToString("N"))
 
     ''' <summary>A backup folder that cannot be made (a file holds its name): the rollover reports the failure.</summary>
@@ -50,7 +49,7 @@ Public Class MendsDTests
         Dim vecchio As String = "mendsd_" & (Now.Year - 1)
         Dim nuovo As String = "mendsd_" & Now.Year
         Try
-            Elimina(vecchio, nuovo)
+            Elimina(m_Dir, vecchio, nuovo)
             For Each db In {vecchio, nuovo}
                 Esegui("master", "CREATE DATABASE [" & db & "]")
                 Esegui(db, "CREATE TABLE Adozioni (IdAdozioni int IDENTITY(1,1), CodScuola varchar(20))")
@@ -64,34 +63,8 @@ Public Class MendsDTests
             Assert.NotEqual("", err)
             Assert.Equal("1", Valore(nuovo, "SELECT COUNT(*) FROM Adozioni"))
         Finally
-            Elimina(vecchio, nuovo)
+            Elimina(m_Dir, vecchio, nuovo)
         End Try
     End Sub
-
-    Private Sub Esegui(db As String, sql As String)
-        Using cn As New SqlConnection(Connessione(db)), cmd As New SqlCommand(sql, cn)
-            cn.Open()
-            cmd.ExecuteNonQuery()
-        End Using
-    End Sub
-
-    Private Function Valore(db As String, sql As String) As String
-        Using cn As New SqlConnection(Connessione(db)), cmd As New SqlCommand(sql, cn)
-            cn.Open()
-            Return Convert.ToString(cmd.ExecuteScalar())
-        End Using
-    End Function
-
-    Private Sub Elimina(ParamArray dbs As String())
-        SqlConnection.ClearAllPools()
-        For Each db In dbs
-            Esegui("master", "IF DB_ID(N'" & db & "') IS NOT NULL DROP DATABASE [" & db & "]")
-        Next
-        If Directory.Exists(m_Dir) Then Directory.Delete(m_Dir, True)
-    End Sub
-
-    Private Shared Function Connessione(db As String) As String
-        Return "Data Source=" & Server & ";Initial Catalog=" & db & ";User ID=sa;Password=sa"
-    End Function
 
 End Class

@@ -301,7 +301,7 @@ Public Class AgentiMagazzinoTests
     Const Articolo As String = "9788800001299"
 
     ''' <summary>One warehouse, an article, the document types, the decoding of the subjects' tables, a publishers' group.</summary>
-    Private Shared Sub Magazzino(ByVal iDb As String)
+    Friend Shared Sub Magazzino(ByVal iDb As String)
         Esegui(iDb, "INSERT INTO MAG_ANAGRAFICA_MAGAZZINI (Descrizione, FKTIPO, TIPO) VALUES ('Magazzino centrale', 0, 'SEDE')")
         Esegui(iDb, "INSERT INTO MAG_ARTICOLI (CodiceBarra, Descrizione, CodiceCategoria, Imponibile_Vendita, Prezzo_Vendita, Giacenza) VALUES (@cb, 'Quaderno a righe', 'LIBRI', 2, 2.44, 0)", "@cb", Articolo)
         Esegui(iDb, "INSERT INTO DIZ_TIPODOCUMENTO (Codice, Descrizione, Tipo, GroupNumerazione, Numerazione) VALUES " &

@@ -11,15 +11,7 @@ Public Class AnagraficaVisualizzaTests
 
     ''' <summary>A school (RMIC00001, IC PROVA) in the agency's province and a chair (A1).</summary>
     Private Shared Sub PreparaScuola(ByVal db As String)
-        Esegui(db, "INSERT INTO Province (IDProvincia, IDRegione, Provincia, NomeProvincia) VALUES (58, 12, 'RM', 'ROMA')")
-        Esegui(db, "INSERT INTO Comuni (IDComune, IDProvincia, Comune, CAP) VALUES (5800, 58, 'ROMA', '00100')")
-        Esegui(db, "INSERT INTO AgenzieProvince (IdAgenzia, IdProvincia, ScuoleSU, ScuoleMM, ScuoleEE) VALUES (@a, 58, 1, 1, 1)", "@a", CALRIRIA.STRUTTURE.InfoAzienda.Azienda.IdAgenzia)
-        CALRIRIA.STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole = Nothing
-        CALRIRIA.CARICAMENTODATI.AgenzieProvince.CaricaAgenzieProvinceElenco()
-        CALRIRIA.CARICAMENTODATI.CombinazioniTipoSpecializzazioni.CaricaDatiTutti("")
-        Esegui(db, "INSERT INTO SediScolastiche (CodSede, NomeSede, Indirizzo, IdComune, IdProvincia, IdRegione, xSocio) VALUES ('RMIC00001', 'IC PROVA', 'VIA SCUOLA 1', 5800, 58, 12, '')")
-        Esegui(db, "INSERT INTO TBL_MaterieMinisteriali (COD, DESCRI) VALUES ('A1', 'MATEMATICA')")
-        Esegui(db, "INSERT INTO DIZ_TITOLIDOCENTI (Descrizione, Ordine) VALUES ('Prof.', 1)")
+        AnagraficheTests.PreparaScuolaEMaterie(db)
         Esegui(db, "INSERT INTO TBL_DOCENTE (Codice, Cognome, Nome, Denominazione, CodFis, CodiceGruppoMaterie, Materia, ISNote, xAlnerel, IdUtente) VALUES ('ROSSI ANNAA1', 'ROSSI', 'ANNA', 'ROSSI ANNA', 'RSSNNA', 'A1', 'MATEMATICA', 0, 0, 1)")
         Esegui(db, "INSERT INTO TBL_DOCENTEMAPPA (Codice_Docenti, CodSede_Scuole, Istituto, codfis_docenti, isScuolaPrincipale) VALUES ('ROSSI ANNAA1', 'RMIC00001', 'IC PROVA', 'RSSNNA', 1)")
     End Sub

@@ -143,7 +143,7 @@ Public Class AnagraficheTests
     ''' The agency's province (Rome, all school types) as the splash loads it at login, a school there
     ''' (of no member agency) and a chair, as the teachers' and schools' forms read them.
     ''' </summary>
-    Private Shared Sub PreparaScuolaEMaterie(ByVal db As String)
+    Friend Shared Sub PreparaScuolaEMaterie(ByVal db As String)
         Esegui(db, "INSERT INTO Province (IDProvincia, IDRegione, Provincia, NomeProvincia) VALUES (58, 12, 'RM', 'ROMA')")
         Esegui(db, "INSERT INTO Comuni (IDComune, IDProvincia, Comune, CAP) VALUES (5800, 58, 'ROMA', '00100')")
         Esegui(db, "INSERT INTO AgenzieProvince (IdAgenzia, IdProvincia, ScuoleSU, ScuoleMM, ScuoleEE) VALUES (@a, 58, 1, 1, 1)", "@a", CALRIRIA.STRUTTURE.InfoAzienda.Azienda.IdAgenzia)
@@ -297,20 +297,6 @@ Public Class AnagraficheTests
         If dw Is Nothing Then Return ""
         Return String.Join("|", dw.Cast(Of DataRowView)().Select(Function(r) String.Join("/", colonne.Select(Function(c) r(c).ToString))).OrderBy(Function(x) x))
     End Function
-
-    ''' <summary>
-    ''' Clicks (or double-clicks) the row of a UcGriglia whose column holds the value: the grid gets the
-    ''' mouse's messages at the middle of that cell.
-    ''' </summary>
-    Private Shared Sub Seleziona(ByVal g As UcGriglia, ByVal colonna As String, ByVal valore As String, Optional ByVal doppio As Boolean = False)
-        Dim griglia = DirectCast(g.GetType().GetProperty("DgvOggetto", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(g), EvteRio.Windows.iGridLib.iGrid)
-        Dim b = griglia.Rows.Cast(Of EvteRio.Windows.iGridLib.iGRow)().First(Function(r) r.Index > 0 AndAlso String.Equals(CStr(r.Cells(colonna).Value & ""), valore)).Cells(colonna).Bounds
-        Dim punto As New IntPtr((b.Top + b.Height \ 2) << 16 Or (b.Left + b.Width \ 2))
-        For Each m In If(doppio, {&H201, &H202, &H203, &H202}, {&H201, &H202})
-            GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(griglia, {Message.Create(griglia.Handle, m, New IntPtr(If(m = &H202, 0, 1)), punto)})
-        Next
-        Attendi(5)
-    End Sub
 
     ''' <summary>
     ''' Clicks a button or menu item of a form or of one of the program's controls, by its designer

@@ -16,12 +16,7 @@ Public Class MagazzinoSediTests
     Private Shared Sub Magazzino(ByVal db As String)
         Prepara(db, Anno, 1301, "RM")
         Esegui(db, "INSERT INTO AnagraficaSubAgente (Id, Cognome, Nome, isDeleted) VALUES (1301, 'Rossi', 'Mario', 0)")
-        Esegui(db, "INSERT INTO MAG_ANAGRAFICA_MAGAZZINI (Descrizione, FKTIPO, TIPO) VALUES ('Magazzino centrale', 0, 'SEDE')")
-        Esegui(db, "INSERT INTO MAG_ARTICOLI (CodiceBarra, Descrizione, CodiceCategoria, Imponibile_Vendita, Prezzo_Vendita, Giacenza) VALUES (@cb, 'Quaderno', 'LIBRI', 2, 2.44, 0)", "@cb", Articolo)
-        Esegui(db, "INSERT INTO DIZ_TIPODOCUMENTO (Codice, Descrizione, Tipo, GroupNumerazione, Numerazione) VALUES " &
-               "('DDTA', 'DDT di acquisto', 'ACQUISTO', 'ACQ', 0), ('DDTPS', 'DDT prestito sub agente', 'ACQUISTO', 'PRS', 0), ('DDTPC', 'DDT di consegna', 'VENDITA', 'VEN', 0)")
-        Esegui(db, "INSERT INTO CNF_DECODIFICA_TAB_MAGAZZINO (Codice, Descrizione) VALUES ('GruppiEditoriali', 'Gruppo editoriale'), ('AnagraficaSubAgente', 'Sub agente')")
-        Esegui(db, "INSERT INTO GruppiEditoriali (CODRED, RAGGEDIT) VALUES (1301, 'Gruppo Prova')")
+        AgentiMagazzinoTests.Magazzino(db)
         SuThreadSTA(Sub()
                         Using s As New Frm_Splash
                             For Each m As String In {"CaricaTemplateGriglia", "CaricaToolBar"}
@@ -88,14 +83,9 @@ Public Class MagazzinoSediTests
     Public Sub SediScolastiche_SganciaDocenteCancellaLaMappaClassiLocale()
         Const db As String = "mends_e_3"
         Prepara(db, 2031, 1302)
-        Esegui(db, "INSERT INTO Province (IDProvincia, IDRegione, Provincia, NomeProvincia) VALUES (58, 12, 'RM', 'ROMA')")
-        Esegui(db, "INSERT INTO Comuni (IDComune, IDProvincia, Comune, CAP) VALUES (5800, 58, 'ROMA', '00100')")
-        Esegui(db, "INSERT INTO AgenzieProvince (IdAgenzia, IdProvincia, ScuoleSU, ScuoleMM, ScuoleEE) VALUES (1302, 58, 1, 1, 1)")
-        CALRIRIA.STRUTTURE.Province.ModuleProvince.ElencoProvince_Scuole = Nothing
-        CALRIRIA.CARICAMENTODATI.AgenzieProvince.CaricaAgenzieProvinceElenco()
-        CALRIRIA.CARICAMENTODATI.CombinazioniTipoSpecializzazioni.CaricaDatiTutti("")
+        AnagraficheTests.PreparaScuolaEMaterie(db)
+        Esegui(db, "INSERT INTO SediScolastiche (CodSede, NomeSede, Indirizzo, IdComune, IdProvincia, IdRegione, xSocio) VALUES ('RMIC00003', 'IC TRE', 'VIA TRE', 5800, 58, 12, '')")
         For Each sede In {"RMIC00001", "RMIC00003"}
-            Esegui(db, "INSERT INTO SediScolastiche (CodSede, NomeSede, Indirizzo, IdComune, IdProvincia, IdRegione, xSocio) VALUES (@s, 'IC PROVA', 'VIA UNO', 5800, 58, 12, '')", "@s", sede)
             Esegui(db, "INSERT INTO TBL_DOCENTEMAPPA (Codice_Docenti, CodSede_Scuole, Istituto, codfis_docenti, isScuolaPrincipale) VALUES ('BIANCHI LUCAA1', @s, 'IC PROVA', 'BNCLCU', 1)", "@s", sede)
             Esegui(db, "INSERT INTO TBL_DOCENTEMAPPACLASSI_LOCALE (Codice_Docenti, Classe, Sezione, CodSede_Scuole, codfis_docenti) VALUES ('BIANCHI LUCAA1', 1, 'A', @s, 'BNCLCU')", "@s", sede)
         Next
@@ -156,16 +146,5 @@ Public Class MagazzinoSediTests
         banco.CommitEditCurCell()
         DirectCast(Controllo(f, "CmdSalva"), Button).PerformClick()
         Attendi()
-    End Sub
-
-    ''' <summary>A click on the grid's row (row 0 is its search row) whose column holds the value.</summary>
-    Private Shared Sub Seleziona(ByVal g As UcGriglia, ByVal colonna As String, ByVal valore As String)
-        Dim griglia = DirectCast(g.GetType().GetProperty("DgvOggetto", Bf).GetValue(g), iGrid)
-        Dim b = griglia.Rows.Cast(Of iGRow)().First(Function(r) r.Index > 0 AndAlso String.Equals(CStr(r.Cells(colonna).Value & ""), valore)).Cells(colonna).Bounds
-        Dim punto As New IntPtr((b.Top + b.Height \ 2) << 16 Or (b.Left + b.Width \ 2))
-        For Each m In {&H201, &H202}
-            GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(griglia, {Message.Create(griglia.Handle, m, New IntPtr(If(m = &H202, 0, 1)), punto)})
-        Next
-        Attendi(5)
     End Sub
 End Class

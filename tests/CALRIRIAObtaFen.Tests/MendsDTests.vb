@@ -19,7 +19,7 @@ Public Class MendsDTests
             Assert.Equal("1 1", Conta("mends_d", "TBL_DOCENTEMAPPA", "Tbl_DocenteOrari", Docente))
             Assert.Equal("1 1", Conta(Remoto, "GALTADEX_TBL_DOCENTEMAPPA", "GALTADEX_Tbl_DocenteOrari", Docente))
         Finally
-            TogliDocenteRemoto(Docente)
+            StrumentiTests.TogliDocenteRemoto(Docente)
         End Try
     End Sub
 
@@ -32,7 +32,7 @@ Public Class MendsDTests
             Assert.Equal({"MENDSD ROSA"}, Leggi("mends_d_2", "SELECT Cognome, Nome FROM TBL_DOCENTE WHERE Codice = @d", "@d", Docente).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)).Trim & " " & CStr(r(1)).Trim).ToArray)
             Assert.Equal(1, messaggi.Count)
         Finally
-            TogliDocenteRemoto(Docente)
+            StrumentiTests.TogliDocenteRemoto(Docente)
         End Try
     End Sub
 
@@ -41,7 +41,7 @@ Public Class MendsDTests
         Prepara(iDb, Anno, 1309, "ZT")
         Esegui(iDb, "INSERT INTO SediScolastiche (CodSede, NomeSede, IdProvincia) VALUES ('ZT13901X', 'IC MENDS', 9139)")
         Esegui(iDb, "INSERT INTO TBL_DOCENTEMAPPACLASSI (Codice_Docenti, Classe, Sezione, CodSede_Scuole) VALUES (@d, 1, 'A', 'ZT13901X')", "@d", iDocente)
-        TogliDocenteRemoto(iDocente)
+        StrumentiTests.TogliDocenteRemoto(iDocente)
         CALRIRIA.STRUTTURE.InfoDataTable.DATI.MaterieMinisteriali._DtElencoMaterieMinisteriali = Nothing
         FinestreAnagrafiche.Esegui(Sub()
                                        Using f As New frm_Recupero_Dati
@@ -54,11 +54,4 @@ Public Class MendsDTests
     Private Shared Function Conta(ByVal iDb As String, ByVal iMappa As String, ByVal iOrari As String, ByVal iDocente As String) As String
         Return CStr(Leggi(iDb, "SELECT CONCAT((SELECT COUNT(*) FROM " & iMappa & " WHERE Codice_Docenti = @d), ' ', (SELECT COUNT(*) FROM " & iOrari & " WHERE Codice_Docenti = @d))", "@d", iDocente).Rows(0)(0))
     End Function
-
-    Private Shared Sub TogliDocenteRemoto(ByVal iDocente As String)
-        For Each t As String In {"GALTADEX_TBL_DOCENTEMAPPACLASSI", "GALTADEX_TBL_DOCENTEMAPPA", "GALTADEX_Tbl_DocenteOrari"}
-            Esegui(Remoto, "DELETE FROM " & t & " WHERE Codice_Docenti = @d", "@d", iDocente)
-        Next
-        Esegui(Remoto, "DELETE FROM GALTADEX_TBL_DOCENTE WHERE Codice = @d", "@d", iDocente)
-    End Sub
 End Class

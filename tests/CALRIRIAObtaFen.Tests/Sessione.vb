@@ -129,6 +129,20 @@ Friend Module Sessione
         Attendi()
     End Sub
 
+    ''' <summary>
+    ''' Clicks (or double-clicks) the row of a UcGriglia whose column holds the value: the grid gets the
+    ''' mouse's messages at the middle of that cell.
+    ''' </summary>
+    Friend Sub Seleziona(ByVal g As CALRIRIA.ObtaFen.UcGriglia, ByVal colonna As String, ByVal valore As String, Optional ByVal doppio As Boolean = False)
+        Dim griglia = DirectCast(g.GetType().GetProperty("DgvOggetto", BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(g), EvteRio.Windows.iGridLib.iGrid)
+        Dim b = griglia.Rows.Cast(Of EvteRio.Windows.iGridLib.iGRow)().First(Function(r) r.Index > 0 AndAlso String.Equals(CStr(r.Cells(colonna).Value & ""), valore)).Cells(colonna).Bounds
+        Dim punto As New IntPtr((b.Top + b.Height \ 2) << 16 Or (b.Left + b.Width \ 2))
+        For Each m In If(doppio, {&H201, &H202, &H203, &H202}, {&H201, &H202})
+            GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(griglia, {Message.Create(griglia.Handle, m, New IntPtr(If(m = &H202, 0, 1)), punto)})
+        Next
+        Attendi(5)
+    End Sub
+
     ''' <summary>Sets a field of one of the program's (Friend) modules.</summary>
     Friend Sub Imposta(ByVal iModulo As String, ByVal iCampo As String, ByVal iValore As Object)
         Programma.GetType("CALRIRIA.ObtaFen." & iModulo).GetField(iCampo, BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, iValore)

@@ -358,7 +358,7 @@ Public Class StrumentiTests
         End Try
     End Sub
 
-    Private Shared Sub TogliDocenteRemoto(ByVal iDocente As String)
+    Friend Shared Sub TogliDocenteRemoto(ByVal iDocente As String)
         For Each t As String In {"GALTADEX_TBL_DOCENTEMAPPACLASSI", "GALTADEX_TBL_DOCENTEMAPPA", "GALTADEX_Tbl_DocenteOrari"}
             Esegui("dbServiziEditoriali", "DELETE FROM " & t & " WHERE Codice_Docenti = @d", "@d", iDocente)
         Next
