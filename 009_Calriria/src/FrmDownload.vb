@@ -100,8 +100,6 @@ Public Class FrmDownload
                 Next
             End If
         Catch ex As Exception
-            If sr IsNot Nothing Then sr.Close()
-            If web IsNot Nothing Then web.Dispose()
             bCopiato = True
             MessageBox.Show("Errore durante la procedura di autoaggiornamento." & vbCr & ex.Message & vbCrLf & "Contattare www.updates.example per scaricare la versione manualmente ", "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
