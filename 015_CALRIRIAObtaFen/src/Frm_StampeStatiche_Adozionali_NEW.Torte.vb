@@ -180,7 +180,11 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
               ' matching publisher in the list is used for a row.
               If CodID = .Item(iDatarow).Item("coded") Then
                 contaEdit = contaEdit + .Item(iDatarow).Item("TotAdozioni").ToString
-                vPerc = 100 * (.Item(iDatarow).Item("TotAdozioni").ToString) / (.Item(iDatarow).Item("TotAdozgenerale").ToString)
+                If .Item(iDatarow).Item("TotAdozgenerale").ToString = 0 Then
+                  vPerc = 0
+                Else
+                  vPerc = 100 * (.Item(iDatarow).Item("TotAdozioni").ToString) / (.Item(iDatarow).Item("TotAdozgenerale").ToString)
+                End If
                 vPerc = Math.Round(vPerc, 2)
                 sommePerc = sommePerc + vPerc
                 Dim eds As New STRUTTURE.Statistiche.Editori
@@ -245,6 +249,8 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
             If resto100 > 0.01 Then
               objtortaEDT.Percentuale = perControlloInizio + resto100
               sommePerc = sommePerc + resto100
+            Else
+              objtortaEDT.Percentuale = perControlloInizio
             End If
 
           Else
