@@ -66,7 +66,7 @@ Public Class Frm_StampeStatistiche_Esporta
                 BindaGriglia()
                 cmdIndietroFoglio.Enabled = True
                 cmdAvantiFogli.Enabled = False
-                cmdEsportaElenco.Enabled = True
+                cmdEsportaElenco.Enabled = dgvRisultato.Rows.Count > 0
             Case 1
                 TabEsportazione.SelectPreviousTab()
                 cmdIndietroFoglio.Enabled = False
@@ -406,7 +406,7 @@ Public Class Frm_StampeStatistiche_Esporta
 
     ''' <summary>
     ''' Writes the checked fields to a semicolon-separated file, then closes the form. The first
-    ''' removals change DtStampa itself, so this can run only once per form instance.
+    ''' removals work on a copy of DtStampa, so the export can be run again on the same form.
     ''' </summary>
     Private Sub cmdEsportaElenco_Click(sender As Object, e As EventArgs) Handles cmdEsportaElenco.Click
         ' The dialog result is not read. A cancel before any file was chosen leaves FileName
@@ -417,6 +417,8 @@ Public Class Frm_StampeStatistiche_Esporta
             MessageBox.Show("Attenzione !!!! " & vbCrLf & "Non si è immesso il nome del file da salvare " & vbCrLf & "Operazione non conclusa ", "Csv : Export", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         Else
+            ' The removals below work on a copy, so the form's table keeps all its columns.
+            Dim DtStampa As DataTable = Me.DtStampa.Copy
             ' Every name removed here must exist in DtStampa, or Remove throws and nothing is
             ' written.
             DtStampa.Columns.Remove("idAdozioni")
@@ -533,8 +535,8 @@ Public Class Frm_StampeStatistiche_Esporta
                 Catch Exc As Exception
                 End Try
             End If
-            ' The form closes after every completed export. This matters because DtStampa has
-            ' already lost its columns and a second export would fail on the first Remove.
+            ' The form closes after every completed export. The form's DtStampa keeps its
+            ' columns, since the removals work on a copy.
             Me.Close()
             Me.Dispose()
         End If
