@@ -723,7 +723,7 @@ Public Class Frm_Stampe_Fogli_Scuole
                 DS.Relations.Add("CodSede_DOCENTI", DS.Tables("SedeScolastica").Columns("CodSede"), DS.Tables("Docenti").Columns("CodSede_Scuole"))
         End Select
 
-        Dim iNomeFile As String = iProvincia & "_" & iComune & "_" & iCodiceSede & "__" & iNomeSede.Replace(",", "").Replace("'", "").Replace(".", "").Replace("""", "").Replace(" ", "").Replace("\", "").Replace("/", "") & ".PDF"
+        Dim iNomeFile As String = iProvincia & "_" & String.Join("", iComune.Split(IO.Path.GetInvalidFileNameChars())) & "_" & iCodiceSede & "__" & iNomeSede.Replace(",", "").Replace("'", "").Replace(".", "").Replace("""", "").Replace(" ", "").Replace("\", "").Replace("/", "") & ".PDF"
         Dim iStampante As String = iNomeStampante
         Dim ipd As New PrintDialog
         Dim IFRM As New FrmAntePrimaStampe("StampaSediScolasticheFoglioScuola_Nuova_V2", True, iStampante, Nothing, DS, False, True, iNomeFile, iDirectory)
@@ -887,8 +887,10 @@ Public Class Frm_Stampe_Fogli_Scuole
         If ifrm._Esito Then
             Me.txtCodMeccanografico.Text = ifrm._Codice
             Me.TxtIstituto.Text = ifrm._Descrizione1
+            ifrm.Dispose()
             ConnettiPresidenze()
         Else
+            ifrm.Dispose()
             Exit Sub
 
         End If
@@ -940,6 +942,7 @@ Public Class Frm_Stampe_Fogli_Scuole
             Next
         Else
             Dim iDtElencoCodiciSedeDelSUbAgente As DataTable = CARICAMENTODATI.SubAgenti.CaricaCodiceSedeSubAgente(_IdSubAgenteSelezionato)
+            Dim iFiltroSediPrecedente As String = STRUTTURE.InfoDataTable.DATI.SediScolatistiche._DwSediScolastiche.RowFilter
             For z = 0 To iDtElencoCodiciSedeDelSUbAgente.Rows.Count - 1
                 If Not (WaitManager.IsSplashFormVisible) Then WaitManager.ShowWaitForm()
                 WaitManager.SetWaitFormDescription(" Preparazione Stampa " & z + 1 & " di " & iDtElencoCodiciSedeDelSUbAgente.Rows.Count & " ...")
@@ -963,6 +966,7 @@ Public Class Frm_Stampe_Fogli_Scuole
                     txt_ZERO_DOC.Text = txt_ZERO_DOC.Text & iCodiceSede & " 0 Sedi" & vbCrLf
                 End If
             Next
+            STRUTTURE.InfoDataTable.DATI.SediScolatistiche._DwSediScolastiche.RowFilter = iFiltroSediPrecedente
         End If
         If (WaitManager.IsSplashFormVisible) Then WaitManager.CloseWaitForm()
         CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "Operazione Terminata", CALRIRIA.COSTANTI.Interfacce.Messaggio.Tipo.ConNotifica)
