@@ -167,6 +167,12 @@ Public Class Frm_Stampe_NonPervenute
                 Dtstampa = objMapp.GetElencoFogliVisitaScuolaPervenuti(iidProvincia, icomune, AddFilter, Errori._GenericError)
         End Select
 
+        If Not String.IsNullOrEmpty(Errori._GenericError) OrElse Dtstampa Is Nothing Then
+            If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
+            FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Errore durante il caricamento dei dati." & "<br>" & Errori._GenericError, Messaggio.Tipo.Messaggio)
+            Return
+        End If
+
         ' Zone restriction for one sub-agent. Zone data is reloaded for the current year on every
         ' print.
         If Not CK_SELEZIONA_TUTTI_Isubagenti.Checked Then
