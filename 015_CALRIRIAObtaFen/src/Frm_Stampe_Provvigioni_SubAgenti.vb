@@ -192,7 +192,7 @@ Public Class Frm_Stampe_Provvigioni_SubAgenti
     If iDtEditoriEsclusi IsNot Nothing AndAlso iDtEditoriEsclusi.Rows.Count > 0 Then
       For I As Integer = 0 To iDtEditoriEsclusi.Rows.Count - 1
         Dim iScelta As String = iDtEditoriEsclusi.Rows(I)("scelta").ToString
-        If iCoded.Contains(iScelta + ",") = False Then
+        If ("," + iCoded).Contains("," + iScelta + ",") = False Then
           iCoded += iScelta + ","
         End If
       Next
@@ -476,7 +476,7 @@ Public Class Frm_Stampe_Provvigioni_SubAgenti
             'Se spunctato defiscalizzazione
             iValoreDeFMM = Math.Round(iValoreMM / 1.04, 2)
           Else
-            iValoreDeFMM = iValoreMM * iDtStampa.Rows(I)("azione")
+            iValoreDeFMM = iValoreMM
           End If
         Case "1E", "EE"
           iDtStampa.Rows(I)("TipoScuola_EMS") = "EE"
@@ -496,7 +496,7 @@ Public Class Frm_Stampe_Provvigioni_SubAgenti
             'Se spunctato defiscalizzazione
             iValoreDeFSU = Math.Round(iValoreSU / 1.04, 2)
           Else
-            iValoreDeFSU = iValoreSU * iDtStampa.Rows(I)("azione")
+            iValoreDeFSU = iValoreSU
           End If
       End Select
       iDtStampa.Rows(I)("ValoreDefiscalizzatoEE") = iValoreDeFEE
@@ -798,8 +798,10 @@ Public Class Frm_Stampe_Provvigioni_SubAgenti
     Else
       Me.CK_SELEZIONA_TUTTI_Isubagenti.TextColor = Color.Red
       ' Unchecking clears the selection and disables printing until a new agent is picked.
+      Me._InLoading = True
       Me.txtCodSubAgenzia.Text = ""
       Me.TxtSubAgenzia.Text = ""
+      Me._InLoading = False
       Me.txtCodSubAgenzia.Enabled = True
       Me.TxtSubAgenzia.Enabled = True
       Me.CmdStampElenco.Enabled = False
