@@ -111,8 +111,11 @@ Public Class Frm_Strumenti_Inizializza_Articoli
 
         ' Rows are created from these schemas, so the column names used below must exist in them.
         Me.DtArticolo = Me.CArticolo.GetSchemaSQL(Now.Year, Errori._GenericError)
+        If ErroreRilevato() Then Exit Sub
         Me.DtVendite = Me.CstoricoVendita.GetSchemaSQL(Now.Year, Errori._GenericError)
+        If ErroreRilevato() Then Exit Sub
         Me.DtAcquisti = Me.cStoricoAcquisti.GetSchemaSQL(Now.Year, Errori._GenericError)
+        If ErroreRilevato() Then Exit Sub
 
 
         ''inizio analisi
@@ -147,9 +150,12 @@ Public Class Frm_Strumenti_Inizializza_Articoli
             ' Single quotes are doubled so a publisher code containing ' stays a valid RowFilter
             ' literal.
             DwEditori.RowFilter = "coded='" & DtLibri.Rows(i).Item("CODED").ToString.Replace("'", "''") & "'"
-            ' Every CODED in the book list is expected to match a publisher row. Only the first
-            ' match is read.
-            NuovoRecord("Fornitore") = DwEditori.Item(0).Item("Editore").ToString
+            ' Only the first match is read. A CODED with no publisher row leaves the name empty.
+            If DwEditori.Count > 0 Then
+                NuovoRecord("Fornitore") = DwEditori.Item(0).Item("Editore").ToString
+            Else
+                NuovoRecord("Fornitore") = ""
+            End If
 
             NuovoRecord("Colore") = ""
             NuovoRecord("FkUm") = "PZ"
@@ -263,6 +269,7 @@ Public Class Frm_Strumenti_Inizializza_Articoli
         Errori._GenericError = ""
 
         CArticolo._InsertMassivo(DtArticolo, Errori._GenericError)
+        If ErroreRilevato() Then Exit Sub
 
 
         Me.Label_dettaglio.Text = " CONSOLIDAMENTO STORIA P.ZZI ACQUISTO IN CORSO "
@@ -271,6 +278,7 @@ Public Class Frm_Strumenti_Inizializza_Articoli
         Errori._GenericError = ""
 
         cStoricoAcquisti._InsertMassivo(DtAcquisti, Errori._GenericError)
+        If ErroreRilevato() Then Exit Sub
 
         Me.Label_dettaglio.Text = " CONSOLIDAMENTO STORIA P.ZZI VENDITA IN CORSO "
         System.Windows.Forms.Application.DoEvents()
@@ -278,12 +286,21 @@ Public Class Frm_Strumenti_Inizializza_Articoli
         Errori._GenericError = ""
 
         CstoricoVendita._InsertMassivo(DtVendite, Errori._GenericError)
+        If ErroreRilevato() Then Exit Sub
 
         ' The form closes itself once all three inserts have returned.
         Me.Close()
         Me.Dispose()
 
     End Sub
+
+    Private Function ErroreRilevato() As Boolean
+        If String.IsNullOrEmpty(Errori._GenericError) Then Return False
+        MessageBox.Show(Errori._GenericError, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Me.Close()
+        Me.Dispose()
+        Return True
+    End Function
 
 
 End Class
