@@ -385,7 +385,7 @@ Partial Class Frm_SubAgente_PannelloProvvigioni
         Me.Tbl_Griglie.Controls.Add(Me.IGrid_TIPOsCUOLA, 0, 5)
         Me.Tbl_Griglie.Controls.Add(Me.CMDADDTIPOSCUOLA, 1, 4)
         Me.Tbl_Griglie.Controls.Add(Me.CMDADDEDITORE, 1, 2)
-        Me.Tbl_Griglie.Controls.Add(Me.IGrid_ISBN, 2, 3)
+        Me.Tbl_Griglie.Controls.Add(Me.IGrid_ISBN, 3, 3)
         Me.Tbl_Griglie.Controls.Add(Me.IGrid_EDITORI, 0, 3)
         Me.Tbl_Griglie.Controls.Add(Me.Label_editori, 0, 2)
         Me.Tbl_Griglie.Controls.Add(Me.Label_discpline, 0, 0)
