@@ -71,9 +71,9 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
                 ck_trattenuta.TextColor = Color.Red
             End If
             ' TipoTrattenuta drives the monomandate box. The box is hidden only when both
-            ' TipoTrattenuta and Trattenuta are off. When TipoTrattenuta is on, its visibility is
-            ' left unchanged.
+            ' TipoTrattenuta and Trattenuta are off. When TipoTrattenuta is on, the box is shown.
             If Convert.ToBoolean(DATI.AgenzieSubAgenti._DwParametriProvvigioni(0)("TipoTrattenuta")) Then
+                ck_monomandatario.Visible = True
                 ck_monomandatario.Checked = True
                 ck_monomandatario.TextColor = Color.DarkGreen
             Else
@@ -112,10 +112,12 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
                     ' empty.
                     If IsNumeric(keditore) Then
                         DATI.Editori._DwElencoEditori.RowFilter = ""
-                        ' A numeric code must exist as CodEd in the publisher list, because
-                        ' Item(0) is read without a count check.
+                        ' A numeric code with no matching CodEd in the publisher list leaves
+                        ' Editore empty.
                         DATI.Editori._DwElencoEditori.RowFilter = "CodEd='" & keditore & "'"
-                        iDtEditori.Rows(i)("Editore") = (DATI.Editori._DwElencoEditori.Item(0)("EDITORE").ToString)
+                        If DATI.Editori._DwElencoEditori.Count > 0 Then
+                            iDtEditori.Rows(i)("Editore") = (DATI.Editori._DwElencoEditori.Item(0)("EDITORE").ToString)
+                        End If
                     End If
                 Next
             End If
