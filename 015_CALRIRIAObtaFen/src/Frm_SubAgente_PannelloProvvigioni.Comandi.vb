@@ -10,11 +10,24 @@ Imports EvteRio.Windows
 Partial Public Class Frm_SubAgente_PannelloProvvigioni
     Inherits OfficeForm
 
+    Private _ErroreSalvataggio As Boolean = False
+
+    Private Sub InterrompiSalvataggio(sErrore As String)
+        _ErroreSalvataggio = True
+        cmd_duplicaCondizioni.Enabled = True
+        cmdEsci.Enabled = True
+        cmdSalvaPannello.Enabled = True
+        cmdAzzeraPannello.Enabled = True
+        CmdStampElenco.Enabled = True
+        If WaitManager.IsSplashFormVisible = True Then WaitManager.CloseWaitForm()
+        MessageBox.Show("Salvataggio pannello non riuscito" & vbCrLf & sErrore, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+    End Sub
+
     ''' <summary>
     ''' Builds one table row per filter row across the discipline, publisher, ISBN, province and
     ''' school type lists. Every row carries the same rates and options. The rows are then written
     ''' for the sub-agent in txtCodSubAgenzia. The action buttons stay disabled until the save and
-    ''' reload finish.
+    ''' reload finish, or until the save stops on an error.
     ''' </summary>
     Private Sub SalvaPannello()
 
@@ -30,8 +43,13 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
 
         Dim udt_Salvataggio As System.Data.DataTable = Nothing
         Errori._GenericError = ""
+        _ErroreSalvataggio = False
 
         _cParametriProvvigioni._GetSchema(udt_Salvataggio, Errori._GenericError)
+        If udt_Salvataggio Is Nothing Then
+            InterrompiSalvataggio(Errori._GenericError)
+            Exit Sub
+        End If
 
         Dim udr As System.Data.DataRow
 
@@ -213,6 +231,10 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
         ' replaces the whole panel instead of merging with it. A value listed twice in a grid is
         ' saved as two rows.
         _cParametriProvvigioni._DeleteByCodiceAgente(txtCodSubAgenzia.Text, Errori._GenericError)
+        If Not String.IsNullOrEmpty(Errori._GenericError) Then
+            InterrompiSalvataggio(Errori._GenericError)
+            Exit Sub
+        End If
 
         Errori._GenericError = ""
 
@@ -248,6 +270,10 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
         Errori._GenericError = ""
 
         _cParametriProvvigioni._InsertMassivo(udt_Salvataggio, Errori._GenericError)
+        If Not String.IsNullOrEmpty(Errori._GenericError) Then
+            InterrompiSalvataggio(Errori._GenericError)
+            Exit Sub
+        End If
 
         WaitManager.SetWaitFormDescription("Inserimento Massivo")
         If WaitManager.IsSplashFormVisible = False Then WaitManager.ShowWaitForm()
@@ -262,8 +288,8 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
 
         WaitManager.SetWaitFormDescription("Dettaglio Azienda ")
 
-        ' Buttons are re-enabled only after the save, the reload and SubAggiungiDettaglioAzione
-        ' have run.
+        ' On success, buttons are re-enabled only after the save, the reload and
+        ' SubAggiungiDettaglioAzione have run.
         cmd_duplicaCondizioni.Enabled = True
         cmdEsci.Enabled = True
         cmdSalvaPannello.Enabled = True
@@ -498,6 +524,7 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
     ''' </summary>
     Private Sub cmdSalvaPannello_Click(sender As System.Object, e As System.EventArgs) Handles cmdSalvaPannello.Click
         SalvaPannello()
+        If _ErroreSalvataggio Then Exit Sub
 
         If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
         WaitManager.ShowWaitForm()
