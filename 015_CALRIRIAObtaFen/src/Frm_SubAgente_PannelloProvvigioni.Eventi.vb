@@ -21,7 +21,7 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
         Try
             ApriRicerca(Interfacce.TipoTabelle.Gestione.EditoriPerAgenzia)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
@@ -59,7 +59,7 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
         Try
             ApriRicerca(Interfacce.TipoTabelle.Gestione.CodiciISBNPerAgenzia)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -94,7 +94,7 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
         Try
             ApriRicerca(Interfacce.TipoTabelle.Gestione.TipoScuolaPerAgenzia)
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -336,6 +336,7 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
         ' The grid row's position is used as the DataTable row index, so grid row i must stay the
         ' same record as table row i. Sorting or filtering the grid would write Azione onto a
         ' different record.
+        If Me.IGrid_Displine.SelectedRows.Count = 0 Then Exit Sub
         Dim indice As Integer = Me.IGrid_Displine.SelectedRows(0).Index
         ' Azione toggles between 1 (ABBATTI, green) and 0 (ESCLUDI, red). Any other value matches
         ' neither case and the cells stay as they are, but they are still copied back to the table
