@@ -148,7 +148,8 @@ Public Class Frm_SubAgente_SelEditore
                             End If
                             ArrayCodEdSelezionatiOutPut.Add(editoreSelected)
                         Catch ex As Exception
-
+                            dgvEditori.Rows(riga).Cells("sel").Value = False
+                            MessageBox.Show("Impossibile selezionare l'editore: " & ex.Message, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Information)
                         End Try
                     End If
                 End If
