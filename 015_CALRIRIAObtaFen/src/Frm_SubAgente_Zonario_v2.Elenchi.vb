@@ -48,11 +48,21 @@ Partial Public Class Frm_SubAgente_Zonario_v2
         Me.WaitManager.SetWaitFormDescription("Cancellazione in Corso")
         ' Steps run in this order. The sub-agent's zone rows are deleted, then the sub-agent is
         ' archived through _storicizzaRipristina, then the shared list is reloaded with True
-        ' before the remote sync. Errors land in Errori._GenericError, which is reset before each
-        ' stage and not read here.
+        ' before the remote sync. Errors land in Errori._GenericError; after the delete and after
+        ' the archive a non-empty text is shown to the user and the procedure stops.
         InfoAgenzia._cZonaAgenti._DeleteAll_ByIdSubAgente(_IdSubAgenteSelezionato, Errori._GenericError)
+        If Errori._GenericError <> "" Then
+            If Me.WaitManager.IsSplashFormVisible = True Then Me.WaitManager.CloseWaitForm()
+            MsgBox(Errori._GenericError, MsgBoxStyle.Critical, "Cancellazione Agente")
+            Exit Sub
+        End If
         Me.WaitManager.SetWaitFormDescription("Storicizzazione in Corso")
         cSubAgente._storicizzaRipristina(_IdSubAgenteSelezionato, True, Errori._GenericError)
+        If Errori._GenericError <> "" Then
+            If Me.WaitManager.IsSplashFormVisible = True Then Me.WaitManager.CloseWaitForm()
+            MsgBox(Errori._GenericError, MsgBoxStyle.Critical, "Cancellazione Agente")
+            Exit Sub
+        End If
         CALRIRIA.CARICAMENTODATI.SubAgenti.CaricaTuttiiSubAgenti(True)
 
         If Me.WaitManager.IsSplashFormVisible = True Then Me.WaitManager.CloseWaitForm()
