@@ -32,27 +32,27 @@ Partial Public Class Frm_SubAgente_Zonario_v2
         Dim TotaleAlunniMM_1 As Integer = 0
         Dim TotaleAlunniSU_1 As Integer = 0
         Dim TotaleAlunniSU_3 As Integer = 0
-        ' Columns.Add throws when a column of that name already exists. The first failing Add ends
-        ' the block, and the columns after it are not added.
+        ' Columns.Add throws when a column of that name already exists, so each column is added
+        ' only when the copied schema lacks it.
         Try
-            _StampoZonario.Columns.Add("AnnoScolastico", Type.GetType("System.String"))
-            _StampoZonario.Columns.Add("Agenzia", Type.GetType("System.String"))
-            _StampoZonario.Columns.Add("VersioneProgramma", Type.GetType("System.String"))
-            _StampoZonario.Columns.Add("Classi3", Type.GetType("System.Int32"))
-            _StampoZonario.Columns.Add("Alunni3", Type.GetType("System.Int32"))
-            _StampoZonario.Columns.Add("Agente", Type.GetType("System.String"))
-            _StampoZonario.Columns.Add("TotaleClassiEE_1", Type.GetType("System.Int32"))
-            _StampoZonario.Columns.Add("TotaleClassiEE_3", Type.GetType("System.Int32"))
-            _StampoZonario.Columns.Add("TotaleClassiMM_1", Type.GetType("System.Int32"))
-            _StampoZonario.Columns.Add("TotaleClassiSU_1", Type.GetType("System.Int32"))
-            _StampoZonario.Columns.Add("TotaleClassiSU_3", Type.GetType("System.Int32"))
-            _StampoZonario.Columns.Add("TotaleAlunniEE_1", Type.GetType("System.Int32"))
-            _StampoZonario.Columns.Add("TotaleAlunniEE_3", Type.GetType("System.Int32"))
-            _StampoZonario.Columns.Add("TotaleAlunniMM_1", Type.GetType("System.Int32"))
-            _StampoZonario.Columns.Add("TotaleAlunniSU_1", Type.GetType("System.Int32"))
-            _StampoZonario.Columns.Add("TotaleAlunniSU_3", Type.GetType("System.Int32"))
-            _StampoZonario.Columns.Add("CodEd", Type.GetType("System.Int32"))
-            _StampoZonario.Columns.Add("Editore", Type.GetType("System.String"))
+            If Not _StampoZonario.Columns.Contains("AnnoScolastico") Then _StampoZonario.Columns.Add("AnnoScolastico", Type.GetType("System.String"))
+            If Not _StampoZonario.Columns.Contains("Agenzia") Then _StampoZonario.Columns.Add("Agenzia", Type.GetType("System.String"))
+            If Not _StampoZonario.Columns.Contains("VersioneProgramma") Then _StampoZonario.Columns.Add("VersioneProgramma", Type.GetType("System.String"))
+            If Not _StampoZonario.Columns.Contains("Classi3") Then _StampoZonario.Columns.Add("Classi3", Type.GetType("System.Int32"))
+            If Not _StampoZonario.Columns.Contains("Alunni3") Then _StampoZonario.Columns.Add("Alunni3", Type.GetType("System.Int32"))
+            If Not _StampoZonario.Columns.Contains("Agente") Then _StampoZonario.Columns.Add("Agente", Type.GetType("System.String"))
+            If Not _StampoZonario.Columns.Contains("TotaleClassiEE_1") Then _StampoZonario.Columns.Add("TotaleClassiEE_1", Type.GetType("System.Int32"))
+            If Not _StampoZonario.Columns.Contains("TotaleClassiEE_3") Then _StampoZonario.Columns.Add("TotaleClassiEE_3", Type.GetType("System.Int32"))
+            If Not _StampoZonario.Columns.Contains("TotaleClassiMM_1") Then _StampoZonario.Columns.Add("TotaleClassiMM_1", Type.GetType("System.Int32"))
+            If Not _StampoZonario.Columns.Contains("TotaleClassiSU_1") Then _StampoZonario.Columns.Add("TotaleClassiSU_1", Type.GetType("System.Int32"))
+            If Not _StampoZonario.Columns.Contains("TotaleClassiSU_3") Then _StampoZonario.Columns.Add("TotaleClassiSU_3", Type.GetType("System.Int32"))
+            If Not _StampoZonario.Columns.Contains("TotaleAlunniEE_1") Then _StampoZonario.Columns.Add("TotaleAlunniEE_1", Type.GetType("System.Int32"))
+            If Not _StampoZonario.Columns.Contains("TotaleAlunniEE_3") Then _StampoZonario.Columns.Add("TotaleAlunniEE_3", Type.GetType("System.Int32"))
+            If Not _StampoZonario.Columns.Contains("TotaleAlunniMM_1") Then _StampoZonario.Columns.Add("TotaleAlunniMM_1", Type.GetType("System.Int32"))
+            If Not _StampoZonario.Columns.Contains("TotaleAlunniSU_1") Then _StampoZonario.Columns.Add("TotaleAlunniSU_1", Type.GetType("System.Int32"))
+            If Not _StampoZonario.Columns.Contains("TotaleAlunniSU_3") Then _StampoZonario.Columns.Add("TotaleAlunniSU_3", Type.GetType("System.Int32"))
+            If Not _StampoZonario.Columns.Contains("CodEd") Then _StampoZonario.Columns.Add("CodEd", Type.GetType("System.Int32"))
+            If Not _StampoZonario.Columns.Contains("Editore") Then _StampoZonario.Columns.Add("Editore", Type.GetType("System.String"))
         Catch ex As Exception
 
         End Try
