@@ -200,7 +200,7 @@ Partial Public Class Frm_SubAgente_Zonario_v2
             Next
 
         Else
-            Dim ofrmSelectEditori As New Frm_SubAgente_SelEditore
+            Using ofrmSelectEditori As New Frm_SubAgente_SelEditore
             ofrmSelectEditori.ShowDialog(Me)
             ' If the publisher dialog returns nothing, the method ends here with no insert and no
             ' grid reload.
@@ -228,6 +228,7 @@ Partial Public Class Frm_SubAgente_Zonario_v2
                 Next
 
             Next
+            End Using
 
         End If
 
@@ -309,7 +310,7 @@ Partial Public Class Frm_SubAgente_Zonario_v2
         If _IdSubAgenteSelezionato < 0 Then
             FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "Non si è selezionato nessun Sub Agente.<br>Selezionare un Agente e poi procedere con l'associazione", COSTANTI.Interfacce.Messaggio.Tipo.Informazione)
             SLE_SubAgente.Focus()
-            cmdAssocia.Enabled = False
+            cmdDeassocia.Enabled = False
             Exit Sub
         End If
 
@@ -319,10 +320,12 @@ Partial Public Class Frm_SubAgente_Zonario_v2
         InfoAgenzia._cZonaAgenti._GetSchema(oDtSchema, Errori._GenericError)
         Errori._GenericError = ""
         If InfoAzienda._DatiAziendali.GestioneAgenti = 0 Then
-            ' In per-school mode everything for the sub-agent is deleted first. Then every zonario
-            ' grid row that is not selected is inserted again, so what remains is exactly those
-            ' rows of DtListObject.
-            InfoAgenzia._cZonaAgenti._DeleteAll_ByIdSubAgente(_IdSubAgenteSelezionato, Errori._GenericError)
+            ' In per-school mode every school listed in the zonario grid is deleted first. Then every
+            ' zonario grid row that is not selected is inserted again, so what remains of those
+            ' rows of DtListObject is exactly the unselected ones.
+            For Each oRowZonario As DataRow In uGridZonario.DtListObject.Rows
+                InfoAgenzia._cZonaAgenti._DeleteAll_ByIdSubAgenteCodMeccanografico(oRowZonario.Item("codice").ToString(), _IdSubAgenteSelezionato, Errori._GenericError)
+            Next
             For i As Integer = 0 To uGridZonario.DtListObject.Rows.Count - 1
                 Dim sCodMeccaZonario As String = uGridZonario.DtListObject.Rows(i).Item("codice")
                 Dim bDaEsportare As Boolean = True
@@ -487,7 +490,7 @@ Partial Public Class Frm_SubAgente_Zonario_v2
     End Sub
 
     Private Sub cmdSincronizzaAgente_Click(sender As Object, e As EventArgs) Handles cmdSincronizzaAgente.Click
-        ' The pending flag is cleared before the send starts, not after it succeeds.
+        ' The pending flag is cleared before the send starts and set again if the send reports an error.
         _NeedToSincronizzazione = False
         If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
         WaitManager.ShowWaitForm()
@@ -496,5 +499,9 @@ Partial Public Class Frm_SubAgente_Zonario_v2
         ZonarioSubAgenti.InviaSincronizzaAgenti_ToRemoto(InfoAzienda._DatiAziendali.Idagenzia, Errori._GenericError)
 
         If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
+        If Errori._GenericError <> "" Then
+            _NeedToSincronizzazione = True
+            MessageBox.Show(Me, Errori._GenericError, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
     End Sub
 End Class
