@@ -61,7 +61,13 @@ Partial Public Class Frm_registrazione
     Private Sub Frm_registrazione_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         Me.WindowState = FormWindowState.Maximized
         ' Without a reply to the ping, the agency list is not loaded and row deletion is disabled.
-        If My.Computer.Network.Ping(OVHServer.IndirizzoPing) Then
+        Dim pingRiuscito As Boolean = False
+        Try
+            pingRiuscito = My.Computer.Network.Ping(OVHServer.IndirizzoPing)
+        Catch ex As Exception
+            pingRiuscito = False
+        End Try
+        If pingRiuscito Then
             PopolaAgenzieRemote()
 
             ' The list is fetched a second time here. DwAgenziaAlnerel is a view over this new
@@ -73,6 +79,7 @@ Partial Public Class Frm_registrazione
             MessageBox.Show("Rete Internet Assente", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
         If Not (WaitManager.IsSplashFormVisible) Then WaitManager.ShowWaitForm()
+        Try
         Try
 
             Me.Text = "GESTIONE LICENZE SOCIO ANNO " + XmlConfig.ConnectionString.AnnoSocialeGlobale.ToString
@@ -200,7 +207,9 @@ Partial Public Class Frm_registrazione
             Me.CmdSalvaEstampa.Enabled = False
             Me.cmdAddRiga.Enabled = False
         End If
+        Finally
         If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
+        End Try
         SLE_Agenzia.Focus()
         ' Cleared only after all loading is done.
         _inLoading = False
