@@ -246,6 +246,7 @@ Partial Public Class Frm_registrazione
             Errori._GenericError = ex.ToString & vbCr + vbLf & Errori._GenericError
             wRisultatoAgg = False
         End Try
+        If wRisultatoAgg = False Then sErrore = Errori._GenericError
         Return wRisultatoAgg
     End Function
     ''' <summary>
