@@ -12,9 +12,9 @@ Public Class CampiDouble
         If Not txb Is Nothing Then
             txb.Enabled = Not FlagLettura
 
-            ' The outcome comes from this branch: True leaves it enabled with black text, False
-            ' disables it with navy text.
-            If FlagLettura = True Then
+            ' The outcome comes from this branch: True disables it with navy text, False
+            ' leaves it enabled with black text.
+            If FlagLettura = False Then
                 txb.ForeColor = Color.Black
                 txb.Enabled = True
             Else
