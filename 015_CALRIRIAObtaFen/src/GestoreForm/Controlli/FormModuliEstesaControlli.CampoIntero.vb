@@ -13,9 +13,9 @@ Public Class CampiInteri
             txb.Enabled = Not FlagLettura
 
 
-            ' The outcome comes from this branch: True leaves it enabled with black text, False
+            ' The outcome comes from this branch: False leaves it enabled with black text, True
             ' disables it with navy text.
-            If FlagLettura = True Then
+            If FlagLettura = False Then
                 txb.ForeColor = Color.Black
                 txb.Enabled = True
             Else
