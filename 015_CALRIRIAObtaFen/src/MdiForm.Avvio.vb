@@ -106,6 +106,7 @@ Partial Public Class MdiForm
         ' 2024 the caption reads "Associa Sub Agente 2025".
         BI_SUBAGENTE_AnnoSuccessivo.Text = "Associa Sub Agente " & CALRIRIA.STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale + 1
         Bi_Azioni_annoSuccessivo.Text = "Prove Zonario " & CALRIRIA.STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale + 1
+        CALRIRIA.STRUTTURE.Worker.Adozioni.AggiornaProvince = False
         CALRIRIA.STRUTTURE.Worker.Adozioni.AggiornaComuni = False
         CALRIRIA.STRUTTURE.Worker.Adozioni.AggiornaTipoSprSpe = False
         CALRIRIA.STRUTTURE.Worker.Adozioni.AggiornaSediScolastiche = False
@@ -511,6 +512,7 @@ Partial Public Class MdiForm
             Msg &= " Soci Agenzie "
         End If
         PAllamAdozioni.Visible = True
+        Label_alarmAdozioni.Text = Msg
         Label_alarmAdozioni.Visible = True
         Application.DoEvents()
 
