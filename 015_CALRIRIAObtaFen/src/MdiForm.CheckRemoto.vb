@@ -95,23 +95,29 @@ Partial Public Class MdiForm
                 ' pass before any remote query.
                 If My.Computer.Network.Ping(IndirizzoPing) Then
                     Connession = True
-                    TConnessione.Image = ImgConnessione.Images(0)
-                    TConnessione.Text = "ON- LINE"
-                    TConnessione.ForeColor = Color.Green
+                    Me.Invoke(New MethodInvoker(Sub()
+                                                    TConnessione.Image = ImgConnessione.Images(0)
+                                                    TConnessione.Text = "ON- LINE"
+                                                    TConnessione.ForeColor = Color.Green
+                                                End Sub))
                 Else
                     Connession = False
-                    TConnessione.Image = ImgConnessione.Images(1)
-                    TConnessione.Text = "OFF- LINE"
-                    TConnessione.ForeColor = Color.Red
+                    Me.Invoke(New MethodInvoker(Sub()
+                                                    TConnessione.Image = ImgConnessione.Images(1)
+                                                    TConnessione.Text = "OFF- LINE"
+                                                    TConnessione.ForeColor = Color.Red
+                                                End Sub))
                     _StopWorker = False
                     Exit Sub
                 End If
 
             Catch ex As Exception
                 Connession = False
-                TConnessione.Image = ImgConnessione.Images(1)
-                TConnessione.Text = "OFF- LINE"
-                TConnessione.ForeColor = Color.Red
+                Me.Invoke(New MethodInvoker(Sub()
+                                                TConnessione.Image = ImgConnessione.Images(1)
+                                                TConnessione.Text = "OFF- LINE"
+                                                TConnessione.ForeColor = Color.Red
+                                            End Sub))
                 _StopWorker = False
                 Me.WorkerCheckremoto.CancelAsync()
                 Exit Sub
@@ -163,7 +169,7 @@ Partial Public Class MdiForm
                     MBX = New FrmMessageBox("Attenzione", "E' necessario aggiornare i mandati per Provincia, per poterlo fare è necessario chiudere la Maschera <br/>Si intende Chiudere La maschera ?", "QUESTION_BOX_YESNO")
                     ' Answering No ends the pass and pushes the next check to 999000 ms, about
                     ' 16.6 minutes. The same applies to the other close-form questions below.
-                    If MBX.ShowDialog(Frm_StampeStatiche_Adozionali) = System.Windows.Forms.DialogResult.No Then
+                    If CType(Me.Invoke(New Func(Of System.Windows.Forms.DialogResult)(Function() MBX.ShowDialog(Me))), System.Windows.Forms.DialogResult) = System.Windows.Forms.DialogResult.No Then
                         TimercontrolliRemoti.Interval = 999000
                         Exit Sub
                     Else
@@ -197,6 +203,7 @@ Partial Public Class MdiForm
                 Me.WorkerCheckremoto.ReportProgress(8)
                 Call CARICAMENTODATI.AgenzieProvince.CaricaAgenziaProvinceCompleto()
                 Me.WorkerCheckremoto.ReportProgress(9)
+                ProvinceString = ""
                 If IsNothing(ModuleProvince.ElencoProvince_Scuole) = False Then
                     For n As Integer = 0 To ModuleProvince.ElencoProvince_Scuole.Count - 1
                         ProvinceString = ProvinceString & ModuleProvince.ElencoProvince_Scuole(n).IdProvincia & ","
@@ -395,14 +402,16 @@ Partial Public Class MdiForm
             End If
             If ForzaMaterieMinisteriali = True Then
                 Me.WorkerCheckremoto.ReportProgress(61)
-                ' In this block the local table is emptied before the remote fetch and then filled
-                ' from whatever that fetch returns.
-                Call cGetMaterieMinisteriliLocali._DeleteAll(Errori._GenericError)
+                ' In this block the local table is emptied and filled again only when the remote
+                ' fetch returned rows.
                 Me.WorkerCheckremoto.ReportProgress(62)
                 Errori._GenericError = ""
                 Dim dtResultMaterieMiniesteriali As DataTable = cGetMaterieMinisteriliRemote._GetRecordToImport(cGetMaterieMinisteriliRemote, IdAnnoSoc, InfoUtente.FlagConnessioneRemotaTest, True, Errori._GenericError)
                 Me.WorkerCheckremoto.ReportProgress(63)
-                Call cGetMaterieMinisteriliLocali._InsertMassivo(dtResultMaterieMiniesteriali, Errori._GenericError)
+                If dtResultMaterieMiniesteriali IsNot Nothing AndAlso dtResultMaterieMiniesteriali.Rows.Count > 0 Then
+                    Call cGetMaterieMinisteriliLocali._DeleteAll(Errori._GenericError)
+                    Call cGetMaterieMinisteriliLocali._InsertMassivo(dtResultMaterieMiniesteriali, Errori._GenericError)
+                End If
 
                 Me.WorkerCheckremoto.ReportProgress(64)
                 Call cCheckSediScolasticheRemote._UpdateByIdAngenzia_MaterieMinisteriali(_DatiAziendali.Idagenzia, IdAnnoSoc, InfoUtente.FlagConnessioneRemotaTest, True, Errori._GenericError)
