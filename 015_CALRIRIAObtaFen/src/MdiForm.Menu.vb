@@ -119,10 +119,19 @@ Partial Public Class MdiForm
         ' The next-year table is emptied first and then refilled with every row of the current
         ' zone table. Any assignments already made for next year are lost, and the confirmation
         ' above is the only guard.
-        _tblB._Truncate(_GenericError)
-
+        _GenericError = ""
         Dim _dt As DataTable = _TBL._GetRecord(_TBL, False, "", _GenericError)
-        _tblB._InsertMassivo(_dt, _GenericError)
+        If _GenericError <> "" Then
+            MessageBox.Show(_GenericError, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
+
+        _tblB._Truncate(_GenericError)
+        If _GenericError = "" Then _tblB._InsertMassivo(_dt, _GenericError)
+        If _GenericError <> "" Then
+            MessageBox.Show(_GenericError, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
 
         CalririaMessageBox.ShowInformazione("OK", "Operazione Terminata con successo !!")
 
@@ -225,6 +234,7 @@ Partial Public Class MdiForm
         ' Opens the load form modally in new-document mode, with -1 passed as the document id.
         Dim FRMC As New Frm_MAG_CARICO(-1, CALRIRIA.COSTANTI.Form.StatoDelForm.Modalita.TipoOperazione.NUOVO)
         FRMC.ShowDialog(Me)
+        FRMC.Dispose()
     End Sub
     Private Sub BI_MAGAZZINO_Scarico_Click(sender As Object, e As EventArgs) Handles BI_MAGAZZINO_Scarico.Click
         ' Opens the unload form modally in new-document mode, with -1 passed as the document id.
@@ -310,6 +320,8 @@ Partial Public Class MdiForm
 
         If _oBak.Connect(_Server, _DatabaseName, _User, _Password, _Messaggio) = False Then
             MessageBox.Show(_Messaggio, "Connessione", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            _StopWorker = False
+            TimercontrolliRemoti.Enabled = True
             Exit Sub
         End If
 
@@ -374,9 +386,16 @@ Partial Public Class MdiForm
 
         ' Sends the ministerial subjects, school sites and teachers update requests for this
         ' agency and the computed year. Each call writes any error into _GenericError.
+        Dim _Errori As String = ""
+        _GenericError = ""
         cCheckSediScolasticheRemote._UpdateByIdAngenzia_MaterieMinisteriali(InfoAzienda._DatiAziendali.Idagenzia, AnnoSociale, InfoUtente.FlagConnessioneRemotaTest, False, _GenericError)
+        _Errori &= _GenericError
+        _GenericError = ""
         cCheckSediScolasticheRemote._UpdateByIdAngenzia_SediScolastiche(InfoAzienda._DatiAziendali.Idagenzia, AnnoSociale, InfoUtente.FlagConnessioneRemotaTest, False, _GenericError)
+        _Errori &= _GenericError
+        _GenericError = ""
         cCheckSediScolasticheRemote._UpdateByIdAngenzia_Docenti(InfoAzienda._DatiAziendali.Idagenzia, AnnoSociale, InfoUtente.FlagConnessioneRemotaTest, False, _GenericError)
+        _Errori &= _GenericError
 
         ' Re-arms the remote check timer at 5000 ms, so the results are picked up a few seconds
         ' after the requests. The final message tells the user to wait for this.
@@ -384,6 +403,10 @@ Partial Public Class MdiForm
         TimercontrolliRemoti.Enabled = True
 
         _StopWorker = False
+        If _Errori <> "" Then
+            CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "<b><color='red'>Attenzione</b></color>", _Errori, CALRIRIA.COSTANTI.Interfacce.Messaggio.Tipo.attenzione)
+            Exit Sub
+        End If
         CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "OPERAZIONE INVIATA CON SUCCESSO...ATTENDERE QUALCHE ISTANTE", CALRIRIA.COSTANTI.Interfacce.Messaggio.Tipo.informazione)
 
     End Sub
@@ -405,6 +428,8 @@ Partial Public Class MdiForm
 
         If _oBak.Connect(_Server, _DatabaseName, _User, _Password, _Messaggio) = False Then
             MessageBox.Show(_Messaggio, "Connessione", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            _StopWorker = False
+            TimercontrolliRemoti.Enabled = True
             Exit Sub
         End If
 
@@ -419,6 +444,8 @@ Partial Public Class MdiForm
 
         If _oBak.EseguiBackup(DirectoryDestBakup, _Messaggio) = False Then
             MessageBox.Show(_Messaggio, "Backup", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            _StopWorker = False
+            TimercontrolliRemoti.Enabled = True
         Else
             MessageBox.Show("Procedura di Backup completata  con successo!!!", "Backup", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
@@ -430,6 +457,8 @@ Partial Public Class MdiForm
             ' Data recovery opens only after a successful backup and only if the super-admin form
             ' sets _ESITO to True.
             If Frm._ESITO = False Then
+                _StopWorker = False
+                TimercontrolliRemoti.Enabled = True
                 Exit Sub
             End If
 
@@ -437,8 +466,7 @@ Partial Public Class MdiForm
 
 
             Dim _Frm2 As New frm_Recupero_Dati
-            ' The stop flag and the timer are restored only on this path, after the recovery form
-            ' closes.
+            ' The stop flag and the timer are restored after the recovery form closes.
             _Frm2.ShowDialog(Me)
 
 
