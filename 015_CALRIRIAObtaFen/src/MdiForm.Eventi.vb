@@ -95,7 +95,13 @@ Partial Public Class MdiForm
         End If
 
         ' Going online is allowed only when the ping succeeds.
-        If My.Computer.Network.Ping(OVHServer.IndirizzoPing) = False Then
+        Dim pingOk As Boolean
+        Try
+            pingOk = My.Computer.Network.Ping(OVHServer.IndirizzoPing)
+        Catch ex As Exception
+            pingOk = False
+        End Try
+        If pingOk = False Then
             CalririaMessageBox.ShowAllarme("Attenzione", "Operazione Non possibile ... <b>ASSENZA DI CONNESSIONE o SERVER NON RAGGIUNGIBILE</b>")
             ' This change raises ValueChanged again, and that call applies the offline branch.
             Sw_SYNCROGaltadex.Value = False
@@ -128,8 +134,9 @@ Partial Public Class MdiForm
     End Sub
 
     Private Sub ButtonItem2_Click(sender As Object, e As EventArgs) Handles ButtonItem2.Click
-        Dim FAZM As New FrmProcessoAdozioni_MAN
-        FAZM.ShowDialog(Me)
+        Using FAZM As New FrmProcessoAdozioni_MAN
+            FAZM.ShowDialog(Me)
+        End Using
 
     End Sub
 
