@@ -175,9 +175,10 @@ Public Class MyFile
             If System.IO.File.Exists(tempo) Then
                 DeleteFile(tempo)
             End If
-            Dim MyEnter As New System.IO.StreamWriter(tempo, False)
-            MyEnter.Write(iTesto)
-            MyEnter.Close()
+            Using MyEnter As New System.IO.StreamWriter(tempo, False)
+                MyEnter.Write(iTesto)
+                MyEnter.Close()
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -324,7 +325,12 @@ Public Class Conversione
 
 
         excelApp = CreateObject("Excel.Application")
-        excelWorkbook = excelApp.Workbooks.Open(iSorgente)
+        Try
+            excelWorkbook = excelApp.Workbooks.Open(iSorgente)
+        Catch
+            excelApp.Quit()
+            Throw
+        End Try
         excelWorksheet = excelWorkbook.Worksheets(1)
         excelWorksheet.select()
         StrWrite = New IO.StreamWriter(iDestinazione)
@@ -372,6 +378,7 @@ Public Class Conversione
             End If
             Riga = ""
         Next
+        CloseAll()
         Return True
     End Function
 
