@@ -445,7 +445,7 @@ Public Class UcGriglia
                     Case Is = "System.DateTime".ToUpper.Trim
                         rowfilter &= " " & Colonna & " >= '" & CType(Valore, Date).ToString("dd/MM/yyyy") & "' AND"
                     Case Else
-                        rowfilter &= " " & Colonna & " like '%" & Valore & "%' AND"
+                        rowfilter &= " CONVERT(" & Colonna & ", 'System.String') like '%" & Valore.Replace("'", "''") & "%' AND"
 
 
                 End Select
@@ -494,8 +494,8 @@ Public Class UcGriglia
         Next
     End Sub
     ''' <summary>
-    ''' Order matters here. The pending external filter needs Dw and HashTipi already built, which
-    ''' the worker does before this runs. FlagStopEditing keeps the AfterCommitEdit handler out
+    ''' Order matters here. The pending external filter needs Dw and HashTipi, so the hashes are
+    ''' built first when still empty. FlagStopEditing keeps the AfterCommitEdit handler out
     ''' while the filter is set.
     ''' </summary>
     Private Sub ConnettiGrid()
@@ -503,6 +503,7 @@ Public Class UcGriglia
 
 
 
+        If HashColonne.Count = 0 Then PopolaHashTable()
         If ChiaveRicercaEsterna.Trim.Length > 0 AndAlso ValoreRicercaEsterna.Trim.Length > 0 Then
             HashColonne.Item(ChiaveRicercaEsterna.Trim.ToUpper) = ValoreRicercaEsterna
             ChiaveRicercaEsterna = ""
@@ -554,9 +555,9 @@ Public Class UcGriglia
     Private Sub addEmptyRow()
         DgvOggetto.FrozenArea.RowCount = 1
         DgvOggetto.Rows.Insert(0)
-        IGCellStyleRicerca.ReadOnly = iGBool.True
-        For i As Integer = 0 To DgvOggetto.Cols.Count - 2
-            DgvOggetto.Rows(0).Cells(i).ReadOnly = iGBool.True
+        IGCellStyleRicerca.ReadOnly = iGBool.False
+        For i As Integer = 0 To DgvOggetto.Cols.Count - 1
+            DgvOggetto.Rows(0).Cells(i).ReadOnly = iGBool.False
             Dim key As String = DgvOggetto.Cols(i).Key.ToString.Trim.ToUpper
             Dim Indice As Integer = DgvOggetto.Cols(i).Index
             If HashColonne.Count = 0 Then PopolaHashTable()
@@ -742,7 +743,7 @@ Public Class UcGriglia
 
                 Dim idx As Integer = 0
                 Dim a2 As Integer = DgvOggetto.Rows.Count - 1
-                For idx = 0 To a2
+                For idx = 1 To a2
                     ' A row turns green only when CONTA_DOC equals CONTA_DOC_TOT and both are
                     ' greater than zero.
                     If _
@@ -873,8 +874,8 @@ Public Class UcGriglia
             .Focus()
             Dim INdice As Integer = 0
             If .Rows.Count > 0 Then
-                .PerformAction(iGActions.ScrollToFirstRow)
                 .PerformAction(iGActions.ScrollToLastRow)
+                .PerformAction(iGActions.ScrollToFirstRow)
 
 
                 .PerformAction(iGActions.ScrollToColumn)
@@ -931,7 +932,7 @@ Public Class UcGriglia
             DgvOggetto.Rows(0).Cells(ColonnaIndice).ImageAlign = iGContentAlignment.MiddleCenter
             DgvOggetto.Rows(0).Cells(ColonnaIndice).EmptyStringAs = iGEmptyStringAs.Null
             DgvOggetto.Rows(0).Cells(ColonnaIndice).ValueType = Type.GetType("System.Boolean")
-            DgvOggetto.Rows(0).Cells(ColonnaIndice).Value = Not DgvOggetto.Rows(0).Cells(ColonnaIndice).Value
+            DgvOggetto.Rows(0).Cells(ColonnaIndice).Value = DgvOggetto.Rows(0).Cells(ColonnaIndice).Value
 
         End If
 
@@ -948,7 +949,12 @@ Public Class UcGriglia
 
         HashColonne.Item(Colonna) = ValoreColonna
         FlagStopEditing = True
-        ApplicaFiltra(True)
+        Try
+            ApplicaFiltra(True)
+        Catch ex As Exception
+            HashColonne.Item(Colonna) = ""
+            ApplicaFiltra(True)
+        End Try
         Dim y As Integer = ColonnaIndice
         DgvOggetto.CurCell = DgvOggetto.Rows(0).Cells(y)
 
