@@ -28,9 +28,10 @@ Public Class UcToolBarSalvaEsci
     End Property
     Private Sub CMDeSCI_Click(sender As System.Object, e As System.EventArgs) Handles CMDeSCI.Click
         Try
-            ' Exceptions thrown by host handlers stop here and never reach the caller.
+            ' Exceptions thrown by host handlers are shown to the user here and never reach the caller.
             RaiseEvent RequestCommand(Me, COSTANTI.Interfacce.ToolBar.Eventi.exitbut_Click, New EventArgs)
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message, "Errore", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
         End Try
     End Sub
 
@@ -38,6 +39,7 @@ Public Class UcToolBarSalvaEsci
         Try
             RaiseEvent RequestCommand(Me, COSTANTI.Interfacce.ToolBar.Eventi.savebut_Click, New EventArgs)
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message, "Errore", System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
         End Try
     End Sub
 End Class
