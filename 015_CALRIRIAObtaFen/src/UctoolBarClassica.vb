@@ -113,9 +113,10 @@ Public Class UctoolBarClassica
     End Sub
     Private Sub cmdADD_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdADD.Click
         Try
-            ' Any exception thrown by a subscriber's handler is caught here and dropped silently.
+            ' Any exception thrown by a subscriber's handler is caught here and shown to the user.
             RaiseEvent RequestCommand(Me, COSTANTI.Interfacce.ToolBar.Eventi.ADD, New System.EventArgs)
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -123,6 +124,7 @@ Public Class UctoolBarClassica
         Try
             RaiseEvent RequestCommand(Me, COSTANTI.Interfacce.ToolBar.Eventi.Modifica, New System.EventArgs)
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -130,6 +132,7 @@ Public Class UctoolBarClassica
         Try
             RaiseEvent RequestCommand(Me, COSTANTI.Interfacce.ToolBar.Eventi.Excel, New System.EventArgs)
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -137,6 +140,7 @@ Public Class UctoolBarClassica
         Try
             RaiseEvent RequestCommand(Me, COSTANTI.Interfacce.ToolBar.Eventi.Delete, New System.EventArgs)
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -144,6 +148,7 @@ Public Class UctoolBarClassica
         Try
             RaiseEvent RequestCommand(Me, COSTANTI.Interfacce.ToolBar.Eventi.Inapri, New System.EventArgs)
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -151,6 +156,7 @@ Public Class UctoolBarClassica
         Try
             RaiseEvent RequestCommand(Me, COSTANTI.Interfacce.ToolBar.Eventi.chiudi, New System.EventArgs)
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -163,30 +169,35 @@ Public Class UctoolBarClassica
             ' Tag reaches the subscriber.
             RaiseEvent RequestCommand(sender, COSTANTI.Interfacce.ToolBar.Eventi.Stampa, New System.EventArgs)
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub cmsStampa_Item2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmsStampa_Item2.Click
         Try
             RaiseEvent RequestCommand(sender, COSTANTI.Interfacce.ToolBar.Eventi.Stampa, New System.EventArgs)
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub cmsStampa_Item3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmsStampa_Item3.Click
         Try
             RaiseEvent RequestCommand(sender, COSTANTI.Interfacce.ToolBar.Eventi.Stampa, New System.EventArgs)
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub cmsStampa_Item4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmsStampa_Item4.Click
         Try
             RaiseEvent RequestCommand(sender, COSTANTI.Interfacce.ToolBar.Eventi.Stampa, New System.EventArgs)
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub cmsStampa_Item5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmsStampa_Item5.Click
         Try
             RaiseEvent RequestCommand(sender, COSTANTI.Interfacce.ToolBar.Eventi.Stampa, New System.EventArgs)
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -194,6 +205,7 @@ Public Class UctoolBarClassica
         Try
             RaiseEvent RequestCommand(sender, COSTANTI.Interfacce.ToolBar.Eventi.Stampa, New System.EventArgs)
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         End Try
     End Sub
 #End Region
