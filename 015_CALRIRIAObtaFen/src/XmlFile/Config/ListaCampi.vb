@@ -18,6 +18,7 @@ Namespace XmlFile.Config
 
                 Dim frm As New FrmDownLoadXmlFile(XmlDoc, dirPath)
                 frm.ShowDialog()
+                frm.Dispose()
 
             End If
 
@@ -32,12 +33,12 @@ Namespace XmlFile.Config
                 ' Four slots, but only 0..2 are filled, in the order name, column, show. Slot 3
                 ' stays Nothing.
                 Dim arrNomePropieta(3) As String
-                ' A Campo lacking Nome, Colonna or Mostra gets Nothing there, so .Value throws.
-                ' The entry is then skipped and later indices shift against the file order.
+                ' A Campo lacking Nome, Colonna or Mostra gets an empty string in that slot, so
+                ' the entry keeps its place against the file order.
                 Try
-                    arrNomePropieta(0) = lista.NomeCampo.Value.ToUpper
-                    arrNomePropieta(1) = lista.ColonnaCampo.Value.ToUpper
-                    arrNomePropieta(2) = lista.MostraCampo.Value.ToUpper
+                    arrNomePropieta(0) = If(lista.NomeCampo Is Nothing, "", lista.NomeCampo.Value.ToUpper)
+                    arrNomePropieta(1) = If(lista.ColonnaCampo Is Nothing, "", lista.ColonnaCampo.Value.ToUpper)
+                    arrNomePropieta(2) = If(lista.MostraCampo Is Nothing, "", lista.MostraCampo.Value.ToUpper)
                     arrLista.Add(arrNomePropieta)
                 Catch ex As Exception
                     Dim strErroreCaricamentoProprieta As String = ""
