@@ -99,7 +99,7 @@ Public Class iGRowDragNDropManager
             For i As Int32 = fSrcGrid.SelectedRows.Count - 1 To 0 Step -1
                 Dim DstRow As iGRow = fDstGrid.Rows.Insert(fDstIndex)
                 If fSrcGrid Is fDstGrid Then
-                    DstRow.Tag = selectedText
+                    If e.Effect = DragDropEffects.Move Then DstRow.Tag = selectedText
                 Else
                     DstRow.Selected = True
                 End If
