@@ -75,6 +75,7 @@ Partial Public Class ucRicerche
         End Get
     End Property
     Private Dw As System.Data.DataView = Nothing
+    Private FontCellaGrassetto As New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     ''' <summary>
     ''' This table is replaced by the one passed to SetInterfaccia.
     ''' </summary>
@@ -218,45 +219,45 @@ Partial Public Class ucRicerche
             Case Interfacce.TipoTabelle.Gestione.GruppoInsegnamento
                 ' Doubling single quotes keeps the typed text inside the filter's string literal,
                 ' so D'Ascanio is sent as 'D''Ascanio'.
-                strSQL = strSQL + "DESCRI LIKE '%" & txtRicerca.Text.Replace("'", "''") & "%' AND"
+                strSQL = strSQL + "DESCRI LIKE '%" & EscapeLike(txtRicerca.Text) & "%' AND"
             Case Interfacce.TipoTabelle.Gestione.AgenziaAlnerel
-                strSQL = strSQL + "RAGSOC LIKE '%" & txtRicerca.Text.Replace("'", "''") & "%' AND"
+                strSQL = strSQL + "RAGSOC LIKE '%" & EscapeLike(txtRicerca.Text) & "%' AND"
             Case Interfacce.TipoTabelle.Gestione.EDITORE_BY_AGENTE
-                strSQL = strSQL + "EDITORE LIKE '%" & txtRicerca.Text.Replace("'", "''") & "%' AND"
+                strSQL = strSQL + "EDITORE LIKE '%" & EscapeLike(txtRicerca.Text) & "%' AND"
             Case Interfacce.TipoTabelle.Gestione.Provincia
-                strSQL = strSQL + "NOMEPROVINCIA LIKE '%" & txtRicerca.Text.Replace("'", "''") & "%' AND"
+                strSQL = strSQL + "NOMEPROVINCIA LIKE '%" & EscapeLike(txtRicerca.Text) & "%' AND"
             Case Interfacce.TipoTabelle.Gestione.REGIONE
-                strSQL = strSQL + "REGIONE LIKE '%" & txtRicerca.Text.Replace("'", "''") & "%' AND"
+                strSQL = strSQL + "REGIONE LIKE '%" & EscapeLike(txtRicerca.Text) & "%' AND"
 
             Case Interfacce.TipoTabelle.Gestione.SociElenco
-                strSQL = strSQL + "Socio LIKE '%" & txtRicerca.Text.Replace("'", "''") & "%' AND"
+                strSQL = strSQL + "Socio LIKE '%" & EscapeLike(txtRicerca.Text) & "%' AND"
 
             Case Interfacce.TipoTabelle.Gestione.SubAgente, Interfacce.TipoTabelle.Gestione.SubAgenteTraslochi_Ricerca
-                strSQL = strSQL + "DENOMINAZIONE LIKE '%" & txtRicerca.Text.Replace("'", "''") & "%' AND"
+                strSQL = strSQL + "DENOMINAZIONE LIKE '%" & EscapeLike(txtRicerca.Text) & "%' AND"
             Case Interfacce.TipoTabelle.Gestione.Disciplina
-                strSQL = strSQL + "DESCRIZIONE LIKE '%" & txtRicerca.Text.Replace("'", "''") & "%' AND"
+                strSQL = strSQL + "DESCRIZIONE LIKE '%" & EscapeLike(txtRicerca.Text) & "%' AND"
             Case Interfacce.TipoTabelle.Gestione.DisciplinaAIE
-                strSQL = strSQL + "DISCIPLINA LIKE '%" & txtRicerca.Text.Replace("'", "''") & "%' AND"
+                strSQL = strSQL + "DISCIPLINA LIKE '%" & EscapeLike(txtRicerca.Text) & "%' AND"
             Case Interfacce.TipoTabelle.Gestione.ProvinciaSub_Ricerca, Interfacce.TipoTabelle.Gestione.ProvinciaSezMag
-                strSQL = strSQL + "NOMEPROVINCIA LIKE '%" & txtRicerca.Text.Replace("'", "''") & "%' AND"
+                strSQL = strSQL + "NOMEPROVINCIA LIKE '%" & EscapeLike(txtRicerca.Text) & "%' AND"
             Case Interfacce.TipoTabelle.Gestione.Editore, Interfacce.TipoTabelle.Gestione.EditoreRicerca, Interfacce.TipoTabelle.Gestione.EditoreSub_Ricerca
-                strSQL = strSQL + "EDITORE LIKE '%" & txtRicerca.Text.Replace("'", "''") & "%' AND"
+                strSQL = strSQL + "EDITORE LIKE '%" & EscapeLike(txtRicerca.Text) & "%' AND"
             Case Interfacce.TipoTabelle.Gestione.TipoScuola, Interfacce.TipoTabelle.Gestione.TipoScuolaAIE
-                strSQL = strSQL + "(DescTipoScuola LIKE '%" & txtRicerca.Text.Replace("'", "''") & "%'Or CODTIPOSC Like'%" & txtRicerca.Text.Replace("'", "''") & "%') AND"
+                strSQL = strSQL + "(DescTipoScuola LIKE '%" & EscapeLike(txtRicerca.Text) & "%'Or CODTIPOSC Like'%" & EscapeLike(txtRicerca.Text) & "%') AND"
             Case Interfacce.TipoTabelle.Gestione.Elenco_Per_CodiceIsbn_X_AgenziaProvincia
                 ' Only this type skips the condition on empty text, so an empty box gives the
                 ' unfiltered list.
                 If txtRicerca.Text.Trim.Length > 0 Then
-                    strSQL = strSQL + "(codisbn LIKE '%" & txtRicerca.Text.Replace("'", "''") & "%'  OR AUTORE LIKE'%" & txtRicerca.Text.Replace("'", "''") & "%'  OR TITOLO LIKE'%" & txtRicerca.Text.Replace("'", "''") & "%') AND"
+                    strSQL = strSQL + "(codisbn LIKE '%" & EscapeLike(txtRicerca.Text) & "%'  OR AUTORE LIKE'%" & EscapeLike(txtRicerca.Text) & "%'  OR TITOLO LIKE'%" & EscapeLike(txtRicerca.Text) & "%') AND"
                 End If
             Case Interfacce.TipoTabelle.Gestione.GruppoEditoriale
-                strSQL = strSQL + "RAGGEDIT LIKE '%" & txtRicerca.Text.Replace("'", "''") & "%' AND"
+                strSQL = strSQL + "RAGGEDIT LIKE '%" & EscapeLike(txtRicerca.Text) & "%' AND"
             Case Interfacce.TipoTabelle.Gestione.SedeScolastica
-                strSQL = strSQL + "(NOMESEDE LIKE '%" & txtRicerca.Text.Replace("'", "''") & "%' OR CODSEDE LIKE'%" & txtRicerca.Text.Replace("'", "''") & "%') AND"
+                strSQL = strSQL + "(NOMESEDE LIKE '%" & EscapeLike(txtRicerca.Text) & "%' OR CODSEDE LIKE'%" & EscapeLike(txtRicerca.Text) & "%') AND"
             Case Interfacce.TipoTabelle.Gestione.Plessi
-                strSQL = strSQL + "(nomescuola  LIKE '%" & txtRicerca.Text.Replace("'", "''") & "%' OR CODSEDE LIKE'%" & txtRicerca.Text.Replace("'", "''") & "%'    OR CODSCUOLA LIKE'%" & txtRicerca.Text.Replace("'", "''") & "%') AND"
+                strSQL = strSQL + "(nomescuola  LIKE '%" & EscapeLike(txtRicerca.Text) & "%' OR CODSEDE LIKE'%" & EscapeLike(txtRicerca.Text) & "%'    OR CODSCUOLA LIKE'%" & EscapeLike(txtRicerca.Text) & "%') AND"
             Case Interfacce.TipoTabelle.Gestione.PlessiRicerca
-                strSQL = strSQL + "(nomescuola  LIKE '%" & txtRicerca.Text.Replace("'", "''") & "%' OR CODSEDE LIKE'%" & txtRicerca.Text.Replace("'", "''") & "%'    OR CODSCUOLA LIKE'%" & txtRicerca.Text.Replace("'", "''") & "%') AND"
+                strSQL = strSQL + "(nomescuola  LIKE '%" & EscapeLike(txtRicerca.Text) & "%' OR CODSEDE LIKE'%" & EscapeLike(txtRicerca.Text) & "%'    OR CODSCUOLA LIKE'%" & EscapeLike(txtRicerca.Text) & "%') AND"
         End Select
         ' This removes the trailing "AND" of the last condition. "DESCRI LIKE '%ab%' AND" (22
         ' chars) becomes its first 19 chars, "DESCRI LIKE '%ab%' ", and the leftover space is
@@ -267,6 +268,20 @@ Partial Public Class ucRicerche
         ' avoids filling the grid twice.
         If iFlagCaricaGriglia Then ConnettiGrid()
     End Sub
+    Private Function EscapeLike(iTesto As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In iTesto
+            Select Case c
+                Case "*"c, "%"c, "["c, "]"c
+                    sb.Append("[").Append(c).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(c)
+            End Select
+        Next
+        Return sb.ToString
+    End Function
     ''' <summary>
     ''' Columns are matched by their upper-cased header text before it is renamed, so Case labels
     ''' must be upper case and must see original names. In LayOutProvince, the renamed "Provincia"
@@ -497,7 +512,7 @@ Partial Public Class ucRicerche
                     DgvOggetto.Cols(I).Text = "N° Tessera"
                     DgvOggetto.Cols(I).Visible = True
                     DgvOggetto.Cols(I).AutoWidth(True)
-                    DgvOggetto.Cols(I).CellStyle.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+                    DgvOggetto.Cols(I).CellStyle.Font = FontCellaGrassetto
                     DgvOggetto.Cols(I).CellStyle.ForeColor = Color.Navy
                     DgvOggetto.Cols(I).Order = 1
 
@@ -562,7 +577,7 @@ Partial Public Class ucRicerche
                     DgvOggetto.Cols(I).Text = "Tipo Scuola"
                     DgvOggetto.Cols(I).Visible = True
                     DgvOggetto.Cols(I).AutoWidth(True)
-                    DgvOggetto.Cols(I).CellStyle.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+                    DgvOggetto.Cols(I).CellStyle.Font = FontCellaGrassetto
                     DgvOggetto.Cols(I).CellStyle.ForeColor = Color.Navy
                     DgvOggetto.Cols(I).Order = 1
                 Case Else
@@ -634,7 +649,7 @@ Partial Public Class ucRicerche
             RaiseEvent RequestCommand(Me, Interfacce.GrigliaTemplate.Eventi.Salva, New EventArgs)
         Catch ex As Exception
             Dim MyEx As String = ex.ToString
-
+            CalririaMessageBox.ShowInformazione("Attenzione", ex.Message)
         End Try
     End Sub
 
@@ -738,7 +753,8 @@ Partial Public Class ucRicerche
                 'Se si preme invio in ricerca si invia come se si premesse conferma
                 Try
                     RaiseEvent RequestCommand(Me, Interfacce.GrigliaTemplate.Eventi.Salva, New EventArgs)
-                Catch
+                Catch ex As Exception
+                    CalririaMessageBox.ShowInformazione("Attenzione", ex.Message)
                 End Try
 
             Case Keys.Alt, Keys.Control, Keys.F1, Keys.F10, Keys.F11, Keys.F12, Keys.F2, Keys.F3, Keys.F4, Keys.F5, Keys.F6, Keys.F7,
