@@ -305,6 +305,13 @@ Partial Public Class iGAutoFilterManager
 
                     Me.fGridItemList.Dispose()
                     Me.fGridCustomFilter.Dispose()
+
+                    fToolTip.Dispose()
+                    fImageCalendar.Dispose()
+                    fImageActionRemove.Dispose()
+                    For Each img As Image In fOperatorImages
+                        If img IsNot Nothing Then img.Dispose()
+                    Next
                 End If
 
                 fDisposed = True
@@ -367,7 +374,7 @@ Partial Public Class iGAutoFilterManager
         Private Sub fContainer_ProcessCmdKeyEvent(ByVal keyData As Keys) Handles fContainer.ProcessCmdKeyEvent
             Select Case keyData
                 Case Keys.Enter
-                    If fGridCustomFilter.IsEditing Then
+                    If fGridCustomFilter.IsEditing OrElse Not fToolStripButtonOK.Enabled Then
                         Return
                     End If
 
@@ -512,20 +519,21 @@ Partial Public Class iGAutoFilterManager
             End Using
 
             If fVisibleFilterItemCount = 0 Then
-                Dim drawFormat As New StringFormat()
-                drawFormat.Alignment = StringAlignment.Center
-                Dim drawRect As New Rectangle(e.Bounds.Left, e.Bounds.Top + 10, e.Bounds.Width, e.Bounds.Height - 10)
+                Using drawFormat As New StringFormat()
+                    drawFormat.Alignment = StringAlignment.Center
+                    Dim drawRect As New Rectangle(e.Bounds.Left, e.Bounds.Top + 10, e.Bounds.Width, e.Bounds.Height - 10)
 
-                Dim noItemsText As String
+                    Dim noItemsText As String
 
-                If String.IsNullOrEmpty(fTextBoxSearch.Text) Then
-                    noItemsText = fAFM.UIStrings.MainControlsTexts.NoItemsAtAll
-                Else
-                    noItemsText = fAFM.UIStrings.MainControlsTexts.NoItemsInSearchResults
-                End If
+                    If String.IsNullOrEmpty(fTextBoxSearch.Text) Then
+                        noItemsText = fAFM.UIStrings.MainControlsTexts.NoItemsAtAll
+                    Else
+                        noItemsText = fAFM.UIStrings.MainControlsTexts.NoItemsInSearchResults
+                    End If
 
-                Using ftBrush As New SolidBrush(fGridItemList.ForeColor)
-                    e.Graphics.DrawString(noItemsText, fGridCustomFilter.Font, ftBrush, drawRect, drawFormat)
+                    Using ftBrush As New SolidBrush(fGridItemList.ForeColor)
+                        e.Graphics.DrawString(noItemsText, fGridCustomFilter.Font, ftBrush, drawRect, drawFormat)
+                    End Using
                 End Using
             End If
         End Sub
@@ -1522,9 +1530,17 @@ Partial Public Class iGAutoFilterManager
             Public WriteOnly Property WatermarkColor As Color
                 Set(ByVal value As Color)
                     fWatermarkColor = value
+                    If fWatermarkBrush IsNot Nothing Then fWatermarkBrush.Dispose()
                     fWatermarkBrush = New SolidBrush(fWatermarkColor)
                 End Set
             End Property
+
+            Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+                MyBase.Dispose(disposing)
+                If disposing AndAlso fWatermarkBrush IsNot Nothing Then
+                    fWatermarkBrush.Dispose()
+                End If
+            End Sub
 
             Public Sub New()
                 WatermarkColor = SystemColors.GrayText
