@@ -192,7 +192,7 @@ Partial Public Class iGAutoFilterManager
     End Sub
 
     Private Function GetColDropDownFilterBox(ByVal colIndex As Integer) As iGDropDownFilterBox
-        Return DirectCast(fGrid.Header.Cells(0, colIndex).DropDownControl, iGDropDownFilterBox)
+        Return TryCast(fGrid.Header.Cells(0, colIndex).DropDownControl, iGDropDownFilterBox)
     End Function
 
     Private Sub SetColDropDownFilterBox(ByVal colIndex As Integer, ByRef dropDownFilterBox As iGDropDownFilterBox)
@@ -259,9 +259,8 @@ Partial Public Class iGAutoFilterManager
 
         If dropDownFilterBox IsNot Nothing Then
             dropDownFilterBox.Dispose()
+            SetColDropDownFilterBox(colIndex, Nothing)
         End If
-
-        SetColDropDownFilterBox(colIndex, Nothing)
     End Sub
 
     Private Sub Attach()
@@ -921,6 +920,8 @@ Partial Public Class iGAutoFilterManager
             SetColFilterCriteria(col.Index, New iGFilterCriteria())
         Next
 
+        fProcessedRowCount = 0
+
         For ri As Integer = fGrid.Rows.Count - 1 To 0 Step -1
             If (Not fProcessFrozenRows) AndAlso (ri < fGrid.FrozenArea.RowCount) Then
                 Exit For
@@ -929,6 +930,7 @@ Partial Public Class iGAutoFilterManager
             Dim row As iGRow = fGrid.Rows(ri)
             If row.Type = iGRowType.Normal Then
                 row.Visible = True
+                fProcessedRowCount += 1
             End If
         Next ri
 
@@ -959,8 +961,12 @@ Partial Public Class iGAutoFilterManager
         CheckAFMAttachedToGrid()
         Dim savedFilters As List(Of String) = DirectCast(fSavedFilters(presetName), List(Of String))
 
+        If savedFilters Is Nothing Then
+            Throw New ArgumentException("No filter has been saved under this name.", "presetName")
+        End If
+
         For Each col As iGCol In fGrid.Cols
-            Me.ColFilterAsStringInternal(col.Index) = savedFilters(col.Index)
+            Me.ColFilterAsStringInternal(col.Index) = If(col.Index < savedFilters.Count, savedFilters(col.Index), String.Empty)
         Next col
 
         ReapplyFilter()
@@ -1044,6 +1050,10 @@ Partial Public Class iGAutoFilterManager
             Return
         End If
 
+        If GetColFilterCriteria(e.ColIndex) Is Nothing Then
+            Return
+        End If
+
         e.DoDefault = False
         Dim bounds As Rectangle = e.Bounds
         If bounds.Width <= 0 OrElse bounds.Height <= 0 Then
@@ -1119,9 +1129,12 @@ Partial Public Class iGAutoFilterManager
         End If
 
         ' frame
-        e.Graphics.DrawRectangle(New Pen(foreColorLight), bounds.X, bounds.Y, bounds.Width - 1, bounds.Height - 1)
+        Using framePen As New Pen(foreColorLight)
+            e.Graphics.DrawRectangle(framePen, bounds.X, bounds.Y, bounds.Width - 1, bounds.Height - 1)
+        End Using
         e.Graphics.SmoothingMode = smOld
         e.Graphics.Clip = clipOld
+        clipOld.Dispose()
     End Sub
 
 #End Region
