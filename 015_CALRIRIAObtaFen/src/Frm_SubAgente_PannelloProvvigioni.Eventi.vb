@@ -367,6 +367,7 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
     ''' directly.
     ''' </summary>
     Private Sub IGrid_EDITORI_DoubleClick(sender As Object, e As EventArgs) Handles IGrid_EDITORI.DoubleClick
+        If Me.IGrid_EDITORI.SelectedRows.Count = 0 Then Exit Sub
         Dim indice As Integer = Me.IGrid_EDITORI.SelectedRows(0).Index
         Select Case Me.IGrid_EDITORI.SelectedRows(0).Cells("Azione").Value
 
@@ -393,6 +394,7 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
     ''' directly.
     ''' </summary>
     Private Sub IGrid_ISBN_DoubleClick(sender As Object, e As EventArgs) Handles IGrid_ISBN.DoubleClick
+        If Me.IGrid_ISBN.SelectedRows.Count = 0 Then Exit Sub
         Dim indice As Integer = Me.IGrid_ISBN.SelectedRows(0).Index
         Select Case Me.IGrid_ISBN.SelectedRows(0).Cells("Azione").Value
 
@@ -419,6 +421,7 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
     ''' directly.
     ''' </summary>
     Private Sub IGrid_TIPOsCUOLA_DoubleClick(sender As Object, e As EventArgs) Handles IGrid_TIPOsCUOLA.DoubleClick
+        If Me.IGrid_TIPOsCUOLA.SelectedRows.Count = 0 Then Exit Sub
         Dim indice As Integer = Me.IGrid_TIPOsCUOLA.SelectedRows(0).Index
         Select Case Me.IGrid_TIPOsCUOLA.SelectedRows(0).Cells("Azione").Value
 
@@ -444,6 +447,7 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
     ''' directly.
     ''' </summary>
     Private Sub Igrid_Province_DoubleClick(sender As Object, e As EventArgs) Handles Igrid_Province.DoubleClick
+        If Me.Igrid_Province.SelectedRows.Count = 0 Then Exit Sub
         Dim indice As Integer = Me.Igrid_Province.SelectedRows(0).Index
         Select Case Me.Igrid_Province.SelectedRows(0).Cells("Azione").Value
 
