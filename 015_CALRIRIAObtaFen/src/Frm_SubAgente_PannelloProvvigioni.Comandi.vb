@@ -610,7 +610,7 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
     Private Sub cmdAddDispline_Click(sender As System.Object, e As System.EventArgs) Handles cmdAddDispline.Click
 
         ' Filters can only be added once a sub-agent is selected. Exceptions raised while opening
-        ' the search are ignored.
+        ' the search are shown to the user.
         If txtCodSubAgenzia.Text.Trim.Length = 0 Then
             MessageBox.Show("Selezionare prima il Sub Agente", "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Information)
             TxtSubAgenzia.Focus()
@@ -622,7 +622,7 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
             ApriRicerca(Interfacce.TipoTabelle.Gestione.Discipline)
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -660,7 +660,7 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
             ApriRicerca(Interfacce.TipoTabelle.Gestione.Sec_Sub_Pannello_Province)
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
