@@ -509,9 +509,10 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
 
     Private Sub CmdStampElenco_Click(sender As System.Object, e As System.EventArgs) Handles CmdStampElenco.Click
 
-        ' Saves before printing so the report reads the panel as currently shown. Printing does
-        ' not send anything to the remote server.
+        ' Saves before printing so the report reads the panel as currently shown; a failed save
+        ' prints nothing. Printing does not send anything to the remote server.
         SalvaPannello()
+        If _ErroreSalvataggio Then Exit Sub
 
         Dim nFrm As Frm_Stampe_Provvigioni_SubAgenti = New Frm_Stampe_Provvigioni_SubAgenti(txtCodSubAgenzia.Text, TxtSubAgenzia.Text)
         nFrm.ShowDialog(Me)
