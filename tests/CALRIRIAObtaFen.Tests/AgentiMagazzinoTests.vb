@@ -8,11 +8,11 @@ Imports CALRIRIA.GRIGLIA.uc
 ''' commission panel and the warehouse forms (load, unload, movements), against the SQL Server stand-in.
 ''' </summary>
 Public Class AgentiMagazzinoTests
-    Const Anno As Integer = 2034
-    Const IdAgente As Integer = 1201
+    Friend Const Anno As Integer = 2034
+    Friend Const IdAgente As Integer = 1201
 
     ''' <summary>Province, town, two primary schools (and their seats) with their first classes and a third one, one sub-agent.</summary>
-    Private Shared Sub Archivio(ByVal iDb As String)
+    Friend Shared Sub Archivio(ByVal iDb As String)
         Sessione.Prepara(iDb, Anno, 1201, "RM")
         Esegui(iDb, "INSERT INTO Regioni (IDRegione, Regione) VALUES (12, 'Lazio')")
         Esegui(iDb, "INSERT INTO Province (IDProvincia, IDRegione, Provincia, NomeProvincia) VALUES (58, 12, 'RM', 'Roma')")
@@ -32,7 +32,7 @@ Public Class AgentiMagazzinoTests
     ''' agency's provinces and publishers, the class map, the grid templates and toolbars, the
     ''' adoptions for the statistics; the lists the forms load on first use are not loaded yet.
     ''' </summary>
-    Private Shared Sub DatiDopoAccesso()
+    Friend Shared Sub DatiDopoAccesso()
         SuThreadSTA(Sub()
                         Using s As New CALRIRIA.ObtaFen.Frm_Splash
                             For Each m As String In {"InizializzaAgenzieProvince", "InizializzaTuttaMappaScuola", "CaricaTemplateGriglia", "CaricaToolBar"}
@@ -349,7 +349,7 @@ Public Class AgentiMagazzinoTests
     End Sub
 
     ''' <summary>The sub-agent picked as a user does: his name typed opens the search, the row found is confirmed.</summary>
-    Private Shared Sub ScegliSubAgente(ByVal f As Form, ByVal nome As String)
+    Friend Shared Sub ScegliSubAgente(ByVal f As Form, ByVal nome As String)
         Scegli(f, "TxtSubAgenzia", "URicerche", nome)
     End Sub
 
@@ -449,7 +449,7 @@ Public Class AgentiMagazzinoTests
     End Function
 
     ''' <summary>A click on the grid's row whose column holds the value: the row is selected and focused.</summary>
-    Private Shared Sub Scegli(ByVal griglia As ucGriglia, ByVal colonna As String, ByVal valore As String)
+    Friend Shared Sub Scegli(ByVal griglia As ucGriglia, ByVal colonna As String, ByVal valore As String)
         Dim riga As Integer = Enumerable.Range(0, griglia.GetRowCount).Single(Function(i) griglia.GetCellValue(i, colonna).ToString = valore)
         griglia.CurrentGridView.FocusedRowHandle = DevExpress.XtraGrid.GridControl.InvalidRowHandle
         griglia.CurrentGridView.SelectRow(riga)
