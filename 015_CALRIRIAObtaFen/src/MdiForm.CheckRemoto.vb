@@ -220,7 +220,7 @@ Partial Public Class MdiForm
                 If GestoreForm.Forms.Finestra.VerificaFormAperto("Frm_ArchiviBase_SediScolastiche", False, True) Then
                     'chiedo all'utente se posso chiudere la maschera
                     MBX = New FrmMessageBox("Attenzione", "E' necessario aggiornare le sedi scolastiche, per poterlo fare è necessario chiudere la Maschera <br/>Si intende Chiudere La maschera ?", "QUESTION_BOX_YESNO")
-                    If MBX.ShowDialog(Frm_ArchiviBase_SediScolastiche) = System.Windows.Forms.DialogResult.No Then
+                    If CType(Me.Invoke(New Func(Of System.Windows.Forms.DialogResult)(Function() MBX.ShowDialog(Me))), System.Windows.Forms.DialogResult) = System.Windows.Forms.DialogResult.No Then
                         TimercontrolliRemoti.Interval = 999000
                         Exit Sub
                     Else
@@ -279,7 +279,7 @@ Partial Public Class MdiForm
                 If GestoreForm.Forms.Finestra.VerificaFormAperto("Frm_ArchiviBase_SediScolastiche", False, True) Then
                     'chiedo all'utente se posso chiudere la maschera
                     MBX = New FrmMessageBox("Attenzione", "E' necessario aggiornari i Docenti, per poterlo fare è necessario chiudere la Maschera <br/>Si intende Chiudere La maschera ?", "QUESTION_BOX_YESNO")
-                    If MBX.ShowDialog(Frm_ArchiviBase_SediScolastiche) = System.Windows.Forms.DialogResult.No Then
+                    If CType(Me.Invoke(New Func(Of System.Windows.Forms.DialogResult)(Function() MBX.ShowDialog(Me))), System.Windows.Forms.DialogResult) = System.Windows.Forms.DialogResult.No Then
                         TimercontrolliRemoti.Interval = 999000
                         Exit Sub
                     Else
@@ -291,7 +291,7 @@ Partial Public Class MdiForm
 
                 If GestoreForm.Forms.Finestra.VerificaFormAperto("Frm_Anagrafica_Docenti", False, True) Then
                     'chiedo all'utente se posso chiudere la maschera
-                    If CalririaMessageBox.ShowDomanda("Attenzione", "E' necessario aggiornari i Docenti, per poterlo fare è necessario chiudere la Maschera <br/>Si intende Chiudere La maschera ?") = DialogResult.No Then
+                    If CType(Me.Invoke(New Func(Of DialogResult)(Function() CalririaMessageBox.ShowDomanda("Attenzione", "E' necessario aggiornari i Docenti, per poterlo fare è necessario chiudere la Maschera <br/>Si intende Chiudere La maschera ?"))), DialogResult) = DialogResult.No Then
                         TimercontrolliRemoti.Interval = 999000
                         Exit Sub
                     Else
