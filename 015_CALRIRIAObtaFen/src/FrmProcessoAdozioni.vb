@@ -838,6 +838,7 @@ Public Class FrmProcessoAdozioni
 
                     ' These worker flags are cleared only on the success path. The early exits
                     ' leave them as they were.
+                    Worker.Adozioni.AggiornaProvince = False
                     Worker.Adozioni.AggiornaComuni = False
                     Worker.Adozioni.AggiornaTipoSprSpe = False
                     Worker.Adozioni.AggiornaSediScolastiche = False
