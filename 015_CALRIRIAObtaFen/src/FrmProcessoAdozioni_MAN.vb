@@ -371,6 +371,7 @@ Public Class FrmProcessoAdozioni_MAN
 
         ' The pending-update flags are cleared only after a run that gets this far. An exception
         ' earlier leaves them set.
+        CALRIRIA.STRUTTURE.Worker.Adozioni.AggiornaProvince = False
         CALRIRIA.STRUTTURE.Worker.Adozioni.AggiornaComuni = False
         CALRIRIA.STRUTTURE.Worker.Adozioni.AggiornaTipoSprSpe = False
         CALRIRIA.STRUTTURE.Worker.Adozioni.AggiornaSediScolastiche = False
