@@ -36,7 +36,12 @@ Public Class Frm_Add_ProvinceMandato
             WaitManager.ShowWaitForm()
         End If
 
-        If My.Computer.Network.Ping(OVHServer.IndirizzoPing) Then
+        Dim pingRiuscito As Boolean = False
+        Try
+            pingRiuscito = My.Computer.Network.Ping(OVHServer.IndirizzoPing)
+        Catch ex As Exception
+        End Try
+        If pingRiuscito Then
             PopolaEditoriRemote()
         Else
             If WaitManager.IsSplashFormVisible Then
