@@ -1040,7 +1040,7 @@ Partial Public Class iGAutoFilterManager
     End Sub
 
     Private Sub Grid_RequestColHdrElemControlToolTipText(ByVal sender As Object, ByVal e As iGRequestElemControlToolTipTextEventArgs)
-        If e.RowIndex = 0 Then
+        If e.RowIndex = 0 AndAlso Me.GetColFilterCriteria(e.ColIndex) IsNot Nothing Then
             e.Text = Me.GetColFilterCriteria(e.ColIndex).GetToolTipText(Me)
         End If
     End Sub
