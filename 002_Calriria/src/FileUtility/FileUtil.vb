@@ -55,9 +55,10 @@ Namespace FileUtility
                 End If
                 ' Append False also truncates an existing file, and the text is written as UTF-8
                 ' without a byte order mark.
-                Dim objWriter As New System.IO.StreamWriter(iFile, False)
-                objWriter.Write(iTesto)
-                objWriter.Close()
+                Using objWriter As New System.IO.StreamWriter(iFile, False)
+                    objWriter.Write(iTesto)
+                    objWriter.Close()
+                End Using
                 Return True
             Catch ex As Exception
                 ' Any failure, including a bad path or a locked file, returns False.
