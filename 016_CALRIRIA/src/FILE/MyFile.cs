@@ -91,11 +91,12 @@ namespace FILE
                     DeleteFile(_file);
                 }
 
-                // Written with the default UTF-8 encoding; the writer is not in a using block, so
-                // an exception in Write leaves the file handle open until collection.
-                StreamWriter outStream = new StreamWriter(_file, false);
-                outStream.Write(iTesto);
-                outStream.Close();
+                // Written with the default UTF-8 encoding.
+                using (StreamWriter outStream = new StreamWriter(_file, false))
+                {
+                    outStream.Write(iTesto);
+                    outStream.Close();
+                }
 
 
                 return true;
