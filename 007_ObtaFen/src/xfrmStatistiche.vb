@@ -1149,6 +1149,8 @@ Public Class XfrmStatistiche
             ' Rethrows with the original message, so the caller receives the error instead of a
             ' message box here.
             Throw New Exception("Errore durante la generazione del documento CSV. Messaggio dell'eccezione: " & ex.Message)
+        Finally
+            If objWriter IsNot Nothing Then objWriter.Close()
         End Try
     End Sub
 
