@@ -184,6 +184,7 @@ Public Class iGRowDragNDropManager
                 e.Graphics.FillRectangle(Brushes.SandyBrown, New Rectangle(0, y, CType(fDstGrid, Control).Width, 3))
             Finally
                 e.Graphics.Clip = c
+                c.Dispose()
             End Try
         End If
     End Sub
