@@ -289,6 +289,9 @@ Partial Public Class iGAutoFilterManager
                     Me.fContextMenuStripCustomFilterOperators.Visible = False
                     Me.fToolStripDropDownCustomFilterDatePicker.Visible = False
                     Me.fToolStripControlHostCustomFilterDatePicker.Visible = False
+                    For Each item As ToolStripItem In New ToolStripItem() {fToolStripButtonOK, fToolStripButtonCancel, fToolStripButtonApply, fToolStripMenuItemClearColumnFilter, fToolStripMenuItemClearGridFilter, fToolStripDropDownButtonClear, fToolStripMenuItemSaveGridFilter, fToolStripMenuItemRestoreGridFilter, fToolStripDropDownButtonTools}
+                        If item.Image IsNot Nothing Then item.Image.Dispose()
+                    Next
                     Me.fToolStripMain.Dispose()
                     Me.fToolStripOKCancel.Dispose()
                     Me.fContextMenuStripCustomFilterOperators.Dispose()
