@@ -412,9 +412,9 @@ Public Class UcGriglia
     End Sub
     ''' <summary>
     ''' Rebuilds the DataView RowFilter from the search values, joining the clauses with AND. Text
-    ''' uses LIKE '%v%' with quotes doubled. Int16, Int32 and Double use &gt;= as a lower bound and
-    ''' insert the value as typed, so it must be numeric text for RowFilter to parse. Boolean
-    ''' compares with 1 or 0. Hashtable order is not fixed, so the clause order can vary.
+    ''' uses LIKE '%v%' with quotes doubled and *, %, [ and ] bracketed. Int16, Int32 and Double use
+    ''' &gt;= as a lower bound and insert the value as typed, so it must be numeric text for RowFilter to
+    ''' parse. Boolean compares with 1 or 0. Hashtable order is not fixed, so the clause order can vary.
     ''' </summary>
     Public Sub ApplicaFiltra(ByVal iFlagCaricaGriglia As Boolean)
 
@@ -432,7 +432,7 @@ Public Class UcGriglia
                 Select Case Tipo.ToUpper.Trim
                     Case Is = "System.String".ToUpper.Trim
 
-                        rowfilter &= " " & Colonna & " like '%" & Valore.Replace("'", "''") & "%' AND"
+                        rowfilter &= " " & Colonna & " like '%" & System.Text.RegularExpressions.Regex.Replace(Valore, "[\[\]*%]", "[$0]").Replace("'", "''") & "%' AND"
                     Case Is = "System.Int16".ToUpper.Trim
                         rowfilter &= " " & Colonna & " >= " & Valore & " AND"
 
@@ -445,7 +445,7 @@ Public Class UcGriglia
                     Case Is = "System.DateTime".ToUpper.Trim
                         rowfilter &= " " & Colonna & " >= '" & CType(Valore, Date).ToString("dd/MM/yyyy") & "' AND"
                     Case Else
-                        rowfilter &= " CONVERT(" & Colonna & ", 'System.String') like '%" & Valore.Replace("'", "''") & "%' AND"
+                        rowfilter &= " CONVERT(" & Colonna & ", 'System.String') like '%" & System.Text.RegularExpressions.Regex.Replace(Valore, "[\[\]*%]", "[$0]").Replace("'", "''") & "%' AND"
 
 
                 End Select
