@@ -664,7 +664,7 @@ Partial Public Class ucRicerche
                     Try
                         RaiseEvent RequestCommand(Me, Interfacce.GrigliaTemplate.Eventi.Salva, New EventArgs)
                     Catch ex As Exception
-
+                        CalririaMessageBox.ShowInformazione("Attenzione", ex.Message)
                     End Try
                 End If
             ' These keys are listed only to leave them without action.
@@ -690,6 +690,7 @@ Partial Public Class ucRicerche
                 RaiseEvent RequestCommand(Me, Interfacce.GrigliaTemplate.Eventi.Salva, New EventArgs)
             Catch ex As Exception
                 Dim MyEx As String = ex.ToString
+                CalririaMessageBox.ShowInformazione("Attenzione", ex.Message)
             End Try
 
         End If
