@@ -140,13 +140,13 @@ Public Class Frm_Add_ClassiDocente
         If Me.txtCombinazione.Text.Trim.Length > 0 Then
             ' Values are upper-cased and single quotes are doubled so the text stays a valid
             ' DataView LIKE literal.
-            iStrFiltro = iStrFiltro & " Trim(Combinazione) Like '%" & Me.txtCombinazione.Text.Trim.ToUpper.Replace("'", "''") & "%' AND"
+            iStrFiltro = iStrFiltro & " Trim(Combinazione) Like '%" & System.Text.RegularExpressions.Regex.Replace(Me.txtCombinazione.Text.Trim.ToUpper, "[\[\]*%]", "[$0]").Replace("'", "''") & "%' AND"
         End If
         If Me.TxtClasse.Text.Trim.Length > 0 Then
-            iStrFiltro = iStrFiltro & " Trim(Classe) Like'%" & Me.TxtClasse.Text.Trim.ToUpper.Replace("'", "''") & "%' AND"
+            iStrFiltro = iStrFiltro & " Trim(Classe) Like'%" & System.Text.RegularExpressions.Regex.Replace(Me.TxtClasse.Text.Trim.ToUpper, "[\[\]*%]", "[$0]").Replace("'", "''") & "%' AND"
         End If
         If Me.txtSezione.Text.Trim.Length > 0 Then
-            iStrFiltro = iStrFiltro & " Trim(Sezione) Like'%" & Me.txtSezione.Text.Trim.ToUpper.Replace("'", "''") & "%' AND"
+            iStrFiltro = iStrFiltro & " Trim(Sezione) Like'%" & System.Text.RegularExpressions.Regex.Replace(Me.txtSezione.Text.Trim.ToUpper, "[\[\]*%]", "[$0]").Replace("'", "''") & "%' AND"
         End If
 
         If iStrFiltro.Contains("AND") Then
