@@ -184,26 +184,26 @@ Partial Public Class Frm_Adozioni_Visualizza
         If Me.txtCodScuola.Text.Trim.Length > 0 Then
             ' Single quotes are doubled for the DataView expression, so D'Ascoli becomes
             ' 'D''Ascoli'.
-            rowfilter = rowfilter & "CODSCUOLA" & " LIKE '%" & Me.txtCodScuola.Text.Replace("'", "''") & "%' AND "
+            rowfilter = rowfilter & "CODSCUOLA" & " LIKE '%" & System.Text.RegularExpressions.Regex.Replace(Me.txtCodScuola.Text, "[\[\]*%]", "[$0]").Replace("'", "''") & "%' AND "
         End If
 
         If Me.txtCodSede.Text.Trim.Length > 0 Then
-            rowfilter = rowfilter & "CODSEDE" & " LIKE '%" & Me.txtCodSede.Text.Replace("'", "''") & "%' AND "
+            rowfilter = rowfilter & "CODSEDE" & " LIKE '%" & System.Text.RegularExpressions.Regex.Replace(Me.txtCodSede.Text, "[\[\]*%]", "[$0]").Replace("'", "''") & "%' AND "
         End If
 
 
         ' The town filter applies only once the trimmed text has 3 or more characters. Shorter
         ' text is ignored.
         If Me.Text_Ricerca_Comuni.Text.Trim.Length >= 3 Then
-            rowfilter = rowfilter & "COMUNESCUOLA" & " LIKE '%" & Me.Text_Ricerca_Comuni.Text.Replace("'", "''") & "%' AND "
+            rowfilter = rowfilter & "COMUNESCUOLA" & " LIKE '%" & System.Text.RegularExpressions.Regex.Replace(Me.Text_Ricerca_Comuni.Text, "[\[\]*%]", "[$0]").Replace("'", "''") & "%' AND "
         End If
 
         If Me.Text_Ricerca_Province.Text.Trim.Length > 0 Then
-            rowfilter = rowfilter & "ProvinciaScuola like '%" & Me.Text_Ricerca_Province.Text.Replace("'", "''") & "%' AND "
+            rowfilter = rowfilter & "ProvinciaScuola like '%" & System.Text.RegularExpressions.Regex.Replace(Me.Text_Ricerca_Province.Text, "[\[\]*%]", "[$0]").Replace("'", "''") & "%' AND "
         End If
 
         If Me.TxtIstituto.Text.Trim.Length > 0 Then
-            rowfilter = rowfilter & " (" & "NOMESCUOLA" & " LIKE '%" & Me.TxtIstituto.Text.Replace("'", "''") & "%' OR " & "SEDE" & "" & " LIKE'%" & Me.TxtIstituto.Text.Replace("'", "''") & "%') AND "
+            rowfilter = rowfilter & " (" & "NOMESCUOLA" & " LIKE '%" & System.Text.RegularExpressions.Regex.Replace(Me.TxtIstituto.Text, "[\[\]*%]", "[$0]").Replace("'", "''") & "%' OR " & "SEDE" & "" & " LIKE'%" & System.Text.RegularExpressions.Regex.Replace(Me.TxtIstituto.Text, "[\[\]*%]", "[$0]").Replace("'", "''") & "%') AND "
         End If
 
         ' The school type needs more than 3 trimmed characters. "SUPERIORI TUTTE" is a fixed value
@@ -214,7 +214,7 @@ Partial Public Class Frm_Adozioni_Visualizza
                 ' 4 of the school code. For "XX1E0001" it takes "1E", and that row is excluded.
                 rowfilter = rowfilter & " SUBSTRING(codscuola,3,2) NOT  in ('1E','EE','1M','MM') AND"
             Else
-                rowfilter = rowfilter & " DEscTIPOscuola" & " LIKE '%" & Me.Text_Ricerca_TipoScuola.Text.Trim.Replace("'", "''") & "%' AND "
+                rowfilter = rowfilter & " DEscTIPOscuola" & " LIKE '%" & System.Text.RegularExpressions.Regex.Replace(Me.Text_Ricerca_TipoScuola.Text.Trim, "[\[\]*%]", "[$0]").Replace("'", "''") & "%' AND "
             End If
 
 
