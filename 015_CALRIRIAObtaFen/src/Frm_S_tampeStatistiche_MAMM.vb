@@ -327,7 +327,7 @@ Public Class Frm_S_tampeStatistiche_MAMM
         filtroIdProvincia = " IdProvincia in (" & WhereIdProvinceSelezionate & ")"
 
         If TxtRicercaPerComune.Text.Trim.Length > 0 Then
-            filtroIdProvincia += " and comune like '%" & TxtRicercaPerComune.Text.Trim.Replace("'", "''") & "%'"
+            filtroIdProvincia += " and comune like '%" & System.Text.RegularExpressions.Regex.Replace(TxtRicercaPerComune.Text.Trim, "[\[\]*%]", "[$0]").Replace("'", "''") & "%'"
         End If
         _dwComuniSwap.RowFilter = filtroIdProvincia
         ' APPLICA FILTRI....
