@@ -21,7 +21,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
         If TxtRicercaPerEditore.Text.Trim.Length > 0 Then
             ' Doubling apostrophes keeps the typed text inside the quoted RowFilter literal. For
             ' example, O'X becomes 'O''X'.
-            StringaFiltroEditore += IIf(_FiltriEditoriAdozionali.Trim.Length > 0, " AND ", "") & " EDITORE LIKE '%" & TxtRicercaPerEditore.Text.Replace("'", "''") & "%' AND "
+            StringaFiltroEditore += IIf(_FiltriEditoriAdozionali.Trim.Length > 0, " AND ", "") & " EDITORE LIKE '%" & System.Text.RegularExpressions.Regex.Replace(TxtRicercaPerEditore.Text, "[\[\]*%]", "[$0]").Replace("'", "''") & "%' AND "
         End If
         '6872
         If StringaFiltroEditore.Contains("AND") Then
@@ -169,7 +169,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
         If TxtRicercaPerEditore.Text.Trim.Length > 0 Then
             If StringaFiltroDiscipline.Trim.Length > 0 Then StringaFiltroDiscipline &= " AND "
 
-            StringaFiltroDiscipline &= " DISCIPLINA LIKE '%" & TxtRicercaPerEditore.Text.Replace("'", "''") & "%' AND "
+            StringaFiltroDiscipline &= " DISCIPLINA LIKE '%" & System.Text.RegularExpressions.Regex.Replace(TxtRicercaPerEditore.Text, "[\[\]*%]", "[$0]").Replace("'", "''") & "%' AND "
         End If
 
         '6872
