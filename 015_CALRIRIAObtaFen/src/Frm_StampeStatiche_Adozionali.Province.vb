@@ -188,7 +188,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
         If TextRicercaProvince.Text.Trim.Length > 0 Then
             ' Single quotes are doubled because the text goes inside a quoted RowFilter literal.
-            filtro += "NomeProvincia LIKE '%" & TextRicercaProvince.Text.Replace("'", "''") & "%' AND "
+            filtro += "NomeProvincia LIKE '%" & System.Text.RegularExpressions.Regex.Replace(TextRicercaProvince.Text, "[\[\]*%]", "[$0]").Replace("'", "''") & "%' AND "
         End If
 
         ' Removes the trailing "AND", leaving room to add more clauses of the same form.
