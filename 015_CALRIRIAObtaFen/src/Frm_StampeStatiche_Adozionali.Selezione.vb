@@ -309,7 +309,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 		_DwEditoriAdozionali.RowFilter = ""
 		Dim filtro As String = _FiltriEditoriAdozionali
 		' Apostrophes are doubled so that the typed text stays inside the quoted LIKE literal.
-		If TxtRicercaPerEditore.Text.Trim.Length > 0 Then filtro += IIf(_FiltriEditoriAdozionali.Trim.Length > 0, " AND ", "") & " EDITORE LIKE '%" & TxtRicercaPerEditore.Text.Replace("'", "''") & "%' AND "
+		If TxtRicercaPerEditore.Text.Trim.Length > 0 Then filtro += IIf(_FiltriEditoriAdozionali.Trim.Length > 0, " AND ", "") & " EDITORE LIKE '%" & System.Text.RegularExpressions.Regex.Replace(TxtRicercaPerEditore.Text, "[\[\]*%]", "[$0]").Replace("'", "''") & "%' AND "
 		' The leading space before EDITORE offsets Trim. Example: with no base filter and "Zan"
 		' typed, filtro is " EDITORE LIKE '%Zan%' AND ", and Trim.Length - 3 keeps exactly "
 		' EDITORE LIKE '%Zan%'".
