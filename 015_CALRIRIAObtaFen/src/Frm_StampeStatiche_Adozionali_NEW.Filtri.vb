@@ -197,7 +197,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         If TxtRicercaPerEditore.Text.Trim.Length > 0 Then
             ' Single quotes in the search text are doubled so the text stays inside the LIKE
             ' literal.
-            StringaFiltroRiga += IIf(Me._FiltriEditoriAdozionali.Trim.Length > 0, " AND ", "") & " EDITORE LIKE '%" & Me.TxtRicercaPerEditore.Text.Replace("'", "''") & "%' AND "
+            StringaFiltroRiga += IIf(Me._FiltriEditoriAdozionali.Trim.Length > 0, " AND ", "") & " EDITORE LIKE '%" & System.Text.RegularExpressions.Regex.Replace(Me.TxtRicercaPerEditore.Text, "[\[\]*%]", "[$0]").Replace("'", "''") & "%' AND "
         End If
         ' Cuts the trailing AND appended above, measured on the trimmed text. Example: base "A=1"
         ' and search "x" give "A=1 AND  EDITORE LIKE '%x%' AND ", which becomes "A=1 AND  EDITORE
@@ -335,7 +335,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
             If StringaFiltroRiga.Trim.Length > 0 Then
                 StringaFiltroRiga &= " AND "
             End If
-            StringaFiltroRiga = StringaFiltroRiga & " DISCIPLINA LIKE '%" & Me.TxtRicercaPerEditore.Text.Replace("'", "''") & "%' AND "
+            StringaFiltroRiga = StringaFiltroRiga & " DISCIPLINA LIKE '%" & System.Text.RegularExpressions.Regex.Replace(Me.TxtRicercaPerEditore.Text, "[\[\]*%]", "[$0]").Replace("'", "''") & "%' AND "
         End If
         If StringaFiltroRiga.Contains("AND") Then StringaFiltroRiga = StringaFiltroRiga.Substring(0, StringaFiltroRiga.Trim.Length - 3)
         If StringaFiltroRiga.Trim.Length > 0 Then
