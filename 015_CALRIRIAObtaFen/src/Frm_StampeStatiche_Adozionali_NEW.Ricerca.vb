@@ -219,7 +219,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         If TextRicercaProvince.Text.Trim.Length > 0 Then
             ' Single quotes are doubled so a name such as L'Aquila stays a valid string literal in
             ' the filter. The % on both sides matches the text anywhere in the name.
-            filtro &= "NomeProvincia LIKE '%" & TextRicercaProvince.Text.Replace("'", "''") & "%' AND "
+            filtro &= "NomeProvincia LIKE '%" & System.Text.RegularExpressions.Regex.Replace(TextRicercaProvince.Text, "[\[\]*%]", "[$0]").Replace("'", "''") & "%' AND "
         End If
         If filtro.Contains("AND") = True Then
             ' When filled, the filter always ends in " AND ", so trimming and cutting three
