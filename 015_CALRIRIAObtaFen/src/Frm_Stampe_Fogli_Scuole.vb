@@ -69,7 +69,7 @@ Public Class Frm_Stampe_Fogli_Scuole
         _DwMateriaMinisteriali = _DtMaterieMinisteriali.AsDataView
         _DwMateriaMinisteriali.RowFilter = ""
         Dim iFiltro As String = ""
-        If txtRicercaCattedra.Text.Trim.Length > 0 Then iFiltro = " DESCRI LIKE '%" & txtRicercaCattedra.Text.Replace("'", "''") & "%'"
+        If txtRicercaCattedra.Text.Trim.Length > 0 Then iFiltro = " DESCRI LIKE '%" & System.Text.RegularExpressions.Regex.Replace(txtRicercaCattedra.Text, "[\[\]*%]", "[$0]").Replace("'", "''") & "%'"
         _DwMateriaMinisteriali.RowFilter = iFiltro
         Dim iChiave As Object
         For s = 0 To _DwMateriaMinisteriali.Count - 1
