@@ -33,7 +33,12 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
 
         ' The server is checked before any remote query. On failure, the table stays cleared and
         ' the grid and charts are left untouched.
-        If My.Computer.Network.Ping(OVHServer.IndirizzoPing) = False Then
+        Dim pingRiuscito As Boolean = False
+        Try
+            pingRiuscito = My.Computer.Network.Ping(OVHServer.IndirizzoPing)
+        Catch ex As Exception
+        End Try
+        If pingRiuscito = False Then
             CalririaMessageBox.ShowAllarme("ATTENZIONE", " INTERNET ASSENTE O SERVER REMOTO NON RAGGIUNGIBILE")
             Return
         End If
