@@ -241,6 +241,13 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
 
                         Errori._GenericError = ""
                         Dim dtCodMeccanografico = objZonarioAgente._GetCodiciMeccanograficiCOncatCodEd(_IdSubAgenteSelezionato, Errori._GenericError)
+                        If Errori._GenericError.Trim.Length > 0 OrElse dtCodMeccanografico Is Nothing Then
+                            If (WaitManager.IsSplashFormVisible) Then
+                                WaitManager.CloseWaitForm()
+                            End If
+                            MessageBox.Show(Errori._GenericError, "attenzione", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                            Exit Sub
+                        End If
                         Dim strCodiciMecc As String = ""
 
                         For n = 0 To dtCodMeccanografico.Rows.Count - 1
@@ -343,7 +350,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                 ' appears in _DwProvinceCompletoSwap. This reduced list goes to the own-adoption
                 ' query in the non-competition branch. The competition branch and the market query
                 ' use every selected province.
-                For k = 0 To _IdProvinceSelezionate.Count - 1
+                For k = 0 To If(_IdProvinceSelezionate Is Nothing, 0, _IdProvinceSelezionate.Count) - 1
 
                     _DwProvinceCompletoSwap.RowFilter = ""
                     _DwProvinceCompletoSwap.RowFilter = "idProvincia=" & _IdProvinceSelezionate(k) & " and CodEd in (" & _CodiciEditoriSelezionati & ")"
@@ -475,7 +482,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                 ' The grouped view aggregates by RAGGEDI and every other view by CodEd. The same
                 ' choice is repeated when reading rows and when matching dgvEditori.
                 If _GruppoCaricamentoGriglia = "CARICAMENTOGRIGLIA_CONCORRENZA_VIEWEDITORE_X_GRUPPO_NEW" Then
-                    dvMiaAdozione.Sort = "RAGGEDI"
+                    dvMiaAdozione.Sort = "RAGGEDI, CodEd"
                 Else
                     dvMiaAdozione.Sort = "CodEd"
                 End If
