@@ -24,9 +24,9 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         If iFlagCompatta Then
             Msg &= " (Compatte) In Corso"
             If ckAbilitaSaltoPagina_Compatte.Checked Then Msg &= " con salto pagina"
-            If ckAbilitaSaltoPagina_Valorizzate.Checked Then Msg &= " con salto pagina"
         Else
             Msg &= " In Corso"
+            If ckAbilitaSaltoPagina_Valorizzate.Checked Then Msg &= " con salto pagina"
         End If
         If Not WaitManager.IsSplashFormVisible Then
             WaitManager.ShowWaitForm()
@@ -155,8 +155,14 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         Dim WhereProt = ""
         Dim ListaProt() As String = Nothing
         If txtDataProt.Text.Trim.Length > 0 Then
-            ' The text is expected as dd/mm/yyyy. Fewer than three parts throws here.
+            ' The text is expected as dd/mm/yyyy. Fewer than three parts stops the print here.
             ListaProt = txtDataProt.Text.Split("/"c)
+            If ListaProt.Length < 3 Then
+                If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
+                CalririaMessageBox.ShowInformazione("Attenzione", "Data Protocollo non valida (gg/mm/aaaa)")
+                _inLoading = False
+                Exit Sub
+            End If
             ' Only months 05 to 12 get a month name. Any other month leaves no month prefix.
             Select Case ListaProt(1)
                 Case "05"
@@ -239,7 +245,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
 
         Msg &= "."
         WaitManager.SetWaitFormDescription(Msg)
-        _DwAdozioniLibriSwap = New DataView(InfoDataTable.DATI.Adozioni._DtAdozioniLibriStampe, WhereAdozioni_Doc, "CodScuola,Classe,Sezione", DataViewRowState.CurrentRows)
 
         If _DwAdozioniLibriSwap Is Nothing OrElse _DwAdozioniLibriSwap.Count = 0 Then
             If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
