@@ -301,6 +301,13 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                 ' name; any other month leaves that part empty.
                 If txtDataProt.Text.Trim.Length > 0 Then
                     arDataProt = txtDataProt.Text.Split("/")
+                    If arDataProt.Length < 3 Then
+                        If (WaitManager.IsSplashFormVisible) Then
+                            WaitManager.CloseWaitForm()
+                        End If
+                        MessageBox.Show("Data Protocollo non valida (gg/mm/aaaa)", "attenzione", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                        Exit Sub
+                    End If
                     '  I mesi vanno sostituiti 05=may   06=jun    07=jul    08=aug   09=sep   10=oct   11=nov    12=dec
                     Select Case arDataProt(1)
                         Case "05"
