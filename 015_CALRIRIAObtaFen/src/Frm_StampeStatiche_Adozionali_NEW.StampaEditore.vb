@@ -248,6 +248,14 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         ' 05 to 12 produce a month name.
         If txtDataProt.Text.Trim.Length > 0 Then
             Dataprot = txtDataProt.Text.Split("/"c)
+            If Dataprot.Length < 3 Then
+                If WaitManager.IsSplashFormVisible = True Then
+                    WaitManager.CloseWaitForm()
+                End If
+                CalririaMessageBox.ShowInformazione("Attenzione", "Data Protocollo non valida (gg/mm/aaaa)")
+                Me._inLoading = False
+                Return Nothing
+            End If
 
             Select Case Dataprot(1)
                 Case Is = "05"
