@@ -70,6 +70,12 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                 Errori._GenericError = ""
 
                 Dim DTCodmecc = TblZon._GetCodiciMeccanograficiCOncatCodEd(_IdSubAgenteSelezionato, Errori._GenericError)
+                If Not String.IsNullOrEmpty(Errori._GenericError) OrElse DTCodmecc Is Nothing Then
+                    If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
+                    MessageBox.Show(Errori._GenericError)
+                    _inLoading = False
+                    Exit Sub
+                End If
                 Dim ListACodMec As String = ""
 
                 For i = 0 To DTCodmecc.Rows.Count - 1
