@@ -157,6 +157,13 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
 
                 ERRORI._GenericError = ""
                 Dim dt As DataTable = obj._GetCodiciMeccanograficiCOncatCodEd(Me._IdSubAgenteSelezionato, Errori._GenericError)
+                If String.IsNullOrEmpty(Errori._GenericError) = False OrElse dt Is Nothing Then
+                    If WaitManager.IsSplashFormVisible = True Then
+                        WaitManager.CloseWaitForm()
+                    End If
+                    System.Windows.Forms.MessageBox.Show(Errori._GenericError)
+                    Return Nothing
+                End If
                 Dim whereAgenti As String = ""
                 For i As Integer = 0 To dt.Rows.Count - 1
                     whereAgenti &= "'" & dt.Rows(i).Item("codiceZonario") & "',"
