@@ -216,6 +216,12 @@ Public Class Frm_Stampe_Provvigioni_SubAgenti
       End If
       Errori._GenericError = ""
       Dim iDTCodici As DataTable = iZonario._GetCodiciMeccanograficiCOncatCodEd(Me.txtCodSubAgenzia.Text, Errori._GenericError)
+      If Errori._GenericError.Trim.Length > 0 OrElse iDTCodici Is Nothing Then
+        Me.ProgressBar_Caricamento.Visible = False
+        Me.LabelXWait.Visible = False
+        MessageBox.Show(Errori._GenericError, "Attenzione", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Exit Sub
+      End If
       Dim CodiciZonari As String = ""
       For I As Integer = 0 To iDTCodici.Rows.Count - 1
         CodiciZonari &= "'" & iDTCodici.Rows(I)("codiceZonario") & "',"
