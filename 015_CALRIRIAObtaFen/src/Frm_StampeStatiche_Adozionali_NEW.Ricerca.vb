@@ -314,6 +314,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
             Exit Sub
         End If
         Dim FiltroAggiuntivo As String = GetFiltroAggiuntivo()
+        If FiltroAggiuntivo Is Nothing Then Exit Sub
         Dim SqlTemplibri As String = cLibriOVH.GetLibriAgenziaProvinciaConAdozioniSubQuery(WhereIdProvinceSelezionate, _CodiciEditoriSelezionati, "", XmlConfig.ConnectionString.AnnoSocialeGlobale, _GenericError)
         ' This call passes no provinces, no publisher codes and no protocol date, unlike the next
         ' one, which passes the selected provinces, the publishers and _instrDataProt.
@@ -473,6 +474,11 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                 If _IdSubAgenteSelezionato > 0 Then IdSubAgenteSel = _IdSubAgenteSelezionato
                 _GenericError = ""
                 Dim DtQry As DataTable = ZonaAgent._GetCodiciMeccanograficiCOncatCodEd(_IdSubAgenteSelezionato, _GenericError)
+                If _GenericError.Trim.Length > 0 OrElse DtQry Is Nothing Then
+                    If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
+                    MessageBox.Show(_GenericError, "attenzione", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    Return Nothing
+                End If
                 Dim elencoZonaAgenti2 As String = ""
                 For J As Integer = 0 To DtQry.Rows.Count - 1
                     FiltrosediscolasticheAgenteCodeEd &= "'" & DtQry.Rows(J)("codiceZonario") & "',"
