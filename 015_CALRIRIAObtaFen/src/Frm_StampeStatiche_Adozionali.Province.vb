@@ -291,6 +291,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
         SLE_iSBN.Properties.PopupFormSize = New Drawing.Size(250, 250)
         ' Depends on the province ids, publisher codes and protocol date filter already being set.
         Dim FiltroStat As String = GetFiltroAggiuntivo()
+        If FiltroStat Is Nothing Then Exit Sub
         Dim TrendLibroAdZionale As String = cLibriOVH.GetLibriAgenziaProvinciaConAdozioniSubQuery(WhereIdProvinceSelezionate, _CodiciEditoriSelezionati, "", XmlConfig.ConnectionString.AnnoSocialeGlobale, _GenericError)
         ' StatMandati gets no province or publisher filter, while StatJoinDate gets provinces,
         ' publishers and the protocol date; both are SQL text combined by the call below.
