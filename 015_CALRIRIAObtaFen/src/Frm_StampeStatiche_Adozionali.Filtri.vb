@@ -385,6 +385,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
     ''' <summary>
     ''' Returns the clause text without WHERE. An empty or blank result means no extra condition.
+    ''' Nothing means the zone code lookup failed.
     ''' </summary>
     Private Function GetFiltroAggiuntivo() As String
         Dim StringaFiltro = ""
@@ -508,6 +509,11 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                     'Modificata il 22/11/2019 passo sempre il ID del No editore, 
                     'la funzion si fa carico di recuperare il corrispondente id tenendo conto del codice agente che ho selezionato sopra
                     Dim DT As DataTable = ObklAgenti._GetCodiciMeccanograficiCOncatCodEd(_IdSubAgenteSelezionato, Errori._GenericError)
+                    If Errori._GenericError.Trim.Length > 0 OrElse DT Is Nothing Then
+                        If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
+                        MessageBox.Show(Errori._GenericError, "attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Return Nothing
+                    End If
 
                     Dim COdC As String = ""
                     For C As Integer = 0 To DT.Rows.Count - 1
