@@ -391,6 +391,14 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                 If txtDataProt.Text.Trim.Length > 0 Then
 
                     vSliptData = txtDataProt.Text.Split(CChar("/"))
+                    If vSliptData.Length < 3 Then
+                        If WaitManager.IsSplashFormVisible Then
+                            WaitManager.CloseWaitForm()
+                        End If
+                        MessageBox.Show("Data Protocollo non valida (gg/mm/aaaa)", "attenzione", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        _inLoading = False
+                        Exit Sub
+                    End If
 
                     Select Case CStr(vSliptData(1))
 
