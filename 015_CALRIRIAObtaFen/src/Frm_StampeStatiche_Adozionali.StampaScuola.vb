@@ -66,6 +66,14 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                 End If
                 Errori._GenericError = ""
                 Dim _DtCodiciZonario As DataTable = _DbZonaAgenti._GetCodiciMeccanograficiCOncatCodEd(_IdSubAgenteSelezionato, Errori._GenericError)
+                If Not String.IsNullOrEmpty(Errori._GenericError) OrElse _DtCodiciZonario Is Nothing Then
+                    If WaitManager.IsSplashFormVisible Then
+                        WaitManager.CloseWaitForm()
+                    End If
+                    MessageBox.Show(Errori._GenericError)
+                    _inLoading = False
+                    Exit Sub
+                End If
                 Dim ZonarioCodiciMeccanografici As String = ""
                 ' Produces "'A','B'," and the trailing comma is cut below. An empty result adds no
                 ' condition.
