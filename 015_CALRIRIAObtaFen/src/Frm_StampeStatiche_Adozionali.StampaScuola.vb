@@ -154,7 +154,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
             WhereMapScu = WhereMapScu & " and (" & WhereEdit & ")"
         End If
 
-        ' Expects dd/MM/yyyy, and input without two "/" fails on TempData(1). The date becomes
+        ' Expects dd/MM/yyyy, and input without two "/" stops the print. The date becomes
         ' month name, day and year, with a leading zero in the day turned into a space. Example:
         ' "05/06/2024" gives "Jun  5 2024" and "15/10/2024" gives "oct 15 2024". Only months 05 to
         ' 12 get a name.
@@ -162,6 +162,14 @@ Partial Public Class Frm_StampeStatiche_Adozionali
         Dim TempData() As String = Nothing
         If CStr(txtDataProt.Text).Trim.Length > 0 Then
             TempData = CStr(txtDataProt.Text).Split("/"c)
+            If TempData.Length < 3 Then
+                If WaitManager.IsSplashFormVisible Then
+                    WaitManager.CloseWaitForm()
+                End If
+                CalririaMessageBox.ShowInformazione("Attenzione", "Data Protocollo non valida (gg/mm/aaaa)")
+                _inLoading = False
+                Exit Sub
+            End If
             Select Case TempData(1)
                 Case "05"
                     FiltroProt &= "May "
