@@ -184,6 +184,14 @@ Partial Class Frm_StampeStatiche_Adozionali
                 If _IdSubAgenteSelezionato > 0 Then _PadreId = _IdSubAgenteSelezionato
                 Errori._GenericError = ""
                 Dim DTZonario As DataTable = _TBL._GetCodiciMeccanograficiCOncatCodEd(_IdSubAgenteSelezionato, Errori._GenericError)
+                If String.IsNullOrEmpty(Errori._GenericError) = False OrElse DTZonario Is Nothing Then
+                    If WaitManager.IsSplashFormVisible = True Then
+                        WaitManager.CloseWaitForm()
+                    End If
+                    MessageBox.Show(Errori._GenericError)
+                    _inLoading = False
+                    Return Nothing
+                End If
                 Dim whereZonario As String = ""
                 For D_T_Z As Integer = 0 To DTZonario.Rows.Count - 1
                     whereZonario &= "'" & DTZonario.Rows(D_T_Z)("codiceZonario") & "',"
