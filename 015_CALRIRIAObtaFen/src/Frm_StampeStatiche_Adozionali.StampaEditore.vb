@@ -308,6 +308,14 @@ Partial Class Frm_StampeStatiche_Adozionali
         Dim DTCodeScuola_Prot As DataTable
         If txtDataProt.Text.Trim.Length > 0 Then
             vetDate = txtDataProt.Text.Split("/"c)
+            If vetDate.Length < 3 Then
+                If WaitManager.IsSplashFormVisible = True Then
+                    WaitManager.CloseWaitForm()
+                End If
+                CalririaMessageBox.ShowInformazione("Attenzione", "Data Protocollo non valida (gg/mm/aaaa)")
+                _inLoading = False
+                Return Nothing
+            End If
             Select Case vetDate(1)
                 Case "05"
                     Date_Prot_Str = "May "
