@@ -483,7 +483,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                 For J As Integer = 0 To DtQry.Rows.Count - 1
                     FiltrosediscolasticheAgenteCodeEd &= "'" & DtQry.Rows(J)("codiceZonario") & "',"
                 Next
-                FiltrosediscolasticheAgenteCodeEd = FiltrosediscolasticheAgenteCodeEd.Substring(0, FiltrosediscolasticheAgenteCodeEd.Trim.Length - 1)
+                If FiltrosediscolasticheAgenteCodeEd.Trim.Length > 0 Then FiltrosediscolasticheAgenteCodeEd = FiltrosediscolasticheAgenteCodeEd.Substring(0, FiltrosediscolasticheAgenteCodeEd.Trim.Length - 1)
 
                 For i As Integer = 0 To InfoDataTable.DATI.Zonario._DwZonario.Count - 1
                     FiltrosediscolasticheAgente &= "'" & InfoDataTable.DATI.Zonario._DwZonario(i)("CODmeccanografico").ToString & "',"
