@@ -84,14 +84,27 @@ Public Class StampeStaticheTests
     <InlineData(GetType(CALRIRIA.ObtaFen.Frm_StampeStatiche_Adozionali_NEW))>
     <InlineData(GetType(CALRIRIA.ObtaFen.Frm_StampeStatiche_Adozionali))>
     Public Sub StatisticheAdozionali_SoloEsclusioneNarrative_StampaPerEditore(ByVal iForm As Type)
+        Assert.Equal(1, StampaPerEditore(iForm, Sub(f) CType(Controllo(f, "ck_PA_Narrative"), Object).Checked = True)(0))
+    End Sub
+
+    ''' <summary>A protocol date typed as 05-06-2034 (not dd/mm/yyyy): the print by publisher shows one message and no preview.</summary>
+    <Theory>
+    <InlineData(GetType(CALRIRIA.ObtaFen.Frm_StampeStatiche_Adozionali_NEW))>
+    <InlineData(GetType(CALRIRIA.ObtaFen.Frm_StampeStatiche_Adozionali))>
+    Public Sub StatisticheAdozionali_DataProtocolloSenzaBarre_UnMessaggioNessunaAnteprima(ByVal iForm As Type)
+        Assert.Equal({0, 1}, StampaPerEditore(iForm, Sub(f) Controllo(f, "txtDataProt").Text = "05-06-2034"))
+    End Sub
+
+    ''' <summary>The form on the seeded archive, set by iImposta, prints by publisher: the previews and the messages it showed modally.</summary>
+    Private Shared Function StampaPerEditore(ByVal iForm As Type, ByVal iImposta As Action(Of Form)) As Integer()
         Semina()
-        Dim viste As New HashSet(Of Form), anteprime As Integer
+        Dim viste As New HashSet(Of Form), anteprime As Integer, messaggi As Integer
         SuThreadSTA(Sub()
                         ' Answers as a user: closes each message and preview shown modally.
                         Using t As New Windows.Forms.Timer With {.Interval = 100}
                             AddHandler t.Tick, Sub()
                                                    For Each a As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible AndAlso viste.Add(x)).ToList()
-                                                       If TypeOf a Is CALRIRIA.ObtaFen.FrmAntePrimaStampe Then anteprime += 1
+                                                       If TypeOf a Is CALRIRIA.ObtaFen.FrmAntePrimaStampe Then anteprime += 1 Else messaggi += 1
                                                        a.Close()
                                                    Next
                                                End Sub
@@ -99,14 +112,14 @@ Public Class StampeStaticheTests
                             Using f As Form = CType(Activator.CreateInstance(iForm), Form)
                                 f.Show()
                                 Attendi()
-                                CType(Controllo(f, "ck_PA_Narrative"), Object).Checked = True
+                                iImposta(f)
                                 CType(Controllo(f, "CmStampElenco"), Object).PerformClick()
                                 Attendi()
                             End Using
                         End Using
                     End Sub)
-        Assert.Equal(1, anteprime)
-    End Sub
+        Return {anteprime, messaggi}
+    End Function
 
     ''' <summary>
     ''' Two provinces (RM, LT) of the agency with a town SAN FELICE each, a school site in each, one
