@@ -36,12 +36,7 @@ Public Class Frm_Add_ProvinceMandato
             WaitManager.ShowWaitForm()
         End If
 
-        Dim pingRiuscito As Boolean = False
-        Try
-            pingRiuscito = My.Computer.Network.Ping(OVHServer.IndirizzoPing)
-        Catch ex As Exception
-        End Try
-        If pingRiuscito Then
+        If OVHServer.Raggiungibile() Then
             PopolaEditoriRemote()
         Else
             If WaitManager.IsSplashFormVisible Then

@@ -100,12 +100,7 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT : Inherits DevComponents.DotNet
 
         ' The remote service is unreachable without a network. The method leaves before the wait
         ' form opens, so nothing needs closing.
-        Dim pingRiuscito As Boolean = False
-        Try
-            pingRiuscito = My.Computer.Network.Ping(OVHServer.IndirizzoPing)
-        Catch ex As Exception
-        End Try
-        If Not pingRiuscito Then
+        If Not OVHServer.Raggiungibile() Then
             CalririaMessageBox.ShowAllarme("ATTENZIONE", " INTERNET ASSENTE O SERVER REMOTO NON RAGGIUNGIBILE")
             Exit Sub
         End If

@@ -70,12 +70,7 @@ Partial Public Class Frm_Anagrafica_Add
             ' The server is pinged once here. The ok_alnerel result then decides every later remote
             ' write, so a failed ping keeps this teacher local only and flagged as not updated.
             If _xAlnerel = True AndAlso _xUsoInterno = False Then
-                Dim pingRiuscito As Boolean = False
-                Try
-                    pingRiuscito = My.Computer.Network.Ping(OVHServer.IndirizzoPing)
-                Catch ex As Exception
-                End Try
-                If pingRiuscito = False Then
+                If OVHServer.Raggiungibile() = False Then
                     .isOVHUpdated = False
                     .DataOVHUpdated = Nothing
                     ok_alnerel = False

@@ -84,12 +84,7 @@ Partial Public Class Frm_Anagrafica_Add
         ' decides UpdatedCloud, and every remote step below depends on it. The record is stamped
         ' as cloud-updated before any remote write runs.
         If _xAlnerel = True AndAlso _xUsoInterno = False Then
-            Dim pingRiuscito As Boolean = False
-            Try
-                pingRiuscito = My.Computer.Network.Ping(OVHServer.IndirizzoPing)
-            Catch ex As Exception
-            End Try
-            If pingRiuscito = False Then
+            If OVHServer.Raggiungibile() = False Then
                 _cDocente.isOVHUpdated = False
                 _cDocente.DataOVHUpdated = Nothing
                 UpdatedCloud = False

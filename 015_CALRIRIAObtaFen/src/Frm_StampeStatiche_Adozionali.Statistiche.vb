@@ -44,12 +44,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
         ' Checked before any filter is built. This exit leaves the grid and charts as they were,
         ' though the rows above are already gone.
-        Dim pingRiuscito As Boolean = False
-        Try
-            pingRiuscito = My.Computer.Network.Ping(OVHServer.IndirizzoPing)
-        Catch ex As Exception
-        End Try
-        If pingRiuscito = False Then
+        If OVHServer.Raggiungibile() = False Then
 
             CalririaMessageBox.ShowAllarme("ATTENZIONE", " INTERNET ASSENTE O SERVER REMOTO NON RAGGIUNGIBILE")
             Exit Sub

@@ -33,12 +33,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
 
         ' The server is checked before any remote query. On failure, the table stays cleared and
         ' the grid and charts are left untouched.
-        Dim pingRiuscito As Boolean = False
-        Try
-            pingRiuscito = My.Computer.Network.Ping(OVHServer.IndirizzoPing)
-        Catch ex As Exception
-        End Try
-        If pingRiuscito = False Then
+        If OVHServer.Raggiungibile() = False Then
             CalririaMessageBox.ShowAllarme("ATTENZIONE", " INTERNET ASSENTE O SERVER REMOTO NON RAGGIUNGIBILE")
             Return
         End If

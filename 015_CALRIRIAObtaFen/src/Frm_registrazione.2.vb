@@ -61,13 +61,7 @@ Partial Public Class Frm_registrazione
     Private Sub Frm_registrazione_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         Me.WindowState = FormWindowState.Maximized
         ' Without a reply to the ping, the agency list is not loaded and row deletion is disabled.
-        Dim pingRiuscito As Boolean = False
-        Try
-            pingRiuscito = My.Computer.Network.Ping(OVHServer.IndirizzoPing)
-        Catch ex As Exception
-            pingRiuscito = False
-        End Try
-        If pingRiuscito Then
+        If OVHServer.Raggiungibile() Then
             PopolaAgenzieRemote()
 
             ' The list is fetched a second time here. DwAgenziaAlnerel is a view over this new

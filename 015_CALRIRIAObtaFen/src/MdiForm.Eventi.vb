@@ -95,13 +95,7 @@ Partial Public Class MdiForm
         End If
 
         ' Going online is allowed only when the ping succeeds.
-        Dim pingOk As Boolean
-        Try
-            pingOk = My.Computer.Network.Ping(OVHServer.IndirizzoPing)
-        Catch ex As Exception
-            pingOk = False
-        End Try
-        If pingOk = False Then
+        If OVHServer.Raggiungibile() = False Then
             CalririaMessageBox.ShowAllarme("Attenzione", "Operazione Non possibile ... <b>ASSENZA DI CONNESSIONE o SERVER NON RAGGIUNGIBILE</b>")
             ' This change raises ValueChanged again, and that call applies the offline branch.
             Sw_SYNCROGaltadex.Value = False

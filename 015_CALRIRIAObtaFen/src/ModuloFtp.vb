@@ -44,4 +44,16 @@ Module OVHServer
 
     Public Connession As Boolean = True
 
+    ''' <summary>
+    ''' True when IndirizzoPing answers; a ping that throws (no network, host not resolved) counts
+    ''' as no answer.
+    ''' </summary>
+    Public Function Raggiungibile() As Boolean
+        Try
+            Return My.Computer.Network.Ping(IndirizzoPing)
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+
 End Module
