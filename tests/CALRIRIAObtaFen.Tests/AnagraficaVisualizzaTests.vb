@@ -22,7 +22,7 @@ Public Class AnagraficaVisualizzaTests
     ''' </summary>
     <Fact>
     Public Sub Docente_OrarioCorto_SiApre()
-        Const db As String = "mends_f"
+        Const db As String = "anagrafica_vis"
         Prepara(db, Anno, 951)
         PreparaScuola(db)
         Esegui(db, "INSERT INTO Tbl_DocenteOrari (Codice_Docenti, Lun, Mar, Mer, Gio, Ven, Sab, CodFis) VALUES ('ROSSI ANNAA1', '8@9', '', '1@_@_@_@_@_@_@', '_@_@_@_@_@_@_@', '_@_@_@_@_@_@_@', '_@_@_@_@_@_@_@', 'RSSNNA')")
@@ -45,7 +45,7 @@ Public Class AnagraficaVisualizzaTests
     ''' </summary>
     <Fact>
     Public Sub Docente_SenzaCognome_OmonimoAltraScuola_Rifiutato()
-        Const db As String = "mends_f_2"
+        Const db As String = "anagrafica_vis_2"
         Prepara(db, Anno, 952)
         PreparaScuola(db)
         Esegui(db, "INSERT INTO SediScolastiche (CodSede, NomeSede, Indirizzo, IdComune, IdProvincia, IdRegione, xSocio) VALUES ('RMIC00002', 'IC DUE', 'VIA SCUOLA 2', 5800, 58, 12, '')")
@@ -76,7 +76,7 @@ Public Class AnagraficaVisualizzaTests
     ''' </summary>
     <Fact>
     Public Sub Docente_CancellatoDaUnaScuola_TieneOrarioEAltraScuola()
-        Const db As String = "mends_f_4"
+        Const db As String = "anagrafica_vis_4"
         Prepara(db, Anno, 954)
         PreparaScuola(db)
         Esegui(db, "INSERT INTO SediScolastiche (CodSede, NomeSede, Indirizzo, IdComune, IdProvincia, IdRegione, xSocio) VALUES ('RMIC00002', 'IC DUE', 'VIA SCUOLA 2', 5800, 58, 12, '')")
@@ -108,7 +108,7 @@ Public Class AnagraficaVisualizzaTests
     ''' </summary>
     <Fact>
     Public Sub ClassiDocente_ScuolaSenzaClassi_FiltroVuoto()
-        Prepara("mends_f_3", Anno, 953)
+        Prepara("anagrafica_vis_3", Anno, 953)
         Dim righe As Integer = -1
         FinestreAnagrafiche.Esegui(Sub()
                                        Using f As New Frm_Add_ClassiDocente("RMIC00009", "ROSSI ANNA")

@@ -38,7 +38,7 @@ Public Class MagazzinoSediTests
     ''' </summary>
     <Fact>
     Public Sub Scarico_SalvaIlTotaleDelPrezzoCambiatoEAvanzaIlContatore()
-        Const db As String = "mends_e"
+        Const db As String = "magazzino_sedi"
         Magazzino(db)
         FinestreAnagrafiche.Esegui(Sub()
                                        Dim f As New FRM_MAG_SCARICO(-1, CALRIRIA.COSTANTI.Form.StatoDelForm.Modalita.TipoOperazione.NUOVO)
@@ -57,7 +57,7 @@ Public Class MagazzinoSediTests
     ''' </summary>
     <Fact>
     Public Sub Carico_LaRicercaSiVedeEIlTotaleDelPrezzoCambiatoSiSalva()
-        Const db As String = "mends_e_2"
+        Const db As String = "magazzino_sedi_2"
         Magazzino(db)
         Dim ricerca As Drawing.Size
         FinestreAnagrafiche.Esegui(Sub()
@@ -81,7 +81,7 @@ Public Class MagazzinoSediTests
     ''' </summary>
     <Fact>
     Public Sub SediScolastiche_SganciaDocenteCancellaLaMappaClassiLocale()
-        Const db As String = "mends_e_3"
+        Const db As String = "magazzino_sedi_3"
         Prepara(db, 2031, 1302)
         AnagraficheTests.PreparaScuolaEMaterie(db)
         Esegui(db, "INSERT INTO SediScolastiche (CodSede, NomeSede, Indirizzo, IdComune, IdProvincia, IdRegione, xSocio) VALUES ('RMIC00003', 'IC TRE', 'VIA TRE', 5800, 58, 12, '')")

@@ -4,7 +4,7 @@ Imports System.Reflection
 ''' <summary>
 ''' The splash's login for a year before 2023 (Frm_Splash.ChiamaAccesso) and the filters of
 ''' Frm_StampeStatiche_Adozionali_NEW (GetFiltroAggiuntivo, the adoption-type options), against
-''' the SQL Server stand-in (scripts/sqlserver-start.sh). Databases: mends_h_*.
+''' the SQL Server stand-in (scripts/sqlserver-start.sh). Databases: statiche_new_*.
 ''' </summary>
 Public Class StampeStaticheNewTests
 
@@ -17,14 +17,14 @@ Public Class StampeStaticheNewTests
     <Fact>
     Public Sub ChiamaAccesso_AnnoPrima2023_PasswordSbagliata_ERifiutata()
         Const anno As Integer = 2012
-        Dim cartella As String = Path.Combine(Path.GetTempPath(), "mends-h-" & Guid.NewGuid().ToString("N"))
+        Dim cartella As String = Path.Combine(Path.GetTempPath(), "statiche-new-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(cartella, "BackupDB"))
         System.IO.File.WriteAllText(Path.Combine(cartella, "BackupDB", "precedente.bak"), "")
         Dim bin As String = Path.GetDirectoryName(GetType(StampeStaticheNewTests).Assembly.Location)
         Dim config As String = Path.Combine(cartella, "Config.Xml")
-        System.IO.File.WriteAllText(config, System.IO.File.ReadAllText(Path.Combine(bin, "XmlFile", "Config.Xml")).Replace("dbObtaFen_xxxx", "mends_h_xxxx"))
-        Prepara("mends_h_" & anno, anno)
-        Esegui("mends_h_" & anno, "INSERT INTO AnagraficaSubAgente (Id, Cognome, Nome, Login, Password, TipoSubAgente, isDeleted) VALUES (12, 'Rossi', 'Mario', 'mends_h', 'giusta', 0, 0)")
+        System.IO.File.WriteAllText(config, System.IO.File.ReadAllText(Path.Combine(bin, "XmlFile", "Config.Xml")).Replace("dbObtaFen_xxxx", "statiche_new_xxxx"))
+        Prepara("statiche_new_" & anno, anno)
+        Esegui("statiche_new_" & anno, "INSERT INTO AnagraficaSubAgente (Id, Cognome, Nome, Login, Password, TipoSubAgente, isDeleted) VALUES (12, 'Rossi', 'Mario', 'statiche_new', 'giusta', 0, 0)")
         CALRIRIA.DATABASE.PublicVariabili.Connessione._StringheDiConnessione.StringaLicenze = Server & "dbObtaFenLicenza"
         ' The row the splash writes itself for a year without one (agency -1, no licence).
         Dim rigaLicenza As Boolean = New CALRIRIA.DATABASE.Mapping.CMS.APP.AgenziaLicenzataria(anno.ToString).AnnoSociale = "XXXX"
@@ -55,7 +55,7 @@ Public Class StampeStaticheNewTests
                                                        End Sub
                                 t.Start()
                                 Controllo(f, "Text_AnnoSociale").Text = anno.ToString
-                                Controllo(f, "txt_login").Text = "mends_h"
+                                Controllo(f, "txt_login").Text = "statiche_new"
                                 Controllo(f, "txt_Password").Text = "sbagliata"
                                 Try
                                     esito = GetType(CALRIRIA.ObtaFen.Frm_Splash).GetMethod("ChiamaAccesso", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {True})

@@ -7,7 +7,7 @@ Imports CALRIRIA.STRUTTURE
 ''' statistics' print with only the narrative exclusion ticked.
 ''' </summary>
 Public Class StampeStaticheTests
-    Const Db As String = "mends_g"
+    Const Db As String = "stampe_statiche"
     Const Anno As Integer = 2034
     Const Agenzia As Integer = 1701
 

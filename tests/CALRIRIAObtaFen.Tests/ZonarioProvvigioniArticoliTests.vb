@@ -2,11 +2,11 @@ Imports System.Reflection
 Imports CALRIRIA.GRIGLIA.uc
 
 ''' <summary>
-''' The mended faults of the sub-agents' zones (Frm_SubAgente_Zonario_v2), of their commission
-''' panel (Frm_SubAgente_PannelloProvvigioni) and of the articles' start-up import
+''' The sub-agents' zones (Frm_SubAgente_Zonario_v2), their commission
+''' panel (Frm_SubAgente_PannelloProvvigioni) and the articles' start-up import
 ''' (Frm_Strumenti_Inizializza_Articoli), on the archive of AgentiMagazzinoTests.
 ''' </summary>
-Public Class MendsFTests
+Public Class ZonarioProvvigioniArticoliTests
 
     ''' <summary>
     ''' Per-school zones (GestioneAgenti 0) of two primary schools and a middle school, the zone grid
@@ -14,7 +14,7 @@ Public Class MendsFTests
     ''' </summary>
     <Fact>
     Public Sub Zonario_RimozioneConLivelloNascosto_LaScuolaNascostaResta()
-        Const Db As String = "dbObtaFen_mends_f_zona"
+        Const Db As String = "dbObtaFen_subagenti_zona"
         AgentiMagazzinoTests.Archivio(Db)
         Esegui(Db, "INSERT INTO Scuole (CodScuola, CodSede, NomeScuola, Indirizzo, IdComune, IdProvincia, TipoIstituto) VALUES ('RMMM000033', 'RMMM000033', 'Media Verdi', 'Via Tevere 3', 5801, 58, 'MM')")
         Esegui(Db, "INSERT INTO SediScolastiche (CodSede, NomeSede, IdComune, IdProvincia, TipoScuola, ScuolaStatale) VALUES ('RMMM000033', 'Verdi', 5801, 58, 'MM', 1)")
@@ -48,7 +48,7 @@ Public Class MendsFTests
     ''' </summary>
     <Fact>
     Public Sub PannelloProvvigioni_FiltroEditoreNonInArchivio_PannelloCaricato()
-        Const Db As String = "dbObtaFen_mends_f_provv"
+        Const Db As String = "dbObtaFen_subagenti_provv"
         AgentiMagazzinoTests.Archivio(Db)
         Esegui(Db, "INSERT INTO ZonaAgenti (CodMeccanografico, IdSubAgente, CodEditore) VALUES ('RMEE000011', @id, 0)", "@id", AgentiMagazzinoTests.IdAgente)
         Esegui(Db, "INSERT INTO Editori (CODED, SIGLA, EDITORE) VALUES (1201, 'EP', 'Editore Prova')")
@@ -75,7 +75,7 @@ Public Class MendsFTests
     ''' </summary>
     <Fact>
     Public Sub InizializzaArticoli_EditoreNonInArchivio_ArticoliDiTuttiILibri()
-        Const Db As String = "dbObtaFen_mends_f_articoli"
+        Const Db As String = "dbObtaFen_subagenti_articoli"
         AgentiMagazzinoTests.Archivio(Db)
         Esegui(Db, "INSERT INTO Editori (CODED, SIGLA, EDITORE) VALUES (1201, 'EP', 'Editore Prova')")
         Esegui(Db, "INSERT INTO Libri (CDPAR, AUTORE, DEPAR, CODED, EURO, CodISBN, ALIVA) VALUES (1, 'Bianchi', 'Aritmetica Uno', 1201, 18.5, '9788800001201', '0'), (2, 'Neri', 'Storia Due', 1299, 12.2, '9788800001299', '22')")

@@ -1,10 +1,10 @@
 Imports System.Reflection
 
 ''' <summary>
-''' The mended faults of the sub-agents' commission print (Frm_Stampe_Provvigioni_SubAgenti), the
-''' form opened directly behind the licence check, against the SQL Server stand-in. Databases: mends_e_*.
+''' The sub-agents' commission print (Frm_Stampe_Provvigioni_SubAgenti), the
+''' form opened directly behind the licence check, against the SQL Server stand-in. Database: provvigioni_subagenti.
 ''' </summary>
-Public Class MendsETests
+Public Class ProvvigioniSubAgentiTests
     Const Anno As Integer = 2034
     Const IdAgente As Integer = 1301
 
@@ -15,7 +15,7 @@ Public Class MendsETests
     ''' </summary>
     <Fact>
     Public Sub ProvvigioniSubAgenti_Medie_EditoriEsclusiERegolaApplicataUnaVolta()
-        Const Db As String = "mends_e_provv"
+        Const Db As String = "provvigioni_subagenti"
         Prepara(Db, Anno, IdAgente, "RM")
         Esegui(Db, "INSERT INTO Regioni (IDRegione, Regione) VALUES (12, 'Lazio')")
         Esegui(Db, "INSERT INTO Province (IDProvincia, IDRegione, Provincia, NomeProvincia) VALUES (58, 12, 'RM', 'Roma')")

@@ -3,10 +3,10 @@ Imports System.IO
 Imports System.Text
 Imports Xunit
 
-''' <summary>The 009 updater's mended faults (FrmDownload.AutoUpdate), as DownloadTests runs it.</summary>
-Public Class MendsDTests
+''' <summary>The 009 updater (FrmDownload.AutoUpdate), as DownloadTests runs it.</summary>
+Public Class FileDatTests
 
-    Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "mends_d_" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly _dir As String = Path.Combine(Path.GetTempPath(), "filedat_" & Guid.NewGuid().ToString("N"))
 
     ''' <summary>A file.Dat entry whose name has no dot is downloaded like the others; the update goes on.</summary>
     <Fact>

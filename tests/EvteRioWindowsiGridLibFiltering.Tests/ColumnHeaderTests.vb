@@ -3,7 +3,7 @@ Imports EvteRio.Windows.iGridLib
 Imports EvteRio.Windows.iGridLib.Filtering
 
 ' Faults of the auto-filter (018) met in the grid's header painting.
-Public Class MendsTests
+Public Class ColumnHeaderTests
 
     <Fact>
     Public Sub HeaderOfAColumnWithItsOwnDropDownPaints()

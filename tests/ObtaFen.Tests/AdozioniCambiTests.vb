@@ -1,5 +1,5 @@
-''' <summary>Mends of adoptions, school assignment and changes prints (XfrmAdozioni, XfrmAssociazioneAgenteScuola, XfrmCambi).</summary>
-Public Class MendsATests
+''' <summary>Adoptions, school assignment and changes prints (XfrmAdozioni, XfrmAssociazioneAgenteScuola, XfrmCambi).</summary>
+Public Class AdozioniCambiTests
     Public Sub New()
         Cultura()
         Prepara()

@@ -2,10 +2,10 @@ Imports System.Reflection
 Imports CALRIRIA.ObtaFen
 
 ''' <summary>
-''' The mended faults of the main window (MdiForm) that a run shows: the online switch when the remote
+''' The main window (MdiForm): the online switch when the remote
 ''' server's name cannot be resolved, and the remote checks after a backup that cannot connect.
 ''' </summary>
-Public Class MendsGTests
+Public Class MdiFormTests
     Const Anno As Integer = 2035
 
     ''' <summary>
@@ -14,7 +14,7 @@ Public Class MendsGTests
     ''' </summary>
     <Fact>
     Public Sub InterruttoreOnline_ServerNonRisolto_AvvisaERestaSpento()
-        Prepara("dbObtaFen_mendsg_online", Anno, 1341, "ZT")
+        Prepara("dbObtaFen_mdiform_online", Anno, 1341, "ZT")
         Dim ping As FieldInfo = Programma.GetType("CALRIRIA.ObtaFen.OVHServer").GetField("IndirizzoPing", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static)
         Dim attivo As FieldInfo = Programma.GetType("CALRIRIA.ObtaFen.InfoAzienda").GetField("_ServizioOvhAttivo")
         Dim prima As Object() = {ping.GetValue(Nothing), attivo.GetValue(Nothing)}
@@ -47,13 +47,13 @@ Public Class MendsGTests
     ''' </summary>
     <Fact>
     Public Sub Backup_ConnessioneNonRiuscita_IControlliRemotiRipartono()
-        Prepara("dbObtaFen_mendsg_backup", Anno, 1342, "ZT")
+        Prepara("dbObtaFen_mdiform_backup", Anno, 1342, "ZT")
         Dim server As FieldInfo = Programma.GetType("CALRIRIA.ObtaFen.ModuloConnessioni").GetField("ServerInformation")
         Dim prima As Object = server.GetValue(Nothing)
         Dim stato As String = ""
         Try
             server.SetValue(Nothing, New CALRIRIA.STRUTTURE.XmlConfig.IstanzaServer With {
-                            .NomeServer = "127.0.0.1", .NomeInstanza = "SQLEXPRESS," & Istanza.Split(","c)(1), .NomeDB = "dbObtaFen_mendsg_assente_xxxx"})
+                            .NomeServer = "127.0.0.1", .NomeInstanza = "SQLEXPRESS," & Istanza.Split(","c)(1), .NomeDB = "dbObtaFen_mdiform_assente_xxxx"})
             FinestreAnagrafiche.Esegui(Sub()
                                            Using f As New MdiForm
                                                Dim timer = DirectCast(f.GetType().GetProperty("TimercontrolliRemoti", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), System.Windows.Forms.Timer)

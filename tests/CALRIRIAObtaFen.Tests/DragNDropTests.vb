@@ -3,10 +3,10 @@ Imports CALRIRIA.ObtaFen
 Imports EvteRio.Windows.iGridLib
 
 ''' <summary>
-''' The mended faults of the row drag and drop between and within grids (iGRowDragNDropManager),
+''' The row drag and drop between and within grids (iGRowDragNDropManager),
 ''' as the sub-agent zone form uses it.
 ''' </summary>
-Public Class MendsITests
+Public Class DragNDropTests
 
     ''' <summary>Row A copied (Ctrl) to the end of the grid, then row B moved to the top: only B is selected.</summary>
     <Fact>

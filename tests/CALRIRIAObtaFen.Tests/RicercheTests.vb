@@ -3,11 +3,11 @@ Imports CALRIRIA.ObtaFen
 Imports EvteRio.Windows.iGridLib
 
 ''' <summary>
-''' The mended faults of the program's searches: the grid's frozen search row (UcGriglia, row 0) in
+''' The program's searches: the grid's frozen search row (UcGriglia, row 0) in
 ''' the school offices' register (Frm_ArchiviBase_SediScolastiche), as a user fills it, and the search
 ''' box of the pick lists (ucRicerche).
 ''' </summary>
-Public Class MendsHTests
+Public Class RicercheTests
     Const Anno As Integer = 2036
 
     ''' <summary>
@@ -16,7 +16,7 @@ Public Class MendsHTests
     ''' </summary>
     <Fact>
     Public Sub SediScolastiche_RigaDiRicerca_FiltraPerTestoEPerSpunta()
-        Const Db As String = "mends_h"
+        Const Db As String = "ricerche"
         Prepara(Db, Anno, 1407)
         AnagraficheTests.PreparaScuolaEMaterie(Db)
         Esegui(Db, "INSERT INTO SediScolastiche (CodSede, NomeSede, IdComune, IdProvincia, IdRegione, xSocio, ScuolaStatale) VALUES ('RMIC00003', 'IC TRE', 5800, 58, 12, '', 1)")

@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 
-''' <summary>Registers of 007: the faults the mends of helper B's files put right, on plain input.</summary>
-Public Class MendsBTests
+''' <summary>Registers of 007 (XfrmPossesso, XfrmScuole, XfrmLibri, XfrmEditori), on plain input.</summary>
+Public Class ArchiviTests
     Public Sub New()
         Cultura()
         Prepara()
@@ -41,7 +41,7 @@ Public Class MendsBTests
         Dim tabella As DataTable = Nothing
         Esegui(GetConnectionString,
                "INSERT INTO AgenzieProvince (IdAgenzia, IdProvincia, ScuoleSU, ScuoleMM, ScuoleEE, CodEd) VALUES (7, 2, 0, 0, 0, 100)",
-               "INSERT INTO Scuole (CodScuola, NomeScuola, IdProvincia, TipoIstituto) VALUES ('MIEE000001', 'mends_b Primaria Milano', 2, 'EE')")
+               "INSERT INTO Scuole (CodScuola, NomeScuola, IdProvincia, TipoIstituto) VALUES ('MIEE000001', 'Archivi Primaria Milano', 2, 'EE')")
         Try
             Dim r = Apri(Function() Maschere.XfrmScuole,
                          Sub(f)
@@ -50,7 +50,7 @@ Public Class MendsBTests
                          End Sub)
             Assert.True(tabella IsNot Nothing, String.Join(" | ", r.Messaggi))
             Assert.Contains("Primaria Prova", Colonna(tabella, "NomeScuola"))
-            Assert.DoesNotContain("mends_b Primaria Milano", Colonna(tabella, "NomeScuola"))
+            Assert.DoesNotContain("Archivi Primaria Milano", Colonna(tabella, "NomeScuola"))
         Finally
             Esegui(GetConnectionString,
                    "DELETE FROM AgenzieProvince WHERE IdAgenzia=7 AND IdProvincia=2",

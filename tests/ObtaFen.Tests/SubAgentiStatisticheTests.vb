@@ -1,5 +1,5 @@
-''' <summary>Mends of the sub-agent screens and the statistics prints (helper C).</summary>
-Public Class MendsCTests
+''' <summary>The sub-agent screens and the statistics prints (XfrmSubAgenti, XfrmStatisticaxAgenti, xfrmStatistiche).</summary>
+Public Class SubAgentiStatisticheTests
     Public Sub New()
         Cultura()
         Prepara()
@@ -32,7 +32,7 @@ Public Class MendsCTests
     Public Sub StatisticaxAgenti_Stampa_WithoutAgencyProvinces()
         Try
             Esegui(GetConnectionString,
-                   "SELECT * INTO mends_c_AgenzieProvince FROM AgenzieProvince",
+                   "SELECT * INTO copia_AgenzieProvince FROM AgenzieProvince",
                    "DELETE FROM AgenzieProvince")
             Dim r = Apri(Function() Maschere.XfrmStatisticaxAgenti,
                          Sub(f)
@@ -42,8 +42,8 @@ Public Class MendsCTests
             Assert.True(r.Finestre.Contains("frmPreview") AndAlso r.Messaggi.Count = 0, String.Join(" | ", r.Messaggi))
         Finally
             Esegui(GetConnectionString,
-                   "INSERT INTO AgenzieProvince SELECT * FROM mends_c_AgenzieProvince",
-                   "DROP TABLE mends_c_AgenzieProvince")
+                   "INSERT INTO AgenzieProvince SELECT * FROM copia_AgenzieProvince",
+                   "DROP TABLE copia_AgenzieProvince")
         End Try
     End Sub
 

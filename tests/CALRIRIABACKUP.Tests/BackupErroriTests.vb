@@ -4,13 +4,13 @@ Imports CALRIRIA.BACKUP
 Imports CALRIRIABACKUP.Tests.BackupJobTests
 
 ''' <summary>
-''' The mended faults of the year rollover (FrmNuovoAnno) and of the backup (FrmBackup), called as the
-''' main program calls them. The databases are named mendsd_year (the rollover keeps the name before
+''' Failures of the year rollover (FrmNuovoAnno) and of the backup (FrmBackup), called as the
+''' main program calls them. The databases are named rollover_year (the rollover keeps the name before
 ''' the first underscore) and dropped at the end.
 ''' </summary>
-Public Class MendsDTests
+Public Class BackupErroriTests
 
-    Private ReadOnly m_Dir As String = Path.Combine(Path.GetTempPath(), "mends_d_" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly m_Dir As String = Path.Combine(Path.GetTempPath(), "backup_errori_" & Guid.NewGuid().ToString("N"))
 
     ''' <summary>A backup folder that cannot be made (a file holds its name): the rollover reports the failure.</summary>
     <Fact>
@@ -46,8 +46,8 @@ Public Class MendsDTests
     ''' </summary>
     <Fact>
     Public Sub PassaggioAnno_RipristinoFallito_TabelleNonSvuotate()
-        Dim vecchio As String = "mendsd_" & (Now.Year - 1)
-        Dim nuovo As String = "mendsd_" & Now.Year
+        Dim vecchio As String = "rollover_" & (Now.Year - 1)
+        Dim nuovo As String = "rollover_" & Now.Year
         Try
             Elimina(m_Dir, vecchio, nuovo)
             For Each db In {vecchio, nuovo}
