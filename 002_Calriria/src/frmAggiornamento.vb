@@ -6,7 +6,7 @@ Imports System.Data.OleDb
 
 Public Class FrmAggiornamento
 
-    Private Sub FrmDownload_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmAggiornamento_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Tstart.Enabled = True
     End Sub
 
