@@ -26,7 +26,6 @@ Public Class FrmAggiornamento
         Dim ApplicationPath As String = PublicVar.VarsettingsApplicazione
         ProgressBar1.Value += 2
 
-        Dim myUtility As New FileUtility.Utility
         ProgressBar1.Value += 2
         If AutoUpdate(UrlServer, ApplicationPath) = True Then
             MessageBox.Show("Operazione terminata" + vbCrLf + "Rieffettuare l'accesso al programma", "Aggiornamento", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -71,7 +70,6 @@ Public Class FrmAggiornamento
 
     Public Function AutoUpdate(ByVal RemotePath As String, ByVal PathLocale As String) As Boolean
 
-        Dim sp As String = "&**#@!"
         Dim Line As String
         Dim VerPath As String
         Dim myarray() As String
