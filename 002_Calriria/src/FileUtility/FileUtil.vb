@@ -176,8 +176,7 @@ Namespace FileUtility
         Public Shared Function ListFile(ByVal iDirectoryRoot As String, ByVal iPattern As String) As String()
             ' Only the top directory is searched, and a missing directory throws. A pattern such
             ' as "*.txt" also matches longer extensions like ".txte".
-            Dim fList As String() = Directory.GetFiles(iDirectoryRoot, iPattern)
-            Return fList
+            Return Directory.GetFiles(iDirectoryRoot, iPattern)
         End Function
 
 
