@@ -159,7 +159,7 @@ Namespace FileUtility
 
 
 
-            Catch generatedExceptionName As Exception
+            Catch ex As Exception
                 Return False
             End Try
         End Function
