@@ -20,9 +20,7 @@ Public Class FrmDownload
         Dim vvLink As String = My.Settings.UrlAggiornamento
         ProgressBarX1.Value = 15
         Dim varClientAggiornamento As String = VarsettingsApplicazione
-        Dim UtilityUpdate As Utility
         ProgressBarX1.Value = 20
-        UtilityUpdate = New Utility
 
         ProgressBarX1.Value = 25
         If AutoUpdate(vvLink, varClientAggiornamento) Then
@@ -55,7 +53,6 @@ Public Class FrmDownload
     ''' Funzione per autoaggiornare il file principale
     ''' </summary>
     Public Function AutoUpdate(ByVal RemotePath As String, ByVal PathLocale As String) As Boolean
-        Dim Separatore As String = "&**#@!"
         Dim sRemotePath As String
         Dim fileVarRemoto As String
         Dim bCopiato As Boolean
