@@ -113,7 +113,6 @@ Public Class Backup
         Dim sCloneLdfName As String = sPhysicalNameLog.Replace((CInt(sYear) - 1).ToString, sYear)
         If sCloneLdfName = sPhysicalNameLog Then sCloneLdfName = IO.Path.Combine(IO.Path.GetDirectoryName(sPhysicalNameLog), CloneDbName & "_log.ldf")
         If Not sCloneLdfName.ToLower.Contains("ldf") Then sCloneLdfName &= ".ldf"
-        Dim sNomeLogicoDatabase As String = sLogicalNameDb
 
 
         Dim sSql As String = "RESTORE DATABASE [" & CloneDbName.Replace("]", "]]") & "] "
