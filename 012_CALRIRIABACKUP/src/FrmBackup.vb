@@ -124,7 +124,6 @@ Public Class FrmBackup
   ''' <remarks>
   ''' </remarks>
   Private Sub FormBackup_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-    Dim sErr As String = String.Empty
 
             Me.Focus()
 
