@@ -71,7 +71,6 @@ Public Class FrmNuovoAnno
     ''' Starting the worker here puts the form on screen before the first status code arrives.
     ''' </summary>
     Private Sub FormNuovoAnno_Shown(sender As Object, e As EventArgs) Handles Me.Shown
-        Dim msgErrore As String = String.Empty
 
 
         'come prima cosa posiziono il form sopra gli altri
