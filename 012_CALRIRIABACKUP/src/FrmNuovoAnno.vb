@@ -364,7 +364,7 @@ Public Class FrmNuovoAnno
             Dim sSql As String = "DELETE FROM [" & ArrayTabelleDaCancellare(i).Replace("]", "]]") & "]"
             '***************************************************** DA SCPRITARE PER CODICE PERSONALIZZATO ********************************
             '*********************************************************************************************************************************
-            Select Case ArrayTabelleDaCancellare(i).ToString.ToUpper
+            Select Case ArrayTabelleDaCancellare(i).ToUpper
 
                 ' Matching is case-insensitive. This table is dropped instead of emptied.
                 Case "1_ADOZIONI"
@@ -379,7 +379,7 @@ Public Class FrmNuovoAnno
             sErr = ""
 
 
-            Select Case ArrayTabelleDaCancellare(i).ToString.ToUpper
+            Select Case ArrayTabelleDaCancellare(i).ToUpper
                 ' This table is emptied, but its identity counter is not reseeded.
                 Case "LAV_SEMILAVORATI"
                     Continue For
