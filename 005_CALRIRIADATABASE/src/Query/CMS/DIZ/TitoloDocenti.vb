@@ -18,7 +18,6 @@ Public Class TitoloDocenti
     End Function
 
     Public Function _UpdateRowById(ByVal iClasse As DIZ_TITOLIDOCENTI, ByRef iErr As String) As Boolean
-        Dim ic As New System.Globalization.CultureInfo("en-US", True)
         Dim sSql As String = " Update DIZ_TITOLIDOCENTI  " & _
                                           " set Descrizione             ='" & iClasse.Descrizione.Replace("'", "''").Trim & "'" & _
                                           " Where id = " & iClasse.Id
@@ -48,7 +47,6 @@ Public Class TitoloDocenti
     End Function
 
     Public Function _InsertNewRow(ByVal iClasse As DIZ_TITOLIDOCENTI, ByRef iErr As String) As Boolean
-        Dim ic As New System.Globalization.CultureInfo("en-US", True)
         Dim sSql As String = " INSERT INTO DIZ_TITOLIDOCENTI " & _
                                         "( " & _
                                         " Descrizione, " & _

@@ -38,7 +38,6 @@ Public Class OPZIONI_CONTATORI
     End Function
 
     Public Function _UpdateRow(ByVal iClasse As DATABASE.Mapping.DATI.CNF.CNF_OPZIONICONTATORI, ByRef iErr As String) As Boolean
-        Dim _cult As CultureInfo = New System.Globalization.CultureInfo("en-US", True)
         Dim strSQL As String = String.Empty
 
         strSQL = " Update  CNF_OpzioniContatori Set " & _
@@ -72,7 +71,6 @@ Public Class OPZIONI_CONTATORI
         End Try
     End Function
     Public Function _UpdateContatore(ByRef iErr As String) As Boolean
-        Dim _cult As CultureInfo = New System.Globalization.CultureInfo("en-US", True)
         Dim strSQL As String = String.Empty
         strSQL = " Update  CNF_OpzioniContatori Set " & _
                  "      ContatoreCFDocenti=ContatoreCFDocenti+1"

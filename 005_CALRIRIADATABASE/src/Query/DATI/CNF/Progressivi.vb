@@ -40,7 +40,6 @@ Public Class Progressivi
 
     End Function
     Public Function _UpdateAumentaProgressivo(ByVal iCodiceProgressivo As String, ByRef iErr As String) As Boolean
-        Dim ic As New System.Globalization.CultureInfo("en-US", True)
         Dim sSql As String = String.Empty
 
         sSql = " Update  CNF_PROGRESSIVI     " & _
@@ -75,7 +74,6 @@ Public Class Progressivi
     End Function
 
     Public Function _UpdateRowProgressivo(ByVal iCodiceProgressivo As String, iProgressivo As Integer, ByRef iErr As String) As Boolean
-        Dim ic As New System.Globalization.CultureInfo("en-US", True)
         Dim sSql As String = String.Empty
 
         sSql = " Update  CNF_PROGRESSIVI     " & _

@@ -39,7 +39,6 @@ Public Class TemplateGriglia
 
     End Function
     Public Function _UpdateRow(ByVal iClasse As CNF_TemplateGriglia, ByRef iErr As String) As Boolean
-        Dim ic As New System.Globalization.CultureInfo("en-US", True)
         Dim sSql As String = String.Empty
 
         sSql = " Update  CNF_TemplateGriglia" & _
@@ -81,7 +80,6 @@ Public Class TemplateGriglia
     End Function
 
     Public Function _CancellaTutte(ByRef iErr As String) As Boolean
-        Dim ic As New System.Globalization.CultureInfo("en-US", True)
         Dim sSql As String = String.Empty
 
         sSql = " DELETE FROM   CNF_TemplateGriglia"

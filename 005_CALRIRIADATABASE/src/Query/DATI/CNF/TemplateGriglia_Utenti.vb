@@ -44,7 +44,6 @@ Public Class TemplateGriglia_Utenti
     End Function
 
     Public Function _UpdateRow(ByVal iClasse As CNF_TemplateGriglia_Utenti, ByRef iErr As String) As Boolean
-        Dim ic As New System.Globalization.CultureInfo("en-US", True)
         Dim sSql As String = String.Empty
 
         sSql = " Update  CNF_TemplateGriglia_Utenti" & _

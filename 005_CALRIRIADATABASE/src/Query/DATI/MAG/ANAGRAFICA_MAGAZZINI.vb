@@ -29,7 +29,6 @@ Public Class ANAGRAFICA_MAGAZZINI
         End Try
     End Function
     Public Function _UpdateRowById(ByVal iClasse As MAG_ANAGRAFICA_MAGAZZINI, ByRef iErr As String) As Boolean
-        Dim cinfo As CultureInfo = New CultureInfo("en-US", True)
         Dim _Sql As String = " Update MAG_ANAGRAFICA_MAGAZZINI   " & _
           "   set descrizione             ='" & iClasse.Descrizione.ToUpper.Trim.Replace("'", "''") & "'" & _
           "      ,Indirizzo          ='" & iClasse.Indirizzo.ToUpper.Trim.Replace("'", "''") & "'" & _
@@ -75,7 +74,6 @@ Public Class ANAGRAFICA_MAGAZZINI
 
     End Function
     Public Function _InsertNewRow(ByVal iClasse As MAG_ANAGRAFICA_MAGAZZINI, ByRef iErr As String) As Boolean
-        Dim cinfo As CultureInfo = New CultureInfo("en-US", True)
         Dim _Sql As String = " INSERT INTO MAG_ANAGRAFICA_MAGAZZINI " & _
                              " (descrizione,Indirizzo,Civico, Cap, Comune," & _
                              "                          Provincia,Nazione,CodiceEsterno,Fktipo,Tipo) " & _

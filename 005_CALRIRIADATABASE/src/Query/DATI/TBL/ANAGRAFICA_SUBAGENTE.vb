@@ -184,7 +184,6 @@ Public Class Anagrafica_SubAgente
 
         Dim sSQL As String
         Dim ObjRdr As SqlDataReader
-        Dim xCulture As New System.Globalization.CultureInfo("en-US", True)
         Dim sCnnString As String
 
         sSQL = " Update AnagraficaSubAgente  " & _
@@ -318,7 +317,6 @@ Public Class Anagrafica_SubAgente
 
         Dim sSQL As String
         Dim ObjRdr As SqlDataReader
-        Dim xCulture As New System.Globalization.CultureInfo("en-US", True)
         Dim sCnnString As String
 
         sSQL = " INSERT INTO         AnagraficaSubAgente " & _

@@ -281,7 +281,6 @@ Namespace Query.DATI.TBL
         ''' Aggiorna Record
         ''' </summary>
         Public Function _UpdateRowById(ByVal iClasse As TBL_ADOZIONI, ByRef iErr As String) As Boolean
-            Dim uCult As New System.Globalization.CultureInfo("en-US", True)
             Dim oSql As String = " Update Adozioni   " &
                                  " set CodTipoScuola             ='" & iClasse.CodTipoScuola & "'     " &
                                  " ,CodScuola          ='" & iClasse.CodScuola.ToUpper.Trim.Replace("'", "''") & "'     " &
@@ -341,7 +340,6 @@ Namespace Query.DATI.TBL
 
         Public Function _InsertNewRow(ByVal iClasse As TBL_ADOZIONI, ByRef iErr As String) As Boolean
 
-            Dim uCult As New System.Globalization.CultureInfo("en-US", True)
 
             Dim oSql As String = " INSERT INTO Adozioni " &
                                  "(CodTipoScuola," &

@@ -61,7 +61,6 @@ Public Class AgenzieAlnerel
 
     'FUNZIONE UPDATE
     Public Function _UpdateRowById(iClasse As Mapping.DATI.TBL.TBL_AGENZIE_ALNEREL, ByRef iErr As String) As Boolean
-        Dim cult As New CultureInfo("en-US", True)
         Dim iSQL As String = " Update AgenzieAlnerel  " &
        "  set IdSezione             ='" & iClasse.IdSezione & "'" &
         "      ,Data          ='" & iClasse.Data.ToUpper.Trim.Replace("'", "''") & "'" &
@@ -124,7 +123,6 @@ Public Class AgenzieAlnerel
 
     'FUNZIONE INSERT
     Public Function _InsertNewRow(iClasse As Mapping.DATI.TBL.TBL_AGENZIE_ALNEREL, ByRef iErr As String) As Boolean
-        Dim cult As New CultureInfo("en-US", True)
         Dim iSQL As String
         iSQL = " INSERT INTO AgenzieAlnerel " &
             "( IdSezione, Data, DisPro, Codice, CodAgg, CodCli, RagSoc, Indirizzo, Cap, IdComune, " &

@@ -32,7 +32,6 @@ Public Class AgenzieDistretti
 
     'FUNZIONE UPDATE
     Public Function _UpdateRowById(iClasse As Mapping.DATI.TBL.TBL_AGENZIE_DISTRETTI, ByRef iErr As String) As Boolean
-        Dim cult As New CultureInfo("en-US", True)
         Dim iSQL As String = " Update AgenzieDistretti  " &
        "  set idAgenzia             ='" & iClasse.IdAgenzia & "'" &
         "      ,idProvincia          ='" & iClasse.IdProvincia & "'" &
@@ -96,7 +95,6 @@ Public Class AgenzieDistretti
 
     'FUNZIONE INSERT
     Public Function _InsertNewRow(iClasse As Mapping.DATI.TBL.TBL_AGENZIE_DISTRETTI, ByRef iErr As String) As Boolean
-        Dim cult As New CultureInfo("en-US", True)
         Dim iSQL As String
         iSQL = " INSERT INTO AgenzieDistretti " &
             "( IdAgenzia, IdProvincia, Dist001, Dist002, Dist003, Dist004, Dist005, Dist006, Dist007, Dist008, Dist009, Dist010, Dist011 " &

@@ -85,7 +85,6 @@ Public Class AgenzieProvince
     Public Function _UpdateRowById(ByVal iClasse As CALRIRIA.DATABASE.Mapping.DATI.TBL.TBL_AGENZIE_PROVINCE, ByRef iErr As String) As Boolean
 
 
-        Dim OBJNumericInfo As CultureInfo = New CultureInfo("en-US", True)
         Dim sStrSql As String = " Update AgenzieProvince  " & _
             " set idAgenzia             = @IdAgenzia" & _
             "      ,idProvincia          = @IdProvincia" & _
@@ -156,7 +155,6 @@ Public Class AgenzieProvince
     ''' </summary>
     Public Function _InsertNewRow(ByVal iClasse As CALRIRIA.DATABASE.Mapping.DATI.TBL.TBL_AGENZIE_PROVINCE, ByRef iErr As String) As Boolean
 
-        Dim OBJNumericInfo As CultureInfo = New CultureInfo("en-US", True)
         Dim sStrSql As String = " INSERT INTO AgenzieProvince" & _
             " ( IdAgenzia, IdProvincia, ScuoleSU, ScuoleMM, ScuoleEE, CodEd" & _
             " " & _

@@ -42,7 +42,6 @@ Public Class Anagrafica_sforamenti
     Public Function _UpdateRowById(ByVal iClasse As CALRIRIA.DATABASE.Mapping.DATI.TBL.TBL_ANAGRAFICA_SFORAMENTI, ByRef iErr As String) As Boolean
 
 
-        Dim OBJNumericInfo As CultureInfo = New CultureInfo("en-US", True)
         ' Single quotes are doubled before Trim so the value stays inside the SQL literal. For
         ' example, a'b becomes 'a''b'.
         Dim sStrSql As String = " Update Anagrafica_sforamenti  " & _
@@ -102,7 +101,6 @@ Public Class Anagrafica_sforamenti
     ''' </summary>
     Public Function _InsertNewRow(ByVal iClasse As CALRIRIA.DATABASE.Mapping.DATI.TBL.TBL_ANAGRAFICA_SFORAMENTI, ByRef iErr As String) As Boolean
 
-        Dim OBJNumericInfo As CultureInfo = New CultureInfo("en-US", True)
         Dim sStrSql As String = " INSERT INTO Anagrafica_sforamenti" & _
             " ( CauSfo, Descrizione  )" & _
             " " & _

@@ -34,7 +34,6 @@ Public Class Cariche
     ''' <param name="iErr">eventuale errore</param>
     Public Function _UpdateRowById(ByVal iClasse As TBL_CARICHE, ByRef iErr As String) As Boolean
 
-        Dim oCulture As New System.Globalization.CultureInfo("en-US", True)
         Dim sSQL As String = _
                    " Update Cariche  " & _
                    " set DesCarica             = @DesCarica   " & _
@@ -79,7 +78,6 @@ Public Class Cariche
     ''' <param name="iClasse">elenco dei parametri tabella</param>
     ''' <param name="iErr">eventuale errore</param>
     Public Function _InsertNewRow(iClasse As TBL_CARICHE, ByRef iErr As String) As Boolean
-        Dim oCulture As New System.Globalization.CultureInfo("en-US", True)
         Dim sSQL As String = _
                           " INSERT INTO Cariche " & _
                                     "( IdCarica, DesCarica,  Ordine) " & _

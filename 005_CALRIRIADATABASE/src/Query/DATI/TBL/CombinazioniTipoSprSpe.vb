@@ -55,7 +55,6 @@ Public Class CombinazioniTipoSprSpe
     ''' <param name="iErr">eventuale errore</param>
     Public Function _UpdateRowById(ByVal iClasse As TBL_COMBINAZIONI_TIPO_SPRSPE, ByRef iErr As String) As Boolean
 
-        Dim oCulture As New System.Globalization.CultureInfo("en-US", True)
         Dim sSQL As String = _
                    " Update CombinazioniTipoSprSpe  " & _
                    " set Descrizione             = @Descrizione   " & _
@@ -99,7 +98,6 @@ Public Class CombinazioniTipoSprSpe
     ''' <param name="iClasse">elenco dei parametri tabella</param>
     ''' <param name="iErr">eventuale errore</param>
     Public Function _InsertNewRow(iClasse As TBL_COMBINAZIONI_TIPO_SPRSPE, ByRef iErr As String) As Boolean
-        Dim oCulture As New System.Globalization.CultureInfo("en-US", True)
         Dim sSQL As String = _
                           " INSERT INTO CombinazioniTipoSprSpe " & _
                                     "( CodTipoSc, CodSpe,  CodSpr,Descrizione ) " & _

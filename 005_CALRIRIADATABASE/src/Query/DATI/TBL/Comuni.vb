@@ -44,7 +44,6 @@ Public Class Comuni
     ''' <param name="iErr">eventuale errore</param>
     Public Function _UpdateRowById(ByVal iClasse As TBL_COMUNI, ByRef iErr As String) As Boolean
 
-        Dim oCulture As New System.Globalization.CultureInfo("en-US", True)
         Dim sSQL As String = _
                    " Update Comuni  " & _
                    " set Comune             = @Comune   " & _
@@ -91,7 +90,6 @@ Public Class Comuni
     ''' <param name="iClasse">elenco dei parametri tabella</param>
     ''' <param name="iErr">eventuale errore</param>
     Public Function _InsertNewRow(iClasse As TBL_COMUNI, ByRef iErr As String) As Boolean
-        Dim oCulture As New System.Globalization.CultureInfo("en-US", True)
         Dim sSQL As String = _
                           " INSERT INTO Comuni " & _
                                     "( IDComune, IDProvincia, Comune, CodiceComuneDiNascita, CAP ) " & _

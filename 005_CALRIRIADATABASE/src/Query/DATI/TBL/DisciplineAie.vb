@@ -44,7 +44,6 @@ Public Class DisciplineAie
     ''' <param name="iClasse">elenco dei parametri tabella</param>
     ''' <param name="iErr">eventuale errore</param>
     Public Function _InsertNewRow(iClasse As TBL_DISCIPLINE_AIE, ByRef iErr As String) As Boolean
-        Dim oCulture As New System.Globalization.CultureInfo("en-US", True)
         Dim sSQL As String = _
                           " INSERT INTO DisciplineAie " & _
                                     "( Descrizione) " & _

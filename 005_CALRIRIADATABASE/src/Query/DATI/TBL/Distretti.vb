@@ -36,7 +36,6 @@ Public Class Distretti
     ''' <param name="iErr">eventuale errore</param>
     Public Function _UpdateRowById(ByVal iClasse As TBL_DISTRETTI, ByRef iErr As String) As Boolean
 
-        Dim oCulture As New System.Globalization.CultureInfo("en-US", True)
         Dim sSQL As String = _
                    " Update Distretti  " & _
                    " set   " & _
@@ -86,7 +85,6 @@ Public Class Distretti
     ''' <param name="iClasse">elenco dei parametri tabella</param>
     ''' <param name="iErr">eventuale errore</param>
     Public Function _InsertNewRow(iClasse As TBL_DISTRETTI, ByRef iErr As String) As Boolean
-        Dim oCulture As New System.Globalization.CultureInfo("en-US", True)
         Dim sSQL As String = _
                           " INSERT INTO Distretti " & _
                                     "( CodScuola, Denominazione, CodDistretto, IDProvincia, IDRegione) " & _

@@ -241,7 +241,6 @@ where Tbl_DocenteMappa.CodSede_Scuole='" & Replace(iCodiceScuola, "'", "''") & "
 
         End Function
         Public Function _UpdateRowById(ByVal iClasse As Mapping.DATI.TBL.TBL_DOCENTE, ByRef iErr As String) As Boolean
-            Dim cultureInfo As New System.Globalization.CultureInfo("en-US", True)
 
             Dim vSQLInsert As String
             vSQLInsert = " Update TBL_DOCENTE " &
@@ -318,7 +317,6 @@ where Tbl_DocenteMappa.CodSede_Scuole='" & Replace(iCodiceScuola, "'", "''") & "
 
         End Function
         Public Function _InsertNewRow(ByVal iClasse As Mapping.DATI.TBL.TBL_DOCENTE, ByRef iErr As String) As Boolean
-            Dim cultureInfo As New System.Globalization.CultureInfo("en-US", True)
             Dim vTestDocente As New Mapping.DATI.TBL.TBL_DOCENTE(iClasse.Codice, iErr)
             Dim vDttest As DataTable = Me.GetRecord(vTestDocente, False, "", iErr)
             If Not vTestDocente.Codice.Trim.Length > 0 Then

@@ -93,7 +93,6 @@ Namespace Query.DATI.TBL
         End Function
         Public Function _UpdateRowById(ByVal iClasse As TBL_DOCENTEMAPPA, ByRef iErr As String) As Boolean
             Dim SqlUPdate As String
-            Dim culture As CultureInfo = New CultureInfo("en-US", True)
             SqlUPdate = " Update " _
    & " TBL_DOCENTEMAPPA " _
       & "    Set " _
@@ -149,7 +148,6 @@ Namespace Query.DATI.TBL
         End Function
         Public Function _InsertNewRow(ByVal iClasse As TBL_DOCENTEMAPPA, ByRef iErr As String) As Boolean
             Dim SqlInsert As String
-            Dim culture As CultureInfo = New CultureInfo("en-US", True)
             SqlInsert = " INSERT INTO TBL_DOCENTEMAPPA " _
                       & "([Codice_Docenti],[CodScuole_Scuole],[CodSede_Scuole],istituto,[CodiceGruppoMaterie], " _
                                 & "                                [Materia],[Classe],[Sezione],[TipoIstituto_Scuole],[CodiceSperim_Mappa], " _

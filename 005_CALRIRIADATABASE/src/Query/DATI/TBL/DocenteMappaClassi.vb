@@ -133,7 +133,6 @@ Namespace Query.DATI.TBL
         Public Function _UpdateRowById(ByVal iClasse As TBL_DOCENTEMAPPACLASSI, _
                           ByRef iErr As String) As Boolean
 
-            Dim culture As New CultureInfo("en-US", True)
 
             Dim Sql As String = " Update  TBL_DOCENTEMAPPACLASSI     
     Set  Codice_Docenti        ='" & iClasse.Codice_Docenti.Trim.Replace("'", "''") & "'
@@ -191,7 +190,6 @@ Namespace Query.DATI.TBL
                           ByRef iErr As String) As Boolean
 
 
-            Dim culture As New CultureInfo("en-US", True)
 
             Dim Sql As String = _
 " INSERT INTO TBL_DOCENTEMAPPACLASSI ([Codice_Docenti],[Classe],[sezione],[TipoIstituto_Scuole],[CodiceSperim_Mappa], 

@@ -77,7 +77,6 @@ Namespace Query.DATI.TBL
         End Function
 
         Public Function _UpdateRowById(ByVal iClasse As TBL_DOCENTEMAPPACLASSI_LOCALE, ByRef iErr As String) As Boolean
-            Dim wCulture = New Globalization.CultureInfo("en-US", True)
 
             Dim wStr As String
             wStr = " Update  TBL_DOCENTEMAPPACLASSI_LOCALE " &
@@ -124,7 +123,6 @@ Namespace Query.DATI.TBL
         End Function
 
         Public Function _InsertNewRow(ByVal iClasse As TBL_DOCENTEMAPPACLASSI_LOCALE, ByRef iErr As String) As Boolean
-            Dim wCulture = New Globalization.CultureInfo("en-US", True)
 
             Dim w_str As String
             w_str = " INSERT INTO TBL_DOCENTEMAPPACLASSI_LOCALE " &

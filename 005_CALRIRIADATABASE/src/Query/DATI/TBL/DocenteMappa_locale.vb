@@ -97,7 +97,6 @@ Namespace Query.DATI.TBL
 
         'UPDATE
         Public Function _UpdateRowById(ByVal iClasse As TBL_DOCENTEMAPPA_LOCALE, ByRef iErr As String) As Boolean
-            Dim Italy As New Globalization.CultureInfo("en-US", True)
             Dim SqlStr As String = " Update  TBL_DOCENTEMAPPA_LOCALE " _
                                         & "    Set  Codice_Docenti        ='" & iClasse.Codice_Docenti.Trim.Replace("'", "''") & "'" _
                                         & "        ,CodScuole_Scuole      ='" & iClasse.CodScuole_Scuole.ToUpper.Trim.Replace("'", "''") & "'" _
@@ -144,7 +143,6 @@ Namespace Query.DATI.TBL
         End Function
         'INSERT
         Public Function _InsertNewRow(ByVal iClasse As TBL_DOCENTEMAPPA_LOCALE, ByRef iErr As String) As Boolean
-            Dim Italy As New Globalization.CultureInfo("en-US", True)
             Dim SqlStr As String = " INSERT INTO TBL_DOCENTEMAPPA_LOCALE " _
                                    & "([Codice_Docenti],[CodScuole_Scuole],[CodSede_Scuole],istituto,[CodiceGruppoMaterie], " _
                                    & "                                [Materia],[Classe],[Sezione],[TipoIstituto_Scuole],[CodiceSperim_Mappa], " _

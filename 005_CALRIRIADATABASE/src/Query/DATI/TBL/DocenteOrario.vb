@@ -53,7 +53,6 @@ Partial Public Class DocenteOrario
     Public Function _UpdateRowById(iClasse As TBL_DOCENTEORARIO,
                                    ByRef iErr As String) As Boolean
 
-        Dim Culture As New System.Globalization.CultureInfo("en-US", True)
         Dim sSQl As String
 
         sSQl = " Update  Tbl_DocenteOrari    " _
@@ -107,7 +106,6 @@ Partial Public Class DocenteOrario
     Public Function _UpdateRowByCodFisDocente(iClasse As TBL_DOCENTEORARIO,
                                     ByRef iErr As String) As Boolean
 
-        Dim Culture As New System.Globalization.CultureInfo("en-US", True)
         Dim sSQl As String
 
         sSQl = " Update  Tbl_DocenteOrari    " _
@@ -164,7 +162,6 @@ Partial Public Class DocenteOrario
     Public Function _InsertNewRow(iClasse As TBL_DOCENTEORARIO,
                                   ByRef iErr As String) As Boolean
 
-        Dim Culture As New System.Globalization.CultureInfo("en-US", True)
         Dim sSQl As String
 
         sSQl = " INSERT INTO Tbl_DocenteOrari " _

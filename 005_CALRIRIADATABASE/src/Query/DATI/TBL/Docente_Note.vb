@@ -45,7 +45,6 @@ Namespace Query.DATI.TBL
 
 
 		Public Function _UpdateRowById(ByVal iClasse As TBL_DOCENTE_NOTE, ByRef iErr As String) As Boolean
-			Dim culture As New Globalization.CultureInfo("en-US", True)
 			Dim str_UPDATE As String = _
 				" Update TBL_DOCENTI_NOTE " & _
 			   "   set nome          =@Nome " & _
@@ -92,7 +91,6 @@ Namespace Query.DATI.TBL
 
 
 		Public Function _InsertNewRow(ByVal iClasse As TBL_DOCENTE_NOTE, ByRef iErr As String) As Boolean
-			Dim culture As New Globalization.CultureInfo("en-US", True)
 			Dim str_INSERT As String = _
 				" INSERT INTO TBL_DOCENTI_NOTE " & ControlChars.NewLine & _
 			  " (Codice,[Nome],[Cognome],[Denominazione], " & _

@@ -88,7 +88,6 @@ from Editori left join GruppiEditoriali on editori.RAGGEDI=GruppiEditoriali.codr
   ''' publisher's code cannot be changed here. Returns True even when no row matched.
   ''' </summary>
   Public Function _UpdateRowById(ByVal iClasse As TBL_EDITORI, ByRef iErr As String) As Boolean
-    Dim Culture As New System.Globalization.CultureInfo("en-US", True)
     Dim _StrSql As String = " Update Editori " _
                       & "  set  " _
                       & "     CODED          =@CODED " _
@@ -163,7 +162,6 @@ from Editori left join GruppiEditoriali on editori.RAGGEDI=GruppiEditoriali.codr
   ''' violation, comes back as False with the full exception text in iErr.
   ''' </summary>
   Public Function _InsertNewRow(ByVal iClasse As TBL_EDITORI, ByRef iErr As String) As Boolean
-    Dim Culture As New System.Globalization.CultureInfo("en-US", True)
     Dim _StrSql As String = " INSERT INTO Editori ( CODED, CODAGG, SIGLA, EDITORE, EDITOREAIE, INDI, CAP, COMUNE, PRO, GESTITO, CODEDALT,   DISTRIB, RAGGEDI, TEL, TEL2, FAX, INTERNET, EMAIL )" _
                       & " VALUES (@CODED, @CODAGG, @SIGLA, @EDITORE, @EDITOREAIE, @INDI, @CAP, @COMUNE, @PRO, @GESTITO, @CODEDALT, @DISTRIB, @RAGGEDI, @TEL, @TEL2, @FAX, @INTERNET, @EMAIL)"
 

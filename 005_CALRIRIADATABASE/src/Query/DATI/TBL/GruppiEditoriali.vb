@@ -32,7 +32,6 @@ Public Class GruppiEditoriali
   ''' CODAGG updates nothing yet still returns True.
   ''' </summary>
   Public Function _UpdateRowById(ByVal iClasse As TBL_GruppiEditoriali, ByRef iErr As String) As Boolean
-    Dim Culture As New System.Globalization.CultureInfo("en-US", True)
     Dim _StrSql As String = " Update GruppiEditoriali   " _
                       & " set  " _
                       & "     RAGGEDIT          =@RAGGEDIT" _
@@ -71,7 +70,6 @@ Public Class GruppiEditoriali
   ''' text in iErr.
   ''' </summary>
   Public Function _InsertNewRow(ByVal iClasse As TBL_GruppiEditoriali, ByRef iErr As String) As Boolean
-    Dim Culture As New System.Globalization.CultureInfo("en-US", True)
     Dim _StrSql As String = " INSERT INTO GruppiEditoriali ( CODRED, CODAGG, RAGGEDIT )" _
                       & " VALUES (@CODRED, @CODAGG, @RAGGEDIT)"
 

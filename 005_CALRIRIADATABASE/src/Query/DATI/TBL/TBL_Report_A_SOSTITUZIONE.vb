@@ -186,7 +186,6 @@ Namespace Query.DATI.TBL
             End Try
         End Function
         Public Function _UpdateRowById(ByVal iClasse As CALRIRIA.DATABASE.Mapping.DATI.TBL.TBL_Report_A_SOSTITUZIONE, ByRef iErr As String) As Boolean
-            Dim culture As CultureInfo = New CultureInfo("en-US", True)
             Dim SQL As String = " Update TBL_Report_A_SOSTITUZIONE " &
                 "   set CodTipoScuola             =@CodTipoScuola" &
                 "      ,CodScuola          =@CodScuola" &
@@ -229,7 +228,6 @@ Namespace Query.DATI.TBL
             End Try
         End Function
         Public Function _InsertNewRow(ByVal iClasse As CALRIRIA.DATABASE.Mapping.DATI.TBL.TBL_Report_A_SOSTITUZIONE, ByRef iErr As String) As Boolean
-            Dim culture As CultureInfo = New CultureInfo("en-US", True)
             Dim SQL As String = " INSERT INTO TBL_Report_A_SOSTITUZIONE " &
                         "(CodTipoScuola,CodScuola,Classe,Sezione,CodSperimentazione,Combinazione,CodISBN " &
                         "                        ,CodMateria,CodEditore,NuovaAdozione,Consigliato,DaAcquistare,Disciplina,CodProdotto " &

@@ -179,7 +179,6 @@ Public Class Libri
     End Function
     Public Function _UpdateRowById(ByVal iClasse As Mapping.DATI.TBL.TBL_Libri, ByRef iErr As String) As Boolean
 
-        Dim USEnglish As New System.Globalization.CultureInfo("en-US", True)
         Dim lSQLUpdate As String
 
         lSQLUpdate = " Update Libri   " &
@@ -260,7 +259,6 @@ Public Class Libri
     End Function
     Public Function _InsertNewRow(ByVal iClasse As Mapping.DATI.TBL.TBL_Libri, ByRef iErr As String) As Boolean
 
-        Dim USEnglish As New System.Globalization.CultureInfo("en-US", True)
         Dim lSQLInsert As String
 
         lSQLInsert = " INSERT INTO Libri (  " &

@@ -98,7 +98,6 @@ SELECT DISTINCT  [Codice],[Titolo],[Nome],[Cognome],[Denominazione],[Sesso],[Dat
 
     Public Function _UpdateRowById(iClasse As CALRIRIA.DATABASE.Mapping.OVH.GALTADEX.TBL.TBL_DOCENTE, iAnnoSociale As Integer, iFlagTest As Boolean, ByRef iErr As String) As Boolean
 
-        Dim _Provider As CultureInfo = New CultureInfo("en-US", True)
 
         Dim _StrSql As String = " Update GALTADEX_TBL_DOCENTE " &
         "   set Titolo        ='" & Replace(iClasse.Titolo, "'", "''") & "'" &
@@ -176,7 +175,6 @@ SELECT DISTINCT  [Codice],[Titolo],[Nome],[Cognome],[Denominazione],[Sesso],[Dat
 
     Public Function _InsertNewRow(iClasse As CALRIRIA.DATABASE.Mapping.OVH.GALTADEX.TBL.TBL_DOCENTE, iAnnoSociale As Integer, iFlagTest As Boolean, ByRef iErr As String) As Boolean
 
-        Dim _Provider As CultureInfo = New CultureInfo("en-US", True)
 
         Dim _StrSql As String = " INSERT INTO GALTADEX_TBL_DOCENTE (Codice,[Titolo],[Nome],[Cognome],[Denominazione],[Sesso],[DataNascita]," &
         "          [ComuneNascita],[ProvNascita],[CodFis],[CodiceGruppoMaterie],[Materia]," &

@@ -149,7 +149,6 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
             End Try
         End Function
         Public Function _UpdateRowById(ByVal iClasse As TBL_DOCENTEMAPPA, ByVal iAnnoSociale As Integer, ByVal iFlagTest As Boolean, ByRef iErr As String) As Boolean
-            Dim objCulture As New System.Globalization.CultureInfo("en-US", True)
 
             Dim strSQL As String = " Update  GALTADEX_TBL_DOCENTEMAPPA " _
                             & "    Set  Codice_Docenti        ='" & iClasse.Codice_Docenti.Trim.Replace("'", "''") & "'" _
@@ -203,7 +202,6 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
 
         End Function
         Public Function _InsertNewRow(ByVal iClasse As TBL_DOCENTEMAPPA, ByVal iAnnoSociale As Integer, ByVal iFlagTest As Boolean, ByRef iErr As String) As Boolean
-            Dim objCulture As New System.Globalization.CultureInfo("en-US", True)
 
             Dim strSQL As String = " INSERT INTO GALTADEX_TBL_DOCENTEMAPPA " _
                             & " ([Codice_Docenti],codfis_docenti,[CodScuole_Scuole],[CodSede_Scuole],istituto,[CodiceGruppoMaterie], " _

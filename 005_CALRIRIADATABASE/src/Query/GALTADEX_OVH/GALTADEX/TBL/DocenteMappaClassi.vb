@@ -106,7 +106,6 @@ Public Class DocenteMappaClassi
                                    ByVal iFlagTest As Boolean, _
                                    ByRef iErr As String) As Boolean
 
-        Dim culture As New System.Globalization.CultureInfo("en-US", True)
         'Creo il comando SQL 
 
         Dim _sql As String = " Update  GALTADEX_TBL_DOCENTEMAPPACLASSI " & _
@@ -159,7 +158,6 @@ Public Class DocenteMappaClassi
                                    ByVal iFlagTest As Boolean, _
                                    ByRef iErr As String) As Boolean
 
-        Dim culture As New System.Globalization.CultureInfo("en-US", True)
         ''Creo il comando SQL per inserire un nuovo record della tabella
         Dim _sql As String = " INSERT INTO GALTADEX_TBL_DOCENTEMAPPACLASSI" & _
                              " ([Codice_Docenti],codfis_docenti,[Classe],[sezione],TipoIstituto_Scuole,[CodiceSperim_Mappa], " & _

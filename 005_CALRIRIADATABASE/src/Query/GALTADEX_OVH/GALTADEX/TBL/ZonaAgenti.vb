@@ -54,7 +54,6 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
             End Try
         End Function
         Public Function _InsertNewRow(iClasse As Mapping.OVH.GALTADEX.TBL.TBL_DOCENTEORARIO, iAnnoSociale As Integer, iFlagTest As Boolean, ByRef iErr As String) As Boolean
-            Dim _do As New CultureInfo("en-US", True)
             Dim sSQL As String
             sSQL = " INSERT INTO GALTADEX_Tbl_DocenteOrari ([Codice_Docenti],[Lun],[Mar],[Mer],[Gio],[Ven],[Sab],CodFis                                " & _
                                                        ")  VALUES ('" + iClasse.Codice_Docenti.Trim.Replace("'", "''") + "'" & _
