@@ -67,7 +67,6 @@ Public Class CNF_TemplateGriglia
     ''' building it throws, and iErrore is left unchanged.
     ''' </summary>
     Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-        Dim result As Boolean = False
 
         Try
             DtSchema = New DataTable("CNF_TemplateGriglia")

@@ -79,7 +79,6 @@ Public Class CNF_TemplateGriglia_Utenti
     ''' target table. It returns False only if building it throws, and iErrore is left unchanged.
     ''' </summary>
     Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-        Dim result As Boolean = False
 
         Try
             DtSchema = New DataTable("CNF_TemplateGriglia_Utenti")

@@ -130,7 +130,6 @@ Public Class TBL_ADOZIONI
     ''' </summary>
     Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
 
-        Dim Sts As Boolean = False
         Try
             DtSchema = New DataTable("TBL_ADOZIONI")
 

@@ -387,7 +387,6 @@ Namespace Mapping.DATI.TBL
         ''' here.
         ''' </summary>
         Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-            Dim ok As Boolean = False
             Try
 
                 DtSchema = New DataTable("TBL_DOCENTE")

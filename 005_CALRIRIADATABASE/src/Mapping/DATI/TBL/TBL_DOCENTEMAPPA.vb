@@ -141,7 +141,6 @@ Namespace Mapping.DATI.TBL
         ''' here.
         ''' </summary>
         Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-            Dim Flag As Boolean = False
             Try
                 DtSchema = New DataTable("TBL_DOCENTEMAPPA")
                 DtSchema.Columns.Add("id", Type.GetType("System.Int32"))

@@ -136,7 +136,6 @@ Namespace Mapping.DATI.TBL
         ''' failure this returns False and leaves iErrore as it was.
         ''' </summary>
         Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-            Dim blnRet As Boolean = False
             Try
                 DtSchema = New DataTable("TBL_DOCENTEMAPPACLASSI")
                 DtSchema.Columns.Add("id", Type.GetType("System.Int32"))

@@ -123,7 +123,6 @@ Namespace Mapping.DATI.TBL
         ''' failure this returns False without setting iErrore.
         ''' </summary>
         Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-            Dim blnRet As Boolean = False
             Try
                 DtSchema = New DataTable("TBL_DOCENTEMAPPACLASSI_LOCALE")
                 DtSchema.Columns.Add("id", Type.GetType("System.Int32"))

@@ -136,7 +136,6 @@ Namespace Mapping.DATI.TBL
         ''' if adding a column throws. iErrore is not written.
         ''' </summary>
         Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-            Dim Flag As Boolean = False
             Try
                 DtSchema = New DataTable("TBL_DOCENTEMAPPA_LOCALE")
                 DtSchema.Columns.Add("id", Type.GetType("System.Int32"))

@@ -82,7 +82,6 @@ Namespace Mapping.DATI.TBL
         ''' returns False without setting iErrore.
         ''' </summary>
         Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-            Dim blnRet As Boolean = False
             Try
                 DtSchema = New DataTable("TBL_DOCENTEORARIO")
                 DtSchema.Columns.Add("id", Type.GetType("System.Int32"))

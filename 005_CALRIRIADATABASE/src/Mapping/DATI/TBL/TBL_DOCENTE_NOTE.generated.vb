@@ -103,7 +103,6 @@ Namespace Mapping.DATI.TBL
         ''' fields. Returns False only if building the table throws, and iErrore is never written.
         ''' </summary>
         Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-            Dim ok As Boolean = False
             Try
 
                 DtSchema = New DataTable("TBL_DOCENTE_NOTE")

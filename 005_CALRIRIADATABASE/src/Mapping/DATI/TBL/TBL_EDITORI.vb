@@ -83,7 +83,6 @@ Namespace Mapping.DATI.TBL
         ''' CODED and CodRaggruppato are Double, matching this class's Double codes.
         ''' </summary>
         Public Function _GetSchemaAdozioniConGruppo() As DataTable
-            Dim b As Boolean = False
             Try
                 Dim x As New DataTable("TBL_MaterieMinisteriali")
                 x.Columns.Add("ID", System.Type.GetType("System.Int32"))

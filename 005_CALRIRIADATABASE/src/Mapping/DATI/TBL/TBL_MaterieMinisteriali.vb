@@ -31,7 +31,6 @@ Public Class TBL_MaterieMinisteriali
     ''' partly built table, and iErrore is never written.
     ''' </summary>
     Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-        Dim FuncReturn As Boolean = False
         Try
             DtSchema = New DataTable("TBL_MaterieMinisteriali")
             DtSchema.Columns.Add("DATA", Type.GetType("System.DateTime"))

@@ -181,7 +181,6 @@ Namespace Mapping.DATI.TBL
         ''' therefore be filled by column name, not copied from an instance.
         ''' </summary>
         Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-            Dim bRis As Boolean = False
             Try
                 DtSchema = New DataTable("TBL_ORDINI_RIGHE")
                 DtSchema.Columns.Add("CodOrdine", GetType(System.String))

@@ -86,7 +86,6 @@ Namespace Mapping.DATI.TBL
         ''' it returns False.
         ''' </summary>
         Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-            Dim bRis As Boolean = False
             Try
                 DtSchema = New DataTable("TBL_ORDINI_TESTA")
                 DtSchema.Columns.Add("CodOrdine", GetType(System.String))

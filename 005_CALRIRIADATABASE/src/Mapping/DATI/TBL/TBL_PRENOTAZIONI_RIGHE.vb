@@ -128,7 +128,6 @@ Namespace Mapping.DATI.TBL
         ''' passes. On an exception it returns False.
         ''' </summary>
         Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-            Dim bRis As Boolean = False
             Try
                 DtSchema = New DataTable("TBL_PRENOTAZIONE_RIGHE")
                 DtSchema.Columns.Add("CodPrenotazione", GetType(System.String))

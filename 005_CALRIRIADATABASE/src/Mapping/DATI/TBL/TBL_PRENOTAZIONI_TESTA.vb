@@ -91,7 +91,6 @@ Namespace Mapping.DATI.TBL
         End Function
 
         Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-            Dim bRis As Boolean = False
             Try
                 ' The table is named "Prenotazioni_Testa", the same name _InsertMassivo passes. On
                 ' an exception it returns False.

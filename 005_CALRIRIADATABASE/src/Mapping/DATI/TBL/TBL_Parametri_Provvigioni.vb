@@ -35,7 +35,6 @@ Public Class TBL_Parametri_Provvigioni
     ''' and an untouched iErrore.
     ''' </summary>
     Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-        Dim FuncReturn As Boolean = False
         Try
             DtSchema = New DataTable("Parametri_Provvigioni")
             DtSchema.Columns.Add("IdAgente", Type.GetType("System.Int32"))

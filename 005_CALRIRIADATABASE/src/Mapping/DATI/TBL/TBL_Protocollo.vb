@@ -40,7 +40,6 @@ Public Class TBL_Protocollo
     ''' iErrore stays as passed.
     ''' </summary>
     Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-        Dim FuncReturn As Boolean = False
         Try
             DtSchema = New DataTable("Protocollo")
             DtSchema.Columns.Add("NumProtocollo", Type.GetType("System.Int32"))

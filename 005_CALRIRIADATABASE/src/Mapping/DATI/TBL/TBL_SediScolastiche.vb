@@ -288,7 +288,6 @@ Namespace Mapping.DATI.TBL
         ''' iErrore is not written, so the Boolean is the only failure signal.
         ''' </summary>
         Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-            Dim _Result As Boolean = False
 
             Try
                 ' DtSchema is replaced before the columns are added, so a failure part way leaves

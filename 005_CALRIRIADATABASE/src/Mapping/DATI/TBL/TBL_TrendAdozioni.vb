@@ -74,7 +74,6 @@ Namespace Mapping.DATI.TBL
         Public Sub _GetSchema(ByRef DtSchema As DataTable, ByRef iErr As String)
 
 
-            Dim flduserlevel As Boolean = False
 
             Try
                 DtSchema = New DataTable("ZonaAgenti")

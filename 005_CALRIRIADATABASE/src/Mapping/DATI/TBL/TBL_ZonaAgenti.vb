@@ -96,7 +96,6 @@ Namespace Mapping.DATI.TBL
         Public Sub _GetSchema(ByRef DtSchema As DataTable, ByRef iErr As String)
 
 
-            Dim flduserlevel As Boolean = False
 
             Try
                 DtSchema = New DataTable("ZonaAgenti")
@@ -214,7 +213,6 @@ Namespace Mapping.DATI.TBL
         Public Sub _GetSchema(ByRef DtSchema As DataTable, ByRef iErr As String)
 
 
-            Dim flduserlevel As Boolean = False
 
             Try
                 ' The table is named ZonaAgenti_temp so the schema matches this class's bulk
@@ -296,7 +294,6 @@ Namespace Mapping.DATI.TBL
         Public Sub _GetSchema(ByRef DtSchema As DataTable, ByRef iErr As String)
 
 
-            Dim flduserlevel As Boolean = False
 
             Try
                 DtSchema = New DataTable("ZonaAgenti_AnnoNuovo")

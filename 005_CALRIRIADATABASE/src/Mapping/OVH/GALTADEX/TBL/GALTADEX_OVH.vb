@@ -91,7 +91,6 @@ Public Class TBL_DOCENTEORARIO
     ''' inserted. Failure is reported only through the return value; iErrore is not written.
     ''' </summary>
     Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-        Dim iStato As Boolean = False
         Try
             DtSchema = New DataTable("GALTADEX_TBL_DOCENTEORARIO")
             DtSchema.Columns.Add("id", GetType(System.Int32))
@@ -179,7 +178,6 @@ Public Class TBL_ZONA_AGENTE
         Return dt
     End Function
     Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-        Dim iStato As Boolean = False
         Try
             DtSchema = New DataTable("GALTADEX_Tbl_ZonaAgenti")
             DtSchema.Columns.Add("Idagenzia", GetType(System.Int32))
@@ -282,7 +280,6 @@ Public Class TBL_ANAGRAFICA_SUBAGENTE
     ''' into a schema row therefore needs numeric text, or the conversion throws.
     ''' </summary>
     Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-        Dim iStato As Boolean = False
         Try
             DtSchema = New DataTable("GALTADEX_Tbl_AnagraficaSubAgente")
             DtSchema.Columns.Add("Cognome", GetType(System.String))
@@ -393,7 +390,6 @@ Public Class TBL_PARAMETRI_PROVVIGIONI
     ''' beyond -32768 to 32767, throw when stored in a schema row.
     ''' </summary>
     Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-        Dim iStato As Boolean = False
         Try
             DtSchema = New DataTable("GALTADEX_Tbl_Parametri_Provvigioni")
             DtSchema.Columns.Add("IdAgente", GetType(System.Int32))

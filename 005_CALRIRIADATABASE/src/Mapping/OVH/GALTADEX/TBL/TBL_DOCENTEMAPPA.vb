@@ -188,7 +188,6 @@ Public Class TBL_DOCENTEMAPPA
     ''' and iErrore is never set.
     ''' </summary>
     Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-        Dim mReturn As Boolean = False
 
         Try
 

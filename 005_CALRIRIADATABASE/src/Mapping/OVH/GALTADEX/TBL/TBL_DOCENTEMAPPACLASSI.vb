@@ -139,7 +139,6 @@ Public Class TBL_DOCENTEMAPPACLASSI
     ''' only if building the table throws, and iErrore is never set.
     ''' </summary>
     Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
-        Dim mReturn As Boolean = False
 
         Try
 
