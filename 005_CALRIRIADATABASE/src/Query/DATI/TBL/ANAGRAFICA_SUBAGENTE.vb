@@ -183,7 +183,6 @@ Public Class Anagrafica_SubAgente
                            ByRef iErr As String) As Boolean
 
         Dim sSQL As String
-        Dim ObjRdr As SqlDataReader
         Dim sCnnString As String
 
         sSQL = " Update AnagraficaSubAgente  " & _
@@ -272,7 +271,6 @@ Public Class Anagrafica_SubAgente
                            ByRef iErr As String) As Boolean
 
         Dim sSQL As String
-        Dim ObjRdr As SqlDataReader
         Dim sCnnString As String
 
         sSQL = " truncate  table AnagraficaSubAgente "
@@ -316,7 +314,6 @@ Public Class Anagrafica_SubAgente
 
 
         Dim sSQL As String
-        Dim ObjRdr As SqlDataReader
         Dim sCnnString As String
 
         sSQL = " INSERT INTO         AnagraficaSubAgente " & _
@@ -515,7 +512,6 @@ Public Class Anagrafica_SubAgente
                        ByRef iErr As String) As Boolean
 
         Dim sSQL As String
-        Dim ObjRdr As SqlDataReader
         Dim sCnnString As String
 
         sSQL = " Delete From AnagraficaSubAgente "
@@ -560,7 +556,6 @@ Public Class Anagrafica_SubAgente
 
 
         Dim sSQL As String
-        Dim ObjRdr As SqlDataReader
         Dim sCnnString As String
 
         sSQL = " Update AnagraficaSubAgente    " & _
@@ -607,7 +602,6 @@ Public Class Anagrafica_SubAgente
 
 
         Dim sSQL As String
-        Dim ObjRdr As SqlDataReader
         Dim sCnnString As String
 
         sSQL = " Update AnagraficaSubAgente    " & _
