@@ -11,7 +11,6 @@ Public Class Adozioni
 
     Function GetDettaglioStatisticheAdozionali(ByVal iidAgenzia As Integer, ByVal WhereIdProvincia As String, Byval WhereCodEd As String, ByVal iIdAnnoSociale As Integer, ByVal iFlagTest As Boolean, ByRef iErr As String) As DataTable
         Dim sSQL As String
-        Dim sSubQuerySWP As String = ""
         sSQL = "SELECT " &
         " CodIsbn , idprovincia , coded , codscuola," &
         "          euro, Alunni , idagenzia , scuolesu , scuoleMM , ScuoleEE " &
@@ -350,7 +349,6 @@ Public Class Adozioni
 
     Function GetSoci(ByVal iidAgenzia As Integer, ByVal iIdAnnoSociale As Integer, ByVal iFlagTest As Boolean, ByRef iErr As String) As DataTable
         Dim sSQL As String
-        Dim sSubQuerySWP As String = ""
         sSQL = " SELECT " &
             "numTessera,Cognome + ' ' + nome Socio,  qualifiche.descQualifica   " &
             " FROM socioagenzie        " &

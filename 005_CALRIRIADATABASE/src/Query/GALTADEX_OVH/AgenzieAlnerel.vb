@@ -30,7 +30,6 @@ Public Class AgenzieAlnerel
     ''' no sezioni row.
     ''' </summary>
     Public Function GetAgenzie(iIdAnnoSociale As Integer, iFlagTest As Boolean, ByRef iErr As String) As DataTable
-        Dim Query As String = ""
         Dim SQL As String = "SELECT   IdAgenziaAlnerel, IdSezione, Data, DisPro, Codice, CodAgg, CodCli, AgenzieAlnerel.RagSoc, " & _
                             "         AgenzieAlnerel.Indirizzo, AgenzieAlnerel.Cap, " & _
                             "          AgenzieAlnerel.IdComune, AgenzieAlnerel.IdProvincia, AgenzieAlnerel.IdRegione, " & _
@@ -63,7 +62,6 @@ Public Class AgenzieAlnerel
     ''' Every column of one agency. Returns an empty table for an unknown id and Nothing on error.
     ''' </summary>
     Public Function GetRecordById(iidAgenziaAlnerel As Integer, iIdAnnoSociale As Integer, iFlagTest As Boolean, ByRef iErr As String) As DataTable
-        Dim Query As String = ""
         Dim SQL As String = "SELECT   *  " &
                             " FROM AgenzieAlnerel" &
                             " WHERE IdAgenziaAlnerel=" & iidAgenziaAlnerel

@@ -9,7 +9,6 @@ Public Class AgenzieProvince
     ''' repeated rows. Returns Nothing on error.
     ''' </summary>
     Public Function GetElencoTipoScuola(IdAgenziaAlnerel As Integer, iIdAnnoSociale As Integer, iflagtest As Boolean, ByRef iErr As String) As DataTable
-        Dim Query As String = ""
         Dim SQL As String = "SELECT  DISTINCT idagenzia, IDPROVINCIA,SCUOLESU,SCUOLEMM,SCUOLEEE ,CODED " & _
                             "    FROM AgenzieProvince " & _
                             " WHERE IDAGENZIA=" & IdAgenziaAlnerel
@@ -26,7 +25,6 @@ Public Class AgenzieProvince
     ''' or province has no matching row are dropped by the inner joins.
     ''' </summary>
     Public Function GetElencoTipoScuolaCompleto(IdAgenziaAlnerel As Integer, iIdAnnoSociale As Integer, iflagtest As Boolean, ByRef iErr As String) As DataTable
-        Dim Query As String = ""
         Dim SQL As String = "SELECT  DISTINCT  IDAGENZIA,AgenzieProvince.IDPROVINCIA,SCUOLESU,SCUOLEMM,SCUOLEEE, " & _
                             "                      AgenzieProvince.CodEd,editori.Editore,Province.NomeProvincia " & _
                             " FROM AgenzieProvince " & _
@@ -45,7 +43,6 @@ Public Class AgenzieProvince
     ''' also when no rows existed, and False with iErr set on failure.
     ''' </summary>
     Public Function DeleteRecordByIdAgenzia(IdAgenziaAlnerel As Integer, iAnnoSociale As Integer, iflagtest As Boolean, ByRef iErr As String) As Boolean
-        Dim Query As String = ""
         Dim SQL As String = "DELETE   " & _
                             " FROM AgenzieProvince " & _
                             " WHERE IDAGENZIA=" & IdAgenziaAlnerel

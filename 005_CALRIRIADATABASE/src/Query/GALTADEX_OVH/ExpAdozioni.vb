@@ -9,7 +9,6 @@ Public Class ExpAdozioni
     ''' error.
     ''' </summary>
     Public Function GetAdozioniDaImportare(IdAgenziaAlnerel As Integer, iIdAnnoSociale As Integer, iFlagTest As Boolean, ByRef iErr As String) As DataTable
-        Dim Query As String = ""
         Dim SQL As String = "SELECT  IdAdozioni , CodTipoScuola , CodScuola , Classe , Sezione," &
                             " CodSperimentazione, CodSpecializzazione, Combinazione,   " &
                             " CodISBN, CodMateria, CodEditore, NuovaAdozione, Consigliato, DaAcquistare, Disciplina, CodProdotto, AnnoAdo,  " &

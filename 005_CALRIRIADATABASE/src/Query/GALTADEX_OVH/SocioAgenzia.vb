@@ -24,7 +24,6 @@ Public Class SocioAgenzia
     ''' dropped by the inner joins. Returns Nothing on failure.
     ''' </summary>
     Public Function GetSoci(iidAgenzia As Integer, iIdAnnoSociale As Integer, iFlagTest As Boolean, ByRef iErr As String) As DataTable
-        Dim Query As String = ""
         Dim SQL As String = " SELECT numTessera,Cognome + ' ' + nome Socio, " &
                             " qualifiche.descQualifica   " &
                             " FROM socioagenzie        " &

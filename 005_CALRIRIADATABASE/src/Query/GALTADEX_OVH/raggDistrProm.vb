@@ -3,7 +3,6 @@ Imports CALRIRIA.DATABASE.Mapping.GALTADEX.STAGING
 Namespace Query.GALTADEX_OVH
     Public Class RaggDistrProm
         Public Function GetRaggDistrProm(ByVal iIdAnnoSociale As Integer, iFlagTest As Boolean, ByRef iErr As String) As DataTable
-            Dim iStrErr As String = ""
             Dim strSql$ = "SELECT [DATA],[DISPRO],[CODED],[CODICE],[TIPSCU],[ZONA],[REGIONE] " & vbCrLf &
                 "     , [ESPORT], [CONTROLLO], [ControlloLetti]   " & vbCrLf &
                 "  FROM RaggDistrProm "

@@ -148,7 +148,6 @@ Namespace Mapping.OVH.ServiziEditoriali
                 End If
 
             Catch ex As Exception
-                Dim iErrr As String = ""
             End Try
 
 
