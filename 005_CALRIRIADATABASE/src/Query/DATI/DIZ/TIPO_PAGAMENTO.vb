@@ -34,8 +34,7 @@ Public Class TIPO_PAGAMENTO
 
 
         Try
-            Dim _CA As Integer = PopolaDATI(_Sql, _Err).Rows(0).Item(0)
-            Return _CA
+            Return PopolaDATI(_Sql, _Err).Rows(0).Item(0)
 
         Catch ex As Exception
             _Err = ex.Message.ToString
@@ -49,8 +48,7 @@ Public Class TIPO_PAGAMENTO
         Dim _Sql As String = "SELECT Count(*) " & _
                              " FROM DIZ_TIPOPAGAMENTO "
         Try
-            Dim _CA As Integer = PopolaDATI(_Sql, _Err).Rows(0).Item(0)
-            Return _CA
+            Return PopolaDATI(_Sql, _Err).Rows(0).Item(0)
         Catch ex As Exception
             If _Err = "" Then _Err = ex.Message.ToString
             Throw New Exception(_Err, ex)

@@ -33,8 +33,7 @@ Public Class MAG_MOVIMENTI_MAG
       & " WHERE 1=1"
         Try
             Dim _t As DataTable = PopolaDATI(_Sql, iErr)
-            Dim IDTEST As Integer = Convert.ToInt32(_t.Rows(0).Item(0).ToString())
-            Return IDTEST
+            Return Convert.ToInt32(_t.Rows(0).Item(0).ToString())
         Catch ex As Exception
             iErr = ex.Message.ToString
             Return -1

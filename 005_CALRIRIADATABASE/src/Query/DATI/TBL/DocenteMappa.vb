@@ -18,8 +18,7 @@ Namespace Query.DATI.TBL
             mySQL += IIf(iClasse.CodSede_Scuole.Trim.Length > 0, " AND CodSede_Scuole='" & iClasse.CodSede_Scuole.Trim.Replace("'", "''") & "'", "")
             mySQL += IIf(iClasse.codfis_docenti.Trim.Length > 0, " AND codfis_docenti='" & iClasse.codfis_docenti.Trim.Replace("'", "''") & "'", "")
             Try
-                Dim Dt As DataTable = Dbbind.PopolaDATI(mySQL, iErr)
-                Return Dt
+                Return Dbbind.PopolaDATI(mySQL, iErr)
             Catch ex As Exception
                 iErr = ex.Message.ToString
                 Return Nothing
@@ -43,8 +42,7 @@ Namespace Query.DATI.TBL
                        & "  WHERE Tbl_DocenteMappa.Codice_Docenti = '" & icodiceDocente.Trim.ToUpper.Replace("'", "''") & "'  " _
                        & " ORDER BY  isScuolaPrincipale DESC, Istituto"
             Try
-                Dim dt As DataTable = Dbbind.PopolaDATI(mysql, iErr)
-                Return dt
+                Return Dbbind.PopolaDATI(mysql, iErr)
             Catch ex As Exception
                 iErr = ex.Message.ToString
                 Return Nothing
@@ -61,8 +59,7 @@ Namespace Query.DATI.TBL
                     & "   AND " _
                     & "  Tbl_DocenteMappa.codSede_Scuole = '" & If(iCodiceSede, "").Replace("'", "''") & "'"
             Try
-                Dim dt As DataTable = Dbbind.PopolaDATI(mysql, iErr)
-                Return dt
+                Return Dbbind.PopolaDATI(mysql, iErr)
             Catch ex As Exception
                 iErr = ex.Message.ToString
                 Return Nothing

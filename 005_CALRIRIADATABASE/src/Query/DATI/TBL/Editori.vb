@@ -20,8 +20,7 @@ Public Class Editori
 
 
     Try
-      Dim dt As DataTable = Dbbind.PopolaDATI(_StrSql, iErr)
-      Return dt
+      Return Dbbind.PopolaDATI(_StrSql, iErr)
     Catch ex As Exception
       ' On failure the result is Nothing and iErr holds only the exception message, not the stack
       ' trace.
@@ -41,8 +40,7 @@ Public Class Editori
 
 
     Try
-      Dim dt As DataTable = Dbbind.PopolaDATI(_StrSql, iErr)
-      Return dt
+      Return Dbbind.PopolaDATI(_StrSql, iErr)
     Catch ex As Exception
       iErr = ex.Message.ToString()
       Return Nothing
@@ -75,8 +73,7 @@ from Editori left join GruppiEditoriali on editori.RAGGEDI=GruppiEditoriali.codr
 
 
     Try
-      Dim dt As DataTable = Dbbind.PopolaDATI(_StrSql, iErr)
-      Return dt
+      Return Dbbind.PopolaDATI(_StrSql, iErr)
     Catch ex As Exception
       iErr = ex.Message.ToString()
       Return Nothing

@@ -12,8 +12,7 @@ Public Class ExpAdozioni
 
 
     Try
-      Dim dt As DataTable = Dbbind.PopolaDATI(_StrSql, iErr)
-      Return dt
+      Return Dbbind.PopolaDATI(_StrSql, iErr)
     Catch ex As Exception
       iErr = ex.Message.ToString()
       Return Nothing

@@ -19,8 +19,7 @@ Public Class GruppiEditoriali
 
 
     Try
-      Dim dt As DataTable = Dbbind.PopolaDATI(_StrSql, iErr)
-      Return dt
+      Return Dbbind.PopolaDATI(_StrSql, iErr)
     Catch ex As Exception
       iErr = ex.Message.ToString()
       Return Nothing

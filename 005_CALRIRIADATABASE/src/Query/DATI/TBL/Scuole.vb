@@ -415,9 +415,8 @@ Namespace Query.DATI.TBL
                 SQL &= " Order By SCUOLE.NomeScuola,MATERIE.PRIORITA,ADOZIONI.SEZIONE,ADOZIONI.classe"
             End If
             Try
-                Dim AppoTable As DataTable = Application.Dbbind.PopolaDATI(SQL, iErr)
+                Return Application.Dbbind.PopolaDATI(SQL, iErr)
 
-                Return AppoTable
             Catch ex As Exception
                 iErr = ex.Message.ToString
                 Return Nothing

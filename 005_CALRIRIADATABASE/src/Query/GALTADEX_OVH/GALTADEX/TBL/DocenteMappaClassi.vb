@@ -64,8 +64,7 @@ Public Class DocenteMappaClassi
         "       on GALTADEX_TBL_DOCENTEMAPPACLASSI.codfis_docenti=" & Tabella_TEMP & ".codfis"
 
         Try
-            Dim DTRets As DataTable = Query.Application.Dbbind.PopolaOVH(_sql2, iAnnoSociale, iFlagTest, iErr)
-            Return DTRets
+            Return Query.Application.Dbbind.PopolaOVH(_sql2, iAnnoSociale, iFlagTest, iErr)
         Catch ex As Exception
             iErr = ex.Message.ToString
             Return Nothing

@@ -54,9 +54,8 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                    "       on GALTADEX_Tbl_DocenteOrari.CodFis=" & Tabella_SWP & ".CodFis"
 
             Try
-                Dim dtResults As System.Data.DataTable = CALRIRIA.DATABASE.Query.Application.Dbbind.PopolaOVH(sSQL, iAnnoSociale, iFlagTest, iErr)
+                Return CALRIRIA.DATABASE.Query.Application.Dbbind.PopolaOVH(sSQL, iAnnoSociale, iFlagTest, iErr)
 
-                Return dtResults
             Catch ex As Exception
                 iErr = ex.Message.ToString
                 Return Nothing
