@@ -46,8 +46,7 @@ Namespace Mapping.DATI.DIZ
         End Sub
         Public Function _GetRecord(ByVal iClasse As DIZ_CATEGORIE_ART, ByRef iErr As String) As DataTable
             Dim oDato As New DATABASE.Query.DATI.DIZ.CATEGORIE_ART
-            Dim DT As DataTable = oDato.GetRecord(iClasse, iErr)
-            Return DT
+            Return oDato.GetRecord(iClasse, iErr)
         End Function
 
         Public Function _Inserisci(ByVal iClasse As DIZ_CATEGORIE_ART, ByRef iErrore As String) As Boolean

@@ -70,8 +70,7 @@ Namespace Mapping.DATI.MAG
         ''' </summary>
         Public Function _GetRecord(ByVal iClasse As MAG_ANAGRAFICA_MAGAZZINI, ByVal iFlagLike As Boolean, ByRef iErr As String) As DataTable
             Dim oDato As New DATABASE.Query.DATI.MAG.ANAGRAFICA_MAGAZZINI
-            Dim DT As DataTable = oDato.GetRecord(iClasse, iErr)
-            Return DT
+            Return oDato.GetRecord(iClasse, iErr)
         End Function
 
         Public Function _inserisci(ByVal iclasse As MAG_ANAGRAFICA_MAGAZZINI, ByRef iErrore As String) As Boolean

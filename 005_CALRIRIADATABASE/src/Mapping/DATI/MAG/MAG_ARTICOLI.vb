@@ -186,8 +186,7 @@ Namespace Mapping.DATI.MAG
         ''' </summary>
         Public Function _GetRecord(ByVal iClasse As MAG_ARTICOLI, ByVal iOrderBy As String, ByRef iErr As String) As DataTable
             Dim oDato As New DATABASE.Query.DATI.MAG.ARTICOLI
-            Dim DT As DataTable = oDato.GetRecord(iClasse, iOrderBy, iErr)
-            Return DT
+            Return oDato.GetRecord(iClasse, iOrderBy, iErr)
         End Function
 
         ''' <summary>
@@ -196,8 +195,7 @@ Namespace Mapping.DATI.MAG
         ''' </summary>
         Public Function _GetParametrico(ByVal iCampo As String, ByVal iWhere As String, ByVal iGroupBy As String, ByRef iErrore As String) As DataTable
             Dim CDati As New DATABASE.Query.DATI.MAG.ARTICOLI
-            Dim DT As DataTable = CDati.GetParametrico(iCampo, iWhere, iGroupBy, iErrore)
-            Return DT
+            Return CDati.GetParametrico(iCampo, iWhere, iGroupBy, iErrore)
         End Function
 
         ''' <summary>

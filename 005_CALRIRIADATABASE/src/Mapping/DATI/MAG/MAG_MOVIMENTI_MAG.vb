@@ -132,14 +132,12 @@ Namespace Mapping.DATI.MAG
         ''' </summary>
         Public Function _GetRecord(ByVal iClasse As MAG_MOVIMENTI_MAG, ByVal iOrderBy As String, ByRef iErr As String) As DataTable
             Dim oDato As New DATABASE.Query.DATI.MAG.MAG_MOVIMENTI_MAG
-            Dim DT As DataTable = oDato.GetRecord(iClasse, iOrderBy, iErr)
-            Return DT
+            Return oDato.GetRecord(iClasse, iOrderBy, iErr)
         End Function
 
         Public Function GetMaxIdTestata(ByRef iErr As String) As Integer
             Dim oDato As New DATABASE.Query.DATI.MAG.MAG_MOVIMENTI_MAG
-            Dim ris As Integer = oDato.GetMaxIdTestata(iErr)
-            Return ris
+            Return oDato.GetMaxIdTestata(iErr)
         End Function
 
 

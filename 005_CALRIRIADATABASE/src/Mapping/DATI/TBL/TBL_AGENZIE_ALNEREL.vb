@@ -86,8 +86,7 @@ Public Class TBL_AGENZIE_ALNEREL
     ''' </summary>
     Public Function _GetRecord(ByVal iClasse As TBL_AGENZIE_ALNEREL, ByVal iFlagLike As Boolean, ByVal iOrder As String, ByRef iErr As String) As DataTable
         Dim iDbq As New Query.DATI.TBL.AgenzieAlnerel
-        Dim iRituTable As DataTable = iDbq.GetRecord(iClasse, iFlagLike, iOrder, iErr)
-        Return iRituTable
+        Return iDbq.GetRecord(iClasse, iFlagLike, iOrder, iErr)
     End Function
     ''' <summary>
     ''' Takes the same arguments as _GetRecord but is answered by the query layer's
@@ -95,8 +94,7 @@ Public Class TBL_AGENZIE_ALNEREL
     ''' </summary>
     Public Function _GetRecordCompleto(ByVal iClasse As TBL_AGENZIE_ALNEREL, ByVal iFlagLike As Boolean, ByVal iOrder As String, ByRef iErr As String) As DataTable
         Dim iDbq As New Query.DATI.TBL.AgenzieAlnerel
-        Dim iRituTable As DataTable = iDbq.GetRecordCompleto(iClasse, iFlagLike, iOrder, iErr)
-        Return iRituTable
+        Return iDbq.GetRecordCompleto(iClasse, iFlagLike, iOrder, iErr)
     End Function
 
     Public Function _inserisci(ByVal iclasse As TBL_AGENZIE_ALNEREL, ByRef iErrore As String) As Boolean

@@ -83,8 +83,7 @@ Public Class TBL_AGENZIE_DISTRETTI
     ''' </summary>
     Public Function _GetRecord(ByVal iClasse As TBL_AGENZIE_DISTRETTI, ByVal iFlagLike As Boolean, ByRef iErr As String) As DataTable
         Dim iDbq As New Query.DATI.TBL.AgenzieDistretti
-        Dim iRituTable As DataTable = iDbq.GetRecord(iClasse, iFlagLike, iErr)
-        Return iRituTable
+        Return iDbq.GetRecord(iClasse, iFlagLike, iErr)
     End Function
 
     Public Function _inserisci(ByVal iclasse As TBL_AGENZIE_DISTRETTI, ByRef iErrore As String) As Boolean

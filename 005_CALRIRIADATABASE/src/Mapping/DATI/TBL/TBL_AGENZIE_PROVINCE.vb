@@ -14,8 +14,7 @@ Public Class TBL_AGENZIE_PROVINCE
 
     Public Function _GetRecord(ByVal iClasse As TBL_AGENZIE_PROVINCE, ByVal iFlagLike As Boolean, ByRef iErr As String) As DataTable
         Dim iDbq As New Query.DATI.TBL.AgenzieProvince
-        Dim iRituTable As DataTable = iDbq.GetRecord(iClasse, iFlagLike, iErr)
-        Return iRituTable
+        Return iDbq.GetRecord(iClasse, iFlagLike, iErr)
     End Function
 
     ''' <summary>
@@ -24,8 +23,7 @@ Public Class TBL_AGENZIE_PROVINCE
     ''' </summary>
     Public Function _GetElencoProvinceAgenzia(ByVal iClasse As TBL_AGENZIE_PROVINCE, ByVal iFlagLike As Boolean, ByRef iErr As String) As DataTable
         Dim iDbq As New Query.DATI.TBL.AgenzieProvince
-        Dim iRituTable As DataTable = iDbq.GetElencoProvince(iClasse, iFlagLike, iErr)
-        Return iRituTable
+        Return iDbq.GetElencoProvince(iClasse, iFlagLike, iErr)
     End Function
 
 

@@ -11,8 +11,7 @@ Public Class TBL_ANAGRAFICA_SFORAMENTI
 
     Public Function _GetRecord(ByVal iClasse As TBL_ANAGRAFICA_SFORAMENTI, ByVal iFlagLike As Boolean, ByRef iErr As String) As DataTable
         Dim iDbq As New Query.DATI.TBL.Anagrafica_sforamenti
-        Dim iRituTable As DataTable = iDbq.GetRecord(iClasse, iFlagLike, iErr)
-        Return iRituTable
+        Return iDbq.GetRecord(iClasse, iFlagLike, iErr)
     End Function
 
     Public Function _inserisci(ByVal iclasse As TBL_ANAGRAFICA_SFORAMENTI, ByRef iErrore As String) As Boolean

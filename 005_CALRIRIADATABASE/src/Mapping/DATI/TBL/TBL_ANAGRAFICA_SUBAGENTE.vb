@@ -190,14 +190,12 @@ Public Class TBL_ANAGRAFICA_SUBAGENTE
 
     Public Function _GetRecord(ByVal iClasse As TBL_ANAGRAFICA_SUBAGENTE, ByVal iOrderBy As String, ByVal iEscludiStoricizzati As Boolean, ByRef iErr As String) As DataTable
         Dim iDbq As New Query.DATI.TBL.Anagrafica_SubAgente
-        Dim iRituTable As DataTable = iDbq.GetRecord(iClasse, iOrderBy, iEscludiStoricizzati, iErr)
-        Return iRituTable
+        Return iDbq.GetRecord(iClasse, iOrderBy, iEscludiStoricizzati, iErr)
     End Function
 
     Function Get_RecordSedeSubAgente(ByVal iidSubagente As Integer, ByVal iOrderBy As String, ByVal iEscludiStoricizzati As Boolean, ByRef iErr As String) As DataTable
         Dim iDbq As New Query.DATI.TBL.Anagrafica_SubAgente
-        Dim iRituTable As DataTable = iDbq.GetRecordSedeSubAgente(iidSubagente, iOrderBy, iEscludiStoricizzati, iErr)
-        Return iRituTable
+        Return iDbq.GetRecordSedeSubAgente(iidSubagente, iOrderBy, iEscludiStoricizzati, iErr)
     End Function
 
     Function _getMaxId(ByRef iErr As String) As Integer
@@ -207,14 +205,12 @@ Public Class TBL_ANAGRAFICA_SUBAGENTE
 
     Public Function _GetRecordByCodMeccanografico(ByVal iCodMec As String, ByVal iFlagConSigla As Boolean, ByVal iOrderBy As String, ByRef iErr As String) As DataTable
         Dim iDbq As New Query.DATI.TBL.Anagrafica_SubAgente
-        Dim iRituTable As DataTable = iDbq.GetRecordByCodiceMeccanografico(iCodMec, iFlagConSigla, iOrderBy, iErr)
-        Return iRituTable
+        Return iDbq.GetRecordByCodiceMeccanografico(iCodMec, iFlagConSigla, iOrderBy, iErr)
     End Function
 
     Public Function _GetRecordConZonario(ByVal iClasse As TBL_ANAGRAFICA_SUBAGENTE, ByVal iOrderBy As String, ByVal iEscludiStoricizzati As Boolean, ByRef iErr As String) As DataTable
         Dim iDbq As New Query.DATI.TBL.Anagrafica_SubAgente
-        Dim iRituTable As DataTable = iDbq.GetRecordconZonario(iClasse, iOrderBy, iEscludiStoricizzati, iErr)
-        Return iRituTable
+        Return iDbq.GetRecordconZonario(iClasse, iOrderBy, iEscludiStoricizzati, iErr)
     End Function
 
     Public Function _inserisci(ByVal iclasse As TBL_ANAGRAFICA_SUBAGENTE, ByRef iErrore As String) As Boolean

@@ -12,8 +12,7 @@ Public Class TBL_CARICHE
 
     Public Function _GetRecord(ByVal iClasse As TBL_CARICHE, ByVal iFlagLike As Boolean, ByRef iErr As String) As DataTable
         Dim iDbq As New Query.DATI.TBL.Cariche
-        Dim iRituTable As DataTable = iDbq.GetRecord(iClasse, iFlagLike, iErr)
-        Return iRituTable
+        Return iDbq.GetRecord(iClasse, iFlagLike, iErr)
     End Function
 
     Public Function _inserisci(ByVal iclasse As TBL_CARICHE, ByRef iErrore As String) As Boolean

@@ -12,8 +12,7 @@ Public Class TBL_COMBINAZIONI_TIPO_SPRSPE
 
     Public Function _GetRecord(ByVal iClasse As TBL_COMBINAZIONI_TIPO_SPRSPE, ByVal iFlagLike As Boolean, ByRef iErr As String) As DataTable
         Dim iDbq As New Query.DATI.TBL.CombinazioniTipoSprSpe
-        Dim iRituTable As DataTable = iDbq.GetRecord(iClasse, iFlagLike, iErr)
-        Return iRituTable
+        Return iDbq.GetRecord(iClasse, iFlagLike, iErr)
     End Function
 
 
@@ -23,8 +22,7 @@ Public Class TBL_COMBINAZIONI_TIPO_SPRSPE
     ''' </summary>
     Public Function _GetRecord_DettaglioCodiceDescrizione(ByVal iSubQuery As String, ByRef iErr As String) As DataTable
         Dim iDbq As New Query.DATI.TBL.CombinazioniTipoSprSpe
-        Dim iRituTable As DataTable = iDbq.GetRecordCodiceDescrizione(iSubQuery, iErr)
-        Return iRituTable
+        Return iDbq.GetRecordCodiceDescrizione(iSubQuery, iErr)
     End Function
 
     Public Function _inserisci(ByVal iclasse As TBL_COMBINAZIONI_TIPO_SPRSPE, ByRef iErrore As String) As Boolean

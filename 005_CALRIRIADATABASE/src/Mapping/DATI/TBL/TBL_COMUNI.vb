@@ -32,8 +32,7 @@ Namespace Mapping.DATI.TBL
 
         Public Function _GetRecord(iClasse As TBL_COMUNI, iFlagLike As Boolean, iOrderBy As String, ByRef iErr As String) As DataTable
             Dim obj As New Comuni()
-            Dim dt As DataTable = obj.GetRecord(iClasse, iFlagLike, iOrderBy, iErr)
-            Return dt
+            Return obj.GetRecord(iClasse, iFlagLike, iOrderBy, iErr)
         End Function
 
         Public Function _inserisci(iclasse As TBL_COMUNI, ByRef iErrore As String) As Boolean

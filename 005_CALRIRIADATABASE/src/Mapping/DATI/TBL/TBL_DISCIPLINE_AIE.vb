@@ -23,8 +23,7 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _GetRecord(iClasse As TBL_DISCIPLINE_AIE, iFlagLike As Boolean, iOrderBy As String, ByRef iErr As String) As DataTable
             Dim obj As New DisciplineAie()
-            Dim dt As DataTable = obj.GetRecord(iClasse, iFlagLike, iOrderBy, iErr)
-            Return dt
+            Return obj.GetRecord(iClasse, iFlagLike, iOrderBy, iErr)
         End Function
 
         Public Function _inserisci(iclasse As TBL_DISCIPLINE_AIE, ByRef iErrore As String) As Boolean

@@ -31,8 +31,7 @@ Namespace Mapping.DATI.TBL
 
         Public Function _GetRecord(iClasse As TBL_DISTRETTI, iFlagLike As Boolean, ByRef iErr As String) As DataTable
             Dim obj As New Distretti()
-            Dim dt As DataTable = obj.GetRecord(iClasse, iFlagLike, iErr)
-            Return dt
+            Return obj.GetRecord(iClasse, iFlagLike, iErr)
         End Function
 
         Public Function _inserisci(iclasse As TBL_DISTRETTI, ByRef iErrore As String) As Boolean

@@ -351,8 +351,7 @@ Namespace Mapping.DATI.TBL
         Public Function _GetRecordConMappaClassi(iClasse As TBL_DOCENTE, iFlagLike As Boolean, iOrderBy As String, ByRef iErr As String) As DataTable
 
             Dim DO_Tabella As New Query.DATI.TBL.Docente
-            Dim DT As DataTable = DO_Tabella.GetRecordconMappaClassi(iClasse, iFlagLike, iOrderBy, iErr)
-            Return DT
+            Return DO_Tabella.GetRecordconMappaClassi(iClasse, iFlagLike, iOrderBy, iErr)
 
         End Function
         ''' <summary>
@@ -362,9 +361,8 @@ Namespace Mapping.DATI.TBL
         Public Function _GetRecordConMappaClassieMaterie_FoglioScuola(iClasse As TBL_DOCENTE, iCodSede As String, IElencoGruppoMaterie As String, iFlagTagliaCampoSezione As Boolean, iOrderBy As String, ByRef iErr As String) As DataTable
             iErr = ""
             Dim DO_Tabella As New Query.DATI.TBL.Docente
-            Dim DT As DataTable = DO_Tabella.GetRecordconMappaClassieMaterie_FoglioScuola(iClasse, iCodSede, IElencoGruppoMaterie, iFlagTagliaCampoSezione, iOrderBy, iErr)
+            Return DO_Tabella.GetRecordconMappaClassieMaterie_FoglioScuola(iClasse, iCodSede, IElencoGruppoMaterie, iFlagTagliaCampoSezione, iOrderBy, iErr)
 
-            Return DT
 
         End Function
 

@@ -94,8 +94,7 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _getRecord(iClasse As TBL_DOCENTE_NOTE, iOrderBy As String, ByRef iErrore As String) As DataTable
             Dim DO_Tabella As New Query.DATI.TBL.Docente_Note
-            Dim DT As DataTable = DO_Tabella.Getrecord(iClasse, iOrderBy, iErrore)
-            Return DT
+            Return DO_Tabella.Getrecord(iClasse, iOrderBy, iErrore)
 
         End Function
         ''' <summary>

@@ -56,8 +56,7 @@ Namespace Mapping.DATI.TBL
 
         Public Function _GetRecord(iClasse As TBL_EDITORI, iFlagLike As Boolean, iOrdeBy As String, ByRef iErr As String) As DataTable
             Dim obj As New Editori()
-            Dim dt As DataTable = obj.GetRecord(iClasse, iFlagLike, iOrdeBy, iErr)
-            Return dt
+            Return obj.GetRecord(iClasse, iFlagLike, iOrdeBy, iErr)
         End Function
         ''' <summary>
         ''' No filter row is taken here; only the like flag and the sort order reach the query
@@ -65,16 +64,14 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _GetRecord_ConAdozione(iFlagLike As Boolean, iOrdeBy As String, ByRef iErr As String) As DataTable
             Dim obj As New Editori()
-            Dim dt As DataTable = obj.GetRecordConAdozioni(iFlagLike, iOrdeBy, iErr)
-            Return dt
+            Return obj.GetRecordConAdozioni(iFlagLike, iOrdeBy, iErr)
         End Function
         ''' <summary>
         ''' Takes neither a filter row nor a like flag; only the sort order is passed on.
         ''' </summary>
         Public Function _GetRecord_ConAdozioneConGruppo(iOrdeBy As String, ByRef iErr As String) As DataTable
             Dim obj As New Editori()
-            Dim dt As DataTable = obj.GetRecordConAdozioniConGRuppo(iOrdeBy, iErr)
-            Return dt
+            Return obj.GetRecordConAdozioniConGRuppo(iOrdeBy, iErr)
         End Function
 
         ''' <summary>

@@ -29,8 +29,7 @@ Namespace Mapping.DATI.TBL
 
         Public Function _GetRecord(iClasse As TBL_EXP_ADOZIONI, iFlagLike As Boolean, ByRef iErr As String) As DataTable
             Dim obj As New ExpAdozioni()
-            Dim dt As DataTable = obj.GetRecord(iClasse, iFlagLike, iErr)
-            Return dt
+            Return obj.GetRecord(iClasse, iFlagLike, iErr)
         End Function
 
     End Class

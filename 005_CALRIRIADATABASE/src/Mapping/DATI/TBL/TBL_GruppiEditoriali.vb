@@ -26,8 +26,7 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _GetRecord(iClasse As TBL_GruppiEditoriali, iFlagLike As Boolean, iOrder As String, ByRef iErr As String) As DataTable
             Dim obj As New GruppiEditoriali()
-            Dim dt As DataTable = obj.GetRecord(iClasse, iFlagLike, iOrder, iErr)
-            Return dt
+            Return obj.GetRecord(iClasse, iFlagLike, iOrder, iErr)
         End Function
 
         Public Function _inserisci(iclasse As TBL_GruppiEditoriali, ByRef iErrore As String) As Boolean

@@ -115,14 +115,12 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _GetRecord(iClasse As TBL_Libri, iFlagLike As Boolean, ByRef iErr As String) As DataTable
             Dim obj As New Libri()
-            Dim dt As DataTable = obj.GetRecord(iClasse, iFlagLike, iErr)
-            Return dt
+            Return obj.GetRecord(iClasse, iFlagLike, iErr)
         End Function
 
         Public Function _GetLibri(iClasse As TBL_Libri, iOrderBy As String, ByRef iErr As String) As DataTable
             Dim obj As New Libri()
-            Dim dt As DataTable = obj.GetLibri(iClasse, iOrderBy, iErr)
-            Return dt
+            Return obj.GetLibri(iClasse, iOrderBy, iErr)
         End Function
 
         ''' <summary>
@@ -131,14 +129,12 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _GetLibriAgenziaProvince(iOrderBy As String, ByRef iErr As String) As DataTable
             Dim obj As New Libri()
-            Dim dt As DataTable = obj.GetLibriAgenziaProvincia(iOrderBy, iErr)
-            Return dt
+            Return obj.GetLibriAgenziaProvincia(iOrderBy, iErr)
         End Function
 
         Public Function _GetLibriAgenziaProvinceConAdozioni(iOrderBy As String, ByRef iErr As String) As DataTable
             Dim obj As New Libri()
-            Dim dt As DataTable = obj.GetLibriAgenziaProvinciaConAdozioni(iOrderBy, iErr)
-            Return dt
+            Return obj.GetLibriAgenziaProvinciaConAdozioni(iOrderBy, iErr)
         End Function
         ''' <summary>
         ''' The province ids and the publisher code come in as strings, not the Int32 and Double
@@ -146,14 +142,12 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _GetLibriAgenziaProvinceConAdozioni_FilteredByIdProvincia(iidProvinciaIn As String, iCodEDin As String, iOrderBy As String, ByRef iErr As String) As DataTable
             Dim obj As New Libri()
-            Dim dt As DataTable = obj.GetLibriAgenziaProvinciaConAdozioni_FilterdByProvincia(iidProvinciaIn, iCodEDin, iOrderBy, iErr)
-            Return dt
+            Return obj.GetLibriAgenziaProvinciaConAdozioni_FilterdByProvincia(iidProvinciaIn, iCodEDin, iOrderBy, iErr)
         End Function
 
         Public Function _GetLibriAgenziaProvince_Concorrenza(iOrderBy As String, ByRef iErr As String) As DataTable
             Dim obj As New Libri()
-            Dim dt As DataTable = obj.GetLibriAgenziaProvincia_Concorrenza(iOrderBy, iErr)
-            Return dt
+            Return obj.GetLibriAgenziaProvincia_Concorrenza(iOrderBy, iErr)
         End Function
 
         Public Function _inserisci(iclasse As TBL_Libri, ByRef iErrore As String) As Boolean

@@ -42,16 +42,14 @@ Public Class TBL_MappaScuola
     ''' </summary>
     Public Function _GetRecord(iClasse As TBL_MappaScuola, iFlagLike As Boolean, iOrderBy As String, ByRef iErr As String) As DataTable
         Dim objdati As New CALRIRIA.DATABASE.Query.DATI.TBL.MappaScuola
-        Dim myDT As DataTable = objdati.GetRecord(iClasse, iFlagLike, iOrderBy, iErr)
-        Return myDT
+        Return objdati.GetRecord(iClasse, iFlagLike, iOrderBy, iErr)
     End Function
     ''' <summary>
     ''' Takes no filter instance; only the ordering is passed on.
     ''' </summary>
     Public Function _GetListDateProtocollo(iOrderBy As String, ByRef iErr As String) As DataTable
         Dim objdati As New CALRIRIA.DATABASE.Query.DATI.TBL.MappaScuola
-        Dim myDT As DataTable = objdati.GetListDateProtocollo(iOrderBy, iErr)
-        Return myDT
+        Return objdati.GetListDateProtocollo(iOrderBy, iErr)
     End Function
     ''' <summary>
     ''' iCampo, iWhere, iGroupBy and iOrderBy reach the query layer unchanged, so the caller
@@ -59,8 +57,7 @@ Public Class TBL_MappaScuola
     ''' </summary>
     Public Function _GetParametrico(iCampo As String, iWhere As String, iGroupBy As String, iOrderBy As String, ByRef iErrore As String) As DataTable
         Dim objdati As New CALRIRIA.DATABASE.Query.DATI.TBL.MappaScuola
-        Dim myDT As DataTable = objdati.GetParametrico(iCampo, iWhere, iGroupBy, iOrderBy, iErrore)
-        Return myDT
+        Return objdati.GetParametrico(iCampo, iWhere, iGroupBy, iOrderBy, iErrore)
     End Function
 
     ''' <summary>
@@ -69,14 +66,12 @@ Public Class TBL_MappaScuola
     ''' </summary>
     Public Function _GetProvinciaeTipoScuolaByCodice(iCodiceMeccanogriafico As String, ByRef iErr As String) As DataTable
         Dim objdati As New CALRIRIA.DATABASE.Query.DATI.TBL.MappaScuola
-        Dim myDT As DataTable = objdati.GetElencoIdProvETipoScuola(iCodiceMeccanogriafico, iErr)
-        Return myDT
+        Return objdati.GetElencoIdProvETipoScuola(iCodiceMeccanogriafico, iErr)
     End Function
 
     Public Function _GetElencoCodSCuola(ByRef iErr As String) As DataTable
         Dim objdati As New CALRIRIA.DATABASE.Query.DATI.TBL.MappaScuola
-        Dim myDT As DataTable = objdati.GetElencoCodScuola(iErr)
-        Return myDT
+        Return objdati.GetElencoCodScuola(iErr)
     End Function
 
     ''' <summary>

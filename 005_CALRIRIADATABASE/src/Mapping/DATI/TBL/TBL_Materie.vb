@@ -16,14 +16,12 @@ Public Class TBL_Materie
     ''' </summary>
     Public Function _GetRecord(iClasse As TBL_Materie, iOrderBy As String, ByRef iErr As String) As DataTable
         Dim objdati As New CALRIRIA.DATABASE.Query.DATI.TBL.Materie
-        Dim myDT As DataTable = objdati.GetRecord(iClasse, iOrderBy, iErr)
-        Return myDT
+        Return objdati.GetRecord(iClasse, iOrderBy, iErr)
     End Function
 
     Public Function _GetRecordPriorita(iClasse As TBL_Materie, ByRef iErr As String) As DataTable
         Dim objdati As New CALRIRIA.DATABASE.Query.DATI.TBL.Materie
-        Dim myDT As DataTable = objdati.GetRecordConPriorita(iClasse, iErr)
-        Return myDT
+        Return objdati.GetRecordConPriorita(iClasse, iErr)
     End Function
 End Class
 

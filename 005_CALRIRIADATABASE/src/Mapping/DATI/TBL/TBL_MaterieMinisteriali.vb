@@ -22,8 +22,7 @@ Public Class TBL_MaterieMinisteriali
 
     Public Function _GetRecord(iClasse As TBL_MaterieMinisteriali, iOrderBy As String, ByRef iErr As String) As DataTable
         Dim objdati As New CALRIRIA.DATABASE.Query.DATI.TBL.MaterieMinisteriali
-        Dim myDT As DataTable = objdati.GetRecord(iClasse, iOrderBy, iErr)
-        Return myDT
+        Return objdati.GetRecord(iClasse, iOrderBy, iErr)
     End Function
 
     ''' <summary>

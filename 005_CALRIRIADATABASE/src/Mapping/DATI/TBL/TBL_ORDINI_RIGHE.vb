@@ -135,8 +135,7 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _GetRecord(iClasse As TBL_ORDINI_RIGHE, iOrderBy As String, ByRef iErr As String) As DataTable
             Dim CDati As New Query.DATI.TBL.Ordini_Righe
-            Dim Tabella As DataTable = CDati.GetRecord(iClasse, iOrderBy, iErr)
-            Return Tabella
+            Return CDati.GetRecord(iClasse, iOrderBy, iErr)
         End Function
 
         ''' <summary>
@@ -144,8 +143,7 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _GetDAteOrdine(iOrderBy As String, iWhereFkStati As String, ByRef iErr As String) As DataTable
             Dim CDati As New Query.DATI.TBL.Ordini_Righe
-            Dim Tabella As DataTable = CDati.GetElencoDateOdine(iOrderBy, iWhereFkStati, iErr)
-            Return Tabella
+            Return CDati.GetElencoDateOdine(iOrderBy, iWhereFkStati, iErr)
 
         End Function
 
@@ -155,8 +153,7 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _GetCodiceOrdineDaPrenotazione(iCodicePrenotazione As String, iOrderBy As String, ByRef iErr As String) As String
             Dim CDati As New Query.DATI.TBL.Ordini_Righe
-            Dim CodOrdine As String = CDati.GetCodiceOrdineDaPrenotazione(iCodicePrenotazione, iOrderBy, iErr)
-            Return CodOrdine
+            Return CDati.GetCodiceOrdineDaPrenotazione(iCodicePrenotazione, iOrderBy, iErr)
         End Function
 
         ''' <summary>
@@ -165,14 +162,12 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _GetRecordViewOrdini_DistrProm(iDistrProm As String, SoloNonOrdinati As Boolean, iZona As String, iDataOrdine As String, iFkStato As Int32, iOrderBy As String, ByRef iErr As String) As DataTable
             Dim CDati As New Query.DATI.TBL.Ordini_Righe
-            Dim Tabella As DataTable = CDati.GetRecordViewOrdini_DistrProm(iDistrProm, SoloNonOrdinati, iZona, iDataOrdine, iFkStato, iOrderBy, iErr)
-            Return Tabella
+            Return CDati.GetRecordViewOrdini_DistrProm(iDistrProm, SoloNonOrdinati, iZona, iDataOrdine, iFkStato, iOrderBy, iErr)
         End Function
 
         Public Function _GetRecordViewOrdini_LibriByCodiceDistributore(iCodiceDistributore As String, iOrderBy As String, ByRef iErr As String) As DataTable
             Dim CDati As New Query.DATI.TBL.Ordini_Righe
-            Dim Tabella As DataTable = CDati.GetRecordViewOrdiniLibri_DaCodiceDistributore(iCodiceDistributore, iOrderBy, iErr)
-            Return Tabella
+            Return CDati.GetRecordViewOrdiniLibri_DaCodiceDistributore(iCodiceDistributore, iOrderBy, iErr)
         End Function
 
         ''' <summary>
@@ -218,8 +213,7 @@ Namespace Mapping.DATI.TBL
 
         Public Function _insert(iClasse As TBL_ORDINI_RIGHE, ByRef iErr As String) As Boolean
             Dim CDati As New Query.DATI.TBL.Ordini_Righe
-            Dim bRis As Boolean = CDati._Insert(iClasse, iErr)
-            Return bRis
+            Return CDati._Insert(iClasse, iErr)
         End Function
 
         ''' <summary>
@@ -227,8 +221,7 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _UpdateDataStampa(iCodIsbn As String, iidUtente As Int32, ByRef iErr As String) As Boolean
             Dim CDati As New Query.DATI.TBL.Ordini_Righe
-            Dim bRis As Boolean = CDati._UpdateDataStampa(iCodIsbn, iidUtente, iErr)
-            Return bRis
+            Return CDati._UpdateDataStampa(iCodIsbn, iidUtente, iErr)
         End Function
 
 

@@ -69,16 +69,14 @@ Namespace Mapping.DATI.TBL
 
         Public Function _GetRecord(iClasse As TBL_ORDINI_TESTA, iOrderBy As String, ByRef iErr As String) As DataTable
             Dim CDati As New Query.DATI.TBL.Ordini_Testa
-            Dim Tabella As DataTable = CDati.GetRecord(iClasse, iOrderBy, iErr)
-            Return Tabella
+            Return CDati.GetRecord(iClasse, iOrderBy, iErr)
         End Function
         ''' <summary>
         ''' Runs the orders view query with iClasse as the filter, and iOrderBy is passed through.
         ''' </summary>
         Public Function _GetRecordViewPrenotazioni(iClasse As TBL_ORDINI_TESTA, iOrderBy As String, ByRef iErr As String) As DataTable
             Dim CDati As New Query.DATI.TBL.Ordini_Testa
-            Dim Tabella As DataTable = CDati.GetRecordViewOrdini(iClasse, iOrderBy, iErr)
-            Return Tabella
+            Return CDati.GetRecordViewOrdini(iClasse, iOrderBy, iErr)
         End Function
 
         ''' <summary>
@@ -112,8 +110,7 @@ Namespace Mapping.DATI.TBL
 
         Public Function _insert(iClasse As TBL_ORDINI_TESTA, ByRef iErr As String) As Boolean
             Dim CDati As New Query.DATI.TBL.Ordini_Testa
-            Dim bRis As Boolean = CDati._Insert(iClasse, iErr)
-            Return bRis
+            Return CDati._Insert(iClasse, iErr)
         End Function
 
         ''' <summary>
@@ -121,8 +118,7 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _CancellaOrdineDaPrenotazione(iCodicePrenotazione As String, ByRef iErr As String) As Boolean
             Dim CDati As New Query.DATI.TBL.Ordini_Testa
-            Dim bRis As Boolean = CDati._CancellaDaPrenotazione(iCodicePrenotazione, iErr)
-            Return bRis
+            Return CDati._CancellaDaPrenotazione(iCodicePrenotazione, iErr)
         End Function
 
     End Class

@@ -111,16 +111,14 @@ Namespace Mapping.DATI.TBL
 
         Public Function _GetRecord(iClasse As TBL_PRENOTAZIONI_RIGHE, iOrderBy As String, ByRef iErr As String) As DataTable
             Dim CDati As New Query.DATI.TBL.Prenotazioni_Righe
-            Dim Tabella As DataTable = CDati.GetRecord(iClasse, iOrderBy, iErr)
-            Return Tabella
+            Return CDati.GetRecord(iClasse, iOrderBy, iErr)
         End Function
         ''' <summary>
         ''' Runs the reservations view query with iClasse as the filter.
         ''' </summary>
         Public Function _GetRecordViewPrenotazioni(iClasse As TBL_PRENOTAZIONI_RIGHE, iOrderBy As String, ByRef iErr As String) As DataTable
             Dim CDati As New Query.DATI.TBL.Prenotazioni_Righe
-            Dim Tabella As DataTable = CDati.GetRecordViewPrenotazioni(iClasse, iOrderBy, iErr)
-            Return Tabella
+            Return CDati.GetRecordViewPrenotazioni(iClasse, iOrderBy, iErr)
         End Function
 
         ''' <summary>
@@ -161,8 +159,7 @@ Namespace Mapping.DATI.TBL
 
         Public Function _insert(iClasse As TBL_PRENOTAZIONI_RIGHE, ByRef iErr As String) As Boolean
             Dim CDati As New Query.DATI.TBL.Prenotazioni_Righe
-            Dim bRis As Boolean = CDati._Insert(iClasse, iErr)
-            Return bRis
+            Return CDati._Insert(iClasse, iErr)
         End Function
 
         ''' <summary>
@@ -171,8 +168,7 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _UpdateStato(iClasse As TBL_PRENOTAZIONI_RIGHE, ByRef iErr As String) As Boolean
             Dim CDati As New Query.DATI.TBL.Prenotazioni_Righe
-            Dim bRis As Boolean = CDati._UpdateStato(iClasse, iErr)
-            Return bRis
+            Return CDati._UpdateStato(iClasse, iErr)
         End Function
 
         ''' <summary>
@@ -180,8 +176,7 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _CancellaByCodicePranotazione(iCodicePrenotazione As String, ByRef iErr As String) As Boolean
             Dim CDati As New Query.DATI.TBL.Prenotazioni_Righe
-            Dim bRis As Boolean = CDati._CancellaByCodicePrenotazione(iCodicePrenotazione, iErr)
-            Return bRis
+            Return CDati._CancellaByCodicePrenotazione(iCodicePrenotazione, iErr)
         End Function
 
         ''' <summary>The booking whose lines _SetUpdateMasterDetail replaces.</summary>

@@ -78,16 +78,14 @@ Namespace Mapping.DATI.TBL
 
         Public Function _GetRecord(iClasse As TBL_PRENOTAZIONI_TESTA, iOrderBy As String, ByRef iErr As String) As DataTable
             Dim CDati As New Query.DATI.TBL.Prenotazioni_Testa
-            Dim Tabella As DataTable = CDati.GetRecord(iClasse, iOrderBy, iErr)
-            Return Tabella
+            Return CDati.GetRecord(iClasse, iOrderBy, iErr)
         End Function
         ''' <summary>
         ''' Runs the reservations view query with iClasse as the filter.
         ''' </summary>
         Public Function _GetRecordViewPrenotazioni(iClasse As TBL_PRENOTAZIONI_TESTA, iOrderBy As String, ByRef iErr As String) As DataTable
             Dim CDati As New Query.DATI.TBL.Prenotazioni_Testa
-            Dim Tabella As DataTable = CDati.GetRecordViewPrenotazioni(iClasse, iOrderBy, iErr)
-            Return Tabella
+            Return CDati.GetRecordViewPrenotazioni(iClasse, iOrderBy, iErr)
         End Function
 
         Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
@@ -117,8 +115,7 @@ Namespace Mapping.DATI.TBL
 
         Public Function _insert(iClasse As TBL_PRENOTAZIONI_TESTA, ByRef iErr As String) As Boolean
             Dim CDati As New Query.DATI.TBL.Prenotazioni_Testa
-            Dim bRis As Boolean = CDati._Insert(iClasse, iErr)
-            Return bRis
+            Return CDati._Insert(iClasse, iErr)
         End Function
 
         ''' <summary>
@@ -127,16 +124,14 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _update(iClasse As TBL_PRENOTAZIONI_TESTA, ByRef iErr As String) As Boolean
             Dim CDati As New Query.DATI.TBL.Prenotazioni_Testa
-            Dim bRis As Boolean = CDati._Update(iClasse, iErr)
-            Return bRis
+            Return CDati._Update(iClasse, iErr)
         End Function
         ''' <summary>
         ''' Deletes the header by reservation code.
         ''' </summary>
         Public Function _CancellaByCodicePrenotazione(iCodicePranotazione As String, ByRef iErr As String) As Boolean
             Dim CDati As New Query.DATI.TBL.Prenotazioni_Testa
-            Dim bRis As Boolean = CDati._CancellaByCodicePRenotazione(iCodicePranotazione, iErr)
-            Return bRis
+            Return CDati._CancellaByCodicePRenotazione(iCodicePranotazione, iErr)
         End Function
 
     End Class

@@ -26,8 +26,7 @@ Public Class TBL_Parametri_Provvigioni
 
     Public Function _GetRecord(iClasse As TBL_Parametri_Provvigioni, iFlagLike As Boolean, iOrderBy As String, ByRef iErr As String) As DataTable
         Dim objdati As New CALRIRIA.DATABASE.Query.DATI.TBL.Parametri_Provvigioni
-        Dim myDT As DataTable = objdati.GetRecord(iClasse, iFlagLike, iOrderBy, iErr)
-        Return myDT
+        Return objdati.GetRecord(iClasse, iFlagLike, iOrderBy, iErr)
     End Function
 
     ''' <summary>

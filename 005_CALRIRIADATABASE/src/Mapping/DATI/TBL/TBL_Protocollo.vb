@@ -15,8 +15,7 @@ Public Class TBL_Protocollo
     Public Stampato As Boolean = False
     Public Function _GetRecord(iClasse As TBL_Protocollo, iFlagLike As Boolean, iOrderBy As String, ByRef iErr As String) As DataTable
         Dim objdati As New CALRIRIA.DATABASE.Query.DATI.TBL.Protocollo
-        Dim myDT As DataTable = objdati.GetRecord(iClasse, iFlagLike, iOrderBy, iErr)
-        Return myDT
+        Return objdati.GetRecord(iClasse, iFlagLike, iOrderBy, iErr)
     End Function
 
     ''' <summary>
@@ -25,14 +24,12 @@ Public Class TBL_Protocollo
     ''' </summary>
     Public Function _GetListDateProtocolli(iClasse As TBL_Protocollo, iFlagLike As Boolean, iOrderBy As String, ByRef iErr As String) As DataTable
         Dim objdati As New CALRIRIA.DATABASE.Query.DATI.TBL.Protocollo
-        Dim myDT As DataTable = objdati.GetListDateProtocolli(iClasse, iFlagLike, iOrderBy, iErr)
-        Return myDT
+        Return objdati.GetListDateProtocolli(iClasse, iFlagLike, iOrderBy, iErr)
     End Function
 
     Public Function _GetListCodScuolaProtocolli(iDataProtocollo As String, iOrderBy As String, ByRef iErr As String) As DataTable
         Dim objdati As New CALRIRIA.DATABASE.Query.DATI.TBL.Protocollo
-        Dim myDT As DataTable = objdati.GetListCodScuola(iDataProtocollo, iOrderBy, iErr)
-        Return myDT
+        Return objdati.GetListCodScuola(iDataProtocollo, iOrderBy, iErr)
     End Function
 
     ''' <summary>

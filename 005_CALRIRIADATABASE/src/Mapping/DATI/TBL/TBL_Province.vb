@@ -37,13 +37,11 @@ Namespace Mapping.DATI.TBL
 
         Public Function _GetRecord(iClasse As TBL_Province, ByRef iErr As String) As DataTable
             Dim obj As New Province()
-            Dim dt As DataTable = obj.GetRecord(iClasse, iErr)
-            Return dt
+            Return obj.GetRecord(iClasse, iErr)
         End Function
         Public Function _GetProvince(ElencoProvince As String, ByRef iErr As String) As DataTable
             Dim obj As New Province()
-            Dim dt As DataTable = obj.GetProvince(ElencoProvince, iErr)
-            Return dt
+            Return obj.GetProvince(ElencoProvince, iErr)
         End Function
 
         ''' <summary>
@@ -51,16 +49,14 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _GetElencoProvinceBySocio(idSocio As Integer, ByRef iErr As String) As DataTable
             Dim obj As New Province()
-            Dim dt As DataTable = obj.GetIdProvinceBySocio(CStr(idSocio), iErr)
-            Return dt
+            Return obj.GetIdProvinceBySocio(CStr(idSocio), iErr)
         End Function
 
         Public Function _GetElencoProvinceByidSubAgente(idSubAgente As Integer, ByRef iErr As String) As DataTable
             Dim obj As New Province()
             ' The sort order is fixed to NomeProvincia here, and the leading space is part of the
             ' string passed on. Callers cannot choose the order.
-            Dim dt As DataTable = obj.GetIdProvinceByidSubAgente(idSubAgente, " NomeProvincia", iErr)
-            Return dt
+            Return obj.GetIdProvinceByidSubAgente(idSubAgente, " NomeProvincia", iErr)
         End Function
 
         ''' <summary>
@@ -68,14 +64,12 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _GetElencoProvinceByAgenzia(idAgenzia As Integer, iOrderBy As String, ByRef iErr As String) As DataTable
             Dim obj As New Province()
-            Dim dt As DataTable = obj.GetIdProvinceByAgenzie(idAgenzia, iOrderBy, iErr)
-            Return dt
+            Return obj.GetIdProvinceByAgenzie(idAgenzia, iOrderBy, iErr)
         End Function
 
         Public Function _GetTipoScuolePerProvincaSocio(iElencoProcincie As String, ByRef iErr As String) As DataTable
             Dim obj As New Province()
-            Dim dt As DataTable = obj.GetTipoScuolePerProvincaSocio(iElencoProcincie, iErr)
-            Return dt
+            Return obj.GetTipoScuolePerProvincaSocio(iElencoProcincie, iErr)
 
         End Function
 

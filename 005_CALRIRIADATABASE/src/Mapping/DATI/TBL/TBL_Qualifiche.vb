@@ -8,8 +8,7 @@ Public Class TBL_Qualifiche
     Public DescQualifica As String = ""
     Public Function _GetRecord(iClasse As TBL_Qualifiche, iFlagLike As Boolean, iOrderBy As String, ByRef iErr As String) As DataTable
         Dim objdati As New CALRIRIA.DATABASE.Query.DATI.TBL.Qualifiche
-        Dim myDT As DataTable = objdati.GetRecord(iClasse, iFlagLike, iOrderBy, iErr)
-        Return myDT
+        Return objdati.GetRecord(iClasse, iFlagLike, iOrderBy, iErr)
     End Function
 End Class
 	

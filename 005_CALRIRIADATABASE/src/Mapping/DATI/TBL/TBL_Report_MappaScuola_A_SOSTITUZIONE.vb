@@ -29,8 +29,7 @@ Public Class TBL_Report_MappaScuola_A_SOSTITUZIONE
     ''' </summary>
     Public Function _GetRecord(iClasse As TBL_Report_MappaScuola_A_SOSTITUZIONE, iFlagLike As Boolean, iOrderBy As String, ByRef iErr As String) As DataTable
         Dim objdati As New CALRIRIA.DATABASE.Query.DATI.TBL.TBL_Report_MappaScuola_A_SOSTITUZIONE_A_SOSTITUZIONE
-        Dim myDT As DataTable = objdati.GetRecord(iClasse, iFlagLike, iOrderBy, iErr)
-        Return myDT
+        Return objdati.GetRecord(iClasse, iFlagLike, iOrderBy, iErr)
     End Function
 
     ''' <summary>
@@ -38,8 +37,7 @@ Public Class TBL_Report_MappaScuola_A_SOSTITUZIONE
     ''' </summary>
     Public Function _GetParametrico(iCampo As String, iWhere As String, iGroupBy As String, iOrderBy As String, ByRef iErrore As String) As DataTable
         Dim objdati As New CALRIRIA.DATABASE.Query.DATI.TBL.TBL_Report_MappaScuola_A_SOSTITUZIONE_A_SOSTITUZIONE
-        Dim myDT As DataTable = objdati.GetParametrico(iCampo, iWhere, iGroupBy, iOrderBy, iErrore)
-        Return myDT
+        Return objdati.GetParametrico(iCampo, iWhere, iGroupBy, iOrderBy, iErrore)
     End Function
 
     ''' <summary>
@@ -47,8 +45,7 @@ Public Class TBL_Report_MappaScuola_A_SOSTITUZIONE
     ''' </summary>
     Public Function _GetElencoCodSCuola(ByRef iErr As String) As DataTable
         Dim objdati As New CALRIRIA.DATABASE.Query.DATI.TBL.TBL_Report_MappaScuola_A_SOSTITUZIONE_A_SOSTITUZIONE
-        Dim myDT As DataTable = objdati.GetElencoCodScuola(iErr)
-        Return myDT
+        Return objdati.GetElencoCodScuola(iErr)
     End Function
 
     ''' <summary>

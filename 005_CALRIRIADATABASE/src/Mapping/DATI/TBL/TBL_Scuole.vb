@@ -91,8 +91,7 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function GetElencoScuolePervenute(iidProvincia As Int32, iComune As String, iSubstringParitarie As String, ByRef iErrore As String) As DataTable
             Dim obj As New Scuole()
-            Dim dt As DataTable = obj.GetElencoScuolePervenute(iidProvincia, iComune, iSubstringParitarie, iErrore)
-            Return dt
+            Return obj.GetElencoScuolePervenute(iidProvincia, iComune, iSubstringParitarie, iErrore)
         End Function
 
 
@@ -103,8 +102,7 @@ Namespace Mapping.DATI.TBL
         Public Function GetElencoFogliVisitaScuolaPervenuti(iidProvincia As Int32, iComune As String, iSubstringParitarie As String, ByRef iErrore As String) As DataTable
             iErrore = ""
             Dim obj As New Scuole()
-            Dim dt As DataTable = obj.GetElencoFogliVisitaScuolaPervenuti(iidProvincia, iComune, iSubstringParitarie, iErrore)
-            Return dt
+            Return obj.GetElencoFogliVisitaScuolaPervenuti(iidProvincia, iComune, iSubstringParitarie, iErrore)
         End Function
 
         ''' <summary>
@@ -113,26 +111,22 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _GetTotaleScuolePervenute(ByRef iErrore As Object) As Integer
             Dim obj As New Scuole()
-            Dim r As Integer = obj.GetTotaleScuolePervenute(iErrore)
-            Return r
+            Return obj.GetTotaleScuolePervenute(iErrore)
         End Function
 
         Public Function _GetPercentualeScuolePervenute(ByRef iErrore As Object) As Integer
             Dim obj As New Scuole()
-            Dim r As Integer = obj.GetPercentualeScuolePervenute(iErrore)
-            Return r
+            Return obj.GetPercentualeScuolePervenute(iErrore)
         End Function
 
         Public Function _GetTotalePresidenzePervenute(ByRef iErrore As Object) As Integer
             Dim obj As New Scuole()
-            Dim r As Integer = obj.GetTotalePresidenzePervenute(iErrore)
-            Return r
+            Return obj.GetTotalePresidenzePervenute(iErrore)
         End Function
 
         Public Function _GetPercentualePresidenzePervenute(ByRef iErrore As Object) As Integer
             Dim obj As New Scuole()
-            Dim r As Integer = obj.GetPercentualePresidenzePervenute(iErrore)
-            Return r
+            Return obj.GetPercentualePresidenzePervenute(iErrore)
         End Function
 
         ''' <summary>
@@ -141,8 +135,7 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _GetParametrico(iCampo As String, iWhere As String, iGroupBy As String, iOrderBy As String, ByRef iErrore As String) As DataTable
             Dim obj As New Scuole()
-            Dim dt As DataTable = obj.GetParametrico(iCampo, iWhere, iGroupBy, iOrderBy, iErrore)
-            Return dt
+            Return obj.GetParametrico(iCampo, iWhere, iGroupBy, iOrderBy, iErrore)
         End Function
 
 
@@ -152,8 +145,7 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _GetRecord(iClasse As TBL_Scuole, iFlagLike As Boolean, iOrderBy As String, ByRef iErr As String) As DataTable
             Dim obj As New Scuole()
-            Dim dt As DataTable = obj.GetRecord(iClasse, iFlagLike, iOrderBy, iErr)
-            Return dt
+            Return obj.GetRecord(iClasse, iFlagLike, iOrderBy, iErr)
         End Function
 
         Public Function _GetElencoPresidenze(idProvincia As Integer, idComune As Integer, iSubQuery As String, iOrderBy As String, ByRef iErr As String) As DataTable

@@ -89,8 +89,7 @@ Namespace Mapping.DATI.TBL
         End Sub
 
         Public Function _InsertMassivo(ByRef iDT As DataTable, ByRef Err As String) As Boolean
-            Dim ris As Boolean = CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivo(iDT, "ZonaAgenti", Err)
-            Return ris
+            Return CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivo(iDT, "ZonaAgenti", Err)
         End Function
 
 

@@ -115,8 +115,7 @@ Namespace Mapping.DATI.TBL
         ''' taken from iDT.TableName.
         ''' </summary>
         Public Function _InsertMassivo(ByRef iDT As DataTable, ByRef Err As String) As Boolean
-            Dim ris As Boolean = CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivo(iDT, "ZonaAgenti", Err)
-            Return ris
+            Return CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivo(iDT, "ZonaAgenti", Err)
         End Function
 
         ''' <summary>
@@ -234,8 +233,7 @@ Namespace Mapping.DATI.TBL
         ''' the same columns and can be written here too.
         ''' </summary>
         Public Function _InsertMassivo(ByRef iDT As DataTable, ByRef Err As String) As Boolean
-            Dim ris As Boolean = CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivo(iDT, "ZonaAgenti_temp", Err)
-            Return ris
+            Return CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivo(iDT, "ZonaAgenti_temp", Err)
         End Function
 
         Public Function _DeleteAll_ByIdSubAgente(ByVal idSubAgente As Integer, ByRef iErr As String) As Boolean
@@ -309,8 +307,7 @@ Namespace Mapping.DATI.TBL
         End Sub
 
         Public Function _InsertMassivo(ByRef iDT As DataTable, ByRef Err As String) As Boolean
-            Dim ris As Boolean = CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivo(iDT, "ZonaAgenti_AnnoNuovo", Err)
-            Return ris
+            Return CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivo(iDT, "ZonaAgenti_AnnoNuovo", Err)
         End Function
         ''' <summary>
         ''' The sub-agent id is passed through to the query layer's _DeleteAll.

@@ -21,8 +21,7 @@ Namespace Mapping.DATI.TBL
 
 		Public Function _GetRecord(iClasse As Tbl_ISBN_DIGITALI, ByRef iErr As String) As DataTable
 			Dim obj As New ISBN_DIGITALI()
-			Dim dt As DataTable = obj.GetRecord(iClasse, iErr)
-			Return dt
+			Return obj.GetRecord(iClasse, iErr)
 		End Function
 
 		Public Function _InsertMassivo(ByRef iDT As DataTable, ByRef Err As String) As Boolean

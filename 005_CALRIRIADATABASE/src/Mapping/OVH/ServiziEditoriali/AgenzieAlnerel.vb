@@ -189,8 +189,7 @@ Public Class AgenzieAlnerel
     Public Function _GetNumeroExport(ByVal IdAgenziaAlnerel As Integer, ByVal iPartitaIva As String, ByVal iIdAnnoSociale As Integer, ByVal iFlagtest As Boolean, ByRef iErr As String) As Integer
 
         Dim ClsQuery As New Query.GALTADEX_OVH.AgenzieAlnerel
-        Dim iCont As Integer = ClsQuery.GetContatoreExport(IdAgenziaAlnerel, iPartitaIva, iIdAnnoSociale, iFlagtest, iErr)
-        Return iCont
+        Return ClsQuery.GetContatoreExport(IdAgenziaAlnerel, iPartitaIva, iIdAnnoSociale, iFlagtest, iErr)
     End Function
 
     ''' <summary>

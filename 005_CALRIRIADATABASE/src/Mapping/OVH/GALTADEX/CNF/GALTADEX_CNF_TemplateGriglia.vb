@@ -73,9 +73,8 @@ Public Class GALTADEX_CNF_TemplateGriglia
 
     Public Function _GetRecord(iClasse As GALTADEX_CNF_TemplateGriglia, iAnno As Integer, iFlagtest As Boolean, ByRef iErr As String) As DataTable
         Dim Obj As New CALRIRIA.DATABASE.Query.GALTADEX_OVH.GALTADEX.CNF.GALTADEX_CNF_TEMPLATEGRIGLIA
-        Dim Tbl As DataTable = Obj.GetRecord(iClasse, iAnno, iFlagtest, iErr)
+        Return Obj.GetRecord(iClasse, iAnno, iFlagtest, iErr)
 
-        Return Tbl
     End Function
 
     ''' <summary>

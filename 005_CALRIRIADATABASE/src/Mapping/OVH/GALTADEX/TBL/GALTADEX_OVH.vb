@@ -58,13 +58,11 @@ Public Class TBL_DOCENTEORARIO
     ''' </summary>
     Public Function _GetRecord(ByVal iClasse As TBL_DOCENTEORARIO, iAnnoSociale As Integer, ByVal iFlagTest As Boolean, ByRef iErr As String) As DataTable
         Dim Universo As New Query.GALTADEX_OVH.GALTADEX.TBL.DocenteOrario
-        Dim dt As DataTable = Universo.GetRecord(iClasse, iAnnoSociale, iFlagTest, iErr)
-        Return dt
+        Return Universo.GetRecord(iClasse, iAnnoSociale, iFlagTest, iErr)
     End Function
     Public Function _GetRecordByCodFisIN(ByVal iCodFis_IN As String, iAnnoSociale As Integer, ByVal iFlagTest As Boolean, ByRef iErr As String) As DataTable
         Dim Universo As New Query.GALTADEX_OVH.GALTADEX.TBL.DocenteOrario
-        Dim dt As DataTable = Universo.GetRecordByCodFisDocenteIN(iCodFis_IN, iAnnoSociale, iFlagTest, iErr)
-        Return dt
+        Return Universo.GetRecordByCodFisDocenteIN(iCodFis_IN, iAnnoSociale, iFlagTest, iErr)
     End Function
     ''' <summary>
     ''' iDtInsert is passed through unchanged. The lookup works from the rows of that table, not
@@ -72,8 +70,7 @@ Public Class TBL_DOCENTEORARIO
     ''' </summary>
     Public Function _GetRecordByCodiceDocenteIN_TBLSWP(ByVal iDtInsert As DataTable, iAnnoSociale As Integer, ByVal iFlagTest As Boolean, ByRef iErr As String) As DataTable
         Dim Universo As New Query.GALTADEX_OVH.GALTADEX.TBL.DocenteOrario
-        Dim dt As DataTable = Universo.GetRecordCodFisDocenti_bYTBL_SWP(iDtInsert, iAnnoSociale, iFlagTest, iErr)
-        Return dt
+        Return Universo.GetRecordCodFisDocenti_bYTBL_SWP(iDtInsert, iAnnoSociale, iFlagTest, iErr)
     End Function
     ''' <summary>
     ''' The field, where, group-by and order-by fragments are forwarded unchanged. They must be
@@ -166,16 +163,14 @@ Public Class TBL_ZONA_AGENTE
     End Sub
     Public Function _GetRecord(ByVal iClasse As TBL_ZONA_AGENTE, iAnnoSociale As Integer, ByVal iFlagTest As Boolean, ByRef iErr As String) As DataTable
         Dim Universo As New Query.GALTADEX_OVH.GALTADEX.TBL.ZonaAgenti
-        Dim dt As DataTable = Universo.GetRecord(iClasse, iAnnoSociale, iFlagTest, iErr)
-        Return dt
+        Return Universo.GetRecord(iClasse, iAnnoSociale, iFlagTest, iErr)
     End Function
     ''' <summary>
     ''' Same filter as _GetRecord, but served by a separate query-layer method.
     ''' </summary>
     Public Function _GetRecordFormatoLocale(ByVal iClasse As TBL_ZONA_AGENTE, iAnnoSociale As Integer, ByVal iFlagTest As Boolean, ByRef iErr As String) As DataTable
         Dim Universo As New Query.GALTADEX_OVH.GALTADEX.TBL.ZonaAgenti
-        Dim dt As DataTable = Universo.GetRecordFormatoLocale(iClasse, iAnnoSociale, iFlagTest, iErr)
-        Return dt
+        Return Universo.GetRecordFormatoLocale(iClasse, iAnnoSociale, iFlagTest, iErr)
     End Function
     Public Function _GetSchema(ByRef DtSchema As DataTable, ByRef iErrore As String) As Boolean
         Try
@@ -267,13 +262,11 @@ Public Class TBL_ANAGRAFICA_SUBAGENTE
     End Sub
     Public Function _GetRecord(ByVal iClasse As TBL_ANAGRAFICA_SUBAGENTE, iAnnoSociale As Integer, ByVal iFlagTest As Boolean, ByRef iErr As String) As DataTable
         Dim Universo As New Query.GALTADEX_OVH.GALTADEX.TBL.AnagraficaSubAgenti
-        Dim dt As DataTable = Universo.GetRecord(iClasse, iAnnoSociale, iFlagTest, iErr)
-        Return dt
+        Return Universo.GetRecord(iClasse, iAnnoSociale, iFlagTest, iErr)
     End Function
     Public Function _GetRecord_FormatLocale(ByVal iClasse As TBL_ANAGRAFICA_SUBAGENTE, iAnnoSociale As Integer, ByVal iFlagTest As Boolean, ByRef iErr As String) As DataTable
         Dim Universo As New Query.GALTADEX_OVH.GALTADEX.TBL.AnagraficaSubAgenti
-        Dim dt As DataTable = Universo.GetRecordFormatLocale(iClasse, iAnnoSociale, iFlagTest, iErr)
-        Return dt
+        Return Universo.GetRecordFormatLocale(iClasse, iAnnoSociale, iFlagTest, iErr)
     End Function
     ''' <summary>
     ''' TipoSubAgente and AttivaScadenzaPwd are strings on the class but Int32 here. Copying them
@@ -381,8 +374,7 @@ Public Class TBL_PARAMETRI_PROVVIGIONI
     End Sub
     Public Function _GetRecord(ByVal iClasse As TBL_PARAMETRI_PROVVIGIONI, iAnnoSociale As Integer, ByVal iFlagTest As Boolean, ByRef iErr As String) As DataTable
         Dim Universo As New Query.GALTADEX_OVH.GALTADEX.TBL.Parametri_Provvigioni
-        Dim dt As DataTable = Universo.GetRecord(iClasse, iAnnoSociale, iFlagTest, iErr)
-        Return dt
+        Return Universo.GetRecord(iClasse, iAnnoSociale, iFlagTest, iErr)
     End Function
     ''' <summary>
     ''' Possesso is Integer on the class but Boolean here. Defiscalizzazione, Trattenuta and

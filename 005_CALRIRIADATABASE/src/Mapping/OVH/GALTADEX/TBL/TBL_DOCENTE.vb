@@ -216,9 +216,8 @@ Public Class TBL_DOCENTE
     ''' </summary>
     Public Function _GetRecord(iClasse As TBL_DOCENTE, iAnnoSociale As Integer, iFlagTest As Boolean, ByRef iErr As String) As DataTable
         Dim Obj As New CALRIRIA.DATABASE.Query.GALTADEX_OVH.GALTADEX.TBL.Docente
-        Dim Tbl As DataTable = Obj.GetRecord(iClasse, iAnnoSociale, iFlagTest, iErr)
+        Return Obj.GetRecord(iClasse, iAnnoSociale, iFlagTest, iErr)
 
-        Return Tbl
 
     End Function
 
@@ -227,9 +226,8 @@ Public Class TBL_DOCENTE
     ''' </summary>
     Public Function _GetRecordImportbyIdProv_IN(IdProv_IN As String, iAnnoSociale As Integer, iFlagTest As Boolean, ByRef iErr As String) As DataTable
         Dim Obj As New CALRIRIA.DATABASE.Query.GALTADEX_OVH.GALTADEX.TBL.Docente
-        Dim Tbl As DataTable = Obj.GetRecordImportbyIdProv_IN(IdProv_IN, iAnnoSociale, iFlagTest, iErr)
+        Return Obj.GetRecordImportbyIdProv_IN(IdProv_IN, iAnnoSociale, iFlagTest, iErr)
 
-        Return Tbl
 
     End Function
 
@@ -239,8 +237,7 @@ Public Class TBL_DOCENTE
     ''' </summary>
     Public Function _GetParametrico(ByVal iCampo As String, ByVal iWhere As String, ByVal iGroupBy As String, ByVal iOrderBy As String, iAnnoSociale As Integer, iFlagTest As Boolean, ByRef iErrore As String) As DataTable
         Dim Obj As New CALRIRIA.DATABASE.Query.GALTADEX_OVH.GALTADEX.TBL.Docente
-        Dim TBL As DataTable = Obj.GetParametrico(iCampo, iWhere, iGroupBy, iOrderBy, iAnnoSociale, iFlagTest, iErrore)
-        Return TBL
+        Return Obj.GetParametrico(iCampo, iWhere, iGroupBy, iOrderBy, iAnnoSociale, iFlagTest, iErrore)
     End Function
 
     ''' <summary>
