@@ -122,7 +122,7 @@ Namespace Mapping.DATI.TBL
         Public Function _GetMappaScuolaByDocente(icodiceDocente As String, ByRef iErrore As String) As DataTable
             Dim dt As DataTable
             Dim tblObj As New Query.DATI.TBL.DocenteMappa
-            dt = tblObj.GetMappaScolaByDocente(icodiceDocente, iErrore)
+            dt = tblObj.GetMappaScuolaByDocente(icodiceDocente, iErrore)
             Return dt
         End Function
 

@@ -119,7 +119,7 @@ Namespace Mapping.DATI.TBL
         Public Function _GetMappaScuolaByDocente(icodiceDocente As String, ByRef iErrore As String) As DataTable
             Dim dt As DataTable
             Dim tblObj As New Query.DATI.TBL.DocenteMappa_locale
-            dt = tblObj.GetMappaScolaByDocente(icodiceDocente, iErrore)
+            dt = tblObj.GetMappaScuolaByDocente(icodiceDocente, iErrore)
             Return dt
         End Function
 

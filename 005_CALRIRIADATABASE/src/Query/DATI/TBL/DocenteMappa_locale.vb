@@ -27,7 +27,7 @@ Namespace Query.DATI.TBL
             End Try
         End Function
 
-        Public Function GetMappaScolaByDocente(ByVal icodiceDocente As String, ByRef iErr As String) As DataTable
+        Public Function GetMappaScuolaByDocente(ByVal icodiceDocente As String, ByRef iErr As String) As DataTable
             Dim sql As String = ""
 
             sql = "SELECT   id , " &

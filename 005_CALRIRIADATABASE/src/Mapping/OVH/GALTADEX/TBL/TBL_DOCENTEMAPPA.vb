@@ -172,7 +172,7 @@ Public Class TBL_DOCENTEMAPPA
         Dim mOBJ As New CALRIRIA.DATABASE.Query.GALTADEX_OVH.GALTADEX.TBL.DocenteMappa
         Dim mDT As DataTable = Nothing
 
-        mDT = mOBJ.GetMappaScolaByDocente(icodiceDocente, iAnnoSociale, iFlagTest, iErrore)
+        mDT = mOBJ.GetMappaScuolaByDocente(icodiceDocente, iAnnoSociale, iFlagTest, iErrore)
         Return mDT
     End Function
     Public Function _GetElencoDocentiByCodiceSede(iCodiceSedeScuola As String, iAnnoSociale As Integer, iFlagTest As Boolean, ByRef iErrore As String) As DataTable

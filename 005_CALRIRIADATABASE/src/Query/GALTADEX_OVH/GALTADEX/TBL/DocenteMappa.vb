@@ -29,7 +29,7 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
         End Function
 
 
-        Public Function GetMappaScolaByDocente(ByVal icodiceDocente As String,
+        Public Function GetMappaScuolaByDocente(ByVal icodiceDocente As String,
                                            ByVal iAnnoSociale As Integer, ByVal iFlagTest As Boolean, ByRef iErr As String) As DataTable
             Dim strSQL As String = ""
 
