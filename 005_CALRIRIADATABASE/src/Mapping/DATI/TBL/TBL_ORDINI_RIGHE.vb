@@ -143,7 +143,7 @@ Namespace Mapping.DATI.TBL
         ''' </summary>
         Public Function _GetDAteOrdine(iOrderBy As String, iWhereFkStati As String, ByRef iErr As String) As DataTable
             Dim CDati As New Query.DATI.TBL.Ordini_Righe
-            Return CDati.GetElencoDateOdine(iOrderBy, iWhereFkStati, iErr)
+            Return CDati.GetElencoDateOrdine(iOrderBy, iWhereFkStati, iErr)
 
         End Function
 

@@ -24,7 +24,7 @@ Namespace Query.DATI.TBL
         ''' One row per order date and state, for the states listed in iWhereFkStati ("0,50"); the key
         ''' "chiave" joins the two.
         ''' </summary>
-        Public Function GetElencoDateOdine(ByVal iOrderBy As String, ByVal iWhereFkStati As String, ByRef iErr As String) As DataTable
+        Public Function GetElencoDateOrdine(ByVal iOrderBy As String, ByVal iWhereFkStati As String, ByRef iErr As String) As DataTable
             If Not System.Text.RegularExpressions.Regex.IsMatch(iWhereFkStati, "^\s*-?[0-9]+(\s*,\s*-?[0-9]+)*\s*$") Then
                 iErr = ""
                 Return New DataTable("Generic")
