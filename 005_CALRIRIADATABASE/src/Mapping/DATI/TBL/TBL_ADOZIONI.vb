@@ -98,7 +98,7 @@ Public Class TBL_ADOZIONI
     ''' <summary>
     ''' The call below takes the same arguments as _GetElencoLibriAdozioniStampe.
     ''' </summary>
-    Public Function _GetElencoLibriAdozioniStampeExtraFilitri(ByVal iClasse As CALRIRIA.DATABASE.Mapping.DATI.TBL.TBL_ADOZIONI, ByVal iExtraFiltri As String, ByVal iDatiAziendali As CALRIRIA.DATABASE.Mapping.CMS.APP.AgenziaLicenzataria, ByVal iSubQuery As String, ByVal iOrderBy As String, ByRef iErr As String) As DataTable
+    Public Function _GetElencoLibriAdozioniStampeExtraFiltri(ByVal iClasse As CALRIRIA.DATABASE.Mapping.DATI.TBL.TBL_ADOZIONI, ByVal iExtraFiltri As String, ByVal iDatiAziendali As CALRIRIA.DATABASE.Mapping.CMS.APP.AgenziaLicenzataria, ByVal iSubQuery As String, ByVal iOrderBy As String, ByRef iErr As String) As DataTable
         Dim Adozione As New CALRIRIA.DATABASE.Query.DATI.TBL.Adozioni
         Dim dtr As DataTable
         dtr = Adozione.GetElencoLibriAdozioniStampe(iClasse, iDatiAziendali, iSubQuery, iOrderBy, iErr)

@@ -101,7 +101,7 @@ Public Class TBL_Report_A_SOSTITUZIONE
     ''' <summary>
     ''' The call below takes the same arguments as _GetElencoLibriAdozioniStampe.
     ''' </summary>
-    Public Function _GetElencoLibriAdozioniStampeExtraFilitri(ByVal iClasse As CALRIRIA.DATABASE.Mapping.DATI.TBL.TBL_Report_A_SOSTITUZIONE, ByVal iExtraFiltri As String, ByVal iDatiAziendali As CALRIRIA.DATABASE.Mapping.CMS.APP.AgenziaLicenzataria, ByVal iSubQuery As String, ByVal iOrderBy As String, ByRef iErr As String) As DataTable
+    Public Function _GetElencoLibriAdozioniStampeExtraFiltri(ByVal iClasse As CALRIRIA.DATABASE.Mapping.DATI.TBL.TBL_Report_A_SOSTITUZIONE, ByVal iExtraFiltri As String, ByVal iDatiAziendali As CALRIRIA.DATABASE.Mapping.CMS.APP.AgenziaLicenzataria, ByVal iSubQuery As String, ByVal iOrderBy As String, ByRef iErr As String) As DataTable
         Dim Adozione As New CALRIRIA.DATABASE.Query.DATI.TBL.TBL_Report_A_SOSTITUZIONE
         Dim dtr As DataTable
         dtr = Adozione.GetElencoLibriTBL_Report_A_SOSTITUZIONEStampe(iClasse, iDatiAziendali, iSubQuery, iOrderBy, iErr)
