@@ -46,7 +46,7 @@ Public Class SediScolastiche
         End Try
 
     End Function
-    Public Function GetSediScolstichetoImportbyIdProv_IN(ByVal IdProv_IN As String, ByVal iIdAnnoSociale As Integer, ByVal iUsaPerAlnerel As Boolean, ByVal iFlagTest As Boolean, ByRef iErr As String) As DataTable
+    Public Function GetSediScolastichetoImportbyIdProv_IN(ByVal IdProv_IN As String, ByVal iIdAnnoSociale As Integer, ByVal iUsaPerAlnerel As Boolean, ByVal iFlagTest As Boolean, ByRef iErr As String) As DataTable
         ' The list is pasted straight into the IN clause, so only digits, whitespace and commas
         ' pass and a null list counts as empty. For example "12, 34" passes, while "12;" sets iErr
         ' and returns Nothing.

@@ -208,7 +208,7 @@ Public Class SediScolastiche
     ''' </summary>
     Public Function _GetRecordToImportByIdProvinciaIN(ByVal idProvinciaIn As String, ByVal iAnnoScolastico As Integer, ByVal iUsaPerAlnerel As Boolean, ByVal iFlagTest As Boolean, ByVal iOrderBy As String, ByRef iErr As String) As DataTable
         Dim ClsQuery As New Query.GALTADEX_OVH.SediScolastiche
-        Return ClsQuery.GetSediScolstichetoImportbyIdProv_IN(idProvinciaIn, iAnnoScolastico, iUsaPerAlnerel, iFlagTest, iErr)
+        Return ClsQuery.GetSediScolastichetoImportbyIdProv_IN(idProvinciaIn, iAnnoScolastico, iUsaPerAlnerel, iFlagTest, iErr)
     End Function
 
     ''' <summary>
