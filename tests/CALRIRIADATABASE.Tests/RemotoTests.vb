@@ -66,7 +66,7 @@ Public Class RemotoTests
         Dim sede As New Mapping.OVH.ServiziEditoriali.SediScolastiche()
         sede.IdProvincia = 58
         Dim err As String = ""
-        Dim dt As DataTable = New Query.GALTADEX_OVH.SediScolastiche().GetSediScolstichetoImport(sede, Anno, False, err)
+        Dim dt As DataTable = New Query.GALTADEX_OVH.SediScolastiche().GetSediScolastichetoImport(sede, Anno, False, err)
         Assert.True(dt IsNot Nothing, err)
         Assert.Equal(1, CInt(dt.Select("CodSede='RMIC80000A'")(0)("SeggioElettorale")))
         Assert.Equal(0, CInt(dt.Select("CodSede='RMIC80000B'")(0)("SeggioElettorale")))

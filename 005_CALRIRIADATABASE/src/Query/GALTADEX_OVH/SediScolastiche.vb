@@ -4,7 +4,7 @@ Imports System.Text.RegularExpressions
 
 Namespace Query.GALTADEX_OVH
 Public Class SediScolastiche
-    Public Function GetSediScolstichetoImport(ByVal cClasse As Mapping.OVH.ServiziEditoriali.SediScolastiche, ByVal iIdAnnoSociale As Integer, ByVal iFlagTest As Boolean, ByRef iErr As String) As DataTable
+    Public Function GetSediScolastichetoImport(ByVal cClasse As Mapping.OVH.ServiziEditoriali.SediScolastiche, ByVal iIdAnnoSociale As Integer, ByVal iFlagTest As Boolean, ByRef iErr As String) As DataTable
         Dim Ls As String = "SELECT [CodSede],[NomeSede],[Indirizzo],[Frazione],[Cap],[IdComune]" _
         & "      ,[IdProvincia],[IdRegione],[Telefono],[Telefono2],[Fax]" _
         & "      ,[EmailIstituzionale],[Email],[SeVar],[DataVariazione]" _

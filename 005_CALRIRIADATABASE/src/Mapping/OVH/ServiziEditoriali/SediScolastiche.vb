@@ -194,7 +194,7 @@ Public Class SediScolastiche
     ''' </summary>
     Public Function _GetRecordToImport(ByVal iClasse As SediScolastiche, ByVal iAnnoScolastico As Integer, ByVal iFlagTest As Boolean, ByVal iOrderBy As String, ByRef iErr As String) As DataTable
         Dim ClsQuery As New Query.GALTADEX_OVH.SediScolastiche
-        Dim dtResult As DataTable = ClsQuery.GetSediScolstichetoImport(iClasse, iAnnoScolastico, iFlagTest, iErr)
+        Dim dtResult As DataTable = ClsQuery.GetSediScolastichetoImport(iClasse, iAnnoScolastico, iFlagTest, iErr)
         If dtResult IsNot Nothing AndAlso Not String.IsNullOrEmpty(iOrderBy) Then
             dtResult.DefaultView.Sort = iOrderBy
             dtResult = dtResult.DefaultView.ToTable()
