@@ -67,7 +67,7 @@ Namespace Mapping.DATI.TBL
             Return obj.GetIdProvinceByAgenzie(idAgenzia, iOrderBy, iErr)
         End Function
 
-        Public Function _GetTipoScuolePerProvincaSocio(iElencoProcincie As String, ByRef iErr As String) As DataTable
+        Public Function _GetTipoScuolePerProvinciaSocio(iElencoProcincie As String, ByRef iErr As String) As DataTable
             Dim obj As New Province()
             Return obj.GetTipoScuolePerProvincaSocio(iElencoProcincie, iErr)
 
