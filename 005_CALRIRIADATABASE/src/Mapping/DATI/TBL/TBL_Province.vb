@@ -69,7 +69,7 @@ Namespace Mapping.DATI.TBL
 
         Public Function _GetTipoScuolePerProvinciaSocio(iElencoProcincie As String, ByRef iErr As String) As DataTable
             Dim obj As New Province()
-            Return obj.GetTipoScuolePerProvincaSocio(iElencoProcincie, iErr)
+            Return obj.GetTipoScuolePerProvinciaSocio(iElencoProcincie, iErr)
 
         End Function
 

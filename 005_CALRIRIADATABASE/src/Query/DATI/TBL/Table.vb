@@ -550,7 +550,7 @@ Public Class Province
             GetIdProvinceByidSubAgente = Nothing
         End Try
     End Function
-    Public Function GetTipoScuolePerProvincaSocio(ByVal ElencoProvincie As String,
+    Public Function GetTipoScuolePerProvinciaSocio(ByVal ElencoProvincie As String,
                                                   ByRef ierr As String) As DataTable
         Dim lSQL As String
 
@@ -559,10 +559,10 @@ Public Class Province
             & " WHERE IdProvincia =" & ElencoProvincie
 
         Try
-            GetTipoScuolePerProvincaSocio = Application.Dbbind.PopolaDATI(lSQL, ierr)
+            GetTipoScuolePerProvinciaSocio = Application.Dbbind.PopolaDATI(lSQL, ierr)
         Catch ex As Exception
             ierr = ex.Message.ToString
-            GetTipoScuolePerProvincaSocio = Nothing
+            GetTipoScuolePerProvinciaSocio = Nothing
         End Try
     End Function
 End Class
