@@ -120,17 +120,17 @@ Public Class SediScolastiche
             & "           ,SeggioElettorale ='" & iClasse.SeggioElettorale.Replace("'", "''").ToUpper.Trim & "'" _
             & "           ,SabatoChiuso=" & IIf(Convert.ToBoolean(iClasse.SabatoChiuso) = True, 1, 0) _
             & "           ,FoglioScuola=" & IIf(Convert.ToBoolean(iClasse.FoglioScuola) = True, 1, 0) _
-            & "           ,OraMattinoInizio='" & Replace(CStr(iClasse.OraMattinoInizio), "'", "''") & "'" _
-            & "           ,OraMattinofine='" & Replace(CStr(iClasse.OraMattinoFine), "'", "''") & "'" _
-            & "           ,OraPomeriggioInizio='" & Replace(CStr(iClasse.OraPomeriggioInizio), "'", "''") & "'" _
-            & "           ,OraPomeriggioFine='" & Replace(CStr(iClasse.OraPomeriggioFine), "'", "''") & "'" _
-            & "           ,OraMattinoIntInizio='" & Replace(CStr(iClasse.OraMattinoIntInizio), "'", "''") & "'" _
-            & "           ,OraMattinoIntFine='" & Replace(CStr(iClasse.OraMattinoIntFine), "'", "''") & "'" _
-            & "           ,OraPomeriggioIntInizio='" & Replace(CStr(iClasse.OraPomeriggioIntInizio), "'", "''") & "'" _
-            & "           ,OraPomeriggioIntFine='" & Replace(CStr(iClasse.OraPomeriggioIntFine), "'", "''") & "'" _
+            & "           ,OraMattinoInizio='" & Replace(iClasse.OraMattinoInizio, "'", "''") & "'" _
+            & "           ,OraMattinofine='" & Replace(iClasse.OraMattinoFine, "'", "''") & "'" _
+            & "           ,OraPomeriggioInizio='" & Replace(iClasse.OraPomeriggioInizio, "'", "''") & "'" _
+            & "           ,OraPomeriggioFine='" & Replace(iClasse.OraPomeriggioFine, "'", "''") & "'" _
+            & "           ,OraMattinoIntInizio='" & Replace(iClasse.OraMattinoIntInizio, "'", "''") & "'" _
+            & "           ,OraMattinoIntFine='" & Replace(iClasse.OraMattinoIntFine, "'", "''") & "'" _
+            & "           ,OraPomeriggioIntInizio='" & Replace(iClasse.OraPomeriggioIntInizio, "'", "''") & "'" _
+            & "           ,OraPomeriggioIntFine='" & Replace(iClasse.OraPomeriggioIntFine, "'", "''") & "'" _
             & "           ,NoteAStampa  ='" & iClasse.NoteAStampa.Replace("'", "''").Trim & "'" _
             & "            ,xUpdate=getdate()" _
-            & "  WHERE CODSEDE='" & Replace(CStr(iClasse.CodSede), "'", "''") & "'"
+            & "  WHERE CODSEDE='" & Replace(iClasse.CodSede, "'", "''") & "'"
 
         Dim mConn As New SqlConnection
         Try
