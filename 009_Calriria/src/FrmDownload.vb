@@ -17,13 +17,13 @@ Public Class FrmDownload
         ChiudiProcesso()
         ProgressBarX1.Value = 5
         ProgressBarX1.Value = 10
-        Dim vvLink As String = My.Settings.UrlAggiornamento
+        Dim sUrlAggiornamento As String = My.Settings.UrlAggiornamento
         ProgressBarX1.Value = 15
         Dim varClientAggiornamento As String = VarsettingsApplicazione
         ProgressBarX1.Value = 20
 
         ProgressBarX1.Value = 25
-        If AutoUpdate(vvLink, varClientAggiornamento) Then
+        If AutoUpdate(sUrlAggiornamento, varClientAggiornamento) Then
 
             MessageBox.Show("Operazione terminata" & vbCrLf & "Rieffetuare l'accesso al programma", "Aggiornamento", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             End
