@@ -53,8 +53,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         IGridTotali.DefaultCol.Width = 85
         IGridTotali.DefaultCol.CellStyle.Font = New Font(IGridTotali.Font, FontStyle.Bold)
 
-        Dim strYear = XmlConfig.ConnectionString.AnnoSocialeGlobale & "," & XmlConfig.ConnectionString.AnnoSocialeGlobale - 1 & "," & XmlConfig.ConnectionString.AnnoSocialeGlobale - 2
-
         Dim Title_Anno_Corrente As New ChartTitle
         Dim Title_Anno_Precedente As New ChartTitle
         Dim Title_Anno_UltimoAnno As New ChartTitle
@@ -82,7 +80,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         Chart_Pie_UltimoAnno.Titles.Add(Title_Anno_UltimoAnno)
 
 
-        Dim intsipbn As String = ""
         Dim OVHAdozioni As New DATABASE.Mapping.OVH.ServiziEditoriali.Adozioni
         Dim dt As DataTable
         Dim dt_CONCORRENZA As DataTable
@@ -187,7 +184,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                     End If
                 End If
                 Dim strCodScuola As String = ""
-                Dim strCodScuolaCe As String = ""
 
                 If txtCodScuola.Text.Trim.Length > 0 Then
                     ' Single quotes are doubled so the typed code stays inside the SQL literal.
@@ -243,7 +239,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                             MessageBox.Show(Errori._GenericError, "attenzione", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                             Exit Sub
                         End If
-                        Dim strCodiciMecc As String = ""
 
                         For n = 0 To dtCodMeccanografico.Rows.Count - 1
                             strCodScuolaZonario = strCodScuolaZonario & "'" & dtCodMeccanografico.Rows(n)("codiceZonario") & "',"
