@@ -479,7 +479,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                     MessageBox.Show(_GenericError, "attenzione", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Return Nothing
                 End If
-                Dim elencoZonaAgenti2 As String = ""
                 For J As Integer = 0 To DtQry.Rows.Count - 1
                     FiltrosediscolasticheAgenteCodeEd &= "'" & DtQry.Rows(J)("codiceZonario") & "',"
                 Next
