@@ -366,7 +366,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         WaitManager.SetWaitFormDescription("Configurazione Colonne Aggiuntive Generiche .")
         Dim dwAdozioniAGG As DataTable = _DwAdozioniLibriSwap.ToTable
         WaitManager.SetWaitFormDescription("Configurazione Colonne Aggiuntive Generiche ..")
-        Dim colonneAggiuntive As String() = Nothing
         ' Agent columns are dropped only when no agent is selected (negative id) and this is not
         ' an export. This has to happen before the Distinct below, so that rows differing only by
         ' agent collapse into one.
