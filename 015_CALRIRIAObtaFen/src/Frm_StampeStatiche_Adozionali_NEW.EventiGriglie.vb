@@ -26,7 +26,6 @@ Partial Class Frm_StampeStatiche_Adozionali_NEW
         If _inLoading = True Then Exit Sub
         _inLoading = True
         Dim ColKey As String = CType(sender, iGrid).CurCell.ColKey.ToString().Trim.ToUpper()
-        Dim ColIndex As Integer = CType(sender, iGrid).CurCell.ColIndex
         Dim RowIndex As Integer = CType(sender, iGrid).CurCell.RowIndex
         ' Only the selection tick and the three school-level columns (EE, MM, SS) are handled.
         ' Edits in any other column leave the list and codes as they are.
