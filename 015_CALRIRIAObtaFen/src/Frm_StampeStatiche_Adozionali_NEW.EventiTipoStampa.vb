@@ -70,7 +70,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         _inLoading = True
 
         Dim NomeColonnaGriglia As String = CType(sender, iGrid).CurCell.ColKey.ToString.Trim.ToUpper
-        Dim Idxc As Integer = CType(sender, iGrid).CurCell.ColIndex
         Dim Idxr As Integer = CType(sender, iGrid).CurCell.RowIndex
 
         If NomeColonnaGriglia.Trim.ToUpper = "SEL" Then
