@@ -126,7 +126,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
   Private Sub CreaTortaAnno(ByVal iDataTable As DataTable, ByVal iColonne() As String, ByVal iRigaAnno As Integer)
     ' Returning here, before BeginInit, keeps the previous series on the chart.
     If iDataTable Is Nothing Then Exit Sub
-    Dim strMandato As String = "Mandati "
     Dim strConcorrenza As String = "Concorrenza "
     Select Case _GruppoTipoStampaMANDATI_CONCORRENZA
       Case "MOD_MANDATI"
