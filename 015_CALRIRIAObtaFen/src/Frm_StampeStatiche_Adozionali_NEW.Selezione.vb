@@ -93,10 +93,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         ' result of an earlier filter.
         _DwProvinceCompletoSwap.RowFilter = ""
 
-        Dim ArrayProvinceSel() As Integer
-
-        Dim ContProv As Integer = 0
-
         ' Under Option Compare Text these string cases match without regard to case.
         Select Case _GruppoCaricamentoGriglia
 
