@@ -432,7 +432,6 @@ Public Class Frm_Stampe_Fogli_Scuole
             Try
                 DtFoglioScuola.Rows(J).Item("APICE") = CInt(ArrayCodiciSperimSpecializ.Item(iCodiceTotale).ToString)
             Catch ex As Exception
-                Dim iEx As String = ex.ToString
             End Try
         Next
         DtFoglioScuola.TableName = "Docenti"
@@ -647,7 +646,6 @@ Public Class Frm_Stampe_Fogli_Scuole
             Try
                 DtFoglioScuola.Rows(J).Item("APICE") = CInt(ArrayCodiciSperimSpecializ.Item(iCodiceTotale).ToString)
             Catch ex As Exception
-                Dim ss As String = ex.ToString
             End Try
 
         Next
@@ -880,7 +878,6 @@ Public Class Frm_Stampe_Fogli_Scuole
             CalririaMessageBox.ShowInformazione("Attenzione", " Nessun istituto presente per i Filtri inseriti")
             Exit Sub
         End If
-        Dim iTitolo = "Elenco Sedi Scolastiche"
         Dim ifrm As New Frm_Shared_Seleziona_2Campi(CALRIRIA.COSTANTI.Interfacce.TipoTabelle.Gestione.SediScolastiche, "",
                                                     STRUTTURE.InfoDataTable.DATI.SediScolatistiche._DwSediScolastiche.ToTable)
         ifrm.ShowDialog(Me)
