@@ -106,7 +106,6 @@ Public Class Frm_SubAgente_SelEditore
         ' The key is trimmed and upper-cased so that the "SEL" case matches however the column key
         ' is cased.
         Dim nomecol As String = DirectCast(sender, EvteRio.Windows.iGridLib.iGrid).CurCell.ColKey.ToString.Trim.ToUpper
-        Dim colIndice As Integer = DirectCast(sender, EvteRio.Windows.iGridLib.iGrid).CurCell.ColIndex
         Dim riga As Integer = DirectCast(sender, EvteRio.Windows.iGridLib.iGrid).CurCell.RowIndex
         Select Case nomecol.Trim.ToUpper
             Case "SEL"
