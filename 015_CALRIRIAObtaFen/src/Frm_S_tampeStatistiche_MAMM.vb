@@ -440,7 +440,6 @@ Public Class Frm_S_tampeStatistiche_MAMM
         ConnettiPresindenzeESedi(WhereIdComuniSelezionati)
     End Sub
     Private Sub ConnettiPresindenzeESedi(ByVal WhereIdComuneSelezionate As String)
-        Dim ret As Boolean = True
         Errori._GenericError = ""
         ' Same placeholder as for towns: the IN list is never empty when no town is selected.
         If WhereIdComuneSelezionate.Trim.Length = 0 Then WhereIdComuneSelezionate = "9999"
@@ -492,7 +491,6 @@ Public Class Frm_S_tampeStatistiche_MAMM
         _DwPresidenzeSwap = ds_Scuole.AsDataView
 
         Dim fs_Presidenze As String = ""
-        Dim fs_sedi As String = ""
 
         fs_Presidenze = " idComune in (" & WhereIdComuneSelezionate & ")"
         ' The print mode decides which schools are listed. Without the year-of-adoption mode only
@@ -826,7 +824,6 @@ Public Class Frm_S_tampeStatistiche_MAMM
         _DT.Columns.Remove("CodIsbn")
         _DT.Columns.Remove("classe")
 
-        Dim fs1 As String = ""
         Dim stringArray() As String = Nothing
 
         ReDim Preserve stringArray(_DT.Columns.Count - 1)
@@ -986,8 +983,6 @@ Public Class Frm_S_tampeStatistiche_MAMM
         ' Built as a DataView filter on CodScuola. The sub-agent clause is appended only for a
         ' positive id.
         WhereSiglaProvinceSelezionate = " CodScuola in (" & WherecodScuolaSelezionati & ")"
-
-        Dim voci_selezionate As String = ""
 
         Dim whereIdProvinceSelezionate As String = ""
 
