@@ -41,7 +41,6 @@ Namespace XmlFile.Config
                     arrNomePropieta(2) = If(lista.MostraCampo Is Nothing, "", lista.MostraCampo.Value.ToUpper)
                     arrLista.Add(arrNomePropieta)
                 Catch ex As Exception
-                    Dim strErroreCaricamentoProprieta As String = ""
                 End Try
             Next lista
 
