@@ -291,8 +291,6 @@ Partial Public Class Frm_SubAgente_Zonario_v2
 
         Dim _dtMappaScuolaDistintaXIdScuolaNew As DataTable = _DtZonarioAgente_Cl1.AsDataView.ToTable(True, "codsede")
 
-        Dim totscuoleAssocciate As Integer = _dtMappaScuolaDistintaXIdScuolaNew.Rows.Count
-
     End Sub
 
     Private Sub checkZonarioCambiato()
