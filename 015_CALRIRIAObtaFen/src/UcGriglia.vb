@@ -936,8 +936,6 @@ Public Class UcGriglia
 
         End If
 
-        Dim TestoColonna As String = DgvOggetto.Rows(0).Cells(ColonnaIndice).Text
-
         Dim ValoreColonna As String = ""
         Try
             ' A Nothing value leaves "" and clears that column's filter.
