@@ -303,7 +303,7 @@ Public Class Frm_SubAgente_Zonario_AnnoSuc
 
         ' Counts distinct codsede values, e.g. 5 rows spread over 2 codsede gives 2. This fills
         ' the "Tot. Scuole" footer, while "Tot. Plessi" counts rows.
-        TotSedi = CInt(_DtZonarioAgente_Cl1.AsDataView.ToTable(True, New String() {"codsede"}).Rows.Count)
+        TotSedi = _DtZonarioAgente_Cl1.AsDataView.ToTable(True, New String() {"codsede"}).Rows.Count
 
         LayOutZonario(TotSedi)
 
@@ -319,7 +319,7 @@ Public Class Frm_SubAgente_Zonario_AnnoSuc
 
 
         ' Distinct codsede count for the "Tot. Scuole" footer cell, as in the zone grid.
-        TotSedi = CInt(DT.AsDataView.Totable(True, "codsede").Rows.Count)
+        TotSedi = DT.AsDataView.Totable(True, "codsede").Rows.Count
         LayOutDaAssegnare(TotSedi)
 
 
@@ -365,7 +365,7 @@ Public Class Frm_SubAgente_Zonario_AnnoSuc
         IGrid_zonario.Footer.Cells(0, 0).Value = "Tot. Scuole "
         IGrid_zonario.Footer.Cells(0, 1).Value = "Tot. Plessi "
 
-        IGrid_zonario.Footer.Cells(1, 0).Value = CInt(iNumeroSedi)
+        IGrid_zonario.Footer.Cells(1, 0).Value = iNumeroSedi
         IGrid_zonario.Footer.Cells(1, 1).AggregateFunction = iGAggregateFunction.Count
 
     End Sub
@@ -426,7 +426,7 @@ Public Class Frm_SubAgente_Zonario_AnnoSuc
         IGrid_DAassegnare.Footer.Cells(0, 6).Value = "Tot. Cl (1°) "
         IGrid_DAassegnare.Footer.Cells(0, 7).Value = "Tot. Alunni "
 
-        IGrid_DAassegnare.Footer.Cells(1, 0).Value = CInt(iNumeroSedi)
+        IGrid_DAassegnare.Footer.Cells(1, 0).Value = iNumeroSedi
         IGrid_DAassegnare.Footer.Cells(1, 1).AggregateFunction = iGAggregateFunction.Count
         IGrid_DAassegnare.Footer.Cells(1, 6).AggregateFunction = iGAggregateFunction.Sum
         IGrid_DAassegnare.Footer.Cells(1, 7).AggregateFunction = iGAggregateFunction.Sum
