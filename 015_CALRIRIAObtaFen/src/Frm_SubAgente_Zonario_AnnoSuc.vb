@@ -331,7 +331,7 @@ Public Class Frm_SubAgente_Zonario_AnnoSuc
         For iCont = 0 To IGrid_zonario.Cols.Count - 1
             ' Columns are matched by their data column name, ignoring case. Any column not listed
             ' here is hidden, so a new column from the query stays invisible until it is added.
-            Select Case CStr(IGrid_zonario.Cols(iCont).Text).ToString.ToUpper
+            Select Case CStr(IGrid_zonario.Cols(iCont).Text).ToUpper
                 Case "CODSEDE"
                     IGrid_zonario.Cols(iCont).Text = "Cod. Sede"
                     IGrid_zonario.Cols(iCont).Visible = True
@@ -373,7 +373,7 @@ Public Class Frm_SubAgente_Zonario_AnnoSuc
         Dim iCont As Integer = 0
 
         For iCont = 0 To IGrid_DAassegnare.Cols.Count - 1
-            Select Case CStr(IGrid_DAassegnare.Cols(iCont).Text).ToString.ToUpper
+            Select Case CStr(IGrid_DAassegnare.Cols(iCont).Text).ToUpper
                 Case "CODSEDE"
                     IGrid_DAassegnare.Cols(iCont).Text = "Cod. Sede"
                     IGrid_DAassegnare.Cols(iCont).Visible = True
@@ -909,7 +909,7 @@ Public Class Frm_SubAgente_Zonario_AnnoSuc
     Private Sub TxtAgenzia_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtSubAgenzia.TextChanged
         If _InLoading = True Then Exit Sub
 
-        Select Case CStr(sender.name).ToString.Trim.ToUpper
+        Select Case CStr(sender.name).Trim.ToUpper
             Case "TXTSUBAGENZIA"
                 ' While no code is set, typing in the name box opens the search panel filtered by
                 ' the typed text. Once a code is set, emptying the name clears both boxes.
@@ -939,7 +939,7 @@ Public Class Frm_SubAgente_Zonario_AnnoSuc
 
         Select Case e.KeyCode
             Case Keys.Enter, Keys.F12
-                Select Case CStr(sender.name).ToString.Trim.ToUpper
+                Select Case CStr(sender.name).Trim.ToUpper
                     Case "TXTSUBAGENZIA"
                         If txtCodSubAgenzia.Text.Trim.Length = 0 Then
                             Try
@@ -951,7 +951,7 @@ Public Class Frm_SubAgente_Zonario_AnnoSuc
                 End Select
 
             Case Keys.Tab
-                Select Case CStr(sender.name).ToString.Trim.ToUpper
+                Select Case CStr(sender.name).Trim.ToUpper
                     Case "TXTSUBAGENZIA"
                     Case Else
                 End Select
