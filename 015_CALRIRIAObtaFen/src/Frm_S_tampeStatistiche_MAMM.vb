@@ -699,7 +699,7 @@ Public Class Frm_S_tampeStatistiche_MAMM
         If ck_StampaMAMM.Checked = True Then CASE_SENSITIVE = " SCUOLE.NomeScuola,descri,ADOZIONI.SEZIONE,ADOZIONI.classe"
 
         Errori._GenericError = ""
-        Dim _DT As DataTable = tbl._GetStampaMAMMRIPILOGO(WhereSiglaMaterieSelezionate, whereIdProvinceSelezionate, strWHereIdComuni, Agente, InfoAzienda._DatiAziendali.RagSoc, CStr(STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale & "/" & CInt(STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale + 1)).ToString, InfoUtente.Version, CASE_SENSITIVE, Errori._GenericError)
+        Dim _DT As DataTable = tbl._GetStampaMAMMRIPILOGO(WhereSiglaMaterieSelezionate, whereIdProvinceSelezionate, strWHereIdComuni, Agente, InfoAzienda._DatiAziendali.RagSoc, STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale & "/" & (STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale + 1), InfoUtente.Version, CASE_SENSITIVE, Errori._GenericError)
         '' AGGIUNGE COLONNA PER IDENTIFICARE I CASE_SENSITIVE
 
         _DT.CaseSensitive = True
@@ -878,7 +878,7 @@ Public Class Frm_S_tampeStatistiche_MAMM
         Dim tbl As TBL_Scuole
         tbl = New TBL_Scuole
         Me.WaitManager.SetWaitFormDescription(Descrizione & vbCr & " Recupero Dati")
-        Dim _DT As DataTable = tbl._GetStampaMAMM(WherecodScuolaSelezionati, WhereSiglaProvinceSelezionate, whereIdProvinceSelezionate, Agente, InfoAzienda._DatiAziendali.RagSoc, CStr(STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale & "/" & CInt(STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale + 1)).ToString, InfoUtente.Version, Errori._GenericError)
+        Dim _DT As DataTable = tbl._GetStampaMAMM(WherecodScuolaSelezionati, WhereSiglaProvinceSelezionate, whereIdProvinceSelezionate, Agente, InfoAzienda._DatiAziendali.RagSoc, STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale & "/" & (STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale + 1), InfoUtente.Version, Errori._GenericError)
         Dim _DW As DataView = _DT.AsDataView
         For i As Integer = 0 To _DT.Rows.Count - 1
             ' For a digital edition, CodIsbn is swapped for the Codice mapped from ISBN_DIGITALE.
@@ -1024,7 +1024,7 @@ Public Class Frm_S_tampeStatistiche_MAMM
             Dim i1 As Integer = 0
             For i1 = 0 To viRes.Rows.Count - 1
                 viRes.Rows(i1)("RagioneSociale") = InfoAzienda._DatiAziendali.RagSoc
-                viRes.Rows(i1)("AnnoScolastico") = CStr(STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale & "/" & CInt(STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale + 1)).ToString
+                viRes.Rows(i1)("AnnoScolastico") = STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale & "/" & (STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale + 1)
                 viRes.Rows(i1)("Versione") = InfoUtente.Version
                 viRes.Rows(i1)("AnnoSociale") = STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale
 
