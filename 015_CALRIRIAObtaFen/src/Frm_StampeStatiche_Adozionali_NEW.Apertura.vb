@@ -220,13 +220,12 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         Me.Panel_TipoAdozione.Enabled = True
         Me.Panel_eSCUSIONI.Enabled = True
 
-        ' A sub-agent is locked to their own IdLogin, and the lookup becomes read-only. CInt
-        ' requires IdLogin to convert to Integer. _inLoading stays True through this whole branch,
-        ' including the statistics load.
+        ' A sub-agent is locked to their own IdLogin, and the lookup becomes read-only.
+        ' _inLoading stays True through this whole branch, including the statistics load.
         If Utente.UtenteConnesso.isSubAgente Then
             _inLoading = True
             SLE_SubAgente.EditValue = Utente.UtenteConnesso.IdLogin
-            _IdSubAgenteSelezionato = CInt(Utente.UtenteConnesso.IdLogin)
+            _IdSubAgenteSelezionato = Utente.UtenteConnesso.IdLogin
 
             SLE_SubAgente.ReadOnly = True
 
