@@ -359,11 +359,9 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
         ' Key presses are ignored while the box is read-only.
         If sender.readonly = True Then Exit Sub
         Select Case e.KeyCode
-            ' The key codes are Windows Keys values: 18 Alt, 9 Tab, 13 Enter, 123 F12, 8
-            ' Backspace, 32 Space, 112 to 122 F1 to F11.
-            Case 18
+            Case Keys.Menu
 
-            Case 9
+            Case Keys.Tab
                 Dim ltext As String = sender.name.ToString.Trim.ToUpper
 
                 Select Case ltext
@@ -372,7 +370,7 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
 
 
             ' Enter or F12 opens the sub-agency search, but only while no code has been chosen.
-            Case 13, 123
+            Case Keys.Enter, Keys.F12
                 Dim ltext As String = sender.name.ToString.Trim.ToUpper
                 Select Case ltext
                     Case "TXTSUBAGENZIA"
@@ -385,9 +383,9 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
                         End If
                 End Select
 
-            Case 8
-            Case 32
-            Case 112 To 122
+            Case Keys.Back
+            Case Keys.Space
+            Case Keys.F1 To Keys.F11
             Case Keys.Shift, Keys.Control, Keys.Alt
         End Select
 
