@@ -226,44 +226,44 @@ Partial Public Class Frm_SubAgente_Zonario_v2
         Call Me.uGridZonario.ConnettiGriglieConFiltri(_dtMappaScuolaDistintaXIdScuola, CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.MappaScuola, True)
         Call Me.uGridZonario.ClearSelection()
 
-        Dim Emiliaclassi1, Romagnaclassi1, iDifferentiAnni1Classi1, iDifferentiAnni1Classi3 As Integer
-        Dim Emiliaclassi3 As Integer
-        Dim Emiliaalunni1, Romagnaalunni1, iDifferentianni1alunni1, iDifferentianni3Alunni1 As Integer
-        Dim Emiliaalunni3 As Integer
+        Dim SommaClassi1EE, SommaClassi1MM, SommaClassi1SU, SommaClassi3SU As Integer
+        Dim SommaClassi3EE As Integer
+        Dim SommaAlunni1EE, SommaAlunni1MM, SommaAlunni1SU, SommaAlunni3SU As Integer
+        Dim SommaAlunni3EE As Integer
         ' With no zonario rows the totals are not computed and every box below shows 0.
         If _DtzonarioAgente.Rows.Count > 0 Then
             Try
                 ' Compute returns DBNull when no row matches the filter, and converting that to
                 ' Integer throws. The empty Catch then leaves both the class and the pupil total
                 ' of this level at 0, even if only the second Compute would have failed.
-                Emiliaclassi1 = CType(_DtZonarioAgente_Cl1.Compute("Sum (Nclassi1)", " Tiposcuola='EE'"), Integer)
-                Emiliaalunni1 = CType(_DtZonarioAgente_Cl1.Compute("Sum (NAlunni)", " Tiposcuola='EE'"), Integer)
+                SommaClassi1EE = CType(_DtZonarioAgente_Cl1.Compute("Sum (Nclassi1)", " Tiposcuola='EE'"), Integer)
+                SommaAlunni1EE = CType(_DtZonarioAgente_Cl1.Compute("Sum (NAlunni)", " Tiposcuola='EE'"), Integer)
             Catch ex As Exception
             End Try
 
             Try
                 ' Elementary third-year totals are read from the class-4 table. The other-level
                 ' third-year totals below come from the class-3 table.
-                Emiliaclassi3 = CType(_DtZonarioAgente_Cl4.Compute("Sum (Nclassi3)", " Tiposcuola='EE'"), Integer)
-                Emiliaalunni3 = CType(_DtZonarioAgente_Cl4.Compute("Sum (NAlunni)", " Tiposcuola='EE'"), Integer)
+                SommaClassi3EE = CType(_DtZonarioAgente_Cl4.Compute("Sum (Nclassi3)", " Tiposcuola='EE'"), Integer)
+                SommaAlunni3EE = CType(_DtZonarioAgente_Cl4.Compute("Sum (NAlunni)", " Tiposcuola='EE'"), Integer)
             Catch ex As Exception
             End Try
 
             Try
-                Romagnaclassi1 = CType(_DtZonarioAgente_Cl1.Compute("Sum (Nclassi1)", " Tiposcuola='MM'"), Integer)
-                Romagnaalunni1 = CType(_DtZonarioAgente_Cl1.Compute("Sum (NAlunni)", " Tiposcuola='MM'"), Integer)
+                SommaClassi1MM = CType(_DtZonarioAgente_Cl1.Compute("Sum (Nclassi1)", " Tiposcuola='MM'"), Integer)
+                SommaAlunni1MM = CType(_DtZonarioAgente_Cl1.Compute("Sum (NAlunni)", " Tiposcuola='MM'"), Integer)
             Catch ex As Exception
             End Try
 
             Try
-                iDifferentiAnni1Classi1 = CType(_DtZonarioAgente_Cl1.Compute("Sum (Nclassi1)", "not TipoScuola in ('EE','MM')"), Integer)
-                iDifferentianni1alunni1 = CType(_DtZonarioAgente_Cl1.Compute("Sum (NAlunni)", " not TipoScuola in ('EE','MM')"), Integer)
+                SommaClassi1SU = CType(_DtZonarioAgente_Cl1.Compute("Sum (Nclassi1)", "not TipoScuola in ('EE','MM')"), Integer)
+                SommaAlunni1SU = CType(_DtZonarioAgente_Cl1.Compute("Sum (NAlunni)", " not TipoScuola in ('EE','MM')"), Integer)
             Catch ex As Exception
             End Try
 
             Try
-                iDifferentiAnni1Classi3 = CType(_DtZonarioAgente_Cl3.Compute("Sum (Nclassi3)", "not TipoScuola in ('EE','MM')"), Integer)
-                iDifferentianni3Alunni1 = CType(_DtZonarioAgente_Cl3.Compute("Sum (NAlunni)", " not TipoScuola in ('EE','MM')"), Integer)
+                SommaClassi3SU = CType(_DtZonarioAgente_Cl3.Compute("Sum (Nclassi3)", "not TipoScuola in ('EE','MM')"), Integer)
+                SommaAlunni3SU = CType(_DtZonarioAgente_Cl3.Compute("Sum (NAlunni)", " not TipoScuola in ('EE','MM')"), Integer)
             Catch ex As Exception
             End Try
 
@@ -271,22 +271,22 @@ Partial Public Class Frm_SubAgente_Zonario_v2
 
         ' The Integer totals go into Text through implicit conversion, so "0" is shown where
         ' nothing matched.
-        Me.tot_Classi1EE.Text = Emiliaclassi1
-        Me.tot_Classi3EE.Text = Emiliaclassi3
+        Me.tot_Classi1EE.Text = SommaClassi1EE
+        Me.tot_Classi3EE.Text = SommaClassi3EE
 
-        Me.tot_Classi1mm.Text = Romagnaclassi1
-        Me.tot_Classi1SU.Text = iDifferentiAnni1Classi1
+        Me.tot_Classi1mm.Text = SommaClassi1MM
+        Me.tot_Classi1SU.Text = SommaClassi1SU
 
-        Me.tot_Classi3su.Text = iDifferentiAnni1Classi3
+        Me.tot_Classi3su.Text = SommaClassi3SU
 
 
-        Me.tot_alunni1EE.Text = Emiliaalunni1
-        Me.tot_alunni3EE.Text = Emiliaalunni3
+        Me.tot_alunni1EE.Text = SommaAlunni1EE
+        Me.tot_alunni3EE.Text = SommaAlunni3EE
 
-        Me.tot_alunni1mm.Text = Romagnaalunni1
-        Me.tot_alunni1su.Text = iDifferentianni1alunni1
+        Me.tot_alunni1mm.Text = SommaAlunni1MM
+        Me.tot_alunni1su.Text = SommaAlunni1SU
 
-        Me.tot_alunni3su.Text = iDifferentianni3Alunni1
+        Me.tot_alunni3su.Text = SommaAlunni3SU
 
 
         Dim _dtMappaScuolaDistintaXIdScuolaNew As DataTable = _DtZonarioAgente_Cl1.AsDataView.ToTable(True, "codsede")
