@@ -76,12 +76,12 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
 
             ' This is the committed state of the SEL checkbox on the current row. True means the
             ' subject was just ticked.
-            Dim CodiceEditore As Boolean = CBool(sender.curRow.Cells("SEL").Value)
+            Dim MateriaSpuntata As Boolean = CBool(sender.curRow.Cells("SEL").Value)
 
             Dim codMateria As String = dgvMaterie.Rows(Idxr).Cells("disciplina").Value
             Dim tipoScuola As String = dgvMaterie.Rows(Idxr).Cells("Tipo").Value
 
-            If CodiceEditore = False Then
+            If MateriaSpuntata = False Then
 
                 ' On untick with an empty list there is nothing to remove, so the handler returns
                 ' before the panel or the statistics are touched.
@@ -103,7 +103,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
 
             Else
 
-                If CodiceEditore = ChekTrue Then
+                If MateriaSpuntata = ChekTrue Then
 
                     Try
                         Dim iMateria As New Statistiche.Materie(codMateria, tipoScuola)
