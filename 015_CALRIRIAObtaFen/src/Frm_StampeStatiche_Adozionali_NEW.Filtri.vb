@@ -57,9 +57,9 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         End If
         For A As Integer = 0 To dgvMaterie.Rows.Count - 1
             dgvMaterie.Rows(A).Cells("sel").Value = True
-            Dim DisPlinaSelezionata As String = CStr(dgvMaterie.Rows(A).Cells("disciplina").Value)
+            Dim DisciplinaSelezionata As String = CStr(dgvMaterie.Rows(A).Cells("disciplina").Value)
             Dim TipoSelezionato As String = CStr(dgvMaterie.Rows(A).Cells("Tipo").Value)
-            Dim NuovaMateria As New Materie(DisPlinaSelezionata, TipoSelezionato)
+            Dim NuovaMateria As New Materie(DisciplinaSelezionata, TipoSelezionato)
             _ArrayIndiriMaterie.Add(NuovaMateria)
         Next
         ' With all subjects selected, the panel shows one "TUTTE" label instead of one label per
@@ -116,9 +116,9 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                 dgvMaterie.Rows(A).Cells("sel").Value = CInt(Not CBool(dgvMaterie.Rows(A).Cells("sel").Value))
                 If dgvMaterie.Rows(A).Cells("sel").Value = True Then
                     If dgvMaterie.Rows(A).Cells("Disciplina").Value.ToString.Trim.Length > 0 Then
-                        Dim DisPlinaSelezionata As String = CStr(dgvMaterie.Rows(A).Cells("disciplina").Value)
+                        Dim DisciplinaSelezionata As String = CStr(dgvMaterie.Rows(A).Cells("disciplina").Value)
                         Dim TipoSelezionato As String = CStr(dgvMaterie.Rows(A).Cells("Tipo").Value)
-                        Dim NuovaMateria As New Materie(DisPlinaSelezionata, TipoSelezionato)
+                        Dim NuovaMateria As New Materie(DisciplinaSelezionata, TipoSelezionato)
                         If _ArrayIndiriMaterie.Count > 0 Then
                             Dim _TrO As String = CStr(dgvMaterie.Rows(A).Cells("disciplina").Value)
                             For Each _TR As Materie In _ArrayIndiriMaterie
