@@ -265,7 +265,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
     ''' This handler is wired only to Ck_Escludi_Tutti_Paritarie. The colours follow the state of
     ''' the include box.
     ''' </summary>
-    Private Sub Ck_Includi_Solo_Tutti_Paritarie_CheckedChanged(sender As Object, e As EventArgs) Handles Ck_Escludi_Tutti_Paritarie.CheckedChanged
+    Private Sub Ck_Escludi_Tutti_Paritarie_CheckedChanged(sender As Object, e As EventArgs) Handles Ck_Escludi_Tutti_Paritarie.CheckedChanged
 
         ' Changes made by code while _inLoading is set are ignored. Only user changes recolour and
         ' reload.
