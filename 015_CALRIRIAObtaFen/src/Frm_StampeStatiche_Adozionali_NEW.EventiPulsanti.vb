@@ -398,7 +398,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
 
 #Region "VISUALIZZAZIONE PER GRUPPO, AGENZIA ED EDITORE"
 
-    Private Sub SimpleButton2_Click(sender As Object, e As EventArgs) Handles CMB_VIEW_X_EDITORE.Click
+    Private Sub CMB_VIEW_X_EDITORE_Click(sender As Object, e As EventArgs) Handles CMB_VIEW_X_EDITORE.Click
 
         If _inLoading Then
 
