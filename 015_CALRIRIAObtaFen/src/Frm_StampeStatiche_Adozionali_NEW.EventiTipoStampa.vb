@@ -637,7 +637,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
     ''' <summary>
     ''' Green means on and red means off, the same colour code used for the layout checkboxes.
     ''' </summary>
-    Private Sub ckAbilitaSaltoPagina_CheckedChanged(sender As Object, e As EventArgs) Handles ckAbilitaSaltoPagina_Compatte.CheckedChanged
+    Private Sub ckAbilitaSaltoPagina_Compatte_CheckedChanged(sender As Object, e As EventArgs) Handles ckAbilitaSaltoPagina_Compatte.CheckedChanged
         If ckAbilitaSaltoPagina_Compatte.Checked = True Then
             ckAbilitaSaltoPagina_Compatte.TextColor = Color.Green
         Else
