@@ -42,7 +42,7 @@ Public Class Frm_Stampe_NonPervenute
 
     End Sub
 
-    Private Sub Frm_Stampe_Fogli_Scuole_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+    Private Sub Frm_Stampe_NonPervenute_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         PopolaSleSubAgente()
 
         SLE_SubAgente.Text = ""
