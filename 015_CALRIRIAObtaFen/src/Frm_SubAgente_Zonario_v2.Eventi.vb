@@ -16,7 +16,7 @@ Partial Public Class Frm_SubAgente_Zonario_v2
     ''' While _InLoading is set the level boxes only change state, so filling the form does not
     ''' trigger a reload. Green marks the level as included in the next filter.
     ''' </summary>
-    Private Sub CK_EE_CheckedChanged(sender As Object, e As EventArgs) Handles CK_EE_DAASSEGNARE.CheckedChanged
+    Private Sub CK_EE_DAASSEGNARE_CheckedChanged(sender As Object, e As EventArgs) Handles CK_EE_DAASSEGNARE.CheckedChanged
         If _InLoading Then Return
         If CK_EE_DAASSEGNARE.Checked Then
             CK_EE_DAASSEGNARE.TextColor = Color.DarkGreen
@@ -26,7 +26,7 @@ Partial Public Class Frm_SubAgente_Zonario_v2
         checkDaAssociareCambiato()
     End Sub
 
-    Private Sub CK_MM_CheckedChanged(sender As Object, e As EventArgs) Handles CK_MM_DAASSEGNARE.CheckedChanged
+    Private Sub CK_MM_DAASSEGNARE_CheckedChanged(sender As Object, e As EventArgs) Handles CK_MM_DAASSEGNARE.CheckedChanged
         If _InLoading Then Return
         If CK_MM_DAASSEGNARE.Checked Then
             CK_MM_DAASSEGNARE.TextColor = Color.DarkGreen
@@ -36,7 +36,7 @@ Partial Public Class Frm_SubAgente_Zonario_v2
         checkDaAssociareCambiato()
     End Sub
 
-    Private Sub CK_SUP_CheckedChanged(sender As Object, e As EventArgs) Handles CK_SUP_DAASSEGNARE.CheckedChanged
+    Private Sub CK_SUP_DAASSEGNARE_CheckedChanged(sender As Object, e As EventArgs) Handles CK_SUP_DAASSEGNARE.CheckedChanged
         If _InLoading Then Return
         If CK_SUP_DAASSEGNARE.Checked Then
             CK_SUP_DAASSEGNARE.TextColor = Color.DarkGreen
