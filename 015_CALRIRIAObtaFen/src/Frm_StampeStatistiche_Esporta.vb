@@ -185,7 +185,7 @@ Public Class Frm_StampeStatistiche_Esporta
     ''' These handlers show checked fields in dark green and unchecked ones in red. The designer
     ''' starts every box unchecked in red, which matches the else branch.
     ''' </summary>
-    Private Sub CheckBoxX1_CheckedChanged(sender As Object, e As EventArgs) Handles ck_CodSCuola.CheckedChanged
+    Private Sub ck_CodSCuola_CheckedChanged(sender As Object, e As EventArgs) Handles ck_CodSCuola.CheckedChanged
         If ck_CodSCuola.Checked = True Then
             ck_CodSCuola.TextColor = Color.DarkGreen
         Else
@@ -193,7 +193,7 @@ Public Class Frm_StampeStatistiche_Esporta
         End If
     End Sub
 
-    Private Sub CheckBoxX2_CheckedChanged(sender As Object, e As EventArgs) Handles ck_NomeScuola.CheckedChanged
+    Private Sub ck_NomeScuola_CheckedChanged(sender As Object, e As EventArgs) Handles ck_NomeScuola.CheckedChanged
         If ck_NomeScuola.Checked = True Then
             ck_NomeScuola.TextColor = Color.DarkGreen
         Else
@@ -201,7 +201,7 @@ Public Class Frm_StampeStatistiche_Esporta
         End If
     End Sub
 
-    Private Sub CheckBoxX3_CheckedChanged(sender As Object, e As EventArgs) Handles ck_indirizzo.CheckedChanged
+    Private Sub ck_indirizzo_CheckedChanged(sender As Object, e As EventArgs) Handles ck_indirizzo.CheckedChanged
         If ck_indirizzo.Checked = True Then
             ck_indirizzo.TextColor = Color.DarkGreen
         Else
@@ -209,7 +209,7 @@ Public Class Frm_StampeStatistiche_Esporta
         End If
     End Sub
 
-    Private Sub CheckBoxX4_CheckedChanged(sender As Object, e As EventArgs) Handles ck_Cap.CheckedChanged
+    Private Sub ck_Cap_CheckedChanged(sender As Object, e As EventArgs) Handles ck_Cap.CheckedChanged
         If ck_Cap.Checked = True Then
             ck_Cap.TextColor = Color.DarkGreen
         Else
@@ -217,7 +217,7 @@ Public Class Frm_StampeStatistiche_Esporta
         End If
     End Sub
 
-    Private Sub CheckBoxX5_CheckedChanged(sender As Object, e As EventArgs) Handles Ck_comune.CheckedChanged
+    Private Sub Ck_comune_CheckedChanged(sender As Object, e As EventArgs) Handles Ck_comune.CheckedChanged
         If Ck_comune.Checked = True Then
             Ck_comune.TextColor = Color.DarkGreen
         Else
@@ -225,7 +225,7 @@ Public Class Frm_StampeStatistiche_Esporta
         End If
     End Sub
 
-    Private Sub CheckBoxX6_CheckedChanged(sender As Object, e As EventArgs) Handles ck_Provincia.CheckedChanged
+    Private Sub ck_Provincia_CheckedChanged(sender As Object, e As EventArgs) Handles ck_Provincia.CheckedChanged
         If ck_Provincia.Checked = True Then
             ck_Provincia.TextColor = Color.DarkGreen
         Else
@@ -233,7 +233,7 @@ Public Class Frm_StampeStatistiche_Esporta
         End If
     End Sub
 
-    Private Sub CheckBoxX7_CheckedChanged(sender As Object, e As EventArgs) Handles Ck_Materia.CheckedChanged
+    Private Sub Ck_Materia_CheckedChanged(sender As Object, e As EventArgs) Handles Ck_Materia.CheckedChanged
         If Ck_Materia.Checked = True Then
             Ck_Materia.TextColor = Color.DarkGreen
         Else
@@ -248,7 +248,7 @@ Public Class Frm_StampeStatistiche_Esporta
         End If
     End Sub
 
-    Private Sub CheckBoxX8_CheckedChanged(sender As Object, e As EventArgs) Handles ck_CodIsbn.CheckedChanged
+    Private Sub ck_CodIsbn_CheckedChanged(sender As Object, e As EventArgs) Handles ck_CodIsbn.CheckedChanged
         If ck_CodIsbn.Checked = True Then
             ck_CodIsbn.TextColor = Color.DarkGreen
         Else
@@ -256,7 +256,7 @@ Public Class Frm_StampeStatistiche_Esporta
         End If
     End Sub
 
-    Private Sub CheckBoxX9_CheckedChanged(sender As Object, e As EventArgs) Handles ck_Autore.CheckedChanged
+    Private Sub ck_Autore_CheckedChanged(sender As Object, e As EventArgs) Handles ck_Autore.CheckedChanged
         If ck_Autore.Checked = True Then
             ck_Autore.TextColor = Color.DarkGreen
         Else
@@ -264,7 +264,7 @@ Public Class Frm_StampeStatistiche_Esporta
         End If
     End Sub
 
-    Private Sub CheckBoxX10_CheckedChanged(sender As Object, e As EventArgs) Handles ck_titolo.CheckedChanged
+    Private Sub ck_titolo_CheckedChanged(sender As Object, e As EventArgs) Handles ck_titolo.CheckedChanged
         If ck_titolo.Checked = True Then
             ck_titolo.TextColor = Color.DarkGreen
         Else
@@ -272,7 +272,7 @@ Public Class Frm_StampeStatistiche_Esporta
         End If
     End Sub
 
-    Private Sub CheckBoxX11_CheckedChanged(sender As Object, e As EventArgs) Handles CK_EDITORE.CheckedChanged
+    Private Sub CK_EDITORE_CheckedChanged(sender As Object, e As EventArgs) Handles CK_EDITORE.CheckedChanged
         If CK_EDITORE.Checked = True Then
             CK_EDITORE.TextColor = Color.DarkGreen
         Else
@@ -280,7 +280,7 @@ Public Class Frm_StampeStatistiche_Esporta
         End If
     End Sub
 
-    Private Sub CheckBoxX12_CheckedChanged(sender As Object, e As EventArgs) Handles ck_Prezzo.CheckedChanged
+    Private Sub ck_Prezzo_CheckedChanged(sender As Object, e As EventArgs) Handles ck_Prezzo.CheckedChanged
         If ck_Prezzo.Checked = True Then
             ck_Prezzo.TextColor = Color.DarkGreen
         Else
@@ -288,7 +288,7 @@ Public Class Frm_StampeStatistiche_Esporta
         End If
     End Sub
 
-    Private Sub CheckBoxX13_CheckedChanged(sender As Object, e As EventArgs) Handles ck_sezione.CheckedChanged
+    Private Sub ck_sezione_CheckedChanged(sender As Object, e As EventArgs) Handles ck_sezione.CheckedChanged
         If ck_sezione.Checked = True Then
             ck_sezione.TextColor = Color.DarkGreen
         Else
@@ -296,7 +296,7 @@ Public Class Frm_StampeStatistiche_Esporta
         End If
     End Sub
 
-    Private Sub CheckBoxX14_CheckedChanged(sender As Object, e As EventArgs) Handles ck_classe.CheckedChanged
+    Private Sub ck_classe_CheckedChanged(sender As Object, e As EventArgs) Handles ck_classe.CheckedChanged
         If ck_classe.Checked = True Then
             ck_classe.TextColor = Color.DarkGreen
         Else
@@ -304,7 +304,7 @@ Public Class Frm_StampeStatistiche_Esporta
         End If
     End Sub
 
-    Private Sub CheckBoxX15_CheckedChanged(sender As Object, e As EventArgs) Handles CK_NUMALUNNI.CheckedChanged
+    Private Sub CK_NUMALUNNI_CheckedChanged(sender As Object, e As EventArgs) Handles CK_NUMALUNNI.CheckedChanged
         If CK_NUMALUNNI.Checked = True Then
             CK_NUMALUNNI.TextColor = Color.DarkGreen
         Else
@@ -312,7 +312,7 @@ Public Class Frm_StampeStatistiche_Esporta
         End If
     End Sub
 
-    Private Sub CheckBoxX16_CheckedChanged(sender As Object, e As EventArgs) Handles ck_consigliato.CheckedChanged
+    Private Sub ck_consigliato_CheckedChanged(sender As Object, e As EventArgs) Handles ck_consigliato.CheckedChanged
         If ck_consigliato.Checked = True Then
             ck_consigliato.TextColor = Color.DarkGreen
         Else
@@ -320,7 +320,7 @@ Public Class Frm_StampeStatistiche_Esporta
         End If
     End Sub
 
-    Private Sub CheckBoxX17_CheckedChanged(sender As Object, e As EventArgs) Handles CK_NUOVAADOZIONE.CheckedChanged
+    Private Sub CK_NUOVAADOZIONE_CheckedChanged(sender As Object, e As EventArgs) Handles CK_NUOVAADOZIONE.CheckedChanged
         If CK_NUOVAADOZIONE.Checked = True Then
             CK_NUOVAADOZIONE.TextColor = Color.DarkGreen
         Else
@@ -328,7 +328,7 @@ Public Class Frm_StampeStatistiche_Esporta
         End If
     End Sub
 
-    Private Sub CheckBoxX18_CheckedChanged(sender As Object, e As EventArgs) Handles ck_DaAcquistare.CheckedChanged
+    Private Sub ck_DaAcquistare_CheckedChanged(sender As Object, e As EventArgs) Handles ck_DaAcquistare.CheckedChanged
         If ck_DaAcquistare.Checked = True Then
             ck_DaAcquistare.TextColor = Color.DarkGreen
         Else
@@ -336,7 +336,7 @@ Public Class Frm_StampeStatistiche_Esporta
         End If
     End Sub
 
-    Private Sub CheckBoxX19_CheckedChanged(sender As Object, e As EventArgs) Handles CK_ANNO.CheckedChanged
+    Private Sub CK_ANNO_CheckedChanged(sender As Object, e As EventArgs) Handles CK_ANNO.CheckedChanged
         If CK_ANNO.Checked = True Then
             CK_ANNO.TextColor = Color.DarkGreen
         Else
@@ -344,7 +344,7 @@ Public Class Frm_StampeStatistiche_Esporta
         End If
     End Sub
 
-    Private Sub CheckBoxX20_CheckedChanged(sender As Object, e As EventArgs) Handles ck_tipologia.CheckedChanged
+    Private Sub ck_tipologia_CheckedChanged(sender As Object, e As EventArgs) Handles ck_tipologia.CheckedChanged
         If ck_tipologia.Checked = True Then
             ck_tipologia.TextColor = Color.DarkGreen
         Else
