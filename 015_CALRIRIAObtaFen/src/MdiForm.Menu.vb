@@ -262,7 +262,7 @@ Partial Public Class MdiForm
         LanciaStampaEStatistiche_New()
 
     End Sub
-    Private Sub ButtonItem15_Click(sender As Object, e As EventArgs) Handles BI_Stampe_Statiche_MAMM.Click
+    Private Sub BI_Stampe_Statiche_MAMM_Click(sender As Object, e As EventArgs) Handles BI_Stampe_Statiche_MAMM.Click
         Dim frmStp As New Frm_S_tampeStatistiche_MAMM
         frmStp.MdiParent = Me
         frmStp.WindowState = FormWindowState.Normal
