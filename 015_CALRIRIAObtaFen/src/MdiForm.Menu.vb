@@ -410,7 +410,7 @@ Partial Public Class MdiForm
         CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(Me, "OK", "OPERAZIONE INVIATA CON SUCCESSO...ATTENDERE QUALCHE ISTANTE", CALRIRIA.COSTANTI.Interfacce.Messaggio.Tipo.informazione)
 
     End Sub
-    Private Sub ButtonItem3_Click(sender As Object, e As EventArgs) Handles Brn_Settaggi_RecuperaDati.Click
+    Private Sub Brn_Settaggi_RecuperaDati_Click(sender As Object, e As EventArgs) Handles Brn_Settaggi_RecuperaDati.Click
 
         _StopWorker = True
         TimercontrolliRemoti.Enabled = False

@@ -339,7 +339,7 @@ Public Class StrumentiTests
                                              End Function}}
             Dim viste As List(Of String) = SulleFinestre(Sub()
                                                              Using f As New MdiForm
-                                                                 Privato(f, "ButtonItem3_Click", Nothing, EventArgs.Empty)
+                                                                 Privato(f, "Brn_Settaggi_RecuperaDati_Click", Nothing, EventArgs.Empty)
                                                              End Using
                                                          End Sub, iAzioni:=azioni)
             Assert.Equal({"Backup Procedura di Backup completata  con successo!!!", "ok"}, viste.Select(Function(v) v.Split({" OK"}, StringSplitOptions.None)(0)).ToArray)
