@@ -790,7 +790,7 @@ Public Class Frm_SubAgente_Zonario_AnnoSuc
 
     End Sub
 
-    Private Sub CmStampElenco_Click(sender As Object, e As EventArgs) Handles CmStampElenco_Agente.Click
+    Private Sub CmStampElenco_Agente_Click(sender As Object, e As EventArgs) Handles CmStampElenco_Agente.Click
 
         LabelXWait.Visible = True
         ProgressBar_Caricamento.Visible = True
