@@ -453,7 +453,7 @@ Partial Public Class Frm_SubAgente_Zonario_v2
         CancellaAgente()
     End Sub
 
-    Private Sub CmStampElenco_Click(sender As Object, e As EventArgs) Handles CmStampElenco_Agente.Click
+    Private Sub CmStampElenco_Agente_Click(sender As Object, e As EventArgs) Handles CmStampElenco_Agente.Click
         ' Any wait form still open is closed before a new one is shown, and closed again after
         ' printing.
         If WaitManager.IsSplashFormVisible Then WaitManager.CloseWaitForm()
