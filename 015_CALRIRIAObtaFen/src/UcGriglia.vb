@@ -1092,7 +1092,7 @@ Public Class UcGriglia
     ''' Progress codes: 1 request, 2 data received, 3 filtering, 4 grid, 4+i for column i, and 1000
     ''' for no data or a skipped run. If the wait label is already showing, nothing is loaded.
     ''' </summary>
-    Private Sub BgW_Attendi_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BgW_Griglia.DoWork
+    Private Sub BgW_Griglia_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BgW_Griglia.DoWork
         If LabelXWait.Visible = False Then
             _WorkerEND = False
 
@@ -1147,7 +1147,7 @@ Public Class UcGriglia
     ''' Runs on the UI thread, where the grid is filled. _indiceGriglia counts the search row as 0,
     ''' so only values above 0 select a row.
     ''' </summary>
-    Private Sub BgW_Attendi_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BgW_Griglia.RunWorkerCompleted
+    Private Sub BgW_Griglia_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BgW_Griglia.RunWorkerCompleted
         ConnettiGrid()
         LabelXWait.Visible = False
         ProgressBar_Caricamento.Visible = False
@@ -1168,7 +1168,7 @@ Public Class UcGriglia
 
     End Sub
 
-    Private Sub BgW_Attendi_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles BgW_Griglia.ProgressChanged
+    Private Sub BgW_Griglia_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles BgW_Griglia.ProgressChanged
         Select Case e.ProgressPercentage
 
             Case 1
