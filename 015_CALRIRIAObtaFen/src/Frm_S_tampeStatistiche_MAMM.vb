@@ -103,7 +103,6 @@ Public Class Frm_S_tampeStatistiche_MAMM
         ' Adding SEL fails if the column already exists. This runs once per load, on the table
         ' fetched in Shown.
         DtMaterieConPriorita.Columns.Add("SEL", System.Type.GetType("System.Boolean"))
-        Dim piccolaPrimaria As DataRow() = Nothing
         Dim q = 0
 
 
@@ -433,8 +432,6 @@ Public Class Frm_S_tampeStatistiche_MAMM
     End Sub
     Private Sub ApplicaCheckComuni()
         If _inLoading = True Then Exit Sub
-        Dim Sel() As Integer = Nothing
-        Dim j As Integer = 0
         Dim WhereIdComuniSelezionati As String = ""
         GetWhereidComuni(WhereIdComuniSelezionati)
         ConnettiPresindenzeESedi(WhereIdComuniSelezionati)
@@ -926,7 +923,6 @@ Public Class Frm_S_tampeStatistiche_MAMM
                 _DT.Rows(i)("CodIsbn") = _DT.Rows(i)("Codope")
             End If
         Next
-        Dim fs As String = ""
         Dim i1 As Integer = 0
         Me.WaitManager.SetWaitFormDescription(Descrizione & vbCrLf & " Controllo ISBN")
         While True
@@ -983,8 +979,6 @@ Public Class Frm_S_tampeStatistiche_MAMM
         ' Built as a DataView filter on CodScuola. The sub-agent clause is appended only for a
         ' positive id.
         WhereSiglaProvinceSelezionate = " CodScuola in (" & WherecodScuolaSelezionati & ")"
-
-        Dim whereIdProvinceSelezionate As String = ""
 
         Dim Agente As Integer = _IdSubAgenteSelezionato
         If Agente > 0 Then
