@@ -243,7 +243,6 @@ Public Class Frm_Stampe_Fogli_Scuole
             DS.Relations.Add("CodSede_DOCENTI", DS.Tables("SedeScolastica").Columns("CodSede"), DS.Tables("Docenti").Columns("CodSede_Scuole"))
             Dim iNomeFile As String = iCodiceSede & "_" & Now.ToString("yyyyMMdd") & ".PDF"
             Dim iStampante As String = iNomeStampante
-            Dim ipd As New PrintDialog
             Dim IFRM As New FrmAntePrimaStampe("StampaSediScolasticheFoglioScuola", True, iStampante, Nothing, DS, False, True, iNomeFile, iDirectory)
             IFRM.Show()
             IFRM.Dispose()
@@ -446,7 +445,6 @@ Public Class Frm_Stampe_Fogli_Scuole
         DS.Relations.Add("CodSede_DOCENTI", DS.Tables("SedeScolastica").Columns("CodSede"), DS.Tables("Docenti").Columns("CodSede_Scuole"))
         Dim iNomeFile As String = iCodiceSede & "_" & Now.ToString("yyyyMMdd") & ".PDF"
         Dim iStampante As String = iNomeStampante
-        Dim ipd As New PrintDialog
         Dim IFRM As New FrmAntePrimaStampe("StampaSediScolasticheFoglioScuola_Nuova", True, iStampante, Nothing, DS, False, True, iNomeFile, iDirectory)
         IFRM.Show()
         IFRM.Dispose()
@@ -723,7 +721,6 @@ Public Class Frm_Stampe_Fogli_Scuole
 
         Dim iNomeFile As String = iProvincia & "_" & String.Join("", iComune.Split(IO.Path.GetInvalidFileNameChars())) & "_" & iCodiceSede & "__" & iNomeSede.Replace(",", "").Replace("'", "").Replace(".", "").Replace("""", "").Replace(" ", "").Replace("\", "").Replace("/", "") & ".PDF"
         Dim iStampante As String = iNomeStampante
-        Dim ipd As New PrintDialog
         Dim IFRM As New FrmAntePrimaStampe("StampaSediScolasticheFoglioScuola_Nuova_V2", True, iStampante, Nothing, DS, False, True, iNomeFile, iDirectory)
         IFRM.Show()
         IFRM.Dispose()
