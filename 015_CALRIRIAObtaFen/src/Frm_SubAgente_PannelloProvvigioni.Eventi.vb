@@ -477,7 +477,6 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
     ''' every edit of the row.
     ''' </summary>
     Private Sub IGrid_TIPOsCUOLA_AfterCommitEdit(ByVal sender As Object, ByVal e As iGAfterCommitEditEventArgs) Handles IGrid_TIPOsCUOLA.AfterCommitEdit
-        Dim ColIn As Integer = e.ColIndex
         Dim RowIn As Integer = e.RowIndex
 
         ' An empty or Nothing Classe leaves the DataTable value as it was. Only a non-blank entry
@@ -495,7 +494,6 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
 
     End Sub
     Private Sub IGrid_Displine_AfterCommitEdit(ByVal sender As Object, ByVal e As iGAfterCommitEditEventArgs) Handles IGrid_Displine.AfterCommitEdit
-        Dim ColIn As Integer = e.ColIndex
         Dim RowIn As Integer = e.RowIndex
 
         If Not Me.IGrid_Displine.Rows(RowIn).Cells("Classe").Value Is Nothing Then
@@ -509,7 +507,6 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
     End Sub
 
     Private Sub Igrid_Province_AfterCommitEdit(sender As Object, e As iGAfterCommitEditEventArgs) Handles Igrid_Province.AfterCommitEdit
-        Dim ColIn As Integer = e.ColIndex
         Dim RowIn As Integer = e.RowIndex
 
         If Not Me.Igrid_Province.Rows(RowIn).Cells("Classe").Value Is Nothing Then
@@ -523,7 +520,6 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
     End Sub
 
     Private Sub IGrid_EDITORI_AfterCommitEdit(ByVal sender As Object, ByVal e As iGAfterCommitEditEventArgs) Handles IGrid_EDITORI.AfterCommitEdit
-        Dim ColIn As Integer = e.ColIndex
         Dim RowIn As Integer = e.RowIndex
 
         If Not Me.IGrid_EDITORI.Rows(RowIn).Cells("Classe").Value Is Nothing Then
@@ -536,7 +532,6 @@ Partial Public Class Frm_SubAgente_PannelloProvvigioni
     End Sub
 
     Private Sub IGrid_ISBN_AfterCommitEdit(sender As Object, e As iGAfterCommitEditEventArgs) Handles IGrid_ISBN.AfterCommitEdit
-        Dim ColIn As Integer = e.ColIndex
         Dim RowIn As Integer = e.RowIndex
 
         If Not Me.IGrid_ISBN.Rows(RowIn).Cells("Classe").Value Is Nothing Then
