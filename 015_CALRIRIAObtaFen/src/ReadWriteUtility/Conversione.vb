@@ -457,7 +457,6 @@ Public Class StringaConnessione
     Public Shared Sub InizializzaStringaConnessione(ByVal iForzaScrittura As Boolean)
         Dim MyPC As String = System.Net.Dns.GetHostName
         Dim DataSet As New DataSet
-        Dim DSApp As New DataSet
         DataSet.ReadXml(ModuloFile.SettaggiGenerali)
         Dim Tempo As String
         Tempo = DataSet.Tables("ConnessioneSql").Rows(0).Item("SqlServerDati").ToString.Trim
@@ -499,7 +498,6 @@ Public Class StringaConnessione
         Dim MyPC As String = System.Net.Dns.GetHostName
 
         Dim DataSet As New DataSet
-        Dim DSApp As New DataSet
         DataSet.ReadXml(ModuloFile.SettaggiGenerali)
         Dim Tempo As String
         Tempo = DataSet.Tables("ConnessioneSql").Rows(0).Item("SqlServerDati").ToString.Trim
