@@ -648,7 +648,6 @@ Partial Public Class ucRicerche
             ' the host may find GetRigaSelezionata returning Nothing.
             RaiseEvent RequestCommand(Me, Interfacce.GrigliaTemplate.Eventi.Salva, New EventArgs)
         Catch ex As Exception
-            Dim MyEx As String = ex.ToString
             CalririaMessageBox.ShowInformazione("Attenzione", ex.Message)
         End Try
     End Sub
@@ -689,7 +688,6 @@ Partial Public Class ucRicerche
             Try
                 RaiseEvent RequestCommand(Me, Interfacce.GrigliaTemplate.Eventi.Salva, New EventArgs)
             Catch ex As Exception
-                Dim MyEx As String = ex.ToString
                 CalririaMessageBox.ShowInformazione("Attenzione", ex.Message)
             End Try
 
