@@ -371,7 +371,6 @@ Partial Public Class Frm_SubAgente_Zonario_v2
 
 
         Dim iNumScuole = _DtAgenziaSubAgenteDaAssociare.AsDataView.ToTable(True, "codsede")
-        Dim x As Integer = iNumScuole.Rows.Count
         Call Me.uGridDaAssegnare.ClearSelection()
 
 
