@@ -229,7 +229,6 @@ namespace EvteRio.Windows.iGridLib.Printing
                                         (int)(pageContentBounds.Height / logicalVScaleFactor + 0.01f));
             }
 
-            bool hScaleToContent = false;
             if (fFitColsOnPage == iGFitColsOnPage.ScaleGrid)
             {
                 // The full grid width counts visible columns, the group level indents and the row
