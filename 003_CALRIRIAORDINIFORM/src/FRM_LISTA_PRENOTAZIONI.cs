@@ -356,10 +356,10 @@ namespace CALRIRIA.ORDINI.FORM
             string _codFiscaleDoc = "";
             // A value that can't be read falls back to an empty string, and the edit dialog is
             // opened with it.
-            try { _codFiscaleDoc = uGriglia.GetCellValue(ir[0], "CodFisDocente").ToString(); } catch (Exception ex) { }
+            try { _codFiscaleDoc = uGriglia.GetCellValue(ir[0], "CodFisDocente").ToString(); } catch (Exception) { }
 
             string _CODPRE = "";
-            try { _CODPRE = uGriglia.GetCellValue(ir[0], "CodPrenotazione").ToString(); } catch (Exception ex) { }
+            try { _CODPRE = uGriglia.GetCellValue(ir[0], "CodPrenotazione").ToString(); } catch (Exception) { }
 
             FRM_ADD_PRENOTAZIONE frm = new FRM_ADD_PRENOTAZIONE(_CODPRE, _codFiscaleDoc);
             frm.ShowDialog(this);
@@ -388,13 +388,13 @@ namespace CALRIRIA.ORDINI.FORM
             int stato = -1;
             // If the state can't be read, it stays -1, so the extra warning about a linked order
             // is not shown.
-            try { stato = Convert.ToInt32( uGriglia.GetCellValue(ir[0], "FkStato").ToString()); } catch (Exception ex) { }
-            try { _Descrizione = uGriglia.GetCellValue(ir[0], "Cliente").ToString(); } catch (Exception ex) { }
+            try { stato = Convert.ToInt32( uGriglia.GetCellValue(ir[0], "FkStato").ToString()); } catch (Exception) { }
+            try { _Descrizione = uGriglia.GetCellValue(ir[0], "Cliente").ToString(); } catch (Exception) { }
             string _codFiscaleDoc = "";
-            try { _codFiscaleDoc = uGriglia.GetCellValue(ir[0], "CodFisDocente").ToString(); } catch (Exception ex) { }
+            try { _codFiscaleDoc = uGriglia.GetCellValue(ir[0], "CodFisDocente").ToString(); } catch (Exception) { }
 
             string _CODPRE = "";
-            try { _CODPRE = uGriglia.GetCellValue(ir[0], "CodPrenotazione").ToString(); } catch (Exception ex) { }
+            try { _CODPRE = uGriglia.GetCellValue(ir[0], "CodPrenotazione").ToString(); } catch (Exception) { }
 
 
             if (FLAYOUTMESSAGE.Mostra(this, "Cancellazione", "Si Desidera Avviare la Cancellazione della Prenotazione <b>" + _CODPRE + "</b> Per <b>" + _Descrizione + "</b>?", Messaggio.Tipo.YESNO) == System.Windows.Forms.DialogResult.No) return false;
