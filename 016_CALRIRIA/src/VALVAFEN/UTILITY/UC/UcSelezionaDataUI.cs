@@ -155,7 +155,7 @@ namespace VALVAFEN.UTILITY.UC
                 {
                     RequestCommand(this, Eventi.GetSelezioneTemporale, new EventArgs());
                 }
-                catch (Exception ex)
+                catch (Exception)
                 {
 
                 }
@@ -199,7 +199,7 @@ namespace VALVAFEN.UTILITY.UC
                 {
                     RequestCommand(this, Eventi.GetSelezioneTemporale, new EventArgs());
                 }
-                catch (Exception ex)
+                catch (Exception)
                 {
 
                 }
@@ -247,7 +247,7 @@ namespace VALVAFEN.UTILITY.UC
                 {
                     RequestCommand(this, Eventi.GetSelezioneTemporale, new EventArgs());
                 }
-                catch (Exception ex)
+                catch (Exception)
                 {
 
                 }
@@ -308,7 +308,7 @@ namespace VALVAFEN.UTILITY.UC
                 {
                     RequestCommand(this, Eventi.GetSelezioneTemporale, new EventArgs());
                 }
-                catch (Exception ex)
+                catch (Exception)
                 {
 
                 }
@@ -372,7 +372,7 @@ namespace VALVAFEN.UTILITY.UC
                 {
                     RequestCommand(this, Eventi.GetSelezioneTemporale, new EventArgs());
                 }
-                catch (Exception ex)
+                catch (Exception)
                 {
 
                 }
@@ -415,7 +415,7 @@ namespace VALVAFEN.UTILITY.UC
                 {
                     RequestCommand(this, Eventi.GetSelezioneTemporale, new EventArgs());
                 }
-                catch (Exception ex)
+                catch (Exception)
                 {
 
                 }
@@ -444,7 +444,7 @@ namespace VALVAFEN.UTILITY.UC
                 {
                     RequestCommand(this, Eventi.GetSelezioneTemporale, new EventArgs());
                 }
-                catch (Exception ex)
+                catch (Exception)
                 {
 
                 }
@@ -472,7 +472,7 @@ namespace VALVAFEN.UTILITY.UC
                 {
                     RequestCommand(this, Eventi.GetSelezioneTemporale, new EventArgs());
                 }
-                catch (Exception ex)
+                catch (Exception)
                 {
 
                 }
