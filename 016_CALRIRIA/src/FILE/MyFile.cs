@@ -271,7 +271,7 @@ namespace FILE
             {
                 process.Start();
             }
-            catch (Exception ex)
+            catch (Exception)
             {
 
             }
