@@ -1,7 +1,6 @@
 using MailKit;
 using MailKit.Net.Imap;
 using MailKit.Net.Smtp;
-using MailKit.Net.Imap;
 using MailKit.Security;
 using CALRIRIA.STRUTTURE.Mail;
 using MimeKit;
