@@ -422,7 +422,6 @@ namespace CALRIRIA.ORDINI.FORM
 
 
             TBL_ORDINI_TESTA eOTE = new TBL_ORDINI_TESTA();
-            TBL_ORDINI_RIGHE eORI = new TBL_ORDINI_RIGHE();
 
 
             iErrore = "";
