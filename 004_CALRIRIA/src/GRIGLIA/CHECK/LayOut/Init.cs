@@ -102,9 +102,8 @@ namespace CALRIRIA.GRIGLIA.CHECK.LayOut
                         _CellInputInteger.Mask.EditMask = "d";
                     }
                 }
-                catch (Exception ex)
+                catch (Exception)
                 {
-                    String Err = ex.ToString();
                 }
                 return _CellInputdDouble;
             }
