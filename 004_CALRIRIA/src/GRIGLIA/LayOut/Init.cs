@@ -98,9 +98,8 @@ namespace CALRIRIA.GRIGLIA.LayOut
                         _CellInputInteger.Mask.EditMask = "d";
                     }
                 }
-                catch (Exception ex)
+                catch (Exception)
                 {
-                    string errore = ex.ToString();
                 }
 
                 return _CellInputdDouble;
