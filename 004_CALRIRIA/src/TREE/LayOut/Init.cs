@@ -75,9 +75,8 @@ namespace CALRIRIA.TREE.LayOut
                         _CellInputInteger.Mask.EditMask = "d";
                     }
                 }
-                catch (Exception ex)
+                catch (Exception)
                 {
-                    String p = ex.ToString();
                 }
                 return _CellInputdDouble;
             }
