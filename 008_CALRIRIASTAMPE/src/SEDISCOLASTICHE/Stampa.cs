@@ -99,11 +99,6 @@ namespace CALRIRIA.STAMPE.SEDISCOLASTICHE
                 for (int i = 1; i <= 5; i++)
                 {
                     var sezione = source[$"Sezioni_{i}"]?.ToString();
-                    var classeNum = source[$"Classi_{i}"]?.ToString();
-                    // Either spelling of the pupils key is accepted, with or without a space
-                    // before the index; the underscore form wins when both exist.
-                    var alunna = source[$"Alunni_{i}"] ?? source[$"Alunni _{i}"]?.ToString();
-
                     // A row is emitted only when its section name is non-blank, so the Sezioni,
                     // Classi and Alunni arrays always have the same length and stay aligned by
                     // index.
@@ -111,6 +106,8 @@ namespace CALRIRIA.STAMPE.SEDISCOLASTICHE
                     {
                         var sezioneCombined = i.ToString() + " - " + sezione.Trim();
                         var classeCount = source[$"Classi_{i}"]?.ToString();
+                        // Either spelling of the pupils key is accepted, with or without a space
+                        // before the index; the underscore form wins when both exist.
                         var alunnaCount = source[$"Alunni_{i}"]?.ToString() ?? source[$"Alunni _{i}"]?.ToString();
 
                         int nClassi = 0, nAlunni = 0;
