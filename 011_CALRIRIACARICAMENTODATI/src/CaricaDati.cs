@@ -185,7 +185,6 @@ namespace CALRIRIA.CARICAMENTODATI
             _GenericError = "";
             string strSql = "";
             Mapping.DATI.TBL.TBL_Scuole _Scuole = new Mapping.DATI.TBL.TBL_Scuole();
-            _Scuole = new Mapping.DATI.TBL.TBL_Scuole();
             DataTable dt;
 
 
@@ -218,7 +217,6 @@ namespace CALRIRIA.CARICAMENTODATI
             _GenericError = "";
             string strSql = "";
             Mapping.DATI.TBL.TBL_Scuole _Scuole = new Mapping.DATI.TBL.TBL_Scuole();
-            _Scuole = new Mapping.DATI.TBL.TBL_Scuole();
             DataTable dt;
 
 
