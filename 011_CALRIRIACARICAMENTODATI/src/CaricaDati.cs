@@ -185,7 +185,6 @@ namespace CALRIRIA.CARICAMENTODATI
             _GenericError = "";
             string strSql = "";
             Mapping.DATI.TBL.TBL_Scuole _Scuole = new Mapping.DATI.TBL.TBL_Scuole();
-            DataTable dt;
 
 
             if ((STRUTTURE.Utente.UtenteConnesso.isSubAgente) == false)
@@ -201,9 +200,7 @@ namespace CALRIRIA.CARICAMENTODATI
             }
 
 
-            dt = _Scuole._GetGerarchiaPresidenze(idProvincia, idComune, iCodSede, iRagrDataProtocollo, iFlagNProt, strSql, "", iAnnoSociale, ref _GenericError);
-           
-            return dt;
+            return _Scuole._GetGerarchiaPresidenze(idProvincia, idComune, iCodSede, iRagrDataProtocollo, iFlagNProt, strSql, "", iAnnoSociale, ref _GenericError);
         }
 
         /// <summary>
@@ -217,7 +214,6 @@ namespace CALRIRIA.CARICAMENTODATI
             _GenericError = "";
             string strSql = "";
             Mapping.DATI.TBL.TBL_Scuole _Scuole = new Mapping.DATI.TBL.TBL_Scuole();
-            DataTable dt;
 
 
             if ((STRUTTURE.Utente.UtenteConnesso.isSubAgente) == false)
@@ -236,8 +232,7 @@ namespace CALRIRIA.CARICAMENTODATI
                 }
             }
             _GenericError = "";
-            dt = _Scuole._GetElencoPresidenze(idProvincia, idComune, strSql, "", ref _GenericError);
-            return dt;
+            return _Scuole._GetElencoPresidenze(idProvincia, idComune, strSql, "", ref _GenericError);
         }
 
     }
