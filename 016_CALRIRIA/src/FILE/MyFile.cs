@@ -238,7 +238,7 @@ namespace FILE
                 if (iMostraMessaggioErrore == true)
                 {
                     iErrore = ($"{folderPath} Directory non esistente!");
-                    DialogResult o = CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(_FormChiamante, "Esportazione Dati", iErrore, Messaggio.Tipo.ERRORE);
+                    CALRIRIA.UTILITY.MESSAGE.FLAYOUTMESSAGE.Mostra(_FormChiamante, "Esportazione Dati", iErrore, Messaggio.Tipo.ERRORE);
                 }
             }
         }
