@@ -115,15 +115,15 @@ namespace FILE
         public static string ReadFile(string File)
         {
             StreamReader sr = null;
-            string sb = null;
+            string riga = null;
             String text = "";
 
             sr = new StreamReader(File);
-            sb = sr.ReadLine();
-            while (sb != null)
+            riga = sr.ReadLine();
+            while (riga != null)
             {
-                text += sb.ToString();
-                sb = sr.ReadLine();
+                text += riga.ToString();
+                riga = sr.ReadLine();
             }
             sr.Close();
             sr.Dispose();
