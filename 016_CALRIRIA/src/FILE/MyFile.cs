@@ -122,7 +122,7 @@ namespace FILE
             riga = sr.ReadLine();
             while (riga != null)
             {
-                text += riga.ToString();
+                text += riga;
                 riga = sr.ReadLine();
             }
             sr.Close();
