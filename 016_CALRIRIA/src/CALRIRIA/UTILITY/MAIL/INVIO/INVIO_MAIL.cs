@@ -126,7 +126,7 @@ namespace CALRIRIA.UTILITY.MAIL.INVIO
 			}
 			catch (Exception ex)
 			{
-				ierrore = ex.Message.ToString();
+				ierrore = ex.Message;
 				lbRetVal = false;
 			}
 			// IMAP is opened only after SMTP works, so the Sent copy can be filed once the message
@@ -327,7 +327,7 @@ namespace CALRIRIA.UTILITY.MAIL.INVIO
 			}
 			catch (Exception ex)
 			{
-				ierrore = ex.Message.ToString();
+				ierrore = ex.Message;
 				lbRetVal = false;
 			}
 			return lbRetVal;
