@@ -287,7 +287,6 @@ namespace CALRIRIA.ORDINI.FORM
             FRM_SEL_TIPO_STAMPA frm = new FRM_SEL_TIPO_STAMPA();
             frm.ShowDialog(this);
             if (!frm._Esito) return false;
-            bool iStampaDefinitiva = frm._StampaDefinitiva;
             switch (frm._TipoStampaSelezionato)
             {
                 case "SOLO_DISTRIBUTORE_SELEZIONATO":
