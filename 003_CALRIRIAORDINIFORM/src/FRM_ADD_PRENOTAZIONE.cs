@@ -128,12 +128,12 @@ namespace CALRIRIA.ORDINI.FORM
             else
             {
                 string IstScuola = r["NomeSCuola"].ToString();
-                string COdiceScuola = r["CodScuola"].ToString();
+                string CodiceScuola = r["CodScuola"].ToString();
 
                 // The shared view's filter is cleared before the new school filter is set, so the
                 // filter always holds exactly one school code.
                 CALRIRIA.STRUTTURE.InfoDataTable.DATI.Adozioni._DwAdozioniRaggruppate.RowFilter = "";
-                CALRIRIA.STRUTTURE.InfoDataTable.DATI.Adozioni._DwAdozioniRaggruppate.RowFilter = " CodScuola='" + COdiceScuola + "'";
+                CALRIRIA.STRUTTURE.InfoDataTable.DATI.Adozioni._DwAdozioniRaggruppate.RowFilter = " CodScuola='" + CodiceScuola + "'";
                 DataTable dt = CALRIRIA.STRUTTURE.InfoDataTable.DATI.Adozioni._DwAdozioniRaggruppate.ToTable();
                 // GUID is the lookup key made by joining class, section and combination with no
                 // separator. For example class 3, section B and combination ORD give "3BORD".
@@ -169,7 +169,7 @@ namespace CALRIRIA.ORDINI.FORM
                 SLE_CLASSI.EditValue = true;
                 SLE_CLASSI.Text = "";
                 label_Titolo_Adozione.Text = "ADOZIONI " + IstScuola;
-                PreBindElencoLibri(COdiceScuola);
+                PreBindElencoLibri(CodiceScuola);
 
             }
         }
@@ -207,12 +207,12 @@ namespace CALRIRIA.ORDINI.FORM
                 string IstScuola = r["NomeSCuola"].ToString();
                 string Classe = row["Classe"].ToString();
                 string Sezione = row["Sezione"].ToString();
-                string Combinaziione = row["Combinazione"].ToString();
+                string Combinazione = row["Combinazione"].ToString();
                 if (!string.IsNullOrEmpty(CodiceScuola))
                 {                   
                     label_Titolo_Adozione.AllowHtmlString = true;
                     label_Titolo_Adozione.Text = "ADOZIONI " + IstScuola + " <b>" + SLE_CLASSI.Text + "</b>";
-                    BindElencoLibri(CodiceScuola, IstScuola, Classe, Sezione, Combinaziione);
+                    BindElencoLibri(CodiceScuola, IstScuola, Classe, Sezione, Combinazione);
                 }
                    }
         }
