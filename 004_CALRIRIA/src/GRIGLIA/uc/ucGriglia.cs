@@ -231,9 +231,7 @@ namespace CALRIRIA.GRIGLIA.uc
         public DataTable GetDataTable(CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione iInterfaccia)
         {
             // This always returns a new empty table named "testa", whatever interface is passed.
-            DataTable dt = new DataTable("testa");
-
-            return dt;
+            return new DataTable("testa");
         }
 
 
