@@ -54,8 +54,7 @@ namespace CALRIRIA.CARICAMENTODATI
         {
             _GenericError = "";
             TBL_DOCENTEMAPPA _CDocenteMappa = new TBL_DOCENTEMAPPA();
-            DataTable dtByDocente = _CDocenteMappa._GetMappaScuolaByDocente(CodiceDocente, ref _GenericError);
-            return dtByDocente;
+            return _CDocenteMappa._GetMappaScuolaByDocente(CodiceDocente, ref _GenericError);
         }
         /// <summary>
         /// Replaces the caller's reference with a new empty "Classi" schema; any table passed in is
