@@ -62,9 +62,8 @@ namespace CALRIRIA.CARICAMENTODATI
         {
             _GenericError = "";
             DATABASE.Mapping.DATI.TBL.TBL_Libri cLibri = new DATABASE.Mapping.DATI.TBL.TBL_Libri();
-            DataTable dtinfos = cLibri._GetLibriAgenziaProvinceConAdozioni_FilteredByIdProvincia(
+            return cLibri._GetLibriAgenziaProvinceConAdozioni_FilteredByIdProvincia(
                 idstringIdProvincia, idStringCoded, "CodIsbn", ref _GenericError);
-            return dtinfos;
         }
 
         /// <summary>
