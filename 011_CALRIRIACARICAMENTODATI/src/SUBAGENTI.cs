@@ -16,9 +16,7 @@ namespace CALRIRIA.CARICAMENTODATI
         public static DataTable CaricaCodiceSedeSubAgente(int idsubAgente)
         {
             _GenericError = "";
-            DataTable dtGet = _cAnagraficaSubAgenti.Get_RecordSedeSubAgente(idsubAgente, "", true, ref _GenericError);
-
-            return dtGet;
+            return _cAnagraficaSubAgenti.Get_RecordSedeSubAgente(idsubAgente, "", true, ref _GenericError);
         }
         /// <summary>
         /// The flag is inverted on the way down: true loads archived sub-agents too.
