@@ -611,8 +611,7 @@ namespace CALRIRIA.UTILITY.MAIL.INVIO
 			{
 				try
 				{
-					MailboxAddress mailAddr = MailboxAddress.Parse(address.Trim());
-					return mailAddr;
+					return MailboxAddress.Parse(address.Trim());
 				}
 				catch
 				{
