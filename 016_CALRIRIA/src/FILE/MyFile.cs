@@ -201,8 +201,7 @@ namespace FILE
         public static string[] ListFile(string iDirectoryRoot, string iPattern)
         {
             // Only the top folder is searched, not subfolders; a missing folder throws.
-            string[] files = System.IO.Directory.GetFiles(iDirectoryRoot, iPattern);
-            return files;
+            return System.IO.Directory.GetFiles(iDirectoryRoot, iPattern);
 
         }
 
