@@ -181,7 +181,7 @@ namespace CALRIRIA.CARICAMENTODATI
         /// </summary>
         public static DataTable BindPresidenzeGerarchiche(int idProvincia, int idComune, String iCodSede, int iAnnoSociale, bool iRagrDataProtocollo, bool iFlagNProt)
         {
-            bool strSubAgent = true;
+            bool isSubAgenteClass = true;
             _GenericError = "";
             string strSql = "";
             Mapping.DATI.TBL.TBL_Scuole _Scuole = new Mapping.DATI.TBL.TBL_Scuole();
@@ -193,7 +193,7 @@ namespace CALRIRIA.CARICAMENTODATI
             }
             else
             {
-                if ((STRUTTURE.Utente.UtenteConnesso.isSubAgente) == strSubAgent)
+                if ((STRUTTURE.Utente.UtenteConnesso.isSubAgente) == isSubAgenteClass)
                 {
                     strSql = " and  Scuole.CodScuola IN (                           Select CodMeccanografico                              from ZonaAgenti                             where IdSubAgente=" + STRUTTURE.Utente.UtenteConnesso.IdLogin + ")  ";
                 }
@@ -210,7 +210,7 @@ namespace CALRIRIA.CARICAMENTODATI
         /// </summary>
         public static DataTable BindPresidenze(int idProvincia, int idComune, string idSubAgente)
         {
-            bool strSubAgent = true;
+            bool isSubAgenteClass = true;
             _GenericError = "";
             string strSql = "";
             Mapping.DATI.TBL.TBL_Scuole _Scuole = new Mapping.DATI.TBL.TBL_Scuole();
@@ -226,7 +226,7 @@ namespace CALRIRIA.CARICAMENTODATI
             }
             else
             {
-                if ((STRUTTURE.Utente.UtenteConnesso.isSubAgente) == strSubAgent)
+                if ((STRUTTURE.Utente.UtenteConnesso.isSubAgente) == isSubAgenteClass)
                 {
                     strSql = " and  Scuole.CodScuola IN (                           Select CodMeccanografico                              from ZonaAgenti                             where IdSubAgente=" + STRUTTURE.Utente.UtenteConnesso.IdLogin + ")  ";
                 }
@@ -276,7 +276,7 @@ namespace CALRIRIA.CARICAMENTODATI
        
         public static DataTable BindPresidenze(int idProvincia,int idComune)
         {
-            bool strSubAgent = true;
+            bool isSubAgenteClass = true;
             _GenericError = "";
             string strSql = "";
             Mapping.DATI.TBL.TBL_SediScolastiche _cSediScolastiche = new Mapping.DATI.TBL.TBL_SediScolastiche();
@@ -291,7 +291,7 @@ namespace CALRIRIA.CARICAMENTODATI
             }
             else
             {
-                if ((STRUTTURE.Utente.UtenteConnesso.isSubAgente) == strSubAgent)
+                if ((STRUTTURE.Utente.UtenteConnesso.isSubAgente) == isSubAgenteClass)
                 {
                     strSql = " CodSede IN (Select CodSede               from Scuole              Where CodScuola in (                            Select CodMeccanografico                              from ZonaAgenti                             where IdSubAgente=" + STRUTTURE.Utente.UtenteConnesso.IdLogin + @"             )  )";
                 }
