@@ -132,10 +132,10 @@ namespace CALRIRIA.GRIGLIA.uc
             if (iOrdine.Trim().Length > 0) myDataView.RowFilter = "idOrdine='" + iOrdine.Replace("'", "''") + "'";
             return myDataView;
         }
-        public DataView GetDataviewFiltered(CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione iInteraccia, string iFilter)
+        public DataView GetDataviewFiltered(CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione iInterfaccia, string iFilter)
         {
             DataTable dataTable = new DataTable("testa");
-            switch (iInteraccia)
+            switch (iInterfaccia)
             {
                 case CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.nd:
                 // Both known interfaces return null here, so callers must handle a null view.

@@ -235,10 +235,10 @@ namespace CALRIRIA.GRIGLIA.uc
         }
 
 
-        public DataView GetDataViewFiltered(CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione iInteraccia, string iFilter)
+        public DataView GetDataViewFiltered(CALRIRIA.COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione iInterfaccia, string iFilter)
         {
             DataTable dt = new DataTable("testa");
-            switch (iInteraccia)
+            switch (iInterfaccia)
             {
 
                 case COSTANTI.Interfacce.XtraGrid.TipoMaschera.Gestione.indefinito:
