@@ -397,7 +397,7 @@ namespace CALRIRIA.GRIGLIA.uc
                 item.Tag = e.HitInfo.HitInfoType;
                 // The menu already holds two items here, so this always starts a new group and
                 // sets the layout items apart from the row actions.
-                item.BeginGroup = (e.Menu.Items.Count > 0) ? true : false;
+                item.BeginGroup = e.Menu.Items.Count > 0;
                 e.Menu.Items.Add(item);
 
                 item = new DXMenuItem("Ripristina Configurazione Colonne", HandlerPopUpMenuRigheClick, svgImages.GetImage("ripristinagriglia"));
