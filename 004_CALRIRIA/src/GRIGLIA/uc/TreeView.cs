@@ -191,7 +191,7 @@ namespace CALRIRIA.GRIGLIA.uc
             TreeList.ShowFindPanel();
             FocusFindPanel(TreeList);
         }
-        public void SetteFiltroColonna(string iColumnNameFilter, string iColumnValueFilter)
+        public void SetFiltroColonna(string iColumnNameFilter, string iColumnValueFilter)
         {
             TreeList.ActiveFilter.Clear();
 
