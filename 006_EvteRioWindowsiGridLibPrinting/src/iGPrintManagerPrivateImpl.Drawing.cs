@@ -705,8 +705,8 @@ namespace EvteRio.Windows.iGridLib.Printing
                 }
             }
 
-            int x3 = cellsAndRowHdrAreaBounds.X + GetRowHeaderAreaVisibleWidth();
-            int x4 = x3;
+            int cellsX = cellsAndRowHdrAreaBounds.X + GetRowHeaderAreaVisibleWidth();
+            int colX = cellsX;
             int treeCellIndex = -1;
 
             int aboveRowTextCellX = int.MinValue;
@@ -823,7 +823,7 @@ namespace EvteRio.Windows.iGridLib.Printing
 
                         #region Contents & Bkgnd Bounds
 
-                        int gridCellBkgndX = x4;
+                        int gridCellBkgndX = colX;
                         int gridCellBkgndWidth = drawColWidth;
                         if (containsTreeButton)
                         {
@@ -831,7 +831,7 @@ namespace EvteRio.Windows.iGridLib.Printing
                             // this row's levels and widens by the unused levels.
                             gridCellBkgndX += rowLevelArea * fGrid.LevelIndent;
                             gridCellBkgndWidth += (fGrid.GroupObject.Count - rowLevelArea) * fGrid.LevelIndent;
-                            treeCellBackgroundColWidth = x4;
+                            treeCellBackgroundColWidth = colX;
                         }
 
                         if (colIncludedInRowText && aboveRowTextCellX == int.MinValue)
@@ -1018,7 +1018,7 @@ namespace EvteRio.Windows.iGridLib.Printing
 
                         // With no grouping, the horizontal line starts at this column's left
                         // edge, not at the level offset.
-                        int hGridLineX1 = fGrid.GroupObject.Count == 0 ? x4 : gridCellBkgndX;
+                        int hGridLineX1 = fGrid.GroupObject.Count == 0 ? colX : gridCellBkgndX;
                         int hGridLineX2 = hGridLineX1 + drawColWidth - 1;
                         if (isLastVisibleSpanCol && drawVGridLine && lastVisibleAboveRowTextColOrder == lastVisibleColOrder)
                         {
@@ -1056,18 +1056,18 @@ namespace EvteRio.Windows.iGridLib.Printing
 
                         #endregion Draw Grid Lines
 
-                        x4 += drawColWidth;
+                        colX += drawColWidth;
                         if (containsTreeButton)
                         {
                             // The tree cell also takes up the full group indent width.
-                            x4 += fGrid.GroupObject.Count * fGrid.LevelIndent;
+                            colX += fGrid.GroupObject.Count * fGrid.LevelIndent;
                         }
 
                         if (colIncludedInRowText && aboveRowTextCellX != int.MinValue)
                         {
                             // Width from the first row-text column to the end of the current one,
                             // which is the row text cell's width.
-                            rowTextCellLevelArea = x4 - aboveRowTextCellX;
+                            rowTextCellLevelArea = colX - aboveRowTextCellX;
                         }
 
                         isFirstVisibleCell = false;
@@ -1169,7 +1169,7 @@ namespace EvteRio.Windows.iGridLib.Printing
             {
                 if (drawLevelHGridLine)
                 {
-                    int x1 = x3;
+                    int x1 = cellsX;
                     int x2;
                     int nextVisibleRowLevel2 = 0;
                     if (startColOrder == 0)
@@ -1204,7 +1204,7 @@ namespace EvteRio.Windows.iGridLib.Printing
                         x1 -= fGrid.GridLines.GroupRows.Width;
                     }
 
-                    x2 = x3 + colsWidthWithLevelArea - 1;
+                    x2 = cellsX + colsWidthWithLevelArea - 1;
                     if (IsVerticalGridLineVisible(false, false))
                     {
                         x2 -= fGrid.GridLines.VerticalLastCol.Width;
@@ -1216,7 +1216,7 @@ namespace EvteRio.Windows.iGridLib.Printing
                     // background reads as one block.
                     if (row.Type == iGRowType.AutoGroupRow && (fPrintingOptions & iGPrintingOptions.FillGroupRowBackground) == iGPrintingOptions.FillGroupRowBackground)
                     {
-                        int levelRectX = x3 + rowLevelArea * fGrid.LevelIndent;
+                        int levelRectX = cellsX + rowLevelArea * fGrid.LevelIndent;
                         int levelRectWidth = x1 - levelRectX;
                         if (levelRectWidth > 0)
                         {
@@ -1246,17 +1246,17 @@ namespace EvteRio.Windows.iGridLib.Printing
 
                 if (startColOrder == 0)
                 {
-                    treeCellBackgroundColWidth = x3;
+                    treeCellBackgroundColWidth = cellsX;
                 }
 
-                int rowTextCellX = x3;
+                int rowTextCellX = cellsX;
                 int rowTextCellWidth = colsWidthWithLevelArea;
 
                 rowTextCellX += rowLevelArea * fGrid.LevelIndent;
                 rowTextCellWidth -= rowLevelArea * fGrid.LevelIndent;
                 rowTextCellWidth -= vGridLine.Width;
 
-                int rowTextCellBkgndX = x3;
+                int rowTextCellBkgndX = cellsX;
                 int rowTextCellBkgndWidth = colsWidthWithLevelArea;
 
                 rowTextCellBkgndX += rowLevelArea * fGrid.LevelIndent;
@@ -1300,13 +1300,13 @@ namespace EvteRio.Windows.iGridLib.Printing
 
                 if (drawVGridLine)
                 {
-                    int vGridLineX = x3 + colsWidthWithLevelArea - vGridLine.Width;
+                    int vGridLineX = cellsX + colsWidthWithLevelArea - vGridLine.Width;
                     DrawVGridLine(g, vGridLine, vGridLineX, y, y + rowHeight - 1);
                 }
 
                 if (isFirstRow && !gridHeaderDrawn && IsHorizontalGridLineVisible(false))
                 {
-                    DrawHGridLine(g, fGrid.GridLines.HorizontalLastRow, x3, x3 + colsWidthWithLevelArea - 1, y);
+                    DrawHGridLine(g, fGrid.GridLines.HorizontalLastRow, cellsX, cellsX + colsWidthWithLevelArea - 1, y);
                 }
             }
 
