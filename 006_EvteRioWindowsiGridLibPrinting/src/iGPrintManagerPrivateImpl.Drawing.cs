@@ -1742,7 +1742,7 @@ namespace EvteRio.Windows.iGridLib.Printing
                     bool firstCol = true;
 
                     int i = pageColOrderStart;
-                    int x3 = gridAreaBounds.X + GetRowHeaderAreaVisibleWidth();
+                    int hdrCellX = gridAreaBounds.X + GetRowHeaderAreaVisibleWidth();
                     while (i <= pageColOrderEnd)
                     {
                         int colIndex = fGrid.Cols.FromOrder(i).Index;
@@ -1779,7 +1779,7 @@ namespace EvteRio.Windows.iGridLib.Printing
                                 firstCol = false;
                             }
                             i += remainColsSpan;
-                            x3 += drawableWidth;
+                            hdrCellX += drawableWidth;
                             continue;
                         }
 
@@ -1846,21 +1846,21 @@ namespace EvteRio.Windows.iGridLib.Printing
 
                             if (drawVGridLine && hdrVGridLine.Width > 0)
                             {
-                                DrawVGridLine(g, hdrVGridLine, x3 + drawableWidth - hdrVGridLine.Width, contentsY, bottomY);
+                                DrawVGridLine(g, hdrVGridLine, hdrCellX + drawableWidth - hdrVGridLine.Width, contentsY, bottomY);
                             }
 
                             if (isThisGridHeaderFrozenEdgeCol && !distedgefColMovedToClient)
                             {
-                                DrawVGridLine(g, fGrid.FrozenArea.ColsEdge, x3 + drawableWidth - fGrid.FrozenArea.ColsEdge.Width, gridAreaBounds.Y, gridAreaBounds.Y + hdrSepLine.Width + fGrid.Header.Height - 1);
+                                DrawVGridLine(g, fGrid.FrozenArea.ColsEdge, hdrCellX + drawableWidth - fGrid.FrozenArea.ColsEdge.Width, gridAreaBounds.Y, gridAreaBounds.Y + hdrSepLine.Width + fGrid.Header.Height - 1);
                                 distedgefColMovedToClient = true;
                             }
 
-                            DrawGridHeaderCellContentsRTL(g, spanRootHdrCell, x3, contentsY, contentsWidth, contentsHeight, x3, drawableWidth);
+                            DrawGridHeaderCellContentsRTL(g, spanRootHdrCell, hdrCellX, contentsY, contentsWidth, contentsHeight, hdrCellX, drawableWidth);
                             cellDrawn = true;
 
                             if (drawHGridLine && hdrHGridLine.Width > 0)
                             {
-                                DrawHGridLine(g, hdrHGridLine, x3, x3 + drawableWidth - 1, bottomY + 1 - hdrHGridLine.Width);
+                                DrawHGridLine(g, hdrHGridLine, hdrCellX, hdrCellX + drawableWidth - 1, bottomY + 1 - hdrHGridLine.Width);
                             }
                         }
 
@@ -1869,11 +1869,11 @@ namespace EvteRio.Windows.iGridLib.Printing
                             firstCol = false;
                         }
                         i += remainColsSpan;
-                        x3 += drawableWidth;
+                        hdrCellX += drawableWidth;
                     }
 
                     // The right edge of the last header row drawn. It bounds the separating lines.
-                    lastCellRightBorderX = x3 - 1;
+                    lastCellRightBorderX = hdrCellX - 1;
 
                     iGHdrRow row1 = fGrid.Header.Rows[r];
                     if (row1.Visible)
