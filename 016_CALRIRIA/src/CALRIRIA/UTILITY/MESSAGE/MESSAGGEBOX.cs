@@ -39,10 +39,10 @@ namespace CALRIRIA.UTILITY.MESSAGE
                     break;
             }
 
-            args.Showing += Args_Showing1;
+            args.Showing += Args_Showing;
             return XtraMessageBox.Show(args);
         }
-        static void Args_Showing1(object sender, XtraMessageShowingArgs e)
+        static void Args_Showing(object sender, XtraMessageShowingArgs e)
         {
 
             foreach (Control item in e.Form.Controls)
