@@ -157,8 +157,8 @@ namespace CALRIRIA.CARICAMENTODATI
         /// </summary>
         public static DataTable Carica_TutteAgenzieAlnerel(ref string iErrore)
         {
-            Mapping.DATI.TBL.TBL_AGENZIE_ALNEREL _AzgenziaAlnerel = new Mapping.DATI.TBL.TBL_AGENZIE_ALNEREL();
-            return _AzgenziaAlnerel._GetRecord(_AzgenziaAlnerel, false, " RagSoc", ref iErrore);
+            Mapping.DATI.TBL.TBL_AGENZIE_ALNEREL _AgenziaAlnerel = new Mapping.DATI.TBL.TBL_AGENZIE_ALNEREL();
+            return _AgenziaAlnerel._GetRecord(_AgenziaAlnerel, false, " RagSoc", ref iErrore);
         }
     }//Fine Classe AgenzieProvince
 }
