@@ -90,7 +90,7 @@ namespace CALRIRIA.CARICAMENTODATI
             DataTable dtGettedVirtual = cEditori._GetRecord_ConAdozioneConGruppo(
                 @" isnull(GruppiEditoriali.RAGGEDIT,Editori.editore)", ref _GenericError);
 
-            DataRow dtGruppoRow; double iDesCrescenteGruppo = -1;
+            DataRow dtGruppoRow; double codUltimoGruppo = -1;
             for (int i = 0; i <= dtGettedVirtual.Rows.Count - 1; i++)
             {
                 //CARICO IL GRUPPO SE NON COINCIDE CON IL RAGGRUPPATO. QUESTO FARà C RIVERIFICARE IL TUTTO USANDO IL DISTINCT DEL RAGGRUPPATO
@@ -100,7 +100,7 @@ namespace CALRIRIA.CARICAMENTODATI
                     // A header is added only when the grouped code changes from the previous
                     // header. For example, codes 12,12,12 give one header, but 12,15,12 gives a
                     // second header for 12, so the ordering above must keep groups together.
-                    if (iDesCrescenteGruppo != Convert.ToDouble(dtGettedVirtual.Rows[i]["CodRaggruppato"]))
+                    if (codUltimoGruppo != Convert.ToDouble(dtGettedVirtual.Rows[i]["CodRaggruppato"]))
                     {
                         dtGruppoRow = InfoDataTable.DATI.Editori._DtElencoEditori_ConAdozioniConGruppo.NewRow();
                         //GRUPPO
@@ -112,7 +112,7 @@ namespace CALRIRIA.CARICAMENTODATI
                         dtGruppoRow["GRUPPO"] = dtGettedVirtual.Rows[i]["GRUPPO"];
                         dtGruppoRow["ISGRUPPO"] = true; //NON ABBINATO A NESSUN EDITORE
                         InfoDataTable.DATI.Editori._DtElencoEditori_ConAdozioniConGruppo.Rows.Add(dtGruppoRow);
-                        iDesCrescenteGruppo = Convert.ToDouble(dtGettedVirtual.Rows[i]["CodRaggruppato"]);
+                        codUltimoGruppo = Convert.ToDouble(dtGettedVirtual.Rows[i]["CodRaggruppato"]);
                     }
                 }
 
