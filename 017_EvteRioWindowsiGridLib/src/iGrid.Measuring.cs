@@ -232,7 +232,7 @@ namespace EvteRio.Windows.iGridLib
                     // by column index rather than column order. Cells sharing a value belong to
                     // one merged header cell.
                     int colHdrIndex = this.fHeaderSpanMap[rowIndex * this.fColCount + colIndex];
-                    iGColData iGColData = this.fColDatas[colIndex];
+                    iGColData colData = this.fColDatas[colIndex];
                     // A merged cell is measured only in the bottom row it covers. Cells that
                     // continue into the next row are skipped, so a cell spanning several rows does
                     // not push up the height of its upper rows.
@@ -243,7 +243,7 @@ namespace EvteRio.Windows.iGridLib
                         // row; only cells that start and end in this row count.
                         if (rowIndex <= 0 || this.fHeaderSpanMap[(rowIndex - 1) * this.fColCount + colIndex] != colHdrIndex)
                         {
-                            iGColHdrData iGColHdrData = this.fColHdrs[colHdrIndex];
+                            iGColHdrData colHdrData = this.fColHdrs[colHdrIndex];
                             int startColOrder = i;
                             int spanWidth = 0;
                             int visibleColCount = 0;
@@ -253,10 +253,10 @@ namespace EvteRio.Windows.iGridLib
                             while (true)
                             {
                                 colIndex = this.fColIdxFromOrd[i];
-                                iGColData iGColData2 = this.fColDatas[colIndex];
-                                if (this.IsColVisible(iGColData2.Visible, iGColData2.ShowWhenGrouped, colIndex, true))
+                                iGColData spanColData = this.fColDatas[colIndex];
+                                if (this.IsColVisible(spanColData.Visible, spanColData.ShowWhenGrouped, colIndex, true))
                                 {
-                                    spanWidth += iGColData2.Width;
+                                    spanWidth += spanColData.Width;
                                     visibleColCount++;
                                     if (this.IsFirstVisibleCol(i))
                                     {
@@ -281,16 +281,16 @@ namespace EvteRio.Windows.iGridLib
                             spanWidth -= header_Indent.fLeft + header_Indent.fRight;
                             // colIndex now refers to the last column in the span, so the sort
                             // index and font come from that column. The style arguments still use
-                            // iGColData from the first column.
+                            // colData from the first column.
                             int index = this.GetColHdrSortIndexForDrawing(rowIndex, colIndex, false, sortedNotGroupedColCount);
-                            Font uniCellFont = this.GetUniCellFont(iGGridSection.Header, rowIndex, colIndex, iGColHdrData.Style, null, iGColData.ColHdrStyle, iGControlState.Normal, false, false, false, false);
-                            spanWidth -= this.GetSortAreaWidth(graphics, index, controlPaint, uniCellFont, iGColHdrData.Style, iGColData.ColHdrStyle, false, false);
+                            Font uniCellFont = this.GetUniCellFont(iGGridSection.Header, rowIndex, colIndex, colHdrData.Style, null, colData.ColHdrStyle, iGControlState.Normal, false, false, false, false);
+                            spanWidth -= this.GetSortAreaWidth(graphics, index, controlPaint, uniCellFont, colHdrData.Style, colData.ColHdrStyle, false, false);
                             // A span whose columns are all hidden is not measured at all.
                             if (visibleColCount != 0)
                             {
                                 // The span's start column order is passed as colOrder, which
                                 // GetUniCellContentsHeight maps back to a column index.
-                                int cellHeight = this.GetUniCellContentsHeight(iGGridSection.Header, graphics, rowIndex, startColOrder, uniCellFont, spanWidth, iGColHdrData.Value, null, iGColHdrData.ImageIndex, iGColHdrData.Style, null, iGColData.ColHdrStyle);
+                                int cellHeight = this.GetUniCellContentsHeight(iGGridSection.Header, graphics, rowIndex, startColOrder, uniCellFont, spanWidth, colHdrData.Value, null, colHdrData.ImageIndex, colHdrData.Style, null, colData.ColHdrStyle);
                                 cellHeight += headerHGridLinesWidth;
                                 if (cellHeight > rowHeight)
                                 {
@@ -355,22 +355,22 @@ namespace EvteRio.Windows.iGridLib
                 {
                     int colIndex = this.fColIdxFromOrd[i];
                     int footerCellIndex = this.fFooterSpanMap[rowIndex * this.fColCount + colIndex];
-                    iGColData iGColData = this.fColDatas[colIndex];
+                    iGColData colData = this.fColDatas[colIndex];
                     if (rowIndex >= this.fFooterRowCount - 1 || this.fFooterSpanMap[(rowIndex + 1) * this.fColCount + colIndex] != footerCellIndex)
                     {
                         if (rowIndex <= 0 || this.fFooterSpanMap[(rowIndex - 1) * this.fColCount + colIndex] != footerCellIndex)
                         {
-                            iGFooterCellData iGFooterCellData = this.fFooterCells[footerCellIndex];
+                            iGFooterCellData footerCellData = this.fFooterCells[footerCellIndex];
                             int startColOrder = i;
                             int spanWidth = 0;
                             int visibleColCount = 0;
                             while (true)
                             {
                                 colIndex = this.fColIdxFromOrd[i];
-                                iGColData iGColData2 = this.fColDatas[colIndex];
-                                if (this.IsColVisible(iGColData2.Visible, iGColData2.ShowWhenGrouped, colIndex, true))
+                                iGColData spanColData = this.fColDatas[colIndex];
+                                if (this.IsColVisible(spanColData.Visible, spanColData.ShowWhenGrouped, colIndex, true))
                                 {
-                                    spanWidth += iGColData2.Width;
+                                    spanWidth += spanColData.Width;
                                     visibleColCount++;
                                     if (this.IsFirstVisibleCol(i))
                                     {
@@ -387,10 +387,10 @@ namespace EvteRio.Windows.iGridLib
                             // column of the span. Unlike the header, there is no indent or sort
                             // area to remove.
                             spanWidth -= this.GetVGridLineWidth(i, lastVisibleFrozenColOrder, iGColDisposition.Normal, false, rowTextEndVisibleColOrder);
-                            Font uniCellFont = this.GetUniCellFont(iGGridSection.Footer, rowIndex, colIndex, iGFooterCellData.Style, null, iGColData.CellStyle, iGControlState.Normal, false, false, false, false);
+                            Font uniCellFont = this.GetUniCellFont(iGGridSection.Footer, rowIndex, colIndex, footerCellData.Style, null, colData.CellStyle, iGControlState.Normal, false, false, false, false);
                             if (visibleColCount > 0)
                             {
-                                int cellHeight = this.GetUniCellContentsHeight(iGGridSection.Footer, graphics, rowIndex, startColOrder, uniCellFont, spanWidth, iGFooterCellData.Value, null, iGFooterCellData.ImageIndex, iGFooterCellData.Style, null, iGColData.CellStyle);
+                                int cellHeight = this.GetUniCellContentsHeight(iGGridSection.Footer, graphics, rowIndex, startColOrder, uniCellFont, spanWidth, footerCellData.Value, null, footerCellData.ImageIndex, footerCellData.Style, null, colData.CellStyle);
                                 cellHeight += footerHGridLinesWidth;
                                 if (cellHeight > rowHeight)
                                 {
@@ -467,11 +467,11 @@ namespace EvteRio.Windows.iGridLib
                     {
                         int colIndex = 0;
                         iGCellData cellDataInternal = this.GetCellDataInternal(rowIndex, colIndex);
-                        iGColData iGColData = this.fColDatas[colIndex];
+                        iGColData colData = this.fColDatas[colIndex];
                         int colOrder = 0;
                         int cellWidth = this.GetCellBounds(rowIndex, colIndex, false).Width;
                         int contentWidth = cellWidth - this.GetVGridLineWidth(colOrder, this.GetColDisposition(colOrder), true);
-                        rowHeight = this.GetCellContentsHeight(graphics, rowIndex, colOrder, contentWidth, cellDataInternal.Value, cellDataInternal.AuxValue, cellDataInternal.ImageIndex, cellDataInternal.Style, rowDataInternal.CellStyle, iGColData.CellStyle);
+                        rowHeight = this.GetCellContentsHeight(graphics, rowIndex, colOrder, contentWidth, cellDataInternal.Value, cellDataInternal.AuxValue, cellDataInternal.ImageIndex, cellDataInternal.Style, rowDataInternal.CellStyle, colData.CellStyle);
                         Size treeButtonFullSize = this.GetTreeButtonFullSize();
                         if (rowHeight < treeButtonFullSize.Height + 6)
                         {
@@ -488,10 +488,10 @@ namespace EvteRio.Windows.iGridLib
                         {
                             int colOrder = this.DrawColOrderToColOrder(i);
                             int colIndex = this.fColIdxFromOrd[colOrder];
-                            iGCellData cellDataInternal2 = this.GetCellDataInternal(rowIndex, colIndex);
-                            iGColData iGColData2 = this.fColDatas[colIndex];
+                            iGCellData cellDataInternal = this.GetCellDataInternal(rowIndex, colIndex);
+                            iGColData colData = this.fColDatas[colIndex];
                             iGColDisposition colDisposition = this.GetColDisposition(colOrder, isRowTextDisplayed);
-                            bool isColVisible = this.IsColVisible(iGColData2.Visible, iGColData2.ShowWhenGrouped, colIndex);
+                            bool isColVisible = this.IsColVisible(colData.Visible, colData.ShowWhenGrouped, colIndex);
                             // Auxiliary columns are skipped. Row-text cells are measured even when
                             // their column is hidden.
                             if (colDisposition != iGColDisposition.Auxiliary)
@@ -508,7 +508,7 @@ namespace EvteRio.Windows.iGridLib
                                     }
                                     else
                                     {
-                                        cellWidth = this.GetCellWidthFromColWidth(isFirstMeasuredCell, colIndex, iGColData2.Width, rowIndex, rowDataInternal.Level, groupObjectColCount);
+                                        cellWidth = this.GetCellWidthFromColWidth(isFirstMeasuredCell, colIndex, colData.Width, rowIndex, rowDataInternal.Level, groupObjectColCount);
                                         if (colDisposition == iGColDisposition.AboveRowText)
                                         {
                                             aboveRowTextWidth += cellWidth;
@@ -532,7 +532,7 @@ namespace EvteRio.Windows.iGridLib
                                     }
                                     isFirstMeasuredCell = false;
                                     cellWidth -= this.GetVGridLineWidth(colOrder, lastVisibleFrozenColOrder, colDisposition, false, rowTextEndVisibleColOrder);
-                                    int cellHeight = this.GetCellContentsHeight(graphics, rowIndex, colOrder, cellWidth, cellDataInternal2.Value, cellDataInternal2.AuxValue, cellDataInternal2.ImageIndex, cellDataInternal2.Style, rowDataInternal.CellStyle, iGColData2.CellStyle);
+                                    int cellHeight = this.GetCellContentsHeight(graphics, rowIndex, colOrder, cellWidth, cellDataInternal.Value, cellDataInternal.AuxValue, cellDataInternal.ImageIndex, cellDataInternal.Style, rowDataInternal.CellStyle, colData.CellStyle);
                                     cellHeight += this.GetHGridLineWidth(rowIndex, lastVisibleFrozenRowIndex, false, colDisposition == iGColDisposition.AboveRowText);
                                     // The row-text cell sits under the above-row-text cells. Its
                                     // height adds to the tallest of them, and that sum competes
