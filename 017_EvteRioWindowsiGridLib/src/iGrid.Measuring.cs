@@ -65,23 +65,23 @@ namespace EvteRio.Windows.iGridLib
                     case iGGridSection.Header:
                         {
                             // Handlers receive the column index, which is -1 when rowIndex is -1.
-                            iGCustomDrawColHdrGetHeightEventArgs iGCustomDrawColHdrGetHeightEventArgs = new iGCustomDrawColHdrGetHeightEventArgs(rowIndex, colIndex, cellContentWidth);
-                            this.OnCustomDrawColHdrGetHeight(iGCustomDrawColHdrGetHeightEventArgs);
-                            contentsHeight = iGCustomDrawColHdrGetHeightEventArgs.Height;
+                            iGCustomDrawColHdrGetHeightEventArgs e = new iGCustomDrawColHdrGetHeightEventArgs(rowIndex, colIndex, cellContentWidth);
+                            this.OnCustomDrawColHdrGetHeight(e);
+                            contentsHeight = e.Height;
                             break;
                         }
                     case iGGridSection.Cells:
                         {
-                            iGCustomDrawCellGetHeightEventArgs iGCustomDrawCellGetHeightEventArgs = new iGCustomDrawCellGetHeightEventArgs(rowIndex, colIndex, cellContentWidth);
-                            this.OnCustomDrawCellGetHeight(iGCustomDrawCellGetHeightEventArgs);
-                            contentsHeight = iGCustomDrawCellGetHeightEventArgs.Height;
+                            iGCustomDrawCellGetHeightEventArgs e = new iGCustomDrawCellGetHeightEventArgs(rowIndex, colIndex, cellContentWidth);
+                            this.OnCustomDrawCellGetHeight(e);
+                            contentsHeight = e.Height;
                             break;
                         }
                     case iGGridSection.Footer:
                         {
-                            iGCustomDrawFooterCellGetHeightEventArgs iGCustomDrawFooterCellGetHeightEventArgs = new iGCustomDrawFooterCellGetHeightEventArgs(rowIndex, colIndex, cellContentWidth);
-                            this.OnCustomDrawFooterCellGetHeight(iGCustomDrawFooterCellGetHeightEventArgs);
-                            contentsHeight = iGCustomDrawFooterCellGetHeightEventArgs.Height;
+                            iGCustomDrawFooterCellGetHeightEventArgs e = new iGCustomDrawFooterCellGetHeightEventArgs(rowIndex, colIndex, cellContentWidth);
+                            this.OnCustomDrawFooterCellGetHeight(e);
+                            contentsHeight = e.Height;
                             break;
                         }
                 }
@@ -103,37 +103,37 @@ namespace EvteRio.Windows.iGridLib
                 }
                 else
                 {
-                    iGrid.iGCellContents iGCellContents;
+                    iGrid.iGCellContents cellContents;
                     if (rowIndex == -1)
                     {
                         // A null value produces null text rather than an empty string, so a cell
                         // with no value is measured as having no text.
                         if (cellDataValue != null)
                         {
-                            iGCellContents.Text = cellDataValue.ToString();
+                            cellContents.Text = cellDataValue.ToString();
                         }
                         else
                         {
-                            iGCellContents.Text = null;
+                            cellContents.Text = null;
                         }
-                        iGCellContents.DrawText = true;
-                        iGCellContents.ImageIndex = cellDataImageIndex;
-                        iGCellContents.ImageList = this.GetUniCellImageList(gridSection, cellStyle, rowStyle, colStyle, uniCellDrawType, uniCellDropDownControl);
-                        iGCellContents.DrawImage = true;
+                        cellContents.DrawText = true;
+                        cellContents.ImageIndex = cellDataImageIndex;
+                        cellContents.ImageList = this.GetUniCellImageList(gridSection, cellStyle, rowStyle, colStyle, uniCellDrawType, uniCellDropDownControl);
+                        cellContents.DrawImage = true;
                         // For raw data there is no real check state, so Indeterminate is used to
                         // fill in the structure.
-                        iGCellContents.CheckState = CheckState.Indeterminate;
+                        cellContents.CheckState = CheckState.Indeterminate;
                     }
                     else
                     {
-                        iGCellContents = this.GetUniCellContentsInternal(gridSection, rowIndex, colIndex, cellDataValue, cellDataAuxValue, cellDataImageIndex, cellStyle, rowStyle, colStyle, uniCellDrawType, propFromStyles_DrawTypeFlags, propFromStyles_DrawFlags, uniCellDropDownControl);
+                        cellContents = this.GetUniCellContentsInternal(gridSection, rowIndex, colIndex, cellDataValue, cellDataAuxValue, cellDataImageIndex, cellStyle, rowStyle, colStyle, uniCellDrawType, propFromStyles_DrawTypeFlags, propFromStyles_DrawFlags, uniCellDropDownControl);
                     }
                     // The height starts from the button height, so text or image only count when
                     // they are taller than the buttons.
                     contentsHeight = buttonsHeight;
-                    Size imageSize = (this.IsCellImageReallyDrawn(iGCellContents) ? iGCellContents.ImageList.ImageSize : Size.Empty);
+                    Size imageSize = (this.IsCellImageReallyDrawn(cellContents) ? cellContents.ImageList.ImageSize : Size.Empty);
                     int textHeight = 0;
-                    if (this.IsCellTextReallyDrawn(iGCellContents))
+                    if (this.IsCellTextReallyDrawn(cellContents))
                     {
                         ContentAlignment propFromStyles_ImageAlign = this.GetPropFromStyles_ImageAlign(cellStyle, rowStyle, colStyle);
                         StringFormat uniCellStringFormat = this.GetUniCellStringFormat(gridSection, rowIndex, colIndex, cellStyle, rowStyle, colStyle);
@@ -142,7 +142,7 @@ namespace EvteRio.Windows.iGridLib
                         // button strip. The width reaching GetTextHeight can therefore go to zero
                         // or below when the cell is narrow.
                         cellContentWidth -= cellTextIndent_NoRightToLeft.fLeft + cellTextIndent_NoRightToLeft.fRight + buttonsWidth;
-                        textHeight = this.GetTextHeight(iGCellContents.Text, g, font, uniCellStringFormat, cellContentWidth);
+                        textHeight = this.GetTextHeight(cellContents.Text, g, font, uniCellStringFormat, cellContentWidth);
                         textHeight += cellTextIndent_NoRightToLeft.fBottom + cellTextIndent_NoRightToLeft.fTop;
                     }
                     // A real row with no measured text still reserves one line of the font, so
