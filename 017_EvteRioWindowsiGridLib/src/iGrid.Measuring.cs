@@ -986,9 +986,9 @@ namespace EvteRio.Windows.iGridLib
                 {
                     int colOrder = this.DrawColOrderToColOrder(i);
                     int colIndex = this.fColIdxFromOrd[colOrder];
-                    iGColData iGColData = this.fColDatas[colIndex];
+                    iGColData colData = this.fColDatas[colIndex];
                     iGColDisposition colDisposition = this.GetColDisposition(colOrder);
-                    if (colDisposition != iGColDisposition.Auxiliary && iGColData.AllowSizing)
+                    if (colDisposition != iGColDisposition.Auxiliary && colData.AllowSizing)
                     {
                         if (colDisposition == iGColDisposition.RowText)
                         {
