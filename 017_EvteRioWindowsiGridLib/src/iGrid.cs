@@ -826,9 +826,9 @@ namespace EvteRio.Windows.iGridLib {
                                 int cellPaintingHeight = cellHeight - hGridLineWidth;
                                 int cellPaintingWidth = cellWidth - vGridLineWidth;
 
-                                int paintCellX_ = cellX;
+                                int paintCellX = cellX;
                                 if (isRightToLeft)
-                                    paintCellX_ += vGridLineWidth;
+                                    paintCellX += vGridLineWidth;
                                 bool cellEnabled = gridEnabled && GetPropFromStyles_Enabled(
                                     cell.Style, row.CellStyle, col.CellStyle);
                                 bool cellReadOnly = fReadOnly || GetPropFromStyles_ReadOnly(cell.Style, row.CellStyle, col.CellStyle);
@@ -934,7 +934,7 @@ namespace EvteRio.Windows.iGridLib {
                                             cellBackRectX = colX - cellBackRectWidth;
                                         }
                                         else {
-                                            cellBackRectX = paintCellX_;
+                                            cellBackRectX = paintCellX;
                                             cellBackRectWidth = cellPaintingWidth;
                                         }
 
@@ -953,7 +953,7 @@ namespace EvteRio.Windows.iGridLib {
                                             cellBackRectWidth = GetGroupRowWidthWhenLevelAreaIsFrozen(colX, cellWidth, isRightToLeft) - vGridLineWidth;
                                         }
                                         else {
-                                            cellBackRectX = paintCellX_;
+                                            cellBackRectX = paintCellX;
                                             cellBackRectWidth = cellPaintingWidth;
                                         }
 
@@ -966,7 +966,7 @@ namespace EvteRio.Windows.iGridLib {
                                     }
                                 }
                                 else {
-                                    cellBackRectX = paintCellX_;
+                                    cellBackRectX = paintCellX;
                                     cellBackRectWidth = cellPaintingWidth;
                                 }
 
@@ -978,7 +978,7 @@ namespace EvteRio.Windows.iGridLib {
                                     renderingCellWidth = cellWidth;
                                 }
                                 else {
-                                    renderingCellX = paintCellX_;
+                                    renderingCellX = paintCellX;
                                     renderingCellWidth = cellPaintingWidth;
                                 }
 
@@ -1085,7 +1085,7 @@ namespace EvteRio.Windows.iGridLib {
                                 if (vGridLineDrawn && cellPaintingHeight > 0) {
                                     int vGridLineX;
                                     if (isRightToLeft)
-                                        vGridLineX = paintCellX_;
+                                        vGridLineX = paintCellX;
                                     else
                                         vGridLineX = cellX + cellWidth;
 
