@@ -1260,16 +1260,16 @@ namespace EvteRio.Windows.iGridLib {
                         // by the horizontal scroll, to where the column loop stopped.
                         if ((!isParentGroupRow || useTreeLikeLevelArea) && gridLinesInEffect) {
                             int lineX;
-                            int lineX_;
+                            int lineEndX;
                             int extendedLineX;
-                            int extendedLineX_;
+                            int extendedLineEndX;
                             if (isRightToLeft) {
-                                lineX_ = lastColX + 1 - fFrozenColsWidth + fHScrollBar.Value;
+                                lineEndX = lastColX + 1 - fFrozenColsWidth + fHScrollBar.Value;
                                 if (fFrozenColsWidth == 0)
-                                    lineX_ -= countedGroupLevelWidth;
+                                    lineEndX -= countedGroupLevelWidth;
                                 lineX = loopCurColX;
                                 extendedLineX = legacyRightColX;
-                                extendedLineX_ = lineX;
+                                extendedLineEndX = lineX;
                                 if (vgridLineLastVisibleCol.Visible) {
                                     lineX += fVLastColGridLineStyle.Width;
                                 }
@@ -1278,11 +1278,11 @@ namespace EvteRio.Windows.iGridLib {
                                 lineX = firstColX + fFrozenColsWidth - fHScrollBar.Value;
                                 if (fFrozenColsWidth == 0)
                                     lineX += countedGroupLevelWidth;
-                                lineX_ = loopCurColX;
-                                extendedLineX = lineX_;
-                                extendedLineX_ = legacyRightColX;
+                                lineEndX = loopCurColX;
+                                extendedLineX = lineEndX;
+                                extendedLineEndX = legacyRightColX;
                                 if (vgridLineLastVisibleCol.Visible) {
-                                    lineX_ -= fVLastColGridLineStyle.Width;
+                                    lineEndX -= fVLastColGridLineStyle.Width;
                                 }
                             }
 
@@ -1291,8 +1291,8 @@ namespace EvteRio.Windows.iGridLib {
                             bool drawHorzendingExtra = true;
                             if (rowIndex == fLastVisibleRowIndex) {
                                 if (hgridLineLastVisibleRow.Visible) {
-                                    if (lineX < lineX_ && drawRowLinesWhole) {
-                                        g.DrawLine(hgridLineLastVisibleRow.Pen, lineX, rowY - hgridLineLastVisibleRow.PenOffset, lineX_ + hgridLineLastVisibleRow.PenExtra, rowY - hgridLineLastVisibleRow.PenOffset);
+                                    if (lineX < lineEndX && drawRowLinesWhole) {
+                                        g.DrawLine(hgridLineLastVisibleRow.Pen, lineX, rowY - hgridLineLastVisibleRow.PenOffset, lineEndX + hgridLineLastVisibleRow.PenExtra, rowY - hgridLineLastVisibleRow.PenOffset);
                                     }
                                 }
                                 else {
@@ -1300,14 +1300,14 @@ namespace EvteRio.Windows.iGridLib {
                                 }
                             }
                             else if (rowIndex == lastFrozenRowIndex && hgridLineFrozenRows.Visible == true) {
-                                if (lineX < lineX_ && drawRowLinesWhole) {
-                                    g.DrawLine(hgridLineFrozenRows.Pen, lineX, rowY - hgridLineFrozenRows.PenOffset, lineX_ + hgridLineFrozenRows.PenExtra, rowY - hgridLineFrozenRows.PenOffset);
+                                if (lineX < lineEndX && drawRowLinesWhole) {
+                                    g.DrawLine(hgridLineFrozenRows.Pen, lineX, rowY - hgridLineFrozenRows.PenOffset, lineEndX + hgridLineFrozenRows.PenExtra, rowY - hgridLineFrozenRows.PenOffset);
                                 }
                             }
                             else if (isParentGroupRow) {
                                 if (hgridLineParentRow.Visible) {
-                                    if (lineX < lineX_ && drawRowLinesWhole) {
-                                        g.DrawLine(hgridLineParentRow.Pen, lineX, rowY - hgridLineParentRow.PenOffset, lineX_ + hgridLineParentRow.PenExtra, rowY - hgridLineParentRow.PenOffset);
+                                    if (lineX < lineEndX && drawRowLinesWhole) {
+                                        g.DrawLine(hgridLineParentRow.Pen, lineX, rowY - hgridLineParentRow.PenOffset, lineEndX + hgridLineParentRow.PenExtra, rowY - hgridLineParentRow.PenOffset);
                                     }
                                 }
                                 else {
@@ -1315,8 +1315,8 @@ namespace EvteRio.Windows.iGridLib {
                                 }
                             }
                             else if (hgridLine.Visible == true) {
-                                if (lineX < lineX_ && drawRowLinesWhole) {
-                                    g.DrawLine(hgridLine.Pen, lineX, rowY - hgridLine.PenOffset, lineX_ + hgridLine.PenExtra, rowY - hgridLine.PenOffset);
+                                if (lineX < lineEndX && drawRowLinesWhole) {
+                                    g.DrawLine(hgridLine.Pen, lineX, rowY - hgridLine.PenOffset, lineEndX + hgridLine.PenExtra, rowY - hgridLine.PenOffset);
                                 }
                             }
                             else {
@@ -1324,8 +1324,8 @@ namespace EvteRio.Windows.iGridLib {
                             }
 
                             // Extended horizontal grid line after the last column.
-                            if (hextendedGridLine.Visible && drawHorzendingExtra && extendedLineX < extendedLineX_ && extendHGridLines && rowY <= lastRowY) {
-                                g.DrawLine(hextendedGridLine.Pen, extendedLineX, rowY - hextendedGridLine.PenOffset, extendedLineX_ + hextendedGridLine.PenExtra, rowY - hextendedGridLine.PenOffset);
+                            if (hextendedGridLine.Visible && drawHorzendingExtra && extendedLineX < extendedLineEndX && extendHGridLines && rowY <= lastRowY) {
+                                g.DrawLine(hextendedGridLine.Pen, extendedLineX, rowY - hextendedGridLine.PenOffset, extendedLineEndX + hextendedGridLine.PenExtra, rowY - hextendedGridLine.PenOffset);
                             }
                         }
 
