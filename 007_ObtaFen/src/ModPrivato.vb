@@ -643,8 +643,6 @@ Module modPrivato
         Dim cmdSql As New SqlCommand
         Dim rdrSql As SqlDataReader
         Dim strSql As String = ""
-        Dim CodiceScuola As Long = 0
-        Dim strRitorno As String = ""
         Dim ScuolaTrovata As Boolean
 
         strSql = "SELECT CodScuola,isnull(NomeScuola,'') as NomeScuola From Scuole Where CodScuola=@CodMec"
