@@ -915,7 +915,6 @@ Public Class XfrmAdozioni
         Dim ConInfo As New TableLogOnInfo
         Dim NomeFile, DesReport, commento, StrCondition As String
         Dim ReportDocument As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-        Dim PrintDialog1 As New PrintDialog()
         StrCondition = ""
         DesReport = ""
         commento = ""
