@@ -525,9 +525,6 @@ Public Class XfrmAssociazioneAgenteScuola
         Dim lInfo As TableLogOnInfo
         Dim tbss As Tables
         Dim Srpt As String
-        Dim sSql As String = ""
-        Dim mycount As String = ""
-        Dim mywhere As String = ""
         Dim f As New PrintDialog
         Dim ex As Exception
 
