@@ -324,7 +324,6 @@ Public Class XfrmCambiSuperiori
         Dim crConnectionInfo As CrystalDecisions.Shared.ConnectionInfo
         Dim crTables As CrystalDecisions.CrystalReports.Engine.Tables
         Dim crTable As CrystalDecisions.CrystalReports.Engine.Table
-        Dim sWhere As String = ""
         Dim nomeReportLayout As String
         nomeReportLayout = PercorsoReport & "\" & NomeReport
         Try
@@ -502,7 +501,6 @@ Public Class XfrmCambiSuperiori
 
     Private Sub Carica_Scuole(ByVal sFiltro As String)
         Dim Q1 As String = ""
-        Dim strWhere As String = ""
 
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
