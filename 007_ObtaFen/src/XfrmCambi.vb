@@ -255,8 +255,6 @@ Public Class XfrmCambi
 
     Private Sub Carica_Scuole(ByVal sFiltro As String)
         Dim sSql As String
-        Dim sSql1 As String = ""
-        Dim TotRecord As String = ""
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -699,7 +697,7 @@ Public Class XfrmCambi
         Dim MyCryTable As CrystalDecisions.CrystalReports.Engine.Table
         Dim TableLogOnInfo As New CrystalDecisions.Shared.TableLogOnInfo
         Dim CryTables As CrystalDecisions.CrystalReports.Engine.Tables
-        Dim sSelectionFormula As String = "", sPath As String
+        Dim sPath As String
 
         sPath = PercorsoReport & "\" & NomeReport
         Try
