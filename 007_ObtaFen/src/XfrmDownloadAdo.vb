@@ -235,7 +235,6 @@ Public Class XfrmDownloadAdo
 
         Dim ConnAccess As New OleDbConnection(GetConnectionStringMdb(PathFileAccess))
         Dim ConnSQL As New SqlConnection(GetConnectionString)
-        Dim PrgStep As Integer = 0
         Dim ContaFile As Long = 0
         Dim myData As DateTime
 
@@ -2085,7 +2084,6 @@ Public Class XfrmDownloadAdo
     Private Sub Aggiorna_Protocollo()
         Dim cmd As New SqlCommand
         Dim ConnSQL As New SqlConnection(GetConnectionString)
-        Dim stringSql As String = ""
         ConnSQL.Open()
         cmd.CommandText = "Update Protocollo Set Esportato=1"
         cmd.CommandType = CommandType.Text
@@ -2100,10 +2098,7 @@ Public Class XfrmDownloadAdo
         Dim table As CrystalDecisions.CrystalReports.Engine.Table
         Dim tableLogonInfo As New TableLogOnInfo
         Dim tables As CrystalDecisions.CrystalReports.Engine.Tables
-        Dim tableName As String
         Dim ReportPath As String = ""
-        Dim TableName2 As String = ""
-        Dim TableName3 As String = ""
         Dim NumRecord As Long
 
         CreateView(qrySelect, qryNome, NumRecord)
