@@ -16,7 +16,6 @@ Public Class XfrmIniziCiclo
         Dim crConnInfo As ConnectionInfo
         Dim pDialog As New PrintDialog
         Dim FileReport As String
-        Dim NomeScuola As String = ""
 
         FileReport = PercorsoReport & "\" & NomeReport
         Try
