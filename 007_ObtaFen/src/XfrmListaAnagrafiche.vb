@@ -89,9 +89,6 @@ Public Class XfrmListaAnagrafiche
         Dim crTables As Tables
         Dim crConnectionInfo As ConnectionInfo
         Dim ReportPath As String
-        Dim rptPath1 As String = ""
-        Dim rptPath2 As String = ""
-        Dim rptPath3 As String = ""
         Dim prnDialog As New PrintDialog
 
         ' Each user gets a private view named qryNome_idUtente, so parallel users do not overwrite
