@@ -131,7 +131,6 @@ Public Class XfrmListaScuolePervenute
         Dim myTableLogonInfo As CrystalDecisions.Shared.TableLogOnInfo
         Dim myTables As CrystalDecisions.CrystalReports.Engine.Tables
         Dim crConnectionInfo As CrystalDecisions.Shared.ConnectionInfo
-        Dim qualitaStampa As String = ""
         Dim Imp As New PrintDialog
         Dim myView As Long
         Dim rp As String
