@@ -90,9 +90,6 @@ Public Class XfrmScuolenonAssegnate
         Dim Rpt_TableLogon As TableLogOnInfo
         Dim Rpt_Tables As Tables
         Dim NomeFileReport As String
-        Dim NomeCop As String = ""
-        Dim Annullo As String = ""
-        Dim Dicitura As String = ""
         Dim infoConnessione As ConnectionInfo
         Dim PrintDialog As New PrintDialog
 
