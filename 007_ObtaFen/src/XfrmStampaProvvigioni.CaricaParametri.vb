@@ -8,7 +8,6 @@ Partial Public Class XfrmStampaProvvigioni
 #Region "Metodi Privati"
 
     Private Sub CaricaParametri()
-        Dim strSQL As String = ""
         Dim connection As New SqlConnection(GetConnectionString())
         Dim command As New SqlCommand
         Dim reader As SqlDataReader
