@@ -236,9 +236,7 @@ Partial Public Class XfrmStatisticaxAgenti
     Private Sub Stampa_Adozioni(ByVal TipoStampa As Short)
         Dim SQL As String
         Dim Nome_Report As String
-        Dim FiltroProvv As String = ""
         Dim Filtro As String
-        Dim strUtente As String = ""
         Dim Titolo As String
         Dim records As Long = 0
 
