@@ -14,7 +14,6 @@ Partial Public Class XfrmStatisticaxAgenti
     Private Sub Esegui_Stampa(ByVal FlagStampa As Int32, ByVal NomeReport As String, ByVal Titolo As String)
 
         Dim Report As New ReportDocument()
-        Dim ssql As String = ""
         Dim CurrReport As String
         Dim MyTable As CrystalDecisions.CrystalReports.Engine.Table
         Dim MyLoc As TableLogOnInfo
