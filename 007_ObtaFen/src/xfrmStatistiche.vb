@@ -855,7 +855,6 @@ Public Class XfrmStatistiche
         Dim TableObj As Table
         Dim TableLogonInfo As New TableLogOnInfo
         Dim Tabelle As Tables
-        Dim strQuery As String = ""
         Dim PercRep As String
 
         PercRep = PercorsoReport & "\" & NomeReport
