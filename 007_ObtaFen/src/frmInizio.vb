@@ -134,8 +134,6 @@ Public Class frmInizio
         Dim myConInfo As CrystalDecisions.Shared.ConnectionInfo
 
 
-        Dim Condizione1 As String = "", Condizione2 As String = "", Condizione3 As String = ""
-
         Dim PrintD As New PrintDialog
         Dim rutaReportes As String = PercorsoReport & "\" & NomeReport
 
