@@ -743,10 +743,7 @@ Public Class XfrmAdozioni
         Dim ReportDocument1 As New ReportDocument
         Dim RTable As Table
         Dim ConInfo As New TableLogOnInfo
-        Dim NomeFile, DesReport, commento, StrCondition As String
-        StrCondition = ""
-        DesReport = ""
-        commento = ""
+        Dim NomeFile As String
 
         ' RecNr is the row count of the new per-user view. With none, a message is shown and no
         ' report is loaded.
@@ -913,11 +910,8 @@ Public Class XfrmAdozioni
     Private Sub Esegui_Stampa_ASostituzione(ByVal NomeReport As String, ByVal TipoStampa As Integer)
         Dim RTable As Table
         Dim ConInfo As New TableLogOnInfo
-        Dim NomeFile, DesReport, commento, StrCondition As String
+        Dim NomeFile As String
         Dim ReportDocument As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-        StrCondition = ""
-        DesReport = ""
-        commento = ""
 
         NomeFile = PercorsoReport & "\" & NomeReport
 
