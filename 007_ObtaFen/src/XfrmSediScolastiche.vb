@@ -300,13 +300,10 @@ Public Class XfrmSediScolastiche
     ''' to the current agency, each ending in " Or ".
     ''' </summary>
     Private Function Cerca_TipoScuola() As String
-        Dim tmpProvincia As String
         Dim connessione As New SqlClient.SqlConnection(GetConnectionString())
         Dim comando As New SqlClient.SqlCommand
         Dim tmpWhere As String = ""
         Dim lettore As SqlClient.SqlDataReader
-
-        tmpProvincia = ""
 
         Dim tmpsql As String
         tmpsql = "SELECT Distinct AgenzieProvince.IdProvincia From AgenzieProvince "
