@@ -700,11 +700,9 @@ Module modPrivato
         Dim cnSql As New SqlConnection(GetRemoteConnectionString)
         Dim cmdSql As New SqlCommand
         Dim VersioneOnline As String = ""
-        Dim VersioneAttuale As String
         Dim strSql As String
         Dim AggiornaProcedura As Boolean
 
-        VersioneAttuale = Application.ProductVersion
         strSql = ""
         AggiornaProcedura = False
         strSql = "Select VersioneGaltadexLibrerie From TabVersionePrg"
