@@ -154,8 +154,8 @@ Public Class XfrmAdozioni
         Dim StrSql As String
         StrSql = "SELECT distinct Scuole.CodScuola, Scuole.NomeScuola, Scuole.Indirizzo, Comuni.Comune, Province.Provincia"
         StrSql = StrSql & " FROM ((AgenzieProvince INNER JOIN Scuole ON AgenzieProvince.IdProvincia = Scuole.IdProvincia) INNER JOIN Comuni ON Scuole.IdComune = Comuni.IDComune) INNER JOIN Province ON Comuni.IDProvincia = Province.IDProvincia"
-        ' Type 1 users see only the schools of their own zone in ZonaAgenti.
-        If Utente.TipoUtente = 1 Then
+        ' Generic users see only the schools of their own zone in ZonaAgenti.
+        If Utente.TipoUtente = TipoUtente.UtenteGenerico Then
             StrSql = StrSql & " Where Scuole.CodScuola " & _
                     "In (Select Distinct CodMeccanografico From ZonaAgenti " & _
                         "Where IdSubAgente=" & Utente.idUtente & ")"
@@ -390,9 +390,9 @@ Public Class XfrmAdozioni
             ElseIf Trim(txtCodiceScuola.Text) <> "" Then
                 StrSez = "CodScuola='" & txtCodiceScuola.Text.Replace("'", "''") & "' AND "
             End If
-            ' Type 1 users see only the schools listed for them in ZonaAgenti, the same rule as in
+            ' Generic users see only the schools listed for them in ZonaAgenti, the same rule as in
             ' the school lookup.
-            If Utente.TipoUtente = 1 Then
+            If Utente.TipoUtente = TipoUtente.UtenteGenerico Then
                 StrSez = StrSez & "CodScuola In (Select Distinct CodMeccanografico From ZonaAgenti Where IdSubAgente=" & Utente.idUtente & ") AND "
             End If
             If Trim(StrSez) <> "" Then
