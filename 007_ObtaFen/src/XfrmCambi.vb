@@ -267,13 +267,13 @@ Public Class XfrmCambi
         sSql = "SELECT distinct Scuole.CodScuola, Scuole.NomeScuola, Scuole.Indirizzo, Comuni.Comune, Province.Provincia"
         sSql = sSql & " FROM ((AgenzieProvince INNER JOIN Scuole ON AgenzieProvince.IdProvincia = Scuole.IdProvincia) INNER JOIN Comuni ON Scuole.IdComune = Comuni.IDComune) INNER JOIN Province ON Comuni.IDProvincia = Province.IDProvincia"
         If Trim(sFiltro) <> "" Then
-            ' Users of type 1 only see the schools of their own zone, whether or not other filters
+            ' Generic users only see the schools of their own zone, whether or not other filters
             ' were set.
-            If Utente.TipoUtente = 1 Then
+            If Utente.TipoUtente = TipoUtente.UtenteGenerico Then
                 sFiltro = sFiltro & " And Scuole.CodScuola In (Select Distinct CodMeccanografico From ZonaAgenti Where IdSubAgente=" & Utente.idUtente & ")"
             End If
         Else
-            If Utente.TipoUtente = 1 Then
+            If Utente.TipoUtente = TipoUtente.UtenteGenerico Then
                 sFiltro = " Scuole.CodScuola In (Select Distinct CodMeccanografico From ZonaAgenti Where IdSubAgente=" & Utente.idUtente & ")"
             End If
         End If
