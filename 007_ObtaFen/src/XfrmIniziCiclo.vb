@@ -116,9 +116,9 @@ Public Class XfrmIniziCiclo
 
         LoadCombo(cmbAgenti, "Agenti", Sql, "NomeAgente", "Id")
 
-        ' Users whose TipoUtente is not 0 are locked to the sub-agent whose Id equals their
+        ' Users other than the administrator are locked to the sub-agent whose Id equals their
         ' idUtente.
-        If Utente.TipoUtente <> 0 Then
+        If Utente.TipoUtente <> TipoUtente.Amministratore Then
             cmbAgenti.SelectedValue = Utente.idUtente
             cmbAgenti.Enabled = False
         End If
