@@ -106,12 +106,12 @@ Partial Public Class XfrmStampaProvvigioni
 
         'Se non è l'amministratore visualizzo: la mia ANAG + i settori.
 
-        If Utente.TipoUtente <> 0 Then
+        If Utente.TipoUtente <> TipoUtente.Amministratore Then
 
             ' SelectedValue is matched against the Id column, so the user's idUtente has to be an
             ' AnagraficaSubAgente.Id listed in ZonaAgenti for the combo to show it.
             cmbAgente.SelectedValue = Utente.idUtente
-            ' Non-admin users cannot choose another sub-agent; only TipoUtente 0 can.
+            ' Non-admin users cannot choose another sub-agent; only the administrator can.
             cmbAgente.Enabled = False
 
         End If
