@@ -69,9 +69,9 @@ Partial Public Class XfrmStatisticaxAgenti
             Varsql = Varsql & " FROM AnagraficaSubAgente Where AnagraficaSubAgente.Id in (Select Distinct idSubAgente from ZonaAgenti) order by NomeAgente"
             LoadCombo(cmbAgenti, "Agenti", Varsql, "NomeAgente", "Id")
 
-            ' Both statements after Then belong to the single-line If. Users whose TipoUtente is
-            ' not 0 are fixed to their own id and cannot change agent.
-            If Utente.TipoUtente <> 0 Then cmbAgenti.SelectedValue = Utente.idUtente : cmbAgenti.Enabled = False
+            ' Both statements after Then belong to the single-line If. Users other than the
+            ' administrator are fixed to their own id and cannot change agent.
+            If Utente.TipoUtente <> TipoUtente.Amministratore Then cmbAgenti.SelectedValue = Utente.idUtente : cmbAgenti.Enabled = False
 
         Catch Err As Exception
             MsgBox("Errore:" & Err.Message)
