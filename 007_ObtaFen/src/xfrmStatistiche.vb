@@ -294,8 +294,8 @@ Public Class XfrmStatistiche
         strQuery += " FROM ((AgenzieProvince INNER JOIN Scuole ON AgenzieProvince.IdProvincia = Scuole.IdProvincia) INNER JOIN Comuni ON Scuole.IdComune = Comuni.IDComune) INNER JOIN Province ON Comuni.IDProvincia = Province.IDProvincia"
 
         ' if utente subAgente
-        If Utente.TipoUtente = 1 Then
-            ' Sub-agent users (TipoUtente 1) see only the schools of their own zone.
+        If Utente.TipoUtente = TipoUtente.UtenteGenerico Then
+            ' Sub-agent users see only the schools of their own zone.
             strQuery += " Where Scuole.CodScuola In (Select Distinct CodMeccanografico From ZonaAgenti Where IdSubAgente=" & Utente.idUtente & ")"
         End If
 
@@ -1208,15 +1208,15 @@ Public Class XfrmStatistiche
     Private Sub btnStampa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStampa.Click
         Dim frmStampa As New frmSceltaStampante
         Dim esito As Integer = frmStampa.ShowDialog()
-        ' DialogResult OK (1) prints to the chosen printer and No (7) cancels. Any other result,
+        ' DialogResult OK prints to the chosen printer and No cancels. Any other result,
         ' Cancel included, opens the preview.
-        If esito = 1 Then
+        If esito = Windows.Forms.DialogResult.OK Then
             Me.deviceName = frmStampa.cmbStampanti.SelectedItem.ToString()
             Me.NumCopieStampa = frmStampa.numCopie.Text
             StampaAdozioni(1)
 
 
-        ElseIf esito = 7 Then
+        ElseIf esito = Windows.Forms.DialogResult.No Then
             Return
         Else
             StampaAdozioni(0)
