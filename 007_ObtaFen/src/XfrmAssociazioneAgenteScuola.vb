@@ -24,9 +24,9 @@ Public Class XfrmAssociazioneAgenteScuola
     End Sub
 
     Private Sub XfrmAssociazioneAgenteScuola_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        ' Chr(27) is Esc. The form sees the key before the focused control because KeyPreview is
+        ' The form sees Esc before the focused control because KeyPreview is
         ' set in the designer.
-        If CStr(e.KeyChar) = Chr(27).ToString Then
+        If CStr(e.KeyChar) = ChrW(Keys.Escape).ToString Then
             Me.Close()
         End If
     End Sub
