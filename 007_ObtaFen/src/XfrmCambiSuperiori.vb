@@ -34,8 +34,7 @@ Public Class XfrmCambiSuperiori
     End Sub
 
     Private Sub XfrmCambiSuperiori_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        ' Chr(27) is the Escape key.
-        If e.KeyChar = Chr(27) Then
+        If e.KeyChar = ChrW(Keys.Escape) Then
             Me.Close()
         End If
     End Sub
