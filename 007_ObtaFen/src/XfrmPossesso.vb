@@ -24,8 +24,7 @@ Public Class XfrmPossesso
     End Sub
 
     Private Sub XfrmPossesso_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles Me.KeyPress
-        ' Chr(27) is the Escape key.
-        If e.KeyChar = Chr(27) Then
+        If e.KeyChar = ChrW(Keys.Escape) Then
             Me.Close()
         End If
     End Sub
