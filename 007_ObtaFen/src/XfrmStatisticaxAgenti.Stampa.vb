@@ -347,8 +347,7 @@ Partial Public Class XfrmStatisticaxAgenti
     End Sub
 
     Private Sub XfrmStatisticaxAgenti_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        ' Chr(27) is the Escape key.
-        If e.KeyChar = Chr(27) Then
+        If e.KeyChar = ChrW(Keys.Escape) Then
             Me.Close()
         End If
     End Sub
