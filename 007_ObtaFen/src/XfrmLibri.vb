@@ -24,9 +24,9 @@ Public Class XfrmLibri
         End If
     End Sub
     Private Sub XfrmLibri_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        ' Chr(27) is Escape. KeyPreview, set in the designer, lets the form see the key before the
+        ' KeyPreview, set in the designer, lets the form see the key before the
         ' focused control does.
-        If CStr(e.KeyChar) = Chr(27) Then
+        If CStr(e.KeyChar) = ChrW(Keys.Escape) Then
             Me.Close()
         End If
     End Sub
