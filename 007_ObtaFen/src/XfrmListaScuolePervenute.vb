@@ -225,7 +225,7 @@ Public Class XfrmListaScuolePervenute
 
     Private Sub XfrmListaScuolePervenute_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' KeyPreview is on, so Esc closes the form even when a child control has focus.
-        If e.KeyChar = ChrW(27).ToString Then
+        If e.KeyChar = ChrW(Keys.Escape).ToString Then
             Me.Close()
         End If
     End Sub
