@@ -33,7 +33,7 @@ Public Class XfrmScuole
 
     Private Sub XfrmScuole_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         'verifica tasto Esc
-        If CStr(e.KeyChar) = Chr(27).ToString Then
+        If CStr(e.KeyChar) = ChrW(Keys.Escape).ToString Then
             Me.Close()
         End If
     End Sub
