@@ -17,8 +17,8 @@ Public Class XfrmSediScolastiche
     End Sub
 
     Private Sub XfrmSediScolastiche_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        ' Chr(27) is Escape. KeyPreview lets the form see it even when a child control has focus.
-        If e.KeyChar = Chr(27).ToString Then
+        ' KeyPreview lets the form see Escape even when a child control has focus.
+        If e.KeyChar = ChrW(Keys.Escape).ToString Then
             Me.Close()
         End If
     End Sub
