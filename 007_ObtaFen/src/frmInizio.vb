@@ -38,7 +38,7 @@ Public Class frmInizio
         Notify.Visible = False
     End Sub
     Private Sub frmInizio_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = Chr(27) Then
+        If e.KeyChar = ChrW(Keys.Escape) Then
             Me.Close()
         End If
     End Sub
