@@ -63,7 +63,7 @@ Public Class XfrmStatistiche
     Private Sub XfrmStatistiche_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles Me.KeyPress
         ' KeyPreview is set on the form, so ESC reaches this handler even when a child control has
         ' focus.
-        If e.KeyChar = Chr(27) Then Me.Close() 'Esce con il tasto ESC
+        If e.KeyChar = ChrW(Keys.Escape) Then Me.Close() 'Esce con il tasto ESC
     End Sub
 
     Private Sub XfrmStatistiche_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
