@@ -152,7 +152,7 @@ Public Class XfrmAgenzie
         Next
     End Sub
 
-    Private Sub txtProvincia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFiltraPr.Click
+    Private Sub txtFiltraPr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFiltraPr.Click
         AddColumnsGridRicerca(0, "id", "IdProvincia", 80, FormatType.None, "", DevExpress.XtraGrid.ColumnSortMode.DisplayText, False, False, 0)
         AddColumnsGridRicerca(1, "Provincia", "Provincia", 80, FormatType.None, "", DevExpress.XtraGrid.ColumnSortMode.DisplayText, True, False, 0)
         AddColumnsGridRicerca(2, "NomeProvincia", "NomeProvincia", 200, FormatType.None, "", DevExpress.XtraGrid.ColumnSortMode.DisplayText, True, False, 0)
