@@ -267,7 +267,7 @@ Public Class XfrmSoci
         txtFiltraPr.Tag = ""
         txtFiltraSezione.Tag = ""
     End Sub
-    Private Sub txtProvincia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFiltraPr.Click
+    Private Sub txtFiltraPr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFiltraPr.Click
         Dim strPayLoad As String
 
         AddColumnsGridRicerca(0, "id", "IdProvincia", 80, DevExpress.Utils.FormatType.None, "", DevExpress.XtraGrid.ColumnSortMode.DisplayText, False, False, 0)
