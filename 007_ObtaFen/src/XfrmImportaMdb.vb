@@ -18,7 +18,7 @@ Public Class XfrmImportaMdb
             Exit Sub
         End If
     End Sub
-    Private Sub txtTipoScuola_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPercorso.Click
+    Private Sub txtPercorso_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPercorso.Click
         FolderBrowser.ShowDialog(Me)
         txtPercorso.Text = FolderBrowser.SelectedPath
     End Sub
