@@ -130,7 +130,7 @@ Public Class XfrmPossesso
 
     End Sub
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles btnCarica.Click
+    Private Sub btnCarica_Click(sender As System.Object, e As System.EventArgs) Handles btnCarica.Click
         Call CaricaGriglia()
     End Sub
 
