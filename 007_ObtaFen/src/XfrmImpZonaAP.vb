@@ -99,7 +99,7 @@ Public Class XfrmImpZonaAP
         Dim myCmd As New SqlCommand
         Dim myCmdComp As New SqlCommand
         Dim Sql As String, myCommand As SqlClient.SqlDataReader, myCommandEditor As SqlClient.SqlDataReader
-        Dim Select_Case As SqlClient.SqlConnection = New SqlClient.SqlConnection(GetConnectionString)
+        Dim myConnectionInsert As SqlClient.SqlConnection = New SqlClient.SqlConnection(GetConnectionString)
         Dim myConnectionEditor As SqlClient.SqlConnection = New SqlClient.SqlConnection(GetConnectionString)
         Dim myConnectionComp As New SqlClient.SqlConnection(GetConnectionString)
         Dim myConnectionsAP As SqlClient.SqlConnection = New SqlClient.SqlConnection(GetConnectionStringAP)
@@ -196,7 +196,7 @@ Public Class XfrmImpZonaAP
                             SqlCommand.Connection = myConnectionEditor
                             myCommandEditor = SqlCommand.ExecuteReader
 
-                            Select_Case.Open()
+                            myConnectionInsert.Open()
                             ' One row is written per publisher found, and last year's CodEditore
                             ' is not used here. If no publisher matches, the school gets no row
                             ' and is not logged as an anomaly.
@@ -207,7 +207,7 @@ Public Class XfrmImpZonaAP
                                 Sql += "@CodEditore)"
                                 myCmdComp.CommandText = Sql
                                 myCmdComp.CommandType = CommandType.Text
-                                myCmdComp.Connection = Select_Case
+                                myCmdComp.Connection = myConnectionInsert
                                 myCmdComp.Parameters.Clear()
                                 myCmdComp.Parameters.AddWithValue("@CodMeccanografico", myScuola)
                                 myCmdComp.Parameters.AddWithValue("@IdSubAgente", myCommand("IdSubAgente"))
@@ -216,7 +216,7 @@ Public Class XfrmImpZonaAP
                             End While
                             myConnectionEditor.Close()
                             myCommandEditor.Close()
-                            Select_Case.Close()
+                            myConnectionInsert.Close()
                         Else
                             Sql = "Insert Into ZonaAgenti([CodMeccanografico],[IdSubAgente],[CodEditore]) Values("
                             Sql += "@CodMeccanografico,"
@@ -224,14 +224,14 @@ Public Class XfrmImpZonaAP
                             Sql += "@CodEditore)"
                             myCmdComp.CommandText = Sql
                             myCmdComp.CommandType = CommandType.Text
-                            myCmdComp.Connection = Select_Case
+                            myCmdComp.Connection = myConnectionInsert
                             myCmdComp.Parameters.Clear()
                             myCmdComp.Parameters.AddWithValue("@CodMeccanografico", myScuola)
                             myCmdComp.Parameters.AddWithValue("@IdSubAgente", myCommand("IdSubAgente"))
                             myCmdComp.Parameters.AddWithValue("@CodEditore", myCommand("CodEditore"))
-                            Select_Case.Open()
+                            myConnectionInsert.Open()
                             myCmdComp.ExecuteNonQuery()
-                            Select_Case.Close()
+                            myConnectionInsert.Close()
                         End If
                     Else
                         ' Schools missing from the current year are not copied. They go to the XML
