@@ -38,7 +38,7 @@ Public Class XfrmImpZonaAP
         Dim Sql As String
 
         Dim myCmd As New SqlCommand
-        Dim myCommand As SqlClient.SqlDataReader
+        Dim myReader As SqlClient.SqlDataReader
         Dim myConnection As New SqlClient.SqlConnection(GetConnectionString)
 
         Try
@@ -54,23 +54,23 @@ Public Class XfrmImpZonaAP
                 .CommandType = CommandType.Text
                 .CommandText = Sql
                 .Connection = myConnection
-                myCommand = .ExecuteReader
+                myReader = .ExecuteReader
             End With
 
-            If Not myCommand.HasRows Then
+            If Not myReader.HasRows Then
                 MsgBox("Nessun abbinamento nell'archivio dell'anno " & AnnoPrecedente, MsgBoxStyle.Critical, "Messaggio...")
                 Exit Sub
             End If
 
-            While myCommand.Read
+            While myReader.Read
                 ' The Id is left-padded to 7 so the import can read it back with Left(…, 7). The
                 ' list has Sorted on, so items appear in the order of this text, that is by Id,
                 ' not in the query's surname order.
-                chkListAgenti.Items.Add(myCommand("id").ToString.PadLeft(7) & " - " & myCommand("Cognome").ToString.PadRight(30) & " " & myCommand("Nome"))
+                chkListAgenti.Items.Add(myReader("id").ToString.PadLeft(7) & " - " & myReader("Cognome").ToString.PadRight(30) & " " & myReader("Nome"))
             End While
-            myCommand.Close()
+            myReader.Close()
             myConnection.Close()
-            myCommand = Nothing
+            myReader = Nothing
             myConnection = Nothing
         Catch ex As SqlException
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Messaggio...")
@@ -98,7 +98,7 @@ Public Class XfrmImpZonaAP
     Private Sub Importa_Dati_Agenti()
         Dim myCmd As New SqlCommand
         Dim myCmdComp As New SqlCommand
-        Dim Sql As String, myCommand As SqlClient.SqlDataReader, myCommandEditor As SqlClient.SqlDataReader
+        Dim Sql As String, myReader As SqlClient.SqlDataReader, myReaderEditor As SqlClient.SqlDataReader
         Dim myConnectionInsert As SqlClient.SqlConnection = New SqlClient.SqlConnection(GetConnectionString)
         Dim myConnectionEditor As SqlClient.SqlConnection = New SqlClient.SqlConnection(GetConnectionString)
         Dim myConnectionComp As New SqlClient.SqlConnection(GetConnectionString)
@@ -157,16 +157,16 @@ Public Class XfrmImpZonaAP
                 myCmd.CommandText = Sql
                 myCmd.CommandType = CommandType.Text
                 myCmd.Connection = myConnectionsAP
-                myCommand = myCmd.ExecuteReader
-                While myCommand.Read
-                    myScuola = myCommand("CodMeccanografico")
-                    If myCommand("Cognome") IsNot DBNull.Value Then
-                        lblAgente.Text = myCommand("Cognome") & " "
+                myReader = myCmd.ExecuteReader
+                While myReader.Read
+                    myScuola = myReader("CodMeccanografico")
+                    If myReader("Cognome") IsNot DBNull.Value Then
+                        lblAgente.Text = myReader("Cognome") & " "
                     End If
-                    If myCommand("Nome") IsNot DBNull.Value Then
-                        lblAgente.Text = Trim(lblAgente.Text) & " " & myCommand("Nome")
+                    If myReader("Nome") IsNot DBNull.Value Then
+                        lblAgente.Text = Trim(lblAgente.Text) & " " & myReader("Nome")
                     End If
-                    lblScuola.Text = "Import scuola: " & myScuola & " " & myCommand("NomeScuola")
+                    lblScuola.Text = "Import scuola: " & myScuola & " " & myReader("NomeScuola")
                     ' The loop runs on the UI thread, so the labels are repainted explicitly to
                     ' show progress.
                     lblAgente.Refresh()
@@ -180,27 +180,27 @@ Public Class XfrmImpZonaAP
                             ' Characters 3 and 4 of the school code (Mid is 1-based) choose which
                             ' AgenzieProvince flag must be 1: EE or 1E, MM or 1M, otherwise
                             ' ScuoleSU.
-                            If Mid(myCommand("CodMeccanografico").ToString, 3, 2) = "EE" Or Mid(myCommand("CodMeccanografico").ToString, 3, 2) = "1E" Then
+                            If Mid(myReader("CodMeccanografico").ToString, 3, 2) = "EE" Or Mid(myReader("CodMeccanografico").ToString, 3, 2) = "1E" Then
                                 Sql += " AND AgenzieProvince.ScuoleEE =1"
                             End If
-                            If Mid(myCommand("CodMeccanografico").ToString, 3, 2) = "MM" Or Mid(myCommand("CodMeccanografico").ToString, 3, 2) = "1M" Then
+                            If Mid(myReader("CodMeccanografico").ToString, 3, 2) = "MM" Or Mid(myReader("CodMeccanografico").ToString, 3, 2) = "1M" Then
                                 Sql += " AND AgenzieProvince.ScuoleMM =1"
                             End If
-                            If Mid(myCommand("CodMeccanografico").ToString, 3, 2) <> "EE" And Mid(myCommand("CodMeccanografico").ToString, 3, 2) <> "MM" _
-                            And Mid(myCommand("CodMeccanografico").ToString, 3, 2) <> "1E" And Mid(myCommand("CodMeccanografico").ToString, 3, 2) <> "1M" Then
+                            If Mid(myReader("CodMeccanografico").ToString, 3, 2) <> "EE" And Mid(myReader("CodMeccanografico").ToString, 3, 2) <> "MM" _
+                            And Mid(myReader("CodMeccanografico").ToString, 3, 2) <> "1E" And Mid(myReader("CodMeccanografico").ToString, 3, 2) <> "1M" Then
                                 Sql += " AND AgenzieProvince.ScuoleSU =1"
                             End If
                             myConnectionEditor.Open()
                             SqlCommand.CommandText = Sql
                             SqlCommand.CommandType = CommandType.Text
                             SqlCommand.Connection = myConnectionEditor
-                            myCommandEditor = SqlCommand.ExecuteReader
+                            myReaderEditor = SqlCommand.ExecuteReader
 
                             myConnectionInsert.Open()
                             ' One row is written per publisher found, and last year's CodEditore
                             ' is not used here. If no publisher matches, the school gets no row
                             ' and is not logged as an anomaly.
-                            While myCommandEditor.Read
+                            While myReaderEditor.Read
                                 Sql = "Insert Into ZonaAgenti([CodMeccanografico],[IdSubAgente],[CodEditore]) Values("
                                 Sql += "@CodMeccanografico,"
                                 Sql += "@IdSubAgente,"
@@ -210,12 +210,12 @@ Public Class XfrmImpZonaAP
                                 myCmdComp.Connection = myConnectionInsert
                                 myCmdComp.Parameters.Clear()
                                 myCmdComp.Parameters.AddWithValue("@CodMeccanografico", myScuola)
-                                myCmdComp.Parameters.AddWithValue("@IdSubAgente", myCommand("IdSubAgente"))
-                                myCmdComp.Parameters.AddWithValue("@CodEditore", myCommandEditor("CodEd"))
+                                myCmdComp.Parameters.AddWithValue("@IdSubAgente", myReader("IdSubAgente"))
+                                myCmdComp.Parameters.AddWithValue("@CodEditore", myReaderEditor("CodEd"))
                                 myCmdComp.ExecuteNonQuery()
                             End While
                             myConnectionEditor.Close()
-                            myCommandEditor.Close()
+                            myReaderEditor.Close()
                             myConnectionInsert.Close()
                         Else
                             Sql = "Insert Into ZonaAgenti([CodMeccanografico],[IdSubAgente],[CodEditore]) Values("
@@ -227,8 +227,8 @@ Public Class XfrmImpZonaAP
                             myCmdComp.Connection = myConnectionInsert
                             myCmdComp.Parameters.Clear()
                             myCmdComp.Parameters.AddWithValue("@CodMeccanografico", myScuola)
-                            myCmdComp.Parameters.AddWithValue("@IdSubAgente", myCommand("IdSubAgente"))
-                            myCmdComp.Parameters.AddWithValue("@CodEditore", myCommand("CodEditore"))
+                            myCmdComp.Parameters.AddWithValue("@IdSubAgente", myReader("IdSubAgente"))
+                            myCmdComp.Parameters.AddWithValue("@CodEditore", myReader("CodEditore"))
                             myConnectionInsert.Open()
                             myCmdComp.ExecuteNonQuery()
                             myConnectionInsert.Close()
@@ -237,10 +237,10 @@ Public Class XfrmImpZonaAP
                         ' Schools missing from the current year are not copied. They go to the XML
                         ' log with a running number.
                         Contanomalie = Contanomalie + 1
-                        createNode(Contanomalie, myCommand("Cognome").ToString, myCommand("CodMeccanografico").ToString, myCommand("CodSede").ToString, myCommand("NomeScuola").ToString, myCommand("Comune").ToString, myCommand("Provincia").ToString, myXmlWriter)
+                        createNode(Contanomalie, myReader("Cognome").ToString, myReader("CodMeccanografico").ToString, myReader("CodSede").ToString, myReader("NomeScuola").ToString, myReader("Comune").ToString, myReader("Provincia").ToString, myXmlWriter)
                     End If
                 End While
-                myCommand.Close()
+                myReader.Close()
             End If
         Next
         myXmlWriter.WriteEndElement()
@@ -343,7 +343,7 @@ Public Class XfrmImpZonaAP
         Dim myCmd As New SqlCommand
         Dim myConnection As New SqlClient.SqlConnection(GetConnectionString)
         Dim myOk As Boolean = False
-        Dim myCommand As SqlClient.SqlDataReader
+        Dim myReader As SqlClient.SqlDataReader
 
         myConnection.Open()
         With myCmd
@@ -351,18 +351,18 @@ Public Class XfrmImpZonaAP
             .Connection = myConnection
             .CommandText = "Select Distinct CodScuola From Scuole Where CodScuola=@CodMeccanografico Or ExCodice=@CodMeccanografico"
             .Parameters.AddWithValue("@CodMeccanografico", If(CodMeccanografico, ""))
-            myCommand = .ExecuteReader
+            myReader = .ExecuteReader
         End With
-        While myCommand.Read
+        While myReader.Read
             ' CodMeccanografico is ByVal, so the caller still inserts the code read from last
             ' year, even when the match came through ExCodice.
-            If myCommand("CodScuola") <> CodMeccanografico Then
-                CodMeccanografico = myCommand("CodScuola")
+            If myReader("CodScuola") <> CodMeccanografico Then
+                CodMeccanografico = myReader("CodScuola")
             End If
             myOk = True
         End While
-        If Not myCommand.IsClosed Then
-            myCommand.Close()
+        If Not myReader.IsClosed Then
+            myReader.Close()
         End If
         myConnection.Close()
         Return myOk
