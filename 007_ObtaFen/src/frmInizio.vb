@@ -12,10 +12,10 @@ Public Class frmInizio
 
     Private Sub ShowNewForm(ByVal ChildForm As Form)
         ' Mostra una nuova istanza del figlio.
-        Dim ChiidF As Form
+        Dim ChildF As Form
 
-        For Each ChiidF In Me.MdiChildren
-            If ChiidF.Name = ChildForm.Name Then
+        For Each ChildF In Me.MdiChildren
+            If ChildF.Name = ChildForm.Name Then
                 m_ChildFormNumber = m_ChildFormNumber - 1   ' decrementa il contatore, così come verrà reincrementato più giù
                 Exit For
             End If
