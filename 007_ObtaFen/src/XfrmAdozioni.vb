@@ -717,12 +717,12 @@ Public Class XfrmAdozioni
     End Function
 
     Private Sub gridClassi_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles gridClassi.Click
-        Dim te As Integer
+        Dim IndiceRiga As Integer
 
         If grdClassi.RowCount <= 0 Then Exit Sub
-        te = RilevaIndiceToGrid(grdClassi.GetSelectedRows)
-        If te >= 0 Then
-            If IsNothing(grdClassi.GetDataRow(te)) Then Exit Sub
+        IndiceRiga = RilevaIndiceToGrid(grdClassi.GetSelectedRows)
+        If IndiceRiga >= 0 Then
+            If IsNothing(grdClassi.GetDataRow(IndiceRiga)) Then Exit Sub
             Dim cont As Integer
             RigaClasse.Clear()
 
@@ -730,7 +730,7 @@ Public Class XfrmAdozioni
             ' grid columns, RigaClasse holds CodScuola, CodTipoScuola, Sez, Classe and Descrizione
             ' from the class query.
             For cont = 0 To grdClassi.Columns.Count - 1
-                RigaClasse.Add(grdClassi.GetDataRow(te)(cont).ToString())
+                RigaClasse.Add(grdClassi.GetDataRow(IndiceRiga)(cont).ToString())
             Next cont
         Else
             MsgBox("Attenzione!Selezionare Riga Valida", MsgBoxStyle.Critical, "Messaggio...")
@@ -953,14 +953,14 @@ Public Class XfrmAdozioni
 
     End Sub
     Private Sub gridScuole_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gridScuole.Click
-        Dim te As String
+        Dim IndiceRiga As String
         If grdScuole.RowCount <= 0 Then Exit Sub
         ' An index of 0 is not taken as a selection and falls back to the focused row. A group row
         ' has a negative handle, so ShowDataRow gets Nothing and the class grid keeps what it
         ' already showed.
-        te = RilevaIndiceToGrid(grdScuole.GetSelectedRows)
-        If te > 0 Then
-            ShowDataRow(grdScuole.GetDataRow(te), "", Color.White)
+        IndiceRiga = RilevaIndiceToGrid(grdScuole.GetSelectedRows)
+        If IndiceRiga > 0 Then
+            ShowDataRow(grdScuole.GetDataRow(IndiceRiga), "", Color.White)
         Else
             If grdScuole.FocusedRowHandle >= 0 Then
                 ShowDataRow(grdScuole.GetDataRow(grdScuole.FocusedRowHandle), "Focused Row: ", Color.Yellow)
