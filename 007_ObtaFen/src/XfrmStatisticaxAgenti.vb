@@ -185,7 +185,7 @@ Partial Public Class XfrmStatisticaxAgenti
 
         ' The path is asked only after the query has already run.
         Dim dirExport As String = ChiediPercorsoExport()
-        Dim fileWowWriter As StreamWriter = Nothing
+        Dim fileCsvWriter As StreamWriter = Nothing
 
         Try
             For i As Integer = 0 To dataSource.Tables.Count - 1
@@ -194,9 +194,9 @@ Partial Public Class XfrmStatisticaxAgenti
                 ' Either branch overwrites an existing file, so with several tables only the last
                 ' one would remain.
                 If Not File.Exists(dirExport) Then
-                    fileWowWriter = File.CreateText(dirExport)
+                    fileCsvWriter = File.CreateText(dirExport)
                 Else
-                    fileWowWriter = New StreamWriter(dirExport, False)
+                    fileCsvWriter = New StreamWriter(dirExport, False)
                 End If
 
                 ' One progress step per data row.
@@ -208,22 +208,22 @@ Partial Public Class XfrmStatisticaxAgenti
                         For column As Integer = 0 To dataSource.Tables(i).Columns.Count - 1
                             If column < dataSource.Tables(i).Columns.Count - 1 Then
                                 ' Every line, header included, ends with a trailing ";".
-                                fileWowWriter.Write("""" & dataSource.Tables(i).Columns(column).ColumnName & """" & ";")
+                                fileCsvWriter.Write("""" & dataSource.Tables(i).Columns(column).ColumnName & """" & ";")
                             Else
-                                fileWowWriter.WriteLine("""" & dataSource.Tables(i).Columns(column).ColumnName & """" & ";")
+                                fileCsvWriter.WriteLine("""" & dataSource.Tables(i).Columns(column).ColumnName & """" & ";")
                             End If
                         Next
                     End If
 
                     For column As Integer = 0 To dataSource.Tables(i).Columns.Count - 1
                         If column < dataSource.Tables(i).Columns.Count - 1 Then
-                            fileWowWriter.Write("""" & Replace("" & dataSource.Tables(i).Rows(row)(column), """", """""") & """" & ";")
+                            fileCsvWriter.Write("""" & Replace("" & dataSource.Tables(i).Rows(row)(column), """", """""") & """" & ";")
                         Else
-                            fileWowWriter.WriteLine("""" & Replace("" & dataSource.Tables(i).Rows(row)(column), """", """""") & """" & ";")
+                            fileCsvWriter.WriteLine("""" & Replace("" & dataSource.Tables(i).Rows(row)(column), """", """""") & """" & ";")
                         End If
                     Next
                 Next
-                fileWowWriter.Close()
+                fileCsvWriter.Close()
             Next
             ImpostaprgBar(0)
             MsgBox("File creato nella posizione:" & dirExport, MsgBoxStyle.Information, "Messaggio...")
@@ -231,8 +231,8 @@ Partial Public Class XfrmStatisticaxAgenti
             ' The failure reaches the caller with the original message appended.
             Throw New Exception("Errore durante la generazione del documento CSV. Messaggio dell'eccezione: " & ex.Message)
         Finally
-            If fileWowWriter IsNot Nothing Then
-                fileWowWriter.Close()
+            If fileCsvWriter IsNot Nothing Then
+                fileCsvWriter.Close()
             End If
         End Try
     End Sub
