@@ -71,14 +71,14 @@ Public Class XfrmSubAgenti
 
  Private Sub Carica_Griglia()
    Dim queryString As String = "Select id,Cognome,Nome From AnagraficaSubAgente "
-   Dim custDA As System.Data.SqlClient.SqlDataAdapter
+   Dim subAgentiDA As System.Data.SqlClient.SqlDataAdapter
    Try
 
-     Dim custDS As DataSet = New DataSet
-     custDA = New SqlDataAdapter(queryString, GetConnectionString())
-     custDA.Fill(custDS, "SubAgenti")
+     Dim subAgentiDS As DataSet = New DataSet
+     subAgentiDA = New SqlDataAdapter(queryString, GetConnectionString())
+     subAgentiDA.Fill(subAgentiDS, "SubAgenti")
 
-     gridVista.DataSource = custDS.Tables("SubAgenti")
+     gridVista.DataSource = subAgentiDS.Tables("SubAgenti")
    Catch objException As Exception
      MsgBox(objException.Message)
    End Try
