@@ -81,26 +81,26 @@ Public Class XfrmSoci
     End Sub
 
     Private Sub Carica_Griglia()
-        Dim strPayLoad As String
+        Dim strSql As String
         Dim strCriteri As String = ""
         Dim strSezione As String = ""
 
         Me.Cursor = Cursors.WaitCursor
 
-        strPayLoad = "SELECT SocioAlnerel.idSocio, Sezioni.RagSoc as DescSezione, SocioAlnerel.NumTessera, SocioAlnerel.Cognome, SocioAlnerel.Nome, "
-        strPayLoad = strPayLoad & " SocioAlnerel.DataNasc, SocioAlnerel.Sesso, SocioAlnerel.IdComuneNasc, Comuni.Comune, Province.Provincia, Regioni.Regione, SocioAlnerel.CodFisc, "
-        strPayLoad = strPayLoad & " Cariche.DescCarica as DescCaricaSezione, "
-        strPayLoad = strPayLoad & " Cariche_1.DescCarica AS DescCaricaNazionale, SocioAlnerel.Email"
-        strPayLoad = strPayLoad & " FROM Cariche AS Cariche_1 RIGHT OUTER JOIN"
-        strPayLoad = strPayLoad & " SocioAlnerel ON Cariche_1.IdCarica = SocioAlnerel.IdCaricaNazionale LEFT OUTER JOIN"
-        strPayLoad = strPayLoad & " Cariche ON SocioAlnerel.IdCaricaSezione = Cariche.IdCarica LEFT OUTER JOIN"
-        strPayLoad = strPayLoad & " Sezioni ON SocioAlnerel.IdSezione = Sezioni.IdSezAlnerel LEFT OUTER JOIN"
-        strPayLoad = strPayLoad & " Province INNER JOIN "
-        strPayLoad = strPayLoad & " Comuni ON Province.IDProvincia = Comuni.IDProvincia INNER JOIN"
+        strSql = "SELECT SocioAlnerel.idSocio, Sezioni.RagSoc as DescSezione, SocioAlnerel.NumTessera, SocioAlnerel.Cognome, SocioAlnerel.Nome, "
+        strSql = strSql & " SocioAlnerel.DataNasc, SocioAlnerel.Sesso, SocioAlnerel.IdComuneNasc, Comuni.Comune, Province.Provincia, Regioni.Regione, SocioAlnerel.CodFisc, "
+        strSql = strSql & " Cariche.DescCarica as DescCaricaSezione, "
+        strSql = strSql & " Cariche_1.DescCarica AS DescCaricaNazionale, SocioAlnerel.Email"
+        strSql = strSql & " FROM Cariche AS Cariche_1 RIGHT OUTER JOIN"
+        strSql = strSql & " SocioAlnerel ON Cariche_1.IdCarica = SocioAlnerel.IdCaricaNazionale LEFT OUTER JOIN"
+        strSql = strSql & " Cariche ON SocioAlnerel.IdCaricaSezione = Cariche.IdCarica LEFT OUTER JOIN"
+        strSql = strSql & " Sezioni ON SocioAlnerel.IdSezione = Sezioni.IdSezAlnerel LEFT OUTER JOIN"
+        strSql = strSql & " Province INNER JOIN "
+        strSql = strSql & " Comuni ON Province.IDProvincia = Comuni.IDProvincia INNER JOIN"
         ' Province, Comuni and Regioni are inner-joined as one group, and that group is
         ' left-joined on IdComuneNasc. A member with no matching birthplace still appears, with
         ' empty place columns. The RIGHT JOIN on Cariche_1 keeps every SocioAlnerel row.
-        strPayLoad = strPayLoad & " Regioni ON Province.IDRegione = Regioni.IDRegione ON SocioAlnerel.IdComuneNasc = Comuni.IDComune"
+        strSql = strSql & " Regioni ON Province.IDRegione = Regioni.IDRegione ON SocioAlnerel.IdComuneNasc = Comuni.IDComune"
 
         ' Condizioni per quale Sezione
         If Trim(CStr(txtFiltraSezione.Tag)) <> "" Then
@@ -122,17 +122,17 @@ Public Class XfrmSoci
             ' Each criterion ends in " And ", and dropping the last 4 characters removes the final
             ' "And ". For example, " SocioAlnerel.IdSezione =3 And " becomes "
             ' SocioAlnerel.IdSezione =3 ".
-            strPayLoad = strPayLoad & " Where " & Mid(strCriteri, 1, Len(strCriteri) - 4)
+            strSql = strSql & " Where " & Mid(strCriteri, 1, Len(strCriteri) - 4)
         End If
 
-        strPayLoad = strPayLoad & " Order By Cognome,Nome"
+        strSql = strSql & " Order By Cognome,Nome"
 
         ' Focus is set to the first row before the new data is bound.
         grdVista.FocusedRowHandle = 0 ' posiziona alla prima riga della griglia
 
         Try
             Dim ds As DataSet = New DataSet()
-            Dim adapter As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter(strPayLoad, GetConnectionString)
+            Dim adapter As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter(strSql, GetConnectionString)
             adapter.Fill(ds, "SocioAlnerel")
             gridVista.DataSource = ds.Tables("SocioAlnerel")
         Catch Ex As Exception
@@ -151,7 +151,7 @@ Public Class XfrmSoci
         Dim cmdRicerca As SqlCommand
         Dim rdrRicerca As SqlDataReader
         Dim strConnessione As String
-        Dim strPayLoad As String
+        Dim strSql As String
 
         strConnessione = GetConnectionString()
 
@@ -159,22 +159,22 @@ Public Class XfrmSoci
         cmdRicerca = New SqlCommand
         cnnRicerca.Open()
 
-        strPayLoad = "SELECT  SocioAlnerel.idSocio, Sezioni.RagSoc as DescSezione, SocioAlnerel.NumTessera, SocioAlnerel.Cognome, SocioAlnerel.Nome, "
-        strPayLoad = strPayLoad & " SocioAlnerel.DataNasc, SocioAlnerel.Sesso, SocioAlnerel.IdComuneNasc, Comuni.Comune, Province.Provincia, Regioni.Regione, SocioAlnerel.CodFisc, "
-        strPayLoad = strPayLoad & " Cariche.DescCarica as DescCaricaSezione, "
-        strPayLoad = strPayLoad & " Cariche_1.DescCarica AS DescCaricaNazionale, SocioAlnerel.Email"
-        strPayLoad = strPayLoad & " FROM Cariche AS Cariche_1 RIGHT OUTER JOIN"
-        strPayLoad = strPayLoad & " SocioAlnerel ON Cariche_1.IdCarica = SocioAlnerel.IdCaricaNazionale LEFT OUTER JOIN"
-        strPayLoad = strPayLoad & " Cariche ON SocioAlnerel.IdCaricaSezione = Cariche.IdCarica LEFT OUTER JOIN"
-        strPayLoad = strPayLoad & " Sezioni ON SocioAlnerel.IdSezione = Sezioni.IdSezAlnerel LEFT OUTER JOIN"
-        strPayLoad = strPayLoad & " Province INNER JOIN "
-        strPayLoad = strPayLoad & " Comuni ON Province.IDProvincia = Comuni.IDProvincia INNER JOIN"
-        strPayLoad = strPayLoad & " Regioni ON Province.IDRegione = Regioni.IDRegione ON SocioAlnerel.IdComuneNasc = Comuni.IDComune"
+        strSql = "SELECT  SocioAlnerel.idSocio, Sezioni.RagSoc as DescSezione, SocioAlnerel.NumTessera, SocioAlnerel.Cognome, SocioAlnerel.Nome, "
+        strSql = strSql & " SocioAlnerel.DataNasc, SocioAlnerel.Sesso, SocioAlnerel.IdComuneNasc, Comuni.Comune, Province.Provincia, Regioni.Regione, SocioAlnerel.CodFisc, "
+        strSql = strSql & " Cariche.DescCarica as DescCaricaSezione, "
+        strSql = strSql & " Cariche_1.DescCarica AS DescCaricaNazionale, SocioAlnerel.Email"
+        strSql = strSql & " FROM Cariche AS Cariche_1 RIGHT OUTER JOIN"
+        strSql = strSql & " SocioAlnerel ON Cariche_1.IdCarica = SocioAlnerel.IdCaricaNazionale LEFT OUTER JOIN"
+        strSql = strSql & " Cariche ON SocioAlnerel.IdCaricaSezione = Cariche.IdCarica LEFT OUTER JOIN"
+        strSql = strSql & " Sezioni ON SocioAlnerel.IdSezione = Sezioni.IdSezAlnerel LEFT OUTER JOIN"
+        strSql = strSql & " Province INNER JOIN "
+        strSql = strSql & " Comuni ON Province.IDProvincia = Comuni.IDProvincia INNER JOIN"
+        strSql = strSql & " Regioni ON Province.IDRegione = Regioni.IDRegione ON SocioAlnerel.IdComuneNasc = Comuni.IDComune"
         ' IdSocio selects at most one member here, so the loop fills the boxes once.
-        strPayLoad = strPayLoad & " Where IdSocio=" & nId
+        strSql = strSql & " Where IdSocio=" & nId
 
 
-        cmdRicerca.CommandText = strPayLoad
+        cmdRicerca.CommandText = strSql
         cmdRicerca.Connection = cnnRicerca
         cmdRicerca.CommandType = CommandType.Text
 
@@ -268,19 +268,19 @@ Public Class XfrmSoci
         txtFiltraSezione.Tag = ""
     End Sub
     Private Sub txtFiltraPr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFiltraPr.Click
-        Dim strPayLoad As String
+        Dim strSql As String
 
         AddColumnsGridRicerca(0, "id", "IdProvincia", 80, DevExpress.Utils.FormatType.None, "", DevExpress.XtraGrid.ColumnSortMode.DisplayText, False, False, 0)
         AddColumnsGridRicerca(1, "Provincia", "Provincia", 80, DevExpress.Utils.FormatType.None, "", DevExpress.XtraGrid.ColumnSortMode.DisplayText, True, False, 0)
         AddColumnsGridRicerca(2, "NomeProvincia", "NomeProvincia", 200, DevExpress.Utils.FormatType.None, "", DevExpress.XtraGrid.ColumnSortMode.DisplayText, True, False, 0)
 
-        strPayLoad = "SELECT Distinct Province.IDProvincia, Province.Provincia, Province.NomeProvincia"
+        strSql = "SELECT Distinct Province.IDProvincia, Province.Provincia, Province.NomeProvincia"
         ' Only provinces linked to at least one agency are offered. Distinct drops the repeats the
         ' join produces.
-        strPayLoad = strPayLoad & " FROM Province INNER JOIN AgenzieProvince ON Province.IDProvincia = AgenzieProvince.IdProvincia"
-        strPayLoad = strPayLoad & " ORDER BY Province.NomeProvincia"
+        strSql = strSql & " FROM Province INNER JOIN AgenzieProvince ON Province.IDProvincia = AgenzieProvince.IdProvincia"
+        strSql = strSql & " ORDER BY Province.NomeProvincia"
         frmGriglia.cnnGriglia = GetConnectionString()
-        frmGriglia.queryGriglia = strPayLoad
+        frmGriglia.queryGriglia = strSql
         frmGriglia.nomefileVisualizzazione = "lstAgenzie"
         frmGriglia.ShowDialog()
         ' "0" in RigaGriglia(0) is taken as no choice, and the filter is left unchanged. Column 0
@@ -291,15 +291,15 @@ Public Class XfrmSoci
         End If
     End Sub
     Private Sub txtFiltraSezione_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFiltraSezione.Click
-        Dim strPayLoad As String
+        Dim strSql As String
 
         AddColumnsGridRicerca(0, "IdSezAlnerel", "IdSezAlnerel", 180, DevExpress.Utils.FormatType.None, "", DevExpress.XtraGrid.ColumnSortMode.DisplayText, False, False, 0)
         AddColumnsGridRicerca(1, "Descrizione", "RagSoc", 400, DevExpress.Utils.FormatType.None, "", DevExpress.XtraGrid.ColumnSortMode.DisplayText, True, False, 0)
 
 
-        strPayLoad = "SELECT [IdSezAlnerel],[RagSoc] FROM [Sezioni] Order By RagSoc"
+        strSql = "SELECT [IdSezAlnerel],[RagSoc] FROM [Sezioni] Order By RagSoc"
         frmGriglia.cnnGriglia = GetConnectionString()
-        frmGriglia.queryGriglia = strPayLoad
+        frmGriglia.queryGriglia = strSql
         frmGriglia.nomefileVisualizzazione = "lstSezioni"
         frmGriglia.ShowDialog()
         If RigaGriglia(0) <> "0" Then
@@ -310,7 +310,7 @@ Public Class XfrmSoci
     End Sub
 
     Private Sub btnAgenzie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAgenzie.Click
-        Dim strPayLoad As String
+        Dim strSql As String
 
         ' txtIdSocio is hidden and filled only by cerca_socio. Empty, non-numeric or 0 all mean no
         ' member is loaded.
@@ -337,21 +337,21 @@ Public Class XfrmSoci
         AddColumnsElenco(XfrmElenco.grdElenco, 3, "Qualifica in Agenzia", "DescQualifica", 150, DevExpress.Utils.FormatType.None, "", DevExpress.XtraGrid.ColumnSortMode.DisplayText, True, False, 0)
 
 
-        strPayLoad = "SELECT AgenzieAlnerel.RagSoc, Comuni.Comune, Province.Provincia,Qualifiche.DescQualifica"
-        strPayLoad = strPayLoad & " FROM AgenzieAlnerel INNER JOIN"
-        strPayLoad = strPayLoad & " SocioAgenzie ON AgenzieAlnerel.IdAgenziaAlnerel = SocioAgenzie.IdAgenzia INNER JOIN"
-        strPayLoad = strPayLoad & " Qualifiche ON SocioAgenzie.IdQualifica = Qualifiche.IdQualifica INNER JOIN"
-        strPayLoad = strPayLoad & " Comuni ON AgenzieAlnerel.IdComune = Comuni.IDComune INNER JOIN"
-        strPayLoad = strPayLoad & " Province ON Comuni.IDProvincia = Province.IDProvincia"
-        strPayLoad = strPayLoad & " Where SocioAgenzie.IdSocio=" & CLng(txtIdSocio.Text)
-        strPayLoad = strPayLoad & " Order by RagSoc"
+        strSql = "SELECT AgenzieAlnerel.RagSoc, Comuni.Comune, Province.Provincia,Qualifiche.DescQualifica"
+        strSql = strSql & " FROM AgenzieAlnerel INNER JOIN"
+        strSql = strSql & " SocioAgenzie ON AgenzieAlnerel.IdAgenziaAlnerel = SocioAgenzie.IdAgenzia INNER JOIN"
+        strSql = strSql & " Qualifiche ON SocioAgenzie.IdQualifica = Qualifiche.IdQualifica INNER JOIN"
+        strSql = strSql & " Comuni ON AgenzieAlnerel.IdComune = Comuni.IDComune INNER JOIN"
+        strSql = strSql & " Province ON Comuni.IDProvincia = Province.IDProvincia"
+        strSql = strSql & " Where SocioAgenzie.IdSocio=" & CLng(txtIdSocio.Text)
+        strSql = strSql & " Order by RagSoc"
 
         XfrmElenco.lblTitolo.Text = "Elenco Agenzie di appartenenza del socio: " & txtCognome.Text & " " & txtNome.Text
 
         ' This query runs on the remote connection string, not the local one used by the rest of
         ' the form.
         XfrmElenco.cnnGriglia = GetRemoteConnectionString()
-        XfrmElenco.queryGriglia = strPayLoad
+        XfrmElenco.queryGriglia = strSql
         XfrmElenco.ShowDialog(Me)
     End Sub
 
