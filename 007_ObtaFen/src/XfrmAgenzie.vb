@@ -30,8 +30,7 @@ Public Class XfrmAgenzie
         End If
     End Sub
     Private Sub cerca_agenzia(ByVal nId As Long)
-        Dim cnnDB As String = GetConnectionString()
-        Dim cnn As New SqlConnection(cnnDB)
+        Dim cnn As New SqlConnection(GetConnectionString())
         Dim cmd As New SqlCommand
         Dim dr As SqlDataReader = Nothing
         Dim sSql As String
