@@ -62,8 +62,7 @@ Public Class XfrmSediScolastiche
 
     Private Sub cerca(ByVal strCodice As String)
         Dim tmpsql As String
-        Dim tmpconn As String = GetConnectionString()
-        Using tmpConnessione As New SqlClient.SqlConnection(tmpconn) ' crea una connessione
+        Using tmpConnessione As New SqlClient.SqlConnection(GetConnectionString()) ' crea una connessione
         Dim tmpcomando As New SqlClient.SqlCommand
         tmpConnessione.Open()
         tmpsql = "SELECT SediScolastiche.CodSede, SediScolastiche.NomeSede, SediScolastiche.Indirizzo, SediScolastiche.Frazione, SediScolastiche.Cap, Comuni.Comune, "
