@@ -170,8 +170,7 @@ Public Class XfrmSubAgenti
  End Sub
 
  Private Sub grdVista_FocusedRowChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowChangedEventArgs) Handles grdVista.FocusedRowChanged
-   Dim dr As System.Data.DataRow = grdVista.GetDataRow(grdVista.FocusedRowHandle)
-   ShowDataRow(dr, "", White)
+   ShowDataRow(grdVista.GetDataRow(grdVista.FocusedRowHandle), "", White)
    If grdVista.FocusedRowHandle >= 0 Then
      cerca(CLng(RigaGriglia(0)))
    Else
