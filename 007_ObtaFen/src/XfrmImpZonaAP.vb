@@ -395,8 +395,7 @@ Public Class XfrmImpZonaAP
                 .DatabaseName = strPercorsoFileLog
             End With
             MyReport.Load(nomeReport)
-            Dim Database As CrystalDecisions.CrystalReports.Engine.Database = MyReport.Database
-            Tabelle = Database.Tables
+            Tabelle = MyReport.Database.Tables
             For Each element In Tabelle
                 Tabella = element
                 TableLogOnInfo = Tabella.LogOnInfo()
