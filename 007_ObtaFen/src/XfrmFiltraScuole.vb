@@ -20,9 +20,9 @@ Public Class XfrmFiltraScuole
         sSQLricerca = sSQLricerca & " INNER JOIN AgenzieProvince ON Province.IDProvincia = AgenzieProvince.IdProvincia"
         ' Filter only when some but not all provinces are checked; none or all checked means no
         ' WHERE clause, so every agency province is searched.
-        If (DirectCast(cmbProvince.Properties.Items.GetCheckedValues, System.Collections.Generic.List(Of Object)).Count > 0) And Not (DirectCast(cmbProvince.Properties.Items.GetCheckedValues, System.Collections.Generic.List(Of Object)).Count = cmbProvince.Properties.Items.Count) Then
+        If (cmbProvince.Properties.Items.GetCheckedValues.Count > 0) And Not (cmbProvince.Properties.Items.GetCheckedValues.Count = cmbProvince.Properties.Items.Count) Then
             sSQLricerca = sSQLricerca & " Where Comuni.IDProvincia in ("
-            For Each x In DirectCast(cmbProvince.Properties.Items.GetCheckedValues, System.Collections.Generic.List(Of Object))
+            For Each x In cmbProvince.Properties.Items.GetCheckedValues
                 ' CLng makes each checked value a number before it is joined into the SQL text.
                 vIdprv = CLng(x)
                 sSQLricerca = sSQLricerca & vIdprv.ToString & ","
