@@ -391,7 +391,6 @@ Public Class Frm_ArchiviBase_SediScolastiche
         dtPlessi.Columns.Add("ProvinciaSelezionata", Type.GetType("System.String"))
         dtPlessi.Columns.Add("VersioneProgramma", Type.GetType("System.String"))
         dtPlessi.Columns.Add("LegendaPedice", Type.GetType("System.String"))
-        Dim dtCodiceSperimentazione As DataTable
         Dim iHasCodiceDescrizioneSperimentazione As New Hashtable
         Dim strLegendaPadice As String = ""
         dtPlessi.TableName = "SedeScolastica"
@@ -584,7 +583,6 @@ Public Class Frm_ArchiviBase_SediScolastiche
         dtPlessi.Columns.Add("ProvinciaSelezionata", Type.GetType("System.String"))
         dtPlessi.Columns.Add("VersioneProgramma", Type.GetType("System.String"))
         dtPlessi.Columns.Add("LegendaPedice", Type.GetType("System.String"))
-        Dim dtCodiceSperimentazione As DataTable
         Dim iHasCodiceDescrizioneSperimentazione As New Hashtable
         Dim strLegendaPadice As String = ""
         dtPlessi.TableName = "SedeScolastica"
@@ -774,7 +772,6 @@ Public Class Frm_ArchiviBase_SediScolastiche
         dtPlessi.Columns.Add("ProvinciaSelezionata", Type.GetType("System.String"))
         dtPlessi.Columns.Add("VersioneProgramma", Type.GetType("System.String"))
         dtPlessi.Columns.Add("LegendaPedice", Type.GetType("System.String"))
-        Dim dtCodiceSperimentazione As DataTable
         Dim iHasCodiceDescrizioneSperimentazione As New Hashtable
         Dim strLegendaPadice As String = ""
         dtPlessi.TableName = "SedeScolastica"
