@@ -31,8 +31,8 @@ Partial Public Class Frm_StampeStatiche_Adozionali
         WaitManager.SetWaitFormDescription(_Mess)
         Dim ListCodScuola As String = ""
         ' Quotes are doubled so the typed code stays a single string literal inside the filter.
-        If CStr(txtCodScuola.Text).Trim.Length > 0 Then
-            ListCodScuola = "'" & CStr(txtCodScuola.Text).Trim.Replace("'", "''") & "'"
+        If txtCodScuola.Text.Trim.Length > 0 Then
+            ListCodScuola = "'" & txtCodScuola.Text.Trim.Replace("'", "''") & "'"
         End If
         ' Starting from "1=1" lets every later condition be appended as " and ...".
         Dim WhereArr As String = " 1=1  "
@@ -160,8 +160,8 @@ Partial Public Class Frm_StampeStatiche_Adozionali
         ' 12 get a name.
         Dim FiltroProt As String = ""
         Dim TempData() As String = Nothing
-        If CStr(txtDataProt.Text).Trim.Length > 0 Then
-            TempData = CStr(txtDataProt.Text).Split("/"c)
+        If txtDataProt.Text.Trim.Length > 0 Then
+            TempData = txtDataProt.Text.Split("/"c)
             If TempData.Length < 3 Then
                 If WaitManager.IsSplashFormVisible Then
                     WaitManager.CloseWaitForm()
