@@ -395,7 +395,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                         Exit Sub
                     End If
 
-                    Select Case CStr(vSliptData(1))
+                    Select Case vSliptData(1)
 
                         Case "05"
 
