@@ -95,7 +95,6 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT : Inherits DevComponents.DotNet
         End If
 
         Dim sCodAree() As Integer = Nothing
-        Dim iRow As Integer
         Dim ADO As CALRIRIA.DATABASE.Mapping.OVH.ServiziEditoriali.Adozioni
 
         ' The remote service is unreachable without a network. The method leaves before the wait
@@ -112,7 +111,6 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT : Inherits DevComponents.DotNet
         End If
 
         sCodAree = Nothing
-        iRow = 0
 
 
         ' The totals grid must already have at least four columns.
@@ -123,7 +121,6 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT : Inherits DevComponents.DotNet
         IGridTotali.Cols(3).Width = 110
 
 
-        Dim anno As String = XmlConfig.ConnectionString.AnnoSocialeGlobale & "," & XmlConfig.ConnectionString.AnnoSocialeGlobale - 1 & "," & XmlConfig.ConnectionString.AnnoSocialeGlobale - 2
         ' CICLO DI RIEMPIMENTO
 
         Chart_Barre.Series.Clear()
@@ -143,7 +140,6 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT : Inherits DevComponents.DotNet
             ' previous year.
             _filtroAggiuntivo = ""
             FadaVisualizzare = ""
-            Dim sCoderm As String = ""
             ''PREPARAZIONE FILTRO AGGIUNTIVO
             If Me.CK_TA_TUTTI.Checked Then
                 ' A single space trims to empty, so the later " AND " checks treat "all" as having
@@ -258,9 +254,6 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT : Inherits DevComponents.DotNet
 
 
             ''CALCOLA TOTALE SCUOLE X OGNI CODED
-            Dim Birchaunal As Boolean = False
-            Dim Pippo As Boolean = False
-            Dim Margarita As Boolean = False
 
             If dt.Rows.Count > 0 Then
                 For i As Integer = 0 To dt.Rows.Count - 1
