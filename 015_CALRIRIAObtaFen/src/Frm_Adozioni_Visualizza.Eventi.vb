@@ -93,7 +93,6 @@ Partial Public Class Frm_Adozioni_Visualizza
             Catch ex As Exception
                 ' An exception on one row is swallowed, and the loop goes on with the next row, so
                 ' a failed sheet gives no message.
-                Dim sE = ""
             End Try
 
         Next
