@@ -60,10 +60,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali
             ' Otherwise the school codes of the agent's zone rows are added to ListCodScuola.
             If InfoAzienda._DatiAziendali.GestioneAgenti = 1 Then
                 Dim _DbZonaAgenti As New CALRIRIA.DATABASE.Mapping.DATI.TBL.TBL_ZonaAgenti
-                Dim _Idagente As Integer = -1
-                If _IdSubAgenteSelezionato > 0 Then
-                    _Idagente = _IdSubAgenteSelezionato
-                End If
                 Errori._GenericError = ""
                 Dim _DtCodiciZonario As DataTable = _DbZonaAgenti._GetCodiciMeccanograficiCOncatCodEd(_IdSubAgenteSelezionato, Errori._GenericError)
                 If Not String.IsNullOrEmpty(Errori._GenericError) OrElse _DtCodiciZonario Is Nothing Then
