@@ -274,8 +274,6 @@ Public Class FrmProcessoAdozioni_MAN
                         InfoDataTable.DATI.Protocollo._DtProtocollo = obj._GetRecord(obj, False, "", _GenericError)
                     End If
 
-                    Dim s As String
-                    s = ""
                 End If
 
             End If
