@@ -37,7 +37,6 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT
 
         WaitManager.SetWaitFormDescription("Costruzione Grafico in Corso")
 
-        Dim title As New ChartTitle
 
         Dim m_AnnoSociale As Integer = XmlConfig.ConnectionString.AnnoSocialeGlobale
         m_AnnoSociale = m_AnnoSociale - iRigaAnno
