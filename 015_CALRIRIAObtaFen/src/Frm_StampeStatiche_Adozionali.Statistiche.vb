@@ -74,10 +74,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali
         IGridTotali.DefaultCol.CellStyle.Font = New Drawing.Font(IGridTotali.Font, FontStyle.Bold)
 
 
-        Dim AnnoCorrente As String
-        AnnoCorrente = CStr(XmlConfig.ConnectionString.AnnoSocialeGlobale) & "," &
-                            CStr(XmlConfig.ConnectionString.AnnoSocialeGlobale - 1) & "," &
-                            CStr(XmlConfig.ConnectionString.AnnoSocialeGlobale - 2)
 
         ' Chart order matches jAnno: current year, one year back, two years back.
         Chart_Torta_AnnoAttuale.Titles(0).Text = CStr(XmlConfig.ConnectionString.AnnoSocialeGlobale)
@@ -278,12 +274,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                             If (InfoAzienda._DatiAziendali.GestioneAgenti = 1) Then
 
                                 Dim zonarioAgenti = New DATABASE.Mapping.DATI.TBL.TBL_ZonaAgenti()
-                                Dim _subAgente = -1
-
-                                If (_IdSubAgenteSelezionato > 0) Then
-                                    _subAgente = _IdSubAgenteSelezionato
-
-                                End If
 
                                 Errori._GenericError = ""
 
@@ -298,7 +288,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                                     Exit Sub
                                 End If
 
-                                Dim strListaZonari As String = ""
 
                                 For iZonario = 0 To _dtZonari.Rows.Count - 1
 
@@ -673,7 +662,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                 Dim ValGenerale As Double = 0
                 Dim TotAdozGenerale As Double = 0
 
-                Dim _ProvinceSelezionateScuHE As String = ""
 
                 If (TipoScuola.AgenziaFlag.ScuoleEE) Then
                     dvADO.RowFilter = ""
