@@ -390,7 +390,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali
     Private Function GetFiltroAggiuntivo() As String
         Dim StringaFiltro = ""
         Dim StringaSole = ""
-        Dim StringaSoleZonario = ""
 
         Dim StringaProv = ""
         For I = 0 To IGridProvince.Rows.Count - 1
@@ -502,8 +501,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                 ' StringaScuola, which becomes the school clause of the returned filter.
                 If InfoAzienda._DatiAziendali.GestioneAgenti = 1 Then
                     Dim ObklAgenti As New CALRIRIA.DATABASE.Mapping.DATI.TBL.TBL_ZonaAgenti
-                    Dim IDEDITORE As Integer = -1
-                    If _IdSubAgenteSelezionato > 0 Then IDEDITORE = _IdSubAgenteSelezionato
 
                     Errori._GenericError = ""
                     'Modificata il 22/11/2019 passo sempre il ID del No editore, 
@@ -515,7 +512,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                         Return Nothing
                     End If
 
-                    Dim COdC As String = ""
                     For C As Integer = 0 To DT.Rows.Count - 1
                         StringaScuolaZonarioCodMeccanografico &= "'" & DT.Rows(C)("codiceZonario") & "',"
                     Next
