@@ -129,7 +129,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali
         End If
 
         '0 = dati anno attuale   1 = anno precedente 2 anni fa
-        Dim etichetta As String = "Mandati "
         Dim etichetta2 As String = "Concorrenza "
         Dim s1 As DataVisualization.Charting.Series
         Dim DVSource As DataView
