@@ -180,8 +180,6 @@ Partial Class Frm_StampeStatiche_Adozionali
 
 
                 Dim _TBL As New TBL_ZonaAgenti()
-                Dim _PadreId As Integer = -1
-                If _IdSubAgenteSelezionato > 0 Then _PadreId = _IdSubAgenteSelezionato
                 Errori._GenericError = ""
                 Dim DTZonario As DataTable = _TBL._GetCodiciMeccanograficiCOncatCodEd(_IdSubAgenteSelezionato, Errori._GenericError)
                 If String.IsNullOrEmpty(Errori._GenericError) = False OrElse DTZonario Is Nothing Then
@@ -442,7 +440,6 @@ Partial Class Frm_StampeStatiche_Adozionali
 
 
         WaitManager.SetWaitFormDescription("Configurazione Colonne Aggiuntive Generiche ..")
-        Dim vetAgente() As String = Nothing
 
         ' Agent columns are removed only for a negative agent id and only when not exporting. An
         ' id of 0 keeps them.
