@@ -313,7 +313,6 @@ Public Class Frm_Anagrafica_SubAgenti
         If _inLoading Then Return -1
 
         Dim CodSel As Integer = 0
-        Dim Cognome As String = ""
 
         If Codice = 0 Then
             If dgvSubAgenti.SelectedRows.Count = 0 Then
