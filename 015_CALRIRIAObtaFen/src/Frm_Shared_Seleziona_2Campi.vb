@@ -134,7 +134,6 @@ Public Class Frm_Shared_Seleziona_2Campi
 
 
     Private Sub CmdSeleziona_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdSalva.Click
-        Dim oselectrow As EvteRio.Windows.iGridLib.iGRow() = Nothing
         Dim indrow As Integer()
         indrow = UGriglia.GetSelectedRows
         If indrow Is Nothing OrElse indrow.Length = 0 Then
