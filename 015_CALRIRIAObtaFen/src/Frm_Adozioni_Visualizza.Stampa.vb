@@ -398,8 +398,6 @@ Partial Public Class Frm_Adozioni_Visualizza
         dtSede.Columns.Add("VersioneProgramma", Type.GetType("System.String"))
         dtSede.Columns.Add("LegendaPedice", Type.GetType("System.String"))
 
-        Dim distincthash As New Hashtable
-        Dim strDistinct As String = ""
 
 
         dtSede.TableName = "SedeScolastica"
