@@ -139,7 +139,6 @@ Public Class FrmProcessoAdozioni
                 lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Compressione Dati"
                 Application.DoEvents()
                 Dim NomeFileZip As String = service.CreaFileZip(NomeFile, InfoAzienda._DatiAziendali.Idagenzia)
-                Dim dataX As DateTime = Now
 
                 ksTotale.Value = 7
                 lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "inizio Trasferimento Dati"
@@ -625,7 +624,6 @@ Public Class FrmProcessoAdozioni
                                     InfoDataTable.DATI.Protocollo._DtProtocollo = TMP_Protocollo._GetRecord(TMP_Protocollo, False, "", _GenericError)
                                 End If
 
-                                Dim s As String = ""
 
                             End If
 
@@ -940,10 +938,8 @@ Public Class FrmProcessoAdozioni
     Public Function AutoUpdate(RemotePath As String, PathLocale As String) As Boolean
 
         Dim divisore As String = "&**#@!"
-        Dim Remote As String
         KsDownload.Value = 35
         Application.DoEvents()
-        Remote = RemotePath
         KsDownload.Value = 40
         Application.DoEvents()
 
