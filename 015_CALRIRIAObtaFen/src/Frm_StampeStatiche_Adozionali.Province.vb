@@ -381,8 +381,6 @@ Partial Public Class Frm_StampeStatiche_Adozionali
         ' sets the filter only when at least one province is checked.
         _DwProvinceCompletoSwap.RowFilter = ""
 
-        Dim aIdProvince() As Integer = Nothing
-        Dim indiceProvince As Integer = 0
 
         Select Case _GruppoCaricamentoGriglia
             Case "CARICAMENTOGRIGLIA_MIEADOZIONI", "CARICAMENTOGRIGLIA_CONCORRENZA"
