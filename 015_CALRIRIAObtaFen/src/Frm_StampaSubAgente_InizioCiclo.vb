@@ -137,7 +137,6 @@ Public Class Frm_StampaSubAgente_InizioCiclo
         Dim _DtZonarioAgente_Cl3 As New DataTable("_DtZonarioAgente_Cl3")
         Dim _DtZonarioAgente_Cl4 As New DataTable("_DtZonarioAgente_Cl4")
         Dim vEtichettaRiepilogoStampaPrincipale As String = ""
-        Dim vEtichettaRiepilogoStampaSub As String = ""
         Dim vTipoStampa As String = ""
         Dim _SenzaDettaglio As Boolean = False
         ' _SenzaDettaglio is True in the two CONDETTAGLIO cases and False in the two
