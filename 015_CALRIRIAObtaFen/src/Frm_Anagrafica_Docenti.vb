@@ -386,7 +386,6 @@ Public Class Frm_Anagrafica_Docenti
         If _inLoading = True Then Return CStr(-1)
 
         Dim CodiceDocenteSelezionato As String = ""
-        Dim CodiceBarre As String = ""
 
         If Codice.Trim.Length = 0 Then
             Dim indexrow() = uGrigliaDocenti.GetSelectedRows
@@ -470,7 +469,6 @@ Public Class Frm_Anagrafica_Docenti
 
     Private Sub DgvClienti_SelectionChanged(sender As Object, e As EventArgs)
         If _inLoading = True Then Exit Sub
-        Dim indexrow As Integer = -1
     End Sub
 
     Private Sub DgvClienti_DoubleClick(sender As Object, e As EventArgs)
