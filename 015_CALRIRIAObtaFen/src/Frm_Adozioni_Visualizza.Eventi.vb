@@ -10,7 +10,7 @@ Imports EvteRio.Windows.iGridLib
 Partial Public Class Frm_Adozioni_Visualizza
     Inherits DevComponents.DotNetBar.OfficeForm
 
-    Private Sub ButtonX3_Click(sender As Object, e As EventArgs) Handles cmdStampaTutteLeScuole.Click
+    Private Sub cmdStampaTutteLeScuole_Click(sender As Object, e As EventArgs) Handles cmdStampaTutteLeScuole.Click
 
         ' Each grouping mode has its own warning. Every row is reprinted without preview,
         ' including ones already printed. Answering No cancels before the printer is chosen.
@@ -276,7 +276,7 @@ Partial Public Class Frm_Adozioni_Visualizza
         TxtIstituto.Text = ""
     End Sub
 
-    Private Sub TxTComune_ButtonCustomClick(sender As Object, e As EventArgs) Handles Text_Ricerca_Comuni.ButtonCustomClick
+    Private Sub Text_Ricerca_Comuni_ButtonCustomClick(sender As Object, e As EventArgs) Handles Text_Ricerca_Comuni.ButtonCustomClick
         Text_Ricerca_Comuni.Text = ""
     End Sub
 
@@ -380,7 +380,7 @@ Partial Public Class Frm_Adozioni_Visualizza
 
 
 
-    Private Sub TxtAgenzia_TextChanged(sender As Object, e As EventArgs) Handles TxtSubAgenzia.TextChanged
+    Private Sub TxtSubAgenzia_TextChanged(sender As Object, e As EventArgs) Handles TxtSubAgenzia.TextChanged
         If _inLoading Then Exit Sub
 
         ' The test is on the code box, not the typed description. While no agency code is held,
@@ -406,7 +406,7 @@ Partial Public Class Frm_Adozioni_Visualizza
         End If
     End Sub
 
-    Private Sub TxtAgenzia_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtSubAgenzia.KeyDown
+    Private Sub TxtSubAgenzia_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtSubAgenzia.KeyDown
         If sender.readonly = True Then Exit Sub
 
         Select Case e.KeyCode
@@ -427,7 +427,7 @@ Partial Public Class Frm_Adozioni_Visualizza
         End Select
     End Sub
 
-    Private Sub TxtAgenzia_ButtonCustomClick(sender As Object, e As EventArgs) Handles TxtSubAgenzia.ButtonCustomClick
+    Private Sub TxtSubAgenzia_ButtonCustomClick(sender As Object, e As EventArgs) Handles TxtSubAgenzia.ButtonCustomClick
         ' Both fields are cleared under the flag so TextChanged does not open the agency lookup.
         _inLoading = True
         Me.txtCodSubAgenzia.Text = ""
