@@ -18,7 +18,7 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT
     ''' each, class counts and pupil totals per class year. It then shows one school-level box for
     ''' each kind of school found and fills the statistics grid.
     ''' </summary>
-    Private Sub DgvOggetto_SelectionChanged(sender As Object, e As EventArgs) Handles DgvOggettoElencoScuoleStatistico.SelectionChanged
+    Private Sub DgvOggettoElencoScuoleStatistico_SelectionChanged(sender As Object, e As EventArgs) Handles DgvOggettoElencoScuoleStatistico.SelectionChanged
 
         If _inLoading Then Exit Sub
         ' The level boxes are reset with the flag raised so their CheckedChanged handlers do not
