@@ -461,7 +461,7 @@ Public Class Frm_Anagrafica_SubAgenti
     ''' Only ColIndex -1 is handled. Clicks on other column headers leave this handler without
     ''' acting.
     ''' </summary>
-    Private Sub DgvClienti_ColHdrClick(sender As Object, e As EvteRio.Windows.iGridLib.iGColHdrClickEventArgs) Handles dgvSubAgenti.ColHdrClick
+    Private Sub dgvSubAgenti_ColHdrClick(sender As Object, e As EvteRio.Windows.iGridLib.iGColHdrClickEventArgs) Handles dgvSubAgenti.ColHdrClick
         Dim ci As Integer = e.ColIndex
 
         Select Case ci
@@ -491,7 +491,7 @@ UsualProcessing:
         End If
     End Sub
 
-    Private Sub DgvClienti_SelectionChanged(sender As Object, e As EventArgs) Handles dgvSubAgenti.SelectionChanged
+    Private Sub dgvSubAgenti_SelectionChanged(sender As Object, e As EventArgs) Handles dgvSubAgenti.SelectionChanged
         If Me._inLoading Then Exit Sub
 
         Dim ies As Integer = -1
@@ -499,7 +499,7 @@ UsualProcessing:
 
     End Sub
 
-    Private Sub DgvClienti_DoubleClick(sender As Object, e As EventArgs) Handles dgvSubAgenti.DoubleClick
+    Private Sub dgvSubAgenti_DoubleClick(sender As Object, e As EventArgs) Handles dgvSubAgenti.DoubleClick
         ChiamaModifica()
     End Sub
 
