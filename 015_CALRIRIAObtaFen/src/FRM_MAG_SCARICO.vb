@@ -503,7 +503,7 @@ Public Class FRM_MAG_SCARICO
 #Region "EVENTI "
 
 
-    Private Sub TxtCooperativa_ButtonCustomClick(sender As Object, e As EventArgs) Handles TxtFornitore.ButtonCustomClick
+    Private Sub TxtFornitore_ButtonCustomClick(sender As Object, e As EventArgs) Handles TxtFornitore.ButtonCustomClick
         ' The flag keeps TextChanged from reopening the search while the box is cleared.
         _InLoading = True
         TxtFornitore.Text = ""
@@ -514,7 +514,7 @@ Public Class FRM_MAG_SCARICO
     ''' The search opens only while no code is chosen. Presidenza is tested first, then Docente,
     ''' then Sub Agente, and the first checked box wins.
     ''' </summary>
-    Private Sub TxtCooperativa_TextChanged(sender As Object, e As EventArgs) Handles TxtFornitore.TextChanged
+    Private Sub TxtFornitore_TextChanged(sender As Object, e As EventArgs) Handles TxtFornitore.TextChanged
         If _InLoading Then Exit Sub
         If TxtCodFornitore.Text.Trim.Length = 0 Then
             Try
@@ -550,7 +550,7 @@ Public Class FRM_MAG_SCARICO
         End If
 
     End Sub
-    Private Sub TxtCooperativa_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtFornitore.KeyDown
+    Private Sub TxtFornitore_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtFornitore.KeyDown
         If sender.readonly = True Then Exit Sub
 
         Select Case e.KeyCode

@@ -162,7 +162,7 @@ Partial Public Class Frm_MAG_CARICO
         Return True
     End Function
 
-    Private Sub TxtCooperativa_ButtonCustomClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtFornitore.ButtonCustomClick
+    Private Sub TxtFornitore_ButtonCustomClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtFornitore.ButtonCustomClick
         ' The flag stops TextChanged from opening the search while both fields are being cleared.
         _InLoading = True
         TxtFornitore.Text = ""
@@ -170,7 +170,7 @@ Partial Public Class Frm_MAG_CARICO
         _InLoading = False
     End Sub
 
-    Private Sub TxtCooperativa_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtFornitore.TextChanged
+    Private Sub TxtFornitore_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtFornitore.TextChanged
         If _InLoading = True Then Exit Sub
         ' The search opens only while no code is selected. Once a code is set, typing in the name
         ' box does nothing. Lookup tables are loaded only the first time they are Nothing, and any
@@ -192,7 +192,7 @@ Partial Public Class Frm_MAG_CARICO
         End If
     End Sub
 
-    Private Sub TxtCooperativa_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TxtFornitore.KeyDown
+    Private Sub TxtFornitore_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TxtFornitore.KeyDown
         ' The sender is late-bound here, so this relies on Option Strict being off.
         If sender.readonly = True Then Exit Sub
 
