@@ -8,7 +8,7 @@ Public Class FRM_SCELTA_TIPOMOV
     ''' <summary>
     ''' Store the choice before Close, so it is in place when the caller resumes.
     ''' </summary>
-    Private Sub ButtonX2_Click(sender As Object, e As EventArgs) Handles cmd_annulla.Click
+    Private Sub cmd_annulla_Click(sender As Object, e As EventArgs) Handles cmd_annulla.Click
         _Interfaccia = COSTANTI.Interfacce.Magazzino.TipoOperazione.Annulla
         Me.Close()
     End Sub
