@@ -9,7 +9,7 @@ Imports CALRIRIA.DATABASE
 
 Public Class Frm_StampaSubAgente_InizioCiclo
     ''' <summary>
-    ''' Guard for the text-box handlers: while it is True, TxtAgenzia_TextChanged returns at once.
+    ''' Guard for the text-box handlers: while it is True, TxtSubAgenzia_TextChanged returns at once.
     ''' It starts True so the prefill in Shown doesn't open the search. Every place that rewrites
     ''' both boxes sets it around the change. It is declared Object and compared with = True through
     ''' late binding.
@@ -110,7 +110,7 @@ Public Class Frm_StampaSubAgente_InizioCiclo
             If WaitManager.IsSplashFormVisible Then
                 WaitManager.CloseWaitForm()
             End If
-            ' Only from here on does TxtAgenzia_TextChanged react to typing. Before this point,
+            ' Only from here on does TxtSubAgenzia_TextChanged react to typing. Before this point,
             ' filling the boxes is ignored.
             _InLoading = False
 
@@ -720,7 +720,7 @@ Public Class Frm_StampaSubAgente_InizioCiclo
     ''' Typing a name with no code chosen opens the search. Clearing the name after a choice also
     ''' clears the code.
     ''' </summary>
-    Private Sub TxtAgenzia_TextChanged(sender As Object, e As EventArgs) Handles TxtSubAgenzia.TextChanged
+    Private Sub TxtSubAgenzia_TextChanged(sender As Object, e As EventArgs) Handles TxtSubAgenzia.TextChanged
 
         If _InLoading = True Then
             Exit Sub
@@ -746,7 +746,7 @@ Public Class Frm_StampaSubAgente_InizioCiclo
         End Select
     End Sub
 
-    Private Sub TxtAgenzia_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtSubAgenzia.KeyDown
+    Private Sub TxtSubAgenzia_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtSubAgenzia.KeyDown
         ' Read-only boxes are ignored. Enter or F12 opens the search when no code is chosen; the
         ' other keys do nothing here.
         If sender.readonly = True Then
@@ -799,7 +799,7 @@ Public Class Frm_StampaSubAgente_InizioCiclo
     ''' The clear button drops the selection and disables printing. The flag keeps the clearing from
     ''' opening the search.
     ''' </summary>
-    Private Sub TxtAgenzia_ButtonCustomClick(sender As Object, e As EventArgs) Handles TxtSubAgenzia.ButtonCustomClick
+    Private Sub TxtSubAgenzia_ButtonCustomClick(sender As Object, e As EventArgs) Handles TxtSubAgenzia.ButtonCustomClick
         _InLoading = True
         txtCodSubAgenzia.Text = ""
         TxtSubAgenzia.Text = ""
@@ -872,7 +872,7 @@ Public Class Frm_StampaSubAgente_InizioCiclo
                         _InLoading = True
                         ' The name is set before the code while _InLoading is True. Without the
                         ' flag, setting the name while the code box is still empty would make
-                        ' TxtAgenzia_TextChanged reopen the search.
+                        ' TxtSubAgenzia_TextChanged reopen the search.
                         TxtSubAgenzia.Text = URicerche.GetRigaSelezionata.Cells("denominazione").Value.ToString
                         ' This ID is later parsed with Convert.ToInt32 in avviaStampa, so the cell
                         ' must hold an integer.
@@ -893,7 +893,7 @@ Public Class Frm_StampaSubAgente_InizioCiclo
     ''' <summary>
     ''' This handler recolors both options, since CK_STAMPA_TOTALI has no handler of its own.
     ''' </summary>
-    Private Sub OCK_STAMPA_CON_DETTAGLIO_CheckedChanged(sender As Object, e As EventArgs) Handles CK_STAMPA_CON_DETTAGLIO.CheckedChanged
+    Private Sub CK_STAMPA_CON_DETTAGLIO_CheckedChanged(sender As Object, e As EventArgs) Handles CK_STAMPA_CON_DETTAGLIO.CheckedChanged
         If CK_STAMPA_CON_DETTAGLIO.Checked Then
             CK_STAMPA_CON_DETTAGLIO.TextColor = Color.DarkGreen
             CK_STAMPA_TOTALI.TextColor = Color.Red
