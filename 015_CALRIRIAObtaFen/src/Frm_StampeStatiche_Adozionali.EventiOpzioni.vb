@@ -291,7 +291,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
         _inLoading = False
     End Sub
 
-    Private Sub ckAbilitaSaltoPagina_CheckedChanged(sender As Object, e As EventArgs) Handles ckAbilitaSaltoPagina_Compatte.CheckedChanged
+    Private Sub ckAbilitaSaltoPagina_Compatte_CheckedChanged(sender As Object, e As EventArgs) Handles ckAbilitaSaltoPagina_Compatte.CheckedChanged
 
         If Me.ckAbilitaSaltoPagina_Compatte.Checked = True Then
             Me.ckAbilitaSaltoPagina_Compatte.TextColor = Color.Green
@@ -550,7 +550,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub Ck_Includi_Solo_Tutti_Paritarie_CheckedChanged(sender As Object, e As EventArgs) Handles Ck_Escludi_Tutti_Paritarie.CheckedChanged
+    Private Sub Ck_Escludi_Tutti_Paritarie_CheckedChanged(sender As Object, e As EventArgs) Handles Ck_Escludi_Tutti_Paritarie.CheckedChanged
         ' This exits when the change comes from ck_PA_Paritarie applying its defaults.
         If _inLoading Then Exit Sub
         If Me.Ck_Includi_Solo_Tutti_Paritarie.Checked = True Then
