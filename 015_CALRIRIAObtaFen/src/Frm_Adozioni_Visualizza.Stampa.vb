@@ -596,7 +596,7 @@ Partial Public Class Frm_Adozioni_Visualizza
     ''' <summary>
     ''' Whole-school print: no class, no section, no printer.
     ''' </summary>
-    Private Sub cmdStampaClasse_Click(sender As Object, e As EventArgs) Handles cmdStampaScuola.Click
+    Private Sub cmdStampaScuola_Click(sender As Object, e As EventArgs) Handles cmdStampaScuola.Click
 
         If DgvOggetto.SelectedRows.Count = 0 Then Exit Sub
 
@@ -605,7 +605,7 @@ Partial Public Class Frm_Adozioni_Visualizza
 
     End Sub
 
-    Private Sub cmdStampaclasse_Click_1(sender As Object, e As EventArgs) Handles cmdStampaclasse.Click
+    Private Sub cmdStampaclasse_Click(sender As Object, e As EventArgs) Handles cmdStampaclasse.Click
         If DgvOggetto.SelectedRows.Count = 0 Then Exit Sub
 
 
