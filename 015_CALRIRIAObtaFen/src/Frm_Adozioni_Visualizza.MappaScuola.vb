@@ -234,8 +234,8 @@ Partial Public Class Frm_Adozioni_Visualizza
         End If
         '' forza aventi grigliaMappaScuolaDettaglioOrdine
         _inLoading = True
-        IGridMappa.PerformAction(6)
-        IGridMappa.PerformAction(12)
+        IGridMappa.PerformAction(EvteRio.Windows.iGridLib.iGActions.GoFirstRow)
+        IGridMappa.PerformAction(EvteRio.Windows.iGridLib.iGActions.SelectAllCells)
         IGridMappa.CurRow = IGridMappa.Rows(0)
         Try
             Me.IGridMappa.Rows(0).Selected = True
