@@ -250,7 +250,7 @@ Public Class Frm_ArchiviBase_SediScolastiche
             Dim cDocente As New DATABASE.Mapping.DATI.TBL.TBL_DOCENTE
             Dim jCancellaSoloDocente As Boolean = False
             Dim iCancellaMappa As Boolean = False
-            Dim iXanarpe As Boolean = cScuola.xAlnerel
+            Dim iXAlnerel As Boolean = cScuola.xAlnerel
             Dim iXsocio As String = cScuola.xSocio
 
             ' Each delete writes to the shared error string, and the loop goes on regardless of
@@ -279,7 +279,7 @@ Public Class Frm_ArchiviBase_SediScolastiche
             ' The remote copies are touched only when the school is flagged xAlnerel and its xSocio
             ' equals this agency's id. The remote teacher is deleted only when the local map
             ' emptied, and the remote timetable only when the local teacher record is gone too.
-            If iXanarpe Then
+            If iXAlnerel Then
                 If iXsocio.Trim.Length > 0 Then
                     If CDbl(iXsocio.Trim) = InfoAzienda._DatiAziendali.Idagenzia Then
                         Dim cOvhDocenteMappa As New OVH.GALTADEX.TBL.TBL_DOCENTEMAPPA
