@@ -602,12 +602,12 @@ Partial Class Frm_StampeStatiche_Adozionali
                 For x As Integer = 0 To _DtAdozione.Rows.Count - 1
                     If _DtAdozione.Rows(x)("Coded") = _ArrayIndiciEditori(ix).CODED Then
 
-                        Dim nn As String = _DtAdozione.Rows(x)("codEd")
+                        Dim sCodEd As String = _DtAdozione.Rows(x)("codEd")
 
-                        Dim ccc As String = _DtAdozione.Rows(x)("idProvincia")
+                        Dim sIdProvincia As String = _DtAdozione.Rows(x)("idProvincia")
 
                         Dim _DwAgenzia As DataView = InfoDataTable.DATI.AgenzieProvincia._DtAgenzieProvinceCompleto.AsDataView
-                        _DwAgenzia.RowFilter = "Coded='" & nn & "' and idProvincia=" & ccc
+                        _DwAgenzia.RowFilter = "Coded='" & sCodEd & "' and idProvincia=" & sIdProvincia
 
                         ' In MOD_MANDATI mode, a row is dropped when its publisher has no agency
                         ' in the row's province. Otherwise the row is dropped only if its level is
