@@ -127,7 +127,7 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT : Inherits DevComponents.DotNet
 
         ADO = New CALRIRIA.DATABASE.Mapping.OVH.ServiziEditoriali.Adozioni()
         Errori._GenericError = ""
-        Dim Fa = ""
+        Dim ListaCodiciScuola = ""
 
         _filtroAggiuntivo = ""
         Dim FadaVisualizzare As String = ""
@@ -182,22 +182,22 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT : Inherits DevComponents.DotNet
             End If
 
             'CONCATENA LE SCUOLE DA VISUALIZZARE
-            Fa = ""
+            ListaCodiciScuola = ""
 
             ' This builds a quoted, comma-separated list for the IN clause. Single quotes are
             ' doubled so a code stays literal: codes A1 and O'B give 'A1','O''B'.
             For i As Integer = 0 To DtScuoleStampa.Rows.Count - 1
-                Fa &= "'" & (DtScuoleStampa.Rows(i)("CodScuola") & "").Replace("'", "''") & "',"
+                ListaCodiciScuola &= "'" & (DtScuoleStampa.Rows(i)("CodScuola") & "").Replace("'", "''") & "',"
             Next
-            If Fa.Trim.Length > 0 Then
-                Fa = Fa.Substring(0, Fa.Trim.Length - 1)
+            If ListaCodiciScuola.Trim.Length > 0 Then
+                ListaCodiciScuola = ListaCodiciScuola.Substring(0, ListaCodiciScuola.Trim.Length - 1)
             End If
             ' If DtScuoleStampa has no rows, no school restriction is added.
-            If Fa.Trim.Length > 0 Then
+            If ListaCodiciScuola.Trim.Length > 0 Then
                 If _filtroAggiuntivo.Trim.Length > 0 Then
                     _filtroAggiuntivo &= " AND "
                 End If
-                _filtroAggiuntivo &= " codscuola in (" & Fa & ")"
+                _filtroAggiuntivo &= " codscuola in (" & ListaCodiciScuola & ")"
             End If
 
             Errori._GenericError = ""
