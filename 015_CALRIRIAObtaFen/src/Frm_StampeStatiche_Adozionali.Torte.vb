@@ -191,24 +191,24 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
                                     ' A new entry is built with every field copied and percentuale
                                     ' set, and it replaces the matched one in the list.
-                                    Dim gg As New STRUTTURE.Statistiche.Editori
+                                    Dim nuovoEditore As New STRUTTURE.Statistiche.Editori
 
-                                    gg.CODED = _ArrayIndiciEditori(c).CODED
-                                    gg.EDITORE = _ArrayIndiciEditori(c).EDITORE
-                                    gg.Gruppo = _ArrayIndiciEditori(c).Gruppo
-                                    gg.isgruppo = _ArrayIndiciEditori(c).isgruppo
-                                    gg.CodRaggruppato = _ArrayIndiciEditori(c).CodRaggruppato
-                                    gg.ScuoleEE = _ArrayIndiciEditori(c).ScuoleEE
-                                    gg.ScuoleSU = _ArrayIndiciEditori(c).ScuoleSU
-                                    gg.ScuoleMM = _ArrayIndiciEditori(c).ScuoleMM
-                                    gg.percentuale = percentuale
+                                    nuovoEditore.CODED = _ArrayIndiciEditori(c).CODED
+                                    nuovoEditore.EDITORE = _ArrayIndiciEditori(c).EDITORE
+                                    nuovoEditore.Gruppo = _ArrayIndiciEditori(c).Gruppo
+                                    nuovoEditore.isgruppo = _ArrayIndiciEditori(c).isgruppo
+                                    nuovoEditore.CodRaggruppato = _ArrayIndiciEditori(c).CodRaggruppato
+                                    nuovoEditore.ScuoleEE = _ArrayIndiciEditori(c).ScuoleEE
+                                    nuovoEditore.ScuoleSU = _ArrayIndiciEditori(c).ScuoleSU
+                                    nuovoEditore.ScuoleMM = _ArrayIndiciEditori(c).ScuoleMM
+                                    nuovoEditore.percentuale = percentuale
 
                                     ' Remove then Add moves the entry to the end of the list,
                                     ' shifting every later index down by one. Exit For stops the
                                     ' scan at once, so the shifted list is never read again in
                                     ' this pass.
                                     _ArrayIndiciEditori.Remove(_ArrayIndiciEditori(c))
-                                    _ArrayIndiciEditori.Add(gg)
+                                    _ArrayIndiciEditori.Add(nuovoEditore)
 
                                     Exit For
                                 End If
@@ -310,20 +310,20 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                                     End If
                                     totale = totale + percentuale
 
-                                    Dim gg As New STRUTTURE.Statistiche.Editori
+                                    Dim nuovoEditore As New STRUTTURE.Statistiche.Editori
 
-                                    gg.CODED = _ArrayIndiciEditori(c).CODED
-                                    gg.EDITORE = _ArrayIndiciEditori(c).EDITORE
-                                    gg.Gruppo = _ArrayIndiciEditori(c).Gruppo
-                                    gg.isgruppo = _ArrayIndiciEditori(c).isgruppo
-                                    gg.CodRaggruppato = _ArrayIndiciEditori(c).CodRaggruppato
-                                    gg.ScuoleEE = _ArrayIndiciEditori(c).ScuoleEE
-                                    gg.ScuoleSU = _ArrayIndiciEditori(c).ScuoleSU
-                                    gg.ScuoleMM = _ArrayIndiciEditori(c).ScuoleMM
-                                    gg.percentuale = percentuale
+                                    nuovoEditore.CODED = _ArrayIndiciEditori(c).CODED
+                                    nuovoEditore.EDITORE = _ArrayIndiciEditori(c).EDITORE
+                                    nuovoEditore.Gruppo = _ArrayIndiciEditori(c).Gruppo
+                                    nuovoEditore.isgruppo = _ArrayIndiciEditori(c).isgruppo
+                                    nuovoEditore.CodRaggruppato = _ArrayIndiciEditori(c).CodRaggruppato
+                                    nuovoEditore.ScuoleEE = _ArrayIndiciEditori(c).ScuoleEE
+                                    nuovoEditore.ScuoleSU = _ArrayIndiciEditori(c).ScuoleSU
+                                    nuovoEditore.ScuoleMM = _ArrayIndiciEditori(c).ScuoleMM
+                                    nuovoEditore.percentuale = percentuale
 
                                     _ArrayIndiciEditori.Remove(_ArrayIndiciEditori(c))
-                                    _ArrayIndiciEditori.Add(gg)
+                                    _ArrayIndiciEditori.Add(nuovoEditore)
 
                                     Exit For
                                 End If
@@ -408,20 +408,20 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                                     End If
                                     totale = totale + percentuale
 
-                                    Dim gg As New STRUTTURE.Statistiche.Editori
+                                    Dim nuovoEditore As New STRUTTURE.Statistiche.Editori
 
-                                    gg.CODED = _ArrayIndiciEditori(c).CODED
-                                    gg.EDITORE = _ArrayIndiciEditori(c).EDITORE
-                                    gg.Gruppo = _ArrayIndiciEditori(c).Gruppo
-                                    gg.isgruppo = _ArrayIndiciEditori(c).isgruppo
-                                    gg.CodRaggruppato = _ArrayIndiciEditori(c).CodRaggruppato
-                                    gg.ScuoleEE = _ArrayIndiciEditori(c).ScuoleEE
-                                    gg.ScuoleSU = _ArrayIndiciEditori(c).ScuoleSU
-                                    gg.ScuoleMM = _ArrayIndiciEditori(c).ScuoleMM
-                                    gg.percentuale = percentuale
+                                    nuovoEditore.CODED = _ArrayIndiciEditori(c).CODED
+                                    nuovoEditore.EDITORE = _ArrayIndiciEditori(c).EDITORE
+                                    nuovoEditore.Gruppo = _ArrayIndiciEditori(c).Gruppo
+                                    nuovoEditore.isgruppo = _ArrayIndiciEditori(c).isgruppo
+                                    nuovoEditore.CodRaggruppato = _ArrayIndiciEditori(c).CodRaggruppato
+                                    nuovoEditore.ScuoleEE = _ArrayIndiciEditori(c).ScuoleEE
+                                    nuovoEditore.ScuoleSU = _ArrayIndiciEditori(c).ScuoleSU
+                                    nuovoEditore.ScuoleMM = _ArrayIndiciEditori(c).ScuoleMM
+                                    nuovoEditore.percentuale = percentuale
 
                                     _ArrayIndiciEditori.Remove(_ArrayIndiciEditori(c))
-                                    _ArrayIndiciEditori.Add(gg)
+                                    _ArrayIndiciEditori.Add(nuovoEditore)
 
                                     Exit For
                                 End If
