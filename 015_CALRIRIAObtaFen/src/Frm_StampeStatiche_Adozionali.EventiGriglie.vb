@@ -57,7 +57,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
                 Dim _itemGruppo As Boolean = sender.curRow.Cells("ISGRUPPO").Value
 
-                Dim _codioEditore As String = dgvEditori.Rows(_row).Cells("CODED").Value
+                Dim _codiceEditore As String = dgvEditori.Rows(_row).Cells("CODED").Value
 
 
                 If Not _itemGruppo Then
@@ -78,8 +78,8 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                             End If
                         Next
 
-                        If _CodiciEditoriSelezionati.Contains(_codioEditore) Then
-                            _CodiciEditoriSelezionati = RimuoviCodiceEditore(_CodiciEditoriSelezionati, _codioEditore)
+                        If _CodiciEditoriSelezionati.Contains(_codiceEditore) Then
+                            _CodiciEditoriSelezionati = RimuoviCodiceEditore(_CodiciEditoriSelezionati, _codiceEditore)
                         End If
 
 
@@ -121,11 +121,11 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
                                     ' Codes are kept comma-separated, and the first code has no
                                     ' leading comma. For example, "" becomes "12", then "12,34".
-                                    If Not ContieneCodiceEditore(_CodiciEditoriSelezionati, _codioEditore) Then
+                                    If Not ContieneCodiceEditore(_CodiciEditoriSelezionati, _codiceEditore) Then
                                         If _CodiciEditoriSelezionati.Trim.Length = 0 Then
-                                            _CodiciEditoriSelezionati = _codioEditore
+                                            _CodiciEditoriSelezionati = _codiceEditore
                                         Else
-                                            _CodiciEditoriSelezionati &= "," & _codioEditore
+                                            _CodiciEditoriSelezionati &= "," & _codiceEditore
                                         End If
                                     End If
 
@@ -209,7 +209,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
                     Do While (_indx) < dgvEditori.Rows.Count AndAlso _codRaggr = dgvEditori.Rows(_indx).Cells("CodRaggruppato").Value
 
-                        _codioEditore = dgvEditori.Rows(_indx).Cells("CODED").Value
+                        _codiceEditore = dgvEditori.Rows(_indx).Cells("CODED").Value
 
                         If Not _itemSelected Then
 
@@ -230,8 +230,8 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
                             dgvEditori.Rows(_indx).Cells("sel").Value = False
 
-                            If _CodiciEditoriSelezionati.Contains(_codioEditore) Then
-                                _CodiciEditoriSelezionati = RimuoviCodiceEditore(_CodiciEditoriSelezionati, _codioEditore)
+                            If _CodiciEditoriSelezionati.Contains(_codiceEditore) Then
+                                _CodiciEditoriSelezionati = RimuoviCodiceEditore(_CodiciEditoriSelezionati, _codiceEditore)
                             End If
 
                         Else
@@ -260,11 +260,11 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                                         _ArrayIndiciEditori.Add(_Editore)
                                         dgvEditori.Rows(_indx).Cells("sel").Value = True
 
-                                        If Not ContieneCodiceEditore(_CodiciEditoriSelezionati, _codioEditore) Then
+                                        If Not ContieneCodiceEditore(_CodiciEditoriSelezionati, _codiceEditore) Then
                                             If _CodiciEditoriSelezionati.Trim.Length = 0 Then
-                                                _CodiciEditoriSelezionati = _codioEditore
+                                                _CodiciEditoriSelezionati = _codiceEditore
                                             Else
-                                                _CodiciEditoriSelezionati &= "," & _codioEditore
+                                                _CodiciEditoriSelezionati &= "," & _codiceEditore
                                             End If
                                         End If
 
