@@ -27,8 +27,7 @@ Namespace FogliExcel
                     reader = ExcelReaderFactory.CreateCsvReader(stream)
                 End If
 
-                Dim ds As DataSet = reader.AsDataSet()
-                Return ds.Tables(0)
+                Return reader.AsDataSet().Tables(0)
             Finally
                 If reader IsNot Nothing Then reader.Close()
                 stream.Close()
@@ -58,8 +57,7 @@ Namespace FogliExcel
                     reader = ExcelReaderFactory.CreateBinaryReader(stream)
                 End If
 
-                Dim ds As DataSet = reader.AsDataSet()
-                Return ds
+                Return reader.AsDataSet()
             Finally
                 If reader IsNot Nothing Then reader.Close()
                 stream.Close()
