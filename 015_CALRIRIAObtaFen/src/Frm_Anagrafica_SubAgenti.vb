@@ -494,8 +494,7 @@ UsualProcessing:
     Private Sub dgvSubAgenti_SelectionChanged(sender As Object, e As EventArgs) Handles dgvSubAgenti.SelectionChanged
         If Me._inLoading Then Exit Sub
 
-        Dim ies As Integer = -1
-        SelezionaRiga(ies)
+        SelezionaRiga(-1)
 
     End Sub
 
