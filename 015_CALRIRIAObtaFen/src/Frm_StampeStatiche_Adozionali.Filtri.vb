@@ -298,7 +298,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
         IGridTotali.Rows.Clear()
         Dim IndiceSumRows As Integer = -1
         '2
-        InseririsciIntestazioneHeader(IndiceSumRows)
+        InserisciIntestazioneHeader(IndiceSumRows)
 
         Dim I As Integer
         LabelEditoriSelezionati.Text = ""

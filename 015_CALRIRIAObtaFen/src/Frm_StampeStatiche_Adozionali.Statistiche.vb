@@ -32,7 +32,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
 #End Region
 
-    Private Sub InseririsciIntestazioneHeader(ByVal iCodEd As Integer)
+    Private Sub InserisciIntestazioneHeader(ByVal iCodEd As Integer)
 
         ' Only rows are cleared. The columns ANNO, Coded, TotAdozioni, ValAdoz, ValGenerale and
         ' TotAdozGenerale written below must already exist on this table.
