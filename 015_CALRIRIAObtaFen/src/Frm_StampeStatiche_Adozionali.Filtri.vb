@@ -125,7 +125,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
         ' The loading flag stays set while the grid is refilled.
         _inLoading = True
         PopolaDiscipline()
-        ConnettiGriliaDiscipline()
+        ConnettiGrigliaDiscipline()
         _inLoading = False
     End Sub
 
@@ -181,7 +181,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
             _DwDiscplineAdozionali.RowFilter = StringaFiltroDiscipline
         End If
 
-        ConnettiGriliaDiscipline()
+        ConnettiGrigliaDiscipline()
         _inLoading = False
     End Sub
 
@@ -230,7 +230,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
         dgvEditori.SortObject.Add("ID")
         dgvEditori.StaySorted = True
     End Sub
-    Private Sub ConnettiGriliaDiscipline()
+    Private Sub ConnettiGrigliaDiscipline()
         dgvMaterie.FillWithData(_DwDiscplineAdozionali, False)
         ' This shares the label used for the publisher count, so the discipline count replaces it.
         Label_ElencoEditori.Text = " Elenco Adozioni x Disciplina (" & dgvMaterie.Rows.Count & ")"
