@@ -117,7 +117,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
         Errori._GenericError = ""
         GetWhereidProvincia()
-        Dim ExtraFilter = GetStringaExtraFilitriwhereDiscipline()
+        Dim ExtraFilter = GetStringaExtraFiltriWhereDiscipline()
         _DtDisciplineAdozionali = ct._GetDisciplineAdottate_X_Prov(WhereSiglaProvinceSelezionate, ExtraFilter, "", Errori._GenericError)
         _DwDiscplineAdozionali = _DtDisciplineAdozionali.AsDataView
     End Sub
@@ -129,7 +129,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
         _inLoading = False
     End Sub
 
-    Private Function GetStringaExtraFilitriwhereDiscipline()
+    Private Function GetStringaExtraFiltriWhereDiscipline()
         Dim stringaWhereEstratta As String = ""
         If CK_TA_INIZIOCICLO.Checked Then
             ' ADOZIONI (DISCIPLINE)
