@@ -459,15 +459,15 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
         ' One block per school year: rows 0/1 with pie 0 for the current year, 2/3 with pie 1 for
         ' the year before, 4/5 with pie 2 for two years back, all from the emptied _DtStatistiche.
-        SettaSubInstazione(0, 0, 4, XmlConfig.ConnectionString.AnnoSocialeGlobale, AnnoCorrenteHederStyle)
+        SettaSubIntestazione(0, 0, 4, XmlConfig.ConnectionString.AnnoSocialeGlobale, AnnoCorrenteHederStyle)
         AggiungiRigaDatiAnno(_DtStatistiche, ArrayColonne, 1, 0)
         CreaTortaAnno(_DtStatistiche, ArrayColonne, 0)
 
-        SettaSubInstazione(2, 0, 4, XmlConfig.ConnectionString.AnnoSocialeGlobale - 1, AnnoMenoUNOHederStyle)
+        SettaSubIntestazione(2, 0, 4, XmlConfig.ConnectionString.AnnoSocialeGlobale - 1, AnnoMenoUNOHederStyle)
         AggiungiRigaDatiAnno(_DtStatistiche, ArrayColonne, 3, 1)
         CreaTortaAnno(_DtStatistiche, ArrayColonne, 1)
 
-        SettaSubInstazione(4, 0, 4, XmlConfig.ConnectionString.AnnoSocialeGlobale - 2, AnnoMenoDUEHederStyle)
+        SettaSubIntestazione(4, 0, 4, XmlConfig.ConnectionString.AnnoSocialeGlobale - 2, AnnoMenoDUEHederStyle)
         AggiungiRigaDatiAnno(_DtStatistiche, ArrayColonne, 5, 2)
         CreaTortaAnno(_DtStatistiche, ArrayColonne, 2)
 

@@ -741,17 +741,17 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
         End If
 
-        ' Header rows sit at 0, 2 and 4 and data rows at 1, 3 and 5. SettaSubInstazione appends a
+        ' Header rows sit at 0, 2 and 4 and data rows at 1, 3 and 5. SettaSubIntestazione appends a
         ' row and then writes at iRigaStart, so these calls must keep this order.
-        SettaSubInstazione(0, 0, 4, CStr(XmlConfig.ConnectionString.AnnoSocialeGlobale), AnnoCorrenteHederStyle)
+        SettaSubIntestazione(0, 0, 4, CStr(XmlConfig.ConnectionString.AnnoSocialeGlobale), AnnoCorrenteHederStyle)
         AggiungiRigaDatiAnno(_DtStatistiche, ArrayColonne, 1, 0)
         CreaTortaAnno(_DtStatistiche, ArrayColonne, 0)
 
-        SettaSubInstazione(2, 0, 4, CStr(XmlConfig.ConnectionString.AnnoSocialeGlobale - 1), AnnoMenoUNOHederStyle)
+        SettaSubIntestazione(2, 0, 4, CStr(XmlConfig.ConnectionString.AnnoSocialeGlobale - 1), AnnoMenoUNOHederStyle)
         AggiungiRigaDatiAnno(_DtStatistiche, ArrayColonne, 3, 1)
         CreaTortaAnno(_DtStatistiche, ArrayColonne, 1)
 
-        SettaSubInstazione(4, 0, 4, CStr(XmlConfig.ConnectionString.AnnoSocialeGlobale - 2), AnnoMenoDUEHederStyle)
+        SettaSubIntestazione(4, 0, 4, CStr(XmlConfig.ConnectionString.AnnoSocialeGlobale - 2), AnnoMenoDUEHederStyle)
         AggiungiRigaDatiAnno(_DtStatistiche, ArrayColonne, 5, 2)
         CreaTortaAnno(_DtStatistiche, ArrayColonne, 2)
 
@@ -781,7 +781,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
     ''' Adds a grid row and writes one header cell spanning iColonnaSpan columns at (iRigaStart,
     ''' iColonnaStart). Characters are spaced out: "2024" becomes "2 0 2 4 " with a trailing space.
     ''' </summary>
-    Private Sub SettaSubInstazione(ByVal iRigaStart As Int32, ByVal iColonnaStart As Int32,
+    Private Sub SettaSubIntestazione(ByVal iRigaStart As Int32, ByVal iColonnaStart As Int32,
                                    ByVal iColonnaSpan As Int32, ByVal subIntestazione As String,
                                    ByVal iStile As iGCellStyle)
         IGridTotali.Rows.Add()
