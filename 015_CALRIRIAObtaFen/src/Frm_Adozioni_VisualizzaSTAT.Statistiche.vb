@@ -344,11 +344,11 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT : Inherits DevComponents.DotNet
         Dim CodSchool As String = DgvOggettoElencoScuoleStatistico.SelectedRows(0).Cells("CODSEDE").Value
 
         '' CREAZIONE DELLE SUB INTESTAZIONI
-        SettaSubInstazione(0, 0, 4, XmlConfig.ConnectionString.AnnoSocialeGlobale, AnnoCorrenteHederStyle)
+        SettaSubIntestazione(0, 0, 4, XmlConfig.ConnectionString.AnnoSocialeGlobale, AnnoCorrenteHederStyle)
         AggiungiRigaDatiAnno(DtStatistiche, ArrayColonne, 1, 0)
-        SettaSubInstazione(2, 0, 4, XmlConfig.ConnectionString.AnnoSocialeGlobale - 1, AnnoMenoUNOHederStyle)
+        SettaSubIntestazione(2, 0, 4, XmlConfig.ConnectionString.AnnoSocialeGlobale - 1, AnnoMenoUNOHederStyle)
         AggiungiRigaDatiAnno(DtStatistiche, ArrayColonne, 3, 1)
-        SettaSubInstazione(4, 0, 4, XmlConfig.ConnectionString.AnnoSocialeGlobale - 2, AnnoMenoDUEHederStyle)
+        SettaSubIntestazione(4, 0, 4, XmlConfig.ConnectionString.AnnoSocialeGlobale - 2, AnnoMenoDUEHederStyle)
         AggiungiRigaDatiAnno(DtStatistiche, ArrayColonne, 5, 2)
 
         ' The chart gets the filter from the last pass. It is identical on every pass because the
@@ -394,7 +394,7 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT : Inherits DevComponents.DotNet
     ''' This adds one row and then writes to row iRigaStart, so callers must add rows in order:
     ''' header rows come before the data rows beneath them.
     ''' </summary>
-    Private Sub SettaSubInstazione(iRigaStart As Integer, iColonnaStart As Integer, iColonnaSpan As Integer, subIntestazione As String, iStile As EvteRio.Windows.iGridLib.iGCellStyle)
+    Private Sub SettaSubIntestazione(iRigaStart As Integer, iColonnaStart As Integer, iColonnaSpan As Integer, subIntestazione As String, iStile As EvteRio.Windows.iGridLib.iGCellStyle)
         Me.IGridTotali.Rows.Add()
         Dim newtitles As String = ""
         ' Spaces are put between characters to widen the title, so "123" becomes "1 2 3 " with a
