@@ -83,7 +83,7 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT
     End Sub
 
     Private Sub PopolaSearchLookUp()
-        PopolaSleDoniminazione()
+        PopolaSleDenominazione()
         PopolaSleComune()
         PopolaSleSubAgente()
         ' Text is cleared after the data sources are assigned, so each editor opens with no
@@ -97,7 +97,7 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT
     ''' The school lookup stores CodSede as its EditValue and shows NomeSede. The popup lists only
     ''' the three columns added below.
     ''' </summary>
-    Private Sub PopolaSleDoniminazione()
+    Private Sub PopolaSleDenominazione()
 
         '--- Pulisco le Colonne
         Me.SLE_DenominazioneScuola.Properties.PopupView.Columns.Clear()
