@@ -60,7 +60,7 @@ Public Class Frm_Anagrafica_SubAgente_Add
         If Not WaitManager.IsSplashFormVisible Then Me.WaitManager.ShowWaitForm()
 
         WaitManager.SetWaitFormDescription("Caricamento Dati in corso")
-        CaricaDatiAutocompletametoSubAgenti()
+        CaricaDatiAutocompletamentoSubAgenti()
         CaricaDAtiAutoCompletamentoComuni()
 
         _inLoading = False
@@ -74,7 +74,7 @@ Public Class Frm_Anagrafica_SubAgente_Add
         If WaitManager.IsSplashFormVisible Then Me.WaitManager.CloseWaitForm()
         Me.Txt_cognome.Focus()
     End Sub
-    Private Sub CaricaDatiAutocompletametoSubAgenti()
+    Private Sub CaricaDatiAutocompletamentoSubAgenti()
         ObtaFen.Autcompletamemto.SubAgenti.GetAutcompletamentoCognome(STRUTTURE.InfoDataTable.DATI.AgenzieSubAgenti._DtSubAgenti, Txt_cognome)
         ObtaFen.Autcompletamemto.SubAgenti.GetAutcompletamentoNome(STRUTTURE.InfoDataTable.DATI.AgenzieSubAgenti._DtSubAgenti, txt_Nome)
 
