@@ -138,10 +138,10 @@ Partial Public Class Frm_Anagrafica_Add
             CALRIRIA.CARICAMENTODATI.Docenti.CaricaTuttiiDocenti("")
         End If
         ' Loads the shared table itself when it is not loaded yet.
-        CaricaDatiAutocompletametoDocenti()
+        CaricaDatiAutocompletamentoDocenti()
         ' The lookups and combos are filled before CaricaDati, so the values it assigns (title,
         ' subject group, school) can match existing items.
-        CaricaDatiAutocompletametoTitoloDocenti()
+        CaricaDatiAutocompletamentoTitoloDocenti()
         CaricaDatiGruppoMaterie()
         PopolaSLECattedre()
         CaricaPresidenze()

@@ -25,7 +25,7 @@ Partial Public Class Frm_Anagrafica_Add
 #Region "Caricamento dati Autocomletamento"
 
 
-    Private Sub CaricaDatiAutocompletametoDocenti()
+    Private Sub CaricaDatiAutocompletamentoDocenti()
         If STRUTTURE.InfoDataTable.DATI.Docenti._DtDocenti Is Nothing Then
             STRUTTURE.InfoDataTable.DATI.Docenti._DtDocenti = InfoDocenti._CDocenti._GetRecordMappaIstituti(InfoDocenti._CDocenti, False, "", Errori._GenericError)
         End If
@@ -37,7 +37,7 @@ Partial Public Class Frm_Anagrafica_Add
         End If
 
     End Sub
-    Private Sub CaricaDatiAutocompletametoTitoloDocenti()
+    Private Sub CaricaDatiAutocompletamentoTitoloDocenti()
         ' The DataSource is cleared before ValueMember and DisplayMember change, so the combo is
         ' not rebound to the old table in between.
         DirectCast(Me.ComboTitoloDocenti, ComboBox).DataSource = Nothing
