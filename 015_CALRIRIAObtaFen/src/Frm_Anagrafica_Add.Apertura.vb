@@ -424,7 +424,7 @@ Partial Public Class Frm_Anagrafica_Add
 
         BindGrigliaIstituti()
 
-        BindaMappaClassi()
+        BindMappaClassi()
 
         ValidaComboPresidenza()
 

@@ -203,7 +203,7 @@ Partial Public Class Frm_Anagrafica_Add
   ''' Classi di un Nuovo  Plesso 
   ''' </summary>
   ''' <remarks></remarks>
-  Private Sub BindaMappaClassi()
+  Private Sub BindMappaClassi()
     ' Classes are read from the database only when the class table has no rows. Once rows exist
     ' they are left untouched and only rebound to the grid.
     If DtClassiDocente Is Nothing OrElse DtClassiDocente.Rows.Count = 0 Then
