@@ -97,8 +97,7 @@ Public Class Frm_Anagrafica_Docenti
             Exit Sub
         End If
 
-        Dim iCodiceDocente As String = uGrigliaDocenti.GetCellValue(indexrow(0), "Codice").ToString
-        CaricaMappaDocente(iCodiceDocente)
+        CaricaMappaDocente(uGrigliaDocenti.GetCellValue(indexrow(0), "Codice").ToString)
 
         If indexrow.Length > 1 Then
             FLAYOUTMESSAGE.Mostra(Me, "Attenzione", "E' possibile selezionare una riga per volta per l'operazione di modifica ", COSTANTI.Interfacce.Messaggio.Tipo.OK)
@@ -510,8 +509,7 @@ Public Class Frm_Anagrafica_Docenti
                 Form.ShowDialog()
 
                 ' Reloading the map applies the fields just saved by the dialog.
-                Dim iCodiceDocente As String = uGrigliaDocenti.GetCellValue(indexrow(0), "Codice").ToString
-                CaricaMappaDocente(iCodiceDocente)
+                CaricaMappaDocente(uGrigliaDocenti.GetCellValue(indexrow(0), "Codice").ToString)
         End Select
     End Sub
 
