@@ -193,8 +193,7 @@ Partial Public Class Frm_Anagrafica_Add
     'Colonne  
     DwMappaDocente.RowFilter = ""
     ' Only the school code and name are copied into the grid. Passing False keeps duplicate pairs.
-    Dim DtResult As DataTable = DwMappaDocente.ToTable(False, "CodSede_Scuole", "Istituto")
-    dgvIstituti.FillWithData(DtResult)
+    dgvIstituti.FillWithData(DwMappaDocente.ToTable(False, "CodSede_Scuole", "Istituto"))
     dgvIstituti.Cols("CodSede_Scuole").Text = "Cod. Scuola"
     dgvIstituti.Cols("CodSede_scuole").AutoWidth()
     dgvIstituti.Cols("Istituto").AutoWidth()
