@@ -431,8 +431,7 @@ Public Class FRM_MAG_SCARICO
             ' For a merged row the total is recomputed through the QTA branch. Example: 2 already
             ' present plus 3 gives 5 times the unit price.
             If DevoInserire = False AndAlso idRiga >= 0 Then
-                Dim iOrdinCol As Integer = _DtMovimentoSCARICO.Columns("qta").Ordinal
-                RicalcolaRiga(iOrdinCol, idRiga)
+                RicalcolaRiga(_DtMovimentoSCARICO.Columns("qta").Ordinal, idRiga)
             End If
 
         End If

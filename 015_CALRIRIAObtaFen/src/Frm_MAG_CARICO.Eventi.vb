@@ -102,8 +102,7 @@ Partial Public Class Frm_MAG_CARICO
                 If iRigaGrid >= 0 Then
                     ' Only an updated row is recalculated, as if its Qta cell had been edited. New
                     ' rows already carry PrezzoTot from the insert above.
-                    Dim icol As Integer = _DtMovimentoCARICO.Columns("qta").Ordinal
-                    RicalcolaRiga(icol, iRigaGrid)
+                    RicalcolaRiga(_DtMovimentoCARICO.Columns("qta").Ordinal, iRigaGrid)
                 End If
 
             End If
