@@ -499,12 +499,12 @@ Public Class frm_Adozioni_Sostituzioni
 
     Private Sub ToolTipController_Adozioni_GetActiveObjectInfo(sender As Object, e As ToolTipControllerGetActiveObjectInfoEventArgs) Handles ToolTipController_Adozioni.GetActiveObjectInfo
         Dim info As ToolTipControlInfo = Nothing
-        '@1@ Get the view at the current mouse position
+        ' Get the view at the current mouse position
         Dim gControl As GridView = TryCast(grGrid_Adozioni.GetViewAt(e.ControlMousePosition), GridView)
         If gControl Is Nothing Then
             Return
         End If
-        '@2@ Make sure the point is over a row, not over column headers, etc.
+        ' Make sure the point is over a row, not over column headers, etc.
         Dim hi As DevExpress.XtraGrid.Views.Grid.ViewInfo.GridHitInfo = gControl.CalcHitInfo(e.ControlMousePosition)
         ' Only data cells get a tooltip; headers, group rows and empty space do not.
         If hi.InRowCell Then
@@ -534,9 +534,9 @@ Public Class frm_Adozioni_Sostituzioni
                 iMessaggioNota = "<p><color='blue'>Codice Isbn : " + iCodiceIsbn + " <br>Editore : " + _DwAdozioni.Item(0).Item("Editore") + "</color></p>"
             End If
 
-            '@7@ Populate the object that holds tooltip info
+            ' Populate the object that holds tooltip info
             info = New ToolTipControlInfo() With {.Object = drAdozioni}
-            '@8@ Create a tooltip
+            ' Create a tooltip
             Dim superTip As New SuperToolTip()
             ' The designer enables AllowHtmlText on the controller, so the <p>, <color> and <br>
             ' tags in the message render as formatting.
@@ -544,10 +544,10 @@ Public Class frm_Adozioni_Sostituzioni
             Dim toolTipItem As New ToolTipItem()
             superTip.Items.Add(toolTipTitleItem1)
             superTip.Items.Add(toolTipItem)
-            '@10@ Assign the tooltip to the tooltip info object
+            ' Assign the tooltip to the tooltip info object
             info.SuperTip = superTip
         End If
-        '@11@ Pass the tooltip info to the Controller
+        ' Pass the tooltip info to the Controller
         If info IsNot Nothing Then
 
             e.Info = info
