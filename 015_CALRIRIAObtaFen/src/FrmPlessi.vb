@@ -61,11 +61,11 @@ Public Class FrmPlessi
 
     End Sub
 
-    Private Sub ConnettiDataGrid(ByVal I_dataViewCLIENTI As DataView)
+    Private Sub ConnettiDataGrid(ByVal iDwPlessi As DataView)
 
-        DgvOggetto.FillWithData(I_dataViewCLIENTI)
+        DgvOggetto.FillWithData(iDwPlessi)
 
-        Dim nr As Integer = I_dataViewCLIENTI.Count
+        Dim nr As Integer = iDwPlessi.Count
 
         If nr = 0 Then
 
