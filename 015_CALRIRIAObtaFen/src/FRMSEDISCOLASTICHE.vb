@@ -174,10 +174,10 @@ Public Class FrmSediScolastiche
 
     End Sub
 
-    Private Sub ConnettiDataGrid(I_dataViewCLIENTI As DataView)
+    Private Sub ConnettiDataGrid(iDwSedi As DataView)
 
-        DgvOggetto.FillWithData(I_dataViewCLIENTI)
-        Dim NumRecord As Integer = I_dataViewCLIENTI.Count
+        DgvOggetto.FillWithData(iDwSedi)
+        Dim NumRecord As Integer = iDwSedi.Count
         ' For an Integer, Nothing is 0, so this is the empty-result case.
         If NumRecord = Nothing Then
             StatusNumero.Text = "Nessuna sede Presente"
