@@ -163,11 +163,11 @@ Public Class FrmSediScolastiche
         txtDescrizioneSearch.Visible = True
         txtDescrizioneSearch2.Visible = False
 
-        Dim cAgenzie As New CALRIRIA.DATABASE.Mapping.DATI.TBL.TBL_Scuole
+        Dim cScuole As New CALRIRIA.DATABASE.Mapping.DATI.TBL.TBL_Scuole
 
 
         _GenericError = ""
-        _TAnagrafica = cAgenzie._GetElencoPresidenzeCompleto(-1, -1, " NomeSede", _GenericError)
+        _TAnagrafica = cScuole._GetElencoPresidenzeCompleto(-1, -1, " NomeSede", _GenericError)
         Me.Text = " Archivio Agenzie Alnerel"
         _DwAnagrafica = _TAnagrafica.AsDataView
         ConnettiDataGrid(_DwAnagrafica)
