@@ -165,7 +165,7 @@ Public Class Frm_Anagrafica_Docenti
         Dim cDocente As New DATABASE.Mapping.DATI.TBL.TBL_DOCENTE
         Dim SedeScolastica As New DATABASE.Mapping.DATI.TBL.TBL_SediScolastiche(iCodSede, CALRIRIA.STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale, Errori._GenericError)
         Dim ISAlnerel As Boolean = SedeScolastica.xAlnerel
-        Dim Clientecode As String = SedeScolastica.xSocio
+        Dim CodiceSocio As String = SedeScolastica.xSocio
 
         ' The TBL_SediScolastiche constructor may write into _GenericError. It is cleared here so
         ' later calls start from empty.
@@ -193,8 +193,8 @@ Public Class Frm_Anagrafica_Docenti
         End If
 
         If ISAlnerel Then
-            If Clientecode.Trim.Length > 0 Then
-                If CDbl(Clientecode.Trim) = InfoAzienda._DatiAziendali.Idagenzia Then
+            If CodiceSocio.Trim.Length > 0 Then
+                If CDbl(CodiceSocio.Trim) = InfoAzienda._DatiAziendali.Idagenzia Then
 
                     Dim cDocMappe As New DATABASE.Mapping.OVH.GALTADEX.TBL.TBL_DOCENTEMAPPA
                     Dim cDocClasse As New DATABASE.Mapping.OVH.GALTADEX.TBL.TBL_DOCENTEMAPPACLASSI
@@ -293,7 +293,7 @@ Public Class Frm_Anagrafica_Docenti
         Dim EliminatodaStruttureLocali As Boolean = False
         Dim SedeScolastica As New DATABASE.Mapping.DATI.TBL.TBL_SediScolastiche(CodSede, CALRIRIA.STRUTTURE.XmlConfig.ConnectionString.AnnoSocialeGlobale, Errori._GenericError)
         Dim ISAlnerel As Boolean = SedeScolastica.xAlnerel
-        Dim Clientecode As String = SedeScolastica.xSocio
+        Dim CodiceSocio As String = SedeScolastica.xSocio
 
         Errori._GenericError = ""
 
@@ -334,8 +334,8 @@ Public Class Frm_Anagrafica_Docenti
         ' agency's Idagenzia. CDbl throws on a non-numeric xSocio. Remote calls are keyed by
         ' Now.Year, not by AnnoSocialeGlobale.
         If ISAlnerel Then
-            If Clientecode.Trim.Length > 0 Then
-                If CDbl(Clientecode.Trim) = InfoAzienda._DatiAziendali.Idagenzia Then
+            If CodiceSocio.Trim.Length > 0 Then
+                If CDbl(CodiceSocio.Trim) = InfoAzienda._DatiAziendali.Idagenzia Then
 
                     Dim cDocMappe As New DATABASE.Mapping.OVH.GALTADEX.TBL.TBL_DOCENTEMAPPA
                     Dim cDocClasse As New DATABASE.Mapping.OVH.GALTADEX.TBL.TBL_DOCENTEMAPPACLASSI
