@@ -216,13 +216,13 @@ Public Class frm_Recupero_Dati
             Exit Sub
         End If
         '
-        Dim isbn As New DATABASE.Mapping.DATI.TBL.TBL_DOCENTEMAPPACLASSI
-        isbn.Codice_Docenti = iCodDocente
-        isbn.CodSede_Scuole = iCodSede
+        Dim cMappaClassiLocale As New DATABASE.Mapping.DATI.TBL.TBL_DOCENTEMAPPACLASSI
+        cMappaClassiLocale.Codice_Docenti = iCodDocente
+        cMappaClassiLocale.CodSede_Scuole = iCodSede
 
         ' Every local class-map row for this pair is read and sent to the remote server in one
         ' bulk insert.
-        Dim dt As DataTable = isbn._GetRecord(isbn, "", False, Errori._GenericError)
+        Dim dt As DataTable = cMappaClassiLocale._GetRecord(cMappaClassiLocale, "", False, Errori._GenericError)
         '
         If dt IsNot Nothing Then
             If dt.Rows.Count > 0 Then
@@ -243,11 +243,11 @@ Public Class frm_Recupero_Dati
 
         If iCodDocente.Trim.Length = 0 Or iCodSede.Trim.Length = 0 Then Exit Sub
         '
-        Dim isbn1 As New DATABASE.Mapping.DATI.TBL.TBL_DOCENTEMAPPA
-        isbn1.Codice_Docenti = iCodDocente
-        isbn1.CodSede_Scuole = iCodSede
+        Dim cMappaDocenteLocale As New DATABASE.Mapping.DATI.TBL.TBL_DOCENTEMAPPA
+        cMappaDocenteLocale.Codice_Docenti = iCodDocente
+        cMappaDocenteLocale.CodSede_Scuole = iCodSede
 
-        Dim dt1 As DataTable = isbn1._GetRecord(isbn1, False, Errori._GenericError)
+        Dim dt1 As DataTable = cMappaDocenteLocale._GetRecord(cMappaDocenteLocale, False, Errori._GenericError)
         '
         If dt1 IsNot Nothing Then
             If dt1.Rows.Count > 0 Then
