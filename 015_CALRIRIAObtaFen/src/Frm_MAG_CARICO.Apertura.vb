@@ -283,16 +283,16 @@ Partial Public Class Frm_MAG_CARICO
                 Exit Sub
             End If
 
-            Dim ipPartita As String = CType(Me.comboTipoDoc.SelectedValue, String)
+            Dim CodiceTipoDoc As String = CType(Me.comboTipoDoc.SelectedValue, String)
             ' Exits without numbering when the placeholder type is selected.
-            If ipPartita.Trim = "--" Then
+            If CodiceTipoDoc.Trim = "--" Then
                 Exit Sub
             End If
 
             STRUTTURE.InfoDataTable.DATI.TipoDocumenti._DwElencoDocumenti.RowFilter = ""
             ' Single quotes are doubled so a code containing ' does not break the filter
             ' expression.
-            STRUTTURE.InfoDataTable.DATI.TipoDocumenti._DwElencoDocumenti.RowFilter = "CODICE='" + ipPartita.Replace("'", "''") + "'"
+            STRUTTURE.InfoDataTable.DATI.TipoDocumenti._DwElencoDocumenti.RowFilter = "CODICE='" + CodiceTipoDoc.Replace("'", "''") + "'"
 
             ' Reads row 0 without a count check, so the selected code must exist in the view. This
             ' also replaces the 'ACQUISTO' filter on the shared view.
