@@ -386,7 +386,6 @@ Partial Public Class Frm_Adozioni_Visualizza
 
 
         Dim MappaScuola As New DATABASE.Mapping.DATI.TBL.TBL_MappaScuola
-        Dim Docente As New DATABASE.Mapping.DATI.TBL.TBL_DOCENTE
         Dim CombinazioneTipo As New DATABASE.Mapping.DATI.TBL.TBL_COMBINAZIONI_TIPO_SPRSPE
 
 
