@@ -241,8 +241,6 @@ Public Class Frm_Anagrafica_Docenti
 
 
         Dim cDocentemappe As New DATABASE.Mapping.DATI.TBL.TBL_DOCENTEMAPPA
-        Dim cDocenteClassi As New DATABASE.Mapping.DATI.TBL.TBL_DOCENTEMAPPACLASSI
-        Dim cDocenteOrario As New DATABASE.Mapping.DATI.TBL.TBL_DOCENTEORARIO
 
         Dim cDocente As New DATABASE.Mapping.DATI.TBL.TBL_DOCENTE(Codice, Errori._GenericError)
         cDocentemappe.Codice_Docenti = Codice
