@@ -274,7 +274,6 @@ Public Class Frm_Anagrafica_SubAgenti
         ' archiving.
         If Storico Then
             ' devo verificare se sono già abbinati a delle agenzie Anche lo zonario
-            Dim TblZonaVenditrici As New TBL_ZonaAgenti
             InfoAgenzia._cZonaAgenti._DeleteAll_ByIdSubAgente(IdSubAgenteSelezionato, Errori._GenericError)
             If Errori._GenericError <> "" Then
                 CALRIRIA.ObtaFen.CalririaMessageBox.ShowInformazione("Attenzione", Errori._GenericError)
