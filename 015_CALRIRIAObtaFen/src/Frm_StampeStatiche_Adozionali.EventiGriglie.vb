@@ -345,12 +345,12 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
         If Not _itemSelected Then
 
-            If _ArrayIndiriMaterie.Count = 0 Then _inLoading = False : Return
+            If _ArrayIndiciMaterie.Count = 0 Then _inLoading = False : Return
 
-            For Each _Materie In _ArrayIndiriMaterie
+            For Each _Materie In _ArrayIndiciMaterie
                 ' Unticking and ticking both match on subject and school type.
                 If _Materie.Materia = _Disciplina AndAlso _Materie.TipoScuola = _TipoScuola Then
-                    _ArrayIndiriMaterie.Remove(_Materie)
+                    _ArrayIndiciMaterie.Remove(_Materie)
                     Exit For
                 End If
             Next
@@ -365,18 +365,18 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 
                         Dim _Materia As New Statistiche.Materie(_Disciplina, _TipoScuola)
 
-                        If _ArrayIndiriMaterie.Count > 0 Then
+                        If _ArrayIndiciMaterie.Count > 0 Then
 
-                            For Each _Materie In _ArrayIndiriMaterie
+                            For Each _Materie In _ArrayIndiciMaterie
                                 If _Materie.Materia = _Disciplina AndAlso _Materie.TipoScuola = _TipoScuola Then
-                                    _ArrayIndiriMaterie.Remove(_Materie)
+                                    _ArrayIndiciMaterie.Remove(_Materie)
                                     Exit For
                                 End If
                             Next
 
                         End If
 
-                        _ArrayIndiriMaterie.Add(_Materia)
+                        _ArrayIndiciMaterie.Add(_Materia)
 
                     Catch ex As Exception
 
@@ -390,13 +390,13 @@ Partial Public Class Frm_StampeStatiche_Adozionali
         ' and an empty list shows "NESSUNA".
         LabelEditoriSelezionati.Text = ""
 
-        If _ArrayIndiriMaterie.Count = 0 Then
+        If _ArrayIndiciMaterie.Count = 0 Then
             LabelEditoriSelezionati.Text = "NESSUNA"
         Else
 
-            For _idx As Int32 = 0 To _ArrayIndiriMaterie.Count - 1
+            For _idx As Int32 = 0 To _ArrayIndiciMaterie.Count - 1
 
-                LabelEditoriSelezionati.Text &= _ArrayIndiriMaterie(_idx).Materia.ToString.Trim & " - "
+                LabelEditoriSelezionati.Text &= _ArrayIndiciMaterie(_idx).Materia.ToString.Trim & " - "
 
             Next
 

@@ -210,7 +210,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
             ' Any exception from Clear is swallowed, including when the list is Nothing, so the
             ' switch to the per-subject report still completes.
             Try
-                _ArrayIndiriMaterie.Clear()
+                _ArrayIndiciMaterie.Clear()
             Catch ex As Exception
 
             End Try
@@ -376,7 +376,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
                 PopolaRisultatiStatisticiMaterie()
 
                 If Not _ArrayIndiciEditori Is Nothing OrElse _ArrayIndiciEditori.Count > 0 Then
-                    _ArrayIndiriMaterie = New List(Of Materie)
+                    _ArrayIndiciMaterie = New List(Of Materie)
                 End If
             End If
 

@@ -337,8 +337,8 @@ Partial Public Class Frm_StampeStatiche_Adozionali
         ' Resets the province name array to a single element before reloading.
         ReDim ARRAYNOMIPROVINCE(0)
 
-        For I As Integer = 0 To _ArrayIndiriMaterie.Count - 1
-            LabelEditoriSelezionati.Text &= _ArrayIndiriMaterie(I).Materia.ToString.Trim & " - "
+        For I As Integer = 0 To _ArrayIndiciMaterie.Count - 1
+            LabelEditoriSelezionati.Text &= _ArrayIndiciMaterie(I).Materia.ToString.Trim & " - "
         Next
         For I As Integer = 0 To IGridProvince.Rows.Count - 1
             If IGridProvince.Rows(I).Cells("SEL").Value = True Then LabelProvinceSelezionate.Text &= IGridProvince.Rows(I).Cells("NomeProvincia").Value & " - "

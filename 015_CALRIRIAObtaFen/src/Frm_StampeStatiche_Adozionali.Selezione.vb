@@ -207,7 +207,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 		If dgvMaterie.Rows.Count = 0 Then Exit Sub
 		_inLoading = True
 		'Svuoto l'array degli indici dei selezionati
-		If _ArrayIndiriMaterie IsNot Nothing OrElse _ArrayIndiriMaterie.Count > 0 Then _ArrayIndiriMaterie = New List(Of Materie)
+		If _ArrayIndiciMaterie IsNot Nothing OrElse _ArrayIndiciMaterie.Count > 0 Then _ArrayIndiciMaterie = New List(Of Materie)
 		For r = 0 To dgvMaterie.Rows.Count - 1
 			' Every row is selected with no check on colour or empty values, and the list gets one
 			' entry per row.
@@ -216,7 +216,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 			Dim n As String = dgvMaterie.Rows(r).Cells.Item("disciplina").Value
 			Dim t As String = dgvMaterie.Rows(r).Cells.Item("Tipo").Value
 			Dim x As New Materie(n, t)
-			_ArrayIndiriMaterie.Add(x)
+			_ArrayIndiciMaterie.Add(x)
 		Next
 		LabelEditoriSelezionati.Text = " TUTTE"
 		_inLoading = False
@@ -228,7 +228,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 		If dgvMaterie.Rows.Count = 0 Then Exit Sub
 		_inLoading = True
 		'Svuoto l'array degli indici dei selezionati
-		If _ArrayIndiciEditori IsNot Nothing OrElse _ArrayIndiciEditori.Count > 0 Then _ArrayIndiriMaterie = New List(Of Materie)
+		If _ArrayIndiciEditori IsNot Nothing OrElse _ArrayIndiciEditori.Count > 0 Then _ArrayIndiciMaterie = New List(Of Materie)
 		For r = 0 To dgvMaterie.Rows.Count - 1
 			dgvMaterie.Rows(r).Cells.Item("sel").Value = False
 		Next
@@ -242,7 +242,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 	Private Sub InvertiSelezioneMaterie()
 		If dgvMaterie.Rows.Count = 0 Then Exit Sub
 		_inLoading = True
-		_ArrayIndiriMaterie = New List(Of Materie)
+		_ArrayIndiciMaterie = New List(Of Materie)
 		For r = 0 To dgvMaterie.Rows.Count - 1
 			' Rows whose sel value is an empty string keep their state and are not collected.
 			If dgvMaterie.Rows(r).Cells.Item("sel").Value.ToString.Length > 0 Then
@@ -255,34 +255,34 @@ Partial Public Class Frm_StampeStatiche_Adozionali
 					Dim mat As New Materie(n, t)
 
 					'Verifico se la materia è presente nell'array
-					If _ArrayIndiriMaterie.Count > 0 Then
+					If _ArrayIndiciMaterie.Count > 0 Then
 						With CStr(dgvMaterie.Rows(r).Cells.Item("disciplina").Value)
-							For Each dis In _ArrayIndiriMaterie
+							For Each dis In _ArrayIndiciMaterie
 								' Matching is by subject name only, so two rows with the same name
 								' but a different Tipo collapse to one entry.
 								If dis.Materia = .ToString Then
 									' Leaving the loop right after Remove avoids iterating a list
 									' that has just been changed.
-									_ArrayIndiriMaterie.Remove(dis)
+									_ArrayIndiciMaterie.Remove(dis)
 									Exit For
 								End If
 							Next
 						End With
 					End If
 					'inserisco la materia Selezionata
-					_ArrayIndiriMaterie.Add(mat)
+					_ArrayIndiciMaterie.Add(mat)
 				End If
 			End If
 		Next
 		' The label lists the chosen subjects joined by " - ", and the trailing separator stays.
 		' Example: "Storia - Arte - ".
 		LabelEditoriSelezionati.Text = ""
-		If _ArrayIndiriMaterie.Count = 0 Then
+		If _ArrayIndiciMaterie.Count = 0 Then
 			' An empty selection shows NESSUNA rather than an empty label.
 			LabelEditoriSelezionati.Text = "NESSUNA"
 		Else
-			For ie = 0 To _ArrayIndiriMaterie.Count - 1
-				LabelEditoriSelezionati.Text &= _ArrayIndiriMaterie(ie).Materia.ToString.Trim & " - "
+			For ie = 0 To _ArrayIndiciMaterie.Count - 1
+				LabelEditoriSelezionati.Text &= _ArrayIndiciMaterie(ie).Materia.ToString.Trim & " - "
 			Next
 		End If
 		_inLoading = False

@@ -108,7 +108,7 @@ Partial Class Frm_StampeStatiche_Adozionali
                 Where_Editori = Where_Editori.Substring(0, Where_Editori.Trim.Length - 1)
             End If
         Else
-            For Each Elem As Statistiche.Materie In Me._ArrayIndiriMaterie
+            For Each Elem As Statistiche.Materie In Me._ArrayIndiciMaterie
                 ' Single quotes are doubled so subject names with apostrophes stay valid inside
                 ' the filter literal.
                 Where_MAterie = Where_MAterie & "'" & Elem.Materia.Trim.Replace("'", "''") & "',"

@@ -52,7 +52,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali
     Dim _inLoading As Boolean = True
     Dim ItemEditori As STRUTTURE.Statistiche.Editori = Nothing
     Dim _ArrayIndiciEditori As New List(Of Statistiche.Editori)
-    Dim _ArrayIndiriMaterie As New List(Of Statistiche.Materie)
+    Dim _ArrayIndiciMaterie As New List(Of Statistiche.Materie)
 
     Dim _DtStatistiche As New DataTable("Stat")
     Dim AnnoCorrenteHederStyle As New EvteRio.Windows.iGridLib.iGCellStyle

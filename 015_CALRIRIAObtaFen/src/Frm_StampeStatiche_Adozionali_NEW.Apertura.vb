@@ -73,7 +73,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
     Private ItemEditori As New STRUTTURE.Statistiche.Editori
     Dim _ArrayIndiciEditori As New List(Of CALRIRIA.STRUTTURE.Statistiche.Editori)
 
-    Dim _ArrayIndiriMaterie As New List(Of CALRIRIA.STRUTTURE.Statistiche.Materie)
+    Dim _ArrayIndiciMaterie As New List(Of CALRIRIA.STRUTTURE.Statistiche.Materie)
 
     Private _DtStatistiche As DataTable = New DataTable("Stat")
     Private AnnoCorrenteHederStyle As iGCellStyle = New iGCellStyle

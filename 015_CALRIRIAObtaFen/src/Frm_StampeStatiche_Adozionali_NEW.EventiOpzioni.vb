@@ -69,7 +69,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                 ' The subject list is replaced with a new empty list only in the discipline view,
                 ' and only when _ArrayIndiciEditori has at least one entry.
                 If (_ArrayIndiciEditori IsNot Nothing AndAlso _ArrayIndiciEditori.Count > 0) Then
-                    _ArrayIndiriMaterie = New List(Of CALRIRIA.STRUTTURE.Statistiche.Materie)
+                    _ArrayIndiciMaterie = New List(Of CALRIRIA.STRUTTURE.Statistiche.Materie)
                 End If
 
             End If

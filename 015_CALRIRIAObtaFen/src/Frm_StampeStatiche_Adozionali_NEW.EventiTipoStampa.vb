@@ -57,7 +57,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
 #Region "*************************EVENTI FINESTRA E CONTROLLI********************************"
     ''' <summary>
     ''' Runs after a cell edit in the subject grid. Only the SEL column is acted on: it keeps
-    ''' _ArrayIndiriMaterie in step with the ticked rows, rebuilds the subject labels and refreshes
+    ''' _ArrayIndiciMaterie in step with the ticked rows, rebuilds the subject labels and refreshes
     ''' the statistics for the layouts that use them.
     ''' </summary>
     Private Sub dgvMaterie_AfterCommitEdit(sender As Object, e As EvteRio.Windows.iGridLib.iGAfterCommitEditEventArgs) Handles dgvMaterie.AfterCommitEdit
@@ -85,18 +85,18 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
 
                 ' On untick with an empty list there is nothing to remove, so the handler returns
                 ' before the panel or the statistics are touched.
-                If _ArrayIndiriMaterie.Count = 0 Then
+                If _ArrayIndiciMaterie.Count = 0 Then
                     _inLoading = False
                     Exit Sub
                 End If
 
                 ' On untick, only the first entry with the same subject code and school type is
                 ' removed.
-                For Each iMateria As Statistiche.Materie In _ArrayIndiriMaterie
+                For Each iMateria As Statistiche.Materie In _ArrayIndiciMaterie
                     If iMateria.Materia = codMateria AndAlso iMateria.TipoScuola = tipoScuola Then
                         ' The loop must end right after Remove: continuing a For Each over a
                         ' collection that has just been modified makes the enumerator throw.
-                        _ArrayIndiriMaterie.Remove(iMateria)
+                        _ArrayIndiciMaterie.Remove(iMateria)
                         Exit For
                     End If
                 Next
@@ -112,17 +112,17 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                         ' An existing entry with the same subject and school type is removed
                         ' before the new one is added. Each pair is therefore held once, and a
                         ' re-ticked pair moves to the end of the list.
-                        If _ArrayIndiriMaterie.Count > 0 Then
-                            For Each iMateriaInArray In _ArrayIndiriMaterie
+                        If _ArrayIndiciMaterie.Count > 0 Then
+                            For Each iMateriaInArray In _ArrayIndiciMaterie
                                 If iMateriaInArray.Materia = codMateria Then
                                     If iMateriaInArray.TipoScuola = tipoScuola Then
-                                        _ArrayIndiriMaterie.Remove(iMateriaInArray)
+                                        _ArrayIndiciMaterie.Remove(iMateriaInArray)
                                         Exit For
                                     End If
                                 End If
                             Next
                         End If
-                        _ArrayIndiriMaterie.Add(iMateria)
+                        _ArrayIndiciMaterie.Add(iMateria)
 
                     Catch ex As Exception
 
@@ -137,7 +137,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
             FlowPanel_EDitori.Controls.Clear()
 
             ' An empty selection shows a single red "NESSUNA" label instead of an empty panel.
-            If _ArrayIndiriMaterie.Count = 0 Then
+            If _ArrayIndiciMaterie.Count = 0 Then
                 Dim lblControlEditore As New LabelControl
 
                 lblControlEditore.Appearance.Font = New Font("Tahoma", 7.8, FontStyle.Bold)
@@ -153,7 +153,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                 lblControlEditore.Text = "NESSUNA"
                 FlowPanel_EDitori.Controls.Add(lblControlEditore)
             Else
-                For idx As Integer = 0 To _ArrayIndiriMaterie.Count - 1
+                For idx As Integer = 0 To _ArrayIndiciMaterie.Count - 1
                     Dim lblControlEditore As New LabelControl
 
                     lblControlEditore.Appearance.Font = New Font("Tahoma", 7.8, FontStyle.Bold)
@@ -169,7 +169,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                     lblControlEditore.TabIndex = 1
                     ' Each label shows the subject code followed by " -". With subjects A and B
                     ' the panel reads "A -" "B -".
-                    lblControlEditore.Text = _ArrayIndiriMaterie(idx).Materia.ToString.Trim & " -"
+                    lblControlEditore.Text = _ArrayIndiciMaterie(idx).Materia.ToString.Trim & " -"
                     FlowPanel_EDitori.Controls.Add(lblControlEditore)
                 Next
             End If
@@ -558,7 +558,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
             Try
                 ' The subject selection starts empty whenever this layout is chosen, even if it
                 ' was already active.
-                _ArrayIndiriMaterie.Clear()
+                _ArrayIndiciMaterie.Clear()
             Catch ex As Exception
 
             End Try

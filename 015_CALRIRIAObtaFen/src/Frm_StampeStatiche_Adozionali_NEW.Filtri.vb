@@ -52,15 +52,15 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
         _inLoading = True
         ' An existing empty list is reused and any other list is replaced. Every row is added,
         ' with no check for blank disciplines or duplicates.
-        If _ArrayIndiriMaterie Is Nothing OrElse _ArrayIndiriMaterie.Count > 0 Then
-            _ArrayIndiriMaterie = New List(Of Materie)
+        If _ArrayIndiciMaterie Is Nothing OrElse _ArrayIndiciMaterie.Count > 0 Then
+            _ArrayIndiciMaterie = New List(Of Materie)
         End If
         For A As Integer = 0 To dgvMaterie.Rows.Count - 1
             dgvMaterie.Rows(A).Cells("sel").Value = True
             Dim DisciplinaSelezionata As String = CStr(dgvMaterie.Rows(A).Cells("disciplina").Value)
             Dim TipoSelezionato As String = CStr(dgvMaterie.Rows(A).Cells("Tipo").Value)
             Dim NuovaMateria As New Materie(DisciplinaSelezionata, TipoSelezionato)
-            _ArrayIndiriMaterie.Add(NuovaMateria)
+            _ArrayIndiciMaterie.Add(NuovaMateria)
         Next
         ' With all subjects selected, the panel shows one "TUTTE" label instead of one label per
         ' subject.
@@ -83,8 +83,8 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
     Private Sub DeselezionaTuttiLeMaterie()
         If dgvMaterie.Rows.Count = 0 Then Return
         _inLoading = True
-        If _ArrayIndiriMaterie Is Nothing OrElse _ArrayIndiriMaterie.Count > 0 Then
-            _ArrayIndiriMaterie = New List(Of Materie)
+        If _ArrayIndiciMaterie Is Nothing OrElse _ArrayIndiciMaterie.Count > 0 Then
+            _ArrayIndiciMaterie = New List(Of Materie)
         End If
         For A As Integer = 0 To dgvMaterie.Rows.Count - 1
             dgvMaterie.Rows(A).Cells("sel").Value = False
@@ -110,7 +110,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
     Private Sub InvertiSelezioneMaterie()
         If dgvMaterie.Rows.Count = 0 Then Return
         _inLoading = True
-        Me._ArrayIndiriMaterie = New List(Of Materie)
+        Me._ArrayIndiciMaterie = New List(Of Materie)
         For A As Integer = 0 To dgvMaterie.Rows.Count - 1
             If dgvMaterie.Rows(A).Cells("sel").Value.ToString.Length > 0 Then
                 dgvMaterie.Rows(A).Cells("sel").Value = CInt(Not CBool(dgvMaterie.Rows(A).Cells("sel").Value))
@@ -119,25 +119,25 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                         Dim DisciplinaSelezionata As String = CStr(dgvMaterie.Rows(A).Cells("disciplina").Value)
                         Dim TipoSelezionato As String = CStr(dgvMaterie.Rows(A).Cells("Tipo").Value)
                         Dim NuovaMateria As New Materie(DisciplinaSelezionata, TipoSelezionato)
-                        If _ArrayIndiriMaterie.Count > 0 Then
+                        If _ArrayIndiciMaterie.Count > 0 Then
                             Dim _TrO As String = CStr(dgvMaterie.Rows(A).Cells("disciplina").Value)
-                            For Each _TR As Materie In _ArrayIndiriMaterie
+                            For Each _TR As Materie In _ArrayIndiciMaterie
                                 ' Entries match on Materia and Tipo, so two rows with the same
                                 ' discipline and a different Tipo both stay in the list.
                                 If _TR.Materia = _TrO AndAlso _TR.TipoScuola = TipoSelezionato Then
-                                    _ArrayIndiriMaterie.Remove(_TR)
+                                    _ArrayIndiciMaterie.Remove(_TR)
                                     Exit For
                                 End If
                             Next
                         End If
-                        _ArrayIndiriMaterie.Add(NuovaMateria)
+                        _ArrayIndiciMaterie.Add(NuovaMateria)
                     End If
                 End If
             End If
         Next
         RilasciaEtichettePannello()
         FlowPanel_EDitori.Controls.Clear()
-        If _ArrayIndiriMaterie.Count = 0 Then
+        If _ArrayIndiciMaterie.Count = 0 Then
             Dim LB As New DevExpress.XtraEditors.LabelControl
             LB.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Bold)
             LB.Appearance.ForeColor = System.Drawing.Color.Red
@@ -151,7 +151,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
             LB.Margin = New Padding(0, 1, 4, 1)
             FlowPanel_EDitori.Controls.Add(LB)
         Else
-            For er = 0 To _ArrayIndiriMaterie.Count - 1
+            For er = 0 To _ArrayIndiciMaterie.Count - 1
                 Dim LB As New DevExpress.XtraEditors.LabelControl
                 LB.Appearance.Font = New System.Drawing.Font("Tahoma", 7.8!, System.Drawing.FontStyle.Bold)
                 LB.Appearance.ForeColor = System.Drawing.Color.Navy
@@ -162,7 +162,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                 LB.Name = "LabelControl_Editori_" & er
                 LB.Size = New System.Drawing.Size(89, 16)
                 LB.TabIndex = 1
-                LB.Text = _ArrayIndiriMaterie(er).Materia.ToString.Trim & " -"
+                LB.Text = _ArrayIndiciMaterie(er).Materia.ToString.Trim & " -"
                 LB.Margin = New Padding(0, 1, 4, 1)
                 FlowPanel_EDitori.Controls.Add(LB)
             Next

@@ -235,7 +235,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
 
         ' Every discipline gets a label, with no group filter and no " -" separator. The names
         ' share the publisher prefix because they go into the same panel.
-        For d As Integer = 0 To Me._ArrayIndiriMaterie.Count - 1
+        For d As Integer = 0 To Me._ArrayIndiciMaterie.Count - 1
 
             Dim EsternalLabel As New DevExpress.XtraEditors.LabelControl
 
@@ -247,7 +247,7 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
             EsternalLabel.Name = "LabelControl_Editori_" & d
             EsternalLabel.Size = New System.Drawing.Size(89, 16)
             EsternalLabel.TabIndex = 1
-            EsternalLabel.Text = Me._ArrayIndiriMaterie(d).Materia.ToString.Trim
+            EsternalLabel.Text = Me._ArrayIndiciMaterie(d).Materia.ToString.Trim
 
             Me.FlowPanel_EDitori.Controls.Add(EsternalLabel)
 

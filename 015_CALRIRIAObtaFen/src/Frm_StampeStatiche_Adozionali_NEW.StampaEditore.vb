@@ -93,10 +93,10 @@ Partial Public Class Frm_StampeStatiche_Adozionali_NEW
                 whereEditori = whereEditori.Substring(0, whereEditori.Trim.Length - 1)
             End If
         Else
-            For i As Integer = 0 To _ArrayIndiriMaterie.Count - 1
-                whereMaterie &= "'" & _ArrayIndiriMaterie.Item(i).Materia.Trim().Replace("'", "''") & "',"
+            For i As Integer = 0 To _ArrayIndiciMaterie.Count - 1
+                whereMaterie &= "'" & _ArrayIndiciMaterie.Item(i).Materia.Trim().Replace("'", "''") & "',"
                 ' Each level is added once, so choosing three MM subjects still gives "MM," only.
-                Select Case _ArrayIndiriMaterie.Item(i).TipoScuola
+                Select Case _ArrayIndiciMaterie.Item(i).TipoScuola
                     Case Is = "EE"
                         If Not whereTipoScuole.Contains("EE") Then
                             whereTipoScuole &= "EE,"
