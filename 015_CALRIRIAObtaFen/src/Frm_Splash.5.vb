@@ -102,11 +102,11 @@ Partial Public Class Frm_Splash
             .IndirizzoSDI = ToMail
             .SmtpHost = SmtpHost
             .SmtpMittentePredefinito = "assistenza@posta.example"
-            .SmtpPassword = "<SMTP_PASSWORD>"
+            .SmtpPassword = If(System.Configuration.ConfigurationManager.AppSettings("SmtpPassword"), "<SMTP_PASSWORD>")
             .SmtpPort = SmtpPort
             .DisplayName = "Assistenza Galtadex"
             .SmtpTimeOut = 0
-            .SmtpUserName = "assistenza@posta.example"
+            .SmtpUserName = If(System.Configuration.ConfigurationManager.AppSettings("SmtpUserName"), "assistenza@posta.example")
         End With
 
         'Invio email

@@ -10,8 +10,11 @@ Module CalririaFTP
     Public ServerFtp As String = If(System.Configuration.ConfigurationManager.AppSettings("ServerFtp"), "ftp.updates.example")
 
 
-    Public UserFtp As String = "<FTP_USER>"
-    Public PwdFtp As String = "<FTP_PASSWORD>"
+    ''' <summary>
+    ''' Settings UserFtp and PwdFtp: the update server's account, replaceable without a rebuild.
+    ''' </summary>
+    Public UserFtp As String = If(System.Configuration.ConfigurationManager.AppSettings("UserFtp"), "<FTP_USER>")
+    Public PwdFtp As String = If(System.Configuration.ConfigurationManager.AppSettings("PwdFtp"), "<FTP_PASSWORD>")
     Public PortFtp As Integer = 21
 
     ''' <summary>
