@@ -54,6 +54,30 @@ Public Class AgenzieAdozioniTests
         Assert.Equal(1, statistiche.Rows.Count)
     End Sub
 
+    ''' <summary>
+    ''' 001's statistics read for the agency's provinces: given a table that holds only province 58,
+    ''' the school of province 59 (also one of AgenzieProvince's) stays out.
+    ''' </summary>
+    <Fact>
+    Public Sub AdoptionStatistics_ForTheGivenProvinces_LeaveOutTheOthers()
+        Database.Prepara("dbObtaFen_t001adozprov")
+        DueScuoleConAdozioni("Adozioni")
+        Esegui("INSERT INTO Province (IDProvincia, IDRegione, Provincia, NomeProvincia) VALUES (59, 12, 'LT', 'Latina')")
+        Esegui("INSERT INTO Comuni (IDComune, IDProvincia, Comune, CAP) VALUES (5900, 59, 'Latina', '04100')")
+        Esegui("INSERT INTO AgenzieProvince (IdAgenzia, IdProvincia, ScuoleSU, ScuoleMM, ScuoleEE, CodEd) VALUES (1, 59, 0, 1, 0, 7)")
+        Esegui("INSERT INTO Scuole (CodScuola, NomeScuola, IdComune, IdProvincia, IdRegione) VALUES ('LTMM00003C', 'Scuola LTMM00003C', 5900, 59, 12)")
+        Esegui("INSERT INTO Adozioni (CodTipoScuola, CodScuola, Classe, Sezione, CodISBN, Disciplina) VALUES ('MM', 'LTMM00003C', '1', 'A', '9788800000001', 'ITALIANO')")
+        Dim province As New DataTable()
+        province.Columns.Add("idProvincia", GetType(Integer))
+        province.Rows.Add(58)
+        Dim statistiche As DataTable = Nothing, err As String = ""
+
+        CALRIRIA.THREAD.SERVIZI.TABELLELOCALI.Adozioni.GetAdozioniStampe(statistiche, province, err)
+
+        Assert.True(statistiche IsNot Nothing, err)
+        Assert.Equal({"RMMM00001A", "RMMM00002B"}, statistiche.AsEnumerable().Select(Function(r) r("CodScuola").ToString()).OrderBy(Function(c) c).ToArray())
+    End Sub
+
     <Fact>
     Public Sub AgencyDistricts_Update_StoresDistricts10To30()
         Database.Prepara("dbObtaFen_t005agzdistretti")

@@ -29,12 +29,12 @@ Public Class Adozioni
         Next
 
         If sTmp.Trim.Length > 0 Then
-            sTmp = sTmp.Substring(0, sTmp.Length - 1)
+            sTmp = " AND Scuole.IdProvincia in (" & sTmp.Substring(0, sTmp.Length - 1) & ")"
         Else
             sTmp = "1=1"
         End If
 
-        iDT = oADOZ._GetElencoLibriAdozioniStatistche(oADOZ, False, "")
+        iDT = oADOZ._GetElencoLibriAdozioniStatistche(oADOZ, sTmp, "")
         iErrore = oADOZ.iErrore
     End Sub
 
