@@ -237,6 +237,7 @@ Partial Public Class iGAutoFilterManager
                 filterCriteria = New iGFilterCriteria()
             Else
                 Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+                bf.Binder = New iGFilterCriteriaBinder()
                 Dim ms As New System.IO.MemoryStream(System.Convert.FromBase64String(value))
                 filterCriteria = DirectCast(bf.Deserialize(ms), iGFilterCriteria)
             End If
@@ -1163,6 +1164,34 @@ Partial Public Class iGAutoFilterManager
         Public FilterParmAsSingle As Nullable(Of Single)
         Public FilterParmAsDouble As Nullable(Of Double)
         Public FilterParmAsDate As Nullable(Of DateTime)
+    End Class
+
+#End Region
+
+#Region "iGFilterCriteriaBinder"
+
+    ' A filter string (and each column of a filter file) holds one iGFilterCriteria: only the types
+    ' it is made of are admitted when it is read back, any other type is refused.
+    Private NotInheritable Class iGFilterCriteriaBinder
+        Inherits System.Runtime.Serialization.SerializationBinder
+
+        Private Shared ReadOnly fAllowedTypes As New HashSet(Of Type)(New Type() { _
+            GetType(iGFilterCriteria), GetType(iGCustomFilterCondition), GetType(iGCustomFilterOperator), GetType(iGRuleUnionOperator), _
+            GetType(List(Of iGCustomFilterCondition)), GetType(SortedDictionary(Of String, Object)), GetType(KeyValuePair(Of String, Object)), _
+            GetType(SortedDictionary(Of String, Object)).GetNestedType("KeyValuePairComparer", System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.NonPublic).MakeGenericType(GetType(String), GetType(Object)), _
+            GetType(SortedDictionary(Of String, Object)).Assembly.GetType("System.Collections.Generic.TreeSet`1").MakeGenericType(GetType(KeyValuePair(Of String, Object))), _
+            StringComparer.CurrentCultureIgnoreCase.GetType(), GetType(System.Globalization.CompareInfo), GetType(System.Globalization.CompareOptions), _
+            GetType(System.Globalization.SortVersion), GetType(Guid)})
+
+        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+            Dim t As Type = Type.GetType(typeName & ", " & assemblyName, False)
+
+            If t Is Nothing OrElse Not fAllowedTypes.Contains(t) Then
+                Throw New System.Runtime.Serialization.SerializationException("Type not allowed in a filter: " & typeName)
+            End If
+
+            Return t
+        End Function
     End Class
 
 #End Region

@@ -75,6 +75,34 @@ Public Class AutoFilterTests
         Assert.Equal({"Manzoni"}, VisibleValues(grid, "Scuola"))
     End Sub
 
+    ' A column filter string (the text a filter file holds for each column) restores when it holds
+    ' the filter criteria the manager wrote, and is refused when another type is found in it.
+    <Fact>
+    Public Sub FilterStringHoldingAnotherTypeIsRefused()
+        Dim grid As iGrid = FilledGrid()
+        Dim afm As New iGAutoFilterManager()
+        afm.Grid = grid
+        FilterBySearch(afm, "Citta", "Milano")
+        Dim saved As String = afm.ColAutoFilter("Citta").FilterAsBase64String
+
+        afm.ClearFilter()
+        afm.ColAutoFilter("Citta").FilterAsBase64String = saved
+        afm.ReapplyFilter()
+        Assert.Equal({"Manzoni"}, VisibleValues(grid, "Scuola"))
+
+        ' The same criteria with a Hashtable as the value of its selected item.
+        Dim bf As New Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+        Dim criteria As Object = bf.Deserialize(New IO.MemoryStream(Convert.FromBase64String(saved)))
+        Dim selectedItems = DirectCast(criteria.GetType().GetField("SelectedItems").GetValue(criteria), SortedDictionary(Of String, Object)())
+        Dim textItems As SortedDictionary(Of String, Object) = selectedItems.Single(Function(d) d.ContainsKey("Milano"))
+        textItems("Milano") = New Hashtable()
+        Dim ms As New IO.MemoryStream()
+        bf.Serialize(ms, criteria)
+        Dim foreign As String = Convert.ToBase64String(ms.ToArray())
+
+        Assert.Throws(Of Runtime.Serialization.SerializationException)(Sub() afm.ColAutoFilter("Citta").FilterAsBase64String = foreign)
+    End Sub
+
     <Fact>
     Public Sub FrozenRowsStayOutOfTheFilterUnlessAsked()
         Dim grid As iGrid = FilledGrid()
