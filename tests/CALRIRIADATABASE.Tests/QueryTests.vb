@@ -55,4 +55,15 @@ Public Class QueryTests
         Assert.Equal(3, CInt(dt.Rows(0)(0)))
     End Sub
 
+    <Fact>
+    Public Sub TeacherTitle_Inserted_IsReadBack()
+        Database.Prepara("dbObtaFen_t005titoli")
+        Dim err As String = ""
+        Dim t As New Mapping.CMS.DIZ.DIZ_TITOLIDOCENTI()
+        t.Descrizione = "Prof.ssa"
+        Assert.True(t._inserisci(t, err), err)
+        Dim dt As DataTable = t._GetRecord(New Mapping.CMS.DIZ.DIZ_TITOLIDOCENTI(), False, err)
+        Assert.Equal(New String() {"Prof.ssa"}, dt.AsEnumerable().Select(Function(r) r("Descrizione").ToString()).ToArray())
+    End Sub
+
 End Class

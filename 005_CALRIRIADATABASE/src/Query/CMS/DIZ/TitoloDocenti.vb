@@ -52,7 +52,7 @@ Public Class TitoloDocenti
                                         " Descrizione, " & _
                                         " Ordine) " & _
                                         " VALUES " & _
-                                        "('" & iClasse.Descrizione.Replace("'", "''").Trim & "')')"
+                                        "('" & iClasse.Descrizione.Replace("'", "''").Trim & "', NULL)"
         Dim oCn As New SqlClient.SqlConnection
         Try
             Dim sCn As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
