@@ -47,4 +47,27 @@ Public Class LetturaTests
         Assert.Equal("12", letto.Rows(0)(0).ToString())
     End Sub
 
+    ''' <summary>
+    ''' An order made from a reservation (FRM_LISTA_ORDINI): the orders view shows it with the state and
+    ''' the teacher of its reservation.
+    ''' </summary>
+    <Fact>
+    Public Sub OrdersView_ShowsTheOrderWithItsReservationsStateAndTeacher()
+        Database.Prepara("dbObtaFen_t005lettura_vistaordini")
+        Esegui("INSERT INTO DIZ_STATI (id, Gruppo, Descrizione) VALUES (0, 'PRENOTAZIONI', 'Prenotata'), (100, 'PRENOTAZIONI', 'Ordinata')")
+        Esegui("INSERT INTO TBL_DOCENTE (Codice, Denominazione, CodFis) VALUES ('D1', 'ROSSI ANNA', 'RSSNNA70A41H501X')")
+        Esegui("INSERT INTO TBL_PRENOTAZIONI_TESTA (CodPrenotazione, CodFisDocente, FkStato, Note, IDUtenteIns, Datains, DataMod, IDUtenteMod) VALUES ('41', 'RSSNNA70A41H501X', 100, '', 1, '2024-03-01', '2024-03-01', 1)")
+        Esegui("INSERT INTO TBL_ORDINI_TESTA (CodOrdine, FkStato, Note, IDUtenteIns, Datains, DataMod, IDUtenteMod) VALUES ('8', 0, '', 1, '2024-03-04', '2024-03-04', 1)")
+        Esegui("INSERT INTO TBL_ORDINI_RIGHE (CodOrdine, CodPrenotazione, IdRiga, CodISBN, QtaOrd, FkStato) VALUES ('8', '41', 1, '9788800000001', 2, 0), ('8', '41', 2, '9788800000002', 1, 0)")
+        Dim err As String = ""
+        Dim o As New TBL_ORDINI_TESTA()
+        Dim dt As DataTable = o._GetRecordViewPrenotazioni(o, " Datains", err)
+        Assert.True(dt IsNot Nothing, err)
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal("8", dt.Rows(0)("CodOrdine").ToString())
+        Assert.Equal(0, CInt(dt.Rows(0)("FkStato")))
+        Assert.Equal("Ordinata", dt.Rows(0)("stato").ToString())
+        Assert.Equal("ROSSI ANNA", dt.Rows(0)("Cliente").ToString())
+    End Sub
+
 End Class

@@ -358,10 +358,11 @@ Public Class Ordini_Testa
     ''' <param name="iErr">Notifica dell'eventuale errore</param>
     Public Function GetRecordViewOrdini(iClasse As Mapping.DATI.TBL.TBL_ORDINI_TESTA, iOrderBy As String, ByRef iErr As String) As DataTable
 
-        Dim cQuery As String = "SELECT [CodOrdine],[FkStato],[Note]" + vbCrLf +
-                               "      ,[IDUtenteIns],[Datains],[DataMod],[IDUtenteMod]  " + vbCrLf +
+        Dim cQuery As String = "SELECT [CodOrdine],TBL_ORDINI_TESTA.[FkStato],TBL_ORDINI_TESTA.[Note]" + vbCrLf +
+                               "      ,TBL_ORDINI_TESTA.[IDUtenteIns],TBL_ORDINI_TESTA.[Datains],TBL_ORDINI_TESTA.[DataMod],TBL_ORDINI_TESTA.[IDUtenteMod]  " + vbCrLf +
                                "      ,TSTATI.Descrizione stato,TDOC.Denominazione Cliente" + vbCrLf +
                                "  FROM TBL_ORDINI_TESTA " + vbCrLf +
+                               "  inner join TBL_PRENOTAZIONI_TESTA on TBL_PRENOTAZIONI_TESTA.CodPrenotazione in (select CodPrenotazione from TBL_ORDINI_RIGHE where TBL_ORDINI_RIGHE.CodOrdine=TBL_ORDINI_TESTA.CodOrdine)" + vbCrLf +
                                "  inner join (select * from DIZ_STATI where Gruppo='PRENOTAZIONI') TSTATI on TSTATI.id=TBL_PRENOTAZIONI_TESTA.FkStato" + vbCrLf +
                                "  INNER JOIN (SELECT DENOMINAZIONE ,CodFis FROM Tbl_Docente ) TDOC ON TDOC.CodFis=TBL_PRENOTAZIONI_TESTA.CodFisDocente" + vbCrLf +
                                " WHERE 1=1" + vbCrLf
