@@ -73,6 +73,20 @@ Public Class RemotoTests
     End Sub
 
     <Fact>
+    Public Sub ZoneAgentRow_Inserted_IsReadBack()
+        PreparaRemoto()
+        Dim z As New Mapping.OVH.GALTADEX.TBL.TBL_ZONA_AGENTE()
+        z.Idagenzia = 5 : z.CodMeccanografico = "RMIC80000A" : z.IdSubAgente = 3 : z.CodEditore = "7"
+        Dim err As String = ""
+        Assert.True(z._inserisci(z, Anno, False, err), err)
+        Dim dt As DataTable = z._GetRecord(z, Anno, False, err)
+        Assert.True(dt IsNot Nothing, err)
+        Assert.Equal(1, dt.Rows.Count)
+        Assert.Equal("RMIC80000A", dt.Rows(0)("CodMeccanografico").ToString())
+        Assert.Equal("7", dt.Rows(0)("CodEditore").ToString())
+    End Sub
+
+    <Fact>
     Public Sub RemoteReads_WhenTheServerCannotBeReached_ReportIt()
         Dim server As String = Query.Application.Dbbind.ServerOVH
         Query.Application.Dbbind.ServerOVH = "127.0.0.1,1" ' nothing listens there

@@ -185,8 +185,8 @@ Public Class TBL_ZONA_AGENTE
         End Try
         Return True
     End Function
-    Public Function _inserisci(ByVal iclasse As TBL_DOCENTE, iAnnoSociale As Integer, ByVal iFlagTest As Boolean, ByRef iErrore As String) As Boolean
-        Dim Universo As New Query.GALTADEX_OVH.GALTADEX.TBL.Docente
+    Public Function _inserisci(ByVal iclasse As TBL_ZONA_AGENTE, iAnnoSociale As Integer, ByVal iFlagTest As Boolean, ByRef iErrore As String) As Boolean
+        Dim Universo As New Query.GALTADEX_OVH.GALTADEX.TBL.ZonaAgenti
         Return Universo._InsertNewRow(iclasse, iAnnoSociale, iFlagTest, iErrore)
     End Function
     ''' <summary>

@@ -53,18 +53,10 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
                 Return Nothing
             End Try
         End Function
-        Public Function _InsertNewRow(iClasse As Mapping.OVH.GALTADEX.TBL.TBL_DOCENTEORARIO, iAnnoSociale As Integer, iFlagTest As Boolean, ByRef iErr As String) As Boolean
+        Public Function _InsertNewRow(iClasse As Mapping.OVH.GALTADEX.TBL.TBL_ZONA_AGENTE, iAnnoSociale As Integer, iFlagTest As Boolean, ByRef iErr As String) As Boolean
             Dim sSQL As String
-            sSQL = " INSERT INTO GALTADEX_Tbl_DocenteOrari ([Codice_Docenti],[Lun],[Mar],[Mer],[Gio],[Ven],[Sab],CodFis                                " & _
-                                                       ")  VALUES ('" + iClasse.Codice_Docenti.Trim.Replace("'", "''") + "'" & _
-                                                                 ",'" + iClasse.lun.ToUpper.Trim.Replace("'", "''") + "'" & _
-                                                                 ",'" + iClasse.mar.ToUpper.Trim.Replace("'", "''") + "'" & _
-                                                                 ",'" + iClasse.mer.ToUpper.Trim.Replace("'", "''") + "'" & _
-                                                                 ",'" + iClasse.gio.ToUpper.Trim.Replace("'", "''") + "'" & _
-                                                                 ",'" + iClasse.ven.ToUpper.Trim.Replace("'", "''") + "'" & _
-                                                                 ",'" + iClasse.Sab.ToUpper.Trim.Replace("'", "''") + "'" & _
-                                                                 ",'" + iClasse.CodFis.ToUpper.Trim.Replace("'", "''") + "'" & _
-                                                                ")"
+            sSQL = " INSERT INTO GALTADEX_Tbl_ZonaAgenti ([Idagenzia],[CodMeccanografico],[IdSubAgente],[CodEditore]" & _
+                                                       ")  VALUES (@Idagenzia,@CodMeccanografico,@IdSubAgente,@CodEditore)"
 
             Dim aConnessione As New SqlConnection
             Try
@@ -81,6 +73,10 @@ Namespace Query.GALTADEX_OVH.GALTADEX.TBL
 
                 Dim aComando As SqlCommand = aConnessione.CreateCommand
                 aComando.CommandText = sSQL
+                aComando.Parameters.AddWithValue("@Idagenzia", iClasse.Idagenzia)
+                aComando.Parameters.AddWithValue("@CodMeccanografico", iClasse.CodMeccanografico)
+                aComando.Parameters.AddWithValue("@IdSubAgente", iClasse.IdSubAgente)
+                aComando.Parameters.AddWithValue("@CodEditore", iClasse.CodEditore)
                 aComando.Connection = aConnessione
                 aComando.ExecuteNonQuery()
 
