@@ -79,6 +79,22 @@ Public Class AgenzieAdozioniTests
     End Sub
 
     <Fact>
+    Public Sub ReplacementReport_UpdateById_ChangesOnlyThatRow()
+        Database.Prepara("dbObtaFen_t005sostmodifica")
+        DueScuoleConAdozioni("TBL_Report_A_SOSTITUZIONE")
+        Dim err As String = ""
+        Dim r As New TBL_Report_A_SOSTITUZIONE()
+        r.IdAdozioni = CInt(Leggi("SELECT IdTBL_Report_A_SOSTITUZIONE FROM TBL_Report_A_SOSTITUZIONE WHERE CodScuola = 'RMMM00002B'").Rows(0)(0))
+        r.CodTipoScuola = 1 : r.CodScuola = "RMMM00002B" : r.Classe = "2" : r.Sezione = "B"
+        r.CodISBN = "9788800000001" : r.CodMateria = 1 : r.CodEditore = 7 : r.CodProdotto = 0 : r.AnnoAdo = 2023
+        r.Disciplina = "STORIA"
+        Assert.True(r._Modifica(r, err), err)
+
+        Dim dt As DataTable = Leggi("SELECT CodScuola + ' ' + Disciplina FROM TBL_Report_A_SOSTITUZIONE ORDER BY IdTBL_Report_A_SOSTITUZIONE")
+        Assert.Equal({"RMMM00001A ITALIANO", "RMMM00002B STORIA"}, dt.AsEnumerable.Select(Function(x) x(0).ToString).ToArray)
+    End Sub
+
+    <Fact>
     Public Sub AgencyDistricts_Update_StoresDistricts10To30()
         Database.Prepara("dbObtaFen_t005agzdistretti")
         Dim err As String = ""

@@ -205,7 +205,7 @@ Namespace Query.DATI.TBL
                 "      ,Tipologia  =@Tipologia" &
                 "      ,CodTet  =@CodTet" &
                 "      ,PossessoAgenti  =@PossessoAgenti" &
-                " Where 1=1"
+                " Where IdTBL_Report_A_SOSTITUZIONE = @IdTBL_Report_A_SOSTITUZIONE"
             Dim cn As New SqlConnection()
             Try
                 Dim StringaConnessione As String = PublicVariabili.Connessione._StringheDiConnessione.StringaDati
@@ -219,6 +219,7 @@ Namespace Query.DATI.TBL
                 ObjCom.CommandText = SQL
                 ObjCom.Connection = cn
                 AggiungiParametri(ObjCom, iClasse)
+                ObjCom.Parameters.Add("@IdTBL_Report_A_SOSTITUZIONE", SqlDbType.Int).Value = iClasse.IdAdozioni
                 ObjCom.ExecuteNonQuery()
                 If cn.State <> ConnectionState.Closed Then cn.Close()
                 Return True
