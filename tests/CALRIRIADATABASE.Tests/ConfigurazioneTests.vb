@@ -65,6 +65,32 @@ Public Class ConfigurazioneTests
     End Sub
 
     <Fact>
+    Public Sub Article_NeverLoadedOrUnloaded_ByCode_LoadsEachColumnIntoItsField()
+        Database.Prepara("dbObtaFen_cfgArticolo")
+        Esegui("INSERT INTO MAG_ARTICOLI (CodiceBarra, CodiceFornitore, CodiceCategoria, Descrizione, Descrizione2, FkFornitore, Fornitore, Colore, FkUm, TipoUm, QtaUnitaria, " &
+               "DataPrimoCarico, DataprimoScarico, DataUltimoCarico, DataUltimoScarico, Giacenza, Impegno, NumeroCarichi, NumeroScarichi, Imponibile_Vendita, CodiceIva_Vendita, AliquotaIva_Vendita, Prezzo_Vendita, " &
+               "Imponibile_Acquisto, CodiceIva_Acquisto, AliquotaIva_Acquisto, Prezzo_Acquisto, ImponibileMedio_Vendita, ImponibileMedio_Acquisto, Note, DataIns, DataMod, Idutente, utente, IdutenteMod, UtenteMod) " &
+               "VALUES ('9788800000001', 'F01', 'LIBRI', 'Quaderno a righe', 'A4', 7, 'Editrice', 'Blu', 'PZ', 'Pezzi', 1, " &
+               "NULL, NULL, NULL, NULL, 12, 3, 2, 1, 2, '22', 22, 2.44, " &
+               "1.5, '22', 22, 1.83, 2, 1.5, 'Nota', '20230101', '20230301', 4, 'Mario', 5, 'Anna')")
+        Dim err As String = ""
+
+        Dim a As New MAG_ARTICOLI("9788800000001", err)
+        Assert.Equal("", err)
+        Assert.Equal("9788800000001", a.CodiceBarra)
+        Assert.Equal("F01", a.CodiceFornitore)
+        Assert.Equal("Quaderno a righe", a.Descrizione)
+        Assert.Equal(7.0, a.FkFornitore)
+        Assert.Equal(New DateTime(), a.DataprimoScarico)
+        Assert.Equal(12.0, a.Giacenza)
+        Assert.Equal(2, a.NumeroCarichi)
+        Assert.Equal(2.44, a.Prezzo_Vendita)
+        Assert.Equal(1.83, a.Prezzo_Acquisto)
+        Assert.Equal(New DateTime(2023, 3, 1), a.DataMod)
+        Assert.Equal("Anna", a.UtenteMod)
+    End Sub
+
+    <Fact>
     Public Sub PurchasePriceHistory_InsertedRow_IsReadBack()
         Database.Prepara("dbObtaFen_cfgStoria")
         Dim err As String = ""
