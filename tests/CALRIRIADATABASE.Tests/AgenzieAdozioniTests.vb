@@ -79,6 +79,19 @@ Public Class AgenzieAdozioniTests
     End Sub
 
     <Fact>
+    Public Sub AdoptionsPrint_WithExtraFilters_KeepsOnlyTheMatchingRows()
+        Database.Prepara("dbObtaFen_t005adozextra")
+        DueScuoleConAdozioni("Adozioni")
+        Dim err As String = ""
+        Dim filtro As New TBL_ADOZIONI()
+
+        Dim stampe As DataTable = filtro._GetElencoLibriAdozioniStampeExtraFiltri(filtro, "1=1 And Adozioni.CodScuola = 'RMMM00002B'", New Mapping.CMS.APP.AgenziaLicenzataria(), "", "", err)
+        Assert.True(stampe IsNot Nothing, err)
+        Assert.Equal(1, stampe.Rows.Count)
+        Assert.Equal("RMMM00002B", stampe.Rows(0)("CodScuola").ToString())
+    End Sub
+
+    <Fact>
     Public Sub ReplacementReport_UpdateById_ChangesOnlyThatRow()
         Database.Prepara("dbObtaFen_t005sostmodifica")
         DueScuoleConAdozioni("TBL_Report_A_SOSTITUZIONE")
