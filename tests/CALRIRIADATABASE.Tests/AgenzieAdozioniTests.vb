@@ -92,6 +92,19 @@ Public Class AgenzieAdozioniTests
     End Sub
 
     <Fact>
+    Public Sub ReplacementReportPrint_WithExtraFilters_KeepsOnlyTheMatchingRows()
+        Database.Prepara("dbObtaFen_t005sostextra")
+        DueScuoleConAdozioni("TBL_Report_A_SOSTITUZIONE")
+        Dim err As String = ""
+        Dim filtro As New TBL_Report_A_SOSTITUZIONE()
+
+        Dim stampe As DataTable = filtro._GetElencoLibriAdozioniStampeExtraFiltri(filtro, "1=1 And TBL_Report_A_SOSTITUZIONE.CodScuola = 'RMMM00002B'", New Mapping.CMS.APP.AgenziaLicenzataria(), "", "", err)
+        Assert.True(stampe IsNot Nothing, err)
+        Assert.Equal(1, stampe.Rows.Count)
+        Assert.Equal("RMMM00002B", stampe.Rows(0)("CodScuola").ToString())
+    End Sub
+
+    <Fact>
     Public Sub ReplacementReport_UpdateById_ChangesOnlyThatRow()
         Database.Prepara("dbObtaFen_t005sostmodifica")
         DueScuoleConAdozioni("TBL_Report_A_SOSTITUZIONE")

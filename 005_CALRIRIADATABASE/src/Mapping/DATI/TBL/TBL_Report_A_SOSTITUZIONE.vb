@@ -99,11 +99,13 @@ Public Class TBL_Report_A_SOSTITUZIONE
     End Function
 
     ''' <summary>
-    ''' The call below takes the same arguments as _GetElencoLibriAdozioniStampe.
+    ''' As _GetElencoLibriAdozioniStampe, with iExtraFiltri (a bare condition, no leading AND)
+    ''' joined to iSubQuery with " And ".
     ''' </summary>
     Public Function _GetElencoLibriAdozioniStampeExtraFiltri(ByVal iClasse As CALRIRIA.DATABASE.Mapping.DATI.TBL.TBL_Report_A_SOSTITUZIONE, ByVal iExtraFiltri As String, ByVal iDatiAziendali As CALRIRIA.DATABASE.Mapping.CMS.APP.AgenziaLicenzataria, ByVal iSubQuery As String, ByVal iOrderBy As String, ByRef iErr As String) As DataTable
         Dim Adozione As New CALRIRIA.DATABASE.Query.DATI.TBL.TBL_Report_A_SOSTITUZIONE
         Dim dtr As DataTable
+        If Not String.IsNullOrEmpty(iExtraFiltri) Then iSubQuery &= " And " & iExtraFiltri
         dtr = Adozione.GetElencoLibriTBL_Report_A_SOSTITUZIONEStampe(iClasse, iDatiAziendali, iSubQuery, iOrderBy, iErr)
         Return dtr
     End Function
