@@ -301,7 +301,7 @@ Public Class FrmAntePrimaStampe
                 Me.Text = " Stampa Foglio Scuola"
                 cr.ShowExportButton = True
                 fileXSD = fileXSD + "SK_StampaSediScolasticheElencoSedi.XSD"
-                NomeRpt &= ModuloDirectory.ReportDirectory.Trim
+                NomeRpt &= ModuloDirectory.ReportDirectory.Trim + "\SediScolatiche\rpt_Scuole_PervenuteNonPervenute_V2.rpt"
                 NomeSubReport &= ""
             Case "StampaSediScolasticheFoglioScuola"
                 Me.Text = " Stampa Foglio Scuola"

@@ -291,6 +291,26 @@ Public Class StampeTests
         Assert.Contains(righe, Function(r) r.StartsWith("RMMM11101A") AndAlso r.Contains("ROSSI MARIO"))
     End Sub
 
+    ''' <summary>The list of school sites: its layout is fetched from the FTP server and the list printed.</summary>
+    <Fact>
+    Public Sub AntePrima_ElencoSedi_StampaLElencoConIlSuoReport()
+        Imposta("ModuloDirectory", "ReportDirectory", Path.Combine(_cartella, "REPORT"))
+        Dim d As New Dialoghi()
+        Dim dt As New DataTable("Scuole")
+        dt.Columns.Add("CodScuola_scuola")
+        dt.Columns.Add("NomeScuola")
+        dt.Rows.Add("RMMM11101A", "MEDIA UNO")
+        d.Esegui(Sub()
+                     Using f As New CALRIRIA.ObtaFen.FrmAntePrimaStampe("StampaSediScolasticheElencoSedi", True, "", New DataView(dt), Nothing, False, True, "s.pdf", _cartella)
+                         f.Show()
+                         Attendi()
+                     End Using
+                 End Sub)
+        Assert.Equal({"Operazione Terminata Con successo"}, d.Messaggi.Skip(1))
+        Dim righe As List(Of String) = TestoPdf(Path.Combine(_cartella, "s.pdf"))
+        Assert.Contains(righe, Function(r) r.StartsWith("RMMM11101A") AndAlso r.Contains("MEDIA UNO"))
+    End Sub
+
     <Fact>
     Public Sub AntePrima_ServerFtpNonRaggiungibile_StampaInterrotta()
         Imposta("ModuloDirectory", "ReportDirectory", Path.Combine(_cartella, "REPORT"))
