@@ -233,7 +233,10 @@ Public Class FrmProcessoAdozioni
                     ' The tests below are plain substring checks in independent If blocks, not
                     ' ElseIf. A path containing two keys is loaded by both blocks. The underscores
                     ' in keys such as "_PROVINCE_" and "_MAPPASCUOLA_" keep them from matching
-                    ' longer names like AGENZIEPROVINCE or MAPPASCUOLASOSTITUZIONE.
+                    ' longer names like AGENZIEPROVINCE or MAPPASCUOLASOSTITUZIONE. A truncate or
+                    ' load that fails leaves the loop with its error in _GenericError, emptied here
+                    ' first.
+                    _GenericError = ""
                     For i As Integer = 0 To AvaibleFile.Length - 1
 
                         ' AvaibleFile holds full paths, so this test also sees the folder names in
@@ -244,7 +247,7 @@ Public Class FrmProcessoAdozioni
                             ' replacing each other, whatever order GetFiles returns.
                             If AdozioniProcessato = False Then
                                 _GenericError = ""
-                                Call Query.Application.Dbbind.TruncateTable("Adozioni", _GenericError)
+                                If Not Query.Application.Dbbind.TruncateTable("Adozioni", _GenericError) Then Exit For
                                 AdozioniProcessato = True
                             End If
 
@@ -254,7 +257,7 @@ Public Class FrmProcessoAdozioni
                             End If
 
                             _GenericError = ""
-                            Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "Adozioni", ";", _GenericError)
+                            If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "Adozioni", ";", _GenericError) Then Exit For
 
                             lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Elaborazione Dati Adozioni"
                             Application.DoEvents()
@@ -265,7 +268,7 @@ Public Class FrmProcessoAdozioni
                         If AvaibleFile(i).Trim.ToUpper.Contains("_SOSTITUZIONE") Then
                             If TblSostituzione = False Then
                                 _GenericError = ""
-                                Call Query.Application.Dbbind.TruncateTable("TBL_Report_A_SOSTITUZIONE", _GenericError)
+                                If Not Query.Application.Dbbind.TruncateTable("TBL_Report_A_SOSTITUZIONE", _GenericError) Then Exit For
                                 TblSostituzione = True
                             End If
 
@@ -275,7 +278,7 @@ Public Class FrmProcessoAdozioni
                             End If
 
                             _GenericError = ""
-                            Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "TBL_Report_A_SOSTITUZIONE", ";", _GenericError)
+                            If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "TBL_Report_A_SOSTITUZIONE", ";", _GenericError) Then Exit For
 
                             lblTitolo.Text = "SINCRONIZZAZIONE SOSTITUZIONE" & vbCrLf & "Elaborazione Dati Adozioni"
                             Application.DoEvents()
@@ -285,7 +288,7 @@ Public Class FrmProcessoAdozioni
                         If AvaibleFile(i).Trim.ToUpper.Contains("_MAPPASCUOLASOSTITUZIONE_") Then
                             If TblMapScuolaSostituzione = False Then
                                 _GenericError = ""
-                                Call Query.Application.Dbbind.TruncateTable("TBL_Report_MappaScuola_A_SOSTITUZIONE", _GenericError)
+                                If Not Query.Application.Dbbind.TruncateTable("TBL_Report_MappaScuola_A_SOSTITUZIONE", _GenericError) Then Exit For
                                 TblMapScuolaSostituzione = True
                             End If
 
@@ -295,7 +298,7 @@ Public Class FrmProcessoAdozioni
                             End If
 
                             _GenericError = ""
-                            Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "TBL_Report_MappaScuola_A_SOSTITUZIONE", ";", _GenericError)
+                            If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "TBL_Report_MappaScuola_A_SOSTITUZIONE", ";", _GenericError) Then Exit For
 
                             lblTitolo.Text = "SINCRONIZZAZIONE MAPPA SCUOLA SOSTITUZIONE" & vbCrLf & "Elaborazione Dati Adozioni"
                             Application.DoEvents()
@@ -305,7 +308,7 @@ Public Class FrmProcessoAdozioni
                         If AvaibleFile(i).Trim.ToUpper.Contains("AGENZIEANARPE") Then
                             _GenericError = ""
                             If AdozioniAlnerelProcessato = False Then
-                                Call Query.Application.Dbbind.TruncateTable("AgenzieAlnerel", _GenericError)
+                                If Not Query.Application.Dbbind.TruncateTable("AgenzieAlnerel", _GenericError) Then Exit For
                                 AdozioniAlnerelProcessato = True
                             End If
 
@@ -315,7 +318,7 @@ Public Class FrmProcessoAdozioni
                             End If
 
                             _GenericError = ""
-                            Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "AgenzieAlnerel", ";", _GenericError)
+                            If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "AgenzieAlnerel", ";", _GenericError) Then Exit For
 
                             lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Elaborazione Dati Ag. Alnerel"
                             Application.DoEvents()
@@ -325,7 +328,7 @@ Public Class FrmProcessoAdozioni
                         If AvaibleFile(i).Trim.ToUpper.Contains("AGENZIEPROVINCE") Then
                             _GenericError = ""
                             If AdozioniProvinceProcessato = False Then
-                                Call Query.Application.Dbbind.TruncateTable("AgenzieProvince", _GenericError)
+                                If Not Query.Application.Dbbind.TruncateTable("AgenzieProvince", _GenericError) Then Exit For
                                 AdozioniProvinceProcessato = True
                             End If
 
@@ -334,7 +337,7 @@ Public Class FrmProcessoAdozioni
                             If ksTotale.Value < 100 Then ksTotale.Value += 1
 
                             _GenericError = ""
-                            Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "AgenzieProvince", ";", _GenericError)
+                            If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "AgenzieProvince", ";", _GenericError) Then Exit For
 
                             lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Elaborazione Dati Ag. Province"
                             Application.DoEvents()
@@ -344,7 +347,7 @@ Public Class FrmProcessoAdozioni
                         If AvaibleFile(i).Trim.ToUpper.Contains("COMBINAZIONI") Then
                             _GenericError = ""
                             If TipiSprSpeProcessato = False Then
-                                Call Query.Application.Dbbind.TruncateTable("CombinazioniTipoSprSpe", _GenericError)
+                                If Not Query.Application.Dbbind.TruncateTable("CombinazioniTipoSprSpe", _GenericError) Then Exit For
                                 TipiSprSpeProcessato = True
                             End If
 
@@ -354,7 +357,7 @@ Public Class FrmProcessoAdozioni
                             End If
 
                             _GenericError = ""
-                            Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "CombinazioniTipoSprSpe", ";", _GenericError)
+                            If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "CombinazioniTipoSprSpe", ";", _GenericError) Then Exit For
 
                             lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Elaborazione Dati combinazioni"
                             Application.DoEvents()
@@ -364,7 +367,7 @@ Public Class FrmProcessoAdozioni
                         If AvaibleFile(i).Trim.ToUpper.Contains("_PROVINCE_") Then
                             _GenericError = ""
                             If ProvinceProcessato = False Then
-                                Call Query.Application.Dbbind.TruncateTable("Province", _GenericError)
+                                If Not Query.Application.Dbbind.TruncateTable("Province", _GenericError) Then Exit For
                                 ProvinceProcessato = True
                             End If
 
@@ -374,7 +377,7 @@ Public Class FrmProcessoAdozioni
                             End If
 
                             _GenericError = ""
-                            Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "Province", ";", _GenericError)
+                            If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "Province", ";", _GenericError) Then Exit For
 
                             lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Elaborazione Dati Province"
                             Application.DoEvents()
@@ -383,7 +386,7 @@ Public Class FrmProcessoAdozioni
                         If AvaibleFile(i).Trim.ToUpper.Contains("COMUNI") Then
                             _GenericError = ""
                             If ComuniProcessato = False Then
-                                Call Query.Application.Dbbind.TruncateTable("Comuni", _GenericError)
+                                If Not Query.Application.Dbbind.TruncateTable("Comuni", _GenericError) Then Exit For
                                 ComuniProcessato = True
                             End If
 
@@ -393,7 +396,7 @@ Public Class FrmProcessoAdozioni
                             End If
 
                             _GenericError = ""
-                            Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "Comuni", ";", _GenericError)
+                            If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "Comuni", ";", _GenericError) Then Exit For
 
                             lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Elaborazione Dati Comuni"
                             Application.DoEvents()
@@ -402,7 +405,7 @@ Public Class FrmProcessoAdozioni
                         If AvaibleFile(i).Trim.ToUpper.Contains("TIPISCUOLA") Then
                             _GenericError = ""
                             If TipiScuoleProcessato = False Then
-                                Call Query.Application.Dbbind.TruncateTable("TipiScuola", _GenericError)
+                                If Not Query.Application.Dbbind.TruncateTable("TipiScuola", _GenericError) Then Exit For
                                 TipiScuoleProcessato = True
                             End If
 
@@ -412,7 +415,7 @@ Public Class FrmProcessoAdozioni
                             End If
 
                             _GenericError = ""
-                            Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "TipiScuola", ";", _GenericError)
+                            If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "TipiScuola", ";", _GenericError) Then Exit For
 
                             lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Elaborazione Dati Tipi Scuola"
                             Application.DoEvents()
@@ -421,7 +424,7 @@ Public Class FrmProcessoAdozioni
                         If AvaibleFile(i).Trim.ToUpper.Contains("DISCIPLINEAIE") Then
                             _GenericError = ""
                             If DisciplineAieProcessato = False Then
-                                Call Query.Application.Dbbind.TruncateTable("DisciplineAie", _GenericError)
+                                If Not Query.Application.Dbbind.TruncateTable("DisciplineAie", _GenericError) Then Exit For
                                 DisciplineAieProcessato = True
                             End If
 
@@ -431,7 +434,7 @@ Public Class FrmProcessoAdozioni
                             End If
 
                             _GenericError = ""
-                            Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "DisciplineAie", ";", _GenericError)
+                            If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "DisciplineAie", ";", _GenericError) Then Exit For
 
                             lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Elaborazione Dati Discipline Aie"
                             Application.DoEvents()
@@ -441,7 +444,7 @@ Public Class FrmProcessoAdozioni
                         If AvaibleFile(i).Trim.ToUpper.Contains("EDITORI") Then
                             _GenericError = ""
                             If EditoriProcessato = False Then
-                                Call Query.Application.Dbbind.TruncateTable("Editori", _GenericError)
+                                If Not Query.Application.Dbbind.TruncateTable("Editori", _GenericError) Then Exit For
                                 EditoriProcessato = True
                             End If
 
@@ -451,7 +454,7 @@ Public Class FrmProcessoAdozioni
                             End If
 
                             _GenericError = ""
-                            Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "Editori", ";", _GenericError)
+                            If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "Editori", ";", _GenericError) Then Exit For
 
                             lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Elaborazione Dati Editori"
                             Application.DoEvents()
@@ -462,7 +465,7 @@ Public Class FrmProcessoAdozioni
                         If AvaibleFile(i).Trim.ToUpper.Contains("GRUPPIEDI") Then
                             _GenericError = ""
                             If GruppiEditorialiProcessato = False Then
-                                Call Query.Application.Dbbind.TruncateTable("GruppiEditoriali", _GenericError)
+                                If Not Query.Application.Dbbind.TruncateTable("GruppiEditoriali", _GenericError) Then Exit For
                                 GruppiEditorialiProcessato = True
                             End If
 
@@ -472,7 +475,7 @@ Public Class FrmProcessoAdozioni
                             End If
 
                             _GenericError = ""
-                            Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "GruppiEditoriali", ";", _GenericError)
+                            If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "GruppiEditoriali", ";", _GenericError) Then Exit For
 
                             lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Elaborazione Dati Gruppi Editoriali"
                             Application.DoEvents()
@@ -481,7 +484,7 @@ Public Class FrmProcessoAdozioni
                         If AvaibleFile(i).Trim.ToUpper.Contains("_LIBRI_") Then
                             _GenericError = ""
                             If LibriProcessato = False Then
-                                Call Query.Application.Dbbind.TruncateTable("Libri", _GenericError)
+                                If Not Query.Application.Dbbind.TruncateTable("Libri", _GenericError) Then Exit For
                                 LibriProcessato = True
                             End If
 
@@ -493,7 +496,7 @@ Public Class FrmProcessoAdozioni
                             _GenericError = ""
                             ' Libri files are split on "|", unlike every other table, which uses
                             ' ";".
-                            Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "Libri", "|", _GenericError)
+                            If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "Libri", "|", _GenericError) Then Exit For
 
                             lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Elaborazione Dati Libri"
                             Application.DoEvents()
@@ -502,7 +505,7 @@ Public Class FrmProcessoAdozioni
                         If AvaibleFile(i).Trim.ToUpper.Contains("_ISBNDIGITALI_") Then
                             _GenericError = ""
                             If IsbnDigitaliProcessato = False Then
-                                Call Query.Application.Dbbind.TruncateTable("Tbl_ISBN_DIGITALI", _GenericError)
+                                If Not Query.Application.Dbbind.TruncateTable("Tbl_ISBN_DIGITALI", _GenericError) Then Exit For
                                 IsbnDigitaliProcessato = True
                             End If
 
@@ -512,7 +515,7 @@ Public Class FrmProcessoAdozioni
                             End If
 
                             _GenericError = ""
-                            Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "Tbl_ISBN_DIGITALI", ";", _GenericError)
+                            If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "Tbl_ISBN_DIGITALI", ";", _GenericError) Then Exit For
 
                             lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Elaborazione Dati isbn Digitali"
                             Application.DoEvents()
@@ -521,7 +524,7 @@ Public Class FrmProcessoAdozioni
                         If AvaibleFile(i).Trim.ToUpper.Contains("_MAPPASCUOLA_") Then
                             _GenericError = ""
                             If MappaScuoleProcessato = False Then
-                                Call Query.Application.Dbbind.TruncateTable("MappaScuola", _GenericError)
+                                If Not Query.Application.Dbbind.TruncateTable("MappaScuola", _GenericError) Then Exit For
                                 MappaScuoleProcessato = True
                             End If
 
@@ -531,7 +534,7 @@ Public Class FrmProcessoAdozioni
                             End If
 
                             _GenericError = ""
-                            Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "MappaScuola", ";", _GenericError)
+                            If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "MappaScuola", ";", _GenericError) Then Exit For
 
                             lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Elaborazione Dati Mappa Scuola"
                             Application.DoEvents()
@@ -541,7 +544,7 @@ Public Class FrmProcessoAdozioni
                         If AvaibleFile(i).Trim.ToUpper.Contains("MATERIE") Then
                             _GenericError = ""
                             If MaterieProcessato = False Then
-                                Call Query.Application.Dbbind.TruncateTable("Materie", _GenericError)
+                                If Not Query.Application.Dbbind.TruncateTable("Materie", _GenericError) Then Exit For
                                 MaterieProcessato = True
                             End If
 
@@ -551,7 +554,7 @@ Public Class FrmProcessoAdozioni
                             End If
 
                             _GenericError = ""
-                            Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "Materie", ";", _GenericError)
+                            If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "Materie", ";", _GenericError) Then Exit For
 
                             lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Elaborazione Dati Materie"
                             Application.DoEvents()
@@ -570,7 +573,7 @@ Public Class FrmProcessoAdozioni
                                 _GenericError = ""
 
                                 If ProtocolloProcessato = False Then
-                                    Call Query.Application.Dbbind.TruncateTable("Protocollo", _GenericError)
+                                    If Not Query.Application.Dbbind.TruncateTable("Protocollo", _GenericError) Then Exit For
                                     ProtocolloProcessato = True
                                 End If
 
@@ -580,7 +583,7 @@ Public Class FrmProcessoAdozioni
                                 End If
 
                                 _GenericError = ""
-                                Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "Protocollo", ";", _GenericError)
+                                If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "Protocollo", ";", _GenericError) Then Exit For
                             Else
                                 Dim DtImport As DataTable = FogliExcel.conversioni.ImportCSV_TODATASET(AvaibleFile(i), _GenericError)
 
@@ -618,7 +621,7 @@ Public Class FrmProcessoAdozioni
                                         DtToUpdate.Rows.Add(RowNew)
                                     Next
 
-                                    TMP_Protocollo._InsertMassivo(DtToUpdate, _GenericError)
+                                    If Not TMP_Protocollo._InsertMassivo(DtToUpdate, _GenericError) Then Exit For
                                     ' Reloads the cached table from the database, so later reads
                                     ' see the rows just inserted.
                                     InfoDataTable.DATI.Protocollo._DtProtocollo = TMP_Protocollo._GetRecord(TMP_Protocollo, False, "", _GenericError)
@@ -636,7 +639,7 @@ Public Class FrmProcessoAdozioni
                         If AvaibleFile(i).Trim.ToUpper.Contains("SCUOLE") Then
                             _GenericError = ""
                             If ScuoleProcessato = False Then
-                                Call Query.Application.Dbbind.TruncateTable("Scuole", _GenericError)
+                                If Not Query.Application.Dbbind.TruncateTable("Scuole", _GenericError) Then Exit For
                                 ScuoleProcessato = True
                             End If
 
@@ -646,7 +649,7 @@ Public Class FrmProcessoAdozioni
                             End If
 
                             _GenericError = ""
-                            Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "Scuole", ";", _GenericError)
+                            If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "Scuole", ";", _GenericError) Then Exit For
 
                             lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Elaborazione Dati Scuole"
                             Application.DoEvents()
@@ -656,7 +659,7 @@ Public Class FrmProcessoAdozioni
                         If AvaibleFile(i).Trim.ToUpper.Contains("SEDISCOLASTICHE") Then
                             _GenericError = ""
                             If SediScolasticheProcessato = False Then
-                                Call Query.Application.Dbbind.TruncateTable("SediScolastiche", _GenericError)
+                                If Not Query.Application.Dbbind.TruncateTable("SediScolastiche", _GenericError) Then Exit For
                                 SediScolasticheProcessato = True
                             End If
 
@@ -666,7 +669,7 @@ Public Class FrmProcessoAdozioni
                             End If
 
                             _GenericError = ""
-                            Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "SediScolastiche", ";", _GenericError)
+                            If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "SediScolastiche", ";", _GenericError) Then Exit For
 
                             lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Elaborazione Dati Sedi Scolastiche"
                             Application.DoEvents()
@@ -676,7 +679,7 @@ Public Class FrmProcessoAdozioni
                         If AvaibleFile(i).Trim.ToUpper.Contains("SOCIOAGENZIE") Then
                             _GenericError = ""
                             If SocioAgenzieProcessato = False Then
-                                Call Query.Application.Dbbind.TruncateTable("SocioAgenzie", _GenericError)
+                                If Not Query.Application.Dbbind.TruncateTable("SocioAgenzie", _GenericError) Then Exit For
                                 SocioAgenzieProcessato = True
                             End If
 
@@ -686,7 +689,7 @@ Public Class FrmProcessoAdozioni
                             End If
 
                             _GenericError = ""
-                            Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "SocioAgenzie", ";", _GenericError)
+                            If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "SocioAgenzie", ";", _GenericError) Then Exit For
 
                             lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Elaborazione Dati Socio Agenzia"
                             Application.DoEvents()
@@ -696,7 +699,7 @@ Public Class FrmProcessoAdozioni
                         If AvaibleFile(i).Trim.ToUpper.Contains("SOCIOANARPE") Then
                             _GenericError = ""
                             If SocioAlnerelProcessato = False Then
-                                Call Query.Application.Dbbind.TruncateTable("SocioAlnerel", _GenericError)
+                                If Not Query.Application.Dbbind.TruncateTable("SocioAlnerel", _GenericError) Then Exit For
                                 SocioAlnerelProcessato = True
                             End If
 
@@ -706,7 +709,7 @@ Public Class FrmProcessoAdozioni
                             End If
 
                             _GenericError = ""
-                            Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "SocioAlnerel", ";", _GenericError)
+                            If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "SocioAlnerel", ";", _GenericError) Then Exit For
 
                             lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Elaborazione Dati Socio Alnerel"
                             Application.DoEvents()
@@ -726,7 +729,7 @@ Public Class FrmProcessoAdozioni
                         If AvaibleFile(i).Trim.ToUpper.Contains("TMPSOSTITUZIONE") Then
                             _GenericError = ""
                             If TmpSostituzioneProcessato = False Then
-                                Call Query.Application.Dbbind.TruncateTable("tmpSostituzione", _GenericError)
+                                If Not Query.Application.Dbbind.TruncateTable("tmpSostituzione", _GenericError) Then Exit For
                                 TmpSostituzioneProcessato = True
                             End If
 
@@ -736,7 +739,7 @@ Public Class FrmProcessoAdozioni
                             End If
 
                             _GenericError = ""
-                            Call Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "tmpSostituzione", ";", _GenericError)
+                            If Not Query.Application.Dbbind.InsertMassivoByFile(AvaibleFile(i), "tmpSostituzione", ";", _GenericError) Then Exit For
 
                             lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Elaborazione Dati Sostituzione"
                             Application.DoEvents()
@@ -749,6 +752,15 @@ Public Class FrmProcessoAdozioni
 
                     Next
 
+                    ' After a failed truncate or load the error is shown and the sync stops: the
+                    ' files stay in Import, the update flags stay set and the server is not told
+                    ' the sync is done.
+                    If _GenericError <> "" Then
+                        MessageBox.Show(_GenericError, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        MdiForm._StopWorker = False
+                        Me.Close()
+                        Exit Sub
+                    End If
 
                     ' Whatever value the loop reached, the knob is now set to a fixed 74, so it
                     ' can move backwards or jump forwards.

@@ -48,7 +48,9 @@ Public Class FrmProcessoAdozioni_MAN
         If nStep = 0 Then nStep = 1
 
         ' The checks below are independent If blocks, not ElseIf. A file whose name contains
-        ' several keys is loaded into each matching table.
+        ' several keys is loaded into each matching table. A truncate or load that fails leaves
+        ' the loop with its error in _GenericError, emptied here first.
+        _GenericError = ""
         For k = 0 To lstFile.Length - 1
 
             ' Matching runs on the whole path, upper-cased, so the test ignores case and text in
@@ -56,20 +58,20 @@ Public Class FrmProcessoAdozioni_MAN
             If lstFile(k).Trim.ToUpper.Contains("ADOZIONI") Then
                 If TruncateTBLAdozioni = False Then
                     _GenericError = ""
-                    CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("Adozioni", _GenericError)
+                    If Not CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("Adozioni", _GenericError) Then Exit For
                     TruncateTBLAdozioni = True
                 End If
 
                 If k Mod 2 = 0 Then
                 End If
                 _GenericError = ""
-                CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "Adozioni", ";", _GenericError)
+                If Not CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "Adozioni", ";", _GenericError) Then Exit For
             End If
 
             If lstFile(k).Trim.ToUpper.Contains("AGENZIEANARPE") Then
                 _GenericError = ""
                 If TruncateTblAgenziaAlnerel = False Then
-                    CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("AgenzieAlnerel", _GenericError)
+                    If Not CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("AgenzieAlnerel", _GenericError) Then Exit For
                     TruncateTblAgenziaAlnerel = True
                 End If
 
@@ -77,23 +79,23 @@ Public Class FrmProcessoAdozioni_MAN
                 End If
 
                 _GenericError = ""
-                CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "AgenzieAlnerel", ";", _GenericError)
+                If Not CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "AgenzieAlnerel", ";", _GenericError) Then Exit For
             End If
 
             If lstFile(k).Trim.ToUpper.Contains("AGENZIEPROVINCE") Then
                 _GenericError = ""
                 If TruncateTblAgenziaProvince = False Then
-                    CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("AgenzieProvince", _GenericError)
+                    If Not CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("AgenzieProvince", _GenericError) Then Exit For
                     TruncateTblAgenziaProvince = True
                 End If
                 _GenericError = ""
-                CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "AgenzieProvince", ";", _GenericError)
+                If Not CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "AgenzieProvince", ";", _GenericError) Then Exit For
             End If
 
             If lstFile(k).Trim.ToUpper.Contains("COMBINAZIONI") Then
                 _GenericError = ""
                 If TruncateTblCombinazioni = False Then
-                    CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("CombinazioniTipoSprSpe", _GenericError)
+                    If Not CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("CombinazioniTipoSprSpe", _GenericError) Then Exit For
                     TruncateTblCombinazioni = True
                 End If
 
@@ -101,14 +103,14 @@ Public Class FrmProcessoAdozioni_MAN
                 End If
 
                 _GenericError = ""
-                CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "CombinazioniTipoSprSpe", ";", _GenericError)
+                If Not CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "CombinazioniTipoSprSpe", ";", _GenericError) Then Exit For
             End If
 
             ' The underscores keep AGENZIEPROVINCE files from also being loaded into Province.
             If lstFile(k).Trim.ToUpper.Contains("_PROVINCE_") Then
                 _GenericError = ""
                 If TruncateTblProvince = False Then
-                    CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("Province", _GenericError)
+                    If Not CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("Province", _GenericError) Then Exit For
                     TruncateTblProvince = True
                 End If
 
@@ -116,94 +118,94 @@ Public Class FrmProcessoAdozioni_MAN
                 End If
 
                 _GenericError = ""
-                CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "Province", ";", _GenericError)
+                If Not CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "Province", ";", _GenericError) Then Exit For
             End If
 
             If lstFile(k).Trim.ToUpper.Contains("COMUNI") Then
                 _GenericError = ""
                 If TruncateTBLComuni = False Then
-                    CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("Comuni", _GenericError)
+                    If Not CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("Comuni", _GenericError) Then Exit For
                     TruncateTBLComuni = True
                 End If
                 _GenericError = ""
-                CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "Comuni", ";", _GenericError)
+                If Not CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "Comuni", ";", _GenericError) Then Exit For
             End If
 
             If lstFile(k).Trim.ToUpper.Contains("TIPISCUOLA") Then
                 _GenericError = ""
                 If TruncateTblTipiScuola = False Then
-                    CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("TipiScuola", _GenericError)
+                    If Not CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("TipiScuola", _GenericError) Then Exit For
                     TruncateTblTipiScuola = True
                 End If
                 _GenericError = ""
-                CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "TipiScuola", ";", _GenericError)
+                If Not CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "TipiScuola", ";", _GenericError) Then Exit For
             End If
 
             If lstFile(k).Trim.ToUpper.Contains("DISCIPLINEAIE") Then
                 _GenericError = ""
                 If TruncateTBLDisciplineAie = False Then
-                    CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("DisciplineAie", _GenericError)
+                    If Not CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("DisciplineAie", _GenericError) Then Exit For
                     TruncateTBLDisciplineAie = True
                 End If
 
                 _GenericError = ""
-                CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "DisciplineAie", ";", _GenericError)
+                If Not CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "DisciplineAie", ";", _GenericError) Then Exit For
             End If
 
             If lstFile(k).Trim.ToUpper.Contains("EDITORI") Then
                 _GenericError = ""
                 If TruncateTBLEditori = False Then
-                    CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("Editori", _GenericError)
+                    If Not CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("Editori", _GenericError) Then Exit For
                     TruncateTBLEditori = True
                 End If
 
                 _GenericError = ""
-                CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "Editori", ";", _GenericError)
+                If Not CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "Editori", ";", _GenericError) Then Exit For
             End If
 
             If lstFile(k).Trim.ToUpper.Contains("GRUPPIEDI") Then
                 _GenericError = ""
                 If TruncateTblGruppiEditoriali = False Then
-                    CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("GruppiEditoriali", _GenericError)
+                    If Not CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("GruppiEditoriali", _GenericError) Then Exit For
                     TruncateTblGruppiEditoriali = True
                 End If
 
                 _GenericError = ""
-                CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "GruppiEditoriali", ";", _GenericError)
+                If Not CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "GruppiEditoriali", ";", _GenericError) Then Exit For
             End If
 
             If lstFile(k).Trim.ToUpper.Contains("LIBRI") Then
                 _GenericError = ""
                 If TruncateTblLibri = False Then
-                    CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("Libri", _GenericError)
+                    If Not CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("Libri", _GenericError) Then Exit For
                     TruncateTblLibri = True
                 End If
 
                 _GenericError = ""
                 ' Libri files are pipe-delimited. Every other table here uses a semicolon.
-                CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "Libri", "|", _GenericError)
+                If Not CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "Libri", "|", _GenericError) Then Exit For
             End If
 
             If lstFile(k).Trim.ToUpper.Contains("_MAPPASCUOLA_") Then
                 _GenericError = ""
                 If TruncateTblMappaScuola = False Then
-                    CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("MappaScuola", _GenericError)
+                    If Not CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("MappaScuola", _GenericError) Then Exit For
                     TruncateTblMappaScuola = True
                 End If
 
                 _GenericError = ""
-                CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "MappaScuola", ";", _GenericError)
+                If Not CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "MappaScuola", ";", _GenericError) Then Exit For
             End If
 
             If lstFile(k).Trim.ToUpper.Contains("MATERIE") Then
                 _GenericError = ""
                 If TruncateTblMaterie = False Then
-                    CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("Materie", _GenericError)
+                    If Not CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("Materie", _GenericError) Then Exit For
                     TruncateTblMaterie = True
                 End If
 
                 _GenericError = ""
-                CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "Materie", ";", _GenericError)
+                If Not CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "Materie", ";", _GenericError) Then Exit For
             End If
 
             ' Protocollo is never emptied once it holds rows. Numbers already stored are kept, and
@@ -220,12 +222,12 @@ Public Class FrmProcessoAdozioni_MAN
                 If STRUTTURE.InfoDataTable.DATI.Protocollo._DtProtocollo.Rows.Count = 0 Then
                     _GenericError = ""
                     If TruncateTBLProtocollo = False Then
-                        CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("Protocollo", _GenericError)
+                        If Not CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("Protocollo", _GenericError) Then Exit For
                         TruncateTBLProtocollo = True
                     End If
 
                     _GenericError = ""
-                    CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "Protocollo", ";", _GenericError)
+                    If Not CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "Protocollo", ";", _GenericError) Then Exit For
                 Else
                     Dim dt As DataTable = Nothing
 
@@ -267,7 +269,7 @@ Public Class FrmProcessoAdozioni_MAN
                             dtApp.Rows.Add(dtRRApp)
                         Next
 
-                        obj._InsertMassivo(dtApp, _GenericError)
+                        If Not obj._InsertMassivo(dtApp, _GenericError) Then Exit For
 
                         ' Refreshes the cache after the insert, so the numbers just added are in
                         ' place for any later protocol file in this run.
@@ -281,59 +283,66 @@ Public Class FrmProcessoAdozioni_MAN
             If lstFile(k).Trim.ToUpper.Contains("SCUOLE") Then
                 _GenericError = ""
                 If TruncateTBLScuole = False Then
-                    CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("Scuole", _GenericError)
+                    If Not CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("Scuole", _GenericError) Then Exit For
                     TruncateTBLscuole = True
                 End If
 
                 _GenericError = ""
-                CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "Scuole", ";", _GenericError)
+                If Not CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "Scuole", ";", _GenericError) Then Exit For
             End If
 
             If lstFile(k).Trim.ToUpper.Contains("SEDISCOLASTICHE") Then
                 _GenericError = ""
                 If TruncateSediScolastiche = False Then
-                    CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("SediScolastiche", _GenericError)
+                    If Not CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("SediScolastiche", _GenericError) Then Exit For
                     TruncateSediScolastiche = True
                 End If
 
                 _GenericError = ""
-                CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "SediScolastiche", ";", _GenericError)
+                If Not CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "SediScolastiche", ";", _GenericError) Then Exit For
             End If
 
             If lstFile(k).Trim.ToUpper.Contains("SOCIOAGENZIE") Then
                 _GenericError = ""
                 If TruncateSocioAgenzie = False Then
-                    CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("SocioAgenzie", _GenericError)
+                    If Not CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("SocioAgenzie", _GenericError) Then Exit For
                     TruncateSocioAgenzie = True
                 End If
 
                 _GenericError = ""
-                CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "SocioAgenzie", ";", _GenericError)
+                If Not CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "SocioAgenzie", ";", _GenericError) Then Exit For
             End If
 
             If lstFile(k).Trim.ToUpper.Contains("SOCIOANARPE") Then
                 _GenericError = ""
                 If TruncateSocioAlnerel = False Then
-                    CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("SocioAlnerel", _GenericError)
+                    If Not CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("SocioAlnerel", _GenericError) Then Exit For
                     TruncateSocioAlnerel = True
                 End If
 
                 _GenericError = ""
-                CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "SocioAlnerel", ";", _GenericError)
+                If Not CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "SocioAlnerel", ";", _GenericError) Then Exit For
             End If
 
             If lstFile(k).Trim.ToUpper.Contains("TMPSOSTITUZIONE") Then
                 _GenericError = ""
                 If TruncateTmpSostituzione = False Then
-                    CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("tmpSostituzione", _GenericError)
+                    If Not CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("tmpSostituzione", _GenericError) Then Exit For
                     TruncateTmpSostituzione = True
                 End If
 
                 _GenericError = ""
-                CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "tmpSostituzione", ";", _GenericError)
+                If Not CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "tmpSostituzione", ";", _GenericError) Then Exit For
             End If
 
         Next
+
+        ' After a failed truncate or load the error is shown and the import stops: the files stay
+        ' in Import and the update flags stay set, so the import can be run again.
+        If _GenericError <> "" Then
+            MessageBox.Show(_GenericError, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
 
         ' The caches are rebuilt only after every file is loaded, so each one reads the complete
         ' set of tables.

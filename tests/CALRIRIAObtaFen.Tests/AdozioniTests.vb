@@ -284,6 +284,39 @@ Public Class AdozioniTests
         Assert.Equal({Scuola & " 1 A 20"}, Leggi(Db, "SELECT CodScuola, Classe, Sezione, Alunni FROM MappaScuola").AsEnumerable.Select(Function(r) String.Join(" ", r.ItemArray)).ToArray)
     End Sub
 
+    ''' <summary>
+    ''' A class map the manual import cannot load (pupils not a number): an error is shown, not "OK";
+    ''' the file stays in Import and the map's update flag stays set, so the import can be run again.
+    ''' </summary>
+    <Fact>
+    Public Sub ImportazioneManuale_FileNonCaricato_MostraLErroreETieneIlFile()
+        Const Db As String = "dbObtaFen_t10manko"
+        Prepara(Db, Anno, Agenzia, "ZZ")
+        Dim import As String = Path.Combine(Cartella, "tmpProj", "Import")
+        Directory.CreateDirectory(import)
+        Dim file As String = Path.Combine(import, Agenzia & "_MAPPASCUOLA_1.csv")
+        IO.File.WriteAllText(file, "1;" & Scuola & ";EE;X;Y;A;1;venti" & New String(";"c, 16) & vbCrLf)
+        CALRIRIA.STRUTTURE.Worker.Adozioni.AggiornaMappaScuola = True
+        Dim messaggi As New List(Of String)
+        Try
+            SuThreadSTA(Sub()
+                            Thread.CurrentThread.CurrentCulture = Italiano
+                            Using New Risponditore(messaggi)
+                                Using f As New FrmProcessoAdozioni_MAN
+                                    f.Show()
+                                    CType(Controllo(f, "Button1"), Button).PerformClick()
+                                End Using
+                                ChiudiPrincipale()
+                            End Using
+                        End Sub)
+            Assert.StartsWith("Errore", Assert.Single(messaggi))
+            Assert.True(IO.File.Exists(file))
+            Assert.True(CALRIRIA.STRUTTURE.Worker.Adozioni.AggiornaMappaScuola)
+        Finally
+            If Directory.Exists(import) Then Directory.Delete(import, True)
+        End Try
+    End Sub
+
     ' ----------------------------------------------------------------- helpers
 
     ''' <summary>The service's address as the program reads it: its own setting and PathDirAdozioniWeb.</summary>
