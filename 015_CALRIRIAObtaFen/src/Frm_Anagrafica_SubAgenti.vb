@@ -203,6 +203,13 @@ Public Class Frm_Anagrafica_SubAgenti
         IdSubAgenteSelezionato = CInt(dgvSubAgenti.SelectedRows(0).Cells("id").Value)
 
         Errori._GenericError = ""
+        ' The sub-agent's zone goes with him, as when he is archived, so its schools can be assigned again.
+        InfoAgenzia._cZonaAgenti._DeleteAll_ByIdSubAgente(IdSubAgenteSelezionato, Errori._GenericError)
+        If Errori._GenericError = "" Then InfoAgenti._cAnagraficaSubAgenti._Cancella(New TBL_ANAGRAFICA_SUBAGENTE With {.Id = IdSubAgenteSelezionato}, Errori._GenericError)
+        If Errori._GenericError <> "" Then
+            CALRIRIA.ObtaFen.CalririaMessageBox.ShowInformazione("Attenzione", Errori._GenericError)
+            Exit Sub
+        End If
 
         '' forzo al ricaricamento della tabella
         DATI.AgenzieSubAgenti._DtSubAgenti = Nothing

@@ -521,6 +521,37 @@ Public Class AnagraficheTests
         Assert.Empty(FinestreAnagrafiche.Messaggi)
     End Sub
     ''' <summary>
+    ''' Sub-agents: "Cancella" on a sub-agent with a school in his zone, confirmed, takes him out of the
+    ''' list and the database, and the school out of the zones; the administrator stays.
+    ''' </summary>
+    <Fact>
+    Public Sub SubAgenti_Cancella_SubAgenteRimosso()
+        Const db As String = "dbObtaFen_t09_i44cancella"
+        Prepara(db, Anno, 4435)
+        ModelloGriglia("GrigliaSubAgenti2", "Cognome", "Nome", "Login")
+        Esegui(db, "INSERT INTO AnagraficaSubAgente (Id, Cognome, Nome, Login, Password, TipoSubAgente, isDeleted) VALUES (1, 'AMMINISTRATORE', 'ADMIN', 'admin', 'x', 0, 0), (2, 'NERI', 'SARA', 'sneri', 'y', 1, 0)")
+        Esegui(db, "INSERT INTO ZonaAgenti (CodMeccanografico, IdSubAgente, CodEditore) VALUES ('RMEE00011', 2, 0)")
+        Dim dopo As String = ""
+        FinestreAnagrafiche.Esegui(Sub()
+                                       Using f As New Frm_Anagrafica_SubAgenti
+                                           f.Show()
+                                           Attendi()
+                                           Dim g = DirectCast(Controllo(f, "dgvSubAgenti"), EvteRio.Windows.iGridLib.iGrid)
+                                           For Each r As EvteRio.Windows.iGridLib.iGRow In g.Rows
+                                               r.Selected = CStr(r.Cells("Login").Value) = "sneri"
+                                           Next
+                                           Voce(f, "TCancella").RaiseClick()
+                                           Attendi()
+                                           dopo = RigheGriglia(g, "Cognome")
+                                       End Using
+                                   End Sub)
+        Assert.Equal("AMMINISTRATORE", dopo)
+        Assert.Equal({1}, Leggi(db, "SELECT Id FROM AnagraficaSubAgente").Rows.Cast(Of DataRow).Select(Function(r) CInt(r(0))).ToArray)
+        Assert.Equal(0, Leggi(db, "SELECT CodMeccanografico FROM ZonaAgenti").Rows.Count)
+        Assert.Equal(1, FinestreAnagrafiche.Messaggi.Count)
+        Assert.Contains("Sicuro di voler Cancellare il Sub Agente <b>NERI SARA</b>", FinestreAnagrafiche.Messaggi(0))
+    End Sub
+    ''' <summary>
     ''' Sub-agents, "Aggiungi/Elimina colonne" (FrmSettingColonneGrid): a column unticked is saved in
     ''' the grid's template and hidden in the list.
     ''' </summary>

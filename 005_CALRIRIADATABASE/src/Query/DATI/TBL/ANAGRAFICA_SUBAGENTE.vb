@@ -505,8 +505,7 @@ Public Class Anagrafica_SubAgente
     End Function
 
     ''' <summary>
-    ''' Elimina FISICAMENTE tutti i record. Da utillizzare solo in casi di 
-    ''' pulizia massiva. Utilizzare in altri casi isdeleted
+    ''' Elimina FISICAMENTE il record di iClasse.Id; per archiviarlo usare isdeleted
     ''' </summary>
     Public Function _DeleteRow(ByVal iClasse As TBL_ANAGRAFICA_SUBAGENTE, _
                        ByRef iErr As String) As Boolean
@@ -514,7 +513,7 @@ Public Class Anagrafica_SubAgente
         Dim sSQL As String
         Dim sCnnString As String
 
-        sSQL = " Delete From AnagraficaSubAgente "
+        sSQL = " Delete From AnagraficaSubAgente Where Id = @Id "
 
         Try
 
@@ -535,6 +534,7 @@ Public Class Anagrafica_SubAgente
             Try
                 Dim cmd As SqlCommand = sqlConnection1.CreateCommand
                 cmd.CommandText = sSQL
+                cmd.Parameters.AddWithValue("@Id", iClasse.Id)
                 cmd.Connection = sqlConnection1
                 cmd.ExecuteNonQuery()
             Finally
