@@ -66,7 +66,7 @@ Public Class Frm_Add_ClassiDocente
     Public _Esito As Boolean = False
     ''' <summary>
     ''' Keys have the form Classe#Sezione#CodSpecializzazione#CodSperimentazione#, for example
-    ''' "1#A#X#Y#", each with the value 1.
+    ''' "1#A#X#Y#", each with the set of the CodScuola codes whose row of that class is ticked.
     ''' </summary>
     Public _ArrayCodiciDaImporatare As New Hashtable
 #End Region
@@ -262,9 +262,10 @@ Public Class Frm_Add_ClassiDocente
             For i As Integer = 0 To iDwMappaScuola.Count - 1
                 Dim iCodice As String = iDwMappaScuola(i).Item("Classe").ToString.Trim & "#" & iDwMappaScuola(i).Item("Sezione").ToString.Trim & "#" & _
                     iDwMappaScuola(i).Item("CodSpecializzazione").ToString.Trim & "#" & iDwMappaScuola(i).Item("CodSperimentazione").ToString.Trim & "#"
-                ' A key missing from the Hashtable returns Nothing, so only previously ticked
-                ' combinations are set to True.
-                If Not _ArrayCodiciDaImporatare.Item(iCodice) = Nothing Then
+                ' A key missing from the Hashtable returns Nothing, so only the rows previously
+                ' ticked (their class and school) are set to True.
+                Dim iScuole As HashSet(Of String) = CType(_ArrayCodiciDaImporatare.Item(iCodice), HashSet(Of String))
+                If iScuole IsNot Nothing AndAlso iScuole.Contains(iDwMappaScuola(i).Item("CodSCuola").ToString.Trim) Then
                     'Seleziono la riga
                     IGridMappa.Rows(i).Cells("sel").Value = True
                 Else
@@ -365,10 +366,12 @@ Public Class Frm_Add_ClassiDocente
             'recupero il codice della classe e la sezione
             Dim iCodice As String = IGridMappa.Rows(iRow).Cells("Classe").Value.ToString.Trim & "#" & IGridMappa.Rows(iRow).Cells("Sezione").Value.ToString.Trim & "#" & _
                       IGridMappa.Rows(iRow).Cells("CodSpecializzazione").Value.ToString.Trim & "#" & IGridMappa.Rows(iRow).Cells("CodSperimentazione").Value.ToString.Trim & "#"
+            ' Two schools can hold the same class: the key keeps the schools ticked for it, and
+            ' goes when none is left.
+            Dim iScuola As String = IGridMappa.Rows(iRow).Cells("CodSCuola").Value.ToString.Trim
             If IGridMappa.Rows(iRow).Cells("SEL").Value = True Then
-                ' Hashtable.Add throws if the key is already present, so this relies on a key
-                ' being added once per tick and removed on untick.
-                _ArrayCodiciDaImporatare.Add(iCodice, 1)
+                If Not _ArrayCodiciDaImporatare.ContainsKey(iCodice) Then _ArrayCodiciDaImporatare.Add(iCodice, New HashSet(Of String))
+                CType(_ArrayCodiciDaImporatare(iCodice), HashSet(Of String)).Add(iScuola)
                 _NumeroRigheSelezionate += 1
 
             Else
@@ -376,7 +379,9 @@ Public Class Frm_Add_ClassiDocente
                 ' The counter is decremented before this check, so the label moves even when the
                 ' table is already empty.
                 If _ArrayCodiciDaImporatare.Count = 0 Then Exit Sub
-                _ArrayCodiciDaImporatare.Remove(iCodice)
+                Dim iScuole As HashSet(Of String) = CType(_ArrayCodiciDaImporatare(iCodice), HashSet(Of String))
+                If iScuole IsNot Nothing Then iScuole.Remove(iScuola)
+                If iScuole Is Nothing OrElse iScuole.Count = 0 Then _ArrayCodiciDaImporatare.Remove(iCodice)
             End If
             Me.lblNumSel.Text = CStr(_NumeroRigheSelezionate)
         End If

@@ -552,6 +552,48 @@ Public Class AnagraficheTests
         Assert.Contains("Sicuro di voler Cancellare il Sub Agente <b>NERI SARA</b>", FinestreAnagrafiche.Messaggi(0))
     End Sub
     ''' <summary>
+    ''' Frm_Add_ClassiDocente on a seat whose two schools both hold class 3B: both rows ticked, then
+    ''' the first unticked again; the class is saved for the new teacher.
+    ''' </summary>
+    <Fact>
+    Public Sub Docenti_StessaClasseInDueScuole_Salvata()
+        Const db As String = "dbObtaFen_t09_i44classi"
+        Prepara(db, Anno, 4449)
+        PreparaScuolaEMaterie(db)
+        Esegui(db, "INSERT INTO Scuole (CodScuola, NomeScuola, CodSede, IdComune, IdProvincia, TipoIstituto) VALUES ('RMEE00011', 'PLESSO UNO', 'RMIC00001', 5800, 58, 'EE'), ('RMEE00012', 'PLESSO DUE', 'RMIC00001', 5800, 58, 'EE')")
+        Esegui(db, "INSERT INTO MappaScuola (CodScuola, TipoScuola, Classe, Sezione, Alunni) VALUES ('RMEE00011', 'EE', '3', 'B', 20), ('RMEE00012', 'EE', '3', 'B', 18)")
+        Esegui(db, "INSERT INTO Adozioni (CodScuola, Classe, Sezione, CodSperimentazione, CodSpecializzazione, Combinazione) VALUES ('RMEE00011', '3', 'B', '', '', 'ORDINARIO'), ('RMEE00012', '3', 'B', '', '', 'ORDINARIO')")
+        CALRIRIA.CARICAMENTODATI.Adozioni.CaricaAdozioniRaggruppate()
+        Dim righe As Integer
+        FinestreAnagrafiche.Quando("Frm_Add_ClassiDocente",
+            Sub(f)
+                Dim g = DirectCast(Controllo(f, "IGridMappa"), EvteRio.Windows.iGridLib.iGrid)
+                Dim terze = g.Rows.Cast(Of EvteRio.Windows.iGridLib.iGRow).Where(Function(r) r.Type = EvteRio.Windows.iGridLib.iGRowType.Normal AndAlso CStr(r.Cells("Classe").Value) = "3").ToList()
+                righe = terze.Count
+                For Each r In terze.Concat({terze(0)})
+                    g.CurCell = r.Cells("Sel")
+                    g.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New KeyEventArgs(Keys.Space)})
+                Next
+                DirectCast(Controllo(f, "CmdSalva"), Button).PerformClick()
+            End Sub)
+        FinestreAnagrafiche.Esegui(Sub()
+                                       Dim f As New Frm_Anagrafica_Add()
+                                       f.Show()
+                                       Attendi()
+                                       Controllo(f, "SLE_Presidenza").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Presidenza"), "RMIC00001")
+                                       Controllo(f, "Txtcognome").Text = "Rossi"
+                                       Controllo(f, "txtNome").Text = "Anna"
+                                       Controllo(f, "Text_Denominazione").Text = "ROSSI ANNA"
+                                       Controllo(f, "Text_CodiceFiscale").Text = "RSSNNA"
+                                       Controllo(f, "SLE_Cattedra").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Cattedra"), "A1")
+                                       Premi(f, "cmdAbbinaMappa")
+                                       DirectCast(Controllo(f, "CmdSalva"), Button).PerformClick()
+                                   End Sub)
+        Assert.Empty(FinestreAnagrafiche.Messaggi)
+        Assert.Equal(2, righe)
+        Assert.Equal({"3/B"}, Leggi(db, "SELECT Classe, Sezione FROM TBL_DOCENTEMAPPACLASSI ORDER BY Classe").Rows.Cast(Of DataRow).Select(Function(r) String.Join("/", r.ItemArray)).ToArray)
+    End Sub
+    ''' <summary>
     ''' Sub-agents, "Aggiungi/Elimina colonne" (FrmSettingColonneGrid): a column unticked is saved in
     ''' the grid's template and hidden in the list.
     ''' </summary>
