@@ -380,6 +380,8 @@ Public Class Frm_Anagrafica_SubAgente_Add
             Exit Sub
         End If
         If Text_Comune.Text.Trim.Length = 0 Then
+            _idProvinciaSelezionato = -1
+            _idComuneSelezionato = -1
             Exit Sub
         End If
         STRUTTURE.InfoDataTable.DATI.Comuni._DwComuni.RowFilter = ""

@@ -521,6 +521,43 @@ Public Class AnagraficheTests
         Assert.Empty(FinestreAnagrafiche.Messaggi)
     End Sub
     ''' <summary>
+    ''' Sub-agents, "Modifica" (Frm_Anagrafica_SubAgente_Add) on a sub-agent living in Rome: the municipality cleared and the
+    ''' sub-agent saved, he is saved with no municipality and no province.
+    ''' </summary>
+    <Fact>
+    Public Sub SubAgenti_ComuneTolto_SalvatoSenzaComune()
+        Const db As String = "dbObtaFen_t09_i44comune"
+        Prepara(db, Anno, 4434)
+        PreparaScuolaEMaterie(db)
+        CALRIRIA.CARICAMENTODATI.Comuni.CaricaComuni()
+        ModelloGriglia("GrigliaSubAgenti2", "Cognome", "Login")
+        Esegui(db, "INSERT INTO AnagraficaSubAgente (Id, Cognome, Nome, Login, Password, TipoSubAgente, AttivaScadenzaPwd, isDeleted, IdComune, IdProvincia) VALUES (2, 'NERI', 'SARA', 'sneri', 'y', 1, 0, 0, 5800, 58)")
+        Dim comune As String = ""
+        FinestreAnagrafiche.Quando("Frm_Anagrafica_SubAgente_Add",
+            Sub(f)
+                comune = Controllo(f, "Text_Comune").Text
+                Controllo(f, "Text_Comune").Text = ""
+                f.ValidateChildren()
+                DirectCast(Controllo(f, "CmdSalva"), Button).PerformClick()
+            End Sub)
+        FinestreAnagrafiche.Esegui(Sub()
+                                       Using f As New Frm_Anagrafica_SubAgenti
+                                           f.Show()
+                                           Attendi()
+                                           Dim g = DirectCast(Controllo(f, "dgvSubAgenti"), EvteRio.Windows.iGridLib.iGrid)
+                                           For Each r As EvteRio.Windows.iGridLib.iGRow In g.Rows
+                                               r.Selected = CStr(r.Cells("Login").Value) = "sneri"
+                                           Next
+                                           Voce(f, "TModifica").RaiseClick()
+                                           Attendi()
+                                       End Using
+                                   End Sub)
+        Assert.Equal("ROMA", comune)
+        Assert.Equal("-1/-1", String.Join("/", Leggi(db, "SELECT IdComune, IdProvincia FROM AnagraficaSubAgente WHERE Id = 2").Rows(0).ItemArray))
+        Assert.Equal(1, FinestreAnagrafiche.Messaggi.Count)
+        Assert.Contains("Operazione conclusa con successo", FinestreAnagrafiche.Messaggi(0))
+    End Sub
+    ''' <summary>
     ''' Sub-agents: "Cancella" on a sub-agent with a school in his zone, confirmed, takes him out of the
     ''' list and the database, and the school out of the zones; the administrator stays.
     ''' </summary>
