@@ -65,8 +65,9 @@ Public Class Frm_Add_ClassiDocente
     ''' </summary>
     Public _Esito As Boolean = False
     ''' <summary>
-    ''' Keys have the form Classe#Sezione#CodSpecializzazione#CodSperimentazione#, for example
-    ''' "1#A#X#Y#", each with the set of the CodScuola codes whose row of that class is ticked.
+    ''' Keys have the form Classe#Sezione#CodSperimentazione#CodSpecializzazione#, as the caller
+    ''' reads them, for example "1#A#X#Y#", each with the set of the CodScuola codes whose row of
+    ''' that class is ticked.
     ''' </summary>
     Public _ArrayCodiciDaImporatare As New Hashtable
 #End Region
@@ -261,7 +262,7 @@ Public Class Frm_Add_ClassiDocente
             ' and before Group and Sort reorder the rows.
             For i As Integer = 0 To iDwMappaScuola.Count - 1
                 Dim iCodice As String = iDwMappaScuola(i).Item("Classe").ToString.Trim & "#" & iDwMappaScuola(i).Item("Sezione").ToString.Trim & "#" & _
-                    iDwMappaScuola(i).Item("CodSpecializzazione").ToString.Trim & "#" & iDwMappaScuola(i).Item("CodSperimentazione").ToString.Trim & "#"
+                    iDwMappaScuola(i).Item("CodSperimentazione").ToString.Trim & "#" & iDwMappaScuola(i).Item("CodSpecializzazione").ToString.Trim & "#"
                 ' A key missing from the Hashtable returns Nothing, so only the rows previously
                 ' ticked (their class and school) are set to True.
                 Dim iScuole As HashSet(Of String) = CType(_ArrayCodiciDaImporatare.Item(iCodice), HashSet(Of String))
@@ -365,7 +366,7 @@ Public Class Frm_Add_ClassiDocente
         If IGridMappa.Cols(iCol).Key.ToUpper.Trim = "SEL" Then
             'recupero il codice della classe e la sezione
             Dim iCodice As String = IGridMappa.Rows(iRow).Cells("Classe").Value.ToString.Trim & "#" & IGridMappa.Rows(iRow).Cells("Sezione").Value.ToString.Trim & "#" & _
-                      IGridMappa.Rows(iRow).Cells("CodSpecializzazione").Value.ToString.Trim & "#" & IGridMappa.Rows(iRow).Cells("CodSperimentazione").Value.ToString.Trim & "#"
+                      IGridMappa.Rows(iRow).Cells("CodSperimentazione").Value.ToString.Trim & "#" & IGridMappa.Rows(iRow).Cells("CodSpecializzazione").Value.ToString.Trim & "#"
             ' Two schools can hold the same class: the key keeps the schools ticked for it, and
             ' goes when none is left.
             Dim iScuola As String = IGridMappa.Rows(iRow).Cells("CodSCuola").Value.ToString.Trim

@@ -590,7 +590,8 @@ Public Class AnagraficheTests
     End Sub
     ''' <summary>
     ''' Frm_Add_ClassiDocente on a seat whose two schools both hold class 3B: both rows ticked, then
-    ''' the first unticked again; the class is saved for the new teacher.
+    ''' the first unticked again, and class 4A of a specialization ticked; both classes are saved for
+    ''' the new teacher, 4A with its specialization.
     ''' </summary>
     <Fact>
     Public Sub Docenti_StessaClasseInDueScuole_Salvata()
@@ -599,15 +600,16 @@ Public Class AnagraficheTests
         PreparaScuolaEMaterie(db)
         Esegui(db, "INSERT INTO Scuole (CodScuola, NomeScuola, CodSede, IdComune, IdProvincia, TipoIstituto) VALUES ('RMEE00011', 'PLESSO UNO', 'RMIC00001', 5800, 58, 'EE'), ('RMEE00012', 'PLESSO DUE', 'RMIC00001', 5800, 58, 'EE')")
         Esegui(db, "INSERT INTO MappaScuola (CodScuola, TipoScuola, Classe, Sezione, Alunni) VALUES ('RMEE00011', 'EE', '3', 'B', 20), ('RMEE00012', 'EE', '3', 'B', 18)")
-        Esegui(db, "INSERT INTO Adozioni (CodScuola, Classe, Sezione, CodSperimentazione, CodSpecializzazione, Combinazione) VALUES ('RMEE00011', '3', 'B', '', '', 'ORDINARIO'), ('RMEE00012', '3', 'B', '', '', 'ORDINARIO')")
+        Esegui(db, "INSERT INTO Adozioni (CodScuola, Classe, Sezione, CodSperimentazione, CodSpecializzazione, Combinazione) VALUES ('RMEE00011', '3', 'B', '', '', 'ORDINARIO'), ('RMEE00012', '3', 'B', '', '', 'ORDINARIO'), ('RMEE00011', '4', 'A', '', 'SP1', 'SPECIALE')")
         CALRIRIA.CARICAMENTODATI.Adozioni.CaricaAdozioniRaggruppate()
         Dim righe As Integer
         FinestreAnagrafiche.Quando("Frm_Add_ClassiDocente",
             Sub(f)
                 Dim g = DirectCast(Controllo(f, "IGridMappa"), EvteRio.Windows.iGridLib.iGrid)
-                Dim terze = g.Rows.Cast(Of EvteRio.Windows.iGridLib.iGRow).Where(Function(r) r.Type = EvteRio.Windows.iGridLib.iGRowType.Normal AndAlso CStr(r.Cells("Classe").Value) = "3").ToList()
+                Dim dati = g.Rows.Cast(Of EvteRio.Windows.iGridLib.iGRow).Where(Function(r) r.Type = EvteRio.Windows.iGridLib.iGRowType.Normal).ToList()
+                Dim terze = dati.Where(Function(r) CStr(r.Cells("Classe").Value) = "3").ToList()
                 righe = terze.Count
-                For Each r In terze.Concat({terze(0)})
+                For Each r In terze.Concat({terze(0), dati.Single(Function(x) CStr(x.Cells("Classe").Value) = "4")})
                     g.CurCell = r.Cells("Sel")
                     g.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New KeyEventArgs(Keys.Space)})
                 Next
@@ -628,7 +630,7 @@ Public Class AnagraficheTests
                                    End Sub)
         Assert.Empty(FinestreAnagrafiche.Messaggi)
         Assert.Equal(2, righe)
-        Assert.Equal({"3/B"}, Leggi(db, "SELECT Classe, Sezione FROM TBL_DOCENTEMAPPACLASSI ORDER BY Classe").Rows.Cast(Of DataRow).Select(Function(r) String.Join("/", r.ItemArray)).ToArray)
+        Assert.Equal({"3/B//", "4/A//SP1"}, Leggi(db, "SELECT Classe, Sezione, CodiceSperim_Mappa, CodiceSpecializ_Mappa FROM TBL_DOCENTEMAPPACLASSI ORDER BY Classe").Rows.Cast(Of DataRow).Select(Function(r) String.Join("/", r.ItemArray)).ToArray)
     End Sub
     ''' <summary>
     ''' Sub-agents, "Aggiungi/Elimina colonne" (FrmSettingColonneGrid): a column unticked is saved in
