@@ -708,8 +708,8 @@ Public Class FRM_MAG_SCARICO
     End Sub
     ''' <summary>
     ''' Save order matters. The new header id is read first, then both row sets are stamped with it,
-    ''' then issue rows are inserted before receipt rows. Errors collect in the shared
-    ''' Errori._GenericError and are checked only once, after both inserts.
+    ''' then issue rows are inserted before receipt rows. Errors go to the shared
+    ''' Errori._GenericError and are checked once, after the inserts.
     ''' </summary>
     Private Sub CmdSalva_Click(sender As Object, e As EventArgs) Handles CmdSalva.Click
 
@@ -739,7 +739,8 @@ Public Class FRM_MAG_SCARICO
                 Next
 
                 _cMovimenti._InsertMassivo(_DtMovimentoSCARICO, Errori._GenericError)
-                If ck_Ana_SubAgente.Checked Then
+                ' A failed issue insert skips the receipt insert, whose success would clear the error.
+                If ck_Ana_SubAgente.Checked AndAlso Errori._GenericError.Trim.Length = 0 Then
                     _cMovimenti._InsertMassivo(_DtMovimentoCARICO, Errori._GenericError)
                 End If
 
