@@ -54,6 +54,7 @@ Partial Public Class XfrmStampaProvvigioni
 
     Private Sub Salva_Parametri()
         Dim Cn As New SqlConnection(GetConnectionString)
+        Dim cmd As New SqlCommand
         Dim SqlStr As String = ""
         Dim Possesso As Integer
         Dim i As Integer
@@ -76,10 +77,15 @@ Partial Public Class XfrmStampaProvvigioni
             Trattenuta = Me.rdTrattenuta.SelectedIndex
             Agente = Me.rdTipoAgente.SelectedIndex
             Cn.Open()
+            ' The delete, the inserts and the commit run through cmd, not EseguiComandoSql, which
+            ' hides errors: a failure reaches the Catch, which rolls the delete back.
+            cmd.CommandTimeout = 0
+            cmd.Connection = Cn
             EseguiComandoSql(Cn, "BEGIN TRANSACTION")
             SqlStr = "Delete From Parametri_Provvigioni Where IdAgente=" & Me.cmbAgente.SelectedValue
 
-            EseguiComandoSql(Cn, SqlStr)
+            cmd.CommandText = SqlStr
+            cmd.ExecuteNonQuery()
 
             For i = 1 To ContatoreDisciplina
                 If CType(Me.pnlDisciplina.Controls("cmbDisciplina" & CStr(i)), ComboBox).SelectedIndex <> 0 Then
@@ -97,7 +103,8 @@ Partial Public Class XfrmStampaProvvigioni
                     SqlStr += CStr(Defiscalizzazione) & ","
                     SqlStr += CStr(Trattenuta) & ","
                     SqlStr += CStr(Agente) & ")"
-                    EseguiComandoSql(Cn, SqlStr)
+                    cmd.CommandText = SqlStr
+                    cmd.ExecuteNonQuery()
                 End If
             Next
             Prog = 0
@@ -117,7 +124,8 @@ Partial Public Class XfrmStampaProvvigioni
                     SqlStr += CStr(Defiscalizzazione) & ","
                     SqlStr += CStr(Trattenuta) & ","
                     SqlStr += CStr(Agente) & ")"
-                    EseguiComandoSql(Cn, SqlStr)
+                    cmd.CommandText = SqlStr
+                    cmd.ExecuteNonQuery()
                 End If
             Next
             Prog = 0
@@ -137,7 +145,8 @@ Partial Public Class XfrmStampaProvvigioni
                     SqlStr += CStr(Defiscalizzazione) & ","
                     SqlStr += CStr(Trattenuta) & ","
                     SqlStr += CStr(Agente) & ")"
-                    EseguiComandoSql(Cn, SqlStr)
+                    cmd.CommandText = SqlStr
+                    cmd.ExecuteNonQuery()
                 End If
             Next
             Prog = 0
@@ -157,7 +166,8 @@ Partial Public Class XfrmStampaProvvigioni
                     SqlStr += CStr(Defiscalizzazione) & ","
                     SqlStr += CStr(Trattenuta) & ","
                     SqlStr += CStr(Agente) & ")"
-                    EseguiComandoSql(Cn, SqlStr)
+                    cmd.CommandText = SqlStr
+                    cmd.ExecuteNonQuery()
                 End If
             Next
             Prog = 0
@@ -178,7 +188,8 @@ Partial Public Class XfrmStampaProvvigioni
                     SqlStr += CStr(Defiscalizzazione) & ","
                     SqlStr += CStr(Trattenuta) & ","
                     SqlStr += CStr(Agente) & ")"
-                    EseguiComandoSql(Cn, SqlStr)
+                    cmd.CommandText = SqlStr
+                    cmd.ExecuteNonQuery()
                 End If
             Next
             Prog = 0
@@ -194,9 +205,11 @@ Partial Public Class XfrmStampaProvvigioni
                 SqlStr += CStr(Defiscalizzazione) & ","
                 SqlStr += CStr(Trattenuta) & ","
                 SqlStr += CStr(Agente) & ")"
-                EseguiComandoSql(Cn, SqlStr)
+                cmd.CommandText = SqlStr
+                cmd.ExecuteNonQuery()
             End If
-            EseguiComandoSql(Cn, "COMMIT TRANSACTION")
+            cmd.CommandText = "COMMIT TRANSACTION"
+            cmd.ExecuteNonQuery()
             MsgBox("Salvataggio avvenuto con successo.", MsgBoxStyle.Information, "Messaggio...")
         Catch ex As Exception
             If Cn.State = ConnectionState.Open Then

@@ -154,4 +154,31 @@ Public Class AzioniSubAgentiTests
             Esegui(GetConnectionString, "DELETE FROM Parametri_Provvigioni WHERE IdAgente=2")
         End Try
     End Sub
+
+    ''' <summary>
+    ''' XfrmStampaProvvigioni: a save whose insert fails (a class of two characters, the column holds
+    ''' one) keeps the agent's saved parameters. The stand-in does not check text lengths, so a check
+    ''' on the column holds it to one character, as SQL Server's nvarchar(1) does.
+    ''' </summary>
+    <Fact>
+    Public Sub StampaProvvigioni_InsertThatFails_KeepsTheSavedParameters()
+        Esegui(GetConnectionString, "ALTER TABLE Parametri_Provvigioni ADD CHECK (LEN(Classe) <= 1)",
+               "INSERT INTO Parametri_Provvigioni (IdAgente, TipoFiltro, Prog, Scelta, Classe, Azione, Abbattimento, Possesso, ProvvigioneEE, ProvvigioneMM, ProvvigioneSU, Defiscalizzazione, Trattenuta, TipoTrattenuta) VALUES (2, 'S', 1, 'Scuola Primaria', '1', 0, 0, 0, 5, 5, 5, 0, 0, 0)")
+        Try
+            Dim r = FormRunner.Esegui(Sub(x)
+                                          Using m As New frmInizio
+                                              m.Show()
+                                              Chiama(m, "btnPannelloProv_ItemClick")
+                                              Dim f = Maschere.XfrmStampaProvvigioni
+                                              f.cmbAgente.SelectedValue = 2
+                                              f.txtClasse1.Text = "1A"
+                                              f.btnStampa.PerformClick()
+                                          End Using
+                                      End Sub)
+            Assert.Equal("1", Convert.ToString(Valore(GetConnectionString, "SELECT MAX(Classe) FROM Parametri_Provvigioni WHERE IdAgente=2 AND TipoFiltro='S'")))
+            Assert.DoesNotContain("Salvataggio avvenuto con successo.", r.Messaggi)
+        Finally
+            Esegui(GetConnectionString, "DELETE FROM Parametri_Provvigioni WHERE IdAgente=2")
+        End Try
+    End Sub
 End Class
