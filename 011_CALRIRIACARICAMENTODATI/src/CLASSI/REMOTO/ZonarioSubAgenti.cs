@@ -15,8 +15,9 @@ namespace CALRIRIA.CARICAMENTODATI.CLASSI.REMOTO
     {
         /// <summary>
         /// Replaces the remote zones for the agency with all local zones, with the same year and
-        /// agency rule as sub-agent sync. It always returns false, even on success, and clears
-        /// iErrore unless a read or the delete fails, which stops the send.
+        /// agency rule as sub-agent sync. Returns true when the zones are sent; false with the error
+        /// in iErrore when a read, the delete or the insert fails, and false with iErrore cleared when
+        /// the year or agency does not apply.
         /// </summary>
         public static bool InviaSincronizzaAgenti_ToRemoto(int iidAgenzia, ref string iErrore)
         {
@@ -80,13 +81,15 @@ namespace CALRIRIA.CARICAMENTODATI.CLASSI.REMOTO
 
                 if (!string.IsNullOrEmpty(iErrore))
                 {
-                    // The insert error is discarded before the restore, so the caller is never
-                    // told the send failed.
-                    iErrore = "";
-                    _cZonaAgentiRemoto._InsertMassivo(ref dtTempSalvataggio, XmlConfig.ConnectionString.AnnoSocialeGlobale, false, ref iErrore);
-
+                    // The insert error stays in iErrore for the caller; the saved copy is read with
+                    // Idagenzia first, so it is put in the remote table's column order before the
+                    // restore.
+                    string sErroreRipristino = "";
+                    dtTempSalvataggio.Columns["Idagenzia"].SetOrdinal(3);
+                    _cZonaAgentiRemoto._InsertMassivo(ref dtTempSalvataggio, XmlConfig.ConnectionString.AnnoSocialeGlobale, false, ref sErroreRipristino);
+                    return false;
                 }
-                
+                return true;
 
             }
 
