@@ -254,6 +254,7 @@ Partial Public Class Frm_Anagrafica_Add
                 _CMappaDocenteClassi._InsertMassivo(TabellaMappaDocenteClassi, Errori._GenericError)
                 ' Failures on the local class copy are swallowed, as with the site map.
                 Try
+                    _CMappaDocenteClassiLOCALE._Cancella_ByCodiceFiscale_E_codScuola(_cDocente.CodFis, _CodiceSede, Errori._GenericError)
                     _CMappaDocenteClassiLOCALE._InsertMassivo(TabellaMappaDocenteClassi, Errori._GenericError)
                 Catch ex As Exception
 

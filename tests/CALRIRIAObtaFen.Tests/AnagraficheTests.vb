@@ -633,6 +633,31 @@ Public Class AnagraficheTests
         Assert.Equal({"3/B//", "4/A//SP1"}, Leggi(db, "SELECT Classe, Sezione, CodiceSperim_Mappa, CodiceSpecializ_Mappa FROM TBL_DOCENTEMAPPACLASSI ORDER BY Classe").Rows.Cast(Of DataRow).Select(Function(r) String.Join("/", r.ItemArray)).ToArray)
     End Sub
     ''' <summary>
+    ''' Frm_Anagrafica_Add, "Modifica" of a teacher with class 3B at his school, saved twice: the class
+    ''' map and its local copy each hold the class once.
+    ''' </summary>
+    <Fact>
+    Public Sub Docenti_SalvatoDueVolte_ClasseUnaVolta()
+        Const db As String = "dbObtaFen_t09_i46classi"
+        Prepara(db, Anno, 4655)
+        PreparaScuolaEMaterie(db)
+        Esegui(db, "INSERT INTO TBL_DOCENTE (Codice, Cognome, Nome, Denominazione, CodFis, CodiceGruppoMaterie, Materia, ISNote, xAlnerel, IdUtente) VALUES ('BIANCHI LUCAA1', 'BIANCHI', 'LUCA', 'BIANCHI LUCA', 'BNCLCU', 'A1', 'MATEMATICA', 0, 0, 1)")
+        Esegui(db, "INSERT INTO TBL_DOCENTEMAPPA (Codice_Docenti, CodSede_Scuole, Istituto, codfis_docenti, isScuolaPrincipale) VALUES ('BIANCHI LUCAA1', 'RMIC00001', 'IC PROVA', 'BNCLCU', 1)")
+        Esegui(db, "INSERT INTO TBL_DOCENTEMAPPACLASSI (Codice_Docenti, Classe, Sezione, CodiceSperim_Mappa, CodiceSpecializ_Mappa, CodSede_Scuole, codfis_docenti) VALUES ('BIANCHI LUCAA1', 3, 'B', '', '', 'RMIC00001', 'BNCLCU')")
+        FinestreAnagrafiche.Esegui(Sub()
+                                       For volta As Integer = 1 To 2
+                                           Dim f As New Frm_Anagrafica_Add("BIANCHI LUCAA1", "RMIC00001")
+                                           f.Show()
+                                           Attendi()
+                                           DirectCast(Controllo(f, "CmdSalva"), Button).PerformClick()
+                                           Attendi()
+                                       Next
+                                   End Sub)
+        Assert.Empty(FinestreAnagrafiche.Messaggi)
+        Assert.Equal({"3/B"}, Leggi(db, "SELECT Classe, Sezione FROM TBL_DOCENTEMAPPACLASSI").Rows.Cast(Of DataRow).Select(Function(r) String.Join("/", r.ItemArray)).ToArray)
+        Assert.Equal({"3/B"}, Leggi(db, "SELECT Classe, Sezione FROM TBL_DOCENTEMAPPACLASSI_LOCALE").Rows.Cast(Of DataRow).Select(Function(r) String.Join("/", r.ItemArray)).ToArray)
+    End Sub
+    ''' <summary>
     ''' Sub-agents, "Aggiungi/Elimina colonne" (FrmSettingColonneGrid): a column unticked is saved in
     ''' the grid's template and hidden in the list.
     ''' </summary>
