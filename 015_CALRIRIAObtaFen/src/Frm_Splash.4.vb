@@ -222,7 +222,7 @@ Partial Public Class Frm_Splash
 
             _GenericError = ""
             cEsegui.EseguiScript(_Script, _GenericError)
-            If iflagCancellaFile Then
+            If iflagCancellaFile AndAlso _GenericError = "" Then
                 ReadWriteUtility.MyFile.DeleteFile(_arrFiles(i))
             End If
         Next

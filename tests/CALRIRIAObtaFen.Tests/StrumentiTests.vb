@@ -72,6 +72,22 @@ Public Class StrumentiTests
         End Try
     End Sub
 
+    ''' <summary>A script that fails on the data database is not removed by CercaFileSQL, so it runs again at the next start.</summary>
+    <Fact>
+    Public Sub Script_NonEseguito_Resta()
+        Prepara("dbObtaFen_t13_script", Anno, 1301)
+        Dim cartella As String = NuovaCartella()
+        Try
+            Imposta("ModuloDirectory", "ApplicationDirectory", cartella & Path.DirectorySeparatorChar)
+            Dim script As String = Path.Combine(cartella, "SQL_SCRIPT_0002.txt")
+            System.IO.File.WriteAllText(script, "INSERT INTO TabellaAssente_t13 (Id) VALUES (1)")
+            SulleFinestre(Sub() Privato(New Frm_Splash, "CercaFileSQL", True))
+            Assert.True(System.IO.File.Exists(script), "script fallito rimosso")
+        Finally
+            Directory.Delete(cartella, True)
+        End Try
+    End Sub
+
     ' ----------------------------------------------------------------- password mails
 
     ''' <summary>The password recovery (Frm_Splash) mails the agent's password to his address through the SMTP server.</summary>
