@@ -143,7 +143,7 @@ Public Class FrmProcessoAdozioni
                 ksTotale.Value = 7
                 lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "inizio Trasferimento Dati"
                 Application.DoEvents()
-                ScaricaAdozioni(InfoAzienda._DatiAziendali.Idagenzia, NomeFileZip)
+                Dim Scaricato As Boolean = ScaricaAdozioni(InfoAzienda._DatiAziendali.Idagenzia, NomeFileZip)
     
                 ksTotale.Value = 8
                 lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "inizio Trasferimento Dati"
@@ -164,6 +164,13 @@ Public Class FrmProcessoAdozioni
                 ' A zip name containing "@Errore" stops the sync before any local table is
                 ' touched.
                 If NomeFileZip.Contains("@Errore") Then
+                    MdiForm._StopWorker = False
+                    Close()
+                    Dispose()
+                ElseIf Not Scaricato Then
+                    ' A failed download is shown and the sync stops before any local table is
+                    ' touched: the update flags stay set and the server is not told the sync is done.
+                    MessageBox.Show("Errore durante il download del file di Adozioni" & vbCrLf & _GenericError, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     MdiForm._StopWorker = False
                     Close()
                     Dispose()
@@ -896,7 +903,7 @@ Public Class FrmProcessoAdozioni
             End If
     End Sub
 
-        Private Sub ScaricaAdozioni(iidAgenzia As String, iNomeFile As String)
+        Private Function ScaricaAdozioni(iidAgenzia As String, iNomeFile As String) As Boolean
 
         KsDownload.Value = 5
         Application.DoEvents()
@@ -929,23 +936,25 @@ Public Class FrmProcessoAdozioni
         _FileRemoto = PathDirAdozioniWeb & "/" & _idAgenzia & "/" & UtenteConnesso.NomePc & "/" & _NomeFile
         KsDownload.Value = 20
         Application.DoEvents()
-        Call AvviaDownload()
+        Return AvviaDownload()
 
-    End Sub
+    End Function
     ''' <summary>
-    ''' The knob moves from 25 to 95 around the download; the steps in between come from AutoUpdate.
+    ''' The knob moves from 25 to 95 around the download; the steps in between come from AutoUpdate,
+    ''' whose result is returned.
     ''' </summary>
-    Private Sub AvviaDownload()
+    Private Function AvviaDownload() As Boolean
         KsDownload.Value = 25
         Application.DoEvents()
-        AutoUpdate(_FileRemoto, _PathCompletaLocale)
+        Dim Scaricato As Boolean = AutoUpdate(_FileRemoto, _PathCompletaLocale)
         KsDownload.Value = 95
         Application.DoEvents()
-    End Sub
+        Return Scaricato
+    End Function
 
     ''' <summary>
     ''' Returns True only after DownloadFile completes. Any exception, from the client or the
-    ''' transfer, gives False.
+    ''' transfer, gives False, its message left in _GenericError.
     ''' </summary>
     Public Function AutoUpdate(RemotePath As String, PathLocale As String) As Boolean
 
@@ -977,6 +986,7 @@ Public Class FrmProcessoAdozioni
 
         Catch ex As Exception
             ' All download errors end up here and are not rethrown.
+            _GenericError = ex.Message
             Return False
         End Try
 

@@ -158,6 +158,37 @@ Public Class AdozioniTests
     End Sub
 
     ''' <summary>
+    ''' The server makes the archive but its download fails (the download site out of reach): the
+    ''' error is shown and the form closes, the local adoptions as they were, the worker let go again.
+    ''' </summary>
+    <Fact>
+    Public Sub Sincronizza_ArchivioNonScaricato_MostraLErroreELasciaLeAdozioni()
+        Const Db As String = "dbObtaFen_t10noscarico"
+        Prepara(Db, Anno, Agenzia + 4, "ZZ")
+        Servizio("http://127.0.0.1:" & Porta)
+        Imposta("ModuloDirectory", "PathDirAdozioniWeb", "http://127.0.0.1:1/ExpAdozioni/")
+        Esegui(Db, "INSERT INTO Adozioni (CodScuola, Classe, Sezione, CodISBN) VALUES (@s, '1', 'A', @i)", "@s", Scuola, "@i", Isbn)
+        Dim messaggi As New List(Of String)
+        Dim aperte As Integer = -1
+        Dim fermo As Object = Nothing
+        SuThreadSTA(Sub()
+                        Thread.CurrentThread.CurrentCulture = Italiano
+                        Using New Risponditore(messaggi)
+                            Dim f As New FrmProcessoAdozioni((Agenzia + 4).ToString, True, True, True, True, True, True, True, True, True, True, True, True, True, True, True, True, True)
+                            f.Show(False)
+                            Attendi(Function() f.IsDisposed)
+                            aperte = Principale().MdiChildren.Length
+                            fermo = GetType(MdiForm).GetField("_StopWorker", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Principale())
+                            ChiudiPrincipale()
+                        End Using
+                    End Sub)
+        Assert.StartsWith("Errore", Assert.Single(messaggi))
+        Assert.Equal(0, aperte)
+        Assert.Equal(False, fermo)
+        Assert.Equal(1, CInt(Leggi(Db, "SELECT COUNT(*) FROM Adozioni").Rows(0)(0)))
+    End Sub
+
+    ''' <summary>
     ''' Viewing and printing a class: the school's adoptions in the local database as the splash
     ''' loaded them, the first class picked in the map, its sheet previewed with the adopted book; the
     ''' school is then marked printed.
