@@ -448,7 +448,9 @@ Public Class FrmProcessoAdozioni
                         End If
 
 
-                        If AvaibleFile(i).Trim.ToUpper.Contains("EDITORI") Then
+                        ' The editorial groups' file (GRUPPIEDITORIALI) holds EDITORI too: it is loaded by
+                        ' its own block below, not into Editori.
+                        If AvaibleFile(i).Trim.ToUpper.Contains("EDITORI") AndAlso Not AvaibleFile(i).Trim.ToUpper.Contains("GRUPPIEDI") Then
                             _GenericError = ""
                             If EditoriProcessato = False Then
                                 If Not Query.Application.Dbbind.TruncateTable("Editori", _GenericError) Then Exit For

@@ -152,7 +152,9 @@ Public Class FrmProcessoAdozioni_MAN
                 If Not CALRIRIA.DATABASE.Query.Application.Dbbind.InsertMassivoByFile(lstFile(k), "DisciplineAie", ";", _GenericError) Then Exit For
             End If
 
-            If lstFile(k).Trim.ToUpper.Contains("EDITORI") Then
+            ' The editorial groups' file (GRUPPIEDITORIALI) holds EDITORI too: it is loaded by
+            ' its own block below, not into Editori.
+            If lstFile(k).Trim.ToUpper.Contains("EDITORI") AndAlso Not lstFile(k).Trim.ToUpper.Contains("GRUPPIEDI") Then
                 _GenericError = ""
                 If TruncateTBLEditori = False Then
                     If Not CALRIRIA.DATABASE.Query.Application.Dbbind.TruncateTable("Editori", _GenericError) Then Exit For

@@ -316,6 +316,37 @@ Public Class AdozioniTests
     End Sub
 
     ''' <summary>
+    ''' The publishers' file and the editorial groups' file (GRUPPIEDITORIALI, whose name holds
+    ''' EDITORI) imported by hand: each goes into its own table, the groups not into Editori.
+    ''' </summary>
+    <Fact>
+    Public Sub ImportazioneManuale_GruppiEditoriali_NonVannoNegliEditori()
+        Const Db As String = "dbObtaFen_t10maned"
+        Prepara(Db, Anno, Agenzia, "ZZ")
+        Dim import As String = Path.Combine(Cartella, "tmpProj", "Import")
+        Directory.CreateDirectory(import)
+        IO.File.WriteAllText(Path.Combine(import, Agenzia & "_EDITORI_1.csv"), "9101;;ZZ;Editore di prova" & New String(";"c, 14) & vbCrLf)
+        IO.File.WriteAllText(Path.Combine(import, Agenzia & "_GRUPPIEDITORIALI_1.csv"), "91;;Gruppo di prova" & vbCrLf)
+        Dim messaggi As New List(Of String)
+        Try
+            SuThreadSTA(Sub()
+                            Thread.CurrentThread.CurrentCulture = Italiano
+                            Using New Risponditore(messaggi)
+                                Dim f As New FrmProcessoAdozioni_MAN
+                                f.Show()
+                                CType(Controllo(f, "Button1"), Button).PerformClick()
+                                ChiudiPrincipale()
+                            End Using
+                        End Sub)
+            Assert.DoesNotContain("Errore", Assert.Single(messaggi))
+            Assert.Equal({"9101 Editore di prova"}, Leggi(Db, "SELECT CODED, EDITORE FROM Editori").AsEnumerable.Select(Function(r) String.Join(" ", r.ItemArray)).ToArray)
+            Assert.Equal({"91 Gruppo di prova"}, Leggi(Db, "SELECT CODRED, RAGGEDIT FROM GruppiEditoriali").AsEnumerable.Select(Function(r) String.Join(" ", r.ItemArray)).ToArray)
+        Finally
+            If Directory.Exists(import) Then Directory.Delete(import, True)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' A class map the manual import cannot load (pupils not a number): an error is shown, not "OK";
     ''' the file stays in Import and the map's update flag stays set, so the import can be run again.
     ''' </summary>
