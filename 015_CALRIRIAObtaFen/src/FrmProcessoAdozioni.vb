@@ -838,9 +838,10 @@ Public Class FrmProcessoAdozioni
                     lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Consolidamento dati"
                     Application.DoEvents()
 
-                    ' This is a non-recursive delete. It succeeds only if Import is empty, that
-                    ' is, if it held nothing but this agency's CSV files deleted above.
-                    System.IO.Directory.Delete(PathFileTemp & "Import\")
+                    ' This is a non-recursive delete, so Import is removed only once empty, that
+                    ' is, if it held nothing but this agency's CSV files deleted above; any other
+                    ' file stays there with it.
+                    If System.IO.Directory.GetFileSystemEntries(PathFileTemp & "Import\").Length = 0 Then System.IO.Directory.Delete(PathFileTemp & "Import\")
 
                     ksTotale.Value = 99
                     lblTitolo.Text = "SINCRONIZZAZIONE ADOZIONI" & vbCrLf & "Consolidamento dati"

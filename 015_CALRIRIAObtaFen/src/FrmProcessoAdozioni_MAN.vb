@@ -372,9 +372,9 @@ Public Class FrmProcessoAdozioni_MAN
             System.IO.File.Delete(lstFile(k))
         Next
 
-        ' Directory.Delete without recursion succeeds only on an empty folder. Any leftover file
-        ' that did not match the agency pattern makes it throw.
-        System.IO.Directory.Delete((ModuloDirectory.PathFileTemp & "Import\"))
+        ' Directory.Delete without recursion succeeds only on an empty folder, so the folder is
+        ' removed only once empty; a file that did not match the agency pattern stays there with it.
+        If System.IO.Directory.GetFileSystemEntries(ModuloDirectory.PathFileTemp & "Import\").Length = 0 Then System.IO.Directory.Delete((ModuloDirectory.PathFileTemp & "Import\"))
 
         MessageBox.Show("OK")
 

@@ -379,6 +379,43 @@ Public Class AdozioniTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The manual import with another agency's file beside the agency's own in Import: the agency's
+    ''' file is loaded and deleted, the other one left there, "OK" is shown and the map's update flag
+    ''' is cleared.
+    ''' </summary>
+    <Fact>
+    Public Sub ImportazioneManuale_AltriFileInImport_FinisceETogliIlFlag()
+        Const Db As String = "dbObtaFen_t10manaltri"
+        Prepara(Db, Anno, Agenzia, "ZZ")
+        Dim import As String = Path.Combine(Cartella, "tmpProj", "Import")
+        Directory.CreateDirectory(import)
+        Dim file As String = Path.Combine(import, Agenzia & "_MAPPASCUOLA_1.csv")
+        Dim altro As String = Path.Combine(import, (Agenzia + 1) & "_MAPPASCUOLA_1.csv")
+        IO.File.WriteAllText(file, "1;" & Scuola & ";EE;X;Y;A;1;20" & New String(";"c, 16) & vbCrLf)
+        IO.File.WriteAllText(altro, "1;" & Scuola & ";EE;X;Y;B;1;18" & New String(";"c, 16) & vbCrLf)
+        CALRIRIA.STRUTTURE.Worker.Adozioni.AggiornaMappaScuola = True
+        Dim messaggi As New List(Of String)
+        Try
+            SuThreadSTA(Sub()
+                            Thread.CurrentThread.CurrentCulture = Italiano
+                            Using New Risponditore(messaggi)
+                                Dim f As New FrmProcessoAdozioni_MAN
+                                f.Show()
+                                CType(Controllo(f, "Button1"), Button).PerformClick()
+                                ChiudiPrincipale()
+                            End Using
+                        End Sub)
+            Assert.DoesNotContain("Errore", Assert.Single(messaggi))
+            Assert.Equal({Scuola & " 1 A 20"}, Leggi(Db, "SELECT CodScuola, Classe, Sezione, Alunni FROM MappaScuola").AsEnumerable.Select(Function(r) String.Join(" ", r.ItemArray)).ToArray)
+            Assert.False(IO.File.Exists(file))
+            Assert.True(IO.File.Exists(altro))
+            Assert.False(CALRIRIA.STRUTTURE.Worker.Adozioni.AggiornaMappaScuola)
+        Finally
+            If Directory.Exists(import) Then Directory.Delete(import, True)
+        End Try
+    End Sub
+
     ' ----------------------------------------------------------------- helpers
 
     ''' <summary>The service's address as the program reads it: its own setting and PathDirAdozioniWeb.</summary>
