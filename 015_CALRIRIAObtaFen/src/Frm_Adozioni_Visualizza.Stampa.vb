@@ -535,6 +535,7 @@ Partial Public Class Frm_Adozioni_Visualizza
     Private Sub DgvOggetto_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DgvOggetto.SelectionChanged
         ' Ignores selection changes fired while the grid is being loaded.
         If _inLoading Then Exit Sub
+        If DgvOggetto.SelectedRows.Count = 0 Then Exit Sub
 
         If WaitManager.IsSplashFormVisible = False Then WaitManager.ShowWaitForm()
         StackPanel_AGENTI.Controls.Clear()

@@ -218,6 +218,38 @@ Public Class AdozioniTests
     End Sub
 
     ''' <summary>
+    ''' Printing every school in the grid (grouped by site), confirmed and sent to a printer: the
+    ''' batch clears the selection before picking each row, and the school is marked printed.
+    ''' </summary>
+    <Fact>
+    Public Sub Visualizza_StampaTutteLeScuole_SegnaLeScuoleStampate()
+        Const Db As String = "dbObtaFen_t10stampatutte"
+        Prepara(Db, Anno, Agenzia, "ZZ")
+        Semina(Db, False)
+        SuThreadSTA(Sub()
+                        Thread.CurrentThread.CurrentCulture = Italiano
+                        Using New Risponditore(New List(Of String))
+                            CacheDelLogin()
+                            Using v As New Frm_Adozioni_Visualizza
+                                v.Show()
+                                Attendi(Function() Griglia(v, "IGridElencoLibri").Rows.Count > 0)
+                                ' The printer dialog is confirmed with its OK button (the printer it names).
+                                Using stampante As New System.Windows.Forms.Timer With {.Interval = 50}
+                                    AddHandler stampante.Tick, Sub()
+                                                                   For Each d As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible AndAlso x.Text = "Print").ToList
+                                                                       Tutti(d).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                                                                   Next
+                                                               End Sub
+                                    stampante.Start()
+                                    CType(Controllo(v, "cmdStampaTutteLeScuole"), Button).PerformClick()
+                                End Using
+                            End Using
+                        End Using
+                    End Sub)
+        Assert.Equal(True, Leggi(Db, "SELECT Stampato FROM Protocollo WHERE CodScuola = @s", "@s", Scuola).Rows(0)(0))
+    End Sub
+
+    ''' <summary>
     ''' The main window's check for new adoptions (ControllaAdozioni): the tables the server marks as
     ''' changed for the agency (CNF_Adozioni) raise the matching update flags and the notice, which
     ''' the alarm panel then hands to FrmProcessoAdozioni.
