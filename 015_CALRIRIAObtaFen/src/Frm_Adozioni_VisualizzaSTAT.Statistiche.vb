@@ -84,6 +84,7 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT : Inherits DevComponents.DotNet
     End Sub
 
     Private Sub PopolaStatistiche()
+        If DgvOggettoElencoScuoleStatistico.SelectedRows.Count = 0 Then Exit Sub
 
         ' Rows are cleared rather than the table replaced, so the columns stay in place.
         ' DtStatistiche must already exist with them, because NewRow is called later without a
@@ -340,7 +341,7 @@ Partial Public Class Frm_Adozioni_VisualizzaSTAT : Inherits DevComponents.DotNet
             Ciclo += 1
         Loop While Ciclo <= 2
 
-        ' A row must be selected in the schools grid, otherwise SelectedRows(0) fails.
+        ' A row is selected in the schools grid: the method leaves at its start otherwise.
         Dim CodSchool As String = DgvOggettoElencoScuoleStatistico.SelectedRows(0).Cells("CODSEDE").Value
 
         '' CREAZIONE DELLE SUB INTESTAZIONI

@@ -128,6 +128,43 @@ Public Class AdozioniTests
     End Sub
 
     ''' <summary>
+    ''' The head offices narrowed to none (one office picked, then the town of the other one): an
+    ''' adoption type ticked then leaves the statistics alone, and the form goes on answering.
+    ''' </summary>
+    <Fact>
+    Public Sub Statistiche_NessunaSedeInElenco_IlTipoNonFermaLaMaschera()
+        Const Db As String = "dbObtaFen_t10statvuota"
+        Prepara(Db, Anno, Agenzia + 1, "ZZ")
+        Esegui(Db, "INSERT INTO Province (IDProvincia, Provincia, NomeProvincia) VALUES (9102, 'ZY', 'Provincia di prova')")
+        For Each n As Integer In {1, 2}
+            Esegui(Db, "INSERT INTO Comuni (IDComune, IDProvincia, Comune) VALUES (@c, 9102, @n)", "@c", 910200 + n, "@n", "Comune " & n)
+            Esegui(Db, "INSERT INTO SediScolastiche (CodSede, NomeSede, IdComune, IdProvincia) VALUES (@d, 'Istituto di prova', @c, 9102)", "@d", "ZZEE2000" & n & "X", "@c", 910200 + n)
+            Esegui(Db, "INSERT INTO Scuole (CodScuola, NomeScuola, IdComune, IdProvincia, CodSede, TipoIstituto) VALUES (@s, 'Primaria di prova', @c, 9102, @d, 'EE')", "@s", "ZZEE2001" & n & "X", "@c", 910200 + n, "@d", "ZZEE2000" & n & "X")
+        Next
+        Esegui(Db, "INSERT INTO AgenzieProvince (IdAgenzia, IdProvincia, ScuoleSU, ScuoleMM, ScuoleEE, CodEd) VALUES (@a, 9102, 0, 0, 1, 9201)", "@a", Agenzia + 1)
+        Dim righe As New List(Of Integer)
+        SuThreadSTA(Sub()
+                        Thread.CurrentThread.CurrentCulture = Italiano
+                        Using New Risponditore(New List(Of String))
+                            CacheDelLogin()
+                            Using f As New Frm_Adozioni_VisualizzaSTAT
+                                f.Show()
+                                Attendi(Function() Griglia(f, "IGridTotali").Rows.Count >= 6)
+                                Dim sedi = Griglia(f, "DgvOggettoElencoScuoleStatistico")
+                                Controllo(f, "SLE_DenominazioneScuola").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_DenominazioneScuola"), "ZZEE20001X")
+                                Controllo(f, "SLE_Comune").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Comune"), "Comune 2")
+                                righe.Add(sedi.Rows.Count)
+                                CType(Controllo(f, "CK_TA_NONINPOSSESSO"), DevComponents.DotNetBar.Controls.CheckBoxX).Checked = True
+                                ' The town put back: the office is listed and picked again.
+                                Controllo(f, "SLE_Comune").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Comune"), "Comune 1")
+                                righe.Add(sedi.SelectedRows.Count)
+                            End Using
+                        End Using
+                    End Sub)
+        Assert.Equal({0, 1}, righe.ToArray)
+    End Sub
+
+    ''' <summary>
     ''' With the service out of reach the form stops at its connection test and closes: no further
     ''' call, the local adoptions as they were, the main window's worker let go again.
     ''' </summary>
