@@ -775,13 +775,15 @@ Public Class Frm_SubAgente_Zonario_AnnoSuc
 
         _GenericError = ""
         ' The zone rows are deleted before _storicizzaRipristina is called with True. The
-        ' sub-agent list is then reloaded and the zone grid cleared by passing -1.
+        ' sub-agent list is then reloaded, no sub-agent is selected any more and the zone grid is
+        ' cleared by passing -1.
         _cZonaAgentiSUCC._DeleteAll(_IdSubAgenteSelezionato, _GenericError)
 
         _GenericError = ""
         _cAnagraficaSubAgente._storicizzaRipristina(_IdSubAgenteSelezionato, True, _GenericError)
 
         SubAgenti.CaricaTuttiiSubAgenti(True)
+        _IdSubAgenteSelezionato = -1
         ConnettiZonarioAgente(-1)
 
         LabelXWait.Visible = False

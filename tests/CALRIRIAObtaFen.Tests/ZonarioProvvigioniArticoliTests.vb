@@ -45,6 +45,36 @@ Public Class ZonarioProvvigioniArticoliTests
     ''' <summary>
     ''' A publisher filter saved for the sub-agent whose publisher is no longer in the archive: his
     ''' commission panel still loads, that filter without a publisher name.
+
+    ''' <summary>
+    ''' Next year's zones (Frm_SubAgente_Zonario_AnnoSuc): the chosen sub-agent is deleted, then a
+    ''' school among those to assign is picked: it can't be added, so no school goes to him.
+    ''' </summary>
+    <Fact>
+    Public Sub ZonarioAnnoSuc_SubAgenteEliminato_NessunaScuolaGliVaAssegnata()
+        Const Db As String = "dbObtaFen_subagenti_annosuc_elimina"
+        AgentiMagazzinoTests.Archivio(Db)
+        Esegui(Db, "INSERT INTO ZonaAgenti_AnnoNuovo (CodMeccanografico, IdSubAgente, CodEditore) VALUES ('RMEE000011', @id, 0)", "@id", AgentiMagazzinoTests.IdAgente)
+        AgentiMagazzinoTests.DatiDopoAccesso()
+        Dim associa As Boolean = True
+        FinestreAnagrafiche.Esegui(Sub()
+                                       Using f As New CALRIRIA.ObtaFen.Frm_SubAgente_Zonario_AnnoSuc()
+                                           f.Show()
+                                           Attendi()
+                                           AgentiMagazzinoTests.ScegliSubAgente(f, "Rossi")
+                                           CType(Controllo(f, "cmdElimina"), Button).PerformClick()
+                                           Attendi()
+                                           CType(Controllo(f, "IGrid_DAassegnare"), EvteRio.Windows.iGridLib.iGrid).SetCurRow(0)
+                                           Attendi()
+                                           associa = Controllo(f, "cmdAssocia").Enabled
+                                           CType(Controllo(f, "cmdAssocia"), Button).PerformClick()
+                                           Attendi()
+                                       End Using
+                                   End Sub)
+        Assert.Equal(1, FinestreAnagrafiche.Messaggi.Count)
+        Assert.Equal(0, Leggi(Db, "SELECT CodMeccanografico FROM ZonaAgenti_AnnoNuovo WHERE IdSubAgente = @id", "@id", AgentiMagazzinoTests.IdAgente).Rows.Count)
+        Assert.False(associa)
+    End Sub
     ''' </summary>
     <Fact>
     Public Sub PannelloProvvigioni_FiltroEditoreNonInArchivio_PannelloCaricato()
