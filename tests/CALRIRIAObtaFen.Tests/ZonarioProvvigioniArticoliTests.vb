@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports CALRIRIA.GRIGLIA.uc
 
 ''' <summary>
-''' The sub-agents' zones (Frm_SubAgente_Zonario_v2), their commission
+''' The sub-agents' zones (Frm_SubAgente_Zonario_v2, next year's Frm_SubAgente_Zonario_AnnoSuc), their commission
 ''' panel (Frm_SubAgente_PannelloProvvigioni) and the articles' start-up import
 ''' (Frm_Strumenti_Inizializza_Articoli), on the archive of AgentiMagazzinoTests.
 ''' </summary>
@@ -43,10 +43,6 @@ Public Class ZonarioProvvigioniArticoliTests
     End Sub
 
     ''' <summary>
-    ''' A publisher filter saved for the sub-agent whose publisher is no longer in the archive: his
-    ''' commission panel still loads, that filter without a publisher name.
-
-    ''' <summary>
     ''' Next year's zones (Frm_SubAgente_Zonario_AnnoSuc): the chosen sub-agent is deleted, then a
     ''' school among those to assign is picked: it can't be added, so no school goes to him.
     ''' </summary>
@@ -75,6 +71,10 @@ Public Class ZonarioProvvigioniArticoliTests
         Assert.Equal(0, Leggi(Db, "SELECT CodMeccanografico FROM ZonaAgenti_AnnoNuovo WHERE IdSubAgente = @id", "@id", AgentiMagazzinoTests.IdAgente).Rows.Count)
         Assert.False(associa)
     End Sub
+
+    ''' <summary>
+    ''' A publisher filter saved for the sub-agent whose publisher is no longer in the archive: his
+    ''' commission panel still loads, that filter without a publisher name.
     ''' </summary>
     <Fact>
     Public Sub PannelloProvvigioni_FiltroEditoreNonInArchivio_PannelloCaricato()
