@@ -174,20 +174,9 @@ Public Class AdozioniTests
         Prepara(Db, Anno, Agenzia + 2, "ZZ")
         Servizio("http://127.0.0.1:1")
         Esegui(Db, "INSERT INTO Adozioni (CodScuola, Classe, Sezione, CodISBN) VALUES (@s, '1', 'A', @i)", "@s", Scuola, "@i", Isbn)
-        Dim messaggi As New List(Of String)
         Dim aperte As Integer = -1
         Dim fermo As Object = Nothing
-        SuThreadSTA(Sub()
-                        Thread.CurrentThread.CurrentCulture = Italiano
-                        Using New Risponditore(messaggi)
-                            Dim f As New FrmProcessoAdozioni((Agenzia + 2).ToString, True, True, True, True, True, True, True, True, True, True, True, True, True, True, True, True, True)
-                            f.Show(False)
-                            Attendi(Function() f.IsDisposed)
-                            aperte = Principale().MdiChildren.Length
-                            fermo = GetType(MdiForm).GetField("_StopWorker", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Principale())
-                            ChiudiPrincipale()
-                        End Using
-                    End Sub)
+        Dim messaggi As List(Of String) = SincronizzaFinoAllaChiusura(Agenzia + 2, aperte, fermo)
         Assert.Empty(messaggi)
         Assert.Equal(0, aperte)
         Assert.Equal(False, fermo)
@@ -205,20 +194,9 @@ Public Class AdozioniTests
         Servizio("http://127.0.0.1:" & Porta)
         Imposta("ModuloDirectory", "PathDirAdozioniWeb", "http://127.0.0.1:1/ExpAdozioni/")
         Esegui(Db, "INSERT INTO Adozioni (CodScuola, Classe, Sezione, CodISBN) VALUES (@s, '1', 'A', @i)", "@s", Scuola, "@i", Isbn)
-        Dim messaggi As New List(Of String)
         Dim aperte As Integer = -1
         Dim fermo As Object = Nothing
-        SuThreadSTA(Sub()
-                        Thread.CurrentThread.CurrentCulture = Italiano
-                        Using New Risponditore(messaggi)
-                            Dim f As New FrmProcessoAdozioni((Agenzia + 4).ToString, True, True, True, True, True, True, True, True, True, True, True, True, True, True, True, True, True)
-                            f.Show(False)
-                            Attendi(Function() f.IsDisposed)
-                            aperte = Principale().MdiChildren.Length
-                            fermo = GetType(MdiForm).GetField("_StopWorker", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Principale())
-                            ChiudiPrincipale()
-                        End Using
-                    End Sub)
+        Dim messaggi As List(Of String) = SincronizzaFinoAllaChiusura(Agenzia + 4, aperte, fermo)
         Assert.StartsWith("Errore", Assert.Single(messaggi))
         Assert.Equal(0, aperte)
         Assert.Equal(False, fermo)
@@ -370,16 +348,7 @@ Public Class AdozioniTests
         Directory.CreateDirectory(import)
         IO.File.WriteAllText(Path.Combine(import, Agenzia & "_MAPPASCUOLA_1.csv"), "1;" & Scuola & ";EE;X;Y;A;1;20" & New String(";"c, 16) & vbCrLf)
         IO.File.WriteAllText(Path.Combine(import, Agenzia & "_MAPPASCUOLASOSTITUZIONE_1.csv"), "EE;" & Scuola & ";1;A;X;Y;100;;25;;;;;;INSERITE" & vbCrLf)
-        Dim messaggi As New List(Of String)
-        SuThreadSTA(Sub()
-                        Thread.CurrentThread.CurrentCulture = Italiano
-                        Using New Risponditore(messaggi)
-                            Dim f As New FrmProcessoAdozioni_MAN
-                            f.Show()
-                            CType(Controllo(f, "Button1"), Button).PerformClick()
-                            ChiudiPrincipale()
-                        End Using
-                    End Sub)
+        Dim messaggi As List(Of String) = ImportaAMano()
         Assert.Equal(1, messaggi.Count)
         Assert.Equal({Scuola & " 1 A 20"}, Leggi(Db, "SELECT CodScuola, Classe, Sezione, Alunni FROM MappaScuola").AsEnumerable.Select(Function(r) String.Join(" ", r.ItemArray)).ToArray)
     End Sub
@@ -396,17 +365,8 @@ Public Class AdozioniTests
         Directory.CreateDirectory(import)
         IO.File.WriteAllText(Path.Combine(import, Agenzia & "_EDITORI_1.csv"), "9101;;ZZ;Editore di prova" & New String(";"c, 14) & vbCrLf)
         IO.File.WriteAllText(Path.Combine(import, Agenzia & "_GRUPPIEDITORIALI_1.csv"), "91;;Gruppo di prova" & vbCrLf)
-        Dim messaggi As New List(Of String)
         Try
-            SuThreadSTA(Sub()
-                            Thread.CurrentThread.CurrentCulture = Italiano
-                            Using New Risponditore(messaggi)
-                                Dim f As New FrmProcessoAdozioni_MAN
-                                f.Show()
-                                CType(Controllo(f, "Button1"), Button).PerformClick()
-                                ChiudiPrincipale()
-                            End Using
-                        End Sub)
+            Dim messaggi As List(Of String) = ImportaAMano()
             Assert.DoesNotContain("Errore", Assert.Single(messaggi))
             Assert.Equal({"9101 Editore di prova"}, Leggi(Db, "SELECT CODED, EDITORE FROM Editori").AsEnumerable.Select(Function(r) String.Join(" ", r.ItemArray)).ToArray)
             Assert.Equal({"91 Gruppo di prova"}, Leggi(Db, "SELECT CODRED, RAGGEDIT FROM GruppiEditoriali").AsEnumerable.Select(Function(r) String.Join(" ", r.ItemArray)).ToArray)
@@ -428,18 +388,8 @@ Public Class AdozioniTests
         Dim file As String = Path.Combine(import, Agenzia & "_MAPPASCUOLA_1.csv")
         IO.File.WriteAllText(file, "1;" & Scuola & ";EE;X;Y;A;1;venti" & New String(";"c, 16) & vbCrLf)
         CALRIRIA.STRUTTURE.Worker.Adozioni.AggiornaMappaScuola = True
-        Dim messaggi As New List(Of String)
         Try
-            SuThreadSTA(Sub()
-                            Thread.CurrentThread.CurrentCulture = Italiano
-                            Using New Risponditore(messaggi)
-                                Using f As New FrmProcessoAdozioni_MAN
-                                    f.Show()
-                                    CType(Controllo(f, "Button1"), Button).PerformClick()
-                                End Using
-                                ChiudiPrincipale()
-                            End Using
-                        End Sub)
+            Dim messaggi As List(Of String) = ImportaAMano()
             Assert.StartsWith("Errore", Assert.Single(messaggi))
             Assert.True(IO.File.Exists(file))
             Assert.True(CALRIRIA.STRUTTURE.Worker.Adozioni.AggiornaMappaScuola)
@@ -464,17 +414,8 @@ Public Class AdozioniTests
         IO.File.WriteAllText(file, "1;" & Scuola & ";EE;X;Y;A;1;20" & New String(";"c, 16) & vbCrLf)
         IO.File.WriteAllText(altro, "1;" & Scuola & ";EE;X;Y;B;1;18" & New String(";"c, 16) & vbCrLf)
         CALRIRIA.STRUTTURE.Worker.Adozioni.AggiornaMappaScuola = True
-        Dim messaggi As New List(Of String)
         Try
-            SuThreadSTA(Sub()
-                            Thread.CurrentThread.CurrentCulture = Italiano
-                            Using New Risponditore(messaggi)
-                                Dim f As New FrmProcessoAdozioni_MAN
-                                f.Show()
-                                CType(Controllo(f, "Button1"), Button).PerformClick()
-                                ChiudiPrincipale()
-                            End Using
-                        End Sub)
+            Dim messaggi As List(Of String) = ImportaAMano()
             Assert.DoesNotContain("Errore", Assert.Single(messaggi))
             Assert.Equal({Scuola & " 1 A 20"}, Leggi(Db, "SELECT CodScuola, Classe, Sezione, Alunni FROM MappaScuola").AsEnumerable.Select(Function(r) String.Join(" ", r.ItemArray)).ToArray)
             Assert.False(IO.File.Exists(file))
@@ -486,6 +427,45 @@ Public Class AdozioniTests
     End Sub
 
     ' ----------------------------------------------------------------- helpers
+
+    ''' <summary>
+    ''' The sync for agency iId, run until its form closes: the messages it showed, and the main
+    ''' window's open children and _StopWorker then.
+    ''' </summary>
+    Private Shared Function SincronizzaFinoAllaChiusura(ByVal iId As Integer, ByRef aperte As Integer, ByRef fermo As Object) As List(Of String)
+        Dim messaggi As New List(Of String)
+        Dim figli As Integer = -1
+        Dim fermoLetto As Object = Nothing
+        SuThreadSTA(Sub()
+                        Thread.CurrentThread.CurrentCulture = Italiano
+                        Using New Risponditore(messaggi)
+                            Dim f As New FrmProcessoAdozioni(iId.ToString, True, True, True, True, True, True, True, True, True, True, True, True, True, True, True, True, True)
+                            f.Show(False)
+                            Attendi(Function() f.IsDisposed)
+                            figli = Principale().MdiChildren.Length
+                            fermoLetto = GetType(MdiForm).GetField("_StopWorker", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Principale())
+                            ChiudiPrincipale()
+                        End Using
+                    End Sub)
+        aperte = figli
+        fermo = fermoLetto
+        Return messaggi
+    End Function
+
+    ''' <summary>The manual import of the Import folder as its button runs it: the messages it showed.</summary>
+    Private Shared Function ImportaAMano() As List(Of String)
+        Dim messaggi As New List(Of String)
+        SuThreadSTA(Sub()
+                        Thread.CurrentThread.CurrentCulture = Italiano
+                        Using New Risponditore(messaggi)
+                            Dim f As New FrmProcessoAdozioni_MAN
+                            f.Show()
+                            CType(Controllo(f, "Button1"), Button).PerformClick()
+                            ChiudiPrincipale()
+                        End Using
+                    End Sub)
+        Return messaggi
+    End Function
 
     ''' <summary>The service's address as the program reads it: its own setting and PathDirAdozioniWeb.</summary>
     Private Shared Sub Servizio(ByVal iBase As String)

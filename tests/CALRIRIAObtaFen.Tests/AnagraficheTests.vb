@@ -352,9 +352,7 @@ Public Class AnagraficheTests
                                            prima = RigheGriglia(g, "Cognome", "Email")
                                            Voce(f, "Tadd").RaiseClick()
                                            Attendi()
-                                           For Each r As EvteRio.Windows.iGridLib.iGRow In g.Rows
-                                               r.Selected = CStr(r.Cells("Login").Value) = "sneri"
-                                           Next
+                                           SelezionaLogin(g, "sneri")
                                            Voce(f, "TModifica").RaiseClick()
                                            Attendi()
                                            dopo = RigheGriglia(g, "Cognome", "Email")
@@ -366,6 +364,33 @@ Public Class AnagraficheTests
         Assert.Equal("2/Neri/sneri/sara@agenzia.example", String.Join("/", Leggi(db, "SELECT Id, Cognome, Login, Email FROM AnagraficaSubAgente WHERE Id > 1").Rows(0).ItemArray))
         Assert.Equal(2, FinestreAnagrafiche.Messaggi.Where(Function(m) m.Contains("Operazione conclusa con successo")).Count)
         Assert.Equal(2, FinestreAnagrafiche.Messaggi.Count)
+    End Sub
+
+    ''' <summary>
+    ''' A new teacher in Frm_Anagrafica_Add (ROSSI ANNA, chair A1, seat RMIC00001): "Abbina Mappa"
+    ''' pressed (Frm_Add_ClassiDocente answered by the test's own Quando), then saved.
+    ''' </summary>
+    Private Shared Sub SalvaNuovoDocenteConMappa()
+        FinestreAnagrafiche.Esegui(Sub()
+                                       Dim f As New Frm_Anagrafica_Add()
+                                       f.Show()
+                                       Attendi()
+                                       Controllo(f, "SLE_Presidenza").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Presidenza"), "RMIC00001")
+                                       Controllo(f, "Txtcognome").Text = "Rossi"
+                                       Controllo(f, "txtNome").Text = "Anna"
+                                       Controllo(f, "Text_Denominazione").Text = "ROSSI ANNA"
+                                       Controllo(f, "Text_CodiceFiscale").Text = "RSSNNA"
+                                       Controllo(f, "SLE_Cattedra").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Cattedra"), "A1")
+                                       Premi(f, "cmdAbbinaMappa")
+                                       DirectCast(Controllo(f, "CmdSalva"), Button).PerformClick()
+                                   End Sub)
+    End Sub
+
+    ''' <summary>The sub-agents grid with the row of login iLogin selected, the others not.</summary>
+    Private Shared Sub SelezionaLogin(ByVal g As EvteRio.Windows.iGridLib.iGrid, ByVal iLogin As String)
+        For Each r As EvteRio.Windows.iGridLib.iGRow In g.Rows
+            r.Selected = CStr(r.Cells("Login").Value) = iLogin
+        Next
     End Sub
 
     ''' <summary>The rows of an iGrid, as text of the given columns, sorted.</summary>
@@ -503,19 +528,7 @@ Public Class AnagraficheTests
                 g.GetType().GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New KeyEventArgs(Keys.Space)})
                 DirectCast(Controllo(f, "CmdSalva"), Button).PerformClick()
             End Sub)
-        FinestreAnagrafiche.Esegui(Sub()
-                                       Dim f As New Frm_Anagrafica_Add()
-                                       f.Show()
-                                       Attendi()
-                                       Controllo(f, "SLE_Presidenza").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Presidenza"), "RMIC00001")
-                                       Controllo(f, "Txtcognome").Text = "Rossi"
-                                       Controllo(f, "txtNome").Text = "Anna"
-                                       Controllo(f, "Text_Denominazione").Text = "ROSSI ANNA"
-                                       Controllo(f, "Text_CodiceFiscale").Text = "RSSNNA"
-                                       Controllo(f, "SLE_Cattedra").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Cattedra"), "A1")
-                                       Premi(f, "cmdAbbinaMappa")
-                                       DirectCast(Controllo(f, "CmdSalva"), Button).PerformClick()
-                                   End Sub)
+        SalvaNuovoDocenteConMappa()
         Assert.Equal("3B|4A", classi)
         Assert.Equal("ROSSI ANNAA1/3/B/RMIC00001", String.Join("/", Leggi(db, "SELECT Codice_Docenti, Classe, Sezione, CodSede_Scuole FROM TBL_DOCENTEMAPPACLASSI").Rows(0).ItemArray))
         Assert.Empty(FinestreAnagrafiche.Messaggi)
@@ -545,9 +558,7 @@ Public Class AnagraficheTests
                                            f.Show()
                                            Attendi()
                                            Dim g = DirectCast(Controllo(f, "dgvSubAgenti"), EvteRio.Windows.iGridLib.iGrid)
-                                           For Each r As EvteRio.Windows.iGridLib.iGRow In g.Rows
-                                               r.Selected = CStr(r.Cells("Login").Value) = "sneri"
-                                           Next
+                                           SelezionaLogin(g, "sneri")
                                            Voce(f, "TModifica").RaiseClick()
                                            Attendi()
                                        End Using
@@ -574,9 +585,7 @@ Public Class AnagraficheTests
                                            f.Show()
                                            Attendi()
                                            Dim g = DirectCast(Controllo(f, "dgvSubAgenti"), EvteRio.Windows.iGridLib.iGrid)
-                                           For Each r As EvteRio.Windows.iGridLib.iGRow In g.Rows
-                                               r.Selected = CStr(r.Cells("Login").Value) = "sneri"
-                                           Next
+                                           SelezionaLogin(g, "sneri")
                                            Voce(f, "TCancella").RaiseClick()
                                            Attendi()
                                            dopo = RigheGriglia(g, "Cognome")
@@ -615,19 +624,7 @@ Public Class AnagraficheTests
                 Next
                 DirectCast(Controllo(f, "CmdSalva"), Button).PerformClick()
             End Sub)
-        FinestreAnagrafiche.Esegui(Sub()
-                                       Dim f As New Frm_Anagrafica_Add()
-                                       f.Show()
-                                       Attendi()
-                                       Controllo(f, "SLE_Presidenza").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Presidenza"), "RMIC00001")
-                                       Controllo(f, "Txtcognome").Text = "Rossi"
-                                       Controllo(f, "txtNome").Text = "Anna"
-                                       Controllo(f, "Text_Denominazione").Text = "ROSSI ANNA"
-                                       Controllo(f, "Text_CodiceFiscale").Text = "RSSNNA"
-                                       Controllo(f, "SLE_Cattedra").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Cattedra"), "A1")
-                                       Premi(f, "cmdAbbinaMappa")
-                                       DirectCast(Controllo(f, "CmdSalva"), Button).PerformClick()
-                                   End Sub)
+        SalvaNuovoDocenteConMappa()
         Assert.Empty(FinestreAnagrafiche.Messaggi)
         Assert.Equal(2, righe)
         Assert.Equal({"3/B//", "4/A//SP1"}, Leggi(db, "SELECT Classe, Sezione, CodiceSperim_Mappa, CodiceSpecializ_Mappa FROM TBL_DOCENTEMAPPACLASSI ORDER BY Classe").Rows.Cast(Of DataRow).Select(Function(r) String.Join("/", r.ItemArray)).ToArray)
