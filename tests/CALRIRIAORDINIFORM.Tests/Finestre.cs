@@ -21,6 +21,8 @@ namespace CALRIRIAORDINIFORM.Tests
         public readonly List<string> Anteprime = new List<string>();
         readonly Dictionary<string, Action<Form>> _azioni = new Dictionary<string, Action<Form>>();
         readonly HashSet<Form> _visti = new HashSet<Form>();
+        // Mono marks a form once its Shown is raised; while it maps the window it already runs timer ticks.
+        static readonly FieldInfo Mostrata = typeof(Form).GetField("shown_raised", BindingFlags.Instance | BindingFlags.NonPublic);
 
         public Finestre Quando(string tipo, Action<Form> azione) { _azioni[tipo] = azione; return this; }
 
@@ -54,7 +56,7 @@ namespace CALRIRIAORDINIFORM.Tests
         {
             foreach (Form f in Application.OpenForms.Cast<Form>().ToList())
             {
-                if (!f.Modal || !f.Visible || !_visti.Add(f)) continue;
+                if (!f.Modal || !f.Visible || !(bool)Mostrata.GetValue(f) || !_visti.Add(f)) continue;
                 if (f is DevExpress.XtraBars.Docking2010.Customization.FlyoutDialog)
                 {
                     Messaggi.Add(string.Join(" ", Tutti(f).OfType<Label>().Select(l => l.Text)));

@@ -251,7 +251,7 @@ Public Class AdozioniTests
                                 ' The printer dialog is confirmed with its OK button (the printer it names).
                                 Using stampante As New System.Windows.Forms.Timer With {.Interval = 50}
                                     AddHandler stampante.Tick, Sub()
-                                                                   For Each d As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible AndAlso x.Text = "Print").ToList
+                                                                   For Each d As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible AndAlso Mostrata(x) AndAlso x.Text = "Print").ToList
                                                                        Tutti(d).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
                                                                    Next
                                                                End Sub
@@ -574,7 +574,7 @@ Public Class AdozioniTests
 
         Private Sub Rispondi(sender As Object, e As EventArgs)
             For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                If Not f.Modal OrElse Not f.Visible OrElse _visti.Contains(f) Then Continue For
+                If Not f.Modal OrElse Not f.Visible OrElse Not Mostrata(f) OrElse _visti.Contains(f) Then Continue For
                 ' One tick for the form's Shown to run.
                 If _attesa.Add(f) Then Continue For
                 ' A print preview: its page once filled.

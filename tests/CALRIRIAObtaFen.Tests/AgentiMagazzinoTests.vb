@@ -413,7 +413,7 @@ Public Class AgentiMagazzinoTests
             Dim pompa = New StackTrace().GetFrames().Select(Function(x) x.GetMethod()).FirstOrDefault(Function(m) m.DeclaringType Is GetType(Application) AndAlso (m.Name = "RunLoop" OrElse m.Name = "DoEvents"))
             If pompa IsNot Nothing AndAlso pompa.Name = "DoEvents" Then Return
             For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                If Not f.Modal OrElse Not f.Visible OrElse Not _visti.Add(f) Then Continue For
+                If Not f.Modal OrElse Not f.Visible OrElse Not Mostrata(f) OrElse Not _visti.Add(f) Then Continue For
                 Dim pagina = Tutti(f).OfType(Of TextBox).FirstOrDefault(Function(x) x.Multiline AndAlso x.ReadOnly)
                 Dim nome As String = f.GetType.Name
                 If _azioni.ContainsKey(nome) Then

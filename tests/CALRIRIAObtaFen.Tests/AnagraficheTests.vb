@@ -728,7 +728,7 @@ Friend Class FinestreAnagrafiche
         ' answers a window once it is up.
         If New Diagnostics.StackTrace().GetFrames().Any(Function(fr) fr.GetMethod().Name = "OnShown") Then Return
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Modal OrElse Not f.Visible OrElse Not _Visti.Add(f) Then Continue For
+            If Not f.Modal OrElse Not f.Visible OrElse Not Mostrata(f) OrElse Not _Visti.Add(f) Then Continue For
             If TypeOf f Is FrmMessageBox Then
                 Messaggi.Add(Controllo(f, "lblTesto").Text)
                 DirectCast(Controllo(f, "Button_Positivo"), Button).PerformClick()

@@ -83,6 +83,15 @@ Friend Module Sessione
         Return cmd
     End Function
 
+    ''' <summary>
+    ''' Whether a modal form is up, so that it can be answered: Mono raises Shown inside Visible = True,
+    ''' before the modal loop, and marks the form after it (shown_raised); while it maps the window it
+    ''' already runs timer ticks, and a form closed then stays open.
+    ''' </summary>
+    Friend Function Mostrata(ByVal f As Form) As Boolean
+        Return CBool(GetType(Form).GetField("shown_raised", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f))
+    End Function
+
     ''' <summary>Lets the forms handle their pending events (Shown, loads, answers to dialogs).</summary>
     Friend Sub Attendi(Optional ByVal giri As Integer = 20)
         For i As Integer = 1 To giri

@@ -103,7 +103,7 @@ Public Class StampeStaticheTests
                         ' Answers as a user: closes each message and preview shown modally.
                         Using t As New Windows.Forms.Timer With {.Interval = 100}
                             AddHandler t.Tick, Sub()
-                                                   For Each a As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible AndAlso viste.Add(x)).ToList()
+                                                   For Each a As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible AndAlso Mostrata(x) AndAlso viste.Add(x)).ToList()
                                                        If TypeOf a Is CALRIRIA.ObtaFen.FrmAntePrimaStampe Then anteprime += 1 Else messaggi += 1
                                                        a.Close()
                                                    Next

@@ -449,12 +449,10 @@ Public Class StampeTests
             Return timer
         End Function
 
-        Private Shared ReadOnly Mostrata As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.Instance Or BindingFlags.NonPublic)
-
         Private Sub Rispondi()
             For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                 ' Mono marks a form once its Shown is raised, that is after its Load.
-                If Not f.Modal OrElse Not f.Visible OrElse Not CBool(Mostrata.GetValue(f)) OrElse Not _visti.Add(f) Then Continue For
+                If Not f.Modal OrElse Not f.Visible OrElse Not Mostrata(f) OrElse Not _visti.Add(f) Then Continue For
                 Select Case f.GetType().Name
                     Case "FrmMessageBox"
                         Messaggi.Add(Regex.Replace(Controllo(f, "lblTesto").Text, "<[^>]*>", ""))

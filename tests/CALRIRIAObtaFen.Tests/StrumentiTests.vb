@@ -590,7 +590,7 @@ Public Class StrumentiTests
                         Using t As New System.Windows.Forms.Timer With {.Interval = 100}
                             AddHandler t.Tick, Sub()
                                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                                       If Not f.Modal OrElse Not f.Visible OrElse visti.Contains(f) Then Continue For
+                                                       If Not f.Modal OrElse Not f.Visible OrElse Not Mostrata(f) OrElse visti.Contains(f) Then Continue For
                                                        If iAzioni IsNot Nothing AndAlso iAzioni.ContainsKey(f.GetType().Name) Then
                                                            If iAzioni(f.GetType().Name)(f) Then visti.Add(f)
                                                        ElseIf TypeOf f Is FrmMessageBox Then

@@ -12,6 +12,8 @@ Friend Class FormRunner
     Private ReadOnly AlComparire As Action(Of Form)
     Private ReadOnly Aperte As New HashSet(Of Form)
     Private Risposta As Boolean = False
+    ' Mono marks a form once its Shown is raised; while it maps the window it already runs timer ticks.
+    Private Shared ReadOnly Mostrata As Reflection.FieldInfo = GetType(Form).GetField("shown_raised", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
 
     Private Sub New(ByVal alComparire As Action(Of Form))
         Me.AlComparire = alComparire
@@ -59,7 +61,7 @@ Friend Class FormRunner
                     Messaggi.Add(If(testo IsNot Nothing, CStr(testo.GetValue(f)), f.Text))
                     Dim si = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.DialogResult = DialogResult.Yes OrElse b.DialogResult = DialogResult.OK)
                     If si IsNot Nothing Then si.PerformClick() Else f.Close()
-                ElseIf f.Modal AndAlso f.Visible AndAlso Not Aperte.Contains(f) Then
+                ElseIf f.Modal AndAlso f.Visible AndAlso CBool(Mostrata.GetValue(f)) AndAlso Not Aperte.Contains(f) Then
                     Aperte.Add(f)
                     Finestre.Add(f.Name)
                     If AlComparire IsNot Nothing Then AlComparire(f)
