@@ -96,24 +96,17 @@ Public Class AdozioniTests
                        "@d", If(ed = 9201, "S", "N"), "@c", ed = 9201, "@n", If(ed = 9201, "N", "S"))
             Next
             Dim scuole As String() = Nothing, mappa As Object() = Nothing, totali As New List(Of Object())
-            SuThreadSTA(Sub()
-                            Thread.CurrentThread.CurrentCulture = Italiano
-                            Using New Risponditore(New List(Of String))
-                                CacheDelLogin()
-                                Using f As New Frm_Adozioni_VisualizzaSTAT
-                                    f.Show()
-                                    Attendi(Function() Griglia(f, "IGridTotali").Rows.Count >= 6)
-                                    scuole = Valori(Griglia(f, "DgvOggettoElencoScuoleStatistico"), "CODSEDE")
-                                    Dim m = Griglia(f, "IGridMappaScuola")
-                                    mappa = {m.Rows(0).Cells("C1").Value, m.Rows(0).Cells("A1").Value}
-                                    Dim t = Griglia(f, "IGridTotali")
-                                    For Each tipo As String In {"CK_TA_TUTTI", "CK_TA_NONINPOSSESSO", "CK_TA_INIZIOCICLO", "CK_TA_NUOVAADOZIONE"}
-                                        CType(Controllo(f, tipo), DevComponents.DotNetBar.Controls.CheckBoxX).Checked = True
-                                        totali.Add(Enumerable.Range(0, 4).Select(Function(c) t.Cells(1, c).Value).ToArray)
-                                    Next
-                                End Using
-                            End Using
-                        End Sub)
+            SullaMaschera(Of Frm_Adozioni_VisualizzaSTAT)(New List(Of String), Function(f) Griglia(f, "IGridTotali").Rows.Count >= 6,
+                          Sub(f)
+                              scuole = Valori(Griglia(f, "DgvOggettoElencoScuoleStatistico"), "CODSEDE")
+                              Dim m = Griglia(f, "IGridMappaScuola")
+                              mappa = {m.Rows(0).Cells("C1").Value, m.Rows(0).Cells("A1").Value}
+                              Dim t = Griglia(f, "IGridTotali")
+                              For Each tipo As String In {"CK_TA_TUTTI", "CK_TA_NONINPOSSESSO", "CK_TA_INIZIOCICLO", "CK_TA_NUOVAADOZIONE"}
+                                  CType(Controllo(f, tipo), DevComponents.DotNetBar.Controls.CheckBoxX).Checked = True
+                                  totali.Add(Enumerable.Range(0, 4).Select(Function(c) t.Cells(1, c).Value).ToArray)
+                              Next
+                          End Sub)
             Assert.Equal({Sede}, scuole)
             Assert.Equal(New Object() {2, 38}, mappa)
             ' Adoptions and value (pupils x price) of the agency's publisher, then of all of them.
@@ -143,24 +136,17 @@ Public Class AdozioniTests
         Next
         Esegui(Db, "INSERT INTO AgenzieProvince (IdAgenzia, IdProvincia, ScuoleSU, ScuoleMM, ScuoleEE, CodEd) VALUES (@a, 9102, 0, 0, 1, 9201)", "@a", Agenzia + 1)
         Dim righe As New List(Of Integer)
-        SuThreadSTA(Sub()
-                        Thread.CurrentThread.CurrentCulture = Italiano
-                        Using New Risponditore(New List(Of String))
-                            CacheDelLogin()
-                            Using f As New Frm_Adozioni_VisualizzaSTAT
-                                f.Show()
-                                Attendi(Function() Griglia(f, "IGridTotali").Rows.Count >= 6)
-                                Dim sedi = Griglia(f, "DgvOggettoElencoScuoleStatistico")
-                                Controllo(f, "SLE_DenominazioneScuola").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_DenominazioneScuola"), "ZZEE20001X")
-                                Controllo(f, "SLE_Comune").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Comune"), "Comune 2")
-                                righe.Add(sedi.Rows.Count)
-                                CType(Controllo(f, "CK_TA_NONINPOSSESSO"), DevComponents.DotNetBar.Controls.CheckBoxX).Checked = True
-                                ' The town put back: the office is listed and picked again.
-                                Controllo(f, "SLE_Comune").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Comune"), "Comune 1")
-                                righe.Add(sedi.SelectedRows.Count)
-                            End Using
-                        End Using
-                    End Sub)
+        SullaMaschera(Of Frm_Adozioni_VisualizzaSTAT)(New List(Of String), Function(f) Griglia(f, "IGridTotali").Rows.Count >= 6,
+                      Sub(f)
+                          Dim sedi = Griglia(f, "DgvOggettoElencoScuoleStatistico")
+                          Controllo(f, "SLE_DenominazioneScuola").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_DenominazioneScuola"), "ZZEE20001X")
+                          Controllo(f, "SLE_Comune").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Comune"), "Comune 2")
+                          righe.Add(sedi.Rows.Count)
+                          CType(Controllo(f, "CK_TA_NONINPOSSESSO"), DevComponents.DotNetBar.Controls.CheckBoxX).Checked = True
+                          ' The town put back: the office is listed and picked again.
+                          Controllo(f, "SLE_Comune").GetType().GetProperty("EditValue").SetValue(Controllo(f, "SLE_Comune"), "Comune 1")
+                          righe.Add(sedi.SelectedRows.Count)
+                      End Sub)
         Assert.Equal({0, 1}, righe.ToArray)
     End Sub
 
@@ -214,17 +200,10 @@ Public Class AdozioniTests
         Prepara(Db, Anno, Agenzia, "ZZ")
         Semina(Db, False)
         Dim messaggi As New List(Of String)
-        SuThreadSTA(Sub()
-                        Thread.CurrentThread.CurrentCulture = Italiano
-                        Using New Risponditore(messaggi)
-                            CacheDelLogin()
-                            Using v As New Frm_Adozioni_Visualizza
-                                v.Show()
-                                Attendi(Function() Griglia(v, "IGridElencoLibri").Rows.Count > 0)
-                                CType(Controllo(v, "cmdStampaclasse"), Button).PerformClick()
-                            End Using
-                        End Using
-                    End Sub)
+        SullaMaschera(Of Frm_Adozioni_Visualizza)(messaggi, Function(v) Griglia(v, "IGridElencoLibri").Rows.Count > 0,
+                      Sub(v)
+                          CType(Controllo(v, "cmdStampaclasse"), Button).PerformClick()
+                      End Sub)
         Dim anteprima As String = Assert.Single(messaggi)
         Assert.StartsWith("Rpt_Adozioni_StampaClasse_EE_V1", anteprima)
         Assert.Contains(Isbn, anteprima)
@@ -241,26 +220,19 @@ Public Class AdozioniTests
         Const Db As String = "dbObtaFen_t10stampatutte"
         Prepara(Db, Anno, Agenzia, "ZZ")
         Semina(Db, False)
-        SuThreadSTA(Sub()
-                        Thread.CurrentThread.CurrentCulture = Italiano
-                        Using New Risponditore(New List(Of String))
-                            CacheDelLogin()
-                            Using v As New Frm_Adozioni_Visualizza
-                                v.Show()
-                                Attendi(Function() Griglia(v, "IGridElencoLibri").Rows.Count > 0)
-                                ' The printer dialog is confirmed with its OK button (the printer it names).
-                                Using stampante As New System.Windows.Forms.Timer With {.Interval = 50}
-                                    AddHandler stampante.Tick, Sub()
-                                                                   For Each d As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible AndAlso Mostrata(x) AndAlso x.Text = "Print").ToList
-                                                                       Tutti(d).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
-                                                                   Next
-                                                               End Sub
-                                    stampante.Start()
-                                    CType(Controllo(v, "cmdStampaTutteLeScuole"), Button).PerformClick()
-                                End Using
-                            End Using
-                        End Using
-                    End Sub)
+        SullaMaschera(Of Frm_Adozioni_Visualizza)(New List(Of String), Function(v) Griglia(v, "IGridElencoLibri").Rows.Count > 0,
+                      Sub(v)
+                          ' The printer dialog is confirmed with its OK button (the printer it names).
+                          Using stampante As New System.Windows.Forms.Timer With {.Interval = 50}
+                              AddHandler stampante.Tick, Sub()
+                                                             For Each d As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.Visible AndAlso Mostrata(x) AndAlso x.Text = "Print").ToList
+                                                                 Tutti(d).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                                                             Next
+                                                         End Sub
+                              stampante.Start()
+                              CType(Controllo(v, "cmdStampaTutteLeScuole"), Button).PerformClick()
+                          End Using
+                      End Sub)
         Assert.Equal(True, Leggi(Db, "SELECT Stampato FROM Protocollo WHERE CodScuola = @s", "@s", Scuola).Rows(0)(0))
     End Sub
 
@@ -314,22 +286,15 @@ Public Class AdozioniTests
         Next
         Dim messaggi As New List(Of String)
         Dim sostituite As String() = Nothing
-        SuThreadSTA(Sub()
-                        Thread.CurrentThread.CurrentCulture = Italiano
-                        Using New Risponditore(messaggi)
-                            CacheDelLogin()
-                            Using v As New Frm_Adozioni_Visualizza
-                                v.Show()
-                                Attendi(Function() Griglia(v, "IGridElencoLibri").Rows.Count > 0)
-                                sostituite = (From r As EvteRio.Windows.iGridLib.iGRow In Griglia(v, "IGridMappa").Rows
-                                              Select CStr(r.Cells("CLASSE").Value) & CStr(r.Cells("SOSTITUZIONE").Value)).OrderBy(Function(x) x).ToArray
-                                For Each pulsante As String In {"CmdInfoSostituzione", "CmdInfoClassiCancellate"}
-                                    Assert.True(Controllo(v, pulsante).Enabled, pulsante)
-                                    CType(Controllo(v, pulsante), Button).PerformClick()
-                                Next
-                            End Using
-                        End Using
-                    End Sub)
+        SullaMaschera(Of Frm_Adozioni_Visualizza)(messaggi, Function(v) Griglia(v, "IGridElencoLibri").Rows.Count > 0,
+                      Sub(v)
+                          sostituite = (From r As EvteRio.Windows.iGridLib.iGRow In Griglia(v, "IGridMappa").Rows
+                                        Select CStr(r.Cells("CLASSE").Value) & CStr(r.Cells("SOSTITUZIONE").Value)).OrderBy(Function(x) x).ToArray
+                          For Each pulsante As String In {"CmdInfoSostituzione", "CmdInfoClassiCancellate"}
+                              Assert.True(Controllo(v, pulsante).Enabled, pulsante)
+                              CType(Controllo(v, pulsante), Button).PerformClick()
+                          Next
+                      End Sub)
         Assert.Equal({"1SI", "2NO"}, sostituite)
         Assert.Equal(2, messaggi.Count)
         Assert.Contains("Scuola di prova (" & Scuola & ") Classe :1 Sez.:A", messaggi(0))
@@ -515,6 +480,25 @@ Public Class AdozioniTests
         Esegui(r, "DELETE FROM Protocollo WHERE CodScuola = @s", "@s", Scuola)
         Esegui(r, "DELETE FROM AgenzieProvince WHERE IdAgenzia = @a", "@a", Agenzia)
         Esegui(r, "DELETE FROM AgenzieAlnerel WHERE IdAgenziaAlnerel IN (9101, 9102)")
+    End Sub
+
+    ''' <summary>
+    ''' A view of the adoptions (T) as the menu opens it after a login: on the forms thread (it-IT),
+    ''' with the modal windows answered into iMessaggi, the login's cache loaded, the form shown and
+    ''' waited on until iPronta holds; iCorpo then works on it.
+    ''' </summary>
+    Private Shared Sub SullaMaschera(Of T As {Form, New})(ByVal iMessaggi As List(Of String), ByVal iPronta As Func(Of T, Boolean), ByVal iCorpo As Action(Of T))
+        SuThreadSTA(Sub()
+                        Thread.CurrentThread.CurrentCulture = Italiano
+                        Using New Risponditore(iMessaggi)
+                            CacheDelLogin()
+                            Using f As New T
+                                f.Show()
+                                Attendi(Function() iPronta(f))
+                                iCorpo(f)
+                            End Using
+                        End Using
+                    End Sub)
     End Sub
 
     ''' <summary>

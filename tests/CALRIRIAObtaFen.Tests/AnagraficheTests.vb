@@ -75,8 +75,7 @@ Public Class AnagraficheTests
         Const db As String = "dbObtaFen_t09_docenti"
         Prepara(db, Anno, 903)
         PreparaScuolaEMaterie(db)
-        Esegui(db, "INSERT INTO TBL_DOCENTE (Codice, Cognome, Nome, Denominazione, CodFis, CodiceGruppoMaterie, Materia, ISNote, xAlnerel, IdUtente) VALUES ('BIANCHI LUCAA1', 'BIANCHI', 'LUCA', 'BIANCHI LUCA', 'BNCLCU', 'A1', 'MATEMATICA', 0, 0, 1)")
-        Esegui(db, "INSERT INTO TBL_DOCENTEMAPPA (Codice_Docenti, CodSede_Scuole, Istituto, codfis_docenti, isScuolaPrincipale) VALUES ('BIANCHI LUCAA1', 'RMIC00001', 'IC PROVA', 'BNCLCU', 1)")
+        SeminaDocente(db)
         ModelloGriglia("GrigliaDocentiistituti", "CodSede_Scuole", "Istituto")
         Esegui(db, "INSERT INTO SediScolastiche (CodSede, NomeSede, Indirizzo, IdComune, IdProvincia, IdRegione, xSocio) VALUES ('RMIC00002', 'IC DUE', 'VIA SCUOLA 2', 5800, 58, 12, '')")
         Dim prima As String = "", dopo As String = "", cancellato As String = "", scuole As String = ""
@@ -155,6 +154,12 @@ Public Class AnagraficheTests
         Esegui(db, "INSERT INTO DIZ_TITOLIDOCENTI (Descrizione, Ordine) VALUES ('Prof.', 1)")
     End Sub
 
+    ''' <summary>A teacher of chair A1, BIANCHI LUCA, with the school of PreparaScuolaEMaterie (RMIC00001) as his main one.</summary>
+    Private Shared Sub SeminaDocente(ByVal db As String)
+        Esegui(db, "INSERT INTO TBL_DOCENTE (Codice, Cognome, Nome, Denominazione, CodFis, CodiceGruppoMaterie, Materia, ISNote, xAlnerel, IdUtente) VALUES ('BIANCHI LUCAA1', 'BIANCHI', 'LUCA', 'BIANCHI LUCA', 'BNCLCU', 'A1', 'MATEMATICA', 0, 0, 1)")
+        Esegui(db, "INSERT INTO TBL_DOCENTEMAPPA (Codice_Docenti, CodSede_Scuole, Istituto, codfis_docenti, isScuolaPrincipale) VALUES ('BIANCHI LUCAA1', 'RMIC00001', 'IC PROVA', 'BNCLCU', 1)")
+    End Sub
+
     ''' <summary>
     ''' The column template of a grid (ModuleFileGrid; the program fetches it from the update server
     ''' when missing): the given fields shown, under the test's folder.
@@ -215,8 +220,7 @@ Public Class AnagraficheTests
         Prepara(db, Anno, 905)
         PreparaScuolaEMaterie(db)
         Esegui(db, "INSERT INTO SediScolastiche (CodSede, NomeSede, Indirizzo, IdComune, IdProvincia, IdRegione, xSocio) VALUES ('RMEE00002', 'CD SENZA DOCENTI', 'VIA DUE', 5800, 58, 12, '')")
-        Esegui(db, "INSERT INTO TBL_DOCENTE (Codice, Cognome, Nome, Denominazione, CodFis, CodiceGruppoMaterie, Materia, ISNote, xAlnerel, IdUtente) VALUES ('BIANCHI LUCAA1', 'BIANCHI', 'LUCA', 'BIANCHI LUCA', 'BNCLCU', 'A1', 'MATEMATICA', 0, 0, 1)")
-        Esegui(db, "INSERT INTO TBL_DOCENTEMAPPA (Codice_Docenti, CodSede_Scuole, Istituto, codfis_docenti, isScuolaPrincipale) VALUES ('BIANCHI LUCAA1', 'RMIC00001', 'IC PROVA', 'BNCLCU', 1)")
+        SeminaDocente(db)
         Esegui(db, "INSERT INTO SediScolastiche (CodSede, NomeSede, Indirizzo, IdComune, IdProvincia, IdRegione, xSocio) VALUES ('RMIC00003', 'IC TRE', 'VIA TRE', 5800, 58, 12, '')")
         Esegui(db, "INSERT INTO TBL_DOCENTEMAPPA (Codice_Docenti, CodSede_Scuole, Istituto, codfis_docenti, isScuolaPrincipale) VALUES ('BIANCHI LUCAA1', 'RMIC00003', 'IC TRE', 'BNCLCU', 0)")
         Dim prima As String = "", dopo As String = "", doppio As String = "", selezionata As String = "", docenti As String = "", chiuso As Boolean
@@ -638,8 +642,7 @@ Public Class AnagraficheTests
         Const db As String = "dbObtaFen_t09_i46classi"
         Prepara(db, Anno, 4655)
         PreparaScuolaEMaterie(db)
-        Esegui(db, "INSERT INTO TBL_DOCENTE (Codice, Cognome, Nome, Denominazione, CodFis, CodiceGruppoMaterie, Materia, ISNote, xAlnerel, IdUtente) VALUES ('BIANCHI LUCAA1', 'BIANCHI', 'LUCA', 'BIANCHI LUCA', 'BNCLCU', 'A1', 'MATEMATICA', 0, 0, 1)")
-        Esegui(db, "INSERT INTO TBL_DOCENTEMAPPA (Codice_Docenti, CodSede_Scuole, Istituto, codfis_docenti, isScuolaPrincipale) VALUES ('BIANCHI LUCAA1', 'RMIC00001', 'IC PROVA', 'BNCLCU', 1)")
+        SeminaDocente(db)
         Esegui(db, "INSERT INTO TBL_DOCENTEMAPPACLASSI (Codice_Docenti, Classe, Sezione, CodiceSperim_Mappa, CodiceSpecializ_Mappa, CodSede_Scuole, codfis_docenti) VALUES ('BIANCHI LUCAA1', 3, 'B', '', '', 'RMIC00001', 'BNCLCU')")
         FinestreAnagrafiche.Esegui(Sub()
                                        For volta As Integer = 1 To 2
