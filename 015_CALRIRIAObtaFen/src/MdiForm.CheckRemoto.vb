@@ -173,7 +173,7 @@ Partial Public Class MdiForm
                         TimercontrolliRemoti.Interval = 999000
                         Exit Sub
                     Else
-                        GestoreForm.Forms.Finestra.ChiudiForm(Me, "Frm_StampeStatiche_Adozionali")
+                        Me.Invoke(New MethodInvoker(Sub() GestoreForm.Forms.Finestra.ChiudiForm(Me, "Frm_StampeStatiche_Adozionali")))
 
                     End If
 
@@ -224,7 +224,7 @@ Partial Public Class MdiForm
                         TimercontrolliRemoti.Interval = 999000
                         Exit Sub
                     Else
-                        GestoreForm.Forms.Finestra.ChiudiForm(Me, "Frm_ArchiviBase_SediScolastiche")
+                        Me.Invoke(New MethodInvoker(Sub() GestoreForm.Forms.Finestra.ChiudiForm(Me, "Frm_ArchiviBase_SediScolastiche")))
 
                     End If
                 End If
@@ -283,7 +283,7 @@ Partial Public Class MdiForm
                         TimercontrolliRemoti.Interval = 999000
                         Exit Sub
                     Else
-                        GestoreForm.Forms.Finestra.ChiudiForm(Me, "Frm_ArchiviBase_SediScolastiche")
+                        Me.Invoke(New MethodInvoker(Sub() GestoreForm.Forms.Finestra.ChiudiForm(Me, "Frm_ArchiviBase_SediScolastiche")))
 
                     End If
                 End If
@@ -295,7 +295,7 @@ Partial Public Class MdiForm
                         TimercontrolliRemoti.Interval = 999000
                         Exit Sub
                     Else
-                        GestoreForm.Forms.Finestra.ChiudiForm(Me, "Frm_Anagrafica_Docenti")
+                        Me.Invoke(New MethodInvoker(Sub() GestoreForm.Forms.Finestra.ChiudiForm(Me, "Frm_Anagrafica_Docenti")))
                         ' The interval goes back to 100000 ms only on this path.
                         TimercontrolliRemoti.Interval = 100000
                     End If

@@ -248,6 +248,68 @@ Public Class StrumentiTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A school update arriving with the school sites open: the remote check asks to close them and,
+    ''' on Yes, closes them on the forms thread and copies the schools. Windows' cross-thread check is
+    ''' on (as under a debugger), so a close from the worker's thread would throw and stop the update.
+    ''' </summary>
+    <Fact>
+    Public Sub ControlloRemoto_SediAperte_LeChiudeECopiaLeScuole()
+        Const Db As String = "dbObtaFen_t13_sedi", Agenzia As Integer = 1304
+        Prepara(Db, Anno, Agenzia, "ZT")
+        Esegui(Db, "INSERT INTO Province (IDProvincia, Provincia, NomeProvincia) VALUES (9134, 'ZT', 'Provincia di prova')")
+        Esegui(Db, "INSERT INTO AgenzieProvince (IdAgenzia, IdProvincia, ScuoleSU, ScuoleMM, ScuoleEE, CodEd) VALUES (@a, 9134, 0, 0, 1, 9134)", "@a", Agenzia)
+        Dim r As String = "dbServiziEditoriali"
+        TogliArchiviRemoti(Agenzia)
+        Esegui(r, "INSERT INTO GALTADEX_CNF_AGGIORNAAGENZIE (IDAGENZIAANARPE, idAgenziaAlnerel, AggiornaMandati, AggiornaTemplateGriglia, AggiornaSediScolastiche, AggiornaDocenti, AggiornaMaterieMinisteriali) VALUES (@a, @a, 0, 0, 1, 0, 0)", "@a", Agenzia)
+        Esegui(r, "INSERT INTO SediScolastiche (CodSede, NomeSede, Indirizzo, IdProvincia, xAlnerel) VALUES ('ZT13401X', 'IC REMOTO', 'VIA REMOTA 1', 9134, 'S')")
+        Dim cartella As String = NuovaCartella()
+        Try
+            ' The user closes the login window.
+            Dim azioni As New Dictionary(Of String, Func(Of Form, Boolean)) From {
+                {"Frm_Splash", Function(f)
+                                   f.Close()
+                                   Return True
+                               End Function}}
+            Dim prima As String() = Nothing, dopo As String() = Nothing
+            Dim viste As List(Of String) = SulleFinestre(Sub()
+                                                             Using f As New MdiForm
+                                                                 ' As after the login: the agency's provinces are loaded, the school sites opened.
+                                                                 CALRIRIA.CARICAMENTODATI.AgenzieProvince.CaricaAgenzieProvinceElenco()
+                                                                 CALRIRIA.CARICAMENTODATI.AgenzieProvince.CaricaAgenziaProvinceCompleto()
+                                                                 Voce(f, "BI_ARCBASE_SEDISCOLATICHE").RaiseClick()
+                                                                 Configurazione(cartella, Db)
+                                                                 Imposta("CalririaFTP", "remoteUrlHttp", UrlAggiornamenti & "Ver.xml")
+                                                                 Imposta("ModuloDirectory", "PathFileTemp", Path.Combine(cartella, "tmpProj") & Path.DirectorySeparatorChar)
+                                                                 Imposta("ModuloFile", "primaInstallazione", Path.Combine(cartella, "newinstall2023.srv"))
+                                                                 Imposta("InfoAzienda", "_ServizioOvhAttivo", False)
+                                                                 f.Show()
+                                                                 Attendi(Function() Mostrata(f) AndAlso CType(Campo(f, "RControlMain"), Control).Visible)
+                                                                 prima = Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name).ToArray
+                                                                 Imposta("OVHServer", "IndirizzoPing", "127.0.0.1")
+                                                                 CType(Campo(f, "Sw_SYNCROGaltadex"), DevComponents.DotNetBar.Controls.SwitchButton).Value = True
+                                                                 Control.CheckForIllegalCrossThreadCalls = True
+                                                                 Try
+                                                                     Privato(f, "ControllaAggiornamenti")
+                                                                     Dim worker As ComponentModel.BackgroundWorker = CType(Campo(f, "WorkerCheckremoto"), ComponentModel.BackgroundWorker)
+                                                                     Attendi(Function() Not worker.IsBusy)
+                                                                 Finally
+                                                                     Control.CheckForIllegalCrossThreadCalls = False
+                                                                 End Try
+                                                                 dopo = f.MdiChildren.Select(Function(x) x.Name).ToArray
+                                                             End Using
+                                                         End Sub, DialogResult.Yes, azioni)
+            Assert.Contains("Frm_ArchiviBase_SediScolastiche", prima)
+            Assert.Contains(viste, Function(v) v.Contains("E' necessario aggiornare le sedi scolastiche"))
+            Assert.Empty(dopo)
+            Assert.Equal({"ZT13401X IC REMOTO"}, Righe(Db, "SELECT CodSede, NomeSede FROM SediScolastiche"))
+        Finally
+            TogliArchiviRemoti(Agenzia)
+            Imposta("InfoAzienda", "_ServizioOvhAttivo", True)
+            Directory.Delete(cartella, True)
+        End Try
+    End Sub
+
     Private Shared Sub TogliArchiviRemoti(ByVal iAgenzia As Integer)
         Dim r As String = "dbServiziEditoriali"
         Esegui(r, "DELETE FROM GALTADEX_CNF_AGGIORNAAGENZIE WHERE idAgenziaAlnerel = @a", "@a", iAgenzia)
