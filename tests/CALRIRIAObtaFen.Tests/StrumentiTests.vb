@@ -278,10 +278,7 @@ Public Class StrumentiTests
                                                                  CALRIRIA.CARICAMENTODATI.AgenzieProvince.CaricaAgenzieProvinceElenco()
                                                                  CALRIRIA.CARICAMENTODATI.AgenzieProvince.CaricaAgenziaProvinceCompleto()
                                                                  Voce(f, "BI_ARCBASE_SEDISCOLATICHE").RaiseClick()
-                                                                 Configurazione(cartella, Db)
-                                                                 Imposta("CalririaFTP", "remoteUrlHttp", UrlAggiornamenti & "Ver.xml")
-                                                                 Imposta("ModuloDirectory", "PathFileTemp", Path.Combine(cartella, "tmpProj") & Path.DirectorySeparatorChar)
-                                                                 Imposta("ModuloFile", "primaInstallazione", Path.Combine(cartella, "newinstall2023.srv"))
+                                                                 PreparaAvvio(cartella, Db)
                                                                  Imposta("InfoAzienda", "_ServizioOvhAttivo", False)
                                                                  f.Show()
                                                                  Attendi(Function() Mostrata(f) AndAlso CType(Campo(f, "RControlMain"), Control).Visible)
@@ -523,10 +520,7 @@ Public Class StrumentiTests
         Prepara("dbObtaFen_t13login_2035", Anno, 1307, "ZT")
         Dim cartella As String = NuovaCartella()
         Try
-            Configurazione(cartella, "dbObtaFen_t13login_xxxx")
-            Imposta("CalririaFTP", "remoteUrlHttp", UrlAggiornamenti & "Ver.xml")
-            Imposta("ModuloDirectory", "PathFileTemp", Path.Combine(cartella, "tmpProj") & Path.DirectorySeparatorChar)
-            Imposta("ModuloFile", "primaInstallazione", Path.Combine(cartella, "newinstall2023.srv"))
+            PreparaAvvio(cartella, "dbObtaFen_t13login_xxxx")
             Imposta("InfoAzienda", "_ServizioOvhAttivo", False)
             Dim pagina As String = Nothing
             Dim azioni As New Dictionary(Of String, Func(Of Form, Boolean)) From {
@@ -612,6 +606,17 @@ Public Class StrumentiTests
                                                      New XElement("SqlServerDati", server & iCatalogo & ";User ID=@u;Password=@p"),
                                                      New XElement("SqlServerCMS", server & "dbObtaFenLicenza;User ID=@u;Password=@p"))).Save(file)
         Imposta("ModuloFile", "SettaggiGenerali", file)
+    End Sub
+
+    ''' <summary>
+    ''' What the main window's start reads, in iCartella: the connection settings, the update server
+    ''' (this machine), the temporary folder and the first-installation marker.
+    ''' </summary>
+    Private Shared Sub PreparaAvvio(ByVal iCartella As String, ByVal iCatalogo As String)
+        Configurazione(iCartella, iCatalogo)
+        Imposta("CalririaFTP", "remoteUrlHttp", UrlAggiornamenti & "Ver.xml")
+        Imposta("ModuloDirectory", "PathFileTemp", Path.Combine(iCartella, "tmpProj") & Path.DirectorySeparatorChar)
+        Imposta("ModuloFile", "primaInstallazione", Path.Combine(iCartella, "newinstall2023.srv"))
     End Sub
 
     ''' <summary>A field of one of the program's (Friend) modules.</summary>
