@@ -279,7 +279,6 @@ Public Class StrumentiTests
                                                                  CALRIRIA.CARICAMENTODATI.AgenzieProvince.CaricaAgenziaProvinceCompleto()
                                                                  Voce(f, "BI_ARCBASE_SEDISCOLATICHE").RaiseClick()
                                                                  PreparaAvvio(cartella, Db)
-                                                                 Imposta("InfoAzienda", "_ServizioOvhAttivo", False)
                                                                  f.Show()
                                                                  Attendi(Function() Mostrata(f) AndAlso CType(Campo(f, "RControlMain"), Control).Visible)
                                                                  prima = Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name).ToArray
@@ -521,7 +520,6 @@ Public Class StrumentiTests
         Dim cartella As String = NuovaCartella()
         Try
             PreparaAvvio(cartella, "dbObtaFen_t13login_xxxx")
-            Imposta("InfoAzienda", "_ServizioOvhAttivo", False)
             Dim pagina As String = Nothing
             Dim azioni As New Dictionary(Of String, Func(Of Form, Boolean)) From {
                 {"Frm_Splash", Function(f)
@@ -610,13 +608,14 @@ Public Class StrumentiTests
 
     ''' <summary>
     ''' What the main window's start reads, in iCartella: the connection settings, the update server
-    ''' (this machine), the temporary folder and the first-installation marker.
+    ''' (this machine), the temporary folder and the first-installation marker; the sync service off.
     ''' </summary>
     Private Shared Sub PreparaAvvio(ByVal iCartella As String, ByVal iCatalogo As String)
         Configurazione(iCartella, iCatalogo)
         Imposta("CalririaFTP", "remoteUrlHttp", UrlAggiornamenti & "Ver.xml")
         Imposta("ModuloDirectory", "PathFileTemp", Path.Combine(iCartella, "tmpProj") & Path.DirectorySeparatorChar)
         Imposta("ModuloFile", "primaInstallazione", Path.Combine(iCartella, "newinstall2023.srv"))
+        Imposta("InfoAzienda", "_ServizioOvhAttivo", False)
     End Sub
 
     ''' <summary>A field of one of the program's (Friend) modules.</summary>
